@@ -1,0 +1,55 @@
+Partial Class frm_F_Beallitasok
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lnk_PtEdiportteszt As System.Windows.Forms.LinkLabel
+    Friend WithEvents pct_EszkozSavHattere As System.Windows.Forms.PictureBox
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents lnk_LegyenMindenkiEszamlas As System.Windows.Forms.LinkLabel
+    Friend WithEvents Label55 As System.Windows.Forms.Label
+    Friend WithEvents lnk_Edi_KimenoSzamlakEditel As System.Windows.Forms.LinkLabel
+    Friend WithEvents set_sql_txt_Edi_KimenoSzamlakEditel As System.Windows.Forms.TextBox
+    Friend WithEvents set_sql_chk_IktatasVegenToroljeCsatoltFileokat As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox19 As System.Windows.Forms.GroupBox
+    Friend WithEvents set_sql_rdo_Foglalas_CsakAzAlapertelmezettRaktarban As System.Windows.Forms.RadioButton
+    Friend WithEvents set_sql_rdo_Foglalas_NeLegyenAutomataFoglalas As System.Windows.Forms.RadioButton
+    Friend WithEvents Label57 As System.Windows.Forms.Label
+    Friend WithEvents set_sql_nud_AutomataKeszletFoglalasHosszaNapokban As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label58 As System.Windows.Forms.Label
+    Friend WithEvents lbl_AdatFeladasXmlVerzio As System.Windows.Forms.Label
+    Friend WithEvents set_sql_cmb_Ediport_XmlVerzio As System.Windows.Forms.ComboBox
+    Friend WithEvents set_sql_chk_LablecbenNyomtatasIdopont As System.Windows.Forms.CheckBox
+    Friend WithEvents set_reg_chk_MdiParentOff As System.Windows.Forms.CheckBox
+    Friend WithEvents LinkLabel11 As System.Windows.Forms.LinkLabel
+    Friend WithEvents set_sql_txt_WebaruhazShopRenter_Felhasznalonev As System.Windows.Forms.TextBox
+    Friend WithEvents set_sql_rdo_WebaruhazShopRenter As System.Windows.Forms.RadioButton
+    Friend WithEvents lnk_ShopRenterTeszt As System.Windows.Forms.LinkLabel
+    Friend WithEvents Label79 As System.Windows.Forms.Label
+    Friend WithEvents set_sql_txt_WebaruhazShopRenter_ApiUrl As System.Windows.Forms.TextBox
+    Friend WithEvents Label78 As System.Windows.Forms.Label
+    Friend WithEvents set_sql_txt_WebaruhazShopRenter_Jelszo As System.Windows.Forms.TextBox
+    Friend WithEvents Label65 As System.Windows.Forms.Label
+    Friend WithEvents Label80 As System.Windows.Forms.Label
+    Friend WithEvents set_sql_dtp_WebaruhazShopRenter_Datumtol As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label81 As System.Windows.Forms.Label
+    Friend WithEvents set_sql_cmb_WebaruhazShopRenter_RendelésekTombje As System.Windows.Forms.ComboBox
+    Friend WithEvents set_sql_chk_WebaruhazShopRenter_RendelésekbeolvasasaIndulaskor As System.Windows.Forms.CheckBox
+    Friend WithEvents tp_EdiFact As System.Windows.Forms.TabPage
+    Friend WithEvents set_sql_rdo_Edi_FACT_valasztasa As System.Windows.Forms.RadioButton
+    Friend WithEvents pct_Gs1 As System.Windows.Forms.PictureBox
+    Friend WithEvents set_sql_chk_Webaruhaz_KeszletAdatokFrissitese As System.Windows.Forms.CheckBox
+    Friend WithEvents lnk_EszamlaEgyenleg As System.Windows.Forms.LinkLabel
+    Friend WithEvents lnk_SrjelszoMutat As System.Windows.Forms.LinkLabel
+    Friend WithEvents set_sql_chk_Edifact_TesztUzemmod As System.Windows.Forms.CheckBox
+    Friend WithEvents lnk_SmtpAdatokZaldavik_ms As System.Windows.Forms.LinkLabel
+    Friend WithEvents set_sql_chk_Webaruhaz_EladasiArAdatokFrissitese As System.Windows.Forms.CheckBox
+    Friend WithEvents set_sql_chk_Gepjarmu_RendszamMegadasaKotelezo As System.Windows.Forms.CheckBox
+    Friend WithEvents pnl_WebaruhazModulFunkciok As System.Windows.Forms.Panel
+    Friend WithEvents LinkLabel8 As System.Windows.Forms.LinkLabel
+    Friend WithEvents set_sql_chk_UjtetelLetrehozasakorKotelezoKeszletMegadas As System.Windows.Forms.CheckBox
+    Friend WithEvents lnk_SargaCsekkPozicionalasBeallitasa As System.Windows.Forms.LinkLabel
+    Friend WithEvents lnk_EdiportFtpJelszoMutat As System.Windows.Forms.LinkLabel
+    Friend WithEvents set_sql_chk_EdiPortSslEnable As System.Windows.Forms.CheckBox
+    Friend WithEvents set_sql_chk_EgysegnyiMertekegysegEsMennyisegeKezeléseTetelhez As System.Windows.Forms.CheckBox
+    Friend WithEvents set_sql_chk_BelepeskorEllenorizzeVanNemletoltottRendeles As CheckBox
+    Friend WithEvents grp_UnasWebaruhazak As GroupBox
+End Class

@@ -1,0 +1,55 @@
+Partial Class frm_F_Beallitasok
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lnk_SmtpEllenorzes As System.Windows.Forms.LinkLabel
+    Friend WithEvents TabPage5 As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+    Friend WithEvents set_sql_chk_UgyfelEgyediAzonositoMegadasaKotelezo As System.Windows.Forms.CheckBox
+    Friend WithEvents set_sql_chk_UgyfelAdoszamMegadasaKotelezo As System.Windows.Forms.CheckBox
+    Friend WithEvents set_sql_chk_UgyfelnevenekEgyedinekKellLennie As System.Windows.Forms.CheckBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents TabPage6 As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox10 As System.Windows.Forms.GroupBox
+    Friend WithEvents lnk_Dirselect As System.Windows.Forms.LinkLabel
+    Friend WithEvents set_reg_txt_BiztonsagiMentesKonyvtara As System.Windows.Forms.TextBox
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents lbl_CsakSqlSzerveren As System.Windows.Forms.Label
+    Friend WithEvents TabPage7 As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox11 As System.Windows.Forms.GroupBox
+    Friend WithEvents set_sql_rdo_HatterEgyedi As System.Windows.Forms.RadioButton
+    Friend WithEvents set_sql_rdo_HatterVirag As System.Windows.Forms.RadioButton
+    Friend WithEvents set_sql_rdo_HatterAlapertelmezett As System.Windows.Forms.RadioButton
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents set_sql_rdo_HatterKavics As System.Windows.Forms.RadioButton
+    Friend WithEvents pct_Hatterkep As System.Windows.Forms.PictureBox
+    Friend WithEvents set_sql_rdo_HatterEpulet As System.Windows.Forms.RadioButton
+    Friend WithEvents lnk_EgyediKepMegadasa As System.Windows.Forms.LinkLabel
+    Friend WithEvents lnk_KonyvtarNyitasa As System.Windows.Forms.LinkLabel
+    Friend WithEvents TabPage8 As System.Windows.Forms.TabPage
+    Friend WithEvents grp_Raktar As System.Windows.Forms.GroupBox
+    Friend WithEvents set_sql_chk_RaktarKoziMozgasnalAzonaliKeszletTerheles As System.Windows.Forms.CheckBox
+    Friend WithEvents TabPage9 As System.Windows.Forms.TabPage
+    Friend WithEvents grp_WebaruhazFul As System.Windows.Forms.GroupBox
+    Friend WithEvents set_sql_rdo_WebaruhazUnas As System.Windows.Forms.RadioButton
+    Friend WithEvents set_sql_rdo_WebaruhazEgyedi As System.Windows.Forms.RadioButton
+    Friend WithEvents lnk_Webaruhaz_EgyediDokumentacio As System.Windows.Forms.LinkLabel
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents set_sql_txt_WebaruhazEgyediAdatatvetelURL As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents lnk_UnasApiBeallitasok As System.Windows.Forms.LinkLabel
+    Friend WithEvents GroupBox13 As System.Windows.Forms.GroupBox
+    Friend WithEvents lnk_EmlekeztetoLeirasa As System.Windows.Forms.LinkLabel
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents set_reg_chk_MostEmlekeztetoInditasa As System.Windows.Forms.CheckBox
+    Friend WithEvents TabPage10 As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox14 As System.Windows.Forms.GroupBox
+    Friend WithEvents set_sql_chk_DokumentumRogzitesekorKotelezoFilecsatolas As System.Windows.Forms.CheckBox
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents set_sql_chk_EmailKuldeseIktataskorCimzettnek As System.Windows.Forms.CheckBox
+    Friend WithEvents TabPage11 As System.Windows.Forms.TabPage
+    Friend WithEvents grp_ZaltaVan As System.Windows.Forms.GroupBox
+    Friend WithEvents lnk_ElektronikusSzamlaInfokWeben As System.Windows.Forms.LinkLabel
+    Friend WithEvents Label33 As Label
+    Friend WithEvents Label35 As Label
+End Class

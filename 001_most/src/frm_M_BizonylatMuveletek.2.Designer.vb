@@ -1,0 +1,52 @@
+Partial Class frm_M_BizonylatMuveletek
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents cmd_Megsem As System.Windows.Forms.Button
+    Friend WithEvents UsrGrd_Bizonylatok As usr_datagridview
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents lbl_BizonylatTipus As System.Windows.Forms.Label
+    Friend WithEvents cmb_BizonylatTipusok As System.Windows.Forms.ComboBox
+    Friend WithEvents cmb_Tomb As System.Windows.Forms.ComboBox
+    Friend WithEvents lbl_Tomb As System.Windows.Forms.Label
+    Friend WithEvents lbl_DatumMezoAlapjan As System.Windows.Forms.Label
+    Friend WithEvents cmb_DatumMezoAlapjan As System.Windows.Forms.ComboBox
+    Friend WithEvents cmb_KifizetesAllapota As System.Windows.Forms.ComboBox
+    Friend WithEvents lbl_KifizetesAllapota As System.Windows.Forms.Label
+    Friend WithEvents lnk_LejartKifizetetlenek As System.Windows.Forms.LinkLabel
+    Friend WithEvents cmb_FizetesiMod As System.Windows.Forms.ComboBox
+    Friend WithEvents lbl_FizetesiMod As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents cmd_UgyfelAdatlap As System.Windows.Forms.Button
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents cmd_BizonylatNyomtatása As System.Windows.Forms.Button
+    Friend WithEvents cmnu_Nyomtatas As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ÖsszesítőListaNyomtatásaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lbl_Teljesites As System.Windows.Forms.Label
+    Friend WithEvents cmd_Teljesites As System.Windows.Forms.Button
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents cmd_Ervenytelenit As System.Windows.Forms.Button
+    Friend WithEvents chk_ErvenytelenitetteketIsMutassa As System.Windows.Forms.CheckBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents cmd_Masolas As System.Windows.Forms.Button
+    Friend WithEvents cmb_Penznem As System.Windows.Forms.ComboBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents AktuálisBizonylatPDFbeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AktuálisBizonylatNyomtatásaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AktuálisSzámlaTávnyomtatásaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ErrorProvider1 As System.Windows.Forms.ErrorProvider
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents cmb_Teteles_ArukSzolgaltatasok As System.Windows.Forms.ComboBox
+    Friend WithEvents cmb_Atvett As System.Windows.Forms.ComboBox
+    Friend WithEvents lbl_Atvett As System.Windows.Forms.Label
+    Friend WithEvents cmd_TetelModositasa As System.Windows.Forms.Button
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents BizonylatVTSZSZJSzerintiSúlykimutatásaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BizonylatTételekGyáriszámaiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BizonylatMentéseXMLFájlbaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lbl_AFA As System.Windows.Forms.Label
+    Friend WithEvents cmb_AFA As System.Windows.Forms.ComboBox
+End Class

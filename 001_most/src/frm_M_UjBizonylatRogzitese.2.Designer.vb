@@ -1,0 +1,57 @@
+Partial Class frm_M_UjBizonylatRogzitese
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents txt_Ugyfel As System.Windows.Forms.TextBox
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents cmb_Penznem As System.Windows.Forms.ComboBox
+    Friend WithEvents lbl_PenzBank As System.Windows.Forms.Label
+    Friend WithEvents chk_FizetesiHataridoTeljesitesDatumatol As System.Windows.Forms.CheckBox
+    Friend WithEvents nud_FizetesiHatarido As System.Windows.Forms.NumericUpDown
+    Friend WithEvents dtp_FizetesiHatarido As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lbl_Fizetesihatarido As System.Windows.Forms.Label
+    Friend WithEvents dtp_TeljesitesDatuma As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lbl_TeljesitesDatuma As System.Windows.Forms.Label
+    Friend WithEvents cmb_FizetesiMod As System.Windows.Forms.ComboBox
+    Friend WithEvents lbl_FizetesiMod As System.Windows.Forms.Label
+    Friend WithEvents cmb_NyelvMasodlagos As System.Windows.Forms.ComboBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents cmb_NyelvElsodleges As System.Windows.Forms.ComboBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents lbl_Felvitel As System.Windows.Forms.Label
+    Friend WithEvents lbl_Modositas As System.Windows.Forms.Label
+    Friend WithEvents cmd_Felvitel As System.Windows.Forms.Button
+    Friend WithEvents cmd_Modositas As System.Windows.Forms.Button
+    Friend WithEvents cmd_Torles As System.Windows.Forms.Button
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents cmd_BizonylatNyomtatása As System.Windows.Forms.Button
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents cmd_TetelEgyelLe As System.Windows.Forms.Button
+    Friend WithEvents cmd_TetelEgyelfel As System.Windows.Forms.Button
+    Friend WithEvents ErrorProvider1 As System.Windows.Forms.ErrorProvider
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents ugrd_Tetelek As most.usr_datagridview_egyszeru
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents cmd_BizonylatElonezet As System.Windows.Forms.Button
+    Friend WithEvents dtp_Ervenyes As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lbl_Ervenyes As System.Windows.Forms.Label
+    Friend WithEvents dtp_Kelt As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lbl_Kelt As System.Windows.Forms.Label
+    Friend WithEvents grp_SzamlaTargya As System.Windows.Forms.GroupBox
+    Friend WithEvents Usr_BizonylatTargya As most.usr_RichTextBox
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents usr_RichTextBox1 As most.usr_RichTextBox
+    Friend WithEvents txt_KovetkezoSorszam As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents dtp_Hatarido As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lbl_Hatarido As System.Windows.Forms.Label
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents cmb_SzallitasiCim As Windows.Forms.ComboBox
+    Friend WithEvents Label9 As Windows.Forms.Label
+    Friend WithEvents txt_SzallCim As Windows.Forms.TextBox
+End Class

@@ -1,0 +1,55 @@
+Partial Class frm_M_UjBizonylatRogzitese
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lnk_NAV_kulonb_szer_szab As System.Windows.Forms.LinkLabel
+    Friend WithEvents lnk_NAV_ZaradekAtnezve As System.Windows.Forms.LinkLabel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents lnk_NAV_bekezdes_alpontja As System.Windows.Forms.LinkLabel
+    Friend WithEvents lnk_NAV_bekezdes_pontja As System.Windows.Forms.LinkLabel
+    Friend WithEvents Label52 As System.Windows.Forms.Label
+    Friend WithEvents txt_NAV_vissz_igeny_szla As System.Windows.Forms.TextBox
+    Friend WithEvents Label53 As System.Windows.Forms.Label
+    Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
+    Friend WithEvents nud_NAV_csomagk_jovedeki_ado As System.Windows.Forms.NumericUpDown
+    Friend WithEvents cmnu_TetelModosit As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents TételMódosításaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NAVAdatszolgáltatásParamétereiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents KijelöltTételekÁFAKulcsánakCseréjeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmd_KedvezmenysorFelvitele As System.Windows.Forms.Button
+    Friend WithEvents KijelöltTételekEladásiÁrainakKiszámításaÜgyfélhezToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents pnl_Csomagolas As System.Windows.Forms.Panel
+    Friend WithEvents Label54 As System.Windows.Forms.Label
+    Friend WithEvents nud_CsomagokSzama As System.Windows.Forms.NumericUpDown
+    Friend WithEvents chk_Raklapos As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label57 As System.Windows.Forms.Label
+    Friend WithEvents Label56 As System.Windows.Forms.Label
+    Friend WithEvents txt_BizonylatMegjegyzes As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_UgyfelArkategoriaja As System.Windows.Forms.Label
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents cnmu_TetelekFelvitele As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents BizonylatrólToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FoglalásbólToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents VonalkóddalToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AdatgyűjtőrőlCipherLabToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SzövegesFájlbólToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents pnl_Gombelvalaszto As System.Windows.Forms.Panel
+    Friend WithEvents tp_egyedimezo As System.Windows.Forms.TabPage
+    Friend WithEvents Usr_EgyediMezok1 As usr_EgyediMezok
+    Friend WithEvents grp_Rakodas As System.Windows.Forms.GroupBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents cmb_RakodasRendszam As System.Windows.Forms.ComboBox
+    Friend WithEvents cmb_GepkocsiVezeto As System.Windows.Forms.Label
+    Friend WithEvents cmb_RakodasGepkocsivezeto As System.Windows.Forms.ComboBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents cmb_RakodasIlletekes As System.Windows.Forms.ComboBox
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents lbl_CsakSzamlaEsetenKellKitolteni As System.Windows.Forms.Label
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents RaktárBeállításaTételekLevonásáhozToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents pnl_SzallitasKulsoPartner As System.Windows.Forms.Panel
+    Friend WithEvents UsrCmb_SzallitasKulsoPartner As usr_ComboKeresovel
+    Friend WithEvents pnl_SzallitasSajatEszkozzel As System.Windows.Forms.Panel
+    Friend WithEvents rdo_SzallitasKulsoPartner As System.Windows.Forms.RadioButton
+    Friend WithEvents rdo_SzallitasSajatEszkozzel As System.Windows.Forms.RadioButton
+End Class

@@ -1,0 +1,52 @@
+Partial Class frm_Main
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ÚjDíjbekérőKészítéseToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmd_ÚjÁrajánlatToolStripMenuItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmd_ÚjSzámlaKészítéseToolStripMenuItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmd_ÚjDíjbekérőKészítéseToolStripMenuItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmd_ÚjSzállítólevélToolStripMenuItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmd_SzámlázásWebáruházbólToolStripMenuItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmd_KiadásiPénztárbizonylatKészítéseToolStripMenuItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmd_BevételiPénztárbizonylatRögzítéseToolStripMenuItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmd_BizonylatokMegtekintéseToolStripMenuItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmd_ÜgyfelekToolStripMenuItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmd_TételekÉsSzolgáltatásokToolStripMenuItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents AdatbázisMentéseToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents AdatbázisVisszatöltéseToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TermékAktiválásToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolTip_BuborekTipp As System.Windows.Forms.ToolTip
+    Friend WithEvents ÚjVerzióEllenőrzéseToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents NotifyIcon1 As NotifyIcon
+    Friend WithEvents ImportálásToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ZaldaVikSzámlázóÉsHázipénztárProgrambólToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ZaldaVikIRATDokumentumkezelőProgrambólToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents StatusStrip1 As StatusStrip
+    Friend WithEvents tsl_FelhasznaloNeve As ToolStripStatusLabel
+    Friend WithEvents tsl_Szerver As ToolStripStatusLabel
+    Friend WithEvents tsl_Datum As ToolStripStatusLabel
+    Friend WithEvents tsl_CegNeve As ToolStripStatusLabel
+    Friend WithEvents ToolStripMenuItem10 As ToolStripSeparator
+    Friend WithEvents MegrendelésFeladásaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem11 As ToolStripSeparator
+    Friend WithEvents cmd_EUAdószámEllenőrzése As ToolStripButton
+    Friend WithEvents ImgyenesTávsegítToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem12 As ToolStripSeparator
+    Friend WithEvents RaktárToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents BevételezésRaktárbaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents KészletMegtekintéseToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents RaktárakToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem13 As ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem14 As ToolStripSeparator
+    Friend WithEvents cmd_BevételezésRaktárbaToolStripMenuItem As ToolStripButton
+    Friend WithEvents cmd_KészletMegtekintéseToolStripMenuItem As ToolStripButton
+    Friend WithEvents ToolStripSeparator8 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator7 As ToolStripSeparator
+End Class

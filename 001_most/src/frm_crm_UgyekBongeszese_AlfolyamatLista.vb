@@ -1,0 +1,3 @@
+Public Class frm_crm_UgyekBongeszese_AlfolyamatLista
+
+End Class

@@ -1,0 +1,55 @@
+Partial Class frm_r_BevetelezesKiadas
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TabControl1 As TabControl
+    Friend WithEvents TabPage1 As TabPage
+    Friend WithEvents grp_MozgasParameterek As GroupBox
+    Friend WithEvents GroupBox3 As GroupBox
+    Friend WithEvents grp_Bizonylat As GroupBox
+    Friend WithEvents Label2 As Label
+    Friend WithEvents cmb_CelRaktar As ComboBox
+    Friend WithEvents rdo_Bizonylatrol As RadioButton
+    Friend WithEvents rdo_SajatRaktar As RadioButton
+    Friend WithEvents rdo_Beszallito As RadioButton
+    Friend WithEvents lbl_Felvitel As Label
+    Friend WithEvents lbl_Torles As Label
+    Friend WithEvents lbl_Modositas As Label
+    Friend WithEvents cmd_Felvitel As Button
+    Friend WithEvents cmd_Modositas As Button
+    Friend WithEvents cmd_Torles As Button
+    Friend WithEvents Label3 As Label
+    Friend WithEvents cmd_Megsem As Button
+    Friend WithEvents Label8 As Label
+    Friend WithEvents cmd_MozgasRogzitese As Button
+    Friend WithEvents tmr_Load As Timer
+    Friend WithEvents ErrorProvider1 As ErrorProvider
+    Friend WithEvents Label4 As Label
+    Friend WithEvents cmb_Penznem As ComboBox
+    Friend WithEvents Label5 As Label
+    Friend WithEvents dtp_Kelt As DateTimePicker
+    Friend WithEvents ToolTip1 As ToolTip
+    Friend WithEvents GroupBox4 As GroupBox
+    Friend WithEvents txt_Megjegyzes As TextBox
+    Friend WithEvents Label6 As Label
+    Friend WithEvents cmd_Vonalkoddal As Button
+    Friend WithEvents Label7 As Label
+    Friend WithEvents txt_EredetiBizonylatSorszama As TextBox
+    Friend WithEvents chk_BevetelezesSzamlaAlapjan As CheckBox
+    Friend WithEvents TabPage2 As TabPage
+    Friend WithEvents usrcmb_Forras As usr_ComboKeresovel
+    Friend WithEvents cmd_GyariSzamokmegadasa As Button
+    Friend WithEvents lbl_GyariSzamokmegadasa As Label
+    Friend WithEvents cmd_ImportFilebol As Button
+    Friend WithEvents Usr_datagridview1 As usr_datagridview
+    Friend WithEvents cmnu_ImportFilebol As ContextMenuStrip
+    Friend WithEvents ProgramBELLEBEXDokumentumXMLFájlToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents TabulátoralTagoltSzövegesFájlToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents lnk_NavLekeres As LinkLabel
+    Friend WithEvents cmd_TetelAzonositas As Button
+    Friend WithEvents lnk_TetelAzonositas As LinkLabel
+    Friend WithEvents cmd_EladasiArazoForm As Button
+    Friend WithEvents chk_NemBeallitottArak As CheckBox
+    Friend WithEvents cmd_NyomtatniCimkekSzama As Button
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents cmnu_NyomtatniCimkekSzama As ContextMenuStrip
+End Class

@@ -1,0 +1,6 @@
+''' <summary>
+''' Empty placeholder screen; its designer part sets only size and title.
+''' </summary>
+Public Class frm_tesztvb
+
+End Class

@@ -1,0 +1,49 @@
+Partial Class usr_datagridview
+    Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents ToolTip1 As ToolTip
+    Friend WithEvents pnl_OszlopBeallitasok As Panel
+    Friend WithEvents CheckedListBox1 As CheckedListBox
+    Friend WithEvents Label1 As Label
+    Friend WithEvents BindingSource1 As BindingSource
+    Friend WithEvents DataGridView1 As DataGridView
+    Friend WithEvents BindingNavigator1 As BindingNavigator
+    Friend WithEvents BindingNavigatorCountItem As ToolStripLabel
+    Friend WithEvents BindingNavigatorMoveFirstItem As ToolStripButton
+    Friend WithEvents BindingNavigatorMovePreviousItem As ToolStripButton
+    Friend WithEvents BindingNavigatorSeparator As ToolStripSeparator
+    Friend WithEvents BindingNavigatorPositionItem As ToolStripTextBox
+    Friend WithEvents BindingNavigatorSeparator1 As ToolStripSeparator
+    Friend WithEvents BindingNavigatorMoveNextItem As ToolStripButton
+    Friend WithEvents BindingNavigatorMoveLastItem As ToolStripButton
+    Friend WithEvents BindingNavigatorSeparator2 As ToolStripSeparator
+    Friend WithEvents cmd_MezokKivalasztasa As ToolStripButton
+    Friend WithEvents tmr_Szures As Timer
+    Friend WithEvents cmd_Save As ToolStripButton
+    Friend WithEvents ToolStrip1 As ToolStrip
+    Friend WithEvents txt_Szures As ToolStripTextBox
+    Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
+    Friend WithEvents txt_Szinminta As TextBox
+    Friend WithEvents ErrorProvider1 As ErrorProvider
+    Friend WithEvents ToolStripSeparator3 As ToolStripSeparator
+    Friend WithEvents prg_Export As ToolStripProgressBar
+    Friend WithEvents ToolStripSeparator4 As ToolStripSeparator
+    Friend WithEvents cmd_EgyelLe As Button
+    Friend WithEvents cmd_EgyelFel As Button
+    Friend WithEvents cmd_Frissit As ToolStripButton
+    Friend WithEvents txt_Atlag As ToolStripTextBox
+    Friend WithEvents txt_Osszeg As ToolStripTextBox
+    Friend WithEvents txt_Darab As ToolStripTextBox
+    Friend WithEvents cmd_SorTorlese As ToolStripButton
+    Friend WithEvents cmb_MegjelenitettSorokSzama As ToolStripComboBox
+    Friend WithEvents cmd_KeresesFel As ToolStripButton
+    Friend WithEvents txt_Kereses As ToolStripTextBox
+    Friend WithEvents cmd_KeresesLe As ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
+    Friend WithEvents pnl_AdatfeltoltesFolyamatban As Panel
+    Friend WithEvents PictureBox1 As PictureBox
+    Friend WithEvents Label2 As Label
+    Friend WithEvents tscmd_CikkszamEloUtotagElvalasztoSzures As ToolStripButton
+    Friend WithEvents ToolStripButton1 As ToolStripButton
+    Friend WithEvents tslbl_Idomeres As ToolStripLabel
+End Class
