@@ -1,4 +1,3 @@
-Imports devart = Devart.Data.PostgreSql
 Imports System
 Imports System.Data
 Imports System.Data.SqlClient

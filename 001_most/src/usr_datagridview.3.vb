@@ -112,7 +112,7 @@ Partial Public Class usr_datagridview
         End If
         ' ********************************************************************************************************* :
 
-        AdatfeltoltesFolyamatban()
+        AdatfeltoltesFolyamatban(True)
 
         System.Windows.Forms.Application.UseWaitCursor = True
 
@@ -285,7 +285,7 @@ Partial Public Class usr_datagridview
                 ' Tooltips are matched against header texts after DataGridView_Fordit has run, so
                 ' the keys must match those texts. Element (k,0) holds the header and (k,1) the
                 ' tooltip.
-                For k = 0 To UBound(aToolTipMezok)
+                For k As Integer = 0 To UBound(aToolTipMezok)
                     If DataGridView1.Columns(i).HeaderText = aToolTipMezok(k, 0) Then
                         DataGridView1.Columns(i).ToolTipText = aToolTipMezok(k, 1)
                         DataGridView1.Columns(i).HeaderCell.Style.Font = New Font(DataGridView1.Font.Name, DataGridView1.Font.Size, FontStyle.Italic)

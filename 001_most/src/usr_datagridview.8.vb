@@ -334,8 +334,6 @@ Here:
 
 
 
-    Public Shadows Property _TorlesMegengedett As Boolean = False
-    Public Shadows Property _TobbKepIsmegadhato As Boolean = True
 
 
     Private Sub cmb_MegjelenitettSorokSzama_Click(sender As Object, e As EventArgs) Handles cmb_MegjelenitettSorokSzama.Click

@@ -108,7 +108,7 @@ Partial Public Class usr_datagridview
     Public Event SzuresMegvaltozott As SzuresMegvaltozottEventHandler
 
     Private _TorlesMegengedett As Boolean
-    Private _TobbKepIsmegadhato As Boolean
+    Private _TobbKepIsmegadhato As Boolean = True
     Dim aSzureshezHasznaltOszlopoknevei() As String
 
     Public Event TablazatonDuplaKlikk As TablazatonDuplaKlikkEventHandler
