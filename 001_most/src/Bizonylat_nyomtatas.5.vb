@@ -186,6 +186,20 @@ Partial Module bizonylat_nyomtatas
 
     End Sub
 
+    ''' <summary>
+    ''' True, ha a bizonylat fizetési módja "PRIBEDOR-Csekk": ekkor az első oldal alján a csekk a
+    ''' sárga csekk nyomtatási módtól függetlenül kinyomtatódik.
+    ''' </summary>
+    Private lPribedorCsekkNyomtatasa As Boolean = False
+
+    ''' <summary>
+    ''' PRIBEDOR-Csekk fizetési mód csekkje: ugyanaz a csekk tartalom (a Pribedor cégnél LUHN
+    ''' ellenőrző számjeggyel ellátott sorszámmal, lásd LUHN).
+    ''' </summary>
+    Public Sub PribedorCsekkTartalmanakNyomtatasa(p As cls_printing, g As Drawing.Graphics, nY As Single, dtFej As DataTable, dtCegadatok As DataTable)
+        CsekkTartalmanakNyomtatasa(p, g, nY, dtFej, dtCegadatok)
+    End Sub
+
     Private Function TomoritettSzamlaFormatum()
 
         If CBool(dtFej.Rows(0)("pt_x_sargacsekknyomtatasimodok_id") = pt.SargaCsekkNyomtatasa.BizonylatElsoPeldanyanAlul And nPeldanyAkt <= 1 _

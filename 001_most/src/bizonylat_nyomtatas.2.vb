@@ -1,6 +1,5 @@
 Imports Devart.Data.PostgreSql
 Imports vb14 = most.ComFunc.vb14
-Imports pdfsharp = PdfSharp
 Imports System.IO
 Imports System.Windows.Forms
 Imports System.Drawing
@@ -28,14 +27,13 @@ Partial Module bizonylat_nyomtatas
             imgLablecLogo = Nothing
             cEredetilegKeskenySzamlaVoltSzovege = ""
             nPeldanyAkt = 0
-            With pt
-                Dim dt As DataTable = .SQL.Sql2DataTable("SELECT [pt_x_bizonylat_papirmeret_id],[E-számla],[Bizonylat sorszám] FROM pt_v_m_bizonylat_fej WHERE [id]=" & nPt_m_bizonylat_fej_id & " LIMIT 1")
+                Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT [pt_x_bizonylat_papirmeret_id],[E-számla],[Bizonylat sorszám] FROM pt_v_m_bizonylat_fej WHERE [id]=" & nPt_m_bizonylat_fej_id & " LIMIT 1")
 
                 If dt.Rows.Count = 1 Then
                     ' Paper size id 5 or a forced narrow print goes to the POS printer and returns
                     ' before any of the steps below run.
                     If dt.Rows(0)("pt_x_bizonylat_papirmeret_id") = 5 OrElse lKeskenyLegyen Then
-                        If .EgyBeallitasVisszaolvasasaVezerloNeveAlapjan("set_reg_cmb_POS_Nyomtato") = "" Then
+                        If pt.EgyBeallitasVisszaolvasasaVezerloNeveAlapjan("set_reg_cmb_POS_Nyomtato") = "" Then
                             pt_MsgBox.MsgBox("Nincs beállítva POS nyomtató a Fájl / Beállítások menüben!", MsgBoxStyle.Exclamation)
                             Return False
                         Else
@@ -46,7 +44,7 @@ Partial Module bizonylat_nyomtatas
 
                 ' If the e-invoice download fails, execution falls through and the document is
                 ' printed the normal way.
-                If .BVal(dt.Rows(0)("E-számla")) Then
+                If pt.BVal(dt.Rows(0)("E-számla")) Then
                     Dim eszla As New cls_ZaldaVikEszamla
                     If cPdfFilename = "" Then
                         cPdfFilename = Environ("TMP") & "\" & PdfFileNeve(nPt_m_bizonylat_fej_id)
@@ -75,7 +73,7 @@ Partial Module bizonylat_nyomtatas
 
 
 
-                cNumFormatMennyiseg = "### ### ### ##0." & .Repeat("0", .nMennyisegTizedeseinekSzáma)
+                cNumFormatMennyiseg = "### ### ### ##0." & pt.Repeat("0", pt.nMennyisegTizedeseinekSzáma)
                 ' The tables below are loaded only while they are Nothing. This check clears them
                 ' when the id differs from the stored one, so data from another document is not
                 ' reused.
@@ -89,22 +87,22 @@ Partial Module bizonylat_nyomtatas
                 End If
 
 
-                If Not .Fejlesztes Then
+                If Not pt.Fejlesztes Then
                     ' Outside development mode, errors jump to Hiba and the function returns
                     ' False. In development mode they propagate to the caller.
                     On Error GoTo Hiba
                 End If
 
-                .NyomtatasiSzinekIni(brushCimkekEsAdatok, brushVonalak, brushHatter)
+                pt.NyomtatasiSzinekIni(brushCimkekEsAdatok, brushVonalak, brushHatter)
 
-                If IsNothing(dtFej) Then dtFej = .SQL.Sql2DataTable("SELECT * FROM pt_v_m_bizonylat_fej WHERE id=" & nPt_m_bizonylat_fej_id & " LIMIT 1")
+                If IsNothing(dtFej) Then dtFej = pt.SQL.Sql2DataTable("SELECT * FROM pt_v_m_bizonylat_fej WHERE id=" & nPt_m_bizonylat_fej_id & " LIMIT 1")
                 ' The warning is skipped in demo mode, when the issuer is not subject to NAV
                 ' Online Számla reporting, and when the current user name contains ROBOT, so
                 ' unattended runs are not blocked by a dialog.
-                If Not .lDemo AndAlso .SzamlakibocstoNavOnlineSzamlaAlanya AndAlso Not .UA(pt.drPt_v_t_felhasznalo_akt.Item("Név")).Contains("ROBOT") Then
+                If Not pt.lDemo AndAlso pt.SzamlakibocstoNavOnlineSzamlaAlanya AndAlso Not pt.UA(pt.drPt_v_t_felhasznalo_akt.Item("Név")).Contains("ROBOT") Then
                     ' It fires only for a final invoice (TMP not set) whose transaction id
                     ' contains "...". Answering No aborts without printing.
-                    If Not .BVal(dtFej.Rows(0)("TMP")) And .UA(.Strim(dtFej.Rows(0)("NAV Online Számla TransactionID"))).Contains("...") AndAlso dtFej.Rows(0)("pt_x_bizonylattipus_id") = pt.Biztip.Szamla Then
+                    If Not pt.BVal(dtFej.Rows(0)("TMP")) And pt.UA(pt.Strim(dtFej.Rows(0)("NAV Online Számla TransactionID"))).Contains("...") AndAlso dtFej.Rows(0)("pt_x_bizonylattipus_id") = pt.Biztip.Szamla Then
                         If pt_MsgBox.MsgBox("A(z) " & dtFej.Rows(0)("Bizonylat sorszám") & " sorszámú számla valamilyen hiba miatt NINCS beküldve a NAV Online Számla rendszerébe. Az elmaradt adatszolgáltatásról ÖNNEK kell gondoskodnia. Ennek ellenére kinyomtatja/feldolgozza a számlát?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo Or MsgBoxStyle.Critical, "FONTOS FIGYELMEZTETÉS") = MsgBoxResult.No Then
                             Return False
                         End If
@@ -114,14 +112,14 @@ Partial Module bizonylat_nyomtatas
                 If IsNothing(dtPt_t_bizonylat_tombok) Then
                     ' A pad with paper size 0 is set to 1 before it is read, so the join below
                     ' finds a paper size name.
-                    .SQL.Sql2Execute("UPDATE pt_t_bizonylat_tombok SET [pt_x_bizonylat_papirmeret_id]=1 WHERE [id]=" & dtFej.Rows(0)("pt_t_bizonylat_tombok_id") & " AND [pt_x_bizonylat_papirmeret_id]=0")
-                    dtPt_t_bizonylat_tombok = .SQL.Sql2DataTable("SELECT pt_t_bizonylat_tombok.*, pt_x_bizonylat_papirmeret.[Papírméret] FROM pt_t_bizonylat_tombok LEFT JOIN pt_x_bizonylat_papirmeret ON pt_x_bizonylat_papirmeret.id=pt_t_bizonylat_tombok.pt_x_bizonylat_papirmeret_id WHERE pt_t_bizonylat_tombok.[id]=" & dtFej.Rows(0)("pt_t_bizonylat_tombok_id") & " LIMIT 1")
+                    pt.SQL.Sql2Execute("UPDATE pt_t_bizonylat_tombok SET [pt_x_bizonylat_papirmeret_id]=1 WHERE [id]=" & dtFej.Rows(0)("pt_t_bizonylat_tombok_id") & " AND [pt_x_bizonylat_papirmeret_id]=0")
+                    dtPt_t_bizonylat_tombok = pt.SQL.Sql2DataTable("SELECT pt_t_bizonylat_tombok.*, pt_x_bizonylat_papirmeret.[Papírméret] FROM pt_t_bizonylat_tombok LEFT JOIN pt_x_bizonylat_papirmeret ON pt_x_bizonylat_papirmeret.id=pt_t_bizonylat_tombok.pt_x_bizonylat_papirmeret_id WHERE pt_t_bizonylat_tombok.[id]=" & dtFej.Rows(0)("pt_t_bizonylat_tombok_id") & " LIMIT 1")
 
                     ' With 2 decimals this gives "### ### ### ##0.00".
-                    cNumFormatXtizedes = "### ### ### ##0." & .Repeat("0", CInt(dtPt_t_bizonylat_tombok.Rows(0)("Nyomtatásban nettó ár tizedeseinek száma")))
+                    cNumFormatXtizedes = "### ### ### ##0." & pt.Repeat("0", CInt(dtPt_t_bizonylat_tombok.Rows(0)("Nyomtatásban nettó ár tizedeseinek száma")))
 
                     'Jelenleg az utolsó EID mező szerint dönti el, hogy melyik számítógépen legyen a nyomtatás????
-                    dtPt_t_bizonylat_tombok_EID = .SQL.Sql2DataTable("SELECT * FROM pt_t_bizonylat_tombok WHERE [eid]=" & dtPt_t_bizonylat_tombok.Rows(0)("eid") & " ORDER BY id DESC")
+                    dtPt_t_bizonylat_tombok_EID = pt.SQL.Sql2DataTable("SELECT * FROM pt_t_bizonylat_tombok WHERE [eid]=" & dtPt_t_bizonylat_tombok.Rows(0)("eid") & " ORDER BY id DESC")
                 End If
 
                 If IsNothing(dtTetel) Then
@@ -130,29 +128,29 @@ Partial Module bizonylat_nyomtatas
                     ' at the position of its first occurrence.
                     If dtPt_t_bizonylat_tombok.Rows(0)("Azonos tételek összevonása nyomtatásban") Then
                         Dim cGroupBy As String = "[Adattörlő kódok],[Tétel megnevezés elsődleges],[Tétel megnevezés másodlagos],[Egységsúly],[Mértékegység elsődleges],[Mértékegység másodlagos],[Besorolási szám],[Cikkszám],[Partner oldali cikkszám],[Vonalkód],[ÁFA neve elsődleges],[ÁFA neve másodlagos],[pt_m_bizonylat_tetel_id kedvezménye],[Mennyiség módosítva],[Megjegyzés],[Tétel nettó egységár],[Kedvezmény szövege],[ÁFA neve],[ÁFA kulcs],[Lejárati dátum],[LOT szám],[EDI kód],pt_v_m_bizonylat_tetel_gyariszamok.[Gyári számok],[Forrás pt_t_raktarak_id],[pt_t_tetel_id] "
-                        dtTetel = .SQL.Sql2DataTable("SELECT " & cGroupBy _
+                        dtTetel = pt.SQL.Sql2DataTable("SELECT " & cGroupBy _
                                                    & ", SUM([Mennyiség]) AS [Mennyiség],  SUM([Tétel bruttó egységár]) AS [Tétel bruttó egységár],SUM([Tétel nettó érték]) AS [Tétel nettó érték],SUM([Tétel ÁFA érték]) AS [Tétel ÁFA érték],SUM([Tétel bruttó érték]) AS [Tétel bruttó érték],MIN([Sorrend]) AS [Sorrend],MAX([pt_sz_bejelentetthiba_raforditas_id]) AS [pt_sz_bejelentetthiba_raforditas_id] FROM pt_m_bizonylat_tetel LEFT JOIN pt_v_m_bizonylat_tetel_gyariszamok ON pt_v_m_bizonylat_tetel_gyariszamok.pt_m_bizonylat_tetel_id = pt_m_bizonylat_tetel.id WHERE pt_m_bizonylat_fej_id=" & nPt_m_bizonylat_fej_id & " GROUP BY " & cGroupBy & " ORDER BY [Sorrend]")
                     Else
-                        dtTetel = .SQL.Sql2DataTable("SELECT * FROM pt_m_bizonylat_tetel LEFT JOIN pt_v_m_bizonylat_tetel_gyariszamok ON pt_v_m_bizonylat_tetel_gyariszamok.pt_m_bizonylat_tetel_id=pt_m_bizonylat_tetel.id WHERE pt_m_bizonylat_fej_id=" & nPt_m_bizonylat_fej_id & " ORDER BY [Sorrend]")
+                        dtTetel = pt.SQL.Sql2DataTable("SELECT * FROM pt_m_bizonylat_tetel LEFT JOIN pt_v_m_bizonylat_tetel_gyariszamok ON pt_v_m_bizonylat_tetel_gyariszamok.pt_m_bizonylat_tetel_id=pt_m_bizonylat_tetel.id WHERE pt_m_bizonylat_fej_id=" & nPt_m_bizonylat_fej_id & " ORDER BY [Sorrend]")
                     End If
                 End If
 
                 ' A sequence number still starting with "tmp" on a document not flagged tmp raises
                 ' an error, so it goes to Hiba instead of printing.
-                If .SLeft(dtFej.Rows(0)("Bizonylat sorszám"), 3) = "tmp" AndAlso dtFej.Rows(0)("tmp") = False Then
+                If pt.SLeft(dtFej.Rows(0)("Bizonylat sorszám"), 3) = "tmp" AndAlso dtFej.Rows(0)("tmp") = False Then
                     Err.Raise(1, , "Bizonylat rögzítése/nyomtatása közben hiba történt. Átmeneti státuszban végleges számla nem nyomtatható.")
                 End If
 
-                dtPt_x_bizonylattipus = .SQL.Sql2DataTable("SELECT * FROM pt_x_bizonylattipus WHERE [id]=" & dtFej.Rows(0)("pt_x_bizonylattipus_id"))
+                dtPt_x_bizonylattipus = pt.SQL.Sql2DataTable("SELECT * FROM pt_x_bizonylattipus WHERE [id]=" & dtFej.Rows(0)("pt_x_bizonylattipus_id"))
 
-                If IsNothing(dtPt_t_cegadatok) Then dtPt_t_cegadatok = .SQL.Sql2DataTable("SELECT * FROM pt_t_cegadatok WHERE [id]=" & dtFej.Rows(0)("pt_t_cegadatok_id") & " LIMIT 1")
+                If IsNothing(dtPt_t_cegadatok) Then dtPt_t_cegadatok = pt.SQL.Sql2DataTable("SELECT * FROM pt_t_cegadatok WHERE [id]=" & dtFej.Rows(0)("pt_t_cegadatok_id") & " LIMIT 1")
                 ' If the referenced company data row is missing, the newest company data row is
                 ' used.
-                If dtPt_t_cegadatok.Rows.Count = 0 Then dtPt_t_cegadatok = .SQL.Sql2DataTable("SELECT * FROM pt_t_cegadatok ORDER BY [id] DESC LIMIT 1")
+                If dtPt_t_cegadatok.Rows.Count = 0 Then dtPt_t_cegadatok = pt.SQL.Sql2DataTable("SELECT * FROM pt_t_cegadatok ORDER BY [id] DESC LIMIT 1")
 
                 ' Money is printed with 2 decimals when the header allows decimals, otherwise with
                 ' 0.
-                nPenzTizedesekSzama = IIf(.BVal(dtFej.Rows(0)("Tizedesek használata")), 2, 0)
+                nPenzTizedesekSzama = IIf(pt.BVal(dtFej.Rows(0)("Tizedesek használata")), 2, 0)
 
                 nPt_x_bizonylattipus_id = CInt(dtPt_t_bizonylat_tombok.Rows(0)("pt_x_bizonylattipus_id"))
 
@@ -215,8 +213,8 @@ Partial Module bizonylat_nyomtatas
                 ' parameters.
                 ny2 = ny
 
-                .cT_Nyelv1 = dtFej.Rows(0)("Nyelv1")
-                .cT_Nyelv2 = dtFej.Rows(0)("Nyelv2")
+                pt.cT_Nyelv1 = dtFej.Rows(0)("Nyelv1")
+                pt.cT_Nyelv2 = dtFej.Rows(0)("Nyelv2")
 
                 If IsNothing(ny) Then
                     Dim cUzenet As String
@@ -232,7 +230,6 @@ Partial Module bizonylat_nyomtatas
                     pt.VarakozasAmigVegreElerhetoFile(cPdfFilename, 30)
                     If Not File.Exists(cPdfFilename) Then Err.Raise(1, , "PDF állomány nem jött létre (bizonylat_nyomtatas): " & cPdfFilename)
                 End If
-            End With
             Return True
 
 Hiba:

@@ -820,7 +820,7 @@ Partial Module bizonylat_nyomtatas
             If Sval(dtTetel.Rows(nAktSor)("pt_sz_bejelentetthiba_raforditas_id")) > 0 Then
                 x = True
             End If
-            nSorMagassag = TetelSorNyomtatasaVagyMerese(nAktSor, False, , g)
+            nSorMagassag = TetelSorNyomtatasaVagyMerese(nAktSor, False, -1, g)
             sz = p.SzovegNyomtatY("Részösszeg:", p.fntAlapertelmezettKicsiKover, brushCimkekEsAdatok, , g, HorizontalAlignment.Left, 1, 1, True)
             nMaxRealMag = sz.Height + p.Sorkoz(2, g)
             ' The fit test also reserves room for one subtotal line plus two line spacings, so the

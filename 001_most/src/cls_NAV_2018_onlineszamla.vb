@@ -9,10 +9,6 @@ Partial Public Class cls_NAV_2018_onlineszamla
     Dim dtAfa As DataTable
     Dim dtPt_t_cegadatok As DataTable
 
-    Const cNavKikapcsolasUtmutato As String =
-    "NAV Online Számla Rendszer üzemzavara esetén:" & vbCrLf &
-    "https://support.example/nav-online-szamla-rendszer-uzemzavara-eseten" & vbCrLf
-
     'Új kód
     Dim oSoftwareType As OnlineSzamla.SoftwareType
 

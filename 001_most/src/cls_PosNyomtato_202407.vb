@@ -198,7 +198,7 @@ Public Class cls_PosNyomtato_202407
 
             ' Add image data
             For y = 0 To bmp.Height - 1
-                For x = 0 To width - 1
+                For x As Integer = 0 To width - 1
                     Dim byteValue As Byte = 0
                     For bit = 0 To 7
                         If x * 8 + bit < bmp.Width Then
@@ -241,7 +241,7 @@ Public Class cls_PosNyomtato_202407
 
             ' Add image data
             For y = 0 To bmp.Height - 1
-                For x = 0 To width - 1
+                For x As Integer = 0 To width - 1
                     Dim byteValue As Byte = 0
                     For bit = 0 To 7
                         If x * 8 + bit < bmp.Width Then
@@ -451,6 +451,8 @@ Public Class RawPrinterHelper202407
     ' bytes, the function sends those bytes to the print queue.  
     ' Returns True on success or False on failure.  
     Public Shared Function SendBytesToPrinter(ByVal szPrinterName As String, ByVal pBytes As Byte(), ByVal dwCount As Int32) As Boolean
+        ' Mono (Linux) has no spooler API: the job goes to CUPS as a raw job.
+        If Environment.OSVersion.Platform = PlatformID.Unix Then Return RawPrinterHelper.CupsRaw(szPrinterName, pBytes, dwCount)
         Dim hPrinter As IntPtr = System.IntPtr.Zero
         ' The printer handle.  
         Dim di As New DOCINFOA()

@@ -739,7 +739,7 @@ L0:
     End Function
 
     ' FÜGGVÉNYEK 2 ''
-    Public Function SzovegNyomtatY(szoveg As String, betutipus As Font, ecset As Brush, nY As Integer, ByRef g As Graphics, igazitas As HorizontalAlignment, Optional nHanyReszreOssza As Integer = 1,
+    Public Function SzovegNyomtatY(szoveg As String, betutipus As Font, ecset As Brush, Optional nY As Integer = -1, Optional ByRef g As Graphics = Nothing, Optional igazitas As HorizontalAlignment = HorizontalAlignment.Left, Optional nHanyReszreOssza As Integer = 1,
                              Optional nHanyadikbaIrjon As Integer = 1, Optional lKellForditani As Boolean = False, Optional lHatterrel As Boolean = False) As SizeF
 
         Dim nEltolas As Single = 0

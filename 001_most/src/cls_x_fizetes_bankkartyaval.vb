@@ -6,6 +6,7 @@ Public Class cls_x_fizetes_bankkartyaval
 
     Public Enum ePosTerminalTipusok
         myPos
+        OTP
     End Enum
 
     Private sFizetesiParameter As sFizetesiParameterek

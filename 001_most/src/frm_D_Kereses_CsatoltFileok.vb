@@ -193,7 +193,7 @@ hiba:
         If dlg.ShowDialog = Windows.Forms.DialogResult.OK Then
             Dim fi As IO.FileInfo = New IO.FileInfo(dlg.FileName)
             Dim kiextMaxMeret As Int32 = Math.Max(16, pt.Sval(pt.EgyBeallitasVisszaolvasasaVezerloNeveAlapjan("set_sql_cmb_IktatasMaximalisFileMeretMb")))
-            If (fi.Length / 1024 / 1024 > pt.EgyBeallitasVisszaolvasasaVezerloNeveAlapjan()) Then
+            If (fi.Length / 1024 / 1024 > kiextMaxMeret) Then
                 pt.SetError(sender, ErrorProvider1, pt_dic.x("A kiválasztott fájl mérete túl nagy! Maximális méret: " + kiextMaxMeret.ToString + " MB"))
                 Return
             Else

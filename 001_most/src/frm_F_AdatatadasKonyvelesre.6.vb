@@ -107,7 +107,7 @@ Partial Public Class frm_F_AdatatadasKonyvelesre
         ' Each invoice and each partner adds exactly one step, so the two loops together end at
         ' Maximum.
         ToolStripProgressBar1.Maximum = Szla_Nyomt_Adat.Rows.Count + Parlist.Rows.Count
-        For k = 0 To Szla_Nyomt_Adat.Rows.Count - 1
+        For k As Integer = 0 To Szla_Nyomt_Adat.Rows.Count - 1
             ToolStripProgressBar1.Value += 1
             Darab += 1
             StatusStrip1.Refresh()
@@ -260,7 +260,7 @@ Partial Public Class frm_F_AdatatadasKonyvelesre
 
         ' The invoice writer is already closed, so the variable is reused for the partner file.
         SW = New System.IO.StreamWriter(file_partner, False, Enc)
-        For k = 0 To Parlist.Rows.Count - 1
+        For k As Integer = 0 To Parlist.Rows.Count - 1
             ToolStripProgressBar1.Value += 1
             StatusStrip1.Refresh()
             SW.Write(Parlist.Rows(k).Item("pt_t_ugyfel_id") & ";")

@@ -378,7 +378,7 @@ hiba:
 
     ' True, ha van tartalom:
     Function ZipDeCompress(strFileIn As String, strFileOut As String) As Boolean
-        Dim Crc32 As New ICSharpCode.SharpZipLib.Checksums.Crc32()
+        Dim Crc32 As New ICSharpCode.SharpZipLib.Checksum.Crc32()
         Dim iFile As FileStream = File.Create(strFileOut)
         Dim data(iFile.Length - 1) As Byte
         Dim ts As ICSharpCode.SharpZipLib.Zip.ZipInputStream = New ICSharpCode.SharpZipLib.Zip.ZipInputStream(File.OpenRead(strFileIn))
@@ -429,7 +429,7 @@ hiba:
         cNevFoszakasIn = IO.Path.GetDirectoryName(cFileNameIn) & IO.Path.GetFileNameWithoutExtension(cFileNameIn)
 
         stmOut = File.Create(cFileNameOut)
-        ICSharpCode.SharpZipLib.BZip2.BZip2.Decompress(stmIn, stmOut)
+        ICSharpCode.SharpZipLib.BZip2.BZip2.Decompress(stmIn, stmOut, True)
         stmIn.Close()
         Return True
 HIBA:

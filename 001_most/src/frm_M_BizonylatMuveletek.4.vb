@@ -2,7 +2,7 @@ Partial Public Class frm_M_BizonylatMuveletek
     Inherits System.Windows.Forms.Form
 
     ''' <param name="lForce">Ha kell, akkor a szöveges riport kényszerített újratöltésére is van lehetőség.</param>
-    Public Sub FillGrid(ByVal lForce As Boolean)
+    Public Sub FillGrid(Optional ByVal lForce As Boolean = False)
         'Az adathelyességére vonatkozó módosítások miatt az összes letöltött tab kiürítése
         '2018.07.17
         feltoltottTabok.Clear()

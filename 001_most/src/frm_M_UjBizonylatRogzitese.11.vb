@@ -8,7 +8,7 @@ Partial Public Class frm_M_UjBizonylatRogzitese
     ''' shows a message and returns False at once.
     ''' </summary>
     Function EdiSzamlaEskornyezetRendben()
-        If Not VanIlyenModul(modulAzon:=Modul.EDI) Then Return True
+        If Not VanIlyenModul(Modul.EDI) Then Return True
         If Strim(drPt_t_cegadatok("EDI kód")) = "" Then
             MsgBox("EDI számla nem állítható ki, mert a Fájl / Cégadatok mentüpontban a számla kibocsátó EDI kódja nincs megadva.", MsgBoxStyle.Critical, Me.Text)
             Return False
@@ -114,7 +114,7 @@ Partial Public Class frm_M_UjBizonylatRogzitese
             pt_raktar.BizonylatTeleteivelKeszletModoitasa(nPt_m_bizonylat_fej_id) '' a t_bizonylat_tombok elemei azok kezelik majd ..
         End If
 
-        If VanIlyenModul(modulAzon:=Modul.szerviz) Then  ''Szervizes modul esetén ellenőrzés, vagy a bizonylat munkalaphoz kapcsolása, ha van munkalap, de nincs bizonylat
+        If VanIlyenModul(Modul.szerviz) Then  ''Szervizes modul esetén ellenőrzés, vagy a bizonylat munkalaphoz kapcsolása, ha van munkalap, de nincs bizonylat
             pt_szerviz.SzervizesSzamlaKapcsolasaMunkalaphoz(nPt_m_bizonylat_fej_id)
             MunkalaprólToolStripMenuItem.Visible = True
         Else

@@ -170,7 +170,7 @@ hiba:
 
         Dim frm As New frm_x_ComboFormValaszt
         frm.Usr_InfoText1.Szoveg = RaktárBeállításaTételekLevonásáhozToolStripMenuItem.ToolTipText
-        ValaszthatoRaktarak2Cmb(frm.ComboBox1)
+        ValaszthatoRaktarak2Cmb(frm.ComboBox1, False)
         frm.Label1.Text = "Raktár:"
         frm.Text = RaktárBeállításaTételekLevonásáhozToolStripMenuItem.Text
 

@@ -644,7 +644,7 @@ Partial Public Class frm_M_UjBizonylatRogzitese
                     End Try
                 End If
                 If pt.VanIlyenModul(105) AndAlso dtPt_t_bizonylat_tombok.Rows(0)("pt_x_bizonylattipus_id") = pt.Biztip.Szamla AndAlso pt_webaruhaz_illesztes.VanbeallitvaWebshop() Then
-                    pt_webaruhaz_illesztes.WebesRendeleshezSzamlaSorszamBeirasa(WebesBizonylat.SzamlaParameterek.cWebesAzonosito, txt_KovetkezoSorszam.Text)
+                    pt_webaruhaz_illesztes.WebesRendeleshezSzamlaSorszamBeirasa(WebesBizonylat.SzamlaParameterek.cWebesAzonosito, txt_KovetkezoSorszam.Text, False)
                 End If
                 If WebesBizonylat.SzamlaParameterek.lNYOMTATAS_UTAN_MASOLATOT_IS_NYOMTASSON Then
                     bizonylat_nyomtatas.EgyBizonylatNyomtatasa(nPt_m_bizonylat_fej_id,, , , , True)

@@ -196,7 +196,7 @@ L0:
     Private Sub tmr_Load_Tick(sender As Object, e As EventArgs) Handles tmr_Load.Tick
         tmr_Load.Enabled = False
 
-        pt.TetelKivalasztoIni(usrcmb_Tetel)
+        pt.TetelKivalasztoIni(usrcmb_Tetel, False)
 
         GyujtoCmbIni()
         pt.SQL.Sql2ComboBox("SELECT [Raktár elnevezése],[id] FROM pt_t_raktarak WHERE [Aktív]=TRUE ORDER BY [Raktár elnevezése] ", cmb_Raktar, Nothing, , "Raktár elnevezése", "Összes")
@@ -367,7 +367,7 @@ L0:
             Dim nAfaErtek As Double = nBruttoErtek - nNettoErtek
             ' Holds the net value converted by exchange rate; it fills the HUF net column, and the
             ' HUF gross column applies the same VAT factor to it.
-            Dim nArfolyam As Double = pt.AratszamolArfolyamon(nNettoErtek, pt.SLeft(frmSzuloForm.cmb_Penznem.Text, 3))
+            Dim nArfolyam As Double = pt.AratszamolArfolyamon(nNettoErtek, pt.SLeft(frmSzuloForm.cmb_Penznem.Text, 3), pt.drPt_t_cegadatok("Könyvvezetés pénznem"), frmSzuloForm.dtp_TeljesitesDatuma.Value)
 
 
             Dim cTetelnmegjegyzes As String = ""

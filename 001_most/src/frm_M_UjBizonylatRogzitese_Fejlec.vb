@@ -162,7 +162,7 @@ errLabel:
 
         '--------------------------------------------------------------------'
         '--Leképezi a Kedvezmény sort
-        If frm_Tetel.nKedvezmenySzamitasModja = 2 And frm_Tetel.nud_Kedvezmeny.Value > 0 Then KedvezmenysorLetrehozasa(nAzonosito, frm_Tetel)
+        If frm_Tetel.nKedvezmenySzamitasModja = 2 And frm_Tetel.nud_Kedvezmeny.Value > 0 Then KedvezmenysorLetrehozasa(nAzonosito, frm_Tetel, False)
 
         '--------------------------------------------------------------------'
         '--Tételek mutatása 

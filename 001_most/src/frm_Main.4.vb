@@ -549,7 +549,7 @@ Partial Class frm_Main
 
         If SQL.PGcon.Host Like "*.zaldavik.example" And Fejlesztes() = False Then AdatbázisVisszatöltéseToolStripMenuItem.Enabled = False
 
-        If VanIlyenModul(45) Then SQL.PenztargepenTermekkodFeltoltese()
+        If VanIlyenModul(45) Then SQL.PenztargepenTermekkodFeltoltese(False)
 
         If BVal(EgyBeallitasVisszaolvasasaVezerloNeveAlapjan("set_reg_chk_MostVonalkodolvasoMobilBekapcs")) Then
             tsl_MostVonalkodolvasoMobil.Visible = True

@@ -2,6 +2,8 @@ Partial Public Class frm_R_Keszlet
     Inherits System.Windows.Forms.Form
 
     Public nPt_t_tetel_id As Integer
+    ' Túra üzemmódban a túra gépkocsi raktára (a megnyitó adja át); 0 = nincs raktárhoz kötve, teljes készletkezelés.
+    Public nTura_pt_t_raktarak_id As Integer = 0
 
     Private Sub cmb_Raktar_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmb_Raktar.SelectedIndexChanged
         ' Merging by item is only offered for the first entry, which is not a single warehouse;

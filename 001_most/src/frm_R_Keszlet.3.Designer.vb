@@ -23,6 +23,7 @@ Partial Class frm_R_Keszlet
     Friend WithEvents cmb_MinimumKeszlet As ComboBox
     Friend WithEvents cmd_Maxpaketta_KeszletSzinkron As Button
     Friend WithEvents lnk_Maxpaketta_KeszletSzinkron As LinkLabel
+    Friend WithEvents lnk_Selmebex_KeszletSzinkron As LinkLabel
     Friend WithEvents lnk_FoglalasokMegtekintese As LinkLabel
     Friend WithEvents cmd_WebSzinkron As Button
     Friend WithEvents grp_Egyeb As GroupBox

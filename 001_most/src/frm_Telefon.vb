@@ -553,7 +553,7 @@ Public Class frm_Telefon
         Dim sSQL As String = ""
         ' Extra custom fields go before [id], with the comma added only when there are any, so
         ' [id] always stays last.
-        Dim cMezoSelect As String = SqlSelectEgyediMezok("pt_telefon_beszelgetes_naplo")
+        Dim cMezoSelect As String = SqlSelectEgyediMezok("pt_telefon_beszelgetes_naplo", False)
         If cMezoSelect <> "" Then cMezoSelect &= ","
         sSQL = "SELECT [Hívás kezdete időpont],[Kapcsolat létrejött időpont],[Kapcsolat befejezve időpont],[Hívás iránya],[Szöveges jegyzet],[Telefonszám],[Számlázási név],[Híváskód],[Felhasználó név],[Email],[Ügyfél ID]," & cMezoSelect & "[id] "
         sSQL &= "FROM pt_v_telefon_beszelgetes_naplo "

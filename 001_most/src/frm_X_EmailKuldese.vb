@@ -326,7 +326,7 @@ Public Class frm_X_EmailKuldese
 
     Private Sub frm_X_EmailKuldese_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         txt_Targy.Focus()
-        UsrRichText_Szoveg.FormazasTiltasa()
+        UsrRichText_Szoveg.FormazasTiltasa(True)
 
         ' Defaults are 10 emails per block and 20 seconds of delay. They are loaded before an
         ' immediate send so that send uses the stored values.

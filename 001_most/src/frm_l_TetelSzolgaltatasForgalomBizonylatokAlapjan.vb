@@ -30,7 +30,7 @@ Public Class frm_l_TetelSzolgaltatasForgalomBizonylatokAlapjan
     Sub TombokFeltoltese()
         If Not lLoaded Then Exit Sub
 
-        pt.ValaszthatoBiztombokComboFeltolt(cmb_Tomb, cmb_Biztip.SelectedValue)
+        pt.ValaszthatoBiztombokComboFeltolt(cmb_Tomb, cmb_Biztip.SelectedValue, True)
     End Sub
     Sub Fillgrid()
         ' Setting the initial combo values fires change events that call this. The flag keeps

@@ -8,7 +8,7 @@ Partial Public Class frm_r_BevetelezesKiadas
     ''' </summary>
     Public Sub BizonylatRogzitese()
         Dim dtLejaratiDatum As DateTime = Nothing
-        Call torvotec.SQL.BeginTransaction(Me.ToolTip1.GetToolTip(Me.cmd_MozgasRogzitese))
+        Call pt.SQL.BeginTransaction(Me.ToolTip1.GetToolTip(Me.cmd_MozgasRogzitese))
         Dim dt As DataTable = SQL.Sql2DataTable("SELECT [Mennyiség],[pt_t_tetel_id],[Tétel megnevezés],[Tétel nettó egységár],[Lejárati dátum],[LOT szám],[pt_x_raktar_mozgas_muvelet_tipusa_id],[id] " & _
                                                    "FROM pt_raktar_mozgas_tetel " & _
                                                    "WHERE [pt_raktar_mozgas_fej_id]=" & nPt_raktar_mozgas_fej_id & " " & _
@@ -28,7 +28,7 @@ Partial Public Class frm_r_BevetelezesKiadas
 
             ' Serial numbers are passed only when the setting is on, and blank ones are skipped.
             ' When none are left, Nothing is passed instead of an empty array.
-            If CBool(torvotec.EgyBeallitasVisszaolvasasaVezerloNeveAlapjan("set_sql_chk_GyariSzamHasznalata")) Then
+            If CBool(pt.EgyBeallitasVisszaolvasasaVezerloNeveAlapjan("set_sql_chk_GyariSzamHasznalata")) Then
                 Dim dt_Gyariszamok As DataTable = SQL.Sql2DataTable("SELECT * FROM pt_raktar_mozgas_tetel_gyariszam " & _
                                                      "WHERE [pt_raktar_mozgas_tetel_id]=" & dt.Rows(h)("id") & " " & _
                                                      "AND [Gyári szám]<>'' ")
@@ -55,12 +55,12 @@ Partial Public Class frm_r_BevetelezesKiadas
                                                       dt.Rows(h)("Mennyiség"),
                                                       aGyariszamMozgatott,
                                                       dtLejaratiDatum,
-                                                      torvotec.Strim(dt.Rows(h)("LOT szám"), "", False))
+                                                      pt.Strim(dt.Rows(h)("LOT szám"), "", False))
 
 
                 ' The moving average is updated only by incoming quantities. The unit price is
                 ' converted with the bookkeeping rate, e.g. 12.5 × 390 = 4875.
-                If torvotec.Sval(dt.Rows(h)("Mennyiség")) > 0 Then
+                If pt.Sval(dt.Rows(h)("Mennyiség")) > 0 Then
                     pt_raktar.CsusztatottNettoBeszerzesiAtlagarFrissitese(dt.Rows(h)("id"), nPt_t_raktarak_id_alap, CDec(dt.Rows(h)("Tétel nettó egységár")) * CDec(Usr_ArfolyamBeviteliMezo1.KonyvvezetesiArfolyamOda))
                 End If
 
@@ -80,7 +80,7 @@ Partial Public Class frm_r_BevetelezesKiadas
                     Case pt_x_raktar_mozgas_muvelet_tipusa.Normal
                         ' The issue price is recorded before stock leaves the source. Only
                         ' positive quantities record it.
-                        If torvotec.Sval(dt.Rows(h)("Mennyiség")) > 0 Then
+                        If pt.Sval(dt.Rows(h)("Mennyiség")) > 0 Then
                             dFutosuly = pt_raktar.CsusztatottNettoBeszerzesiAtlagarRaktarkoziKiadasRogzitese(dt.Rows(h)("id"), nPt_t_raktarak_id_alap)
                         End If
 
@@ -89,7 +89,7 @@ Partial Public Class frm_r_BevetelezesKiadas
                                                       dt.Rows(h)("pt_t_tetel_id"), dt.Rows(h)("Mennyiség") * -1,
                                                       aGyariszamMozgatott,
                                                       dtLejaratiDatum,
-                                                      torvotec.Strim(dt.Rows(h)("LOT szám"), "", False))
+                                                      pt.Strim(dt.Rows(h)("LOT szám"), "", False))
 
                     ' Here the sign chooses the warehouse. A negative quantity leaves the source
                     ' as it stands, and zero or positive goes into the partner.
@@ -103,7 +103,7 @@ Partial Public Class frm_r_BevetelezesKiadas
                                                      dt.Rows(h)("Mennyiség"),
                                                       aGyariszamMozgatott,
                                                       dtLejaratiDatum,
-                                                      torvotec.Strim(dt.Rows(h)("LOT szám"), "", False))
+                                                      pt.Strim(dt.Rows(h)("LOT szám"), "", False))
                         Else
                             'RaktárBe
                             Call pt_raktar.KeszletModosit(nPt_t_raktarak_id_partner,
@@ -111,7 +111,7 @@ Partial Public Class frm_r_BevetelezesKiadas
                                                      dt.Rows(h)("Mennyiség"),
                                                       aGyariszamMozgatott,
                                                       dtLejaratiDatum,
-                                                      torvotec.Strim(dt.Rows(h)("LOT szám"), "", False))
+                                                      pt.Strim(dt.Rows(h)("LOT szám"), "", False))
                         End If
 
                     ' No stock is changed for this type.
@@ -123,14 +123,14 @@ Partial Public Class frm_r_BevetelezesKiadas
                 ' The target is booked at once only when this setting is on. Otherwise neither the
                 ' target stock nor the received flag changes here.
                 If dt.Rows(h)("pt_x_raktar_mozgas_muvelet_tipusa_id") = pt_x_raktar_mozgas_muvelet_tipusa.Normal Then
-                    If CBool(torvotec.EgyBeallitasVisszaolvasasaVezerloNeveAlapjan("set_sql_chk_RaktarKoziMozgasnalAzonaliKeszletTerheles")) Then
+                    If CBool(pt.EgyBeallitasVisszaolvasasaVezerloNeveAlapjan("set_sql_chk_RaktarKoziMozgasnalAzonaliKeszletTerheles")) Then
                         'RaktárBe
                         Call pt_raktar.KeszletModosit(nPt_t_raktarak_id_partner,
                                                        dt.Rows(h)("pt_t_tetel_id"),
                                                        dt.Rows(h)("Mennyiség"),
                                                        aGyariszamMozgatott,
                                                        dtLejaratiDatum,
-                                                       torvotec.Strim(dt.Rows(h)("LOT szám"), "", False))
+                                                       pt.Strim(dt.Rows(h)("LOT szám"), "", False))
 
 
                         If dFutosuly >= 0 Then
@@ -162,7 +162,7 @@ Partial Public Class frm_r_BevetelezesKiadas
                                                    dt.Rows(h)("Mennyiség"),
                                                    aGyariszamMozgatott,
                                                    dtLejaratiDatum,
-                                                   torvotec.Strim(dt.Rows(h)("LOT szám"), "", False))
+                                                   pt.Strim(dt.Rows(h)("LOT szám"), "", False))
 
                 ' Only a finalised source document (tmp=FALSE) is marked as received.
                 SQL.Add2Transaction("UPDATE pt_raktar_mozgas_fej " &
@@ -170,7 +170,7 @@ Partial Public Class frm_r_BevetelezesKiadas
                                      "WHERE [id]=" & usrcmb_Forras.SelectedValue & " " &
                                      "AND [tmp]=FALSE")
 
-                If torvotec.Sval(dt.Rows(h)("Mennyiség")) > 0 Then
+                If pt.Sval(dt.Rows(h)("Mennyiség")) > 0 Then
                     Dim ertek As Decimal = pt_raktar.CsusztatottNettoBeszerzesiAtlagarRaktarkoziKiadasLekerdezese(usrcmb_Forras.SelectedValue, dt.Rows(h)("pt_t_tetel_id"), nPt_t_raktarak_id_partner)
 
                     ' A negative result skips the update, the same way dFutosuly does.
@@ -186,7 +186,7 @@ Partial Public Class frm_r_BevetelezesKiadas
             ' [Új készlet] is stored only for Normal and Szetbontas rows.
             If dt.Rows(h)("pt_x_raktar_mozgas_muvelet_tipusa_id") = pt_x_raktar_mozgas_muvelet_tipusa.Normal Or dt.Rows(h)("pt_x_raktar_mozgas_muvelet_tipusa_id") = pt_x_raktar_mozgas_muvelet_tipusa.Szetbontas Then
                 SQL.Add2Transaction("UPDATE pt_raktar_mozgas_tetel " & _
-                                     "SET [Új készlet]=" & torvotec.SqlSzam(dKeszletUj) & " " & _
+                                     "SET [Új készlet]=" & pt.SqlSzam(dKeszletUj) & " " & _
                                      "WHERE [id]=" & dt.Rows(h)("id"))
             End If
 
@@ -206,8 +206,8 @@ Partial Public Class frm_r_BevetelezesKiadas
                 For i = 0 To dt_kimenorendeles.Rows.Count - 1
                     dReszmennyiseg = Math.Min(CDbl(dt_kimenorendeles.Rows(i)("Mennyiség") - dt_kimenorendeles.Rows(i)("Beérkezett mennyiség")), nMennyuseg)
                     SQL.Add2Transaction("UPDATE pt_r_rendelesre_feladott_tetelek " &
-                                     "SET [Beérkezett mennyiség]=[Beérkezett mennyiség]+" & torvotec.SqlSzam(dReszmennyiseg) & "," &
-                                     "[Utolsó beérkezés dátuma]='" & torvotec.SQL.SqlDatum(Now) & "'," &
+                                     "SET [Beérkezett mennyiség]=[Beérkezett mennyiség]+" & pt.SqlSzam(dReszmennyiseg) & "," &
+                                     "[Utolsó beérkezés dátuma]='" & pt.SQL.SqlDatum(Now) & "'," &
                                      "[Utolsó beérkezés pt_raktar_mozgas_fej_id]=" & nPt_raktar_mozgas_fej_id & " " &
                                      "WHERE [id]=" & dt_kimenorendeles.Rows(i)("id") & " " &
                                      "LIMIT 1")
@@ -246,12 +246,12 @@ Partial Public Class frm_r_BevetelezesKiadas
         cSQL = cSQL & "SET [tmp]=FALSE,"
         cSQL = cSQL & "[Sorszám]=" & ErvenyessegKezdete & ","
         cSQL = cSQL & "[Bizonylat sorszáma]='" & cSorszam & "',"
-        cSQL = cSQL & "[Árfolyam]=" & torvotec.SqlSzam(Usr_ArfolyamBeviteliMezo1.KonyvvezetesiArfolyamOda) & ","
-        cSQL = cSQL & "[Bizonylat nettó érték]=" & torvotec.SqlSzam(torvotec.Sval(dtSUM.Rows(0)(0))) & ","
-        cSQL = cSQL & "[Bizonylat bruttó érték]=" & torvotec.SqlSzam(torvotec.Sval(dtSUM.Rows(0)(1))) & ","
-        cSQL = cSQL & "[Bizonylat ÁFA érték]=" & torvotec.SqlSzam(torvotec.Sval(dtSUM.Rows(0)(1)) - torvotec.Sval(dtSUM.Rows(0)(0))) & ","
-        cSQL = cSQL & "[Pénznem KV]='" & torvotec.drPt_t_cegadatok("Könyvvezetés pénznem") & "',"
-        cSQL = cSQL & "[Könyvvezetés árfolyam]=" & torvotec.SqlSzam(Usr_ArfolyamBeviteliMezo1.KonyvvezetesiArfolyamOda) & " "
+        cSQL = cSQL & "[Árfolyam]=" & pt.SqlSzam(Usr_ArfolyamBeviteliMezo1.KonyvvezetesiArfolyamOda) & ","
+        cSQL = cSQL & "[Bizonylat nettó érték]=" & pt.SqlSzam(pt.Sval(dtSUM.Rows(0)(0))) & ","
+        cSQL = cSQL & "[Bizonylat bruttó érték]=" & pt.SqlSzam(pt.Sval(dtSUM.Rows(0)(1))) & ","
+        cSQL = cSQL & "[Bizonylat ÁFA érték]=" & pt.SqlSzam(pt.Sval(dtSUM.Rows(0)(1)) - pt.Sval(dtSUM.Rows(0)(0))) & ","
+        cSQL = cSQL & "[Pénznem KV]='" & pt.drPt_t_cegadatok("Könyvvezetés pénznem") & "',"
+        cSQL = cSQL & "[Könyvvezetés árfolyam]=" & pt.SqlSzam(Usr_ArfolyamBeviteliMezo1.KonyvvezetesiArfolyamOda) & " "
         cSQL = cSQL & "WHERE [id]=" & nPt_raktar_mozgas_fej_id & " "
         ' The tmp=TRUE guard lets the header be finalised only once. A header that is already
         ' final is left unchanged.
@@ -275,16 +275,16 @@ Partial Public Class frm_r_BevetelezesKiadas
             "WHERE pt_raktar_mozgas_tetel.pt_raktar_mozgas_fej_id=" & nPt_raktar_mozgas_fej_id & " ")
             Dim n As Integer
             For n = 0 To dtVisszairtTetelek.Rows.Count - 1
-                Call torvotec.SQL.Add2Transaction(
+                Call pt.SQL.Add2Transaction(
                     "UPDATE pt_raktar_mozgas_tetel " &
-                    "SET [Átlagos beszerzési nettó ár KV]=" & torvotec.SqlSzam(dtVisszairtTetelek.Rows(n)("Átlagos beszerzési nettó ár KV")) & " " &
+                    "SET [Átlagos beszerzési nettó ár KV]=" & pt.SqlSzam(dtVisszairtTetelek.Rows(n)("Átlagos beszerzési nettó ár KV")) & " " &
                     "WHERE [id]=" & dtVisszairtTetelek.Rows(n)("id")
                 )
             Next
             For n = 0 To dtVisszairtTetelek.Rows.Count - 1
                 ' The supplier becomes the default only for items that have none yet (0). An
                 ' existing default is never overwritten.
-                Call torvotec.SQL.Add2Transaction(
+                Call pt.SQL.Add2Transaction(
                     "UPDATE pt_t_tetel " &
                     "SET [Alapértelmezett beszállító pt_t_ugyfel_id]=" & usrcmb_Forras.SelectedValue & " " &
                     "WHERE [id]=" & dt.Rows(n)("pt_t_tetel_id") & " " &
@@ -296,7 +296,7 @@ Partial Public Class frm_r_BevetelezesKiadas
         ' Runs after all item and header updates, before the transaction ends.
         pt_raktar.RaktarMozgasTetel_RaktarakPolchelyId_Feltoltese(nPt_raktar_mozgas_fej_id)
 
-        If torvotec.SQL.EndTransaction Then
+        If pt.SQL.EndTransaction Then
         End If
 
         ' The progress window closes whatever EndTransaction returned.

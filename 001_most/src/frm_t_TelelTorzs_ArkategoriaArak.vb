@@ -108,7 +108,7 @@ Public Class frm_t_TelelTorzs_ArkategoriaArak
 
         Dim ret As System.Windows.Forms.DialogResult
 
-        ret = ShowForm(frm, , Me)
+        ret = ShowForm(frm, ToolTip1, Me, , True)
 
         If ret = Windows.Forms.DialogResult.OK Then
             Usr_datagridview1.AdatFrissites(False)

@@ -352,6 +352,17 @@ out:
 
     End Sub
 
+    ' A FormInputElem.cKontroll kódjai (pt.Kontrollok), és a cComboboxKeresovelTipus kódja a tétel megnevezése szerinti keresőhöz (1 = pt_t_tetel, Megnevezés).
+    Public Const kontroll_maskedTextBox As Integer = Kontrollok.MaskedTextBox
+    Public Const kontroll_Combobox As Integer = Kontrollok.ComboBox
+    Public Const kontroll_AlapErtelmezett As Integer = Kontrollok.TextBox
+    Public Const kontroll_CheckBox As Integer = Kontrollok.CheckBox
+    Public Const kontroll_NumericUpDown As Integer = Kontrollok.NumericUpDown
+    Public Const kontroll_nUpDown As Integer = Kontrollok.NumericUpDown
+    Public Const kontroll_DateTimePicker As Integer = Kontrollok.DateTimePicker
+    Public Const kontroll_ComboboxKereso As Integer = Kontrollok.usr_ComboKeresovel
+    Public Const comboboxKerehetoTipus_nevAlapu_2 As Integer = 1
+
     ''' <summary>
     ''' Per-field settings held as a value type: assigning it copies every field, so changes made to
     ''' a copy must be written back to take effect.

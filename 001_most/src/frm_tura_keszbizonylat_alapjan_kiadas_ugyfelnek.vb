@@ -1,5 +1,8 @@
 Public Class frm_tura_keszbizonylat_alapjan_kiadas_ugyfelnek
 
+    ' A túra gépkocsi raktára, amelynek készletét az ügyfélnek átadás módosítja (a megnyitó adja át).
+    Public nTura_pt_t_raktarak_id As Integer
+
     Private Sub cmd_Megsem_Click(sender As Object, e As EventArgs) Handles cmd_Megsem.Click
         DialogResult = DialogResult.Cancel
         Me.Close()

@@ -173,7 +173,7 @@ HATAR:
     ''' <summary>
     ''' Tabs are matched by Name, while the message lists their Text.
     ''' </summary>
-    Public Function FunkcioEzekenFulekenHasznalhato(tpAktualisTab As TabPage, tpHasznalhatoTab As TabPage()) As Boolean
+    Public Function FunkcioEzekenFulekenHasznalhato(tpAktualisTab As TabPage, ParamArray tpHasznalhatoTab As TabPage()) As Boolean
 
         For i As Integer = 0 To tpHasznalhatoTab.Count - 1
             If tpAktualisTab.Name = tpHasznalhatoTab(i).Name Then

@@ -23,6 +23,9 @@ Partial Module pt
         Arajanlat = 4
         BejovoRendeles = 5
         KimenoRendeles = 6
+        ' A helyesbítő számla is számla (3), az átadásra szánt árajánlat is árajánlat (4).
+        SzamlaModosito = Szamla
+        ArAjanlatAtadasra = Arajanlat
     End Enum
 
     Public Enum SzamlaTovabbitasModKod
@@ -444,7 +447,7 @@ hiba:
 
         ' Only direct children of the form are checked. Buttons inside a panel or group are left
         ' alone.
-        For Each k In f.Controls
+        For Each k As Control In f.Controls
             Dim g = TryCast(k, Button)
 
             ' Buttons anchored to the right keep their position.

@@ -549,7 +549,7 @@ KovElem:
     ''' <summary>
     ''' Az összeget ezres tagolással írja ki, tizedesek használata esetén két tizedesre
     ''' </summary>
-    Public Function PenzKiir(ByVal nOsszeg As Double, ByVal lTizedesekHasznalata As Boolean) As String
+    Public Function PenzKiir(ByVal nOsszeg As Double, Optional ByVal lTizedesekHasznalata As Boolean = False) As String
         Dim cFormatum As String = ""
 
         If lTizedesekHasznalata Then

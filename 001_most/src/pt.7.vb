@@ -13,8 +13,8 @@ Imports OnlineSzamla.Api.Class
 
 Partial Module pt
 
-    Public Const nModul_BejovoSzamlakKezelese As Integer = 11
-    Public Const cDatumFormat As [String] = "yyyy.MM.dd"
+    ' -1: nincs bizonylatszinten rögzített alapértelmezett ÁFA; a bizonylat és a tétel adatlap között adja át az értéket.
+    Public nAlapertelmezettAfaEzenBizonylaton_Id As Integer = -1
     Public nEgységárTizedesekSzáma As Integer
     ''' <summary>
     ''' Returns True with the chosen block id and a header id (0 means a new document), or False

@@ -209,7 +209,7 @@ hiba:
 
     End Sub
 
-    Public Function NyelfuggoErtek(ByVal cTablename As String, ByVal cNyelv As String, ByVal nID As Integer, ByVal lElsodleges As Boolean, Optional ByVal cMagyarul As String = "") As String
+    Public Function NyelfuggoErtek(ByVal cTablename As String, ByVal cNyelv As String, ByVal nID As Integer, Optional ByVal lElsodleges As Boolean = True, Optional ByVal cMagyarul As String = "") As String
         On Error GoTo hiba
 
         If UA(cNyelv) = "NINCS" Then

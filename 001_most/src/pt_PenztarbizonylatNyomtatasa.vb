@@ -124,7 +124,7 @@ Module pt_PenztarbizonylatNyomtatasa
                     cls.CimkeNyomtatAdattal(IIf(.Item("Irány") = 1, "Befizető", "Átvevő") & " neve", .Item("Be/Ki fizető neve"), Brushes.Black, cls.CmX(5), n, g)
 
                     '	Kelt:
-                    n += cls.CimkeNyomtatAdattal("Kelt", .Item("Kelt"), Brushes.Black, , n, g).Height
+                    n += cls.CimkeNyomtatAdattal("Kelt", .Item("Kelt"), Brushes.Black, -1, n, g).Height
 
                     n += 8
 
@@ -135,7 +135,7 @@ Module pt_PenztarbizonylatNyomtatasa
 
 
                     'Pénznem
-                    n += cls.CimkeNyomtatAdattal("Pénznem", .Item("Pénznem"), Brushes.Black, , n, g).Height
+                    n += cls.CimkeNyomtatAdattal("Pénznem", .Item("Pénznem"), Brushes.Black, -1, n, g).Height
 
                 End With
 

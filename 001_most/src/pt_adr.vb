@@ -35,7 +35,7 @@ Module pt_adr
 			' Invoice numbers for this consignee, joined by commas in parentheses.
 			dt_sorszamok = SQL.Sql2DataTable("SELECT DISTINCT pt_m_bizonylat_fej_id,pt_m_bizonylat_fej.[Bizonylat sorszám] FROM pt_m_adr_tetel LEFT JOIN pt_m_bizonylat_fej ON pt_m_bizonylat_fej.id=pt_m_adr_tetel.pt_m_bizonylat_fej_id WHERE pt_m_adr_tetel.pt_m_adr_fej_id=" & nPt_m_adr_fej_id & " AND pt_m_adr_tetel.[pt_t_ugyfel_id]=" & dt_bizonylatok.Rows(i)("pt_t_ugyfel_id") & " " & "", False, Nothing)
 			cFooldal &= "("
-			For x = 0 To dt_sorszamok.Rows.Count - 1
+			For x As Integer = 0 To dt_sorszamok.Rows.Count - 1
 				cFooldal &= Strim(dt_sorszamok.Rows(x)("Bizonylat sorszám"), "", False)
 				If x < dt_sorszamok.Rows.Count - 1 Then
 					cFooldal &= ", "

@@ -901,7 +901,7 @@ Module pt_nav
                         Else
                             ReDim Preserve NavSzamlaXml2NavOszTetelek(UBound(NavSzamlaXml2NavOszTetelek) + 1)
                         End If
-                        NavSzamlaXml2NavOszTetelek(UBound(NavSzamlaXml2NavOszTetelek)) = aOsztetelek(n)
+                        NavSzamlaXml2NavOszTetelek.SetValue(aOsztetelek(n), UBound(NavSzamlaXml2NavOszTetelek))
                     End If
                 Next
 

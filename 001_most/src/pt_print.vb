@@ -221,7 +221,7 @@ Module pt_print
                 l = 0
                 For n2 = 0 To m2 - 1
 
-                    For t = 0 To j - 1
+                    For t As Integer = 0 To j - 1
 
                         If l > UBound(aCimkekAdattal) Then
                             Exit For
@@ -254,7 +254,7 @@ Module pt_print
                 l = 0
                 For n2 = 0 To m2 - 1
 
-                    For t = 0 To j - 1
+                    For t As Integer = 0 To j - 1
 
                         If l > UBound(aCimkekAdattal) Then
                             Exit For
@@ -313,9 +313,9 @@ Module pt_print
                     cCella = ""
                 End If
 
-                ' Called without a Y position; only the returned height is used here, to size the
+                ' Called with Y = -1 (measure only); only the returned height is used here, to size the
                 ' row before anything is drawn.
-                Dim nMaxHP = p.SzovegNyomtatY_Oszlopba(Trim(cCella), p.fntAlapertelmezettNormal, Brushes.Black, m, , g, aOszlop(m).nAligment, aOszlop)
+                Dim nMaxHP = p.SzovegNyomtatY_Oszlopba(Trim(cCella), p.fntAlapertelmezettNormal, Brushes.Black, m, -1, g, aOszlop(m).nAligment, aOszlop)
                 i = Math.Max(i, nMaxHP.Height)
 
             Next
@@ -390,7 +390,7 @@ Module pt_print
 
                                 If Not IsNothing(aCsoportositas) Then
 
-                                    For t = 0 To pt.SUBound(aOszlop(m).nSum_Szamitott)
+                                    For t As Integer = 0 To pt.SUBound(aOszlop(m).nSum_Szamitott)
 
                                         If aOszlop(m).cSum_Csoport(t) = dtRiport.Rows(n)(aCsoportositas(0)) Then
 

@@ -7,7 +7,7 @@ Partial Module pt_raktar
     ''' removes it. Returns the resulting quantity. For a new stock row that is nMennyiseg.
     ''' Otherwise it is the quantity read before the update plus nMennyiseg, e.g. 10 + (-3) = 7.
     ''' </summary>
-    Public Function KeszletModosit(ByVal nPt_t_raktarak_id As Integer, ByVal nPt_t_tetel_id As Integer, ByVal nMennyiseg As Single, ByVal aGyariszamok() As String, Optional ByVal dLejaratiDatum As Date = Nothing, Optional ByVal cLotSzam As String = "", Optional ByVal nPt_t_raktarak_polchely_id As Integer = -1, Optional ByVal nPt_t_ugyfel_id As Integer = -1) As Double
+    Public Function KeszletModosit(ByVal nPt_t_raktarak_id As Integer, ByVal nPt_t_tetel_id As Integer, ByVal nMennyiseg As Single, Optional ByVal aGyariszamok() As String = Nothing, Optional ByVal dLejaratiDatum As Date = Nothing, Optional ByVal cLotSzam As String = "", Optional ByVal nPt_t_raktarak_polchely_id As Integer = -1, Optional ByVal nPt_t_ugyfel_id As Integer = -1) As Double
         Dim hDt As DataTable
         Dim dRetVal As Double
         Dim nPt_raktar_keszlet_id As Integer = 0

@@ -32,7 +32,7 @@ Partial Module pt_raktar
         fromR_Anyagkarton.nPt_t_tetel_id = nPt_t_tetel_id
         fromR_Anyagkarton.nAlap_pt_t_raktarak_id = nAlap_pt_t_raktarak_id
 
-        ShowForm(fromR_Anyagkarton, , frm_Main_ref, , True, True)
+        ShowForm(fromR_Anyagkarton, frm_Main_ref.ToolTip1, frm_Main_ref, , True, True)
     End Sub
 
     Public Sub TeteltKirendelesbeTeszRaktarra(nPt_t_tetel_id As Integer)
@@ -147,7 +147,7 @@ Partial Module pt_raktar
         ' With lSajatTranzakciobanFormal False no dialog is shown, the "same as customer" option
         ' is forced, and the caller owns the transaction.
         If lSajatTranzakciobanFormal Then
-            dr = ShowForm(fIdegenEsSajatTetelOsszekapcsolasa_adatlap)
+            dr = ShowForm(fIdegenEsSajatTetelOsszekapcsolasa_adatlap, frm_Main_ref.ToolTip1, frm_Main_ref, , True)
         Else
             dr = DialogResult.OK
             fIdegenEsSajatTetelOsszekapcsolasa_adatlap.rdo_UgyfellelAzonos.Checked = True

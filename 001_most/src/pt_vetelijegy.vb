@@ -6,7 +6,7 @@ Module pt_vetelijegy
     Public Sub BizonylatNyomtatasa(
           ByVal nPt_vetelijegy_fej_id As Integer,
           ByVal nPeldanySorszama As Integer,
-          ByVal lAzonnalNyomtassa As Boolean)
+          Optional ByVal lAzonnalNyomtassa As Boolean = False)
 
         Dim cSql As String = ""
         cSql &= "SELECT [Megnevezés],"

@@ -57,4 +57,49 @@ hiba:
         Ini()
     End Sub
 
+    ''' <summary>
+    ''' A webáruházban megjelenő összes tétel szabad készletét és webes nettó árát (ha az nincs
+    ''' megadva, az eladási nettó árat) küldi fel cikkszám szerint a beállított URL/API-n, tételenként
+    ''' egy kéréssel, mint a többi webes készletszinkron; a válasz JSON "status" mezője "success", ha
+    ''' sikerült. Negatív szabad készlet 0-ként megy.
+    ''' </summary>
+    Public Sub WebaruhazTeljesKeszletFrissites(f As frm_R_Keszlet)
+        If Not UrlEsApiEllenorzese() Then
+            pt_MsgBox.MsgBox("A webáruház nem érhető el a beállított URL és API kulccsal (Fájl / Beállítások / Webáruház).", MsgBoxStyle.Exclamation, f.KészletAdatokÉsÁrakFrissítéseToolStripMenuItem.Text)
+            Exit Sub
+        End If
+        Dim dt As DataTable = SQL.Sql2DataTable("SELECT pt_t_tetel.[Cikkszám],iif(pt_t_tetel.[Eladási nettó egységár weben]<>0,pt_t_tetel.[Eladási nettó egységár weben],pt_t_tetel.[Eladási nettó egységár]) AS [Webár]," &
+                                                "COALESCE((SELECT SUM(pt_v_raktar_keszlet.[Szabad mennyiség]) FROM pt_v_raktar_keszlet WHERE pt_v_raktar_keszlet.[pt_t_tetel_id]=pt_t_tetel.[id] AND pt_v_raktar_keszlet.[Webáruház készletén megjelenik]=TRUE),0) AS [Szabad mennyiség] " &
+                                                "FROM pt_t_tetel WHERE pt_t_tetel.[Webáruházban megjelenik]=TRUE AND pt_t_tetel.[Aktív]=TRUE AND COALESCE(pt_t_tetel.[Cikkszám],'')<>'' ORDER BY pt_t_tetel.[Cikkszám]", False, Nothing)
+        Dolgozom(f, True)
+        frm_Main_ref.ProgressBarStart(dt.Rows.Count, f.KészletAdatokÉsÁrakFrissítéseToolStripMenuItem.Text)
+        Dim nSikeres As Integer = 0
+        Dim cHibak As String = ""
+        Dim Serializer As New System.Web.Script.Serialization.JavaScriptSerializer()
+        For Each dr As DataRow In dt.Rows
+            frm_Main_ref.ProgressBarLepj()
+            Dim cURLTetel As String = cURL & "/adatkozles/?api=" & Uri.EscapeDataString(cAPI) & "&setstock" &
+                                      "&model=" & Uri.EscapeDataString(Strim(dr("Cikkszám"), "", False)) &
+                                      "&price=" & Math.Round(CDbl(Sval(dr("Webár"))), 4).ToString("0.0000", Globalization.CultureInfo.InvariantCulture) &
+                                      "&quantity=" & Math.Max(CInt(Sval(dr("Szabad mennyiség"))), 0) & "&ver=zaldavik"
+            Dim cValasz As String = ReadUrl2String(cURLTetel, "", True)
+            Dim lOk As Boolean = False
+            Try
+                lOk = Serializer.Deserialize(Of Dictionary(Of String, Object))(cValasz)("status") = "success"
+            Catch ex As Exception
+            End Try
+            If lOk Then
+                nSikeres += 1
+            ElseIf cHibak.Length < 500 Then
+                cHibak &= vbNewLine & Strim(dr("Cikkszám"), "", False) & ": " & Left(cValasz, 80)
+            End If
+        Next
+        frm_Main_ref.ProgressBarStop()
+        Dolgozom(f, False)
+        pt_MsgBox.MsgBox("Kész: " & f.KészletAdatokÉsÁrakFrissítéseToolStripMenuItem.Text & vbNewLine & vbNewLine &
+                         "Webáruházban megjelenő tételek: " & dt.Rows.Count & vbNewLine &
+                         "Weben sikeresen frissített tételek: " & nSikeres & IIf(cHibak = "", "", vbNewLine & vbNewLine & "Sikertelen:" & cHibak),
+                         IIf(nSikeres = dt.Rows.Count, MsgBoxStyle.Information, MsgBoxStyle.Exclamation), f.KészletAdatokÉsÁrakFrissítéseToolStripMenuItem.Text)
+    End Sub
+
 End Module

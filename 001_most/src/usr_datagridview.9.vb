@@ -78,12 +78,13 @@ Partial Public Class usr_datagridview
 
     End Sub
 
+    Private ln As Date ' az Idomeres kezdőidőpontja
+
     ''' <summary>
     ''' Passing a date from the current year starts a measurement and returns 0. Any other call
     ''' returns the seconds since that start, including the default Nothing, whose year is 1.
     ''' Example: Idomeres(Now), then Idomeres() 2.5 s later, returns 2.5.
     ''' </summary>
-    Private ln As Date ' az Idomeres kezdőidőpontja
     Private Function Idomeres(Optional dtStartTime As DateTime = Nothing) As Double
 
         If dtStartTime.Year = Now.Year Then

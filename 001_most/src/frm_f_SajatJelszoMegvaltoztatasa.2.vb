@@ -1,0 +1,14 @@
+Partial Public Class frm_f_SajatJelszoMegvaltoztatasa
+
+    ''' <summary>
+    ''' A felhasználók [Jelszó MD5] mezőjének frissítése a (titkosítva tárolt) jelszóból; a túra
+    ''' belépés ezzel hasonlít.
+    ''' </summary>
+    Private Sub Jelvaszak2Md5()
+        Dim dt As DataTable = SQL.Sql2DataTable("SELECT [id],[Jelszó] FROM pt_t_felhasznalo", False, Nothing)
+        For Each r As DataRow In dt.Rows
+            SQL.Sql2Execute("UPDATE pt_t_felhasznalo SET [Jelszó MD5]='" & SqlT(Str2MD5(DecryptData(Strim(r("Jelszó"), "", False)))) & "' WHERE [id]=" & r("id"), False, -1, True, 60, -1, "", "id")
+        Next
+    End Sub
+
+End Class
