@@ -182,6 +182,7 @@ Public Class frm_EmlekeztetokAttekintese
         Dim nPt_emlekezteto_id As Integer = Sval(DataGridView1.CurrentRow.Cells(2).Value)
         If nPt_emlekezteto_id > 0 Then
             nKovetkezoFeladat_pt_emlekezteto_id = nPt_emlekezteto_id
+            cKovetkezoFeladat_CegNeve = cmb_Ceg.Text
             Application.DoEvents()
             frm_LoadEmlekezteto.FeladatSzerkeszteseUtemezesbol() ' Ez ügyel arra, hogy ne szakítsuk meg egy másik frissítését
             FillGrid()

@@ -10,9 +10,9 @@ Module pt_emlekezteto
 
     Private TripleDes As New TripleDESCryptoServiceProvider
 
-    Public secPgMostPasswordLocal As New Security.SecureString
-    Public secPgMostPasswordTm As New Security.SecureString
-    Public secPgMostUser As New Security.SecureString
+    Public secPgMostPasswordLocal As New System.Security.SecureString
+    Public secPgMostPasswordTm As New System.Security.SecureString
+    Public secPgMostUser As New System.Security.SecureString
 
     Public oDefFormSize As New Drawing.Size(447, 348)
 
@@ -26,7 +26,7 @@ Module pt_emlekezteto
         Dim cServer As String
         Dim cDatabase As String
         Dim cUser As String
-        Dim cPassword As Security.SecureString
+        Dim cPassword As System.Security.SecureString
         Dim PGcon As PgSqlConnection
         Dim PGstring As PgSqlConnectionStringBuilder
         Dim lLocalAdatbazis As Boolean
@@ -37,7 +37,7 @@ Module pt_emlekezteto
     End Structure
 
     Public Sub Adatbazisok2CmbCeg(ByRef cmb_Ceg As ComboBox)
-        If IsNothing(aAdatbazisok) Then cmb_Ceg.Items.Clear()
+        If IsNothing(aAdatbazisok) Then cmb_Ceg.Items.Clear() : Exit Sub
         For i = 0 To UBound(aAdatbazisok)
             cmb_Ceg.Items.Add(aAdatbazisok(i).cCeg)
         Next
@@ -209,7 +209,7 @@ hiba:
     End Sub
 
     Public Sub JelszavakIni()
-        For Each ch As Char In "LOCAL_DB_PASSWORD"
+        For Each ch As Char In If(Environment.GetEnvironmentVariable("MOST_POSTGRESQLLOCALHOST_PASSWORD"), System.Configuration.ConfigurationManager.AppSettings("PostgreSqlLocalhost.Password")) & ""
             secPgMostPasswordLocal.AppendChar(ch)
         Next
         secPgMostPasswordLocal.MakeReadOnly()
@@ -225,7 +225,7 @@ hiba:
         secPgMostUser.MakeReadOnly()
     End Sub
 
-    Public Function GetPw(ByVal sec As Security.SecureString) As String
+    Public Function GetPw(ByVal sec As System.Security.SecureString) As String
         Return Runtime.InteropServices.Marshal.PtrToStringBSTR(Runtime.InteropServices.Marshal.SecureStringToBSTR(sec))
         ' Bevett szokás, hogy kódolni kell a memóriában is 
         ' a stringet. Ha ezt használod, akkor azt a 

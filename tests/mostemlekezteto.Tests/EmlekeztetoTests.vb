@@ -1,0 +1,180 @@
+Imports most_emlekezteto
+Imports R = most_emlekezteto.My.Resources.Resources
+
+''' <summary>
+''' One test per job of the reminder app (J-REM-01 … 05), driven through its own forms and module,
+''' then tests of faults found in the rules those jobs rest on.
+''' </summary>
+<Collection("Emlekezteto")>
+Public Class EmlekeztetoTests
+    Implements IDisposable
+
+    Private ReadOnly p As EmlekeztetoProgram
+
+    Public Sub New(program As EmlekeztetoProgram)
+        p = program
+        p.Alaphelyzet()
+        p.Ujraolvasas()
+    End Sub
+
+    Private Function Sor(cDb As String, cSzoveg As String) As DataRow
+        Return p.Lekerdez(cDb, "SELECT * FROM pt_emlekezteto WHERE ""Figyelmeztetés szövege""='" & cSzoveg & "'").Rows.Cast(Of DataRow).FirstOrDefault()
+    End Function
+
+    Private Function TalcaIkon() As Byte()
+        Return p.UI(Function() EmlekeztetoProgram.IkonBajtjai(p.Foablak.NotifyIcon1.Icon))
+    End Function
+
+    <Fact>
+    Public Sub J_REM_01_Indulaskor_minden_ceg_esedekes_emlekeztetoit_szamolja_es_a_legkorabbit_tartja()
+        Dim a = p.UI(Function() pt_emlekezteto.aAdatbazisok.ToArray())
+        Assert.Equal({"Alfa Kft", "Béta Bt"}, a.Select(Function(x) x.cCeg))
+        Assert.Equal({EmlekeztetoProgram.AlfaFelhasznalo, EmlekeztetoProgram.BetaFelhasznalo}, a.Select(Function(x) x.nPt_t_felhasznalok_id))
+        ' The earliest due reminder of either company is held for the balloon.
+        Assert.Equal("Béta Bt", pt_emlekezteto.cKovetkezoFeladat_CegNeve)
+        Assert.Equal(CInt(Sor(EmlekeztetoProgram.Beta, "Béta: bevallás határidő")("id")), pt_emlekezteto.nKovetkezoFeladat_pt_emlekezteto_id)
+        ' Overdue for the configured users: 2 at Alfa, 1 at Béta (not the other user's, not future ones).
+        Assert.Equal(EmlekeztetoProgram.IkonBajtjai(R.most_emlekezteto_16x16_3), TalcaIkon())
+        Assert.Empty(p.Hibak)
+    End Sub
+
+    <Fact>
+    Public Sub J_REM_02_Uj_emlekezteto_a_kivalasztott_ceg_adatbazisaba_kerul()
+        p.Indit(Sub() p.Foablak.ÚjEmlékeztetőÍrásaToolStripMenuItem.PerformClick())
+        Dim f = p.Ablak(Of frm_UjEmlekezteto)()
+        p.Varj(Function() p.UI(Function() f.cmb_Ceg.Items.Count = 2))
+        Dim dMikor As Date = Now.AddHours(3)
+        ' No company chosen yet: the dialog refuses and stays open.
+        p.UI(Sub()
+                 f.dtp_Mikor.Value = dMikor
+                 f.txt_Szoveg.Text = "Béta: árajánlat küldése"
+                 f.cmd_Rogzit.PerformClick()
+             End Sub)
+        Assert.Equal("Nincs kiválasztva cég.", p.UI(Function() f.ErrorProvider1.GetError(f.lbl_Ceg)))
+        p.UI(Sub()
+                 f.cmb_Ceg.SelectedIndex = f.cmb_Ceg.Items.IndexOf("Béta Bt")
+                 f.cmd_Rogzit.PerformClick()
+             End Sub)
+        p.Varj(Function() p.UI(Function() Not f.Visible))
+        Dim r = Sor(EmlekeztetoProgram.Beta, "Béta: árajánlat küldése")
+        Assert.Equal(EmlekeztetoProgram.BetaFelhasznalo, CInt(r("Címzett pt_t_felhasznalo_id")))
+        Assert.InRange(CDate(r("Figyelmeztetés időpontja")), dMikor.AddSeconds(-1), dMikor)
+        Assert.Null(Sor(EmlekeztetoProgram.Alfa, "Béta: árajánlat küldése"))
+        Assert.Empty(p.Hibak)
+    End Sub
+
+    <Fact>
+    Public Sub J_REM_03_Attekintes_keres_es_torol_a_kivalasztott_cegnel()
+        p.Indit(Sub() p.Foablak.ÖsszesMegtekintéseToolStripMenuItem.PerformClick())
+        Dim f = p.Ablak(Of frm_EmlekeztetokAttekintese)()
+        Dim Szovegek = Function() p.UI(Function() f.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(x) CStr(x.Cells(1).Value)).ToArray())
+        p.UI(Sub() f.cmb_Ceg.SelectedIndex = f.cmb_Ceg.Items.IndexOf("Alfa Kft"))
+        Assert.Equal({"Alfa: számla lejárt", "Alfa: ajánlat visszahívás", "Alfa: jövő heti tárgyalás"}, Szovegek())
+        p.UI(Sub() f.txt_Kereses.Text = "számla")
+        Assert.Equal({"Alfa: számla lejárt"}, Szovegek())
+        ' At Béta the future reminder with a reference number stays hidden until it is due.
+        p.UI(Sub()
+                 f.txt_Kereses.Text = ""
+                 f.cmb_Ceg.SelectedIndex = f.cmb_Ceg.Items.IndexOf("Béta Bt")
+             End Sub)
+        Assert.Equal({"Béta: bevallás határidő"}, Szovegek())
+        p.UI(Sub()
+                 f.cmb_Ceg.SelectedIndex = f.cmb_Ceg.Items.IndexOf("Alfa Kft")
+                 f.DataGridView1.CurrentCell = f.DataGridView1.Rows(1).Cells(1)
+                 EmlekeztetoProgram.Kattint(f.lnk_Torol)
+             End Sub)
+        Assert.Equal({"Alfa: számla lejárt", "Alfa: jövő heti tárgyalás"}, Szovegek())
+        Assert.Null(Sor(EmlekeztetoProgram.Alfa, "Alfa: ajánlat visszahívás"))
+        p.UI(Sub() f.cmd_Rogzit.PerformClick())
+        p.Varj(Function() p.UI(Function() Not f.Visible))
+        Assert.Empty(p.Hibak)
+    End Sub
+
+    <Fact>
+    Public Sub J_REM_04_Esedekes_feladat_halasztasa_majd_elintezese()
+        ' A click on the balloon opens the held (earliest) reminder.
+        p.Indit(Sub() p.Foablak.FeladatSzerkeszteseUtemezesbol())
+        Dim f = p.Ablak(Of frm_EgyFeladatElintezese)()
+        Assert.Equal("Béta: bevallás határidő", p.UI(Function() f.txt_Szoveg.Text))
+        p.UI(Sub() f.cmd_Rogzit.PerformClick())
+        Assert.Equal("Adjon meg egy új időpontot.", p.UI(Function() f.ErrorProvider1.GetError(f.lbl_UjIdopont)))
+        p.UI(Sub()
+                 EmlekeztetoProgram.Kattint(f.lnk_EgyOraMulva)
+                 f.cmd_Rogzit.PerformClick()
+             End Sub)
+        p.Varj(Function() p.UI(Function() Not f.Visible AndAlso pt_emlekezteto.cKovetkezoFeladat_CegNeve = "Alfa Kft"))
+        Dim dUj As Date = CDate(Sor(EmlekeztetoProgram.Beta, "Béta: bevallás határidő")("Figyelmeztetés időpontja"))
+        Assert.InRange(dUj, Now.AddMinutes(59), Now.AddMinutes(61))
+        ' Now Alfa's overdue invoice is next; this time it is done (deleted).
+        p.Indit(Sub() p.Foablak.FeladatSzerkeszteseUtemezesbol())
+        f = p.Ablak(Of frm_EgyFeladatElintezese)()
+        Assert.Equal("Alfa: számla lejárt", p.UI(Function() f.txt_Szoveg.Text))
+        p.UI(Sub() EmlekeztetoProgram.Kattint(f.lnk_Torles))
+        p.Varj(Function() p.UI(Function() Not f.Visible AndAlso pt_emlekezteto.nKovetkezoFeladat_pt_emlekezteto_id = 2))
+        Assert.Null(Sor(EmlekeztetoProgram.Alfa, "Alfa: számla lejárt"))
+        Assert.Empty(p.Hibak)
+    End Sub
+
+    <Fact>
+    Public Sub J_REM_05_Szunet_leallitja_a_figyelest_folytatas_azonnal_ellenoriz()
+        p.UI(Sub() p.Foablak.SzünetToolStripMenuItem.PerformClick())
+        Assert.True(p.UI(Function() p.Foablak.SzünetToolStripMenuItem.Checked))
+        Assert.False(p.UI(Function() p.Foablak.tmr_WaitPercenkent.Enabled))
+        Assert.Equal(EmlekeztetoProgram.IkonBajtjai(R.most_emlekezteto_szunet_16x16), TalcaIkon())
+        p.Vegrehajt(EmlekeztetoProgram.Alfa, "DELETE FROM pt_emlekezteto WHERE ""Figyelmeztetés szövege""='Alfa: számla lejárt'")
+        p.UI(Sub() p.Foablak.SzünetToolStripMenuItem.PerformClick())
+        Assert.True(p.UI(Function() p.Foablak.tmr_WaitPercenkent.Enabled))
+        Assert.Equal(EmlekeztetoProgram.IkonBajtjai(R.most_emlekezteto_16x16_2), TalcaIkon())
+        Assert.Empty(p.Hibak)
+    End Sub
+
+    <Fact>
+    Public Sub Hiba_Ha_egy_adatbazis_sem_erheto_el_az_uj_emlekezteto_ablak_nem_omlik_ossze()
+        p.CegekFajl("most_emlek_teszt_nincs_ilyen")
+        Try
+            p.Ujraolvasas()
+            Assert.Null(p.UI(Function() pt_emlekezteto.aAdatbazisok))
+            p.Indit(Sub() p.Foablak.ÚjEmlékeztetőÍrásaToolStripMenuItem.PerformClick())
+            Dim f = p.Ablak(Of frm_UjEmlekezteto)()
+            p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
+            p.UI(Sub() f.cmd_Rogzit.PerformClick())
+            Assert.Equal("Nincs kiválasztva cég.", p.UI(Function() f.ErrorProvider1.GetError(f.lbl_Ceg)))
+            p.UI(Sub() f.cmd_Megsem.PerformClick())
+            Assert.Empty(p.Hibak)
+        Finally
+            p.CegekFajl(EmlekeztetoProgram.Alfa, EmlekeztetoProgram.Beta)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Hiba_Attekintesbol_szerkesztve_a_kivalasztott_ceg_emlekeztetoje_nyilik_meg()
+        ' The held reminder is Béta's id 1; Alfa's id 1 is edited from the overview.
+        p.Indit(Sub() p.Foablak.ÖsszesMegtekintéseToolStripMenuItem.PerformClick())
+        Dim f = p.Ablak(Of frm_EmlekeztetokAttekintese)()
+        p.UI(Sub()
+                 f.cmb_Ceg.SelectedIndex = f.cmb_Ceg.Items.IndexOf("Alfa Kft")
+                 f.DataGridView1.CurrentCell = f.DataGridView1.Rows(0).Cells(1)
+             End Sub)
+        p.Indit(Sub() EmlekeztetoProgram.Kattint(f.lnk_Szerkeszt))
+        Dim fe = p.Ablak(Of frm_EgyFeladatElintezese)()
+        Assert.Equal("Alfa: számla lejárt", p.UI(Function() fe.txt_Szoveg.Text))
+        p.UI(Sub() fe.cmd_Megsem.PerformClick())
+        p.Varj(Function() p.UI(Function() Not fe.Visible))
+        p.UI(Sub() f.cmd_Rogzit.PerformClick())
+        p.Varj(Function() p.UI(Function() Not f.Visible))
+        Assert.Empty(p.Hibak)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        ' A failed test must not leave a dialog open for the next one.
+        p.UI(Sub()
+                 For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToArray()
+                     f.Close()
+                 Next
+             End Sub)
+        SyncLock p.Hibak
+            p.Hibak.Clear()
+        End SyncLock
+    End Sub
+
+End Class
