@@ -10,10 +10,10 @@ Public Class usr_RichTextBox
         ' swallowed and the click changes nothing.
         Try 'GPF elkerülése.
             If Not RichTextBox1.SelectionFont.Bold Then
-                RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont.Clone, RichTextBox1.SelectionFont.Style Or FontStyle.Bold)
+                RichTextBox1.SelectionFont = New Font(CType(RichTextBox1.SelectionFont.Clone, Font), RichTextBox1.SelectionFont.Style Or FontStyle.Bold)
             Else
                 ' Xor clears only the bold bit, since this branch runs only when bold is set.
-                RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont.Clone, RichTextBox1.SelectionFont.Style Xor FontStyle.Bold)
+                RichTextBox1.SelectionFont = New Font(CType(RichTextBox1.SelectionFont.Clone, Font), RichTextBox1.SelectionFont.Style Xor FontStyle.Bold)
             End If
         Catch ex As Exception
 
@@ -25,9 +25,9 @@ Public Class usr_RichTextBox
     Private Sub cmd_Dolt_Click(sender As Object, e As EventArgs) Handles cmd_Dolt.Click
         Try 'GPF elkerülése.
             If Not RichTextBox1.SelectionFont.Italic Then
-                RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont.Clone, RichTextBox1.SelectionFont.Style Or FontStyle.Italic)
+                RichTextBox1.SelectionFont = New Font(CType(RichTextBox1.SelectionFont.Clone, Font), RichTextBox1.SelectionFont.Style Or FontStyle.Italic)
             Else
-                RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont.Clone, RichTextBox1.SelectionFont.Style Xor FontStyle.Italic)
+                RichTextBox1.SelectionFont = New Font(CType(RichTextBox1.SelectionFont.Clone, Font), RichTextBox1.SelectionFont.Style Xor FontStyle.Italic)
             End If
         Catch ex As Exception
 
@@ -39,9 +39,9 @@ Public Class usr_RichTextBox
         ' On error, Focus is skipped, unlike with bold and italic.
         On Error GoTo err_
         If Not RichTextBox1.SelectionFont.Underline Then
-            RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont.Clone, RichTextBox1.SelectionFont.Style Or FontStyle.Underline)
+            RichTextBox1.SelectionFont = New Font(CType(RichTextBox1.SelectionFont.Clone, Font), RichTextBox1.SelectionFont.Style Or FontStyle.Underline)
         Else
-            RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont.Clone, RichTextBox1.SelectionFont.Style Xor FontStyle.Underline)
+            RichTextBox1.SelectionFont = New Font(CType(RichTextBox1.SelectionFont.Clone, Font), RichTextBox1.SelectionFont.Style Xor FontStyle.Underline)
         End If
         RichTextBox1.Focus()
         Exit Sub
