@@ -28,7 +28,7 @@ Public Class cls_ZaldaVikEszamla
         ' there instead of being thrown, and lNewOk stays False.
         On Error GoTo L0
         Dim ncTemp As New NetworkCredential
-        Dim secStr As New Security.SecureString
+        Dim secStr As New System.Security.SecureString
         With secStr
             For Each cJel As Char In "<ESZAMLA_SERVICE_PASSWORD>"
                 .AppendChar(cJel)

@@ -143,7 +143,7 @@ Partial Public Class frm_k_PultosEladasPenztargeppel
         pnl_Munkaterulet.Enabled = True
         lbl_FolytatasEscvel.Visible = False
     End Sub
-    Private Sub txt_PosVonalkod_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txt_PosVonalkod_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt_PosVonalkod.KeyUp
         ' Only Enter on a non-blank barcode starts processing.
         If e.KeyCode = Keys.Return And Trim(txt_PosVonalkod.Text) <> "" Then
             Dolgozom(Me, True)
@@ -155,7 +155,7 @@ Partial Public Class frm_k_PultosEladasPenztargeppel
         End If
     End Sub
 
-    Private Sub cmd_EgyTetelTorlese_Click(sender As Object, e As EventArgs)
+    Private Sub cmd_EgyTetelTorlese_Click(sender As Object, e As EventArgs) Handles cmd_EgyTetelTorlese.Click
         If Usr_datagridview1.GetID("id") <= 0 Then
             txt_PosVonalkod.Focus()
             Exit Sub
@@ -268,7 +268,7 @@ Partial Public Class frm_k_PultosEladasPenztargeppel
     End Sub
 
 
-    Private Sub cmd_PosRogzit_Click(sender As Object, e As EventArgs)
+    Private Sub cmd_PosRogzit_Click(sender As Object, e As EventArgs) Handles cmd_PosRogzit.Click
         ' Stock is checked only when negative stock is not allowed. Quantities are summed per
         ' item, so two lines of the same item are checked together.
         If Not dtPt_t_raktarak.Rows(0)("Negatív készlet megengedett") Then
@@ -322,7 +322,7 @@ Partial Public Class frm_k_PultosEladasPenztargeppel
 
     End Sub
 
-    Private Sub cmd_ArModositas_Click(sender As Object, e As EventArgs)
+    Private Sub cmd_ArModositas_Click(sender As Object, e As EventArgs) Handles cmd_ArModositas.Click
         If Usr_datagridview1.GetID("id") <= 0 Then
             txt_PosVonalkod.Focus()
             Exit Sub
@@ -346,7 +346,7 @@ Partial Public Class frm_k_PultosEladasPenztargeppel
         FillGrid()
     End Sub
 
-    Private Sub nud_KedvezmenySzazalek_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub nud_KedvezmenySzazalek_ValueChanged(sender As Object, e As EventArgs) Handles nud_KedvezmenySzazalek.ValueChanged
 
     End Sub
 End Class
