@@ -538,7 +538,7 @@ Partial Public Class frm_M_UjBizonylatRogzitese
         Else
             f.Usr_Info_Label_NavOnlineSzamlaLeszNemLesz_EsEgyeb.Visible = False
         End If
-        If pt.ShowForm(f, f.ToolTip1, Me) = DialogResult.OK Then
+        If pt.ShowForm(f, f.ToolTip1, Me, Nothing, True, False) = DialogResult.OK Then
             HaMasbefejezteEztBizonylatotAkkorZarjaBeFormot()
             '''''''''''''''''
             'Ha szervizes a cég akkor a szerviz idt be kell irni a számlázottakhoz, hogy ne jelenjen meg újból a számlázandók ablakában

@@ -297,7 +297,7 @@ Partial Public Class frm_k_PultosEladasPenztargeppel
         If Usr_datagridview1.DataGridView1.Rows.Count = 0 Then Exit Sub
         Dim frmP As New frm_k_PultosEladasPenztargeppel_SzamlaVagyBlokk_Adatlap
         frmP.lbl_Fizetendo.Text = lbl_Fizetendo.Text & " " & lbl_Penznem.Text
-        If ShowForm(frmP, Me.ToolTip1, Me, sender) = Windows.Forms.DialogResult.OK Then
+        If ShowForm(frmP, Me.ToolTip1, Me, sender, True, False) = Windows.Forms.DialogResult.OK Then
             Dolgozom(Me, True)
 
             ' Stays 0 when neither payment option is checked.
