@@ -86,6 +86,9 @@ Public Class CAbtoPhoneClass
     Public Sub HangUpLastCall()
         Naplo("HangUpLastCall: nincs folyamatban lévő hívás")
     End Sub
+    Public Sub TransferCall(cCel As String)
+        Naplo("TransferCall: nincs folyamatban lévő hívás (" & cCel & ")")
+    End Sub
     Public Sub SendTone(cHang As String)
         Naplo("SendTone: " & cHang & " (hangeszköz nélkül)")
     End Sub
