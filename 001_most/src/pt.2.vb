@@ -150,7 +150,7 @@ Partial Module pt
       If (UA(drPt_v_t_felhasznalo_akt("Felhasználó csoport elnevezése")) <> UA("")) And (cControlFajtaNeve = "ToolStripMenuItem") Then
         Dim oToolStripMenuItem As ToolStripMenuItem = CType(oMenuVagyValami, ToolStripMenuItem)
         If Strim(oToolStripMenuItem.Name) <> "" Then
-          Dim oItemek() As ToolStripItem = frm_Main_ref.MenuStrip1.Items.Find(oToolStripMenuItem.Name, True)
+          Dim oItemek() As ToolStripItem = {GetMenuItem(frm_Main_ref.MenuStrip1, oToolStripMenuItem.Name)}.Where(Function(o) o IsNot Nothing).ToArray()
           If oItemek.Length = 0 Then
             '  Olyan formot nyitott most meg, amihez 1-1 új dolgot, pl új bizonylatot rögzít. Erre a jogosultságot az új bizonylat menütételnél ellenőrizzük.
             Dim lBirt = False

@@ -146,7 +146,7 @@ Partial Module pt
                 'Ha kell korlátozás
                 If Strim(frml_main_ModelEngedelyzesLookup.Name, "", False) <> "" Then
                     'És keresek a jogok között
-                    Dim frml_main_ModelEngedelyzesLookup_Result() As ToolStripItem = frm_Main_ref.MenuStrip1.Items.Find(frml_main_ModelEngedelyzesLookup.Name, True)
+                    Dim frml_main_ModelEngedelyzesLookup_Result() As ToolStripItem = {GetMenuItem(frm_Main_ref.MenuStrip1, frml_main_ModelEngedelyzesLookup.Name)}.Where(Function(o) o IsNot Nothing).ToArray()
 
                     'Ha nem találtam,
                     If frml_main_ModelEngedelyzesLookup_Result.Length = 0 Then
@@ -375,7 +375,7 @@ hiba:
                 'Ha kell korlátozás
                 If Strim(frml_main_ModelEngedelyzesLookup.Name, "", False) <> "" Then
                     'És keresek a jogok között
-                    Dim frml_main_ModelEngedelyzesLookup_Result() As ToolStripItem = frm_Main_ref.MenuStrip1.Items.Find(frml_main_ModelEngedelyzesLookup.Name, True)
+                    Dim frml_main_ModelEngedelyzesLookup_Result() As ToolStripItem = {GetMenuItem(frm_Main_ref.MenuStrip1, frml_main_ModelEngedelyzesLookup.Name)}.Where(Function(o) o IsNot Nothing).ToArray()
 
                     'Ha nem találtam,
                     If frml_main_ModelEngedelyzesLookup_Result.Length = 0 Then
