@@ -57,5 +57,5 @@ Partial Class frm_F_Beallitasok
     ''' Nothing until code creates a ColorDialog, and its Color is meaningful only after ShowDialog
     ''' has returned DialogResult.OK.
     ''' </summary>
-    Private cEszközSávHatterénekSzíne As ColorDialog
+    Private cEszközSávHatterénekSzíne As New ColorDialog
 End Class

@@ -433,7 +433,7 @@ Partial Public Class frm_M_BizonylatMuveletek
         KövetkezőBizonylatraNemKellÁtadniraJelölés()
     End Sub
 
-    Private Sub UsrGrd_Bizonylatok_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles UsrGrd_Bizonylatok.CellFormatting
+    Private Sub UsrGrd_Bizonylatok_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles UsrGrd_Bizonylatok.CellFormatting, UsrGrd_TetelesMegjelenites.CellFormatting
         ' Any error while formatting a row is cleared so that the grid keeps drawing. The row then
         ' keeps its default style.
         On Error GoTo L0

@@ -135,6 +135,7 @@ Partial Public Class frm_M_BizonylatMuveletek
         If cmb_AFA.SelectedIndex > 0 Then
             cW &= "AND  [ÁFA neve]='" & pt.SqlT(pt.Strim(cmb_AFA.Text, "", False), -1, -1) & "' "
         End If
+        If cmb_FokonyviSzam.SelectedIndex > 0 Then cW &= "AND [Főkönyvi szám]='" & pt.SqlT(cmb_FokonyviSzam.Text, -1, -1) & "' "
 
         ' The item-group condition is added only when not every group is checked. With all groups
         ' checked no row is excluded on this basis.
