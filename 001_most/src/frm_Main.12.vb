@@ -12,7 +12,7 @@ Partial Public Class frm_Main
         If pt.RegRead("FORM_MAIN_WIDTH", "") <> "" Then
             Dim rPozicio As New Rectangle(pt.Sval(pt.RegRead("FORM_MAIN_LEFT", 0)), pt.Sval(pt.RegRead("FORM_MAIN_TOP,", 0)), pt.Sval(pt.RegRead("FORM_MAIN_WIDTH", Width)), pt.Sval(pt.RegRead("FORM_MAIN_HEIGHT", Height)))
             ' Csak akkor áll vissza, ha a terület valamelyik képernyőn látszik.
-            If Screen.AllScreens.Any(Function(s) s.WorkingArea.IntersectsWith(rPozicio)) Then
+            If Screen.FromRectangle(rPozicio).WorkingArea.IntersectsWith(rPozicio) Then
                 StartPosition = FormStartPosition.Manual
                 Bounds = rPozicio
             End If

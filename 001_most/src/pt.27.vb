@@ -240,7 +240,7 @@ hiba:
         If UBound(a) <> 4 Then Exit Sub
         Dim r As New Rectangle(CInt(a(1)), CInt(a(2)), CInt(a(3)), CInt(a(4)))
         If r.Width < 50 OrElse r.Height < 50 Then Exit Sub
-        If Not Screen.AllScreens.Any(Function(s) s.WorkingArea.IntersectsWith(r)) Then Exit Sub
+        If Not Screen.FromRectangle(r).WorkingArea.IntersectsWith(r) Then Exit Sub
         f.WindowState = FormWindowState.Normal
         f.Bounds = r
         If CInt(a(0)) = FormWindowState.Maximized Then f.WindowState = FormWindowState.Maximized
