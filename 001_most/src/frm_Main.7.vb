@@ -10,6 +10,8 @@ Partial Public Class frm_Main
     'Required by the Windows Form Designer
 
     Private Sub frm_Main_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        ' Mono raises Shown again when the hidden main window is shown after login.
+        If lBelepve Then Exit Sub
         pt.Dolgozom(Me, True)
         Me.UseWaitCursor = True
         lTobb = pt.TobbCegKezelese(Nothing)

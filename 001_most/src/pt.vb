@@ -19,7 +19,7 @@ Partial Module pt
     ''' <summary>
     ''' Adatbázis kapcsolat
     ''' </summary>
-    Public SQL As cls_sql
+    Public SQL As New cls_sql
 #End Region 'Publikusok
 
 #Region "Formkezelés"
