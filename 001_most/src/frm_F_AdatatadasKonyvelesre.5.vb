@@ -95,7 +95,7 @@ Partial Public Class frm_F_AdatatadasKonyvelesre
         HessynXmlFilenev_Proforma_sw.WriteLine("<Adatok>")
 
         ' Every query below filters on the chosen date column and invoice series.
-        Where = "[" & Usr_DatumTolIg1.SqlBetween(cmb_Datum.Text, "") & " AND " & pt.ID2EID_WhereOr(CInt(cmb_SzamlaTomb.SelectedValue), "pt_t_bizonylat_tombok", "") & " "
+        Where = Usr_DatumTolIg1.SqlBetween(cmb_Datum.Text, "") & " AND " & pt.ID2EID_WhereOr(CInt(cmb_SzamlaTomb.SelectedValue), "pt_t_bizonylat_tombok", "") & " "
 
         '----------------------------------------------------------
         '   ÁRFOLYAMOK
