@@ -422,7 +422,7 @@ hiba:
         cmd_CsatoltFileok.Enabled = True
 
         ' Only non-empty cost centres are listed, with "Összes" added.
-        SQL.Sql2ComboBox("SELECT DISTINCT [Költséghely],0cls_Sq FROM pt_bejovoszamla_fej WHERE [Költséghely]<>'' ORDER BY [Költséghely]", cmb_Koltseghely, Nothing, True, "", "Összes")
+        SQL.Sql2ComboBox("SELECT DISTINCT [Költséghely],0 FROM pt_bejovoszamla_fej WHERE [Költséghely]<>'' ORDER BY [Költséghely]", cmb_Koltseghely, Nothing, True, "", "Összes")
         lLoaded = True
         FillGrid()
     End Sub

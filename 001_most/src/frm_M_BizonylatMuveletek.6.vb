@@ -255,7 +255,7 @@ HIBA:
         Next
         ' Grouping by currency gives one total per currency, so mixed selections are never added
         ' across currencies.
-        ossz_href = ossz_href & "GROUP BY [Pénznem] "
+        ossz_href = ossz_href & " GROUP BY [Pénznem] "
         dt_hatralek_osszesen = pt.SQL.Sql2DataTable(ossz_href, False, Nothing)
         szurestTexto = szurestTexto & "Összesen: "
         For j As Integer = 0 To dt_hatralek_osszesen.Rows.Count - 1

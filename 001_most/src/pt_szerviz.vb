@@ -805,7 +805,7 @@ Lablec:
                 Dim dtPt_sz_munkalap_tortenet As DataTable = pt.SQL.Sql2DataTable("SELECT * FROM pt_sz_munkalap_tortenet WHERE [Kiadás időpontja]='" & pt.SQL.SqlDatum(d_First) & "' AND [Automatán visszavett]=TRUE ORDER BY [id]")
                 Dim dt As DataTable
                 For n = 0 To dtPt_sz_munkalap_tortenet.Rows.Count - 1
-                    dt = pt.SQL.Sql2DataTableTranzakcioban("SELECT * FROM pt_i_munkabeosztas WHERE [Dátum]=NOW() AND [pt_t_felhasznalo_id]=" & dtPt_sz_munkalap_tortenet.Rows(n)("Átvevő pt_t_felhasznalo_id") & " " &
+                    dt = pt.SQL.Sql2DataTableTranzakcioban("SELECT * FROM pt_i_munkabeosztas WHERE [Dátum]=CURRENT_DATE AND [pt_t_felhasznalo_id]=" & dtPt_sz_munkalap_tortenet.Rows(n)("Átvevő pt_t_felhasznalo_id") & " " &
                                                                                         "LIMIT 1")
                     ' A work order is reissued only if its receiver has a schedule row matched by
                     ' this query. The new issue time is the schedule's start time, recorded by

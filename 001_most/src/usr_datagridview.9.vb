@@ -652,7 +652,7 @@ hiba:
 
     End Sub
 
-    Private Sub DataGridView1_DpiChangedBeforeParent(sender As Object, e As EventArgs) Handles DataGridView1.DpiChangedBeforeParent
+    Private Sub DataGridView1_DpiChangedBeforeParent(sender As Object, e As EventArgs)
 
     End Sub
 
