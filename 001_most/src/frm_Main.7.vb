@@ -168,6 +168,8 @@ Partial Public Class frm_Main
             fS.EgyebInfo("Menürendszer, engedélyek és egyebek...")
             AddHandler fS.Dolgozz, AddressOf dw
             fS.ShowDialog()
+            ' Under Mono the menu items read as disabled while the modal window was open.
+            ToolbarIni()
             ' Exit becomes available only once the menu is built.
             KilépésToolStripMenuItem.Enabled = True
 

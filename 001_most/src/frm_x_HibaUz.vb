@@ -50,9 +50,9 @@ Public Class frm_x_HibaUz
     End Sub
 
     Private Sub cmd_Rendben_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_Rendben.Click
-        ' The form is disabled first so a second click or a late timer tick cannot run this
-        ' handler again while it closes or exits.
-        Me.Enabled = False
+        ' The button is disabled first so a second click or a late timer tick cannot run this
+        ' handler again while it closes or exits (Mono does not close a disabled form).
+        cmd_Rendben.Enabled = False
         If Not lAbort Then
             Me.Close()
         Else

@@ -1,0 +1,443 @@
+Imports System.Configuration
+Imports System.IO
+Imports System.Reflection
+Imports System.Runtime.ExceptionServices
+Imports System.Threading
+Imports Devart.Data.PostgreSql
+Imports most
+
+''' <summary>
+''' A főprogram, ahogy a tesztek használják. A tesztadatbázist (most_teszt) a program maga hozza létre
+''' az első bejelentkezéskor; a felhasználó módján indul (frm_Main saját STA szálon, üzenetkezeléssel,
+''' ahogy a My.Application indítja), a bejelentkező ablakon és az első indítás ablakain át. A bemutató
+''' cég modulválasztása a következő indításkor érvényes, ezért a program kilép és újraindul.
+''' A helyi PostgreSQL szerver jelszava: MOST_POSTGRESQLLOCALHOST_PASSWORD, különben a program
+''' konfigurációjában megadott.
+''' </summary>
+Public Class MostProgram
+    Implements IDisposable
+
+    Public Const Adatbazis As String = "most_teszt"
+    Public Const Felhasznalo As String = "Rendszergazda"
+    Public Const Jelszo As String = "1234"
+
+    ''' <summary>A futó program főablaka (a UI szál frm_Main alapértelmezett példánya).</summary>
+    Public Foablak As frm_Main
+    ''' <summary>A program hibái: a UI szálon el nem kapott kivételek és a megjelent frm_x_HibaUz ablakok szövege.</summary>
+    Public ReadOnly Hibak As New List(Of String)
+    ''' <summary>Az indításkor megválaszolt ablakok és üzenetek, sorrendben.</summary>
+    Public ReadOnly Valaszok As New List(Of String)
+    Public ReadOnly PgJelszo As String
+
+    Private UISzal As Thread
+    Private Hivo As Control                              ' a UI szálon létrehozott vezérlő: ezen át fut a UI() és az Indit()
+    Private ReadOnly Latott As New HashSet(Of Form)      ' a már megválaszolt ablakok (csak a UI szálon)
+    Private nFigyeles As Integer                         ' 1, amíg a hiba-ablakok vizsgálata a UI szálon vár
+    Private cLeallt As String                            ' a kilépéssel záruló hiba szövege: a program nem megy tovább
+
+    Public Sub New()
+        PgJelszo = Environment.GetEnvironmentVariable("MOST_POSTGRESQLLOCALHOST_PASSWORD")
+        If PgJelszo Is Nothing Then
+            PgJelszo = ConfigurationManager.OpenExeConfiguration(GetType(frm_Main).Assembly.Location).AppSettings.Settings("PostgreSqlLocalhost.Password").Value
+            Environment.SetEnvironmentVariable("MOST_POSTGRESQLLOCALHOST_PASSWORD", PgJelszo)
+        End If
+        Vegrehajt("postgres", "DROP DATABASE IF EXISTS " & Adatbazis & " WITH (FORCE)")
+        ' Első használat ezen a gépen: a program gépi beállításai (a futtató exe szakasza) még üresek.
+        Try
+            DeleteSetting("most", Path.GetDirectoryName(Application.ExecutablePath) & "\" & Path.GetFileName(Application.ExecutablePath))
+        Catch
+        End Try
+        ' A program az emlékeztetőt a saját exe-je mellett keresi: itt ez a tesztfuttató, amelyet a
+        ' bejelentkezés elindítana. A felhasználó beállítása: az emlékeztető ne induljon.
+        SaveSetting("most", "Beállítások", "MostEmlekeztetoInditasa", "0")
+        Bejelentkezes(Inditas())
+        InditasBefejezese()
+        Ujrainditas()
+    End Sub
+
+    ''' <summary>
+    ''' A program indítása: az frm_Main alapértelmezett példánya új STA szálon, üzenetkezeléssel. A
+    ''' megjelent (betöltött) bejelentkező ablakkal tér vissza.
+    ''' </summary>
+    Public Function Inditas() As frm_Login
+        Foablak = Nothing
+        Hivo = Nothing
+        nFigyeles = 0
+        UISzal = New Thread(
+            Sub()
+                Application.EnableVisualStyles()
+                Application.SetUnhandledExceptionMode(UnhandledExceptionMode.CatchException)
+                RemoveHandler Application.ThreadException, AddressOf SzalHiba
+                AddHandler Application.ThreadException, AddressOf SzalHiba
+                Dim h As New Control
+                Dim nAblakleiro = h.Handle    ' a BeginInvoke-hoz ablakleíró kell
+                Hivo = h
+                Foablak = most.My.MyProject.Forms.frm_Main
+                Application.Run(Foablak)
+                h.Dispose()
+            End Sub)
+        UISzal.SetApartmentState(ApartmentState.STA)
+        UISzal.IsBackground = True
+        UISzal.Start()
+        Varj(Function() Foablak IsNot Nothing)
+        Dim f = Ablak(Of frm_Login)()
+        Varj(Function() UI(Function() Not f.tmr_Load.Enabled))
+        Return f
+    End Function
+
+    ''' <summary>
+    ''' A bejelentkező ablak kitöltése a felhasználó módján (Adatelérés: "Ezen a gépen", most_teszt;
+    ''' Felhasználó: név, jelszó), majd a Rendben gomb. Nem várja meg a belépést.
+    ''' </summary>
+    Public Sub Bejelentkezes(f As frm_Login, Optional cJelszo As String = Jelszo)
+        UI(Sub()
+               f.TabControl1.SelectedTab = f.TabPage2
+               Kattint(f.lnk_EzenAGepen)
+               f.txt_SqlAdatbazis.Text = Adatbazis
+               f.TabControl1.SelectedTab = f.TabPage1
+               f.txt_FelhasznaloNeve.Text = Felhasznalo
+               f.txt_FelhasznaloJelszava.Text = cJelszo
+           End Sub)
+        Indit(Sub() f.cmd_Rendben.PerformClick())
+    End Sub
+
+    ''' <summary>
+    ''' Bejelentkezés után az indítás végéig megválaszolja az első indítás ismert ablakait és
+    ''' üzeneteit; váratlan ablakra vagy programhibára a szövegével hibát dob.
+    ''' </summary>
+    Public Sub InditasBefejezese()
+        Dim nKesz As Integer = 0
+        Varj(Function()
+                 Dim a = UI(Function()
+                                Dim f = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso x IsNot Foablak AndAlso Not x.IsMdiChild AndAlso
+                                    Not TypeOf x Is frm_X_Dolgozom AndAlso Not TypeOf x Is frm_Login AndAlso Not TypeOf x Is frm_x_HibaUz AndAlso Not Latott.Contains(x))
+                                If f Is Nothing Then Return Nothing
+                                Dim v = InditasiValasz(f)
+                                If v Is Nothing Then Throw New InvalidOperationException("Váratlan ablak az indításkor: " & Leiras(f))
+                                Latott.Add(f)
+                                Valaszok.Add(Leiras(f))
+                                Return v
+                            End Function)
+                 If a IsNot Nothing Then
+                     Thread.Sleep(300)
+                     Indit(a)
+                     nKesz = 0
+                 ElseIf UI(Function() Foablak.lBelepve AndAlso Foablak.Visible AndAlso Foablak.KilépésToolStripMenuItem.Enabled) Then
+                     nKesz += 1
+                 Else
+                     nKesz = 0
+                 End If
+                 Return nKesz >= 3
+             End Function, 300)
+    End Sub
+
+    ' Az első indítás ismert ablakai és üzenetei, és a felhasználó válasza rájuk (a UI szálon).
+    Private Function InditasiValasz(f As Form) As Action
+        Dim c As String = UzenetSzovege(f)
+        If c IsNot Nothing Then
+            If c.Contains("még nem létezik, üres adatbázis létrehozása?") Then Return Sub() GombNyomas(f, DialogResult.Yes)
+            If c.StartsWith("Gratulálunk") OrElse c.Contains("updates.example") OrElse c.StartsWith("A beállítás mentve.") Then Return Sub() GombNyomas(f, DialogResult.OK)
+            Return Nothing
+        End If
+        Dim b = TryCast(f, frm_F_Beallitasok)
+        If b IsNot Nothing Then Return Sub() b.cmd_Rendben.PerformClick()
+        Dim d = TryCast(f, frm_x_DemoModulokBeKiKapcsolasa)
+        If d IsNot Nothing Then
+            Return Sub()
+                       Kattint(d.lnk_Mind)
+                       d.cmd_Rendben.PerformClick()
+                   End Sub
+        End If
+        Dim h = TryCast(f, frm_x_PtHirlevelFeliratkozas)
+        If h IsNot Nothing Then
+            Return Sub()
+                       h.chk_Nem.Checked = True
+                       h.cmd_Rendben.PerformClick()
+                   End Sub
+        End If
+        Return Nothing
+    End Function
+
+    ''' <summary>Kilépés a Fájl > Kilépés menüponttal; megvárja, hogy a program UI szála véget érjen.</summary>
+    Public Sub Kilepes()
+        Menu("KilépésToolStripMenuItem")
+        Varj(Function() Not UISzal.IsAlive, 60)
+    End Sub
+
+    ''' <summary>Kilépés, új indítás (új frm_Main, új UI szál) és bejelentkezés, ahogy a felhasználó teszi.</summary>
+    Public Sub Ujrainditas()
+        Kilepes()
+        Bejelentkezes(Inditas())
+        InditasBefejezese()
+    End Sub
+
+    Private Sub SzalHiba(sender As Object, e As ThreadExceptionEventArgs)
+        SyncLock Hibak
+            Hibak.Add(e.Exception.ToString())
+        End SyncLock
+    End Sub
+
+    ' A UI szálon: a megjelent hiba-ablakok (frm_x_HibaUz) szövege a Hibak közé kerül, és a felhasználó
+    ' módján továbblép (Folytatás). A kilépéssel záruló hibánál nem kattint: a program leállt.
+    Private Sub HibaAblakok()
+        For Each h In Application.OpenForms.OfType(Of frm_x_HibaUz)().Where(Function(x) x.Visible AndAlso Not Latott.Contains(x)).ToList()
+            Latott.Add(h)
+            Dim c As String = "frm_x_HibaUz: " & h.UsrTextMgjelenito_HibaSzovege.TextBox1.Text.Trim()
+            SyncLock Hibak
+                Hibak.Add(c)
+            End SyncLock
+            If h.lAbort Then
+                cLeallt = c
+            Else
+                h.cmd_Rendben.PerformClick()
+                ' Monón a Folytatás (Me.Enabled = False, majd Me.Close()) nem zárja be az ablakot: a letiltott
+                ' ablak a bezárást elutasítja. Hogy a további tesztek fussanak, a fixture zárja be.
+                If h.Visible Then
+                    h.Enabled = True
+                    h.Close()
+                End If
+            End If
+        Next
+    End Sub
+
+    ' A HibaAblakok vizsgálatát a UI szálra küldi, ha az előző már lefutott (nem vár rá).
+    Private Sub HibaAblakokFigyelese()
+        Dim h = Hivo
+        If h Is Nothing OrElse Interlocked.Exchange(nFigyeles, 1) = 1 Then Return
+        Try
+            h.BeginInvoke(New Action(Sub()
+                                         Try
+                                             HibaAblakok()
+                                         Finally
+                                             nFigyeles = 0
+                                         End Try
+                                     End Sub))
+        Catch
+            nFigyeles = 0
+        End Try
+    End Sub
+
+    ''' <summary>Hibát dob a program eddig jelzett hibáinak szövegével, és üríti a listát. Minden teszt végén.</summary>
+    Public Sub NincsHiba()
+        Try
+            If UISzal.IsAlive AndAlso cLeallt Is Nothing Then UI(Sub() HibaAblakok())
+        Catch
+        End Try
+        Dim a As String()
+        SyncLock Hibak
+            a = Hibak.ToArray()
+            Hibak.Clear()
+        End SyncLock
+        Assert.True(a.Length = 0, "A program hibát jelzett:" & vbCrLf & String.Join(vbCrLf, a))
+    End Sub
+
+    Public Sub UI(a As Action)
+        UI(Function()
+               a()
+               Return True
+           End Function)
+    End Sub
+
+    ''' <summary>A függvény a program UI szálán; a kivételét itt dobja tovább. Közben a hiba-ablakokat figyeli.</summary>
+    Public Function UI(Of T)(f As Func(Of T)) As T
+        Dim eredmeny As T = Nothing
+        Dim hiba As Exception = Nothing
+        Dim nHibak As Integer = Hibak.Count
+        If cLeallt IsNot Nothing Then Throw New InvalidOperationException("A program leállt: " & cLeallt)
+        If Not Hivo.InvokeRequired Then Return f()
+        Dim ar = Hivo.BeginInvoke(New Action(Sub()
+                                                 Try
+                                                     eredmeny = f()
+                                                 Catch ex As Exception
+                                                     hiba = ex
+                                                 End Try
+                                             End Sub))
+        Dim dVege As Date = Now.AddSeconds(120)
+        While Not ar.AsyncWaitHandle.WaitOne(200)
+            HibaAblakokFigyelese()
+            If Hibak.Count > nHibak Then Throw New InvalidOperationException("A program hibát jelzett:" & vbCrLf & String.Join(vbCrLf, Hibak.Skip(nHibak)))
+            If Now > dVege OrElse Not UISzal.IsAlive Then Throw New TimeoutException("A program UI szála nem válaszol." & HibakSzovege())
+        End While
+        If hiba IsNot Nothing Then ExceptionDispatchInfo.Capture(hiba).Throw()
+        Return eredmeny
+    End Function
+
+    ''' <summary>
+    ''' Elindít egy felhasználói műveletet (pl. modális ablakot nyitót) a UI szálon, és nem várja meg.
+    ''' Amit dob, a program el nem kapott hibáihoz kerül.
+    ''' </summary>
+    Public Sub Indit(a As Action)
+        Hivo.BeginInvoke(New Action(Sub()
+                                        Try
+                                            a()
+                                        Catch ex As Exception
+                                            SyncLock Hibak
+                                                Hibak.Add(ex.ToString())
+                                            End SyncLock
+                                        End Try
+                                    End Sub))
+    End Sub
+
+    ''' <summary>Vár, amíg a feltétel teljesül; hibát dob lejáratkor vagy ha közben a program hibát jelez.</summary>
+    Public Sub Varj(f As Func(Of Boolean), Optional nMasodperc As Integer = 30)
+        Dim nHibak As Integer = Hibak.Count
+        Dim dVege As Date = Now.AddSeconds(nMasodperc)
+        Do
+            HibaAblakokFigyelese()
+            If Hibak.Count > nHibak Then Throw New InvalidOperationException("A program hibát jelzett:" & vbCrLf & String.Join(vbCrLf, Hibak.Skip(nHibak)))
+            If f() Then Return
+            If Now > dVege Then Throw New TimeoutException("A várt állapot nem állt be." & vbCrLf & "Nyitott ablakok: " & NyitottAblakok() & HibakSzovege())
+            Thread.Sleep(50)
+        Loop
+    End Sub
+
+    Private Function HibakSzovege() As String
+        SyncLock Hibak
+            Return If(Hibak.Count = 0, "", vbCrLf & "Hibák:" & vbCrLf & String.Join(vbCrLf, Hibak))
+        End SyncLock
+    End Function
+
+    Private Function NyitottAblakok() As String
+        Try
+            Dim c As String = Nothing
+            Dim ar = Hivo.BeginInvoke(New Action(Sub() c = String.Join("; ", Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible).Select(Function(x) Leiras(x)))))
+            Return If(ar.AsyncWaitHandle.WaitOne(2000), c, "(a UI szál foglalt)")
+        Catch
+            Return "(a program nem fut)"
+        End Try
+    End Function
+
+    Private Shared Function Leiras(f As Form) As String
+        Return f.GetType().Name & " '" & f.Text & "'" & If(UzenetSzovege(f) Is Nothing, "", ": " & UzenetSzovege(f))
+    End Function
+
+    ''' <summary>Az adott típusú látható nyitott ablak (MDI gyermekablak is), ha megjelent és betöltődött.</summary>
+    Public Function Ablak(Of T As Form)(Optional nMasodperc As Integer = 30) As T
+        Dim f As T = Nothing
+        Varj(Function()
+                 f = UI(Function() Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible))
+                 Return f IsNot Nothing
+             End Function, nMasodperc)
+        Thread.Sleep(300)
+        Return f
+    End Function
+
+    ''' <summary>A főablak menüjének, eszköztárának vagy állapotsorának elnevezett eleme (pl. "ÚjSzámlaKészítéseToolStripMenuItem").</summary>
+    Public Function MenuElem(cNev As String) As ToolStripItem
+        Dim m = UI(Function() Savok(Foablak).SelectMany(Function(s) Elemek(s.Items.Cast(Of ToolStripItem)())).FirstOrDefault(Function(x) x.Name = cNev))
+        Assert.True(m IsNot Nothing, "Nincs ilyen menüpont: " & cNev)
+        Return m
+    End Function
+
+    ''' <summary>
+    ''' A menüpont kiválasztása, ahogy a felhasználó teszi: ellenőrzi, hogy ő és a menük, amelyekben
+    ''' van, engedélyezettek és láthatók, majd rákattint (Indit: modális ablakot is nyithat).
+    ''' </summary>
+    Public Function Menu(cNev As String) As ToolStripItem
+        Dim m = MenuElem(cNev)
+        Dim cNemElerheto As String = UI(Function()
+                                            Dim x As ToolStripItem = m
+                                            While x IsNot Nothing
+                                                If Not x.Enabled OrElse Not x.Available Then Return x.Name & If(x.Enabled, " rejtett", " tiltott")
+                                                x = x.OwnerItem
+                                            End While
+                                            Return Nothing
+                                        End Function)
+        Assert.True(cNemElerheto Is Nothing, "A menüpont nem érhető el: " & cNemElerheto)
+        Indit(Sub() m.PerformClick())
+        Return m
+    End Function
+
+    Private Shared Function Savok(c As Control) As IEnumerable(Of ToolStrip)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) If(TypeOf x Is ToolStrip, {CType(x, ToolStrip)}, Savok(x)))
+    End Function
+
+    Private Shared Function Elemek(a As IEnumerable(Of ToolStripItem)) As IEnumerable(Of ToolStripItem)
+        Return a.SelectMany(Function(x) {x}.Concat(If(TypeOf x Is ToolStripDropDownItem, Elemek(CType(x, ToolStripDropDownItem).DropDownItems.Cast(Of ToolStripItem)()), Enumerable.Empty(Of ToolStripItem)())))
+    End Function
+
+    ''' <summary>
+    ''' Megvárja az üzenetablakot (MessageBox), amelynek szövegében a részlet szerepel, megnyomja a
+    ''' gombot, megvárja a bezárását, és visszaadja a teljes szövegét.
+    ''' </summary>
+    Public Function Valasz(cReszlet As String, gomb As DialogResult) As String
+        Dim f As Form = Nothing
+        Varj(Function()
+                 f = UI(Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso If(UzenetSzovege(x), "").Contains(cReszlet)))
+                 Return f IsNot Nothing
+             End Function)
+        Dim c As String = UzenetSzovege(f)
+        Thread.Sleep(200)
+        Indit(Sub() GombNyomas(f, gomb))
+        Varj(Function() UI(Function() f.IsDisposed OrElse Not f.Visible))
+        Return c
+    End Function
+
+    ''' <summary>Az üzenetablak (Mono: MessageBox+MessageBoxForm) szövege; más ablaknál Nothing.</summary>
+    Public Shared Function UzenetSzovege(f As Form) As String
+        If f.GetType().DeclaringType IsNot GetType(MessageBox) Then Return Nothing
+        Return CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
+    End Function
+
+    ' Az üzenetablak gombja (OK, Yes, No, Cancel…) a UI szálon.
+    Private Shared Sub GombNyomas(f As Form, gomb As DialogResult)
+        f.Controls.OfType(Of Button)().First(Function(b) b.DialogResult = gomb OrElse b.Text.Replace("&", "") = gomb.ToString()).PerformClick()
+    End Sub
+
+    ''' <summary>Kattintás egy hivatkozáscímkén, ahogy a felhasználó teszi (a UI szálon hívandó).</summary>
+    Public Shared Sub Kattint(lnk As LinkLabel)
+        GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(lnk, {New LinkLabelLinkClickedEventArgs(lnk.Links(0))})
+    End Sub
+
+    Private Function Kapcsolat(cDb As String) As PgSqlConnection
+        Dim b As New PgSqlConnectionStringBuilder With {.Host = "127.0.0.1", .Database = cDb, .UserId = "postgres", .Password = PgJelszo, .Pooling = False}
+        Return New PgSqlConnection(b.ConnectionString)
+    End Function
+
+    Private Sub Vegrehajt(cDb As String, cSql As String)
+        Using c = Kapcsolat(cDb), cmd As New PgSqlCommand(cSql, c)
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Lekérdezés a most_teszt adatbázisból külön kapcsolaton. Az értékek paraméterek (? helyükön,
+    ''' sorrendben); a [Mezőnév] alak, ahogy a program írja, "Mezőnév" lesz.
+    ''' </summary>
+    Public Function Sql(cSql As String, ParamArray aErtekek() As Object) As DataTable
+        Dim dt As New DataTable
+        Using c = Kapcsolat(Adatbazis), cmd As New PgSqlCommand(cSql.Replace("[", """").Replace("]", """"), c)
+            For i = 0 To aErtekek.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, aErtekek(i))
+            Next
+            Call New PgSqlDataAdapter(cmd).Fill(dt)
+        End Using
+        Return dt
+    End Function
+
+    ''' <summary>A lekérdezés első sorának első értéke (Nothing, ha nincs sor vagy az érték NULL).</summary>
+    Public Function SqlErtek(cSql As String, ParamArray aErtekek() As Object) As Object
+        Dim dt = Sql(cSql, aErtekek)
+        If dt.Rows.Count = 0 OrElse IsDBNull(dt.Rows(0)(0)) Then Return Nothing
+        Return dt.Rows(0)(0)
+    End Function
+
+    ''' <summary>A program bezárása (Fájl > Kilépés, ha nem megy: a UI szál leállítása), a tesztadatbázis törlése.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Try
+            If UISzal.IsAlive AndAlso cLeallt Is Nothing Then Kilepes()
+        Catch
+            Try
+                Hivo.BeginInvoke(New Action(Sub() Application.ExitThread()))
+            Catch
+            End Try
+        End Try
+        Vegrehajt("postgres", "DROP DATABASE IF EXISTS " & Adatbazis & " WITH (FORCE)")
+    End Sub
+
+End Class
+
+<CollectionDefinition("Most")>
+Public Class MostGyujtemeny
+    Implements ICollectionFixture(Of MostProgram)
+End Class
