@@ -17,7 +17,8 @@ Imports most
 Public Class MostProgram
     Implements IDisposable
 
-    Public Const Adatbazis As String = "most_teszt"
+    ''' <summary>A tesztadatbázis neve; a MOST_TESZT_ADATBAZIS környezeti változó felülírja (párhuzamos futtatásokhoz).</summary>
+    Public Shared ReadOnly Adatbazis As String = If(Environment.GetEnvironmentVariable("MOST_TESZT_ADATBAZIS"), "most_teszt")
     Public Const Felhasznalo As String = "Rendszergazda"
     Public Const Jelszo As String = "1234"
 
