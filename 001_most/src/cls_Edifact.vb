@@ -72,8 +72,8 @@ hiba:
         If Not pt.Fejlesztes() Then On Error GoTo hiba
         Dim drFej As DataRow = Fejlec(nPt_m_bizonylat_fej_id)
         Dim dtTetelek As DataTable = Tetelek(nPt_m_bizonylat_fej_id)
-        Dim dtRakomany As DataTable = pt.SQL.Sql2DataTable("SELECT [pt_m_bizonylat_tetel_id],[Mennyiség rakodva],[Csomag típus],[Csomag mennyiség],[Csomag SSCC kód] FROM pt_m_bizonylat_rakomany " &
-                                                           "WHERE [pt_m_bizonylat_fej_id]=" & nPt_m_bizonylat_fej_id & " ORDER BY [pt_m_bizonylat_tetel_id],[id]", False, Nothing)
+        Dim dtRakomany As DataTable = pt.SQL.Sql2DataTableP("SELECT [pt_m_bizonylat_tetel_id],[Mennyiség rakodva],[Csomag típus],[Csomag mennyiség],[Csomag SSCC kód] FROM pt_m_bizonylat_rakomany " &
+                                                           "WHERE [pt_m_bizonylat_fej_id]=? ORDER BY [pt_m_bizonylat_tetel_id],[id]", {nPt_m_bizonylat_fej_id}, False)
 
         UzenetKezdete("DESADV", "EAN007")
         Szegmens("BGM", "351", E(drFej("Bizonylat sorszám")), "9")
@@ -117,7 +117,7 @@ hiba:
         Dim nPartner As Integer = pt.GriddelValaszt("SELECT [id],[Számlázási név],[EDI kód] FROM pt_t_ugyfel WHERE COALESCE([EDI kód],'')<>'' AND [Aktív]=TRUE ORDER BY [Számlázási név]",
                                                     pt_dic.x("A PRICAT üzenet címzettje (EDI kóddal rendelkező partner):"))
         If nPartner <= 0 Then Return ""
-        Dim drPartner As DataRow = pt.SQL.Sql2DataTable("SELECT [EDI kód],[Számlázási név],[Számlázási cím],[Számlázási település],[Számlázási irányítószám],[Számlázási ország],[EDI teszt üzemmód] FROM pt_t_ugyfel WHERE [id]=" & nPartner & " LIMIT 1", False, Nothing).Rows(0)
+        Dim drPartner As DataRow = pt.SQL.Sql2DataTableP("SELECT [EDI kód],[Számlázási név],[Számlázási cím],[Számlázási település],[Számlázási irányítószám],[Számlázási ország],[EDI teszt üzemmód] FROM pt_t_ugyfel WHERE [id]=? LIMIT 1", {nPartner}, False).Rows(0)
         Dim dtTetelek As DataTable = pt.SQL.Sql2DataTable("SELECT [EDI kód],[Vonalkód],[Cikkszám],[Megnevezés] AS [Tétel megnevezés],[Mértékegység],[Eladási nettó egységár],[Pénznem] FROM pt_v_t_tetel " &
                                                           "WHERE [Aktív]=TRUE AND COALESCE([EDI kód],'')<>'' ORDER BY [Megnevezés]", False, Nothing)
         If dtTetelek.Rows.Count = 0 Then
@@ -151,21 +151,21 @@ hiba:
     '--------------------------------------------------------------------------------------------
 
     Private Function Fejlec(nPt_m_bizonylat_fej_id As Integer) As DataRow
-        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT f.[Bizonylat sorszám],f.[Kelt],f.[Teljesítés dátuma],f.[Fizetési határidő],f.[Pénznem],f.[Bizonylat nettó érték],f.[Bizonylat ÁFA érték],f.[Bizonylat bruttó érték]," &
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT f.[Bizonylat sorszám],f.[Kelt],f.[Teljesítés dátuma],f.[Fizetési határidő],f.[Pénznem],f.[Bizonylat nettó érték],f.[Bizonylat ÁFA érték],f.[Bizonylat bruttó érték]," &
             "f.[Vevői rendelés sorszáma],f.[Vevői rendelés dátuma],f.[Érvénytelenített számla pt_m_bizonylat_fej_id],f.[Érvénytelenített bizonylat sorszám]," &
             "f.[Ügyfél neve],f.[Ügyfél cím],f.[Ügyfél település],f.[Ügyfél irányítószám],f.[Ügyfél ország],f.[Ügyfél adószám],COALESCE(NULLIF(f.[Ügyfél EDI kód],''),u.[EDI kód]) AS [Vevő EDI kód]," &
             "u.[Számlabefogadó GLN],u.[EDI teszt üzemmód],c.[EDI kód] AS [Eladó EDI kód],c.[Név] AS [Eladó név],c.[Adószám] AS [Eladó adószám],c.[Székhely cím] AS [Eladó cím]," &
             "c.[Székhely helység] AS [Eladó település],c.[Székhely irányítószám] AS [Eladó irányítószám],c.[Székhely ország] AS [Eladó ország]," &
             "sz.[EDI kód] AS [Szállítási EDI kód],sz.[Név] AS [Szállítási név],sz.[Cím] AS [Szállítási cím],sz.[Helység] AS [Szállítási helység],sz.[Irányítószám] AS [Szállítási irányítószám],sz.[Ország] AS [Szállítási ország] " &
             "FROM pt_v_m_bizonylat_fej f LEFT JOIN pt_t_ugyfel u ON u.[id]=f.[pt_t_ugyfel_id] LEFT JOIN pt_t_cegadatok c ON c.[id]=f.[pt_t_cegadatok_id] " &
-            "LEFT JOIN pt_m_bizonylat_fej_szallitasicim sz ON sz.[pt_m_bizonylat_fej_id]=f.[id] WHERE f.[id]=" & nPt_m_bizonylat_fej_id & " LIMIT 1", False, Nothing)
+            "LEFT JOIN pt_m_bizonylat_fej_szallitasicim sz ON sz.[pt_m_bizonylat_fej_id]=f.[id] WHERE f.[id]=? LIMIT 1", {nPt_m_bizonylat_fej_id}, False)
         If dt.Rows.Count = 0 Then Err.Raise(1, , "Nem található a bizonylat: " & nPt_m_bizonylat_fej_id)
         Return dt.Rows(0)
     End Function
 
     Private Function Tetelek(nPt_m_bizonylat_fej_id As Integer) As DataTable
-        Return pt.SQL.Sql2DataTable("SELECT [id],[EDI kód],[Vonalkód],[Cikkszám],[Tétel megnevezés],[Mennyiség],[Mértékegység],[Tétel nettó egységár],[Tétel nettó érték],[ÁFA kulcs],[Tétel ÁFA érték] " &
-                                    "FROM pt_v_m_bizonylat_tetel WHERE [pt_m_bizonylat_fej_id]=" & nPt_m_bizonylat_fej_id & " ORDER BY [Sorrend]", False, Nothing)
+        Return pt.SQL.Sql2DataTableP("SELECT [id],[EDI kód],[Vonalkód],[Cikkszám],[Tétel megnevezés],[Mennyiség],[Mértékegység],[Tétel nettó egységár],[Tétel nettó érték],[ÁFA kulcs],[Tétel ÁFA érték] " &
+                                    "FROM pt_v_m_bizonylat_tetel WHERE [pt_m_bizonylat_fej_id]=? ORDER BY [Sorrend]", {nPt_m_bizonylat_fej_id}, False)
     End Function
 
     ''' <summary>

@@ -91,46 +91,50 @@ Public Class cls_FileImport
             Dim aErtekek As String() = Split(aSorok(nSor), vbTab)
             Dim cSet As String = ""
             Dim cFeltetel As String = ""
+            Dim aSet As New List(Of Object)
+            Dim aFeltetel As New List(Of Object)
             For i As Integer = 0 To Math.Min(UBound(aErtekek), UBound(aOszlopMezo))
                 If aOszlopMezo(i) < 0 Then Continue For
                 Dim m As ImportMezo = aMezok(aOszlopMezo(i))
                 Dim cErtek As String = pt.Strim(aErtekek(i))
                 If m.lKotelezo AndAlso cErtek = "" Then Err.Raise(1, , pt_dic.x("Kötelező mező üres:") & " " & m.cMezoNeve)
                 Dim cMezo As String = m.cMezoNeve
-                Dim cSql As String
+                Dim oErtek As Object
                 If m.cKapcsoltTabla <> "" AndAlso m.cIdMezo <> "" Then
                     ' A combo's text is stored as the id of the linked record.
                     cMezo = m.cIdMezo
-                    cSql = "0"
+                    oErtek = 0
                     If cErtek <> "" Then
-                        Dim dt As DataTable = pt.SQL.Sql2DataTableTranzakcioban("SELECT [id] FROM " & m.cKapcsoltTabla & " WHERE [" & m.cKapcsoltMezo & "]='" & pt.SqlT(cErtek, -1, -1) & "' LIMIT 1")
+                        Dim dt As DataTable = pt.SQL.Sql2DataTableTranzakciobanP("SELECT [id] FROM " & m.cKapcsoltTabla & " WHERE [" & m.cKapcsoltMezo & "]=? LIMIT 1", {cErtek})
                         If dt.Rows.Count = 0 Then Err.Raise(1, , pt_dic.x("Nem található") & " " & m.cMezoNeve & ": " & cErtek)
-                        cSql = dt.Rows(0)("id").ToString
+                        oErtek = CInt(dt.Rows(0)("id"))
                     End If
                 ElseIf m.lSzam Then
-                    cSql = pt.SqlSzam(pt.Sval(cErtek))
+                    oErtek = pt.Sval(cErtek)
                 ElseIf m.lLogikai Then
-                    cSql = IIf(pt.TombenKeres(New String() {"1", "X", "I", "IGEN", "TRUE", "YES"}, pt.UA(cErtek), False) >= 0, "TRUE", "FALSE")
+                    oErtek = pt.TombenKeres(New String() {"1", "X", "I", "IGEN", "TRUE", "YES"}, pt.UA(cErtek), False) >= 0
                 ElseIf m.lDatum Then
-                    cSql = IIf(cErtek = "", "NULL", "'" & pt.SQL.SqlDatum(pt.Str2DateTime(cErtek, ""), False, False) & "'")
+                    oErtek = IIf(cErtek = "", DBNull.Value, pt.Str2DateTime(cErtek, "").Date)
                 Else
-                    cSql = "'" & pt.SqlT(cErtek, -1, -1) & "'"
+                    oErtek = cErtek
                 End If
-                cSet &= IIf(cSet = "", "", ",") & "[" & cMezo & "]=" & cSql
-                If m.lEgyediErtek AndAlso cErtek <> "" Then cFeltetel &= IIf(cFeltetel = "", "", " AND ") & "[" & cMezo & "]=" & cSql
+                cSet &= IIf(cSet = "", "", ",") & "[" & cMezo & "]=?"
+                aSet.Add(oErtek)
+                If m.lEgyediErtek AndAlso cErtek <> "" Then cFeltetel &= IIf(cFeltetel = "", "", " AND ") & "[" & cMezo & "]=?" : aFeltetel.Add(oErtek)
             Next
             If cSet = "" Then Continue For
 
             Dim nId As Integer = 0
             If cFeltetel <> "" Then
-                Dim dtVan As DataTable = pt.SQL.Sql2DataTableTranzakcioban("SELECT [id] FROM " & cTabla & " WHERE " & cFeltetel & " LIMIT 1")
+                Dim dtVan As DataTable = pt.SQL.Sql2DataTableTranzakciobanP("SELECT [id] FROM " & cTabla & " WHERE " & cFeltetel & " LIMIT 1", aFeltetel.ToArray)
                 If dtVan.Rows.Count > 0 Then nId = dtVan.Rows(0)("id")
             End If
             Dim lSiker As Boolean
             If nId > 0 Then
-                lSiker = pt.SQL.Add2Transaction("UPDATE " & cTabla & " SET " & cSet & " WHERE [id]=" & nId, -1, -1, True, "id")
+                aSet.Add(nId)
+                lSiker = pt.SQL.Add2TransactionP("UPDATE " & cTabla & " SET " & cSet & " WHERE [id]=?", aSet.ToArray, -1, -1, True, "id")
             Else
-                lSiker = pt.SQL.Add2Transaction("INSERT INTO " & cTabla & " SET " & cSet, -1, -1, True, "id")
+                lSiker = pt.SQL.Add2TransactionP("INSERT INTO " & cTabla & " SET " & cSet, aSet.ToArray, -1, -1, True, "id")
             End If
             ' A refused statement has already rolled the transaction back and reported the error.
             If Not lSiker Then Exit Sub

@@ -32,7 +32,7 @@ Public Class cls_MbEdi
             "SELECT [id] AS [AccountId],[Ügyfélkód] AS [CustomerCode],[Számlázási név] AS [Name],[Adószám] AS [TaxNumber],[Adószám közösségi] AS [EuTaxNumber]," &
             "[Számlázási ország] AS [Country],[Számlázási irányítószám] AS [PostCode],[Számlázási település] AS [City],[Számlázási cím] AS [Address]," &
             "[Telefon] AS [Phone],[Email] AS [Email],[Aktív] AS [Active],[Utolsó módosítás időpontja] AS [LastModified] " &
-            "FROM pt_t_ugyfel WHERE [Utolsó módosítás időpontja]>='" & pt.SQL.SqlDatum(dDatumtol, False, False) & "' ORDER BY [id]")
+            "FROM pt_t_ugyfel WHERE [Utolsó módosítás időpontja]>=? ORDER BY [id]", {dDatumtol.Date})
     End Function
 
     ''' <summary>
@@ -44,7 +44,7 @@ Public Class cls_MbEdi
             "j.[Gyártmány] AS [Make],j.[Típus] AS [Model],j.[Évjárat] AS [ModelYear],j.[Motorszám] AS [EngineNumber],j.[Forgalomba helyezés dátuma] AS [FirstRegistration]," &
             "j.[Műszaki érvényességi dátuma] AS [InspectionValidUntil],j.[Kilóméteróra állása] AS [Mileage],b.[Kelt] AS [VisitDate] " &
             "FROM pt_v_sz_bejelentetthiba_jarmu j LEFT JOIN pt_sz_bejelentetthiba b ON b.[id]=j.[pt_sz_bejelentetthiba_id] " &
-            "WHERE b.[Kelt]>='" & pt.SQL.SqlDatum(dDatumtol, False, False) & "' ORDER BY b.[Kelt],j.[pt_sz_bejelentetthiba_id]")
+            "WHERE b.[Kelt]>=? ORDER BY b.[Kelt],j.[pt_sz_bejelentetthiba_id]", {dDatumtol.Date})
     End Function
 
     ''' <summary>
@@ -54,7 +54,7 @@ Public Class cls_MbEdi
         Return Sql2CsvFile(cMappa, "Contact",
             "SELECT k.[id] AS [ContactId],k.[pt_t_ugyfel_id] AS [AccountId],k.[Kapcsolattartó neve] AS [Name],k.[Kapcsolattartó telefon] AS [Phone],k.[Kapcsolattartó email(ek)] AS [Email] " &
             "FROM pt_t_ugyfel_kapcsolattarto k LEFT JOIN pt_t_ugyfel u ON u.[id]=k.[pt_t_ugyfel_id] " &
-            "WHERE u.[Utolsó módosítás időpontja]>='" & pt.SQL.SqlDatum(dDatumtol, False, False) & "' ORDER BY k.[id]")
+            "WHERE u.[Utolsó módosítás időpontja]>=? ORDER BY k.[id]", {dDatumtol.Date})
     End Function
 
     ''' <summary>
@@ -65,7 +65,7 @@ Public Class cls_MbEdi
             "SELECT c.[id] AS [CampaignMemberId],f.[Főfolyamat elnevezése] AS [Campaign],c.[pt_t_ugyfel_id] AS [AccountId],c.[Kelt] AS [Date],c.[Határidő] AS [DueDate]," &
             "c.[Lezárva] AS [Closed],c.[Telefonszám] AS [Phone],c.[Email] AS [Email] " &
             "FROM pt_crm_ugy c LEFT JOIN pt_crm_fofolyamat f ON f.[id]=c.[pt_crm_fofolyamat_id] " &
-            "WHERE c.[Kelt]>='" & pt.SQL.SqlDatum(dDatumtol, False, False) & "' ORDER BY c.[id]")
+            "WHERE c.[Kelt]>=? ORDER BY c.[id]", {dDatumtol.Date})
     End Function
 
     ''' <summary>
@@ -76,7 +76,7 @@ Public Class cls_MbEdi
             "SELECT [id] AS [InvoiceId],[Bizonylat sorszám] AS [InvoiceNumber],[Kelt] AS [InvoiceDate],[Teljesítés dátuma] AS [DeliveryDate],[pt_t_ugyfel_id] AS [AccountId]," &
             "[Ügyfél neve] AS [CustomerName],[Pénznem] AS [Currency],[Bizonylat nettó érték] AS [NetAmount],[Bizonylat ÁFA érték] AS [VatAmount],[Bizonylat bruttó érték] AS [GrossAmount]," &
             "[Érvénytelen] AS [Cancelled] FROM pt_m_bizonylat_fej " &
-            "WHERE [pt_x_bizonylattipus_id]=" & pt.Biztip.Szamla & " AND [tmp]=FALSE AND [Kelt]>='" & pt.SQL.SqlDatum(dDatumtol, False, False) & "' ORDER BY [id]")
+            "WHERE [pt_x_bizonylattipus_id]=? AND [tmp]=FALSE AND [Kelt]>=? ORDER BY [id]", {pt.Biztip.Szamla, dDatumtol.Date})
     End Function
 
     ''' <summary>
@@ -87,17 +87,17 @@ Public Class cls_MbEdi
             "SELECT t.[pt_m_bizonylat_fej_id] AS [InvoiceId],t.[Sorrend] AS [LineNo],t.[Cikkszám] AS [PartNumber],t.[Tétel megnevezés] AS [Description],t.[Mennyiség] AS [Quantity]," &
             "t.[Mértékegység] AS [Unit],t.[Tétel nettó egységár] AS [UnitNetPrice],t.[Tétel nettó érték] AS [NetAmount],t.[ÁFA kulcs] AS [VatRate],t.[Tétel bruttó érték] AS [GrossAmount] " &
             "FROM pt_m_bizonylat_tetel t LEFT JOIN pt_m_bizonylat_fej f ON f.[id]=t.[pt_m_bizonylat_fej_id] " &
-            "WHERE f.[pt_x_bizonylattipus_id]=" & pt.Biztip.Szamla & " AND f.[tmp]=FALSE AND f.[Kelt]>='" & pt.SQL.SqlDatum(dDatumtol, False, False) & "' ORDER BY t.[pt_m_bizonylat_fej_id],t.[Sorrend]")
+            "WHERE f.[pt_x_bizonylattipus_id]=? AND f.[tmp]=FALSE AND f.[Kelt]>=? ORDER BY t.[pt_m_bizonylat_fej_id],t.[Sorrend]", {pt.Biztip.Szamla, dDatumtol.Date})
     End Function
 
     ''' <summary>
     ''' Writes the query's rows as Adatkor_yyyyMMdd_HHmmss.csv. Text is quoted, numbers use a dot,
     ''' dates are yyyy-MM-dd (with HH:mm:ss when they carry a time).
     ''' </summary>
-    Private Function Sql2CsvFile(cMappa As String, cAdatkor As String, cSql As String) As String
+    Private Function Sql2CsvFile(cMappa As String, cAdatkor As String, cSql As String, aErtekek() As Object) As String
         If Not pt.Fejlesztes() Then On Error GoTo hiba
         If lTesztMod_CsakKevesRekodotKuld Then cSql &= " LIMIT " & nTesztRekordokSzama
-        Dim dt As DataTable = pt.SQL.Sql2DataTable(cSql, False, Nothing)
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP(cSql, aErtekek, False)
         Dim inv As Globalization.CultureInfo = Globalization.CultureInfo.InvariantCulture
         Dim sb As New System.Text.StringBuilder
         For i As Integer = 0 To dt.Columns.Count - 1

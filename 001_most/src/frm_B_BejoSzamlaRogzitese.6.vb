@@ -51,33 +51,32 @@ Partial Public Class frm_B_BejoSzamlaRogzitese
         Dim nPt_doku_iktatas_id As Integer = 0
         pt.SQL.BeginTransaction(ToolTip1.GetToolTip(cmd_Rendben), IsolationLevel.ReadCommitted, Nothing)
         If Usr_FileSzkennelVagyCsatol1.lst_Fileok.Items.Count > 0 Then
-            Dim nSorszam As Integer = pt.Sval(pt.SQL.Sql2DataTableTranzakcioban("SELECT MAX([Sorszám]) FROM pt_doku_iktatas WHERE [pt_t_doku_iktatokonyv_id]=" & pt.Sval(cmb_IktatoKonyv.SelectedValue)).Rows(0)(0)) + 1
+            Dim nSorszam As Integer = pt.Sval(pt.SQL.Sql2DataTableTranzakciobanP("SELECT MAX([Sorszám]) FROM pt_doku_iktatas WHERE [pt_t_doku_iktatokonyv_id]=?", {CInt(pt.Sval(cmb_IktatoKonyv.SelectedValue))}).Rows(0)(0)) + 1
             Dim nCimzett As Integer = pt.Sval(cmb_CimzettFelhasznalo.SelectedValue)
-            pt.SQL.Add2Transaction("INSERT INTO pt_doku_iktatas SET [Iktatás dátuma]='" & pt.SQL.SqlDatum(Now) & "',[Kelt]='" & pt.SQL.SqlDatum(dtp_Kelt.Value) & "',[Sorszám]=" & nSorszam &
-                                   ",[Csatolt dokumentumok száma]=" & Usr_FileSzkennelVagyCsatol1.lst_Fileok.Items.Count & ",[pt_t_felhasznalo_id]=" & nFelhasznalo &
-                                   ",[Címzett pt_t_felhasznalo_id]=" & nCimzett & ",[Látta a címzett]=" & IIf(nCimzett = nFelhasznalo, "TRUE", "FALSE") &
-                                   ",[pt_x_irany_id]=1,[pt_t_doku_iktatokonyv_id]=" & pt.Sval(cmb_IktatoKonyv.SelectedValue) & ",[Érkezés-küldés dátuma]='" & pt.SQL.SqlDatum(Now) & "'" &
-                                   ",[pt_t_ugyfel_id]=" & nUgyfel & ",[Egyedi külső sorszám]='" & pt.SqlT(txt_BejovoSzamlaSorszama.Text, -1, 30) & "',[Tárgy]='" & pt.SqlT(cmb_IktatokonyvTargy.Text, -1, 255) & "'" &
-                                   ",[Kulcsszó 1]='',[Kulcsszó 2]='',[Kulcsszó 3]='',[Szöveges feljegyzés]='" & pt.SqlT(txt_Megjegyzes.Text) & "'", nPt_doku_iktatas_id)
-            pt.SQL.Add2Transaction("INSERT INTO pt_doku_iktatas_kaptak SET [pt_doku_iktatas_id]=" & nPt_doku_iktatas_id & ",[pt_t_felhasznalo_id]=" & nCimzett & ",[Dátum]='" & pt.SQL.SqlDatum(Now) & "',[Elintézve vagy átadva]=FALSE,[Címzett]=TRUE")
+            pt.SQL.Add2TransactionP("INSERT INTO pt_doku_iktatas SET [Iktatás dátuma]=?,[Kelt]=?,[Sorszám]=?,[Csatolt dokumentumok száma]=?,[pt_t_felhasznalo_id]=?" &
+                                   ",[Címzett pt_t_felhasznalo_id]=?,[Látta a címzett]=?,[pt_x_irany_id]=1,[pt_t_doku_iktatokonyv_id]=?,[Érkezés-küldés dátuma]=?" &
+                                   ",[pt_t_ugyfel_id]=?,[Egyedi külső sorszám]=?,[Tárgy]=?,[Kulcsszó 1]='',[Kulcsszó 2]='',[Kulcsszó 3]='',[Szöveges feljegyzés]=?",
+                                   {Today, dtp_Kelt.Value.Date, nSorszam, Usr_FileSzkennelVagyCsatol1.lst_Fileok.Items.Count, nFelhasznalo, nCimzett, nCimzett = nFelhasznalo,
+                                    CInt(pt.Sval(cmb_IktatoKonyv.SelectedValue)), Today, nUgyfel, pt.SLeft(pt.Strim(txt_BejovoSzamlaSorszama.Text), 30), pt.SLeft(pt.Strim(cmb_IktatokonyvTargy.Text), 255),
+                                    pt.Strim(txt_Megjegyzes.Text)}, nPt_doku_iktatas_id)
+            pt.SQL.Add2TransactionP("INSERT INTO pt_doku_iktatas_kaptak SET [pt_doku_iktatas_id]=?,[pt_t_felhasznalo_id]=?,[Dátum]=?,[Elintézve vagy átadva]=FALSE,[Címzett]=TRUE", {nPt_doku_iktatas_id, nCimzett, Today})
         End If
 
-        pt.SQL.Add2Transaction("INSERT INTO pt_bejovoszamla_fej SET [Bizonylat belső sorszám]='" & pt.SqlT(txt_BejovoSzamlaSorszama_belso.Text) & "',[Bizonylat sorszám]='" & pt.SqlT(txt_BejovoSzamlaSorszama.Text, -1, 20) & "'" &
-                               ",[Bizonylat tárgya]='" & pt.SqlT(cmb_szamla_targya.Text) & "',[Költséghely]='" & pt.SqlT(cmb_Koltseghely.Text) & "',[Megjegyzés]='" & pt.SqlT(txt_Megjegyzes.Text) & "'" &
-                               ",[Kelt]='" & pt.SQL.SqlDatum(dtp_Kelt.Value) & "',[Teljesítés dátuma]='" & pt.SQL.SqlDatum(dtp_TeljesitesDatuma.Value) & "',[Fizetési határidő]='" & pt.SQL.SqlDatum(dtp_FizetesiHatarido.Value) & "',[Rögzítés dátuma]='" & pt.SQL.SqlDatum(Now) & "'" &
-                               ",[pt_doku_iktatas_id]=" & nPt_doku_iktatas_id & ",[pt_t_ugyfel_id]=" & nUgyfel & ",[Ügyfél neve]='" & pt.SqlT(pt.Id2Megnevezes(nUgyfel, "pt_t_ugyfel", "Számlázási név")) & "'" &
-                               ",[Fizetési mód]='" & pt.SqlT(cmb_FizetesiMod.Text) & "',[pt_t_fizetesimod_id]=" & pt.Sval(cmb_FizetesiMod.SelectedValue) &
-                               ",[Pénznem]='" & pt.SqlT(pt.SLeft(cmb_Penznem.Text, 3)) & "',[Pénznem KV]='" & pt.SqlT(pt.drPt_t_cegadatok("Könyvvezetés pénznem")) & "',[Árfolyam]=" & pt.SqlSzam(Usr_ArfolyamBeviteliMezo1.KonyvvezetesiArfolyamOda, False) &
-                               ",[Bizonylat nettó érték]=" & pt.SqlSzam(nNetto, False) & ",[Bizonylat ÁFA érték]=" & pt.SqlSzam(nAfa, False) & ",[Bizonylat bruttó érték]=" & pt.SqlSzam(nBrutto, False) &
-                               ",[Bizonylat levonható ÁFA]=" & pt.SqlSzam(nLevonhato, False) & ",[pt_t_felhasznalo_id]=" & nFelhasznalo, nPt_bejovoszamla_fej_id)
+        pt.SQL.Add2TransactionP("INSERT INTO pt_bejovoszamla_fej SET [Bizonylat belső sorszám]=?,[Bizonylat sorszám]=?,[Bizonylat tárgya]=?,[Költséghely]=?,[Megjegyzés]=?" &
+                               ",[Kelt]=?,[Teljesítés dátuma]=?,[Fizetési határidő]=?,[Rögzítés dátuma]=?,[pt_doku_iktatas_id]=?,[pt_t_ugyfel_id]=?,[Ügyfél neve]=?" &
+                               ",[Fizetési mód]=?,[pt_t_fizetesimod_id]=?,[Pénznem]=?,[Pénznem KV]=?,[Árfolyam]=?" &
+                               ",[Bizonylat nettó érték]=?,[Bizonylat ÁFA érték]=?,[Bizonylat bruttó érték]=?,[Bizonylat levonható ÁFA]=?,[pt_t_felhasznalo_id]=?",
+                               {pt.Strim(txt_BejovoSzamlaSorszama_belso.Text), pt.SLeft(pt.Strim(txt_BejovoSzamlaSorszama.Text), 20), pt.Strim(cmb_szamla_targya.Text), pt.Strim(cmb_Koltseghely.Text), pt.Strim(txt_Megjegyzes.Text),
+                                dtp_Kelt.Value.Date, dtp_TeljesitesDatuma.Value.Date, dtp_FizetesiHatarido.Value.Date, Today, nPt_doku_iktatas_id, nUgyfel, pt.Strim(pt.Id2Megnevezes(nUgyfel, "pt_t_ugyfel", "Számlázási név")),
+                                pt.Strim(cmb_FizetesiMod.Text), CInt(pt.Sval(cmb_FizetesiMod.SelectedValue)), pt.Strim(pt.SLeft(cmb_Penznem.Text, 3)), pt.Strim(pt.drPt_t_cegadatok("Könyvvezetés pénznem")), pt.Sval(Usr_ArfolyamBeviteliMezo1.KonyvvezetesiArfolyamOda),
+                                nNetto, nAfa, nBrutto, nLevonhato, nFelhasznalo}, nPt_bejovoszamla_fej_id)
         For i As Integer = 0 To 3
             If aBrutto(i).Value = 0 Then Continue For
-            pt.SQL.Add2Transaction("INSERT INTO pt_bejovoszamla_tetel SET [pt_bejovoszamla_fej_id]=" & nPt_bejovoszamla_fej_id & ",[ÁFA napló kód]='" & pt.SqlT(aNaploKod(i).Text) & "'" &
-                                   ",[ÁFA kulcs]=" & pt.SqlSzam(aAfa(i).SelectedValue, False) & ",[Nettó érték]=" & pt.SqlSzam(aBrutto(i).Value - aAfaErtek(i), False) & ",[ÁFA érték]=" & pt.SqlSzam(aAfaErtek(i), False) &
-                                   ",[Bruttó érték]=" & pt.SqlSzam(aBrutto(i).Value, False) & ",[Levonható ÁFA]=" & pt.SqlSzam(aLevonhatoErtek(i), False))
+            pt.SQL.Add2TransactionP("INSERT INTO pt_bejovoszamla_tetel SET [pt_bejovoszamla_fej_id]=?,[ÁFA napló kód]=?,[ÁFA kulcs]=?,[Nettó érték]=?,[ÁFA érték]=?,[Bruttó érték]=?,[Levonható ÁFA]=?",
+                                   {nPt_bejovoszamla_fej_id, pt.Strim(aNaploKod(i).Text), pt.Sval(aAfa(i).SelectedValue), aBrutto(i).Value - aAfaErtek(i), aAfaErtek(i), aBrutto(i).Value, aLevonhatoErtek(i)})
         Next
         If chk_Fizetve.Checked Then
-            pt.SQL.Add2Transaction("INSERT INTO pt_bejovoszamla_kifizetett_osszegek SET [pt_bejovoszamla_fej_id]=" & nPt_bejovoszamla_fej_id & ",[Kifizetett összeg]=" & pt.SqlSzam(nBrutto, False) & ",[Kifizetetés dátuma]='" & pt.SQL.SqlDatum(Now) & "'")
+            pt.SQL.Add2TransactionP("INSERT INTO pt_bejovoszamla_kifizetett_osszegek SET [pt_bejovoszamla_fej_id]=?,[Kifizetett összeg]=?,[Kifizetetés dátuma]=?", {nPt_bejovoszamla_fej_id, nBrutto, Today})
         End If
         If Not pt.SQL.EndTransaction() Then
             pt.Dolgozom(Me, False)
@@ -123,7 +122,7 @@ Partial Public Class frm_B_BejoSzamlaRogzitese
     ''' </summary>
     Private Sub Usrcmb_Ugyfel_SelectedValueChanged(sender As Object, e As EventArgs) Handles Usrcmb_Ugyfel.SelectedValueChanged
         If Usrcmb_Ugyfel.SelectedValue <= 0 Then Exit Sub
-        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT [Alapértelmezett fizetési mód id] FROM pt_t_ugyfel WHERE [id]=" & Usrcmb_Ugyfel.SelectedValue & " LIMIT 1")
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT [Alapértelmezett fizetési mód id] FROM pt_t_ugyfel WHERE [id]=? LIMIT 1", {CInt(Usrcmb_Ugyfel.SelectedValue)})
         If dt.Rows.Count = 1 AndAlso pt.Sval(dt.Rows(0)(0)) > 0 AndAlso cmb_FizetesiMod.Items.Count > 0 Then
             cmb_FizetesiMod.SelectedValue = CInt(dt.Rows(0)(0))
             FizetesiModBeallitasai()
@@ -141,7 +140,7 @@ Partial Public Class frm_B_BejoSzamlaRogzitese
     ''' </summary>
     Private Sub FizetesiModBeallitasai()
         If cmb_FizetesiMod.SelectedIndex < 0 Then Exit Sub
-        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT [Alapértelmezett fizetési határidő napokban],[Számlát állítsa kifizetettre],[Befizetés pénztárba] FROM pt_t_fizetesimod WHERE [id]=" & pt.Sval(cmb_FizetesiMod.SelectedValue) & " LIMIT 1")
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT [Alapértelmezett fizetési határidő napokban],[Számlát állítsa kifizetettre],[Befizetés pénztárba] FROM pt_t_fizetesimod WHERE [id]=? LIMIT 1", {CInt(pt.Sval(cmb_FizetesiMod.SelectedValue))})
         If dt.Rows.Count = 0 Then Exit Sub
         dtp_FizetesiHatarido.Value = dtp_Kelt.Value.Date.AddDays(pt.Sval(dt.Rows(0)(0)))
         chk_Fizetve.Checked = pt.BVal(dt.Rows(0)(1))

@@ -62,7 +62,7 @@ Public Class frm_D_Iktatas
     ''' kapók nem változnak (átadás: Elintézés / átadás), a feljegyzés a Feljegyzés gombbal bővíthető.
     ''' </summary>
     Private Sub Betoltes()
-        Dim dt As DataTable = SQL.Sql2DataTable("SELECT * FROM pt_doku_iktatas WHERE [id]=" & nPt_doku_iktatas_id & " LIMIT 1")
+        Dim dt As DataTable = SQL.Sql2DataTableP("SELECT * FROM pt_doku_iktatas WHERE [id]=? LIMIT 1", {nPt_doku_iktatas_id})
         If dt.Rows.Count = 0 Then
             cmd_Rendben.Enabled = False
             Exit Sub
@@ -85,10 +85,10 @@ Public Class frm_D_Iktatas
         cmb_Elhelyezes.SelectedValue = CInt(Sval(r("pt_t_doku_elhelyezes_id")))
         cmb_Cimzett.SelectedValue = CInt(Sval(r("Címzett pt_t_felhasznalo_id")))
         txt_SzovegesFeljegyzes.Text = Strim(r("Szöveges feljegyzés"))
-        nEddigCsatolt = SQL.Sql2DataTable("SELECT COUNT(*) FROM pt_fajltarolo WHERE [Megnevezés] LIKE 'D_" & Format(nPt_doku_iktatas_id, "00000000") & "_%'").Rows(0)(0)
+        nEddigCsatolt = SQL.Sql2DataTableP("SELECT COUNT(*) FROM pt_fajltarolo WHERE [Megnevezés] LIKE ?", {"D_" & Format(nPt_doku_iktatas_id, "00000000") & "_%"}).Rows(0)(0)
         lbl_EddigCsatolt.Text = pt_dic.x("Eddig csatolt dokumentumok") & ": " & nEddigCsatolt & vbCrLf & pt_dic.x("Az itt felvett fájlok ezek mellé kerülnek.")
 
-        Dim dtKaptak As DataTable = SQL.Sql2DataTable("SELECT [pt_t_felhasznalo_id] FROM pt_doku_iktatas_kaptak WHERE [pt_doku_iktatas_id]=" & nPt_doku_iktatas_id & " AND [Címzett]=FALSE")
+        Dim dtKaptak As DataTable = SQL.Sql2DataTableP("SELECT [pt_t_felhasznalo_id] FROM pt_doku_iktatas_kaptak WHERE [pt_doku_iktatas_id]=? AND [Címzett]=FALSE", {nPt_doku_iktatas_id})
         For Each rk As DataRow In dtKaptak.Rows
             Dim i As Integer = Array.IndexOf(aMasolatId, CInt(rk(0)))
             If i >= 0 Then chklst_MasolatotKapnak.SetItemChecked(i, True)
@@ -110,7 +110,7 @@ Public Class frm_D_Iktatas
         Dim cTargy As String = cmb_Targy.Text
         cmb_Targy.Items.Clear()
         If Sval(cmb_Iktatokonyv.SelectedValue) <= 0 Then Exit Sub
-        Dim dt As DataTable = SQL.Sql2DataTable("SELECT DISTINCT RTRIM([Tárgy]) FROM pt_doku_iktatas WHERE [pt_t_doku_iktatokonyv_id]=" & Sval(cmb_Iktatokonyv.SelectedValue) & " AND RTRIM([Tárgy])<>'' ORDER BY 1", True)
+        Dim dt As DataTable = SQL.Sql2DataTableP("SELECT DISTINCT RTRIM([Tárgy]) FROM pt_doku_iktatas WHERE [pt_t_doku_iktatokonyv_id]=? AND RTRIM([Tárgy])<>'' ORDER BY 1", {CInt(Sval(cmb_Iktatokonyv.SelectedValue))}, True)
         If Not IsNothing(dt) Then
             For Each r As DataRow In dt.Rows
                 cmb_Targy.Items.Add(Strim(r(0)))
@@ -152,20 +152,16 @@ Public Class frm_D_Iktatas
     End Function
 
     ''' <summary>
-    ''' A közös mezők SET része (új és módosítás).
+    ''' A közös mezők SET része (új és módosítás); az értékeik az aErtekek végére kerülnek.
     ''' </summary>
-    Private Function MezokSql() As String
-        Return "[pt_x_irany_id]=" & Sval(cmb_Irany.SelectedValue) & "," &
-               "[Érkezés-küldés dátuma]='" & SQL.SqlDatum(dtp_ErkezesKuldesDatuma.Value) & "'," &
-               "[Kelt]='" & SQL.SqlDatum(dtp_Kelt.Value) & "'," &
-               "[Egyedi külső sorszám]='" & SqlT(txt_EgyediKulsoSorszam.Text, -1, 30) & "'," &
-               "[pt_t_ugyfel_id]=" & Math.Max(usrcmb_Ugyfel.SelectedValue, 0) & "," &
-               "[Tárgy]='" & SqlT(cmb_Targy.Text, -1, 255) & "'," &
-               "[Határidős]=" & IIf(chk_Hataridos.Checked, "TRUE", "FALSE") & "," &
-               "[Elintézés határideje]=" & IIf(chk_Hataridos.Checked, "'" & SQL.SqlDatum(dtp_ElintezesHatarideje.Value, True) & "'", "NULL") & "," &
-               "[Kulcsszó 1]='" & SqlT(cmb_Kulcsszo1.Text, -1, 50) & "',[Kulcsszó 2]='" & SqlT(cmb_Kulcsszo2.Text, -1, 50) & "',[Kulcsszó 3]='" & SqlT(cmb_Kulcsszo3.Text, -1, 50) & "'," &
-               "[pt_t_doku_formatum_id]=" & Math.Max(CInt(Sval(cmb_Formatum.SelectedValue)), 0) & "," &
-               "[pt_t_doku_elhelyezes_id]=" & Math.Max(CInt(Sval(cmb_Elhelyezes.SelectedValue)), 0)
+    Private Function MezokSql(aErtekek As List(Of Object)) As String
+        aErtekek.AddRange({CInt(Sval(cmb_Irany.SelectedValue)), dtp_ErkezesKuldesDatuma.Value.Date, dtp_Kelt.Value.Date, SLeft(Strim(txt_EgyediKulsoSorszam.Text), 30),
+                           Math.Max(usrcmb_Ugyfel.SelectedValue, 0), SLeft(Strim(cmb_Targy.Text), 255), chk_Hataridos.Checked,
+                           IIf(chk_Hataridos.Checked, dtp_ElintezesHatarideje.Value.Date.AddDays(1).AddSeconds(-1), DBNull.Value),
+                           SLeft(Strim(cmb_Kulcsszo1.Text), 50), SLeft(Strim(cmb_Kulcsszo2.Text), 50), SLeft(Strim(cmb_Kulcsszo3.Text), 50),
+                           Math.Max(CInt(Sval(cmb_Formatum.SelectedValue)), 0), Math.Max(CInt(Sval(cmb_Elhelyezes.SelectedValue)), 0)})
+        Return "[pt_x_irany_id]=?,[Érkezés-küldés dátuma]=?,[Kelt]=?,[Egyedi külső sorszám]=?,[pt_t_ugyfel_id]=?,[Tárgy]=?,[Határidős]=?,[Elintézés határideje]=?," &
+               "[Kulcsszó 1]=?,[Kulcsszó 2]=?,[Kulcsszó 3]=?,[pt_t_doku_formatum_id]=?,[pt_t_doku_elhelyezes_id]=?"
     End Function
 
     Private Sub cmd_Rendben_Click(sender As Object, e As EventArgs) Handles cmd_Rendben.Click
@@ -176,36 +172,34 @@ Public Class frm_D_Iktatas
         Dim nSorszam As Integer = 0
         Dolgozom(Me, True)
 
+        Dim aErtekek As New List(Of Object)
+        Dim cMezok As String = MezokSql(aErtekek)
         SQL.BeginTransaction(R(Me.Text), IsolationLevel.ReadCommitted, Nothing)
         If nPt_doku_iktatas_id > 0 Then
-            SQL.Add2Transaction("UPDATE pt_doku_iktatas SET " & MezokSql() & "," &
-                                "[Csatolt dokumentumok száma]=" & nEddigCsatolt + nFajlok & "," &
-                                "[Utolsó módosítás dátuma]=NOW(),[Utolsó módosítást végezte pt_t_felhasznalo_id]=" & nFelhasznalo & " " &
-                                "WHERE [id]=" & nPt_doku_iktatas_id & " LIMIT 1", -1, -1, False, "id")
+            aErtekek.AddRange({nEddigCsatolt + nFajlok, nFelhasznalo, nPt_doku_iktatas_id})
+            SQL.Add2TransactionP("UPDATE pt_doku_iktatas SET " & cMezok & ",[Csatolt dokumentumok száma]=?," &
+                                "[Utolsó módosítás dátuma]=NOW(),[Utolsó módosítást végezte pt_t_felhasznalo_id]=? WHERE [id]=? LIMIT 1", aErtekek.ToArray, -1, -1, False, "id")
         Else
             ' A következő sorszám az iktatókönyv legnagyobb sorszáma + 1 (mint a FileSzkennelVagyCsatol2Iktatas).
-            Dim dtMax As DataTable = SQL.Sql2DataTableTranzakcioban("SELECT MAX([Sorszám]) FROM pt_doku_iktatas WHERE [pt_t_doku_iktatokonyv_id]=" & Sval(cmb_Iktatokonyv.SelectedValue))
+            Dim dtMax As DataTable = SQL.Sql2DataTableTranzakciobanP("SELECT MAX([Sorszám]) FROM pt_doku_iktatas WHERE [pt_t_doku_iktatokonyv_id]=?", {CInt(Sval(cmb_Iktatokonyv.SelectedValue))})
             nSorszam = Sval(dtMax.Rows(0)(0)) + 1
-            SQL.Add2Transaction("INSERT INTO pt_doku_iktatas SET " & MezokSql() & "," &
-                                "[pt_t_doku_iktatokonyv_id]=" & Sval(cmb_Iktatokonyv.SelectedValue) & ",[Sorszám]=" & nSorszam & "," &
-                                "[Iktatás dátuma]='" & SQL.SqlDatum(Now) & "',[pt_t_felhasznalo_id]=" & nFelhasznalo & "," &
-                                "[Címzett pt_t_felhasznalo_id]=" & nCimzett & ",[Jelenlegi ügyintéző pt_t_felhasznalo_id]=" & nCimzett & "," &
-                                "[Látta a címzett]=" & IIf(nCimzett = nFelhasznalo, "TRUE", "FALSE") & "," &
-                                "[Csatolt dokumentumok száma]=" & nFajlok & "," &
-                                "[Szöveges feljegyzés]='" & SqlT(txt_SzovegesFeljegyzes.Text) & "'", nPt_doku_iktatas_id, -1, False, "id")
-            SQL.Add2Transaction("INSERT INTO pt_doku_iktatas_kaptak SET [pt_doku_iktatas_id]=" & nPt_doku_iktatas_id & ",[pt_t_felhasznalo_id]=" & nCimzett & "," &
-                                "[Dátum]=NOW(),[Címzett]=TRUE,[Elintézve vagy átadva]=FALSE,[Látta]=" & IIf(nCimzett = nFelhasznalo, "TRUE", "FALSE"), -1, -1, False, "id")
+            aErtekek.AddRange({CInt(Sval(cmb_Iktatokonyv.SelectedValue)), nSorszam, Today, nFelhasznalo, nCimzett, nCimzett, nCimzett = nFelhasznalo, nFajlok, Strim(txt_SzovegesFeljegyzes.Text)})
+            SQL.Add2TransactionP("INSERT INTO pt_doku_iktatas SET " & cMezok & ",[pt_t_doku_iktatokonyv_id]=?,[Sorszám]=?,[Iktatás dátuma]=?,[pt_t_felhasznalo_id]=?," &
+                                "[Címzett pt_t_felhasznalo_id]=?,[Jelenlegi ügyintéző pt_t_felhasznalo_id]=?,[Látta a címzett]=?,[Csatolt dokumentumok száma]=?,[Szöveges feljegyzés]=?",
+                                aErtekek.ToArray, nPt_doku_iktatas_id, -1, False, "id")
+            SQL.Add2TransactionP("INSERT INTO pt_doku_iktatas_kaptak SET [pt_doku_iktatas_id]=?,[pt_t_felhasznalo_id]=?,[Dátum]=NOW(),[Címzett]=TRUE,[Elintézve vagy átadva]=FALSE,[Látta]=?",
+                                {nPt_doku_iktatas_id, nCimzett, nCimzett = nFelhasznalo}, -1, -1, False, "id")
             ' A másolatot kapók tájékoztatásul kapják, elintézni a címzett fogja.
             For Each i As Integer In chklst_MasolatotKapnak.CheckedIndices
                 If aMasolatId(i) = nCimzett Then Continue For
-                SQL.Add2Transaction("INSERT INTO pt_doku_iktatas_kaptak SET [pt_doku_iktatas_id]=" & nPt_doku_iktatas_id & ",[pt_t_felhasznalo_id]=" & aMasolatId(i) & "," &
-                                    "[Dátum]=NOW(),[Címzett]=FALSE,[Elintézve vagy átadva]=TRUE,[Látta]=FALSE", -1, -1, False, "id")
+                SQL.Add2TransactionP("INSERT INTO pt_doku_iktatas_kaptak SET [pt_doku_iktatas_id]=?,[pt_t_felhasznalo_id]=?,[Dátum]=NOW(),[Címzett]=FALSE,[Elintézve vagy átadva]=TRUE,[Látta]=FALSE",
+                                    {nPt_doku_iktatas_id, aMasolatId(i)}, -1, -1, False, "id")
             Next
         End If
         For Each cmb As ComboBox In {cmb_Kulcsszo1, cmb_Kulcsszo2, cmb_Kulcsszo3}
             If Strim(cmb.Text) = "" Then Continue For
-            If SQL.Sql2DataTableTranzakcioban("SELECT [id] FROM pt_doku_iktatas_kulcsszo WHERE [Kulcsszó]='" & SqlT(cmb.Text, -1, 50) & "' LIMIT 1").Rows.Count = 0 Then
-                SQL.Add2Transaction("INSERT INTO pt_doku_iktatas_kulcsszo SET [Kulcsszó]='" & SqlT(cmb.Text, -1, 50) & "'", -1, -1, False, "id")
+            If SQL.Sql2DataTableTranzakciobanP("SELECT [id] FROM pt_doku_iktatas_kulcsszo WHERE [Kulcsszó]=? LIMIT 1", {SLeft(Strim(cmb.Text), 50)}).Rows.Count = 0 Then
+                SQL.Add2TransactionP("INSERT INTO pt_doku_iktatas_kulcsszo SET [Kulcsszó]=?", {SLeft(Strim(cmb.Text), 50)}, -1, -1, False, "id")
             End If
         Next
         If Not SQL.EndTransaction() Then
@@ -253,13 +247,13 @@ Public Class frm_D_Iktatas
             pt_dokuemail.EgyDokumentumKuldeseEmailben(nPt_doku_iktatas_id, "", Nothing, lFajlok, False, cSzoveg)
         End If
         If Beallitas("set_sql_chk_EmailKuldeseIktataskorMasolatoknak") AndAlso chklst_MasolatotKapnak.CheckedIndices.Count > 0 Then
-            Dim dt As DataTable = SQL.Sql2DataTable("SELECT DISTINCT f.[Email] FROM pt_doku_iktatas_kaptak k LEFT JOIN pt_v_t_felhasznalo f ON f.[id]=k.[pt_t_felhasznalo_id] WHERE k.[pt_doku_iktatas_id]=" & nPt_doku_iktatas_id & " AND k.[Címzett]=FALSE AND COALESCE(f.[Email],'')<>''")
+            Dim dt As DataTable = SQL.Sql2DataTableP("SELECT DISTINCT f.[Email] FROM pt_doku_iktatas_kaptak k LEFT JOIN pt_v_t_felhasznalo f ON f.[id]=k.[pt_t_felhasznalo_id] WHERE k.[pt_doku_iktatas_id]=? AND k.[Címzett]=FALSE AND COALESCE(f.[Email],'')<>''", {nPt_doku_iktatas_id})
             For Each r As DataRow In dt.Rows
                 pt_dokuemail.EgyDokumentumKuldeseEmailben(nPt_doku_iktatas_id, Strim(r("Email")), Nothing, lFajlok, False, "Másolatban: " & cSzoveg)
             Next
         End If
         If Beallitas("set_sql_chk_EmailKuldeseIktataskorUgyfelnek") AndAlso usrcmb_Ugyfel.SelectedValue > 0 Then
-            Dim dt As DataTable = SQL.Sql2DataTable("SELECT [Email] FROM pt_t_ugyfel WHERE [id]=" & usrcmb_Ugyfel.SelectedValue & " AND COALESCE([Email],'')<>'' LIMIT 1")
+            Dim dt As DataTable = SQL.Sql2DataTableP("SELECT [Email] FROM pt_t_ugyfel WHERE [id]=? AND COALESCE([Email],'')<>'' LIMIT 1", {usrcmb_Ugyfel.SelectedValue})
             If dt.Rows.Count = 1 Then pt_dokuemail.EgyDokumentumKuldeseEmailben(nPt_doku_iktatas_id, Strim(dt.Rows(0)("Email")), Nothing, lFajlok, False, "Dokumentumát iktattuk.")
         End If
     End Sub

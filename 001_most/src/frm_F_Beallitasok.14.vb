@@ -176,13 +176,13 @@ Partial Public Class frm_F_Beallitasok
     ''' </summary>
     Private Sub WebaruhazMentese(f As frm_F_Beallitasok_WebaruhazAdatlap, nID As Integer)
         Dim c As String = IIf(nID > 0, "UPDATE pt_t_webaruhaz SET ", "INSERT INTO pt_t_webaruhaz SET ") &
-                          "[Webáruház elnevezése]='" & pt.SqlT(f.txt_WebaruhazElnevezese.Text) & "',[UNAS Username]='" & pt.SqlT(f.txt_WebaruhazUnasUsername.Text) & "'," &
-                          "[UNAS PasswordCrypt]='" & pt.SqlT(f.txt_WebaruhazUnasPasswordCrypt.Text) & "',[UNAS ShopId]='" & pt.SqlT(f.txt_WebaruhazUnasShopId.Text) & "'," &
-                          "[UNAS AuthCode]='" & pt.SqlT(f.txt_WebaruhazUnasAuthCode.Text) & "',[Induló dátum]='" & pt.SQL.SqlDatum(f.dtp_InduloDatum.Value) & "'," &
-                          "[Alapértelmezett]=" & pt.CheckState2SqlBool(f.chk_Alapertelmezett.CheckState) & IIf(nID > 0, " WHERE [id]=" & nID, "")
+                          "[Webáruház elnevezése]=?,[UNAS Username]=?,[UNAS PasswordCrypt]=?,[UNAS ShopId]=?,[UNAS AuthCode]=?,[Induló dátum]=?,[Alapértelmezett]=?" & IIf(nID > 0, " WHERE [id]=?", "")
+        Dim aErtekek As New List(Of Object) From {pt.Strim(f.txt_WebaruhazElnevezese.Text), pt.Strim(f.txt_WebaruhazUnasUsername.Text), pt.Strim(f.txt_WebaruhazUnasPasswordCrypt.Text),
+                          pt.Strim(f.txt_WebaruhazUnasShopId.Text), pt.Strim(f.txt_WebaruhazUnasAuthCode.Text), f.dtp_InduloDatum.Value.Date, f.chk_Alapertelmezett.CheckState = CheckState.Checked}
+        If nID > 0 Then aErtekek.Add(nID)
         pt.SQL.BeginTransaction(f.Text)
         If f.chk_Alapertelmezett.Checked Then pt.SQL.Add2Transaction("UPDATE pt_t_webaruhaz SET [Alapértelmezett]=FALSE WHERE [Alapértelmezett]=TRUE")
-        pt.SQL.Add2Transaction(c)
+        pt.SQL.Add2TransactionP(c, aErtekek.ToArray)
         If pt.SQL.EndTransaction() Then WebaruhazakFeltoltese()
     End Sub
 
@@ -195,7 +195,7 @@ Partial Public Class frm_F_Beallitasok
     Private Sub lnk_WebaruhazModositas_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnk_WebaruhazModositas.LinkClicked
         Dim nID As Integer = pt.GridId(grd_Webaruhazak)
         If nID <= 0 Then Exit Sub
-        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT * FROM pt_t_webaruhaz WHERE [id]=" & nID & " LIMIT 1", False, Nothing)
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT * FROM pt_t_webaruhaz WHERE [id]=? LIMIT 1", {nID}, False)
         If dt.Rows.Count = 0 Then Exit Sub
         Dim f As New frm_F_Beallitasok_WebaruhazAdatlap
         f.Text = lnk_WebaruhazModositas.Text
@@ -214,7 +214,7 @@ Partial Public Class frm_F_Beallitasok
         Dim nID As Integer = pt.GridId(grd_Webaruhazak)
         If nID <= 0 Then Exit Sub
         If pt_MsgBox.MsgBox(pt.K(ToolTip1.GetToolTip(lnk_WebaruhazTorles)), MsgBoxStyle.YesNo + MsgBoxStyle.Question, Me.Text) <> MsgBoxResult.Yes Then Exit Sub
-        pt.SQL.Sql2Execute("DELETE FROM pt_t_webaruhaz WHERE [id]=" & nID)
+        pt.SQL.Sql2ExecuteP("DELETE FROM pt_t_webaruhaz WHERE [id]=?", {nID})
         WebaruhazakFeltoltese()
     End Sub
 

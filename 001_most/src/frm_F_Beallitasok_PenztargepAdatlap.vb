@@ -12,7 +12,7 @@ Public Class frm_F_Beallitasok_PenztargepAdatlap
         pt.SQL.Sql2ComboBox("SELECT [Árkategória],[id] FROM pt_t_arkategoria_csoport ORDER BY [Árkategória]", cmb_Arkategoria, Nothing, True, "", "Nincs")
         pct_Logo.Tag = ""
         If nID <= 0 Then Exit Sub
-        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT * FROM pt_t_penztargep WHERE [id]=" & nID & " LIMIT 1")
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT * FROM pt_t_penztargep WHERE [id]=? LIMIT 1", {nID})
         If dt.Rows.Count = 0 Then Exit Sub
         With dt.Rows(0)
             txt_PenztargepNeve.Text = pt.Strim(.Item("Pénztárgép elnevezése"))

@@ -81,13 +81,13 @@ Partial Public Class frm_M_BizonylatMuveletek
     ''' lekérdezése és rögzítése. A "-" azonosítójú (nem beküldendő) számlák kimaradnak.
     ''' </summary>
     Private Sub NavOnlineSzamlakStatuszFrissitese()
-        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT pt_m_bizonylat_fej.[id],pt_m_bizonylat_fej.[NAV Online Számla TransactionID] FROM pt_m_bizonylat_fej " &
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT pt_m_bizonylat_fej.[id],pt_m_bizonylat_fej.[NAV Online Számla TransactionID] FROM pt_m_bizonylat_fej " &
                                                    "LEFT JOIN pt_t_bizonylat_tombok ON pt_t_bizonylat_tombok.[id]=pt_m_bizonylat_fej.[pt_t_bizonylat_tombok_id] " &
-                                                   "WHERE pt_m_bizonylat_fej.[pt_x_bizonylattipus_id]=" & pt.Biztip.Szamla & " AND pt_m_bizonylat_fej.[tmp]=FALSE " &
+                                                   "WHERE pt_m_bizonylat_fej.[pt_x_bizonylattipus_id]=? AND pt_m_bizonylat_fej.[tmp]=FALSE " &
                                                    "AND pt_m_bizonylat_fej.[PTSZ programból átvett bizonylat]=FALSE AND pt_t_bizonylat_tombok.[Bizonylatnyilvántartó üzemmód]=FALSE " &
-                                                   "AND pt_m_bizonylat_fej.[Kelt]>='" & pt.SQL.SqlDatum(New Date(2018, 7, 1)) & "' " &
+                                                   "AND pt_m_bizonylat_fej.[Kelt]>=? " &
                                                    "AND COALESCE(pt_m_bizonylat_fej.[NAV Online Számla invoiceStatus],'')<>'DONE' " &
-                                                   "AND COALESCE(pt_m_bizonylat_fej.[NAV Online Számla TransactionID],'')<>'-' ORDER BY pt_m_bizonylat_fej.[id]", False, Nothing)
+                                                   "AND COALESCE(pt_m_bizonylat_fej.[NAV Online Számla TransactionID],'')<>'-' ORDER BY pt_m_bizonylat_fej.[id]", {pt.Biztip.Szamla, New Date(2018, 7, 1)}, False)
         If dt.Rows.Count = 0 Then
             pt_MsgBox.MsgBox("Nincs nyitott (nem DONE státuszú) számla.", MsgBoxStyle.Information, ÖsszesNeToolStripMenuItem.Text)
             Exit Sub
@@ -111,7 +111,7 @@ Partial Public Class frm_M_BizonylatMuveletek
                 End If
                 Dim cStatus As String = pt.Strim(nav.queryTransactionStatus(cTranz), "", False)
                 If cStatus = "" Then nHiba += 1 : Continue For
-                pt.SQL.Sql2Execute("UPDATE pt_m_bizonylat_fej SET [NAV Online Számla invoiceStatus]='" & pt.SqlT(cStatus) & "',[NAV Online Számla invoiceStatus utoljára frissítve]=NOW() WHERE [id]=" & CInt(r("id")))
+                pt.SQL.Sql2ExecuteP("UPDATE pt_m_bizonylat_fej SET [NAV Online Számla invoiceStatus]=?,[NAV Online Számla invoiceStatus utoljára frissítve]=NOW() WHERE [id]=?", {cStatus, CInt(r("id"))})
                 If pt.UA(cStatus) = "DONE" Then nDone += 1
             Catch ex As Exception
                 nHiba += 1

@@ -84,7 +84,7 @@ Partial Public Class frm_M_BizonylatMuveletek
     Private Sub BizonylatMódosításaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BizonylatMódosításaToolStripMenuItem.Click
         Dim nPt_m_bizonylat_fej_id As Integer = Get_pt_m_bizonylat_fej_id()
         If nPt_m_bizonylat_fej_id <= 0 Then Exit Sub
-        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT [pt_t_bizonylat_tombok_id] FROM pt_m_bizonylat_fej WHERE [id]=" & nPt_m_bizonylat_fej_id & " LIMIT 1", False, Nothing)
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT [pt_t_bizonylat_tombok_id] FROM pt_m_bizonylat_fej WHERE [id]=? LIMIT 1", {nPt_m_bizonylat_fej_id}, False)
         If dt.Rows.Count = 0 Then Exit Sub
         Dim frm As New frm_M_UjBizonylatRogzitese
         frm.lModositasMod = True
@@ -103,26 +103,25 @@ Partial Public Class frm_M_BizonylatMuveletek
     Private Sub MennyiségMódosításaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MennyiségMódosításaToolStripMenuItem.Click
         Dim nTetelId As Integer = UsrGrd_TetelesMegjelenites.GetID("id")
         If nTetelId <= 0 Then Exit Sub
-        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT [Tétel megnevezés],[Mennyiség],[Forrás pt_t_raktarak_id],[pt_t_tetel_id],[Lejárati dátum],[LOT szám],[pt_m_bizonylat_fej_id] FROM pt_m_bizonylat_tetel WHERE [id]=" & nTetelId & " LIMIT 1", False, Nothing)
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT [Tétel megnevezés],[Mennyiség],[Forrás pt_t_raktarak_id],[pt_t_tetel_id],[Lejárati dátum],[LOT szám],[pt_m_bizonylat_fej_id] FROM pt_m_bizonylat_tetel WHERE [id]=? LIMIT 1", {nTetelId}, False)
         If dt.Rows.Count = 0 Then Exit Sub
         Dim nRegi As Decimal = pt.Sval(dt.Rows(0)("Mennyiség"))
         Dim cUj As String = InputBox(pt.Strim(dt.Rows(0)("Tétel megnevezés"), "", False) & vbCrLf & pt_dic.x("Új mennyiség") & ":", MennyiségMódosításaToolStripMenuItem.Text, CStr(nRegi))
         If pt.Strim(cUj, "", False) = "" Then Exit Sub
         Dim nUj As Decimal = pt.Sval(cUj)
         If nUj = nRegi Then Exit Sub
-        Dim q As String = pt.SqlSzam(nUj, False)
 
         pt.Dolgozom(Me, True)
         pt.SQL.BeginTransaction(MennyiségMódosításaToolStripMenuItem.Text)
-        pt.SQL.Add2Transaction("UPDATE pt_m_bizonylat_tetel SET [Mennyiség]=" & q & ",[Mennyiség módosítva]=TRUE" &
-                               ",[Tétel nettó érték]=ROUND([Tétel nettó egységár]*" & q & ",2),[Tétel bruttó érték]=ROUND([Tétel bruttó egységár]*" & q & ",2)" &
-                               ",[Tétel ÁFA érték]=ROUND([Tétel bruttó egységár]*" & q & ",2)-ROUND([Tétel nettó egységár]*" & q & ",2)" &
-                               ",[Tétel nettó érték HUF]=CASE WHEN [Mennyiség]<>0 THEN ROUND([Tétel nettó érték HUF]*" & q & "/[Mennyiség],2) ELSE 0 END" &
-                               ",[Tétel bruttó érték HUF]=CASE WHEN [Mennyiség]<>0 THEN ROUND([Tétel bruttó érték HUF]*" & q & "/[Mennyiség],2) ELSE 0 END" &
-                               ",[Tétel nettó érték KV]=CASE WHEN [Mennyiség]<>0 THEN ROUND([Tétel nettó érték KV]*" & q & "/[Mennyiség],2) ELSE 0 END" &
-                               ",[Tétel ÁFA érték KV]=CASE WHEN [Mennyiség]<>0 THEN ROUND([Tétel ÁFA érték KV]*" & q & "/[Mennyiség],2) ELSE 0 END" &
-                               ",[Tétel bruttó érték KV]=CASE WHEN [Mennyiség]<>0 THEN ROUND([Tétel bruttó érték KV]*" & q & "/[Mennyiség],2) ELSE 0 END" &
-                               " WHERE [id]=" & nTetelId)
+        pt.SQL.Add2TransactionP("UPDATE pt_m_bizonylat_tetel SET [Mennyiség]=?,[Mennyiség módosítva]=TRUE" &
+                               ",[Tétel nettó érték]=ROUND([Tétel nettó egységár]*?,2),[Tétel bruttó érték]=ROUND([Tétel bruttó egységár]*?,2)" &
+                               ",[Tétel ÁFA érték]=ROUND([Tétel bruttó egységár]*?,2)-ROUND([Tétel nettó egységár]*?,2)" &
+                               ",[Tétel nettó érték HUF]=CASE WHEN [Mennyiség]<>0 THEN ROUND([Tétel nettó érték HUF]*?/[Mennyiség],2) ELSE 0 END" &
+                               ",[Tétel bruttó érték HUF]=CASE WHEN [Mennyiség]<>0 THEN ROUND([Tétel bruttó érték HUF]*?/[Mennyiség],2) ELSE 0 END" &
+                               ",[Tétel nettó érték KV]=CASE WHEN [Mennyiség]<>0 THEN ROUND([Tétel nettó érték KV]*?/[Mennyiség],2) ELSE 0 END" &
+                               ",[Tétel ÁFA érték KV]=CASE WHEN [Mennyiség]<>0 THEN ROUND([Tétel ÁFA érték KV]*?/[Mennyiség],2) ELSE 0 END" &
+                               ",[Tétel bruttó érték KV]=CASE WHEN [Mennyiség]<>0 THEN ROUND([Tétel bruttó érték KV]*?/[Mennyiség],2) ELSE 0 END" &
+                               " WHERE [id]=?", {nUj, nUj, nUj, nUj, nUj, nUj, nUj, nUj, nUj, nUj, nTetelId})
         If pt.Sval(dt.Rows(0)("Forrás pt_t_raktarak_id")) > 0 Then
             pt_raktar.KeszletModosit(CInt(dt.Rows(0)("Forrás pt_t_raktarak_id")), CInt(dt.Rows(0)("pt_t_tetel_id")), -(nUj - nRegi), Nothing,
                                      IIf(IsDBNull(dt.Rows(0)("Lejárati dátum")), Nothing, dt.Rows(0)("Lejárati dátum")), pt.Strim(dt.Rows(0)("LOT szám"), "", False))
@@ -190,7 +189,7 @@ Partial Public Class frm_M_BizonylatMuveletek
         Dim db As Integer = 0
         pt.Dolgozom(Me, True)
         For Each nId As Integer In aId
-            Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT [pt_t_ugyfel_id] FROM pt_m_bizonylat_fej WHERE [id]=" & nId & " LIMIT 1", False, Nothing)
+            Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT [pt_t_ugyfel_id] FROM pt_m_bizonylat_fej WHERE [id]=? LIMIT 1", {nId}, False)
             If dt.Rows.Count = 0 Then Continue For
             If ESz.EszamlaElkeszitEsKuldEmalben(nId, Split(pt.UgyfelEszamlaEmailCime(dt.Rows(0)("pt_t_ugyfel_id")), ";"), True) Then db += 1
         Next

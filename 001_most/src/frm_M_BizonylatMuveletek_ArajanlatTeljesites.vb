@@ -14,7 +14,7 @@ Public Class frm_M_BizonylatMuveletek_ArajanlatTeljesites
     Private lLoaded As Boolean = False
 
     Private Sub frm_M_BizonylatMuveletek_ArajanlatTeljesites_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        dtForras = pt.SQL.Sql2DataTable("SELECT [Bizonylat sorszám],[Ügyfél neve],[Pénznem],[pt_x_bizonylattipus_id],[Teljesíthető] FROM pt_m_bizonylat_fej WHERE [id]=" & aPt_m_bizonylat_fej_id(0) & " LIMIT 1")
+        dtForras = pt.SQL.Sql2DataTableP("SELECT [Bizonylat sorszám],[Ügyfél neve],[Pénznem],[pt_x_bizonylattipus_id],[Teljesíthető] FROM pt_m_bizonylat_fej WHERE [id]=? LIMIT 1", {aPt_m_bizonylat_fej_id(0)})
         If dtForras.Rows.Count = 0 Then Exit Sub
         lbl_Forras.Text = pt.Biztip2Nev(dtForras.Rows(0)("pt_x_bizonylattipus_id")) & ": " & pt.Strim(dtForras.Rows(0)("Bizonylat sorszám")) & "   " & pt.Strim(dtForras.Rows(0)("Ügyfél neve"))
         ' Teljesítéskor a forrással azonos típusú tömb nem választható.
@@ -46,7 +46,7 @@ Public Class frm_M_BizonylatMuveletek_ArajanlatTeljesites
     ''' </summary>
     Private Sub cmb_CelTomb_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmb_CelTomb.SelectedIndexChanged
         If Not lLoaded Or lOsszekapcsolva Then Exit Sub
-        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT [Pénznem] FROM pt_t_bizonylat_tombok WHERE [id]=" & pt.Sval(cmb_CelTomb.SelectedValue) & " LIMIT 1")
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT [Pénznem] FROM pt_t_bizonylat_tombok WHERE [id]=? LIMIT 1", {CInt(pt.Sval(cmb_CelTomb.SelectedValue))})
         If dt.Rows.Count = 1 AndAlso pt.UA(dt.Rows(0)("Pénznem")) <> pt.UA(dtForras.Rows(0)("Pénznem")) Then
             nud_Arfolyam.Enabled = True
             nud_Arfolyam.Value = CDec(Math.Max(pt.ArfolyamAdatbazisbol(dt.Rows(0)("Pénznem"), Now, dtForras.Rows(0)("Pénznem"), True), 0.0001))
@@ -64,7 +64,7 @@ Public Class frm_M_BizonylatMuveletek_ArajanlatTeljesites
     Private Sub cmd_Rendben_Click(sender As Object, e As EventArgs) Handles cmd_Rendben.Click
         ErrorProvider1.Clear()
         If lOsszekapcsolva And chk_Teljesitheto.CheckState <> CheckState.Indeterminate Then
-            pt.SQL.Sql2Execute("UPDATE pt_m_bizonylat_fej SET [Teljesíthető]=" & pt.CheckState2SqlBool(chk_Teljesitheto.CheckState) & " WHERE [id]=" & aPt_m_bizonylat_fej_id(0))
+            pt.SQL.Sql2ExecuteP("UPDATE pt_m_bizonylat_fej SET [Teljesíthető]=? WHERE [id]=?", {chk_Teljesitheto.CheckState = CheckState.Checked, aPt_m_bizonylat_fej_id(0)})
             Me.DialogResult = Windows.Forms.DialogResult.OK
             Me.Close()
             Exit Sub

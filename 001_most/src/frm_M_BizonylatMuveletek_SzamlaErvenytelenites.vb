@@ -10,7 +10,7 @@ Public Class frm_M_BizonylatMuveletek_SzamlaErvenytelenites
     Private dtFej As DataTable
 
     Private Sub frm_M_BizonylatMuveletek_SzamlaErvenytelenites_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        dtFej = pt.SQL.Sql2DataTable("SELECT * FROM pt_m_bizonylat_fej WHERE [id]=" & nPt_m_bizonylat_fej_id & " LIMIT 1")
+        dtFej = pt.SQL.Sql2DataTableP("SELECT * FROM pt_m_bizonylat_fej WHERE [id]=? LIMIT 1", {nPt_m_bizonylat_fej_id})
         If dtFej.Rows.Count = 0 Then Exit Sub
         With dtFej.Rows(0)
             lbl_Bizonylat.Text = pt_dic.x("Sorszám") & ": " & pt.Strim(.Item("Bizonylat sorszám")) & "   " & pt.Strim(.Item("Ügyfél neve"))
@@ -36,7 +36,7 @@ Public Class frm_M_BizonylatMuveletek_SzamlaErvenytelenites
     Private Sub cmd_Rendben_Click(sender As Object, e As EventArgs) Handles cmd_Rendben.Click
         On Error GoTo hiba
         ErrorProvider1.Clear()
-        dtFej = pt.SQL.Sql2DataTable("SELECT * FROM pt_m_bizonylat_fej WHERE [id]=" & nPt_m_bizonylat_fej_id & " LIMIT 1")
+        dtFej = pt.SQL.Sql2DataTableP("SELECT * FROM pt_m_bizonylat_fej WHERE [id]=? LIMIT 1", {nPt_m_bizonylat_fej_id})
         If dtFej.Rows.Count = 0 Then Exit Sub
         If pt.BVal(dtFej.Rows(0)("Érvénytelen")) Then
             pt_MsgBox.MsgBox(pt_dic.x("Az érvénytelenítésre kijelölt bizonylat már érvénytelenítve van!"), MsgBoxStyle.Exclamation, Me.Text)
@@ -53,23 +53,23 @@ Public Class frm_M_BizonylatMuveletek_SzamlaErvenytelenites
         ' Ellentétes előjelű tételek, az eredeti forrásraktárával.
         Dim nUj As Integer = pt.Bizonylatmasolasa(nPt_m_bizonylat_fej_id, nTombId, False, "", 0, -1)
         If nUj <= 0 Then GoTo vege
-        pt.SQL.Sql2Execute("UPDATE pt_m_bizonylat_tetel SET [Tétel nettó érték KV]=-[Tétel nettó érték KV],[Tétel ÁFA érték KV]=-[Tétel ÁFA érték KV],[Tétel bruttó érték KV]=-[Tétel bruttó érték KV] WHERE [pt_m_bizonylat_fej_id]=" & nUj)
+        pt.SQL.Sql2ExecuteP("UPDATE pt_m_bizonylat_tetel SET [Tétel nettó érték KV]=-[Tétel nettó érték KV],[Tétel ÁFA érték KV]=-[Tétel ÁFA érték KV],[Tétel bruttó érték KV]=-[Tétel bruttó érték KV] WHERE [pt_m_bizonylat_fej_id]=?", {nUj})
 
         pt.SQL.BeginTransaction(pt.R(Me.Text))
         pt.BizonylatNettoAfaBruttoErteke(nUj, 0, 0, 0, True)
-        pt.SQL.Add2Transaction("UPDATE pt_m_bizonylat_fej SET [Érvénytelenített számla pt_m_bizonylat_fej_id]=" & nPt_m_bizonylat_fej_id & "," &
+        pt.SQL.Add2TransactionP("UPDATE pt_m_bizonylat_fej SET [Érvénytelenített számla pt_m_bizonylat_fej_id]=?," &
                                "[Bizonylat nettó érték HUF]=-[Bizonylat nettó érték HUF],[Bizonylat bruttó érték HUF]=-[Bizonylat bruttó érték HUF]," &
                                "[Bizonylat nettó érték KV]=-[Bizonylat nettó érték KV],[Bizonylat ÁFA érték KV]=-[Bizonylat ÁFA érték KV],[Bizonylat bruttó érték KV]=-[Bizonylat bruttó érték KV]," &
-                               "[Teljesítés dátuma]='" & pt.SQL.SqlDatum(IIf(dtp_ErvSzamlaTeljDatuma.Checked, dtp_ErvSzamlaTeljDatuma.Value, dtFej.Rows(0)("Teljesítés dátuma")), False, False) & "' " &
-                               "WHERE [id]=" & nUj)
+                               "[Teljesítés dátuma]=? WHERE [id]=?",
+                               {nPt_m_bizonylat_fej_id, CDate(IIf(dtp_ErvSzamlaTeljDatuma.Checked, dtp_ErvSzamlaTeljDatuma.Value, dtFej.Rows(0)("Teljesítés dátuma"))).Date, nUj})
         Dim cSorszam As String = pt.KovetkezoBizonylatSorszamKiirasa(nTombId, nUj, Now)
-        pt.SQL.Add2Transaction("UPDATE pt_m_bizonylat_fej SET [Érvénytelen]=TRUE,[Érvénytelenítés dátuma]=NOW(),[Érvénytelenítette pt_t_felhasznalo_id]=" & pt.dtPt_v_t_felhasznalo.Rows(0)("id") & " WHERE [id]=" & nPt_m_bizonylat_fej_id)
+        pt.SQL.Add2TransactionP("UPDATE pt_m_bizonylat_fej SET [Érvénytelen]=TRUE,[Érvénytelenítés dátuma]=NOW(),[Érvénytelenítette pt_t_felhasznalo_id]=? WHERE [id]=?", {pt.dtPt_v_t_felhasznalo.Rows(0)("id"), nPt_m_bizonylat_fej_id})
         If chk_LegyenKifizetettAllapotu.Enabled And chk_LegyenKifizetettAllapotu.CheckState = CheckState.Checked Then
             ' Az eredeti hátraléka és az érvénytelenítő teljes (negatív) értéke kifizetésként kerül be.
-            Dim dtK As DataTable = pt.SQL.Sql2DataTableTranzakcioban("SELECT SUM([Kifizetett összeg]) FROM pt_m_bizonylat_kifizetett_osszegek WHERE [pt_m_bizonylat_fej_id]=" & nPt_m_bizonylat_fej_id)
+            Dim dtK As DataTable = pt.SQL.Sql2DataTableTranzakciobanP("SELECT SUM([Kifizetett összeg]) FROM pt_m_bizonylat_kifizetett_osszegek WHERE [pt_m_bizonylat_fej_id]=?", {nPt_m_bizonylat_fej_id})
             Dim nHatralek As Double = Math.Round(nBrutto - pt.Sval(dtK.Rows(0)(0)), 2)
-            If nHatralek <> 0 Then pt.SQL.Add2Transaction("INSERT INTO pt_m_bizonylat_kifizetett_osszegek SET [pt_m_bizonylat_fej_id]=" & nPt_m_bizonylat_fej_id & ",[Kifizetett összeg]=" & pt.SqlSzam(nHatralek, False) & ",[Kifizetetés dátuma]='" & pt.SQL.SqlDatum(Now, False, False) & "'")
-            pt.SQL.Add2Transaction("INSERT INTO pt_m_bizonylat_kifizetett_osszegek SET [pt_m_bizonylat_fej_id]=" & nUj & ",[Kifizetett összeg]=" & pt.SqlSzam(-nBrutto, False) & ",[Kifizetetés dátuma]='" & pt.SQL.SqlDatum(Now, False, False) & "'")
+            If nHatralek <> 0 Then pt.SQL.Add2TransactionP("INSERT INTO pt_m_bizonylat_kifizetett_osszegek SET [pt_m_bizonylat_fej_id]=?,[Kifizetett összeg]=?,[Kifizetetés dátuma]=?", {nPt_m_bizonylat_fej_id, nHatralek, Today})
+            pt.SQL.Add2TransactionP("INSERT INTO pt_m_bizonylat_kifizetett_osszegek SET [pt_m_bizonylat_fej_id]=?,[Kifizetett összeg]=?,[Kifizetetés dátuma]=?", {nUj, -nBrutto, Today})
         End If
         Dim nPenztarBizId As Integer = 0
         If lKpMozgas Then
@@ -90,7 +90,7 @@ Public Class frm_M_BizonylatMuveletek_SzamlaErvenytelenites
         If chk_LegyenKifizetettAllapotu.Enabled And chk_LegyenKifizetettAllapotu.CheckState = CheckState.Checked Then pt.Bizonylathoz_EmlekeztetoTorlese(nPt_m_bizonylat_fej_id)
         ' A készlet az ellentétes előjelű tételekkel visszavételezésre kerül.
         If pt.VanIlyenModul(40) Then
-            If pt.SQL.Sql2DataTable("SELECT [id] FROM pt_m_bizonylat_tetel WHERE [pt_m_bizonylat_fej_id]=" & nUj & " AND [Forrás pt_t_raktarak_id]>0 LIMIT 1").Rows.Count > 0 Then pt_raktar.BizonylatTeleteivelKeszletModoitasa(nUj)
+            If pt.SQL.Sql2DataTableP("SELECT [id] FROM pt_m_bizonylat_tetel WHERE [pt_m_bizonylat_fej_id]=? AND [Forrás pt_t_raktarak_id]>0 LIMIT 1", {nUj}).Rows.Count > 0 Then pt_raktar.BizonylatTeleteivelKeszletModoitasa(nUj)
         End If
         If nPenztarBizId > 0 Then pt_PenztarbizonylatNyomtatasa.PenztarbizonylatNyomtatasa(nPenztarBizId, False)
         If dtFej.Rows(0)("pt_x_bizonylattipus_id") = pt.Biztip.Szamla And pt.SzamlakibocstoNavOnlineSzamlaAlanya And Not pt.lDemo Then

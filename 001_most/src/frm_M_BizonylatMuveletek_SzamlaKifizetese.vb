@@ -23,7 +23,7 @@ Public Class frm_M_BizonylatMuveletek_SzamlaKifizetese
 
     Private Sub frm_M_BizonylatMuveletek_SzamlaKifizetese_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         nFejId = IIf(cFej_Id_Mezo_neve = "pt_bejovoszamla_fej_id", nPt_bejovoszamla_fej_id, nPt_m_bizonylat_fej_id)
-        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT [Bizonylat sorszám],[Pénznem],[Bizonylat bruttó érték] FROM " & FejTablaNeve() & " WHERE [id]=" & nFejId & " LIMIT 1")
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT [Bizonylat sorszám],[Pénznem],[Bizonylat bruttó érték] FROM " & FejTablaNeve() & " WHERE [id]=? LIMIT 1", {nFejId})
         If dt.Rows.Count = 1 Then
             nBrutto = pt.Sval(dt.Rows(0)("Bizonylat bruttó érték"))
             lbl_Sorszam.Text = pt_dic.x("Sorszám") & ": " & pt.Strim(dt.Rows(0)("Bizonylat sorszám"))
@@ -35,7 +35,7 @@ Public Class frm_M_BizonylatMuveletek_SzamlaKifizetese
     End Sub
 
     Private Function EddigKifizetve() As Double
-        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT SUM([Kifizetett összeg]) FROM " & cTabla_neve & " WHERE [" & cFej_Id_Mezo_neve & "]=" & nFejId)
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT SUM([Kifizetett összeg]) FROM " & cTabla_neve & " WHERE [" & cFej_Id_Mezo_neve & "]=?", {nFejId})
         Return pt.Sval(dt.Rows(0)(0))
     End Function
 
@@ -49,7 +49,7 @@ Public Class frm_M_BizonylatMuveletek_SzamlaKifizetese
         Dim nId As Integer = pt.GridId(grd_Kifizetesek)
         If nId <= 0 Then Exit Sub
         If pt_MsgBox.MsgBox(pt_dic.x("Kijelölt kifizetés törlése?"), MsgBoxStyle.YesNo + MsgBoxStyle.Question, Me.Text) <> MsgBoxResult.Yes Then Exit Sub
-        pt.SQL.Sql2Execute("DELETE FROM " & cTabla_neve & " WHERE [id]=" & nId & " AND [" & cFej_Id_Mezo_neve & "]=" & nFejId)
+        pt.SQL.Sql2ExecuteP("DELETE FROM " & cTabla_neve & " WHERE [id]=? AND [" & cFej_Id_Mezo_neve & "]=?", {nId, nFejId})
         lModositva = True
         Frissites()
     End Sub
@@ -66,9 +66,8 @@ Public Class frm_M_BizonylatMuveletek_SzamlaKifizetese
             pt.SetError(nud_Osszeg, ErrorProvider1, pt_dic.x("Nem lehet nulla!"))
             Exit Sub
         End If
-        pt.SQL.Sql2Execute("INSERT INTO " & cTabla_neve & " SET [" & cFej_Id_Mezo_neve & "]=" & nFejId & "," &
-                           "[Kifizetett összeg]=" & pt.SqlSzam(nud_Osszeg.Value, False) & "," &
-                           "[Kifizetetés dátuma]='" & pt.SQL.SqlDatum(dtp_Datum.Value, False, False) & "'", False, -1, True, 60, -1, "", "id")
+        pt.SQL.Sql2ExecuteP("INSERT INTO " & cTabla_neve & " SET [" & cFej_Id_Mezo_neve & "]=?,[Kifizetett összeg]=?,[Kifizetetés dátuma]=?",
+                           {nFejId, nud_Osszeg.Value, dtp_Datum.Value.Date}, False, -1, True, 60, -1, "", "id")
         ' A kifizetett kimenő számla fizetési emlékeztetője törlődik.
         If cFej_Id_Mezo_neve = "pt_m_bizonylat_fej_id" AndAlso Math.Round(nBrutto - EddigKifizetve(), 2) = 0 Then pt.Bizonylathoz_EmlekeztetoTorlese(nFejId)
         Me.DialogResult = Windows.Forms.DialogResult.OK

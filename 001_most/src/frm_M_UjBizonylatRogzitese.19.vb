@@ -29,7 +29,7 @@ Partial Public Class frm_M_UjBizonylatRogzitese
     ''' </summary>
     Private Sub cmb_Penznem_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmb_Penznem.SelectedIndexChanged
         If Sval(cmb_Penznem.SelectedValue) <= 0 Then Exit Sub
-        dtPt_t_penznemekesbankszamlak = SQL.Sql2DataTable("SELECT * FROM pt_t_penznemekesbankszamlak WHERE [id]=" & Sval(cmb_Penznem.SelectedValue) & " LIMIT 1", False, Nothing)
+        dtPt_t_penznemekesbankszamlak = SQL.Sql2DataTableP("SELECT * FROM pt_t_penznemekesbankszamlak WHERE [id]=? LIMIT 1", {CInt(Sval(cmb_Penznem.SelectedValue))}, False)
         If dtPt_t_penznemekesbankszamlak.Rows.Count = 0 Then dtPt_t_penznemekesbankszamlak = Nothing : Exit Sub
         FejlecLetrehozasaVagyModositasa()
     End Sub
@@ -38,8 +38,8 @@ Partial Public Class frm_M_UjBizonylatRogzitese
     ''' A tömb és a bizonylattípus adatainak újraolvasása a tömb azonosítója alapján.
     ''' </summary>
     Private Sub pt_t_bizonylat_tombok_id_Fill()
-        dtPt_t_bizonylat_tombok = SQL.Sql2DataTable("SELECT * FROM pt_t_bizonylat_tombok WHERE [id]=" & nPt_t_bizonylat_tombok_id & " LIMIT 1", False, Nothing)
-        dtPt_x_bizonylattipus = SQL.Sql2DataTable("SELECT * FROM pt_x_bizonylattipus WHERE [id]=" & dtPt_t_bizonylat_tombok.Rows(0)("pt_x_bizonylattipus_id") & " LIMIT 1", False, Nothing)
+        dtPt_t_bizonylat_tombok = SQL.Sql2DataTableP("SELECT * FROM pt_t_bizonylat_tombok WHERE [id]=? LIMIT 1", {nPt_t_bizonylat_tombok_id}, False)
+        dtPt_x_bizonylattipus = SQL.Sql2DataTableP("SELECT * FROM pt_x_bizonylattipus WHERE [id]=? LIMIT 1", {dtPt_t_bizonylat_tombok.Rows(0)("pt_x_bizonylattipus_id")}, False)
     End Sub
 
     ''' <summary>
@@ -66,9 +66,10 @@ Partial Public Class frm_M_UjBizonylatRogzitese
     ''' bizonylat összes ilyen sora) mennyiségnyi gyári számmal rendelkeznek-e; ha nem, jelzi a tételt.
     ''' </summary>
     Private Function GyariSzamAdatokRendben(nPt_m_bizonylat_tetel_id As Integer) As Boolean
-        Dim dt As DataTable = SQL.Sql2DataTable("SELECT [Tétel megnevezés],[Mennyiség],(SELECT COUNT(*) FROM pt_m_bizonylat_tetel_gyariszam WHERE pt_m_bizonylat_tetel_gyariszam.[pt_m_bizonylat_tetel_id]=pt_v_m_bizonylat_tetel.[id] AND pt_m_bizonylat_tetel_gyariszam.[Gyári szám]<>'') AS [Megadott gyári számok] " &
-                                                "FROM pt_v_m_bizonylat_tetel WHERE [pt_m_bizonylat_fej_id]=" & nPt_m_bizonylat_fej_id & " AND [Gyári szám használata]=TRUE AND [Forrás pt_t_raktarak_id]>0 " &
-                                                If(nPt_m_bizonylat_tetel_id > 0, "AND [id]=" & nPt_m_bizonylat_tetel_id & " ", "") & "ORDER BY [Sorrend]", False, Nothing)
+        Dim dt As DataTable = SQL.Sql2DataTableP("SELECT [Tétel megnevezés],[Mennyiség],(SELECT COUNT(*) FROM pt_m_bizonylat_tetel_gyariszam WHERE pt_m_bizonylat_tetel_gyariszam.[pt_m_bizonylat_tetel_id]=pt_v_m_bizonylat_tetel.[id] AND pt_m_bizonylat_tetel_gyariszam.[Gyári szám]<>'') AS [Megadott gyári számok] " &
+                                                "FROM pt_v_m_bizonylat_tetel WHERE [pt_m_bizonylat_fej_id]=? AND [Gyári szám használata]=TRUE AND [Forrás pt_t_raktarak_id]>0 " &
+                                                If(nPt_m_bizonylat_tetel_id > 0, "AND [id]=? ", "") & "ORDER BY [Sorrend]",
+                                                If(nPt_m_bizonylat_tetel_id > 0, New Object() {nPt_m_bizonylat_fej_id, nPt_m_bizonylat_tetel_id}, New Object() {nPt_m_bizonylat_fej_id}), False)
         For Each r As DataRow In dt.Rows
             If Sval(r("Megadott gyári számok")) < Math.Abs(Sval(r("Mennyiség"))) Then
                 SetError(cmd_GyariSzamokMegadasa, ErrorProvider1, x("Nincs megadva minden gyári szám") & ": " & Strim(r("Tétel megnevezés"), "", False) &
@@ -103,15 +104,15 @@ Partial Public Class frm_M_UjBizonylatRogzitese
         If ShowForm(f, ToolTip1, Me, FoglalásbólToolStripMenuItem, True, True) <> DialogResult.OK Then Exit Sub
 
         Dim cPenznem As String = SLeft(cmb_Penznem.Text, 3)
-        Dim nSorrend As Integer = Sval(SQL.Sql2DataTable("SELECT MAX([Sorrend]) FROM pt_m_bizonylat_tetel WHERE [pt_m_bizonylat_fej_id]=" & nPt_m_bizonylat_fej_id & " AND [Sorrend]<" & TetelSor.SorrendUtolsoNapokTetele).Rows(0)(0))
+        Dim nSorrend As Integer = Sval(SQL.Sql2DataTableP("SELECT MAX([Sorrend]) FROM pt_m_bizonylat_tetel WHERE [pt_m_bizonylat_fej_id]=? AND [Sorrend]<?", {nPt_m_bizonylat_fej_id, TetelSor.SorrendUtolsoNapokTetele}).Rows(0)(0))
         Dolgozom(Me, True)
         SQL.BeginTransaction(FoglalásbólToolStripMenuItem.Text)
         For Each nFoglalasId As Integer In f.Usr_datagridview1.GetIDFromAllSelectedRows("id")
-            Dim fo As DataRow = SQL.Sql2DataTable("SELECT * FROM pt_gy_keszlet_foglalas WHERE [id]=" & nFoglalasId & " LIMIT 1").Rows(0)
-            Dim dtTetel As DataTable = SQL.Sql2DataTable("SELECT * FROM pt_v_t_tetel WHERE [id]=" & Sval(fo("pt_t_tetel_id")) & " LIMIT 1")
+            Dim fo As DataRow = SQL.Sql2DataTableP("SELECT * FROM pt_gy_keszlet_foglalas WHERE [id]=? LIMIT 1", {nFoglalasId}).Rows(0)
+            Dim dtTetel As DataTable = SQL.Sql2DataTableP("SELECT * FROM pt_v_t_tetel WHERE [id]=? LIMIT 1", {CInt(Sval(fo("pt_t_tetel_id")))})
             If dtTetel.Rows.Count = 0 Then Continue For
             Dim t As DataRow = dtTetel.Rows(0)
-            Dim dtAfa As DataTable = SQL.Sql2DataTable("SELECT * FROM pt_t_afakulcs WHERE [id]=" & Sval(t("pt_t_afakulcs_id")) & " LIMIT 1")
+            Dim dtAfa As DataTable = SQL.Sql2DataTableP("SELECT * FROM pt_t_afakulcs WHERE [id]=? LIMIT 1", {CInt(Sval(t("pt_t_afakulcs_id")))})
             Dim nAfaKulcs As Double = If(dtAfa.Rows.Count = 1, Sval(dtAfa.Rows(0)("ÁFA kulcs")), 0)
             Dim nMennyiseg As Double = Sval(fo("Lefoglalt mennyiség"))
             Dim nNetto As Double = Sval(fo("Kiajánlott nettó ár"))
@@ -121,15 +122,15 @@ Partial Public Class frm_M_UjBizonylatRogzitese
                 nNetto = TetelNettoEladasiEgysegaraBeallitasokSzerint(t("id"), Sval(cmb_Ugyfel.SelectedValue), cPenznem)
             End If
             nSorrend += 1
-            SQL.Add2Transaction("INSERT INTO pt_m_bizonylat_tetel SET [Sorrend]=" & nSorrend & ",[Forrás pt_t_raktarak_id]=" & Sval(fo("pt_t_raktarak_id")) & ",[Kedvezmény szövege]='',[Kedvezmény százalék]=0," &
+            SQL.Add2TransactionP("INSERT INTO pt_m_bizonylat_tetel SET [Sorrend]=?,[Forrás pt_t_raktarak_id]=?,[Kedvezmény szövege]='',[Kedvezmény százalék]=0," &
                                 "[Tétel megnevezés elsődleges]='',[Tétel megnevezés másodlagos]='',[Mértékegység elsődleges]='',[Mértékegység másodlagos]='',[ÁFA neve elsődleges]='',[ÁFA neve másodlagos]=''," &
-                                "[Besorolási szám]='" & SqlT(t("Besorolási szám")) & "',[Vonalkód]='" & SqlT(t("Vonalkód")) & "',[Cikkszám]='" & SqlT(t("Cikkszám")) & "'," &
-                                "[pt_m_bizonylat_fej_id]=" & nPt_m_bizonylat_fej_id & ",[pt_t_tetel_id]=" & t("id") & ",[Tétel megnevezés]='" & SqlT(t("Megnevezés")) & "'," &
-                                "[Megjegyzés]='" & SqlT(Strim(fo("Megjegyzés"), "", False)) & "',[Mértékegység]='" & SqlT(t("Mértékegység")) & "',[pt_t_mennyisegiegyseg_id]=" & Sval(t("pt_t_mennyisegiegyseg_id")) & "," &
-                                "[Mennyiség]=" & SqlSzam(nMennyiseg, False) & ",[Tétel nettó egységár]=" & SqlSzam(nNetto, False) & ",[Tétel bruttó egységár]=" & SqlSzam(Brutto(nNetto, nAfaKulcs), False) & "," &
-                                "[Tétel nettó érték]=" & SqlSzam(nNetto * nMennyiseg, False) & ",[Tétel ÁFA érték]=" & SqlSzam(Afa(nNetto * nMennyiseg, nAfaKulcs), False) & "," &
-                                "[Tétel bruttó érték]=" & SqlSzam(Brutto(nNetto * nMennyiseg, nAfaKulcs), False) & ",[pt_t_afakulcs_id]=" & Sval(t("pt_t_afakulcs_id")) & "," &
-                                "[ÁFA kulcs]=" & SqlSzam(nAfaKulcs, False) & ",[ÁFA neve]='" & SqlT(If(dtAfa.Rows.Count = 1, dtAfa.Rows(0)("ÁFA neve"), "")) & "'", -1, -1, False, "id")
+                                "[Besorolási szám]=?,[Vonalkód]=?,[Cikkszám]=?,[pt_m_bizonylat_fej_id]=?,[pt_t_tetel_id]=?,[Tétel megnevezés]=?," &
+                                "[Megjegyzés]=?,[Mértékegység]=?,[pt_t_mennyisegiegyseg_id]=?,[Mennyiség]=?,[Tétel nettó egységár]=?,[Tétel bruttó egységár]=?," &
+                                "[Tétel nettó érték]=?,[Tétel ÁFA érték]=?,[Tétel bruttó érték]=?,[pt_t_afakulcs_id]=?,[ÁFA kulcs]=?,[ÁFA neve]=?",
+                                {nSorrend, CInt(Sval(fo("pt_t_raktarak_id"))), Strim(t("Besorolási szám")), Strim(t("Vonalkód")), Strim(t("Cikkszám")), nPt_m_bizonylat_fej_id, t("id"), Strim(t("Megnevezés")),
+                                 Strim(fo("Megjegyzés"), "", False), Strim(t("Mértékegység")), CInt(Sval(t("pt_t_mennyisegiegyseg_id"))), nMennyiseg, nNetto, Brutto(nNetto, nAfaKulcs),
+                                 nNetto * nMennyiseg, Afa(nNetto * nMennyiseg, nAfaKulcs), Brutto(nNetto * nMennyiseg, nAfaKulcs), CInt(Sval(t("pt_t_afakulcs_id"))), nAfaKulcs,
+                                 Strim(If(dtAfa.Rows.Count = 1, dtAfa.Rows(0)("ÁFA neve"), ""))}, -1, -1, False, "id")
         Next
         SQL.EndTransaction()
         TeteleketMutat(True)

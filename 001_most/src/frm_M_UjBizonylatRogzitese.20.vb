@@ -8,7 +8,7 @@ Partial Public Class frm_M_UjBizonylatRogzitese
     ''' </summary>
     Private Sub cmb_FizetesiMod_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmb_FizetesiMod.SelectedIndexChanged
         If cmb_FizetesiMod.SelectedIndex < 0 Then Exit Sub
-        Dim dt As DataTable = SQL.Sql2DataTable("SELECT * FROM pt_t_fizetesimod WHERE id=" & Sval(cmb_FizetesiMod.SelectedValue) & " LIMIT 1", False, Nothing)
+        Dim dt As DataTable = SQL.Sql2DataTableP("SELECT * FROM pt_t_fizetesimod WHERE id=? LIMIT 1", {CInt(Sval(cmb_FizetesiMod.SelectedValue))}, False)
         If dt.Rows.Count <> 1 Then Exit Sub
         dtPt_t_fizetesimod = dt
         lKpSzamla = BVal(dt.Rows(0)("Befizetés pénztárba"))
@@ -77,7 +77,7 @@ Partial Public Class frm_M_UjBizonylatRogzitese
     ''' </summary>
     Private Sub frm_M_UjBizonylatRogzitese_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If lModositasMod Or nPt_m_bizonylat_fej_id <= 0 Or e.CloseReason <> CloseReason.UserClosing Then Exit Sub
-        Dim dt As DataTable = SQL.Sql2DataTable("SELECT [tmp],(SELECT COUNT(*) FROM pt_m_bizonylat_tetel WHERE [pt_m_bizonylat_fej_id]=" & nPt_m_bizonylat_fej_id & ") AS [Tételek száma] FROM pt_m_bizonylat_fej WHERE [id]=" & nPt_m_bizonylat_fej_id & " LIMIT 1", False, Nothing)
+        Dim dt As DataTable = SQL.Sql2DataTableP("SELECT [tmp],(SELECT COUNT(*) FROM pt_m_bizonylat_tetel WHERE [pt_m_bizonylat_fej_id]=?) AS [Tételek száma] FROM pt_m_bizonylat_fej WHERE [id]=? LIMIT 1", {nPt_m_bizonylat_fej_id, nPt_m_bizonylat_fej_id}, False)
         If dt.Rows.Count = 0 OrElse Not BVal(dt.Rows(0)("tmp")) Then Exit Sub
         Dim v As MsgBoxResult = MsgBoxResult.Yes
         If Sval(dt.Rows(0)("Tételek száma")) > 0 Then
@@ -88,8 +88,8 @@ Partial Public Class frm_M_UjBizonylatRogzitese
                 e.Cancel = True
             Case MsgBoxResult.Yes
                 SQL.BeginTransaction(x("Megkezdett bizonylat törlése."))
-                SQL.Add2Transaction("DELETE FROM pt_m_bizonylat_tetel WHERE [pt_m_bizonylat_fej_id] IN (SELECT [id] FROM pt_m_bizonylat_fej WHERE [id]=" & nPt_m_bizonylat_fej_id & " AND [tmp]=TRUE)")
-                SQL.Add2Transaction("DELETE FROM pt_m_bizonylat_fej WHERE [id]=" & nPt_m_bizonylat_fej_id & " AND [tmp]=TRUE")
+                SQL.Add2TransactionP("DELETE FROM pt_m_bizonylat_tetel WHERE [pt_m_bizonylat_fej_id] IN (SELECT [id] FROM pt_m_bizonylat_fej WHERE [id]=? AND [tmp]=TRUE)", {nPt_m_bizonylat_fej_id})
+                SQL.Add2TransactionP("DELETE FROM pt_m_bizonylat_fej WHERE [id]=? AND [tmp]=TRUE", {nPt_m_bizonylat_fej_id})
                 SQL.EndTransaction()
         End Select
     End Sub

@@ -7,7 +7,7 @@ Public Class frm_M_UjBizonylatRogzitese_RogzitEsNyomtat_Kesz
     Public nPt_m_bizonylat_fej_id As Integer = 0
 
     Private Sub frm_M_UjBizonylatRogzitese_RogzitEsNyomtat_Kesz_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT [Bizonylattípus megnevezése],[Bizonylat sorszám],[Ügyfél neve],[Bizonylat bruttó érték],[Pénznem],[NAV Online Számla invoiceStatus] FROM pt_v_m_bizonylat_fej WHERE [id]=" & nPt_m_bizonylat_fej_id & " LIMIT 1")
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT [Bizonylattípus megnevezése],[Bizonylat sorszám],[Ügyfél neve],[Bizonylat bruttó érték],[Pénznem],[NAV Online Számla invoiceStatus] FROM pt_v_m_bizonylat_fej WHERE [id]=? LIMIT 1", {nPt_m_bizonylat_fej_id})
         If dt.Rows.Count = 0 Then Exit Sub
         With dt.Rows(0)
             lbl_Bizonylat.Text = pt.Strim(.Item("Bizonylattípus megnevezése")) & ": " & pt.Strim(.Item("Bizonylat sorszám"))

@@ -54,7 +54,7 @@ Partial Public Class frm_Main
         Next
         If IsNothing(pt.dtPt_v_t_felhasznalo) Then Exit Sub
 
-        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT [Főmenü neve],[Menüpont neve] FROM pt_x_egyeditoolbar WHERE [pt_t_felhasznalo_id]=" & pt.SqlSzam(pt.dtPt_v_t_felhasznalo.Rows(0)("id")) & " ORDER BY [id]", False, Nothing)
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT [Főmenü neve],[Menüpont neve] FROM pt_x_egyeditoolbar WHERE [pt_t_felhasznalo_id]=? ORDER BY [id]", {pt.dtPt_v_t_felhasznalo.Rows(0)("id")}, False)
         If IsNothing(dt) Then Exit Sub
         Dim nHely As Integer = 0
         For Each dr As DataRow In dt.Rows
@@ -174,9 +174,9 @@ hiba:
         If Date.TryParseExact(pt.RegRead_AB("AutomatikusPenztargepJelentes_ElkuldveDatum", "", True, 0), "yyyy.MM.dd", Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, dUtolso) Then dTol = dUtolso.AddDays(1)
         If dTol >= Today Then Exit Sub
 
-        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT CAST([Nyugta kelt] AS DATE) AS [Nap],[Tétel megnevezés],[Mértékegység],SUM([Mennyiség]) AS [Mennyiség],SUM([Bruttó érték]) AS [Bruttó érték] FROM pt_pzt_nyugta " &
-                                                   "WHERE [tmp]=FALSE AND [Nyugta sorszám]<>'' AND [Nyugta kelt]>='" & pt.SQL.SqlDatum(dTol) & "' AND [Nyugta kelt]<'" & pt.SQL.SqlDatum(Today) & "' " &
-                                                   "GROUP BY 1,2,3 ORDER BY 1,2", False, Nothing)
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT CAST([Nyugta kelt] AS DATE) AS [Nap],[Tétel megnevezés],[Mértékegység],SUM([Mennyiség]) AS [Mennyiség],SUM([Bruttó érték]) AS [Bruttó érték] FROM pt_pzt_nyugta " &
+                                                   "WHERE [tmp]=FALSE AND [Nyugta sorszám]<>'' AND [Nyugta kelt]>=? AND [Nyugta kelt]<? " &
+                                                   "GROUP BY 1,2,3 ORDER BY 1,2", {dTol.Date, Today}, False)
         Dim cIdoszak As String = Format(dTol, "yyyy.MM.dd") & IIf(dTol < Today.AddDays(-1), " - " & Format(Today.AddDays(-1), "yyyy.MM.dd"), "")
         Dim cSzoveg As String = "Pénztárgépes fogyás: " & cIdoszak & vbCrLf
         Dim cNap As String = ""

@@ -878,7 +878,7 @@ Partial Public Class frm_Main
         fbd.SelectedPath = pt.RegRead("AdohatosagiEllenorzesiAdatszolgaltatas_Mappa", "")
         If fbd.ShowDialog() <> DialogResult.OK Then Exit Sub
         pt.RegWrite("AdohatosagiEllenorzesiAdatszolgaltatas_Mappa", fbd.SelectedPath)
-        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT [id] FROM pt_m_bizonylat_fej WHERE [pt_x_bizonylattipus_id]=" & pt.Biztip.Szamla & " AND [tmp]=FALSE AND [Kelt]>='" & pt.SQL.SqlDatum(dTol) & "' AND [Kelt]<'" & pt.SQL.SqlDatum(dIg.AddDays(1)) & "' ORDER BY [Kelt],[id]", False, Nothing)
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT [id] FROM pt_m_bizonylat_fej WHERE [pt_x_bizonylattipus_id]=? AND [tmp]=FALSE AND [Kelt]>=? AND [Kelt]<? ORDER BY [Kelt],[id]", {pt.Biztip.Szamla, dTol.Date, dIg.AddDays(1).Date}, False)
         If dt.Rows.Count = 0 Then pt_MsgBox.MsgBox(pt_dic.x("Az időszakban nincs kiállított számla."), MsgBoxStyle.Information, cCim) : Exit Sub
         ProgressBarStart(dt.Rows.Count, cCim, True)
         Dim nDb As Integer = 0

@@ -131,7 +131,7 @@ Partial Public Class frm_Main
     Private Sub GyártásiUtasításToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GyártásiUtasításToolStripMenuItem.Click
         Dim cSzam As String = ""
         If pt.SzovegBeker(cSzam, pt.R(GyártásiUtasításToolStripMenuItem.Text), "A nyomtatandó gyártási utasítás száma.", True, "", False, True) <> DialogResult.OK Then Exit Sub
-        If pt.Sval(cSzam) <= 0 OrElse pt.SQL.Sql2DataTable("SELECT [id] FROM pt_gy_gyartas_utasitas WHERE [Gyártási utasítás sorszáma]=" & pt.SqlSzam(pt.Sval(cSzam)) & " LIMIT 1").Rows.Count = 0 Then
+        If pt.Sval(cSzam) <= 0 OrElse pt.SQL.Sql2DataTableP("SELECT [id] FROM pt_gy_gyartas_utasitas WHERE [Gyártási utasítás sorszáma]=? LIMIT 1", {pt.Sval(cSzam)}).Rows.Count = 0 Then
             pt_MsgBox.MsgBox("Nincs ilyen számú gyártási utasítás!", MsgBoxStyle.Exclamation, pt.R(GyártásiUtasításToolStripMenuItem.Text))
             Exit Sub
         End If
@@ -421,13 +421,12 @@ Partial Public Class frm_Main
         Dim cHiba As String = ""
         If pt.SzovegBeker(cHiba, cCim, "Feljegyzés, hiba leírása.", True) <> DialogResult.OK Then Exit Sub
 
-        Dim nSorszam As Integer = pt.Sval(pt.SQL.Sql2DataTable("SELECT MAX([Sorszám]) FROM pt_sz_bejelentetthiba WHERE [pt_t_sz_szerviz_id]=" & nSzervizId).Rows(0)(0)) + 1
+        Dim nSorszam As Integer = pt.Sval(pt.SQL.Sql2DataTableP("SELECT MAX([Sorszám]) FROM pt_sz_bejelentetthiba WHERE [pt_t_sz_szerviz_id]=?", {nSzervizId}).Rows(0)(0)) + 1
         Dim nId As Integer = 0
         pt.SQL.BeginTransaction(cCim)
-        pt.SQL.Add2Transaction("INSERT INTO pt_sz_bejelentetthiba SET [Kelt]='" & pt.SQL.SqlDatum(pt.Snow) & "',[Bejelentés időpontja]=NOW()," &
-                               "[pt_t_ugyfel_id]=" & nUgyfelId & ",[pt_t_sz_szerviz_id]=" & nSzervizId & ",[Sorszám]=" & nSorszam & "," &
-                               "[Hibajegy sorszáma]='" & Year(pt.Snow) & "/H" & nSorszam & "',[Bejelentő neve]='" & pt.SqlT(cUgyfel) & "'," &
-                               "[Feljegyzés, hiba leírása]='" & pt.SqlT(cHiba) & "',[Pénznem]='HUF'", nId)
+        pt.SQL.Add2TransactionP("INSERT INTO pt_sz_bejelentetthiba SET [Kelt]=?,[Bejelentés időpontja]=NOW(),[pt_t_ugyfel_id]=?,[pt_t_sz_szerviz_id]=?,[Sorszám]=?," &
+                               "[Hibajegy sorszáma]=?,[Bejelentő neve]=?,[Feljegyzés, hiba leírása]=?,[Pénznem]='HUF'",
+                               {pt.Snow.Date, nUgyfelId, nSzervizId, nSorszam, Year(pt.Snow) & "/H" & nSorszam, pt.Strim(cUgyfel), pt.Strim(cHiba)}, nId)
         pt_szerviz.MunkalapSorszamanakLetrehozasa(nId)
         If Not pt.SQL.EndTransaction() Then Exit Sub
         pt_szerviz.MunkalapKotelezoTeteleinekFelvetele(nId)
@@ -451,7 +450,7 @@ Partial Public Class frm_Main
         Dim cMunkalap As String = ""
         If pt.SzovegBeker(cMunkalap, cCim, "A munkalap sorszáma (beolvasható vonalkódról is).", True, "", False, True) <> DialogResult.OK Then Exit Sub
         cMunkalap = Trim(cMunkalap)
-        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT [id] FROM pt_sz_bejelentetthiba WHERE [Munkalap sorszáma]='" & pt.SqlT(cMunkalap) & "' LIMIT 1")
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT [id] FROM pt_sz_bejelentetthiba WHERE [Munkalap sorszáma]=? LIMIT 1", {cMunkalap})
         If dt.Rows.Count = 0 Then
             pt_MsgBox.MsgBox("Nincs ilyen sorszámú munkalap: " & cMunkalap, MsgBoxStyle.Exclamation, cCim)
             Exit Sub
@@ -465,14 +464,14 @@ Partial Public Class frm_Main
                 pt_MsgBox.MsgBox(cOk, MsgBoxStyle.Exclamation, cCim)
                 Exit Sub
             End If
-            pt.SQL.Sql2Execute("INSERT INTO pt_sz_munkalap_tortenet SET [pt_sz_bejelentetthiba_id]=" & dt.Rows(0)("id") & ",[Kiadás időpontja]=NOW()," &
-                               "[Kiadást rögzítette pt_t_felhasznalo_id]=" & nFelhasznaloId & ",[Átvevő pt_t_felhasznalo_id]=" & nAtvevoId)
+            pt.SQL.Sql2ExecuteP("INSERT INTO pt_sz_munkalap_tortenet SET [pt_sz_bejelentetthiba_id]=?,[Kiadás időpontja]=NOW()," &
+                               "[Kiadást rögzítette pt_t_felhasznalo_id]=?,[Átvevő pt_t_felhasznalo_id]=?", {dt.Rows(0)("id"), nFelhasznaloId, nAtvevoId})
             pt_MsgBox.MsgBox("A munkalap kiadva.", MsgBoxStyle.Information, cCim)
         Else
             If pt_MsgBox.MsgBox(cKiadva & vbCrLf & vbCrLf & "Visszaveszi a munkalapot?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, cCim) <> MsgBoxResult.Yes Then Exit Sub
             pt.SQL.BeginTransaction(cCim)
-            pt.SQL.Add2Transaction("UPDATE pt_sz_munkalap_tortenet SET [Visszavét időpontja]=NOW(),[Visszavétet rögzítette pt_t_felhasznalo_id]=" & nFelhasznaloId & " WHERE [id]=" & nTortenetId)
-            pt.SQL.Add2Transaction("UPDATE pt_sz_munkalap_tortenet_segitok SET [Befejezés időpontja]=NOW() WHERE [pt_sz_munkalap_tortenet_id]=" & nTortenetId & " AND [Befejezés időpontja] IS NULL")
+            pt.SQL.Add2TransactionP("UPDATE pt_sz_munkalap_tortenet SET [Visszavét időpontja]=NOW(),[Visszavétet rögzítette pt_t_felhasznalo_id]=? WHERE [id]=?", {nFelhasznaloId, nTortenetId})
+            pt.SQL.Add2TransactionP("UPDATE pt_sz_munkalap_tortenet_segitok SET [Befejezés időpontja]=NOW() WHERE [pt_sz_munkalap_tortenet_id]=? AND [Befejezés időpontja] IS NULL", {nTortenetId})
             If pt.SQL.EndTransaction() Then pt_MsgBox.MsgBox("A munkalap visszavéve.", MsgBoxStyle.Information, cCim)
         End If
     End Sub
@@ -489,8 +488,8 @@ Partial Public Class frm_Main
         Dim cCim As String = pt.R(SzervizAdatokTörléseToolStripMenuItem.Text)
         Dim dDatum As DateTime = pt.Snow.Date.AddYears(-1)
         If Not pt.DatumBekerese("Az ennél a napnál korábbi keltű hibajegyek minden adata törlődik:", #1/1/2000#, pt.Snow.Date, dDatum) Then Exit Sub
-        Dim cW As String = "SELECT [id] FROM pt_sz_bejelentetthiba WHERE [Kelt]<'" & pt.SQL.SqlDatum(dDatum) & "'"
-        Dim nDb As Integer = pt.Sval(pt.SQL.Sql2DataTable("SELECT COUNT(*) FROM (" & cW & ") x").Rows(0)(0))
+        Dim cW As String = "SELECT [id] FROM pt_sz_bejelentetthiba WHERE [Kelt]<?"
+        Dim nDb As Integer = pt.Sval(pt.SQL.Sql2DataTableP("SELECT COUNT(*) FROM (" & cW & ") x", {dDatum.Date}).Rows(0)(0))
         If nDb = 0 Then
             pt_MsgBox.MsgBox("Nincs törölhető hibajegy.", MsgBoxStyle.Information, cCim)
             Exit Sub
@@ -498,11 +497,11 @@ Partial Public Class frm_Main
         If pt_MsgBox.MsgBox(nDb & " hibajegy és minden kapcsolódó adata (ráfordítások, átvett tételek, járművek, státusz napló, munkalap történet) véglegesen törlődik." & vbCrLf & vbCrLf & "Biztosan törli?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical, cCim) <> MsgBoxResult.Yes Then Exit Sub
         pt.Dolgozom(Me, True)
         pt.SQL.BeginTransaction(cCim)
-        pt.SQL.Add2Transaction("DELETE FROM pt_sz_munkalap_tortenet_segitok WHERE [pt_sz_munkalap_tortenet_id] IN (SELECT [id] FROM pt_sz_munkalap_tortenet WHERE [pt_sz_bejelentetthiba_id] IN (" & cW & "))")
+        pt.SQL.Add2TransactionP("DELETE FROM pt_sz_munkalap_tortenet_segitok WHERE [pt_sz_munkalap_tortenet_id] IN (SELECT [id] FROM pt_sz_munkalap_tortenet WHERE [pt_sz_bejelentetthiba_id] IN (" & cW & "))", {dDatum.Date})
         For Each cTabla As String In {"pt_sz_munkalap_tortenet", "pt_sz_bejelentetthiba_raforditas", "pt_sz_bejelentetthiba_atvetttetelek", "pt_sz_bejelentetthiba_jarmu", "pt_sz_bejelentetthiba_statusz_naplo"}
-            pt.SQL.Add2Transaction("DELETE FROM " & cTabla & " WHERE [pt_sz_bejelentetthiba_id] IN (" & cW & ")")
+            pt.SQL.Add2TransactionP("DELETE FROM " & cTabla & " WHERE [pt_sz_bejelentetthiba_id] IN (" & cW & ")", {dDatum.Date})
         Next
-        pt.SQL.Add2Transaction("DELETE FROM pt_sz_bejelentetthiba WHERE [id] IN (" & cW & ")")
+        pt.SQL.Add2TransactionP("DELETE FROM pt_sz_bejelentetthiba WHERE [id] IN (" & cW & ")", {dDatum.Date})
         If pt.SQL.EndTransaction() Then pt_MsgBox.MsgBox("Törölve: " & nDb & " hibajegy.", MsgBoxStyle.Information, cCim)
         pt.Dolgozom(Me, False)
     End Sub
@@ -813,9 +812,9 @@ Partial Public Class frm_Main
         Dim cCim As String = pt.R(mnu.Text)
         Dim nSzervizId As Integer = 0
         If Not pt.ComboFormalValaszt("SELECT [Szerviz megnevezés],[id] FROM pt_t_sz_szerviz ORDER BY [Szerviz megnevezés]", cCim, "Melyik szerviz nyomtatványainak szövege.", "", nSzervizId, False, "", True, pt.Sval(pt.dtPt_v_t_felhasznalo.Rows(0)("pt_t_sz_szerviz_id"))) OrElse nSzervizId <= 0 Then Exit Sub
-        Dim cSzoveg As String = pt.Strim(pt.SQL.Sql2DataTable("SELECT [" & cMezo & "] FROM pt_t_sz_szerviz WHERE [id]=" & nSzervizId).Rows(0)(0))
+        Dim cSzoveg As String = pt.Strim(pt.SQL.Sql2DataTableP("SELECT [" & cMezo & "] FROM pt_t_sz_szerviz WHERE [id]=?", {nSzervizId}).Rows(0)(0))
         If pt.SzovegBeker(cSzoveg, cCim, "A nyomtatvány végére kerülő szöveg. A ...... helyére kézzel lehet írni a kinyomtatott lapon.") <> DialogResult.OK Then Exit Sub
-        pt.SQL.Sql2Execute("UPDATE pt_t_sz_szerviz SET [" & cMezo & "]='" & pt.SqlT(cSzoveg) & "' WHERE [id]=" & nSzervizId)
+        pt.SQL.Sql2ExecuteP("UPDATE pt_t_sz_szerviz SET [" & cMezo & "]=? WHERE [id]=?", {pt.Strim(cSzoveg), nSzervizId})
     End Sub
 
     ''' <summary>
@@ -825,7 +824,7 @@ Partial Public Class frm_Main
         If pt.Sval(pt.SQL.Sql2DataTable("SELECT COUNT(*) FROM pt_t_sz_sablonszoveg").Rows(0)(0)) = 0 Then pt.SQL.Sql2Execute("INSERT INTO pt_t_sz_sablonszoveg SET [" & cMezo & "]=''")
         Dim cSzoveg As String = pt.Sablonszoveg(cMezo)
         If pt.SzovegBeker(cSzoveg, pt.R(mnu.Text), cLeiras) <> DialogResult.OK Then Exit Sub
-        pt.SQL.Sql2Execute("UPDATE pt_t_sz_sablonszoveg SET [" & cMezo & "]='" & pt.SqlT(cSzoveg) & "'")
+        pt.SQL.Sql2ExecuteP("UPDATE pt_t_sz_sablonszoveg SET [" & cMezo & "]=? WHERE [id]>0", {pt.Strim(cSzoveg)})
     End Sub
 
     Private Sub HIbafelvételilapZárószövegeToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles HIbafelvételilapZárószövegeToolStripMenuItem.Click
@@ -855,8 +854,9 @@ Partial Public Class frm_Main
     ''' jelöltekhez sor kerül be, a megmaradó sorok (és egyéb mezőik) változatlanok.
     ''' </summary>
     Private Sub KapcsolatokBejelolese(cCim As String, cInfo As String, cSqlLista As String, cTabla As String, cElemMezo As String, cSzuloMezo As String, nSzuloId As Integer)
-        Dim cW As String = IIf(cSzuloMezo = "", "", " WHERE [" & cSzuloMezo & "]=" & nSzuloId)
-        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT [" & cElemMezo & "] FROM " & cTabla & cW)
+        Dim cW As String = IIf(cSzuloMezo = "", "", " WHERE [" & cSzuloMezo & "]=?")
+        Dim aW() As Object = IIf(cSzuloMezo = "", New Object() {}, New Object() {nSzuloId})
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT [" & cElemMezo & "] FROM " & cTabla & cW, aW)
         Dim aRegi As New List(Of Integer)
         For Each dr As DataRow In dt.Rows
             aRegi.Add(pt.Sval(dr(0)))
@@ -871,10 +871,10 @@ Partial Public Class frm_Main
 
         pt.SQL.BeginTransaction(cCim)
         For Each nId As Integer In aRegi.Except(aUj)
-            pt.SQL.Add2Transaction("DELETE FROM " & cTabla & IIf(cW = "", " WHERE ", cW & " AND ") & "[" & cElemMezo & "]=" & nId)
+            pt.SQL.Add2TransactionP("DELETE FROM " & cTabla & IIf(cW = "", " WHERE ", cW & " AND ") & "[" & cElemMezo & "]=?", aW.Concat({nId}).ToArray)
         Next
         For Each nId As Integer In aUj.Except(aRegi)
-            pt.SQL.Add2Transaction("INSERT INTO " & cTabla & " SET " & IIf(cSzuloMezo = "", "", "[" & cSzuloMezo & "]=" & nSzuloId & ",") & "[" & cElemMezo & "]=" & nId)
+            pt.SQL.Add2TransactionP("INSERT INTO " & cTabla & " SET " & IIf(cSzuloMezo = "", "", "[" & cSzuloMezo & "]=?,") & "[" & cElemMezo & "]=?", aW.Concat({nId}).ToArray)
         Next
         pt.SQL.EndTransaction()
     End Sub
@@ -920,7 +920,7 @@ Partial Public Class frm_Main
         Dim cAzonosito As String = ""
         If pt.SzovegBeker(cAzonosito, cCim, "A webes rendelés azonosítója.", True, "", False, True) <> DialogResult.OK Then Exit Sub
         cAzonosito = Trim(cAzonosito)
-        If pt.SQL.Sql2DataTable("SELECT [id] FROM pt_m_bizonylat_fej WHERE [Webes azonosító]='" & pt.SqlT(cAzonosito) & "' LIMIT 1").Rows.Count > 0 Then
+        If pt.SQL.Sql2DataTableP("SELECT [id] FROM pt_m_bizonylat_fej WHERE [Webes azonosító]=? LIMIT 1", {cAzonosito}).Rows.Count > 0 Then
             If pt_MsgBox.MsgBox("Ebből a webes rendelésből már készült bizonylat. Újra elkészíti?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, cCim) <> MsgBoxResult.Yes Then Exit Sub
         End If
         Dim SzamlaAdat As New cls_WebesAdatatvetel
@@ -933,9 +933,11 @@ Partial Public Class frm_Main
             Case "SZÁLLÍTÓLEVÉL" : npt_x_bizonylattipus_id = pt.Biztip.Szallito
             Case "MEGRENDELÉS" : npt_x_bizonylattipus_id = pt.Biztip.BejovoRendeles
         End Select
-        Dim dtBizonylatTombok As DataTable = pt.SQL.Sql2DataTable("SELECT * FROM pt_v_t_bizonylat_tombok WHERE pt_x_bizonylattipus_id=" & npt_x_bizonylattipus_id & " AND [Pénznem]='" & pt.SqlT(SzamlaAdat.Bizonylat.SzamlaParameterek.cPenznem) & "' " &
-                             IIf(SzamlaAdat.Bizonylat.SzamlaParameterek.cTombElnevezese <> "", "AND [Tömb elnevezése]='" & pt.SqlT(SzamlaAdat.Bizonylat.SzamlaParameterek.cTombElnevezese) & "' ", "") &
-                             "AND [Aktív]=TRUE AND [Módosítva]=FALSE ORDER BY ID LIMIT 1")
+        Dim aTomb As New List(Of Object) From {npt_x_bizonylattipus_id, pt.Strim(SzamlaAdat.Bizonylat.SzamlaParameterek.cPenznem)}
+        If SzamlaAdat.Bizonylat.SzamlaParameterek.cTombElnevezese <> "" Then aTomb.Add(pt.Strim(SzamlaAdat.Bizonylat.SzamlaParameterek.cTombElnevezese))
+        Dim dtBizonylatTombok As DataTable = pt.SQL.Sql2DataTableP("SELECT * FROM pt_v_t_bizonylat_tombok WHERE pt_x_bizonylattipus_id=? AND [Pénznem]=? " &
+                             IIf(SzamlaAdat.Bizonylat.SzamlaParameterek.cTombElnevezese <> "", "AND [Tömb elnevezése]=? ", "") &
+                             "AND [Aktív]=TRUE AND [Módosítva]=FALSE ORDER BY ID LIMIT 1", aTomb.ToArray)
         If dtBizonylatTombok.Rows.Count = 0 Then
             pt.HibaUz("A bizonylat kiállítása nem lehetséges mert nincs '" & SzamlaAdat.Bizonylat.SzamlaParameterek.cPenznem & "' pénznemben " & SzamlaAdat.Bizonylat.SzamlaParameterek.cBizonylatTipusa & " tömb. Vagy a paraméterként átadott tömb elnevezés ismeretlen.", Nothing, False, True, False, "")
             Exit Sub
@@ -961,7 +963,7 @@ Partial Public Class frm_Main
                 Exit Sub
             End If
             clsSR.TetelMennyisegBeallitasWeben(pt.Strim(dt.Rows(n)("Cikkszám")), pt.Sval(dt.Rows(n)("Mennyiség")))
-            pt.SQL.Sql2Execute("DELETE FROM pt_tmp_shoprenter_keszletszinkron WHERE [id]=" & dt.Rows(n)("id"), False, -1, False)
+            pt.SQL.Sql2ExecuteP("DELETE FROM pt_tmp_shoprenter_keszletszinkron WHERE [id]=?", {dt.Rows(n)("id")}, False, -1, False)
             bgw_ShopRenterWebSzinkron.ReportProgress(CInt((n + 1) * 100 / dt.Rows.Count))
         Next
     End Sub
@@ -1431,7 +1433,7 @@ hiba:
         dlg.Filter = "Minden fájl (*.*)|*.*"
         If dlg.ShowDialog() <> DialogResult.OK Then Exit Sub
         Dim cElotag As String = "D_" & Format(nIktatasId, "00000000") & "_"
-        Dim nEddigCsatolt As Integer = pt.Sval(pt.SQL.Sql2DataTable("SELECT COUNT(*) FROM pt_fajltarolo WHERE [Megnevezés] LIKE '" & cElotag & "%'").Rows(0)(0))
+        Dim nEddigCsatolt As Integer = pt.Sval(pt.SQL.Sql2DataTableP("SELECT COUNT(*) FROM pt_fajltarolo WHERE [Megnevezés] LIKE ?", {cElotag & "%"}).Rows(0)(0))
         pt.Dolgozom(Me, True)
         For nI As Integer = 0 To dlg.FileNames.Length - 1
             pt.SaveFile2Database(dlg.FileNames(nI), -1, cElotag & Format(nEddigCsatolt + nI + 1, "000"))

@@ -24,7 +24,7 @@ Public Class frm_PRITEFEN_RendelesekOlvasasaMySqlbol
             If cmb_Tomb.SelectedIndex < 0 Then cmb_Tomb.SelectedIndex = 0
         End If
         ' Az utolsó felolvasott rendelés napjától (még nincs ilyen: az utolsó 30 nap).
-        Dim dt As DataTable = SQL.Sql2DataTable("SELECT MAX([Vevői rendelés dátuma]) FROM pt_m_bizonylat_fej WHERE [pt_x_bizonylattipus_id]=" & Biztip.BejovoRendeles & " AND [Webes azonosító] LIKE 'PRITEFEN-%'", True)
+        Dim dt As DataTable = SQL.Sql2DataTableP("SELECT MAX([Vevői rendelés dátuma]) FROM pt_m_bizonylat_fej WHERE [pt_x_bizonylattipus_id]=? AND [Webes azonosító] LIKE 'PRITEFEN-%'", {Biztip.BejovoRendeles}, True)
         If Not IsNothing(dt) AndAlso dt.Rows.Count = 1 AndAlso Not IsDBNull(dt.Rows(0)(0)) Then
             dtp_Datumtol.Value = CDate(dt.Rows(0)(0)).Date
         Else
@@ -108,7 +108,7 @@ Public Class frm_PRITEFEN_RendelesekOlvasasaMySqlbol
                 For Each r As DataRow In dtRendelesek.Rows
                     ProgressBar1.Increment(1)
                     Dim cWebesAzonosito As String = "PRITEFEN-" & Strim(r("id"))
-                    If SQL.Sql2DataTable("SELECT [id] FROM pt_m_bizonylat_fej WHERE [Webes azonosító]='" & SqlT(cWebesAzonosito) & "' AND [pt_x_bizonylattipus_id]=" & Biztip.BejovoRendeles & " AND [tmp]=FALSE LIMIT 1").Rows.Count > 0 Then Continue For
+                    If SQL.Sql2DataTableP("SELECT [id] FROM pt_m_bizonylat_fej WHERE [Webes azonosító]=? AND [pt_x_bizonylattipus_id]=? AND [tmp]=FALSE LIMIT 1", {Strim(cWebesAzonosito), Biztip.BejovoRendeles}).Rows.Count > 0 Then Continue For
 
                     Dim dtTetelek As New DataTable
                     Using cmd As New MySql.Data.MySqlClient.MySqlCommand("SELECT cikkszam,megnevezes,mennyiseg,brutto_egysegar FROM rendeles_tetel WHERE rendeles_id=@id", con)
@@ -148,64 +148,60 @@ Public Class frm_PRITEFEN_RendelesekOlvasasaMySqlbol
         SQL.BeginTransaction("Egy rendelés rögzítése.", IsolationLevel.ReadCommitted, Nothing)
 
         'Ügyfél: új, vagy a fontosabb adatai frissülnek.
-        Dim dtUgyfel As DataTable = SQL.Sql2DataTableTranzakcioban("SELECT [id] FROM pt_t_ugyfel WHERE [Email]='" & SqlT(cEmail) & "' AND [Email]<>'' LIMIT 1")
-        cSql = IIf(dtUgyfel.Rows.Count = 0, "INSERT INTO pt_t_ugyfel SET [Email]='" & SqlT(cEmail) & "',", "UPDATE pt_t_ugyfel SET ")
-        cSql &= "[Számlázási név]='" & SqlT(IIf(Mezo(r, "ceg") <> "", Mezo(r, "ceg"), Mezo(r, "nev"))) & "',"
-        If Mezo(r, "adoszam") <> "" Then cSql &= "[Adószám]='" & SqlT(Mezo(r, "adoszam")) & "',"
-        cSql &= "[Számlázási település]='" & SqlT(Mezo(r, "telepules")) & "',[Számlázási irányítószám]='" & SqlT(Mezo(r, "irsz")) & "',"
-        cSql &= "[Számlázási ország]='" & SqlT(Mezo(r, "orszag")) & "',[Számlázási cím]='" & SqlT(Mezo(r, "cim")) & "',"
-        cSql &= "[Postázási név]='" & SqlT(Mezo(r, "szall_nev")) & "',[Postázási település]='" & SqlT(Mezo(r, "szall_telepules")) & "',"
-        cSql &= "[Postázási irányítószám]='" & SqlT(Mezo(r, "szall_irsz")) & "',[Postázási ország]='" & SqlT(Mezo(r, "szall_orszag")) & "',"
-        cSql &= "[Postázási cím]='" & SqlT(Mezo(r, "szall_cim")) & "',[Telefon]='" & SqlT(Mezo(r, "telefon")) & "',"
+        Dim dtUgyfel As DataTable = SQL.Sql2DataTableTranzakciobanP("SELECT [id] FROM pt_t_ugyfel WHERE [Email]=? AND [Email]<>'' LIMIT 1", {Strim(cEmail)})
+        Dim aErtekek As New List(Of Object)
+        cSql = IIf(dtUgyfel.Rows.Count = 0, "INSERT INTO pt_t_ugyfel SET [Email]=?,", "UPDATE pt_t_ugyfel SET ")
+        If dtUgyfel.Rows.Count = 0 Then aErtekek.Add(Strim(cEmail))
+        cSql &= "[Számlázási név]=?,"
+        aErtekek.Add(Strim(IIf(Mezo(r, "ceg") <> "", Mezo(r, "ceg"), Mezo(r, "nev"))))
+        If Mezo(r, "adoszam") <> "" Then cSql &= "[Adószám]=?," : aErtekek.Add(Strim(Mezo(r, "adoszam")))
+        cSql &= "[Számlázási település]=?,[Számlázási irányítószám]=?,[Számlázási ország]=?,[Számlázási cím]=?,"
+        cSql &= "[Postázási név]=?,[Postázási település]=?,[Postázási irányítószám]=?,[Postázási ország]=?,[Postázási cím]=?,[Telefon]=?,"
+        For Each cMezo As String In {"telepules", "irsz", "orszag", "cim", "szall_nev", "szall_telepules", "szall_irsz", "szall_orszag", "szall_cim", "telefon"}
+            aErtekek.Add(Strim(Mezo(r, cMezo)))
+        Next
         cSql &= "[Webes regisztráció]=TRUE,[Utolsó módosítás időpontja]=NOW() "
         Dim nUgyfel As Integer = 0
         If dtUgyfel.Rows.Count = 0 Then
-            SQL.Add2Transaction(cSql, nUgyfel)
+            SQL.Add2TransactionP(cSql, aErtekek.ToArray, nUgyfel)
         Else
             nUgyfel = dtUgyfel.Rows(0)("id")
-            SQL.Add2Transaction(cSql & "WHERE [id]=" & nUgyfel)
+            aErtekek.Add(nUgyfel)
+            SQL.Add2TransactionP(cSql & "WHERE [id]=?", aErtekek.ToArray)
         End If
-        Dim drUgyfel As DataRow = SQL.Sql2DataTableTranzakcioban("SELECT * FROM pt_t_ugyfel WHERE [id]=" & nUgyfel & " LIMIT 1").Rows(0)
+        Dim drUgyfel As DataRow = SQL.Sql2DataTableTranzakciobanP("SELECT * FROM pt_t_ugyfel WHERE [id]=? LIMIT 1", {nUgyfel}).Rows(0)
 
         'Fizetési mód: a webes név szerint, ha nincs ilyen, az alapértelmezett.
-        Dim dtFiz As DataTable = SQL.Sql2DataTableTranzakcioban("SELECT * FROM pt_t_fizetesimod WHERE [Fizetési mód] ILIKE '" & SqlT(Mezo(r, "fizetesi_mod")) & "' LIMIT 1")
+        Dim dtFiz As DataTable = SQL.Sql2DataTableTranzakciobanP("SELECT * FROM pt_t_fizetesimod WHERE [Fizetési mód] ILIKE ? LIMIT 1", {Strim(Mezo(r, "fizetesi_mod"))})
         If dtFiz.Rows.Count = 0 Then dtFiz = SQL.Sql2DataTableTranzakcioban("SELECT * FROM pt_t_fizetesimod WHERE [Alapértelmezett]=TRUE LIMIT 1")
         If dtFiz.Rows.Count = 0 Then Throw New Exception("A rendelés fizetési módja (" & Mezo(r, "fizetesi_mod") & ") nincs a fizetési módok törzsben, és alapértelmezett fizetési mód sincs.")
         Dim cFiz As String = Strim(dtFiz.Rows(0)("Fizetési mód"))
         Dim cTargy As String = "Megrendelés a PRITEFEN webáruházból."
 
-        cSql = "INSERT INTO pt_m_bizonylat_fej SET [pt_x_bizonylattipus_id]=" & Biztip.BejovoRendeles & "," &
-               "[Kelt]='" & SQL.SqlDatum(dKelt, False, True) & "',[Bizonylat megjegyzés]='" & SqlT(Mezo(r, "megjegyzes")) & "'," &
-               "[pt_t_ugyfel_id]=" & nUgyfel & ",[Ügyfél neve]='" & SqlT(drUgyfel("Számlázási név")) & "'," &
-               "[Ügyfél címe]='" & SqlT(UgyfelcimeOrszaganakMegfeleloen(nUgyfel)) & "',[Pénznem]='HUF'," &
-               "[Fizetési mód]='" & SqlT(cFiz) & "',[pt_t_fizetesimod_id]=" & dtFiz.Rows(0)("id") & "," &
-               "[Fizetési mód elsődleges]='" & SqlT(cFiz) & "',[Fizetési mód másodlagos]='" & SqlT(cFiz) & "'," &
-               "[Csomagolás csomagok száma]=1,[Nyelv1]='HUN',[Nyelv2]=''," &
-               "[pt_t_bizonylat_tombok_id]=" & nTomb & ",[Bizonylat sorszám]='tmp" & TmpSorszam() & "'," &
-               "[pt_t_felhasznalo_id]=" & dtPt_v_t_felhasznalo.Rows(0)("id") & ",[pt_t_cegadatok_id]=" & drPt_t_cegadatok("id") & "," &
-               "[Ügyfél adószám]='" & SqlT(drUgyfel("Adószám")) & "',[Kapcsolattartó neve]='" & SqlT(drUgyfel("Kapcsolattartó neve")) & "'," &
-               "[Bizonylat tárgya]='" & Rtf2Sql(Txt2Rtf(cTargy, True)) & "',[Bizonylat tárgya szöveg]='" & SqlT(cTargy) & "'," &
-               "[Határidő]='" & SQL.SqlDatum(Now.AddDays(7), False, False) & "'," &
-               "[Ügyfél település]='" & SqlT(drUgyfel("Számlázási település")) & "',[Ügyfél irányítószám]='" & SqlT(drUgyfel("Számlázási irányítószám")) & "'," &
-               "[Ügyfél ország]='" & SqlT(drUgyfel("Számlázási ország")) & "',[Ügyfél cím]='" & SqlT(drUgyfel("Számlázási cím"), -1, 100) & "'," &
-               "[Ügyfél email]='" & SqlT(drUgyfel("Email")) & "',[Ügyfél telefon]='" & SqlT(drUgyfel("Telefon")) & "'," &
-               "[Webes azonosító]='" & SqlT(cWebesAzonosito) & "',[Vevői rendelés sorszáma]='" & SqlT(Strim(r("id"))) & "'," &
-               "[Vevői rendelés dátuma]='" & SQL.SqlDatum(dKelt, False, True) & "'"
+        cSql = "INSERT INTO pt_m_bizonylat_fej SET [pt_x_bizonylattipus_id]=?,[Kelt]=?,[Bizonylat megjegyzés]=?,[pt_t_ugyfel_id]=?,[Ügyfél neve]=?,[Ügyfél címe]=?,[Pénznem]='HUF'," &
+               "[Fizetési mód]=?,[pt_t_fizetesimod_id]=?,[Fizetési mód elsődleges]=?,[Fizetési mód másodlagos]=?,[Csomagolás csomagok száma]=1,[Nyelv1]='HUN',[Nyelv2]=''," &
+               "[pt_t_bizonylat_tombok_id]=?,[Bizonylat sorszám]=?,[pt_t_felhasznalo_id]=?,[pt_t_cegadatok_id]=?,[Ügyfél adószám]=?,[Kapcsolattartó neve]=?," &
+               "[Bizonylat tárgya]=?,[Bizonylat tárgya szöveg]=?,[Határidő]=?,[Ügyfél település]=?,[Ügyfél irányítószám]=?,[Ügyfél ország]=?,[Ügyfél cím]=?," &
+               "[Ügyfél email]=?,[Ügyfél telefon]=?,[Webes azonosító]=?,[Vevői rendelés sorszáma]=?,[Vevői rendelés dátuma]=?"
         Dim nFej As Integer = 0
-        SQL.Add2Transaction(cSql, nFej)
+        SQL.Add2TransactionP(cSql, {Biztip.BejovoRendeles, dKelt, Strim(Mezo(r, "megjegyzes")), nUgyfel, Strim(drUgyfel("Számlázási név")), Strim(UgyfelcimeOrszaganakMegfeleloen(nUgyfel)),
+                                    cFiz, dtFiz.Rows(0)("id"), cFiz, cFiz, nTomb, "tmp" & TmpSorszam(), dtPt_v_t_felhasznalo.Rows(0)("id"), drPt_t_cegadatok("id"),
+                                    Strim(drUgyfel("Adószám")), Strim(drUgyfel("Kapcsolattartó neve")), Rtf2Sql(Txt2Rtf(cTargy, True)), cTargy, Now.AddDays(7).Date,
+                                    Strim(drUgyfel("Számlázási település")), Strim(drUgyfel("Számlázási irányítószám")), Strim(drUgyfel("Számlázási ország")), SLeft(Strim(drUgyfel("Számlázási cím")), 100),
+                                    Strim(drUgyfel("Email")), Strim(drUgyfel("Telefon")), Strim(cWebesAzonosito), Strim(r("id")), dKelt}, nFej)
 
         Dim nSorrend As Integer = 0
         For Each t As DataRow In dtTetelek.Rows
             nSorrend += 1
             Dim cCikkszam As String = UCase(Strim(t("cikkszam")))
-            Dim dtTetel As DataTable = SQL.Sql2DataTableTranzakcioban("SELECT * FROM pt_t_tetel WHERE [Cikkszám]='" & SqlT(cCikkszam) & "' LIMIT 1")
+            Dim dtTetel As DataTable = SQL.Sql2DataTableTranzakciobanP("SELECT * FROM pt_t_tetel WHERE [Cikkszám]=? LIMIT 1", {cCikkszam})
             If dtTetel.Rows.Count = 0 Then
-                SQL.Add2Transaction("INSERT INTO pt_t_tetel SET [Cikkszám]='" & SqlT(cCikkszam, -1, 30) & "',[Megnevezés]='" & SqlT(t("megnevezes")) & "',[Pénznem]='HUF'," &
-                                    "[pt_t_mennyisegiegyseg_id]=" & drMe("id") & ",[pt_t_afakulcs_id]=" & drAfa("id"))
-                dtTetel = SQL.Sql2DataTableTranzakcioban("SELECT * FROM pt_t_tetel WHERE [Cikkszám]='" & SqlT(cCikkszam, -1, 30) & "' LIMIT 1")
+                SQL.Add2TransactionP("INSERT INTO pt_t_tetel SET [Cikkszám]=?,[Megnevezés]=?,[Pénznem]='HUF',[pt_t_mennyisegiegyseg_id]=?,[pt_t_afakulcs_id]=?",
+                                     {SLeft(cCikkszam, 30), Strim(t("megnevezes")), drMe("id"), drAfa("id")})
+                dtTetel = SQL.Sql2DataTableTranzakciobanP("SELECT * FROM pt_t_tetel WHERE [Cikkszám]=? LIMIT 1", {SLeft(cCikkszam, 30)})
             End If
             Dim drTetel As DataRow = dtTetel.Rows(0)
-            Dim dtTetelAfa As DataTable = SQL.Sql2DataTableTranzakcioban("SELECT * FROM pt_t_afakulcs WHERE [id]=" & Sval(drTetel("pt_t_afakulcs_id")) & " LIMIT 1")
+            Dim dtTetelAfa As DataTable = SQL.Sql2DataTableTranzakciobanP("SELECT * FROM pt_t_afakulcs WHERE [id]=? LIMIT 1", {CInt(Sval(drTetel("pt_t_afakulcs_id")))})
             Dim drTetelAfa As DataRow = If(dtTetelAfa.Rows.Count = 1, dtTetelAfa.Rows(0), drAfa)
             Dim nKulcs As Double = Sval(drTetelAfa("ÁFA kulcs"))
             Dim nMennyiseg As Double = Sval(t("mennyiseg"))
@@ -215,15 +211,13 @@ Public Class frm_PRITEFEN_RendelesekOlvasasaMySqlbol
             Dim nAfa As Double = Math.Round(Afa(nNetto, nKulcs), 2)
             Dim cMe As String = Strim(drMe("Mértékegység"))
 
-            SQL.Add2Transaction("INSERT INTO pt_m_bizonylat_tetel SET [pt_m_bizonylat_fej_id]=" & nFej & ",[pt_t_tetel_id]=" & drTetel("id") & "," &
-                                "[Tétel megnevezés]='" & SqlT(drTetel("Megnevezés")) & "',[Tétel megnevezés elsődleges]='" & SqlT(drTetel("Megnevezés")) & "'," &
-                                "[Tétel megnevezés másodlagos]='" & SqlT(drTetel("Megnevezés")) & "',[Cikkszám]='" & SqlT(cCikkszam, -1, 30) & "',[Megjegyzés]=''," &
-                                "[Mértékegység]='" & SqlT(cMe) & "',[Mértékegység elsődleges]='" & SqlT(cMe) & "',[Mértékegység másodlagos]='" & SqlT(cMe) & "'," &
-                                "[Mennyiség]=" & SqlSzam(nMennyiseg) & ",[Tétel nettó egységár]=" & SqlSzam(nNettoEgysegar) & ",[Tétel bruttó egységár]=" & SqlSzam(nBruttoEgysegar) & "," &
-                                "[Tétel nettó érték]=" & SqlSzam(nNetto) & ",[Tétel ÁFA érték]=" & SqlSzam(nAfa) & ",[Tétel bruttó érték]=" & SqlSzam(nNetto + nAfa) & "," &
-                                "[ÁFA kulcs]=" & SqlSzam(nKulcs) & ",[ÁFA neve]='" & SqlT(drTetelAfa("ÁFA neve")) & "',[ÁFA neve elsődleges]='" & SqlT(drTetelAfa("ÁFA neve")) & "'," &
-                                "[ÁFA neve másodlagos]='" & SqlT(drTetelAfa("ÁFA neve")) & "',[Sorrend]=" & nSorrend & "," &
-                                "[pt_t_mennyisegiegyseg_id]=" & drMe("id") & ",[pt_t_afakulcs_id]=" & drTetelAfa("id"))
+            SQL.Add2TransactionP("INSERT INTO pt_m_bizonylat_tetel SET [pt_m_bizonylat_fej_id]=?,[pt_t_tetel_id]=?,[Tétel megnevezés]=?,[Tétel megnevezés elsődleges]=?," &
+                                "[Tétel megnevezés másodlagos]=?,[Cikkszám]=?,[Megjegyzés]='',[Mértékegység]=?,[Mértékegység elsődleges]=?,[Mértékegység másodlagos]=?," &
+                                "[Mennyiség]=?,[Tétel nettó egységár]=?,[Tétel bruttó egységár]=?,[Tétel nettó érték]=?,[Tétel ÁFA érték]=?,[Tétel bruttó érték]=?," &
+                                "[ÁFA kulcs]=?,[ÁFA neve]=?,[ÁFA neve elsődleges]=?,[ÁFA neve másodlagos]=?,[Sorrend]=?,[pt_t_mennyisegiegyseg_id]=?,[pt_t_afakulcs_id]=?",
+                                {nFej, drTetel("id"), Strim(drTetel("Megnevezés")), Strim(drTetel("Megnevezés")), Strim(drTetel("Megnevezés")), SLeft(cCikkszam, 30), cMe, cMe, cMe,
+                                 nMennyiseg, nNettoEgysegar, nBruttoEgysegar, nNetto, nAfa, nNetto + nAfa, nKulcs, Strim(drTetelAfa("ÁFA neve")), Strim(drTetelAfa("ÁFA neve")),
+                                 Strim(drTetelAfa("ÁFA neve")), nSorrend, drMe("id"), drTetelAfa("id")})
         Next
 
         BizonylatNettoAfaBruttoErteke(nFej, 0, 0, 0, True)

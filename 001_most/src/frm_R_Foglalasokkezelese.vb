@@ -16,21 +16,13 @@ Public Class frm_R_Foglalasokkezelese
         Return Now.Date.AddDays(nNap)
     End Function
 
-    ''' <summary>Egy foglalás sor INSERT utasítása (a bejelentkezett felhasználó nevében).</summary>
-    Public Shared Function FoglalasSql(nPt_t_tetel_id As Integer, nPt_t_raktarak_id As Integer, nMennyiseg As Decimal, nPt_t_ugyfel_id As Integer, dLefoglalvaEddig As Date,
+    ''' <summary>Egy foglalás sor INSERT utasítása (a bejelentkezett felhasználó nevében); az értékei az aErtekek-be kerülnek.</summary>
+    Public Shared Function FoglalasSql(aErtekek As List(Of Object), nPt_t_tetel_id As Integer, nPt_t_raktarak_id As Integer, nMennyiseg As Decimal, nPt_t_ugyfel_id As Integer, dLefoglalvaEddig As Date,
                                        nKiajanlottAr As Decimal, cPenznem As String, cMegjegyzes As String, Optional nPt_m_bizonylat_tetel_id As Integer = 0, Optional nPt_t_jarmu_id As Integer = 0) As String
-        Return "INSERT INTO pt_gy_keszlet_foglalas SET [Kelt]=NOW()," &
-               "[pt_t_felhasznalo_id]=" & pt.dtPt_v_t_felhasznalo.Rows(0)("id") & "," &
-               "[pt_t_tetel_id]=" & nPt_t_tetel_id & "," &
-               "[pt_t_raktarak_id]=" & nPt_t_raktarak_id & "," &
-               "[Lefoglalt mennyiség]=" & pt.SqlSzam(nMennyiseg) & "," &
-               "[pt_t_ugyfel_id]=" & nPt_t_ugyfel_id & "," &
-               "[pt_t_jarmu_id]=" & nPt_t_jarmu_id & "," &
-               "[pt_m_bizonylat_tetel_id]=" & nPt_m_bizonylat_tetel_id & "," &
-               "[Lefoglalva eddig]='" & pt.SQL.SqlDatum(dLefoglalvaEddig) & "'," &
-               "[Kiajánlott nettó ár]=" & pt.SqlSzam(nKiajanlottAr) & "," &
-               "[Kiajánlott nettó ár pénznem]='" & pt.SqlT(cPenznem) & "'," &
-               "[Megjegyzés]='" & pt.SqlT(cMegjegyzes) & "'"
+        aErtekek.AddRange({pt.dtPt_v_t_felhasznalo.Rows(0)("id"), nPt_t_tetel_id, nPt_t_raktarak_id, nMennyiseg, nPt_t_ugyfel_id, nPt_t_jarmu_id, nPt_m_bizonylat_tetel_id,
+                           dLefoglalvaEddig.Date, nKiajanlottAr, pt.Strim(cPenznem), pt.Strim(cMegjegyzes)})
+        Return "INSERT INTO pt_gy_keszlet_foglalas SET [Kelt]=NOW(),[pt_t_felhasznalo_id]=?,[pt_t_tetel_id]=?,[pt_t_raktarak_id]=?,[Lefoglalt mennyiség]=?," &
+               "[pt_t_ugyfel_id]=?,[pt_t_jarmu_id]=?,[pt_m_bizonylat_tetel_id]=?,[Lefoglalva eddig]=?,[Kiajánlott nettó ár]=?,[Kiajánlott nettó ár pénznem]=?,[Megjegyzés]=?"
     End Function
 
     ''' <summary>Foglalható-e a szabad készletnél több (beállítás).</summary>
@@ -85,7 +77,7 @@ Public Class frm_R_Foglalasokkezelese
         f.lbl_Kiir.Text = pt_dic.x("Kijelölt foglalások száma") & ": " & Usr_datagridview1.DataGridView1.SelectedRows.Count
         f.dtp_Datum.Value = AlapertelmezettFoglalasVege()
         If pt.ShowForm(f, ToolTip1, Me, sender, True, False) <> DialogResult.OK Then Exit Sub
-        pt.SQL.Sql2Execute("UPDATE pt_gy_keszlet_foglalas SET [Lefoglalva eddig]='" & pt.SQL.SqlDatum(f.dtp_Datum.Value) & "' WHERE [id] IN " & pt.SQL.Array2WhereInhez(Usr_datagridview1.GetIDFromAllSelectedRows("id")), False, -1, True, 60, -1, "", "id")
+        pt.SQL.Sql2ExecuteP("UPDATE pt_gy_keszlet_foglalas SET [Lefoglalva eddig]=? WHERE [id] IN " & pt.SQL.Array2WhereInhez(Usr_datagridview1.GetIDFromAllSelectedRows("id")), {f.dtp_Datum.Value.Date}, False, -1, True, 60, -1, "", "id")
         Usr_datagridview1.AdatFrissites(True)
     End Sub
 

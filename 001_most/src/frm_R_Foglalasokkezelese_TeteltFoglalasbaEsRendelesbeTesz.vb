@@ -20,7 +20,7 @@ Public Class frm_R_Foglalasokkezelese_TeteltFoglalasbaEsRendelesbeTesz
         nud_KiajanlottAr.DecimalPlaces = pt.nEgységárTizedesekSzáma
         dtp_LefoglalvaEddig.Value = frm_R_Foglalasokkezelese.AlapertelmezettFoglalasVege()
 
-        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT [Megnevezés],[Cikkszám],[Mértékegység],[Eladási nettó egységár],[Pénznem] FROM pt_v_t_tetel WHERE [id]=" & nPt_t_tetel_id & " LIMIT 1", False, Nothing)
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT [Megnevezés],[Cikkszám],[Mértékegység],[Eladási nettó egységár],[Pénznem] FROM pt_v_t_tetel WHERE [id]=? LIMIT 1", {nPt_t_tetel_id}, False)
         If dt.Rows.Count = 1 Then
             lbl_Tetel.Text = pt.Strim(dt.Rows(0)("Megnevezés")) & IIf(pt.Strim(dt.Rows(0)("Cikkszám")) = "", "", " (" & pt.Strim(dt.Rows(0)("Cikkszám")) & ")") & " - " & pt.Strim(dt.Rows(0)("Mértékegység"))
             nud_KiajanlottAr.Value = Math.Max(0, pt.Sval(dt.Rows(0)("Eladási nettó egységár")))
@@ -28,7 +28,7 @@ Public Class frm_R_Foglalasokkezelese_TeteltFoglalasbaEsRendelesbeTesz
         End If
 
         If nPt_raktar_keszlet_id > 0 Then
-            dt = pt.SQL.Sql2DataTable("SELECT [Raktár elnevezése],[Mennyiség],[Szabad mennyiség],[pt_t_raktarak_id] FROM pt_v_raktar_keszlet WHERE [id]=" & nPt_raktar_keszlet_id & " LIMIT 1", False, Nothing)
+            dt = pt.SQL.Sql2DataTableP("SELECT [Raktár elnevezése],[Mennyiség],[Szabad mennyiség],[pt_t_raktarak_id] FROM pt_v_raktar_keszlet WHERE [id]=? LIMIT 1", {nPt_raktar_keszlet_id}, False)
             If dt.Rows.Count = 1 Then
                 nPt_t_raktarak_id = CInt(pt.Sval(dt.Rows(0)("pt_t_raktarak_id")))
                 lbl_Keszlet.Text = pt_dic.x("Raktár") & ": " & pt.Strim(dt.Rows(0)("Raktár elnevezése")) & "   " & pt_dic.x("Készlet") & ": " & pt.SqlSzam(dt.Rows(0)("Mennyiség")) & "   " & pt_dic.x("Szabad") & ": " & pt.SqlSzam(dt.Rows(0)("Szabad mennyiség"))
@@ -76,19 +76,15 @@ Public Class frm_R_Foglalasokkezelese_TeteltFoglalasbaEsRendelesbeTesz
         pt.SQL.BeginTransaction(Me.Text, IsolationLevel.ReadCommitted, Nothing)
         Dim lOk As Boolean = True
         If nFoglal > 0 Then
-            lOk = pt.SQL.Add2Transaction(frm_R_Foglalasokkezelese.FoglalasSql(nPt_t_tetel_id, nPt_t_raktarak_id, nFoglal, UsrCmb_Ugyfel.SelectedValue, dtp_LefoglalvaEddig.Value, nud_KiajanlottAr.Value, txt_Penznem.Text,
-                                                                              txt_Megjegyzes.Text, 0, UsrCmb_Jarmu.SelectedValue), -1, -1, True, "id")
+            Dim aFoglalas As New List(Of Object)
+            lOk = pt.SQL.Add2TransactionP(frm_R_Foglalasokkezelese.FoglalasSql(aFoglalas, nPt_t_tetel_id, nPt_t_raktarak_id, nFoglal, UsrCmb_Ugyfel.SelectedValue, dtp_LefoglalvaEddig.Value, nud_KiajanlottAr.Value, txt_Penznem.Text,
+                                                                              txt_Megjegyzes.Text, 0, UsrCmb_Jarmu.SelectedValue), aFoglalas.ToArray, -1, -1, True, "id")
         End If
         If lOk And nud_RendelesreMennyiseg.Value > 0 Then
-            lOk = pt.SQL.Add2Transaction("INSERT INTO pt_r_rendelesre_feladott_tetelek SET [Kelt]=NOW()," &
-                                         "[pt_t_felhasznalo_id]=" & pt.dtPt_v_t_felhasznalo.Rows(0)("id") & "," &
-                                         "[pt_t_tetel_id]=" & nPt_t_tetel_id & "," &
-                                         "[pt_t_ugyfel_id]=" & UsrCmb_Ugyfel.SelectedValue & "," &
-                                         "[pt_t_jarmu_id]=" & UsrCmb_Jarmu.SelectedValue & "," &
-                                         "[Mennyiség]=" & pt.SqlSzam(nud_RendelesreMennyiseg.Value) & "," &
-                                         "[Kiajánlott nettó ár]=" & pt.SqlSzam(nud_KiajanlottAr.Value) & "," &
-                                         "[Kiajánlott nettó ár pénznem]='" & pt.SqlT(txt_Penznem.Text) & "'," &
-                                         "[Megjegyzés]='" & pt.SqlT(txt_Megjegyzes.Text) & "'", -1, -1, True, "id")
+            lOk = pt.SQL.Add2TransactionP("INSERT INTO pt_r_rendelesre_feladott_tetelek SET [Kelt]=NOW(),[pt_t_felhasznalo_id]=?,[pt_t_tetel_id]=?,[pt_t_ugyfel_id]=?,[pt_t_jarmu_id]=?," &
+                                         "[Mennyiség]=?,[Kiajánlott nettó ár]=?,[Kiajánlott nettó ár pénznem]=?,[Megjegyzés]=?",
+                                         {pt.dtPt_v_t_felhasznalo.Rows(0)("id"), nPt_t_tetel_id, UsrCmb_Ugyfel.SelectedValue, UsrCmb_Jarmu.SelectedValue,
+                                          nud_RendelesreMennyiseg.Value, nud_KiajanlottAr.Value, pt.Strim(txt_Penznem.Text), pt.Strim(txt_Megjegyzes.Text)}, -1, -1, True, "id")
         End If
         If lOk AndAlso pt.SQL.EndTransaction() Then
             If nFoglal > 0 Then pt_webaruhaz_illesztes.TetelMennyisegBeallitasWeben({nPt_t_tetel_id}, False)

@@ -49,13 +49,14 @@ Public Class frm_R_Foglalasokkezelese_TeteltFoglalasbaTesz
         ' A kiajánlott ár és pénznem a vevői rendelés soráé.
         Dim nAr As Decimal = 0
         Dim cPenznem As String = pt.AlapertelmezettPenznem()
-        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT [Tétel nettó egységár],[Pénznem] FROM pt_v_m_bizonylat_tetel WHERE [id]=" & nVevoiRendeles_pt_m_bizonylat_tetel_id & " LIMIT 1", False, Nothing)
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT [Tétel nettó egységár],[Pénznem] FROM pt_v_m_bizonylat_tetel WHERE [id]=? LIMIT 1", {nVevoiRendeles_pt_m_bizonylat_tetel_id}, False)
         If dt.Rows.Count = 1 Then
             nAr = pt.Sval(dt.Rows(0)("Tétel nettó egységár"))
             cPenznem = pt.Strim(dt.Rows(0)("Pénznem"))
         End If
-        pt.SQL.Sql2Execute(frm_R_Foglalasokkezelese.FoglalasSql(nPt_t_tetel_id, nRaktar, nud_Mennyiseg.Value, nPt_t_ugyfel_id, dtp_LefoglalvaEddig.Value, nAr, cPenznem,
-                                                                 IIf(pt.Strim(txt_Megjegyzes.Text) = "", pt_dic.x("Gyártáshoz szükséges alapanyag foglalása"), txt_Megjegyzes.Text), nVevoiRendeles_pt_m_bizonylat_tetel_id), False, -1, True, 60, -1, "", "id")
+        Dim aFoglalas As New List(Of Object)
+        pt.SQL.Sql2ExecuteP(frm_R_Foglalasokkezelese.FoglalasSql(aFoglalas, nPt_t_tetel_id, nRaktar, nud_Mennyiseg.Value, nPt_t_ugyfel_id, dtp_LefoglalvaEddig.Value, nAr, cPenznem,
+                                                                 IIf(pt.Strim(txt_Megjegyzes.Text) = "", pt_dic.x("Gyártáshoz szükséges alapanyag foglalása"), txt_Megjegyzes.Text), nVevoiRendeles_pt_m_bizonylat_tetel_id), aFoglalas.ToArray, False, -1, True, 60, -1, "", "id")
         pt_webaruhaz_illesztes.TetelMennyisegBeallitasWeben({nPt_t_tetel_id}, False)
         Me.DialogResult = DialogResult.OK
         Me.Close()

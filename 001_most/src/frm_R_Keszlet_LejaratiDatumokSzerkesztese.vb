@@ -12,7 +12,7 @@ Public Class frm_R_Keszlet_LejaratiDatumokSzerkesztese
         Me.CancelButton = cmd_Bezaras
         dtp_LejaratiDatum.ShowCheckBox = True
         nud_Mennyiseg.DecimalPlaces = pt.nMennyisegTizedeseinekSzáma
-        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT [Megnevezés],[Cikkszám],[Raktár elnevezése],[Mennyiség] FROM pt_v_raktar_keszlet WHERE [id]=" & nPt_raktar_keszlet_id & " LIMIT 1", False, Nothing)
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT [Megnevezés],[Cikkszám],[Raktár elnevezése],[Mennyiség] FROM pt_v_raktar_keszlet WHERE [id]=? LIMIT 1", {nPt_raktar_keszlet_id}, False)
         If dt.Rows.Count = 0 Then Exit Sub
         lbl_Tetel.Text = pt.Strim(dt.Rows(0)("Megnevezés")) & IIf(pt.Strim(dt.Rows(0)("Cikkszám")) = "", "", " (" & pt.Strim(dt.Rows(0)("Cikkszám")) & ")") & " - " & pt.Strim(dt.Rows(0)("Raktár elnevezése"))
         nKeszlet = pt.Sval(dt.Rows(0)("Mennyiség"))
@@ -20,7 +20,7 @@ Public Class frm_R_Keszlet_LejaratiDatumokSzerkesztese
     End Sub
 
     Private Function Osszeg(nKihagyottId As Integer) As Decimal
-        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT COALESCE(SUM([Mennyiség]),0) FROM pt_raktar_keszlet_lejaratidatum WHERE [pt_raktar_keszlet_id]=" & nPt_raktar_keszlet_id & " AND [id]<>" & nKihagyottId, False, Nothing)
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT COALESCE(SUM([Mennyiség]),0) FROM pt_raktar_keszlet_lejaratidatum WHERE [pt_raktar_keszlet_id]=? AND [id]<>?", {nPt_raktar_keszlet_id, nKihagyottId}, False)
         Return pt.Sval(dt.Rows(0)(0))
     End Function
 
@@ -32,7 +32,7 @@ Public Class frm_R_Keszlet_LejaratiDatumokSzerkesztese
     Private Sub Usr_datagridview1_AktualiSorMegvaltozott() Handles Usr_datagridview1.AktualiSorMegvaltozott
         Dim nId As Integer = Usr_datagridview1.GetID("id")
         If nId <= 0 Then Exit Sub
-        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT * FROM pt_raktar_keszlet_lejaratidatum WHERE [id]=" & nId & " LIMIT 1", False, Nothing)
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT * FROM pt_raktar_keszlet_lejaratidatum WHERE [id]=? LIMIT 1", {nId}, False)
         If dt.Rows.Count = 0 Then Exit Sub
         If IsDBNull(dt.Rows(0)("Lejárati dátum")) Then
             dtp_LejaratiDatum.Checked = False
@@ -61,15 +61,16 @@ Public Class frm_R_Keszlet_LejaratiDatumokSzerkesztese
         Return False
     End Function
 
-    Private Function SetResz() As String
-        Return "[Lejárati dátum]=" & IIf(dtp_LejaratiDatum.Checked, "'" & pt.SQL.SqlDatum(dtp_LejaratiDatum.Value) & "'", "NULL") & "," &
-               "[LOT szám]='" & pt.SqlT(txt_LotSzam.Text) & "'," &
-               "[Mennyiség]=" & pt.SqlSzam(nud_Mennyiseg.Value)
+    Private Const cSetResz As String = "[Lejárati dátum]=?,[LOT szám]=?,[Mennyiség]=?"
+
+    ''' <summary>A cSetResz helyeire kötendő értékek, a végén a további értékekkel.</summary>
+    Private Function SetReszErtekei(ParamArray aTovabbi() As Object) As Object()
+        Return New Object() {IIf(dtp_LejaratiDatum.Checked, dtp_LejaratiDatum.Value.Date, DBNull.Value), pt.Strim(txt_LotSzam.Text), nud_Mennyiseg.Value}.Concat(aTovabbi).ToArray
     End Function
 
     Private Sub cmd_Felvitel_Click(sender As Object, e As EventArgs) Handles cmd_Felvitel.Click
         If Hibas(0) Then Exit Sub
-        pt.SQL.Sql2Execute("INSERT INTO pt_raktar_keszlet_lejaratidatum SET [pt_raktar_keszlet_id]=" & nPt_raktar_keszlet_id & "," & SetResz(), False, -1, True, 60, -1, "", "id")
+        pt.SQL.Sql2ExecuteP("INSERT INTO pt_raktar_keszlet_lejaratidatum SET " & cSetResz & ",[pt_raktar_keszlet_id]=?", SetReszErtekei(nPt_raktar_keszlet_id), False, -1, True, 60, -1, "", "id")
         Frissites()
     End Sub
 
@@ -80,7 +81,7 @@ Public Class frm_R_Keszlet_LejaratiDatumokSzerkesztese
             Exit Sub
         End If
         If Hibas(nId) Then Exit Sub
-        pt.SQL.Sql2Execute("UPDATE pt_raktar_keszlet_lejaratidatum SET " & SetResz() & " WHERE [id]=" & nId, False, -1, True, 60, -1, "", "id")
+        pt.SQL.Sql2ExecuteP("UPDATE pt_raktar_keszlet_lejaratidatum SET " & cSetResz & " WHERE [id]=?", SetReszErtekei(nId), False, -1, True, 60, -1, "", "id")
         Frissites()
     End Sub
 
@@ -92,7 +93,7 @@ Public Class frm_R_Keszlet_LejaratiDatumokSzerkesztese
             Exit Sub
         End If
         If pt_MsgBox.MsgBox(pt_dic.x("Biztosan törli a kijelölt sort?"), MsgBoxStyle.Question + MsgBoxStyle.YesNo, Me.Text) <> MsgBoxResult.Yes Then Exit Sub
-        pt.SQL.Sql2Execute("DELETE FROM pt_raktar_keszlet_lejaratidatum WHERE [id]=" & nId, False, -1, True, 60, -1, "", "id")
+        pt.SQL.Sql2ExecuteP("DELETE FROM pt_raktar_keszlet_lejaratidatum WHERE [id]=?", {nId}, False, -1, True, 60, -1, "", "id")
         Frissites()
     End Sub
 

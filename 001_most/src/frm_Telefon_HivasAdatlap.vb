@@ -106,9 +106,9 @@ Public Class frm_Telefon_HivasAdatlap
     ''' bejövő hívásnál ebből mutatja, ki kapcsolta).
     ''' </summary>
     Private Sub cmd_Atkapcsol_Click(sender As Object, e As EventArgs) Handles cmd_Atkapcsol.Click
-        Dim dt As DataTable = SQL.Sql2DataTable("SELECT [Felhasználó],[MOST Felhasználó],[Kijelzett név] FROM pt_v_telefon_voip_kapcsolat " &
-                                                "WHERE [pt_x_telefonstatusz_id]=" & TelefonFelhasznaloStatusz.Elerheto & " " &
-                                                "AND [id]<>" & fRef_frm_Telefon.dtPt_telefon_voip_kapcsolat.Rows(0)("id") & " ORDER BY [MOST Felhasználó]")
+        Dim dt As DataTable = SQL.Sql2DataTableP("SELECT [Felhasználó],[MOST Felhasználó],[Kijelzett név] FROM pt_v_telefon_voip_kapcsolat " &
+                                                "WHERE [pt_x_telefonstatusz_id]=? AND [id]<>? ORDER BY [MOST Felhasználó]",
+                                                {TelefonFelhasznaloStatusz.Elerheto, fRef_frm_Telefon.dtPt_telefon_voip_kapcsolat.Rows(0)("id")})
         If dt.Rows.Count = 0 Then
             pt_MsgBox.MsgBox(pt_dic.x("Nincs elérhető munkatárs."), MsgBoxStyle.Information, R(cmd_Atkapcsol.Text))
             Exit Sub
@@ -128,8 +128,8 @@ Public Class frm_Telefon_HivasAdatlap
             pt_MsgBox.MsgBox(pt_dic.x("A kiválasztott mellék nem kapcsolható, mert: ") & cStatusz, MsgBoxStyle.Information, R(cmd_Atkapcsol.Text))
             Exit Sub
         End If
-        SQL.Sql2Execute("UPDATE pt_telefon_voip_kapcsolat SET [Kapcsolt hívás jelző]='" & SqlT(CsakszamMaradhat(txt_Hivotelefonszama.Text, 250) & ";" & Strim(fRef_frm_Telefon.dtPt_telefon_voip_kapcsolat.Rows(0)("Kijelzett név"))) & "' " &
-                        "WHERE [Felhasználó]='" & SqlT(cMellek) & "'", False, -1, True, 60, -1, "", "id")
+        SQL.Sql2ExecuteP("UPDATE pt_telefon_voip_kapcsolat SET [Kapcsolt hívás jelző]=? WHERE [Felhasználó]=?",
+                        {Strim(CsakszamMaradhat(txt_Hivotelefonszama.Text, 250) & ";" & Strim(fRef_frm_Telefon.dtPt_telefon_voip_kapcsolat.Rows(0)("Kijelzett név"))), Strim(cMellek)}, False, -1, True, 60, -1, "", "id")
         RegWrite_AB("kapcsoltmellek_" & Strim(fRef_frm_Telefon.dtPt_telefon_voip_kapcsolat.Rows(0)("Felhasználó")), cMellek, True)
         Try
             fRef_frm_Telefon.AbtoPhone.SetCurrentLine(nLineId)
@@ -159,27 +159,22 @@ Public Class frm_Telefon_HivasAdatlap
         Dim lLetrejott As Boolean = dKapcsolatLetrejott <> Nothing
 
         SQL.BeginTransaction("Hívás rögzítése", IsolationLevel.ReadCommitted, Nothing)
-        SQL.Add2Transaction("INSERT INTO pt_telefon_beszelgetes_naplo SET [pt_t_ugyfel_id]=" & nUgyfel & "," &
-                            "[Telefonszám]='" & SqlT(txt_Hivotelefonszama.Text, -1, 50) & "'," &
-                            "[pt_t_felhasznalo_id]=" & dtPt_v_t_felhasznalo.Rows(0)("id") & "," &
-                            "[Hívás iránya]='" & IIf(UCase(cHivasIrany) = "BE", "Bejövő", "Kimenő") & "'," &
-                            "[Híváskód]='" & SqlT(txt_Hivaskod.Text) & "'," &
-                            "[Hívás kezdete időpont]='" & SQL.SqlDatum(dHívásKezdeteIdőpont, False, True) & "'," &
-                            "[Kapcsolat létrejött időpont]=" & IIf(lLetrejott, "'" & SQL.SqlDatum(dKapcsolatLetrejott, False, True) & "'", "NULL") & "," &
-                            "[Kapcsolat befejezve időpont]='" & SQL.SqlDatum(dKapcsolatBefejezve, False, True) & "'," &
-                            "[Szöveges jegyzet]='" & SqlT(txt_SzovegesJegyzet.Text) & "'", nNaploId, -1, False, "id")
+        SQL.Add2TransactionP("INSERT INTO pt_telefon_beszelgetes_naplo SET [pt_t_ugyfel_id]=?,[Telefonszám]=?,[pt_t_felhasznalo_id]=?,[Hívás iránya]=?,[Híváskód]=?," &
+                            "[Hívás kezdete időpont]=?,[Kapcsolat létrejött időpont]=?,[Kapcsolat befejezve időpont]=?,[Szöveges jegyzet]=?",
+                            {nUgyfel, SLeft(Strim(txt_Hivotelefonszama.Text), 50), dtPt_v_t_felhasznalo.Rows(0)("id"), IIf(UCase(cHivasIrany) = "BE", "Bejövő", "Kimenő"), Strim(txt_Hivaskod.Text),
+                             dHívásKezdeteIdőpont, IIf(lLetrejott, dKapcsolatLetrejott, DBNull.Value), dKapcsolatBefejezve, Strim(txt_SzovegesJegyzet.Text)}, nNaploId, -1, False, "id")
         If lLetrejott Then
             ' A -1 az élő beszélgetés jele (frm_Telefon), a 0 a még el nem ért hívóé.
-            SQL.Add2Transaction("UPDATE pt_telefon_nemfogadott SET [Azóta első sikeres pt_telefon_beszelgetes_naplo_id]=" & nNaploId & ",[Utólagos kapcsolatfelvétel időpontja]=NOW() " &
-                                "WHERE [Telefonszám]='" & SqlT(txt_Hivotelefonszama.Text) & "' AND [Azóta első sikeres pt_telefon_beszelgetes_naplo_id]<=0", -1, -1, False, "id")
+            SQL.Add2TransactionP("UPDATE pt_telefon_nemfogadott SET [Azóta első sikeres pt_telefon_beszelgetes_naplo_id]=?,[Utólagos kapcsolatfelvétel időpontja]=NOW() " &
+                                "WHERE [Telefonszám]=? AND [Azóta első sikeres pt_telefon_beszelgetes_naplo_id]<=0", {nNaploId, Strim(txt_Hivotelefonszama.Text)}, -1, -1, False, "id")
             If nPt_telefon_felhivandok_id > 0 Then
-                SQL.Add2Transaction("UPDATE pt_telefon_felhivandok SET [Azóta első sikeres pt_telefon_beszelgetes_naplo_id]=" & nNaploId & " " &
-                                    "WHERE [id]=" & nPt_telefon_felhivandok_id & " AND [Azóta első sikeres pt_telefon_beszelgetes_naplo_id]=0", -1, -1, False, "id")
+                SQL.Add2TransactionP("UPDATE pt_telefon_felhivandok SET [Azóta első sikeres pt_telefon_beszelgetes_naplo_id]=? " &
+                                    "WHERE [id]=? AND [Azóta első sikeres pt_telefon_beszelgetes_naplo_id]=0", {nNaploId, nPt_telefon_felhivandok_id}, -1, -1, False, "id")
             End If
         ElseIf UCase(cHivasIrany) = "KI" Then
             ' Sikertelen visszahívás: az élő beszélgetés jele visszaáll "még nem elért"-re.
-            SQL.Add2Transaction("UPDATE pt_telefon_nemfogadott SET [Azóta első sikeres pt_telefon_beszelgetes_naplo_id]=0 " &
-                                "WHERE [Telefonszám]='" & SqlT(txt_Hivotelefonszama.Text) & "' AND [Azóta első sikeres pt_telefon_beszelgetes_naplo_id]=-1", -1, -1, False, "id")
+            SQL.Add2TransactionP("UPDATE pt_telefon_nemfogadott SET [Azóta első sikeres pt_telefon_beszelgetes_naplo_id]=0 " &
+                                "WHERE [Telefonszám]=? AND [Azóta első sikeres pt_telefon_beszelgetes_naplo_id]=-1", {Strim(txt_Hivotelefonszama.Text)}, -1, -1, False, "id")
         End If
         If Not SQL.EndTransaction() Then Return False
         lRogzitve = True

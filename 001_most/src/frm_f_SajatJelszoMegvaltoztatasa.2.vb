@@ -7,7 +7,7 @@ Partial Public Class frm_f_SajatJelszoMegvaltoztatasa
     Private Sub Jelvaszak2Md5()
         Dim dt As DataTable = SQL.Sql2DataTable("SELECT [id],[Jelszó] FROM pt_t_felhasznalo", False, Nothing)
         For Each r As DataRow In dt.Rows
-            SQL.Sql2Execute("UPDATE pt_t_felhasznalo SET [Jelszó MD5]='" & SqlT(Str2MD5(DecryptData(Strim(r("Jelszó"), "", False)))) & "' WHERE [id]=" & r("id"), False, -1, True, 60, -1, "", "id")
+            SQL.Sql2ExecuteP("UPDATE pt_t_felhasznalo SET [Jelszó MD5]=? WHERE [id]=?", {Strim(Str2MD5(DecryptData(Strim(r("Jelszó"), "", False)))), r("id")}, False, -1, True, 60, -1, "", "id")
         Next
     End Sub
 

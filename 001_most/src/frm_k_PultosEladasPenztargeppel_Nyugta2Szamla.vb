@@ -28,7 +28,7 @@ Public Class frm_k_PultosEladasPenztargeppel_Nyugta2Szamla
         If Not lLoaded Or cmb_Nyugta.SelectedIndex < 0 Then Exit Sub
         Dim cSorszam As String = pt.SqlT(cmb_Nyugta.Text)
         pt.Sql2Datagrid("SELECT [Tétel megnevezés],[Mennyiség],[Mértékegység],[Bruttó egységár],[Bruttó érték],[ÁFA neve],[id] FROM pt_pzt_nyugta WHERE [Nyugta sorszám]='" & cSorszam & "' ORDER BY [id]", grd_Tetelek, Nothing, True)
-        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT SUM([Bruttó érték]) AS [Bruttó érték],MAX([pt_t_ugyfel_id]) AS [pt_t_ugyfel_id],MAX([pt_t_fizetesimod_id]) AS [pt_t_fizetesimod_id],MAX([Nyugta kelt]) AS [Nyugta kelt] FROM pt_pzt_nyugta WHERE [Nyugta sorszám]='" & cSorszam & "'")
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT SUM([Bruttó érték]) AS [Bruttó érték],MAX([pt_t_ugyfel_id]) AS [pt_t_ugyfel_id],MAX([pt_t_fizetesimod_id]) AS [pt_t_fizetesimod_id],MAX([Nyugta kelt]) AS [Nyugta kelt] FROM pt_pzt_nyugta WHERE [Nyugta sorszám]=?", {pt.Strim(cmb_Nyugta.Text)})
         If dt.Rows.Count = 0 Then Exit Sub
         lbl_Osszesen.Text = pt_dic.x("Összesen") & ": " & pt.PenzKiir(pt.Sval(dt.Rows(0)("Bruttó érték"))) & "   " & pt_dic.x("Kelt") & ": " & pt.Strim(dt.Rows(0)("Nyugta kelt"))
         If pt.Sval(dt.Rows(0)("pt_t_ugyfel_id")) > 0 Then Usrcmb_Ugyfel.SelectedValue = pt.Sval(dt.Rows(0)("pt_t_ugyfel_id"))
@@ -47,7 +47,7 @@ Public Class frm_k_PultosEladasPenztargeppel_Nyugta2Szamla
         If pt.ComboBoxUres(cmb_FizetesiMod, ErrorProvider1, False, Nothing) Then Exit Sub
         If pt.ComboBoxUres(cmb_Tomb, ErrorProvider1, False, Nothing) Then Exit Sub
         Dim cSorszam As String = cmb_Nyugta.Text
-        Dim dtTetelek As DataTable = pt.SQL.Sql2DataTable("SELECT * FROM pt_v_pzt_nyugta WHERE [Nyugta sorszám]='" & pt.SqlT(cSorszam) & "' ORDER BY [id]")
+        Dim dtTetelek As DataTable = pt.SQL.Sql2DataTableP("SELECT * FROM pt_v_pzt_nyugta WHERE [Nyugta sorszám]=? ORDER BY [id]", {pt.Strim(cSorszam)})
         If dtTetelek.Rows.Count = 0 Then Exit Sub
         Dim adat As New cls_BizonylatAdat
         adat.pt_t_ugyfel_id = Usrcmb_Ugyfel.SelectedValue
@@ -76,7 +76,7 @@ Public Class frm_k_PultosEladasPenztargeppel_Nyugta2Szamla
             pt.HibaUz(pt_dic.x("A számla elkészítése nem sikerült."), ex, False, True, False, "")
             Exit Sub
         End Try
-        pt.SQL.Sql2Execute("UPDATE pt_m_bizonylat_fej SET [Nyugta sorszám]='" & pt.SqlT(cSorszam) & "' WHERE [id]=" & nUj)
+        pt.SQL.Sql2ExecuteP("UPDATE pt_m_bizonylat_fej SET [Nyugta sorszám]=? WHERE [id]=?", {pt.Strim(cSorszam), nUj})
         If pt.SzamlakibocstoNavOnlineSzamlaAlanya And Not pt.lDemo Then
             If pt_nav.NAV_OnlineSzamlaKuldendo(nUj, True) Then
                 Dim NavOnlineSzamla As New cls_NAV_2018_onlineszamla

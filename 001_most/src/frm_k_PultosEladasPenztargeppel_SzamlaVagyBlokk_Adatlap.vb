@@ -17,7 +17,7 @@ Public Class frm_k_PultosEladasPenztargeppel_SzamlaVagyBlokk_Adatlap
     ''' A fizetési mód a nevével vagy a megjegyzésében szereplő névvel azonosítva (mint a számlakészítésnél).
     ''' </summary>
     Private Function FizetesiModId(cNev As String) As Integer
-        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT [id] FROM pt_t_fizetesimod WHERE [Fizetési mód] ILIKE '" & pt.SqlT(cNev) & "' OR [Megjegyzés] ILIKE '%" & pt.SqlT(cNev) & "%' ORDER BY [Fizetési mód] ILIKE '" & pt.SqlT(cNev) & "' DESC,[id] LIMIT 1")
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT [id] FROM pt_t_fizetesimod WHERE [Fizetési mód] ILIKE ? OR [Megjegyzés] ILIKE ? ORDER BY [Fizetési mód] ILIKE ? DESC,[id] LIMIT 1", {pt.Strim(cNev), "%" & pt.Strim(cNev) & "%", pt.Strim(cNev)})
         If dt.Rows.Count = 0 Then Return 0
         Return dt.Rows(0)("id")
     End Function

@@ -164,10 +164,10 @@ Public Class frm_quavinix_mercedestetelesarlistaimport
                                     nNemTalalt += 1
                                     Return True
                                 End If
-                                Dim cAr As String = pt.SqlSzam(pt.Sval(el.Element(cArMezo).Value))
+                                Dim nAr As Decimal = pt.Sval(el.Element(cArMezo).Value)
                                 For Each nId As Integer In dTetelek(cCikkszam)
                                     Dim nErintett As Integer = 0
-                                    If Not pt.SQL.Add2Transaction("UPDATE pt_t_tetel SET [Hivatalos listaár]=" & cAr & " WHERE [id]=" & nId, -1, nErintett, False, "id") Then Return False
+                                    If Not pt.SQL.Add2TransactionP("UPDATE pt_t_tetel SET [Hivatalos listaár]=? WHERE [id]=?", {nAr, nId}, -1, nErintett, False, "id") Then Return False
                                     nModositott += nErintett
                                 Next
                                 Return True

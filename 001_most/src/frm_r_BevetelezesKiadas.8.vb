@@ -50,7 +50,7 @@ Partial Public Class frm_r_BevetelezesKiadas
         End If
         If Not ForrasEsBizonylatSorszamEgyedi() Then Return False
         If Not GyartasiUtasitasSzamaOk() Then Return False
-        If lTetelekIs AndAlso pt.Sval(pt.SQL.Sql2DataTable("SELECT COUNT(*) FROM pt_raktar_mozgas_tetel WHERE [pt_raktar_mozgas_fej_id]=" & nPt_raktar_mozgas_fej_id).Rows(0)(0)) = 0 Then
+        If lTetelekIs AndAlso pt.Sval(pt.SQL.Sql2DataTableP("SELECT COUNT(*) FROM pt_raktar_mozgas_tetel WHERE [pt_raktar_mozgas_fej_id]=?", {nPt_raktar_mozgas_fej_id}).Rows(0)(0)) = 0 Then
             pt.SetError(cmd_Felvitel, ErrorProvider1, "A bizonylaton nincs egyetlen tétel sem!")
             Return False
         End If
@@ -81,7 +81,7 @@ Partial Public Class frm_r_BevetelezesKiadas
         End If
         If rdo_Bizonylatrol.Checked Then
             nForrasBizonylat = nForras
-            nPartnerRaktar = pt.Sval(pt.SQL.Sql2DataTable("SELECT [Alap pt_t_raktarak_id] FROM pt_raktar_mozgas_fej WHERE [id]=" & nForras & " LIMIT 1").Rows(0)(0))
+            nPartnerRaktar = pt.Sval(pt.SQL.Sql2DataTableP("SELECT [Alap pt_t_raktarak_id] FROM pt_raktar_mozgas_fej WHERE [id]=? LIMIT 1", {nForras}).Rows(0)(0))
             ' A rögzítéskor a forrás raktár átlagárát ebből keresi (BizonylatRogzitese).
             nPt_t_raktarak_id_partner = nPartnerRaktar
         End If
@@ -92,26 +92,17 @@ Partial Public Class frm_r_BevetelezesKiadas
         Else
             c &= "UPDATE pt_raktar_mozgas_fej SET "
         End If
-        c &= "[Kelt]='" & pt.SQL.SqlDatum(dtp_Kelt.Value, False, True) & "',"
-        c &= "[Alap pt_t_raktarak_id]=" & nAlap & ","
-        c &= "[Alap raktár címe]='" & pt.SqlT(pt.Id2Megnevezes(nAlap, "pt_t_raktarak", "Raktár címe")) & "',"
-        c &= "[Irány]=" & nIrany & ","
-        c &= "[Partner pt_t_ugyfel_id]=" & nPartnerUgyfel & ","
-        c &= "[Partner ügyfél neve]='" & pt.SqlT(If(nPartnerUgyfel > 0, pt.Id2Megnevezes(nPartnerUgyfel, "pt_t_ugyfel", "Számlázási név"), "")) & "',"
-        c &= "[Partner pt_t_raktarak_id]=" & nPartnerRaktar & ","
-        c &= "[Partner raktár címe]='" & pt.SqlT(If(nPartnerRaktar > 0, pt.Id2Megnevezes(nPartnerRaktar, "pt_t_raktarak", "Raktár címe"), "")) & "',"
-        c &= "[Bizonylat alapján forrás pt_raktar_mozgas_fej_id]=" & nForrasBizonylat & ","
-        c &= "[Külső bizonylat sorszáma]='" & pt.SqlT(txt_EredetiBizonylatSorszama.Text) & "',"
-        c &= "[Pénznem]='" & pt.SqlT(pt.SLeft(cmb_Penznem.Text, 3)) & "',"
-        c &= "[Pénznem KV]='" & pt.SqlT(pt.drPt_t_cegadatok("Könyvvezetés pénznem")) & "',"
-        c &= "[Árfolyam]=" & pt.SqlSzam(Usr_ArfolyamBeviteliMezo1.KonyvvezetesiArfolyamOda, False) & ","
+        c &= "[Kelt]=?,[Alap pt_t_raktarak_id]=?,[Alap raktár címe]=?,[Irány]=?,[Partner pt_t_ugyfel_id]=?,[Partner ügyfél neve]=?,"
+        c &= "[Partner pt_t_raktarak_id]=?,[Partner raktár címe]=?,[Bizonylat alapján forrás pt_raktar_mozgas_fej_id]=?,[Külső bizonylat sorszáma]=?,"
+        c &= "[Pénznem]=?,[Pénznem KV]=?,[Árfolyam]=?,[Célraktár bevételezte]=?,[Bizonylat megjegyzés]=?,[pt_t_felhasznalo_id]=?,[pt_t_cegadatok_id]=? "
         ' Saját raktárak közötti mozgást a célraktár később veszi be (BizonylatRogzitese azonnali terhelésnél jelöli).
-        c &= "[Célraktár bevételezte]=" & If(rdo_SajatRaktar.Checked, "FALSE", "TRUE") & ","
-        c &= "[Bizonylat megjegyzés]='" & pt.SqlT(txt_Megjegyzes.Text) & "',"
-        c &= "[pt_t_felhasznalo_id]=" & pt.dtPt_v_t_felhasznalo.Rows(0).Item("id") & ","
-        c &= "[pt_t_cegadatok_id]=" & pt.drPt_t_cegadatok("id") & " "
-        If nPt_raktar_mozgas_fej_id > 0 Then c &= "WHERE [id]=" & nPt_raktar_mozgas_fej_id & " AND [tmp]=TRUE"
-        pt.SQL.Sql2Execute(c, False, nPt_raktar_mozgas_fej_id)
+        Dim aErtekek As New List(Of Object) From {dtp_Kelt.Value, nAlap, pt.Strim(pt.Id2Megnevezes(nAlap, "pt_t_raktarak", "Raktár címe")), nIrany, nPartnerUgyfel,
+            pt.Strim(If(nPartnerUgyfel > 0, pt.Id2Megnevezes(nPartnerUgyfel, "pt_t_ugyfel", "Számlázási név"), "")), nPartnerRaktar,
+            pt.Strim(If(nPartnerRaktar > 0, pt.Id2Megnevezes(nPartnerRaktar, "pt_t_raktarak", "Raktár címe"), "")), nForrasBizonylat, pt.Strim(txt_EredetiBizonylatSorszama.Text),
+            pt.Strim(pt.SLeft(cmb_Penznem.Text, 3)), pt.Strim(pt.drPt_t_cegadatok("Könyvvezetés pénznem")), Usr_ArfolyamBeviteliMezo1.KonyvvezetesiArfolyamOda,
+            Not rdo_SajatRaktar.Checked, pt.Strim(txt_Megjegyzes.Text), pt.dtPt_v_t_felhasznalo.Rows(0).Item("id"), pt.drPt_t_cegadatok("id")}
+        If nPt_raktar_mozgas_fej_id > 0 Then c &= "WHERE [id]=? AND [tmp]=TRUE" : aErtekek.Add(nPt_raktar_mozgas_fej_id)
+        pt.SQL.Sql2ExecuteP(c, aErtekek.ToArray, False, nPt_raktar_mozgas_fej_id)
     End Sub
 
     ''' <summary>
@@ -120,35 +111,24 @@ Partial Public Class frm_r_BevetelezesKiadas
     ''' </summary>
     Public Sub BevetelezesBizonylatrol()
         Dim nForras As Integer = pt.Sval(usrcmb_Forras.SelectedValue)
-        Dim dtForrasFej As DataTable = pt.SQL.Sql2DataTable("SELECT [Pénznem] FROM pt_raktar_mozgas_fej WHERE [id]=" & nForras & " LIMIT 1")
+        Dim dtForrasFej As DataTable = pt.SQL.Sql2DataTableP("SELECT [Pénznem] FROM pt_raktar_mozgas_fej WHERE [id]=? LIMIT 1", {nForras})
         If dtForrasFej.Rows.Count = 0 Then Exit Sub
         pt.CmbSelect(cmb_Penznem, pt.Strim(dtForrasFej.Rows(0)("Pénznem"), "", False), False, False)
         FejlecLetrehozasaVagyModositasa()
         If nPt_raktar_mozgas_fej_id <= 0 Then Exit Sub
 
         pt.Dolgozom(Me, True)
-        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT * FROM pt_raktar_mozgas_tetel WHERE [pt_raktar_mozgas_fej_id]=" & nForras & " ORDER BY [id]")
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT * FROM pt_raktar_mozgas_tetel WHERE [pt_raktar_mozgas_fej_id]=? ORDER BY [id]", {nForras})
         pt.SQL.BeginTransaction(rdo_Bizonylatrol.Text, IsolationLevel.ReadCommitted, Nothing)
         For i As Integer = 0 To dt.Rows.Count - 1
             With dt.Rows(i)
-                pt.SQL.Add2Transaction("INSERT INTO pt_raktar_mozgas_tetel SET " &
-                                       "[pt_raktar_mozgas_fej_id]=" & nPt_raktar_mozgas_fej_id & "," &
-                                       "[Tétel megnevezés]='" & pt.SqlT(.Item("Tétel megnevezés")) & "'," &
-                                       "[pt_t_tetel_id]=" & .Item("pt_t_tetel_id") & "," &
-                                       "[Mértékegység]='" & pt.SqlT(.Item("Mértékegység")) & "'," &
-                                       "[Mennyiség]=" & pt.SqlSzam(.Item("Mennyiség"), False) & "," &
-                                       "[Nyomtatandó címkék száma]=0," &
-                                       "[Cikkszám]='" & pt.SqlT(.Item("Cikkszám")) & "'," &
-                                       If(IsDBNull(.Item("Lejárati dátum")), "", "[Lejárati dátum]='" & pt.SQL.SqlDatum(CDate(.Item("Lejárati dátum"))) & "',") &
-                                       "[LOT szám]='" & pt.SqlT(pt.Strim(.Item("LOT szám"), "", False)) & "'," &
-                                       "[Tétel nettó egységár]=" & pt.SqlSzam(.Item("Tétel nettó egységár"), False) & "," &
-                                       "[Tétel bruttó egységár]=" & pt.SqlSzam(.Item("Tétel bruttó egységár"), False) & "," &
-                                       "[Tétel nettó érték]=" & pt.SqlSzam(.Item("Tétel nettó érték"), False) & "," &
-                                       "[Tétel ÁFA érték]=" & pt.SqlSzam(.Item("Tétel ÁFA érték"), False) & "," &
-                                       "[Tétel bruttó érték]=" & pt.SqlSzam(.Item("Tétel bruttó érték"), False) & "," &
-                                       "[Tétel megjegyzés]='" & pt.SqlT(pt.Strim(.Item("Tétel megjegyzés"), "", False)) & "'," &
-                                       "[ÁFA kulcs]=" & pt.SqlSzam(.Item("ÁFA kulcs"), False) & "," &
-                                       "[ÁFA neve]='" & pt.SqlT(.Item("ÁFA neve")) & "'", -1, -1, False, "id")
+                pt.SQL.Add2TransactionP("INSERT INTO pt_raktar_mozgas_tetel SET [pt_raktar_mozgas_fej_id]=?,[Tétel megnevezés]=?,[pt_t_tetel_id]=?,[Mértékegység]=?,[Mennyiség]=?," &
+                                       "[Nyomtatandó címkék száma]=0,[Cikkszám]=?,[Lejárati dátum]=?,[LOT szám]=?,[Tétel nettó egységár]=?,[Tétel bruttó egységár]=?," &
+                                       "[Tétel nettó érték]=?,[Tétel ÁFA érték]=?,[Tétel bruttó érték]=?,[Tétel megjegyzés]=?,[ÁFA kulcs]=?,[ÁFA neve]=?",
+                                       {nPt_raktar_mozgas_fej_id, pt.Strim(.Item("Tétel megnevezés")), .Item("pt_t_tetel_id"), pt.Strim(.Item("Mértékegység")), pt.Sval(.Item("Mennyiség")),
+                                        pt.Strim(.Item("Cikkszám")), IIf(IsDBNull(.Item("Lejárati dátum")), DBNull.Value, .Item("Lejárati dátum")), pt.Strim(.Item("LOT szám")),
+                                        pt.Sval(.Item("Tétel nettó egységár")), pt.Sval(.Item("Tétel bruttó egységár")), pt.Sval(.Item("Tétel nettó érték")), pt.Sval(.Item("Tétel ÁFA érték")),
+                                        pt.Sval(.Item("Tétel bruttó érték")), pt.Strim(.Item("Tétel megjegyzés")), pt.Sval(.Item("ÁFA kulcs")), pt.Strim(.Item("ÁFA neve"))}, -1, -1, False, "id")
             End With
         Next
         If pt.SQL.EndTransaction() Then

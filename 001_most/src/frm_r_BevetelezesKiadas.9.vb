@@ -97,7 +97,7 @@ Partial Public Class frm_r_BevetelezesKiadas
         pt.Dolgozom(Me, False)
 
         ' A sikeres véglegesítés után a fejléc már nem tmp.
-        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT [tmp],[Bizonylat bruttó érték] FROM pt_raktar_mozgas_fej WHERE [id]=" & nPt_raktar_mozgas_fej_id & " LIMIT 1")
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT [tmp],[Bizonylat bruttó érték] FROM pt_raktar_mozgas_fej WHERE [id]=? LIMIT 1", {nPt_raktar_mozgas_fej_id})
         If dt.Rows.Count = 0 OrElse pt.BVal(dt.Rows(0)("tmp")) Then Exit Sub
 
         VonalkodCimkekNyomtatasa_Do()
@@ -167,7 +167,7 @@ Partial Public Class frm_r_BevetelezesKiadas
         pt.SQL.BeginTransaction(pt.R(cmd_Torles.Text), IsolationLevel.ReadCommitted, Nothing)
         pt.SQL.Add2Transaction("DELETE FROM pt_raktar_mozgas_tetel_gyariszam WHERE [pt_raktar_mozgas_tetel_id] IN " & cIn)
         pt.SQL.Add2Transaction("DELETE FROM pt_gy_keszlet_foglalas WHERE [pt_raktar_mozgas_tetel_id] IN " & cIn)
-        pt.SQL.Add2Transaction("DELETE FROM pt_raktar_mozgas_tetel WHERE [pt_raktar_mozgas_fej_id]=" & nPt_raktar_mozgas_fej_id & " AND [id] IN " & cIn)
+        pt.SQL.Add2TransactionP("DELETE FROM pt_raktar_mozgas_tetel WHERE [pt_raktar_mozgas_fej_id]=? AND [id] IN " & cIn, {nPt_raktar_mozgas_fej_id})
         If pt.SQL.EndTransaction() Then
             FejlecSzamolasa()
             FillGrid()
@@ -192,7 +192,7 @@ Partial Public Class frm_r_BevetelezesKiadas
         ErrorProvider1.Clear()
         Dim nId As Integer = Usr_datagridview1.GetID("id")
         If nId <= 0 Then Exit Sub
-        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT pt_raktar_mozgas_tetel.[Mennyiség],pt_raktar_mozgas_tetel.[pt_t_tetel_id],pt_t_tetel.[Gyári szám használata] FROM pt_raktar_mozgas_tetel LEFT JOIN pt_t_tetel ON pt_t_tetel.[id]=pt_raktar_mozgas_tetel.[pt_t_tetel_id] WHERE pt_raktar_mozgas_tetel.[id]=" & nId & " LIMIT 1")
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT pt_raktar_mozgas_tetel.[Mennyiség],pt_raktar_mozgas_tetel.[pt_t_tetel_id],pt_t_tetel.[Gyári szám használata] FROM pt_raktar_mozgas_tetel LEFT JOIN pt_t_tetel ON pt_t_tetel.[id]=pt_raktar_mozgas_tetel.[pt_t_tetel_id] WHERE pt_raktar_mozgas_tetel.[id]=? LIMIT 1", {nId})
         If dt.Rows.Count = 0 Then Exit Sub
         If Not pt.BVal(dt.Rows(0)("Gyári szám használata")) Then pt.SetError(sender, ErrorProvider1, pt_dic.x("Ez a tétel nem használ gyári számot.")) : Exit Sub
 
@@ -207,7 +207,7 @@ Partial Public Class frm_r_BevetelezesKiadas
             frm.nEbbenRaktarbanLetezniekellGyariszamnak_pt_t_raktarak_id = pt.Sval(cmb_CelRaktar.SelectedValue)
         End If
         If pt.Sval(dt.Rows(0)("Mennyiség")) < 0 Then frm.nIrany = -frm.nIrany
-        Dim dt1 As DataTable = pt.SQL.Sql2DataTable("SELECT [Gyári szám] FROM pt_raktar_mozgas_tetel_gyariszam WHERE [pt_raktar_mozgas_tetel_id]=" & nId & " ORDER BY [id] LIMIT " & frm.nMennyiseg)
+        Dim dt1 As DataTable = pt.SQL.Sql2DataTableP("SELECT [Gyári szám] FROM pt_raktar_mozgas_tetel_gyariszam WHERE [pt_raktar_mozgas_tetel_id]=? ORDER BY [id] LIMIT ?", {nId, CInt(frm.nMennyiseg)})
         ReDim frm.aGyariszamok(frm.nMennyiseg - 1)
         For n As Integer = 0 To dt1.Rows.Count - 1
             frm.aGyariszamok(n) = pt.Strim(dt1.Rows(n)("Gyári szám"))
@@ -215,9 +215,9 @@ Partial Public Class frm_r_BevetelezesKiadas
         dt1.Dispose()
         If pt.ShowForm(frm, ToolTip1, Me, sender, True, True) = DialogResult.OK Then
             pt.SQL.BeginTransaction(Text)
-            pt.SQL.Add2Transaction("DELETE FROM pt_raktar_mozgas_tetel_gyariszam WHERE [pt_raktar_mozgas_tetel_id]=" & nId)
+            pt.SQL.Add2TransactionP("DELETE FROM pt_raktar_mozgas_tetel_gyariszam WHERE [pt_raktar_mozgas_tetel_id]=?", {nId})
             For n As Integer = 0 To UBound(frm.aGyariszamok)
-                pt.SQL.Add2Transaction("INSERT INTO pt_raktar_mozgas_tetel_gyariszam SET [pt_raktar_mozgas_tetel_id]=" & nId & ",[Gyári szám]='" & pt.SqlT(frm.aGyariszamok(n)) & "'")
+                pt.SQL.Add2TransactionP("INSERT INTO pt_raktar_mozgas_tetel_gyariszam SET [pt_raktar_mozgas_tetel_id]=?,[Gyári szám]=?", {nId, pt.Strim(frm.aGyariszamok(n))})
             Next
             pt.SQL.EndTransaction()
         End If

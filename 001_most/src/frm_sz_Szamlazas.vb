@@ -19,12 +19,12 @@ Public Class frm_sz_Szamlazas
         pt.Dolgozom(Me, False)
     End Sub
 
-    Private Function SzamlazatlanTetelekFeltetel(nHibajegyId As Integer) As String
-        Return "WHERE [pt_sz_bejelentetthiba_id]=" & nHibajegyId & " AND COALESCE([pt_m_bizonylat_tetel_id],0)=0 AND COALESCE([Garanciális tétel],FALSE)=FALSE AND [pt_t_tetel_id]>0 ORDER BY [id]"
+    Private Function SzamlazatlanTetelekFeltetel(cHibajegyId As String) As String
+        Return "WHERE [pt_sz_bejelentetthiba_id]=" & cHibajegyId & " AND COALESCE([pt_m_bizonylat_tetel_id],0)=0 AND COALESCE([Garanciális tétel],FALSE)=FALSE AND [pt_t_tetel_id]>0 ORDER BY [id]"
     End Function
 
     Private Sub TetelekMutatasa()
-        pt.Sql2Datagrid("SELECT [Megnevezés],[Cikkszám],[Mennyiség],[Mértékegység],[Tétel nettó egységár],[ÁFA neve],[id] FROM pt_v_sz_bejelentetthiba_raforditas " & SzamlazatlanTetelekFeltetel(Math.Max(Usr_datagridview1.GetID("id"), 0)), grd_Tetelek, Nothing, True)
+        pt.Sql2Datagrid("SELECT [Megnevezés],[Cikkszám],[Mennyiség],[Mértékegység],[Tétel nettó egységár],[ÁFA neve],[id] FROM pt_v_sz_bejelentetthiba_raforditas " & SzamlazatlanTetelekFeltetel(CStr(Math.Max(Usr_datagridview1.GetID("id"), 0))), grd_Tetelek, Nothing, True)
     End Sub
 
     Private Sub Usr_datagridview1_AktualiSorMegvaltozott() Handles Usr_datagridview1.AktualiSorMegvaltozott
@@ -38,9 +38,9 @@ Public Class frm_sz_Szamlazas
     Private Sub cmd_Szamlazas_Click(sender As Object, e As EventArgs) Handles cmd_Szamlazas.Click
         Dim nHibajegyId As Integer = Usr_datagridview1.GetID("id")
         If nHibajegyId <= 0 Then Exit Sub
-        Dim dtHiba As DataTable = pt.SQL.Sql2DataTable("SELECT [pt_t_ugyfel_id],[pt_t_sz_szerviz_id],[Pénznem],[Hibajegy sorszáma],[Munkalap sorszáma] FROM pt_sz_bejelentetthiba WHERE [id]=" & nHibajegyId & " LIMIT 1")
-        Dim dtUgyfel As DataTable = pt.SQL.Sql2DataTable("SELECT * FROM pt_v_t_ugyfel WHERE [id]=" & pt.Sval(dtHiba.Rows(0)("pt_t_ugyfel_id")) & " LIMIT 1")
-        Dim dtTetelek As DataTable = pt.SQL.Sql2DataTable("SELECT * FROM pt_v_sz_bejelentetthiba_raforditas " & SzamlazatlanTetelekFeltetel(nHibajegyId))
+        Dim dtHiba As DataTable = pt.SQL.Sql2DataTableP("SELECT [pt_t_ugyfel_id],[pt_t_sz_szerviz_id],[Pénznem],[Hibajegy sorszáma],[Munkalap sorszáma] FROM pt_sz_bejelentetthiba WHERE [id]=? LIMIT 1", {nHibajegyId})
+        Dim dtUgyfel As DataTable = pt.SQL.Sql2DataTableP("SELECT * FROM pt_v_t_ugyfel WHERE [id]=? LIMIT 1", {CInt(pt.Sval(dtHiba.Rows(0)("pt_t_ugyfel_id")))})
+        Dim dtTetelek As DataTable = pt.SQL.Sql2DataTableP("SELECT * FROM pt_v_sz_bejelentetthiba_raforditas " & SzamlazatlanTetelekFeltetel("?"), {nHibajegyId})
         If dtUgyfel.Rows.Count = 0 Then
             pt_MsgBox.MsgBox(pt_dic.x("A hibajegyhez nem tartozik ügyfél, ezért nem számlázható."), MsgBoxStyle.Exclamation, Me.Text)
             Exit Sub
@@ -94,7 +94,7 @@ Public Class frm_sz_Szamlazas
                 b.Tetelek(i).nEgysegarNetto = pt.Sval(.Item("Tétel nettó egységár"))
                 b.Tetelek(i).cMegjegyzes = pt.Strim(.Item("Munkalap tétel megjegyzés"))
                 b.Tetelek(i).cVonalkod = ""
-                b.Tetelek(i).cVtszSzj = pt.Strim(pt.SQL.Sql2DataTable("SELECT [Besorolási szám] FROM pt_t_tetel WHERE [id]=" & .Item("pt_t_tetel_id")).Rows(0)(0))
+                b.Tetelek(i).cVtszSzj = pt.Strim(pt.SQL.Sql2DataTableP("SELECT [Besorolási szám] FROM pt_t_tetel WHERE [id]=?", {.Item("pt_t_tetel_id")}).Rows(0)(0))
             End With
         Next
         Dim frm As New frm_M_UjBizonylatRogzitese

@@ -13,7 +13,7 @@ Public Class frm_t_Darabjegyzekek_Fa
     End Sub
 
     Private Function TetelSzovege(nPt_t_tetel_id As Integer) As String
-        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT [Megnevezés],[Cikkszám] FROM pt_t_tetel WHERE [id]=" & nPt_t_tetel_id & " LIMIT 1", False, Nothing)
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT [Megnevezés],[Cikkszám] FROM pt_t_tetel WHERE [id]=? LIMIT 1", {nPt_t_tetel_id}, False)
         If dt.Rows.Count = 0 Then Return ""
         Return pt.Strim(dt.Rows(0)("Megnevezés")) & IIf(pt.Strim(dt.Rows(0)("Cikkszám")) = "", "", " (" & pt.Strim(dt.Rows(0)("Cikkszám")) & ")")
     End Function
@@ -32,7 +32,7 @@ Public Class frm_t_Darabjegyzekek_Fa
 
     ''' <summary>A node Name-je a tétel id-je, Tag-je az összekapcsolás (darabjegyzék sor) id-je.</summary>
     Private Sub GyermekekFelvetele(node As TreeNode, nSzulo As Integer, lUt As List(Of Integer))
-        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT [id],[Gyermek pt_t_tetel_id],[Gyermek megnevezés],[Gyermek cikkszám],[Gyermek mértékegység],[Beépülő mennyiség] FROM pt_v_t_tetel_darabjegyzek WHERE [Szülő pt_t_tetel_id]=" & nSzulo & " ORDER BY [Gyermek megnevezés],[Gyermek cikkszám]", False, Nothing)
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT [id],[Gyermek pt_t_tetel_id],[Gyermek megnevezés],[Gyermek cikkszám],[Gyermek mértékegység],[Beépülő mennyiség] FROM pt_v_t_tetel_darabjegyzek WHERE [Szülő pt_t_tetel_id]=? ORDER BY [Gyermek megnevezés],[Gyermek cikkszám]", {nSzulo}, False)
         For Each r As DataRow In dt.Rows
             Dim nGyermek As Integer = CInt(pt.Sval(r("Gyermek pt_t_tetel_id")))
             Dim cSzoveg As String = pt.Strim(r("Gyermek megnevezés")) & IIf(pt.Strim(r("Gyermek cikkszám")) = "", "", " (" & pt.Strim(r("Gyermek cikkszám")) & ")") &
@@ -49,13 +49,13 @@ Public Class frm_t_Darabjegyzekek_Fa
     End Sub
 
     Private Function AdatlapMentese(f As frm_t_Darabjegyzekek_Adatlap) As Boolean
-        Dim cSet As String = "[Szülő pt_t_tetel_id]=" & f.cmb_Szulo.SelectedValue & "," &
-                             "[Gyermek pt_t_tetel_id]=" & f.cmb_Gyermek.SelectedValue & "," &
-                             "[Beépülő mennyiség]=" & pt.SqlSzam(f.nud_Mennyiseg.Value)
+        Dim cSet As String = "[Szülő pt_t_tetel_id]=?,[Gyermek pt_t_tetel_id]=?,[Beépülő mennyiség]=?"
+        Dim aErtekek As New List(Of Object) From {f.cmb_Szulo.SelectedValue, f.cmb_Gyermek.SelectedValue, f.nud_Mennyiseg.Value}
         If f.nPt_t_tetel_darabjegyzek_id > 0 Then
-            Return pt.SQL.Sql2Execute("UPDATE pt_t_tetel_darabjegyzek SET " & cSet & " WHERE [id]=" & f.nPt_t_tetel_darabjegyzek_id, True, -1, True, 60, -1, "", "id") > 0
+            aErtekek.Add(f.nPt_t_tetel_darabjegyzek_id)
+            Return pt.SQL.Sql2ExecuteP("UPDATE pt_t_tetel_darabjegyzek SET " & cSet & " WHERE [id]=?", aErtekek.ToArray, True, -1, True, 60, -1, "", "id") > 0
         End If
-        Return pt.SQL.Sql2Execute("INSERT INTO pt_t_tetel_darabjegyzek SET " & cSet, True, -1, True, 60, -1, "", "id") > 0
+        Return pt.SQL.Sql2ExecuteP("INSERT INTO pt_t_tetel_darabjegyzek SET " & cSet, aErtekek.ToArray, True, -1, True, 60, -1, "", "id") > 0
     End Function
 
     Private Sub cmd_Felvitel_Click(sender As Object, e As EventArgs) Handles cmd_Felvitel.Click
@@ -83,7 +83,7 @@ Public Class frm_t_Darabjegyzekek_Fa
             Exit Sub
         End If
         If pt_MsgBox.MsgBox(pt.K(ToolTip1.GetToolTip(cmd_Torles)) & vbCrLf & TreeView1.SelectedNode.Text, MsgBoxStyle.Question + MsgBoxStyle.YesNo, Me.Text) <> MsgBoxResult.Yes Then Exit Sub
-        pt.SQL.Sql2Execute("DELETE FROM pt_t_tetel_darabjegyzek WHERE [id]=" & CInt(TreeView1.SelectedNode.Tag), False, -1, True, 60, -1, "", "id")
+        pt.SQL.Sql2ExecuteP("DELETE FROM pt_t_tetel_darabjegyzek WHERE [id]=?", {CInt(TreeView1.SelectedNode.Tag)}, False, -1, True, 60, -1, "", "id")
         FaFeltoltese()
     End Sub
 

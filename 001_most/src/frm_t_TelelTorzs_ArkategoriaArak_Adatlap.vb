@@ -12,14 +12,14 @@ Public Class frm_t_TelelTorzs_ArkategoriaArak_Adatlap
 
     Private Sub frm_t_TelelTorzs_ArkategoriaArak_Adatlap_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         TabPage1.Text = Me.Text
-        Dim dtTetel As DataTable = pt.SQL.Sql2DataTable("SELECT [Megnevezés],[Cikkszám],[Eladási nettó egységár],[Pénznem] FROM pt_t_tetel WHERE [id]=" & nPt_t_tetel_id & " LIMIT 1", False, Nothing)
+        Dim dtTetel As DataTable = pt.SQL.Sql2DataTableP("SELECT [Megnevezés],[Cikkszám],[Eladási nettó egységár],[Pénznem] FROM pt_t_tetel WHERE [id]=? LIMIT 1", {nPt_t_tetel_id}, False)
         If dtTetel.Rows.Count = 0 Then Exit Sub
         lbl_Tetel.Text = pt.Strim(dtTetel.Rows(0)("Megnevezés")) & IIf(pt.Strim(dtTetel.Rows(0)("Cikkszám")) = "", "", " (" & pt.Strim(dtTetel.Rows(0)("Cikkszám")) & ")")
         lbl_Alapar.Text = pt_dic.x("Alap eladási nettó egységár:") & " " & Format(pt.Sval(dtTetel.Rows(0)("Eladási nettó egységár")), "### ### ### ##0." & pt.Repeat("0", pt.nEgységárTizedesekSzáma)) & " " & pt.Strim(dtTetel.Rows(0)("Pénznem"))
 
-        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT k.[id],k.[Árkategória],k.[Pénznem],a.[Eladási nettó egységár] FROM pt_t_arkategoria_csoport k " &
-                                                   "LEFT JOIN pt_t_tetel_arkategoria_csoport a ON a.[pt_t_arkategoria_csoport_id]=k.[id] AND a.[pt_t_tetel_id]=" & nPt_t_tetel_id & " " &
-                                                   "WHERE k.[Aktív]=TRUE ORDER BY k.[Súly a megjelenítéshez]", False, Nothing)
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT k.[id],k.[Árkategória],k.[Pénznem],a.[Eladási nettó egységár] FROM pt_t_arkategoria_csoport k " &
+                                                   "LEFT JOIN pt_t_tetel_arkategoria_csoport a ON a.[pt_t_arkategoria_csoport_id]=k.[id] AND a.[pt_t_tetel_id]=? " &
+                                                   "WHERE k.[Aktív]=TRUE ORDER BY k.[Súly a megjelenítéshez]", {nPt_t_tetel_id}, False)
         Dim nY As Integer = 8
         For Each r As DataRow In dt.Rows
             Dim lbl As New Label

@@ -32,7 +32,7 @@ Public Class frm_t_TelelTorzs_ArkategoriaArak_SzorzasAdatlap
             pt.SetError(cmb_Forras, ErrorProvider1, pt_dic.x("A forrás és a cél árkategória nem lehet azonos."))
             Exit Sub
         End If
-        Dim cCelPenznem As String = pt.Strim(pt.SQL.Sql2DataTable("SELECT [Pénznem] FROM pt_t_arkategoria_csoport WHERE [id]=" & nCel & " LIMIT 1", False, Nothing).Rows(0)(0))
+        Dim cCelPenznem As String = pt.Strim(pt.SQL.Sql2DataTableP("SELECT [Pénznem] FROM pt_t_arkategoria_csoport WHERE [id]=? LIMIT 1", {nCel}, False).Rows(0)(0))
         Dim nDb As Integer = 0
         Dim nKihagyva As Integer = 0
 
@@ -42,10 +42,10 @@ Public Class frm_t_TelelTorzs_ArkategoriaArak_SzorzasAdatlap
             Dim nTetel As Integer = grd.GetIDFromSelectedRows(i, "id")
             Dim dt As DataTable
             If nForras = 0 Then
-                dt = pt.SQL.Sql2DataTableTranzakcioban("SELECT [Eladási nettó egységár],[Pénznem] FROM pt_t_tetel WHERE [id]=" & nTetel & " LIMIT 1")
+                dt = pt.SQL.Sql2DataTableTranzakciobanP("SELECT [Eladási nettó egységár],[Pénznem] FROM pt_t_tetel WHERE [id]=? LIMIT 1", {nTetel})
             Else
-                dt = pt.SQL.Sql2DataTableTranzakcioban("SELECT a.[Eladási nettó egységár],k.[Pénznem] FROM pt_t_tetel_arkategoria_csoport a INNER JOIN pt_t_arkategoria_csoport k ON k.[id]=a.[pt_t_arkategoria_csoport_id] " &
-                                                       "WHERE a.[pt_t_tetel_id]=" & nTetel & " AND a.[pt_t_arkategoria_csoport_id]=" & nForras & " LIMIT 1")
+                dt = pt.SQL.Sql2DataTableTranzakciobanP("SELECT a.[Eladási nettó egységár],k.[Pénznem] FROM pt_t_tetel_arkategoria_csoport a INNER JOIN pt_t_arkategoria_csoport k ON k.[id]=a.[pt_t_arkategoria_csoport_id] " &
+                                                       "WHERE a.[pt_t_tetel_id]=? AND a.[pt_t_arkategoria_csoport_id]=? LIMIT 1", {nTetel, nForras})
             End If
             If dt.Rows.Count = 0 OrElse pt.Sval(dt.Rows(0)(0)) = 0 Then
                 nKihagyva += 1

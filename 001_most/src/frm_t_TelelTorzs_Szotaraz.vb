@@ -13,7 +13,7 @@ Public Class frm_t_TelelTorzs_Szotaraz
 
     Private Sub frm_t_TelelTorzs_Szotaraz_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         TabPage1.Text = Me.Text
-        dt = pt.SQL.Sql2DataTable("SELECT [id],[Megnevezés],[ENG],[GER],[ITA],[ROM],[SLK] FROM pt_t_tetel WHERE [Aktív]=TRUE OR [id]=" & nPt_t_tetel_id & " ORDER BY [Megnevezés],[id]", False, Nothing)
+        dt = pt.SQL.Sql2DataTableP("SELECT [id],[Megnevezés],[ENG],[GER],[ITA],[ROM],[SLK] FROM pt_t_tetel WHERE [Aktív]=TRUE OR [id]=? ORDER BY [Megnevezés],[id]", {nPt_t_tetel_id}, False)
         For Each c As DataColumn In dt.Columns
             c.ReadOnly = False
         Next
@@ -85,10 +85,13 @@ Public Class frm_t_TelelTorzs_Szotaraz
         pt.SQL.BeginTransaction(Me.Text, IsolationLevel.ReadCommitted, Nothing)
         For Each r As DataRow In dtValtozott.Rows
             Dim cSet As String = ""
+            Dim aErtekek As New List(Of Object)
             For Each cNyelv As String In aNyelvek
-                cSet &= IIf(cSet = "", "", ",") & "[" & cNyelv & "]='" & pt.SqlT(r(cNyelv), -1, 255) & "'"
+                cSet &= IIf(cSet = "", "", ",") & "[" & cNyelv & "]=?"
+                aErtekek.Add(pt.SLeft(pt.Strim(r(cNyelv)), 255))
             Next
-            If Not pt.SQL.Add2Transaction("UPDATE pt_t_tetel SET " & cSet & " WHERE [id]=" & CInt(r("id")), -1, -1, False, "id") Then Exit For
+            aErtekek.Add(CInt(r("id")))
+            If Not pt.SQL.Add2TransactionP("UPDATE pt_t_tetel SET " & cSet & " WHERE [id]=?", aErtekek.ToArray, -1, -1, False, "id") Then Exit For
         Next
         Dim lOk As Boolean = pt.SQL.EndTransaction()
         If lOk Then

@@ -87,25 +87,22 @@ Public Class frm_t_TelelTorzs_TP2TR
                 nKihagyva += 1
                 Continue For
             End If
-            Dim cArak As String = "[Eladási nettó egységár]=" & pt.SqlSzam(pt.Sval(r("Eladási nettó egységár"))) & "," &
-                                  "[Eladási bruttó egységár]=" & pt.SqlSzam(pt.Sval(r("Eladási bruttó egységár"))) & "," &
-                                  "[Hivatalos listaár]=" & pt.SqlSzam(pt.Sval(r("Hivatalos listaár"))) & "," &
-                                  "[Pénznem]='" & pt.SqlT(r("Pénznem")) & "'"
-            Dim dtTR As DataTable = pt.SQL.Sql2DataTableTranzakcioban("SELECT [id] FROM pt_t_tetel WHERE [" & cKulcs & "]='" & pt.SqlT(cKulcsErtek) & "' ORDER BY [Aktív] DESC,[id] LIMIT 1")
+            Dim cArak As String = "[Eladási nettó egységár]=?,[Eladási bruttó egységár]=?,[Hivatalos listaár]=?,[Pénznem]=?"
+            Dim aArak() As Object = {pt.Sval(r("Eladási nettó egységár")), pt.Sval(r("Eladási bruttó egységár")), pt.Sval(r("Hivatalos listaár")), pt.Strim(r("Pénznem"))}
+            Dim dtTR As DataTable = pt.SQL.Sql2DataTableTranzakciobanP("SELECT [id] FROM pt_t_tetel WHERE [" & cKulcs & "]=? ORDER BY [Aktív] DESC,[id] LIMIT 1", {cKulcsErtek})
             If dtTR.Rows.Count > 0 Then
                 If Not chk_Arak.Checked Then
                     nKihagyva += 1
                     Continue For
                 End If
-                If Not pt.SQL.Add2Transaction("UPDATE pt_t_tetel SET " & cArak & " WHERE [id]=" & CInt(dtTR.Rows(0)("id")), -1, -1, False, "id") Then Exit For
+                If Not pt.SQL.Add2TransactionP("UPDATE pt_t_tetel SET " & cArak & " WHERE [id]=?", aArak.Concat({CInt(dtTR.Rows(0)("id"))}).ToArray, -1, -1, False, "id") Then Exit For
                 nAr += 1
             ElseIf chk_UjTetelek.Checked Then
-                If Not pt.SQL.Add2Transaction("INSERT INTO pt_t_tetel SET [Megnevezés]='" & pt.SqlT(r("Megnevezés")) & "',[Cikkszám]='" & pt.SqlT(r("Cikkszám")) & "'," &
-                                              "[Besorolási szám (VTSZ, SZJ, TESZOR)]='" & pt.SqlT(r("Besorolási szám (VTSZ, SZJ, TESZOR)")) & "'," &
-                                              "[Szolgáltatás (nem vezet készletet)]=" & IIf(pt.BVal(r("Szolgáltatás (nem vezet készletet)")), "TRUE", "FALSE") & "," &
-                                              "[Szolgáltatás]=" & IIf(pt.BVal(r("Szolgáltatás")), "TRUE", "FALSE") & "," &
-                                              "[pt_t_afakulcs_id]=" & CelId(dAfa, r("ÁFA neve")) & ",[pt_t_mennyisegiegyseg_id]=" & CelId(dMe, r("Mértékegység")) & "," &
-                                              "[pt_t_tetel_csoport_id]=" & CelId(dCsoport, r("Tétel csoport")) & ",[Aktív]=TRUE," & cArak, -1, -1, False, "id") Then Exit For
+                If Not pt.SQL.Add2TransactionP("INSERT INTO pt_t_tetel SET [Megnevezés]=?,[Cikkszám]=?,[Besorolási szám (VTSZ, SZJ, TESZOR)]=?,[Szolgáltatás (nem vezet készletet)]=?,[Szolgáltatás]=?," &
+                                              "[pt_t_afakulcs_id]=?,[pt_t_mennyisegiegyseg_id]=?,[pt_t_tetel_csoport_id]=?,[Aktív]=TRUE," & cArak,
+                                              New Object() {pt.Strim(r("Megnevezés")), pt.Strim(r("Cikkszám")), pt.Strim(r("Besorolási szám (VTSZ, SZJ, TESZOR)")), pt.BVal(r("Szolgáltatás (nem vezet készletet)")),
+                                                            pt.BVal(r("Szolgáltatás")), CelId(dAfa, r("ÁFA neve")), CelId(dMe, r("Mértékegység")), CelId(dCsoport, r("Tétel csoport"))}.Concat(aArak).ToArray,
+                                              -1, -1, False, "id") Then Exit For
                 nUj += 1
             Else
                 nKihagyva += 1

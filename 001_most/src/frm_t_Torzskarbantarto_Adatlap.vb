@@ -42,7 +42,7 @@ Public Class frm_t_Torzskarbantarto_Adatlap
 
         Dim nBetoltendo As Integer = IIf(nID > 0, nID, nID_klone)
         If nBetoltendo > 0 Then
-            Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT * FROM " & cSqlTableName & " WHERE [id]=" & nBetoltendo & " LIMIT 1", False, Nothing)
+            Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT * FROM " & cSqlTableName & " WHERE [id]=? LIMIT 1", {nBetoltendo}, False)
             If dt.Rows.Count = 1 Then
                 For i As Integer = 0 To UBound(k_mind)
                     ErtekBetoltese(i, dt)
@@ -168,7 +168,7 @@ Public Class frm_t_Torzskarbantarto_Adatlap
     End Sub
 
     Private Sub KeresztreferenciakBetoltese(nPt_t_tetel_id As Integer)
-        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT * FROM pt_t_tetel_keresztreferencia_cikkszam WHERE [pt_t_tetel_id]=" & nPt_t_tetel_id & " ORDER BY [id] LIMIT 20", False, Nothing)
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT * FROM pt_t_tetel_keresztreferencia_cikkszam WHERE [pt_t_tetel_id]=? ORDER BY [id] LIMIT 20", {nPt_t_tetel_id}, False)
         For n As Integer = 0 To dt.Rows.Count - 1
             Dim a() As Control = Me.Controls.Find("txt_KeresztreferenciaCikkszam_" & Format(n + 1, "00"), True)
             If a.Length = 0 Then Exit For
@@ -195,7 +195,7 @@ Public Class frm_t_Torzskarbantarto_Adatlap
     ''' <summary>A kiválasztott ÁFA kulcs (százalék); -1, ha nincs ÁFA választó vagy nincs kiválasztva.</summary>
     Private Function AfaKulcs() As Double
         If IsNothing(cmbAfa) OrElse cmbAfa.SelectedIndex < 0 Then Return -1
-        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT [ÁFA kulcs] FROM pt_t_afakulcs WHERE [id]=" & CInt(pt.Sval(cmbAfa.SelectedValue)) & " LIMIT 1", False, Nothing)
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT [ÁFA kulcs] FROM pt_t_afakulcs WHERE [id]=? LIMIT 1", {CInt(pt.Sval(cmbAfa.SelectedValue))}, False)
         If dt.Rows.Count = 0 Then Return -1
         Return CDbl(pt.Sval(dt.Rows(0)(0)))
     End Function
@@ -226,50 +226,50 @@ Public Class frm_t_Torzskarbantarto_Adatlap
         If IsNothing(cmbAfa) OrElse cmbAfa.Enabled Then Exit Sub
         Dim u As usr_ComboKeresovel = sender
         If u.SelectedValue <= 0 Then Exit Sub
-        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT [pt_t_afakulcs_id] FROM pt_t_tetel WHERE [id]=" & u.SelectedValue & " LIMIT 1", False, Nothing)
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT [pt_t_afakulcs_id] FROM pt_t_tetel WHERE [id]=? LIMIT 1", {u.SelectedValue}, False)
         If dt.Rows.Count = 1 Then cmbAfa.SelectedValue = CInt(pt.Sval(dt.Rows(0)(0)))
     End Sub
 #End Region
 
 #Region "Ellenőrzés és mentés"
-    ''' <summary>Az i. mező oszlop-érték párjai SQL alakban ({oszlop, érték}); címadatnál négy pár.</summary>
-    Private Function MezoErtekei(i As Integer, c As Control) As List(Of String())
-        Dim l As New List(Of String())
+    ''' <summary>Az i. mező oszlop-érték párjai ({oszlop, paraméterként kötendő érték}); címadatnál négy pár.</summary>
+    Private Function MezoErtekei(i As Integer, c As Control) As List(Of Object())
+        Dim l As New List(Of Object())
         Dim cMezo As String = k_mind(i).cText
         Dim cIdMezo As String = pt.Strim(k_mind(i).cComboBox_SqlIdCel)
         If TypeOf c Is usr_CimAdat Then
             Dim ca As usr_CimAdat = c
-            l.Add({cMezo & " ország", "'" & pt.SqlT(ca.txt_Orszag.Text) & "'"})
-            l.Add({cMezo & " irányítószám", "'" & pt.SqlT(ca.txt_Iranyitoszam.Text) & "'"})
-            l.Add({cMezo & " település", "'" & pt.SqlT(ca.txt_Telepules.Text) & "'"})
-            l.Add({cMezo & " cím", "'" & pt.SqlT(ca.txt_Cim.Text) & "'"})
+            l.Add({cMezo & " ország", pt.Strim(ca.txt_Orszag.Text)})
+            l.Add({cMezo & " irányítószám", pt.Strim(ca.txt_Iranyitoszam.Text)})
+            l.Add({cMezo & " település", pt.Strim(ca.txt_Telepules.Text)})
+            l.Add({cMezo & " cím", pt.Strim(ca.txt_Cim.Text)})
         ElseIf TypeOf c Is usr_ComboKeresovel Then
             Dim u As usr_ComboKeresovel = c
-            If cIdMezo <> "" Then l.Add({cIdMezo, CStr(u.SelectedValue)}) Else l.Add({cMezo, "'" & pt.SqlT(u.Text) & "'"})
+            If cIdMezo <> "" Then l.Add({cIdMezo, u.SelectedValue}) Else l.Add({cMezo, pt.Strim(u.Text)})
         ElseIf TypeOf c Is ComboBox Then
             Dim cmb As ComboBox = c
             If cIdMezo <> "" Then
-                l.Add({cIdMezo, IIf(cmb.SelectedIndex < 0, "0", CStr(CInt(pt.Sval(cmb.SelectedValue))))})
+                l.Add({cIdMezo, IIf(cmb.SelectedIndex < 0, 0, CInt(pt.Sval(cmb.SelectedValue)))})
             Else
-                l.Add({cMezo, "'" & pt.SqlT(cmb.Text) & "'"})
+                l.Add({cMezo, pt.Strim(cmb.Text)})
             End If
         ElseIf TypeOf c Is usr_HtmlEditor Then
-            l.Add({cMezo, "'" & pt.SqlT(CType(c, usr_HtmlEditor).txt_Szerkesztes.Text) & "'"})
+            l.Add({cMezo, pt.Strim(CType(c, usr_HtmlEditor).txt_Szerkesztes.Text)})
         ElseIf TypeOf c Is usr_RichTextBox Then
-            l.Add({cMezo, "'" & pt.Rtf2Sql(CType(c, usr_RichTextBox).RichTextBox1.Rtf) & "'"})
+            l.Add({cMezo, pt.Rtf2Sql(CType(c, usr_RichTextBox).RichTextBox1.Rtf)})
         ElseIf TypeOf c Is CheckBox Then
-            l.Add({cMezo, IIf(CType(c, CheckBox).Checked, "TRUE", "FALSE")})
+            l.Add({cMezo, CType(c, CheckBox).Checked})
         ElseIf TypeOf c Is NumericUpDown Then
-            l.Add({cMezo, pt.SqlSzam(CType(c, NumericUpDown).Value, False)})
+            l.Add({cMezo, CType(c, NumericUpDown).Value})
         ElseIf TypeOf c Is DateTimePicker Then
             Dim d As DateTimePicker = c
             If d.ShowCheckBox And Not d.Checked Then
-                l.Add({cMezo, "NULL"})
+                l.Add({cMezo, DBNull.Value})
             Else
-                l.Add({cMezo, "'" & pt.SQL.SqlDatum(d.Value, False, d.Format = DateTimePickerFormat.Custom AndAlso InStr(d.CustomFormat, "H") > 0) & "'"})
+                l.Add({cMezo, IIf(d.Format = DateTimePickerFormat.Custom AndAlso InStr(d.CustomFormat, "H") > 0, d.Value, d.Value.Date)})
             End If
         ElseIf TypeOf c Is TextBoxBase Then
-            l.Add({cMezo, "'" & pt.SqlT(c.Text) & "'"})
+            l.Add({cMezo, pt.Strim(c.Text)})
         End If
         Return l
     End Function
@@ -313,11 +313,11 @@ Public Class frm_t_Torzskarbantarto_Adatlap
         End If
         ' Egyedi érték: a táblában más rekord nem lehet ugyanezzel az értékkel (üres érték nem számít).
         If k_mind(i).lEgyediErtek And Not lCsoportosModositas Then
-            For Each p As String() In MezoErtekei(i, c)
-                If Not dtTabla.Columns.Contains(p(0)) OrElse p(1) = "''" OrElse p(1) = "0" OrElse p(1) = "NULL" Then Continue For
-                Dim cW As String = "[" & p(0) & "]=" & p(1) & " AND [id]<>" & nID
+            For Each p As Object() In MezoErtekei(i, c)
+                If Not dtTabla.Columns.Contains(p(0)) OrElse IsDBNull(p(1)) OrElse Equals(p(1), "") OrElse (Not TypeOf p(1) Is String AndAlso pt.SqlSzam(p(1)) = "0") Then Continue For
+                Dim cW As String = "[" & p(0) & "]=? AND [id]<>?"
                 If k_mind(0).lModositasEsetenUjRekordotHozzonletre And dtTabla.Columns.Contains("Módosítva") Then cW &= " AND [Módosítva]=FALSE"
-                If pt.SQL.Sql2DataTable("SELECT [id] FROM " & cTabla & " WHERE " & cW & " LIMIT 1", False, Nothing).Rows.Count > 0 Then
+                If pt.SQL.Sql2DataTableP("SELECT [id] FROM " & cTabla & " WHERE " & cW & " LIMIT 1", {p(1), nID}, False).Rows.Count > 0 Then
                     Return Hiba(c, "Egyedi értéket vár, ez az érték már szerepel egy másik rekordban.")
                 End If
             Next
@@ -349,11 +349,12 @@ Public Class frm_t_Torzskarbantarto_Adatlap
 
         ' SET lista: csak a tábla saját oszlopai (a nézet csatolt mezői nem), az egyedi mezők külön táblába mennek.
         Dim aSet As New List(Of String)
+        Dim aSetErtekek As New List(Of Object)
         For i As Integer = 0 To UBound(k_mind)
             Dim c As Control = InputElem(i)
             If Not Mentendo(i, c) Or k_mind(i).lEgyediMezo Then Continue For
-            For Each p As String() In MezoErtekei(i, c)
-                If dtTabla.Columns.Contains(p(0)) Then aSet.Add("[" & p(0) & "]=" & p(1))
+            For Each p As Object() In MezoErtekei(i, c)
+                If dtTabla.Columns.Contains(p(0)) Then aSet.Add("[" & p(0) & "]=?") : aSetErtekek.Add(p(1))
             Next
         Next
         If Not TabPage2.IsDisposed And Not lCsoportosModositas AndAlso dtTabla.Columns.Contains("ENG") Then aSet.Add(Trim(pt.IdegenNyelvuMezok2Sql(Usr_NyelvfuggoSzovegekBekerese1)))
@@ -367,11 +368,11 @@ Public Class frm_t_Torzskarbantarto_Adatlap
         Dim aIdk() As Integer
         If lCsoportosModositas Then
             aIdk = CsoportosIdk()
-            If aSet.Count > 0 Then lOk = pt.SQL.Add2Transaction("UPDATE " & cTabla & " SET " & String.Join(",", aSet) & " WHERE [id] IN " & pt.SQL.Array2WhereInhez(aIdk), -1, -1, True, "id")
+            If aSet.Count > 0 Then lOk = pt.SQL.Add2TransactionP("UPDATE " & cTabla & " SET " & String.Join(",", aSet) & " WHERE [id] IN " & pt.SQL.Array2WhereInhez(aIdk), aSetErtekek.ToArray, -1, -1, True, "id")
             nLastInsertedId = nID
         ElseIf nID > 0 And Not k_mind(0).lModositasEsetenUjRekordotHozzonletre Then
             aIdk = {nID}
-            If aSet.Count > 0 Then lOk = pt.SQL.Add2Transaction("UPDATE " & cTabla & " SET " & String.Join(",", aSet) & " WHERE [id]=" & nID, -1, -1, True, "id")
+            If aSet.Count > 0 Then lOk = pt.SQL.Add2TransactionP("UPDATE " & cTabla & " SET " & String.Join(",", aSet) & " WHERE [id]=?", aSetErtekek.Concat({nID}).ToArray, -1, -1, True, "id")
             nLastInsertedId = nID
         Else
             Dim nUj As Integer = 0
@@ -382,15 +383,15 @@ Public Class frm_t_Torzskarbantarto_Adatlap
                 For Each oszlop As DataColumn In dtTabla.Columns
                     If oszlop.ColumnName <> "id" Then aOszlopok.Add("[" & oszlop.ColumnName & "]")
                 Next
-                lOk = pt.SQL.Add2Transaction("INSERT INTO " & cTabla & " (" & String.Join(",", aOszlopok) & ") SELECT " & String.Join(",", aOszlopok) & " FROM " & cTabla & " WHERE [id]=" & nID, nUj, -1, True, "id")
-                If nEid > 0 Then aSet.Add("[eid]=" & nEid)
-                If lOk And aSet.Count > 0 Then lOk = pt.SQL.Add2Transaction("UPDATE " & cTabla & " SET " & String.Join(",", aSet) & " WHERE [id]=" & nUj, -1, -1, True, "id")
-                If lOk Then lOk = pt.SQL.Add2Transaction("UPDATE " & cTabla & " SET [Módosítva]=TRUE WHERE [id]=" & nID, -1, -1, True, "id")
+                lOk = pt.SQL.Add2TransactionP("INSERT INTO " & cTabla & " (" & String.Join(",", aOszlopok) & ") SELECT " & String.Join(",", aOszlopok) & " FROM " & cTabla & " WHERE [id]=?", {nID}, nUj, -1, True, "id")
+                If nEid > 0 Then aSet.Add("[eid]=?") : aSetErtekek.Add(nEid)
+                If lOk And aSet.Count > 0 Then lOk = pt.SQL.Add2TransactionP("UPDATE " & cTabla & " SET " & String.Join(",", aSet) & " WHERE [id]=?", aSetErtekek.Concat({nUj}).ToArray, -1, -1, True, "id")
+                If lOk Then lOk = pt.SQL.Add2TransactionP("UPDATE " & cTabla & " SET [Módosítva]=TRUE WHERE [id]=?", {nID}, -1, -1, True, "id")
             Else
                 If cSqlTableName_InsertInto <> "" Then aSet.Add(cSqlTableName_InsertInto)
-                lOk = pt.SQL.Add2Transaction("INSERT INTO " & cTabla & IIf(aSet.Count > 0, " SET " & String.Join(",", aSet), " DEFAULT VALUES"), nUj, -1, True, "id")
+                lOk = pt.SQL.Add2TransactionP("INSERT INTO " & cTabla & IIf(aSet.Count > 0, " SET " & String.Join(",", aSet), " DEFAULT VALUES"), aSetErtekek.ToArray, nUj, -1, True, "id")
                 ' Verziózott tábla új sora a saját eid-je.
-                If lOk AndAlso dtTabla.Columns.Contains("eid") Then lOk = pt.SQL.Add2Transaction("UPDATE " & cTabla & " SET [eid]=" & nUj & " WHERE [id]=" & nUj, -1, -1, True, "id")
+                If lOk AndAlso dtTabla.Columns.Contains("eid") Then lOk = pt.SQL.Add2TransactionP("UPDATE " & cTabla & " SET [eid]=? WHERE [id]=?", {nUj, nUj}, -1, -1, True, "id")
             End If
             nLastInsertedId = nUj
             aIdk = {nUj}
@@ -406,7 +407,7 @@ Public Class frm_t_Torzskarbantarto_Adatlap
         ' Az "Alapértelmezett" jelölés egyszerre csak egy rekordon lehet.
         Dim nAlap As Integer = MezoIndex("Alapértelmezett")
         If lOk And nAlap >= 0 And Not lCsoportosModositas AndAlso dtTabla.Columns.Contains("Alapértelmezett") AndAlso TypeOf InputElem(nAlap) Is CheckBox AndAlso CType(InputElem(nAlap), CheckBox).Checked Then
-            lOk = pt.SQL.Add2Transaction("UPDATE " & cTabla & " SET [Alapértelmezett]=FALSE WHERE [id]<>" & nLastInsertedId, -1, -1, True, "id")
+            lOk = pt.SQL.Add2TransactionP("UPDATE " & cTabla & " SET [Alapértelmezett]=FALSE WHERE [id]<>?", {nLastInsertedId}, -1, -1, True, "id")
         End If
         If lOk And cTabla = "pt_t_tetel" Then pt.ArtortenetRekordokAktualizalasa(aIdk)
 
@@ -423,14 +424,13 @@ Public Class frm_t_Torzskarbantarto_Adatlap
     ''' <summary>A keresztreferencia fül 20 sorát írja a tételhez (a régieket lecseréli).</summary>
     Private Function KeresztreferenciakMentese(nPt_t_tetel_id As Integer) As Boolean
         If Me.Controls.Find("txt_KeresztreferenciaCikkszam_01", True).Length = 0 Then Return True
-        If Not pt.SQL.Add2Transaction("DELETE FROM pt_t_tetel_keresztreferencia_cikkszam WHERE [pt_t_tetel_id]=" & nPt_t_tetel_id, -1, -1, True, "id") Then Return False
+        If Not pt.SQL.Add2TransactionP("DELETE FROM pt_t_tetel_keresztreferencia_cikkszam WHERE [pt_t_tetel_id]=?", {nPt_t_tetel_id}, -1, -1, True, "id") Then Return False
         For n As Integer = 1 To 20
             Dim cCikkszam As String = pt.Strim(Me.Controls.Find("txt_KeresztreferenciaCikkszam_" & Format(n, "00"), True)(0).Text)
             If cCikkszam = "" Then Continue For
-            If Not pt.SQL.Add2Transaction("INSERT INTO pt_t_tetel_keresztreferencia_cikkszam SET [pt_t_tetel_id]=" & nPt_t_tetel_id & "," &
-                                          "[Keresztreferencia cikkszám]='" & pt.SqlT(cCikkszam) & "'," &
-                                          "[Keresztreferencia gyártmány]='" & pt.SqlT(Me.Controls.Find("cmb_KeresztreferenciaGyartmany_" & Format(n, "00"), True)(0).Text) & "'," &
-                                          "[Keresztreferencia megjegyzés]='" & pt.SqlT(Me.Controls.Find("txt_KeresztreferenciaMegjegyzes_" & Format(n, "00"), True)(0).Text) & "'", -1, -1, True, "id") Then Return False
+            If Not pt.SQL.Add2TransactionP("INSERT INTO pt_t_tetel_keresztreferencia_cikkszam SET [pt_t_tetel_id]=?,[Keresztreferencia cikkszám]=?,[Keresztreferencia gyártmány]=?,[Keresztreferencia megjegyzés]=?",
+                                          {nPt_t_tetel_id, cCikkszam, pt.Strim(Me.Controls.Find("cmb_KeresztreferenciaGyartmany_" & Format(n, "00"), True)(0).Text),
+                                           pt.Strim(Me.Controls.Find("txt_KeresztreferenciaMegjegyzes_" & Format(n, "00"), True)(0).Text)}, -1, -1, True, "id") Then Return False
         Next
         Return True
     End Function

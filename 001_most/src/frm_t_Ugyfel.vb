@@ -47,7 +47,7 @@ Public Class frm_t_Ugyfel
         pt.Dolgozom(Me, True)
         pt.SQL.BeginTransaction(ToolTip1.GetToolTip(cmd_Torles))
         For i As Integer = 0 To aId.Length - 1
-            pt.SQL.Add2Transaction("DELETE FROM pt_t_ugyfel WHERE [id]=" & aId(i))
+            pt.SQL.Add2TransactionP("DELETE FROM pt_t_ugyfel WHERE [id]=?", {aId(i)})
         Next
         pt.SQL.EndTransaction()
         Usr_datagridview1.AdatFrissites(True)

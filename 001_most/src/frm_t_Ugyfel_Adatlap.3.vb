@@ -22,7 +22,7 @@ Partial Public Class frm_t_Ugyfel_Adatlap
         pt.SQL.Sql2ComboBox("SELECT [Pénznem]||CHR(32)||[Bankszámlaszám],[id] FROM pt_t_penznemekesbankszamlak WHERE [Aktív]=TRUE ORDER BY 1", cmb_AlapertelmezettPenznem, Nothing, True, "", "Nincs")
         Usr_EgyediMezok1.Ini("pt_t_ugyfel", "id", nID)
 
-        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT * FROM pt_t_ugyfel WHERE [id]=" & nID & " LIMIT 1", False, Nothing)
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT * FROM pt_t_ugyfel WHERE [id]=? LIMIT 1", {nID}, False)
         If nID > 0 And dt.Rows.Count = 1 Then
             With dt.Rows(0)
                 txt_Ugyfelkod.Text = pt.Strim(.Item("Ügyfélkód"), "", False)
@@ -122,30 +122,50 @@ Partial Public Class frm_t_Ugyfel_Adatlap
         If chk_PostacimAzonosSzamlazassal.Checked Then PostacimMasolasa()
 
         Dim c As String = IIf(nID > 0, "UPDATE pt_t_ugyfel SET ", "INSERT INTO pt_t_ugyfel SET ") &
-            "[Ügyfélkód]='" & pt.SqlT(txt_Ugyfelkod.Text, -1, 30) & "',[Számlázási név]='" & pt.SqlT(txt_Ugyfelneve.Text) & "'," &
-            "[Számlázási ország]='" & pt.SqlT(cmb_Orszag.Text) & "',[Számlázási irányítószám]='" & pt.SqlT(cmb_Irszam.Text) & "',[Számlázási település]='" & pt.SqlT(cmb_Telepules.Text) & "',[Számlázási cím]='" & pt.SqlT(txt_Cim.Text) & "'," &
-            "[Postázási név]='" & pt.SqlT(txt_Ugyfelneve_p.Text) & "',[Postázási ország]='" & pt.SqlT(cmb_Orszag_p.Text) & "',[Postázási irányítószám]='" & pt.SqlT(cmb_Irszam_p.Text) & "',[Postázási település]='" & pt.SqlT(cmb_Telepules_p.Text) & "',[Postázási cím]='" & pt.SqlT(txt_Cim_p.Text) & "'," &
-            "[Adószám]='" & pt.SqlT(txt_Adoszam.Text, -1, 30) & "',[Adószám közösségi]='" & pt.SqlT(txt_EuAdoszam.Text, -1, 30) & "',[Csoportazonosító szám]='" & pt.SqlT(txt_CsoportazonositoSzam.Text) & "'," &
-            "[Cégjegyzék száma]='" & pt.SqlT(txt_CegjegyzekSzama.Text) & "',[Személyi igazolvány száma]='" & pt.SqlT(txt_SzemelyiIgazolvanySzama.Text) & "',[Adóazonosító jele]='" & pt.SqlT(txt_AdoazonositoJele.Text) & "',[Foglalkozás]='" & pt.SqlT(txt_Foglalkozas.Text) & "'," &
-            "[Kapcsolattartó neve]='" & pt.SqlT(txt_KapcsolattartoNeve.Text) & "',[Telefon]='" & pt.SqlT(txt_Telefon.Text) & "',[Email]='" & pt.SqlT(txt_Email.Text) & "'," &
-            "[Megjegyzés]='" & pt.SqlT(txt_Megjegyzes.Text) & "',[Megjegyzés megjelenítése bizonylat készítésekor]=" & pt.CheckState2SqlBool(chk_MegjegyzesJelenjenmeg.CheckState) & "," &
-            "[Beszállítói adataink]='" & pt.SqlT(txt_BeszallitoiAdatok.Text, -1, 255) & "',[Főkönyvi szám]='" & pt.SqlT(txt_FokonyviSzam.Text) & "',[Szállító kód a partner rendszerében]='" & pt.SqlT(txt_SzallitoKodPartnerRenszereben.Text) & "'," &
-            "[Folyamatos szolgáltatást vesz igénybe]=" & pt.CheckState2SqlBool(chk_FolyamatosSzolgaltatastVeszIgenybe.CheckState) & "," &
-            "[Alapértelmezett fizetési mód id]=" & IIf(chk_AlapertelmezettFizetesiModNincs.Checked, 0, pt.Sval(cmb_AlapertelmezettFizetesiMod.SelectedValue)) & "," &
-            "[Alapértelmezett fizetési határidő napokban]=" & pt.SqlSzam(nud_AlapertelmezettFizetesihataridoNapokban.Value, False) & "," &
-            "[Alapértelmezett fizetési mód kötelező használata]=" & pt.CheckState2SqlBool(chk_CsakEzzelFizetesiModdal.CheckState) & "," &
-            "[Kedvezmény százaléka]=" & pt.SqlSzam(nud_KedvezmenySzazalek.Value, False) & ",[Kedvezmény csak a számlán legyen egyben levonva]=" & pt.CheckState2SqlBool(chk_KedvezmenyCsakSzamlanKeruljonLevonasra.CheckState) & "," &
-            "[pt_t_arkategoria_csoport_id]=" & pt.Sval(cmb_Arkategoria.SelectedValue) & ",[Alapértelmezett pt_t_penznemekesbankszamlak_id]=" & pt.Sval(cmb_AlapertelmezettPenznem.SelectedValue) & "," &
-            "[Ügyfél bankszámla száma]='" & pt.SqlT(txt_BankSzamlaszam.Text) & "',[Ügyfél bank neve]='" & pt.SqlT(txt_BankNeve.Text) & "',[Ügyfél bank SWIFT]='" & pt.SqlT(txt_BankSWIFT.Text) & "',[Ügyfél bank IBAN]='" & pt.SqlT(txt_bankIBAN.Text) & "'," &
-            "[Ügyfél példány küldése emailben]=" & pt.CheckState2SqlBool(chk_ElsoPeldanyKuldeseEmailben.CheckState) & "," &
-            "[Elektronikus számla kiállítása]=" & IIf(rdo_SzamlaModjaEszamla.Checked, "TRUE", "FALSE") & ",[Számlatovábbítás email]='" & pt.SqlT(txt_SzamlaTovabbitasEmail.Text) & "'," &
-            "[EDI kód]='" & pt.SqlT(txt_UgyfelEdiKodja.Text) & "',[EDI kód fogadáshoz]='" & pt.SqlT(txt_UgyfelEdiKodja_fogadashoz.Text) & "',[Számlabefogadó GLN]='" & pt.SqlT(txt_UgyfelEdiKodja_kuldeshez.Text) & "'," &
-            "[EDI teszt üzemmód]=" & pt.CheckState2SqlBool(chk_EditesztUzemmod.CheckState) & ",[Webes regisztráció]=" & pt.CheckState2SqlBool(chk_WebaruhazbaBelephet.CheckState) & "," &
-            "[Aktív]=" & pt.CheckState2SqlBool(chk_Aktiv.CheckState) & ",[Utolsó módosítás időpontja]=NOW()" &
-            IIf(nID > 0, " WHERE [id]=" & nID, "")
-        pt.Dolgozom(Me, True)
+            "[Ügyfélkód]=?,[Számlázási név]=?," &
+            "[Számlázási ország]=?,[Számlázási irányítószám]=?,[Számlázási település]=?,[Számlázási cím]=?," &
+            "[Postázási név]=?,[Postázási ország]=?,[Postázási irányítószám]=?,[Postázási település]=?,[Postázási cím]=?," &
+            "[Adószám]=?,[Adószám közösségi]=?,[Csoportazonosító szám]=?," &
+            "[Cégjegyzék száma]=?,[Személyi igazolvány száma]=?,[Adóazonosító jele]=?,[Foglalkozás]=?," &
+            "[Kapcsolattartó neve]=?,[Telefon]=?,[Email]=?," &
+            "[Megjegyzés]=?,[Megjegyzés megjelenítése bizonylat készítésekor]=?," &
+            "[Beszállítói adataink]=?,[Főkönyvi szám]=?,[Szállító kód a partner rendszerében]=?," &
+            "[Folyamatos szolgáltatást vesz igénybe]=?," &
+            "[Alapértelmezett fizetési mód id]=?," &
+            "[Alapértelmezett fizetési határidő napokban]=?," &
+            "[Alapértelmezett fizetési mód kötelező használata]=?," &
+            "[Kedvezmény százaléka]=?,[Kedvezmény csak a számlán legyen egyben levonva]=?," &
+            "[pt_t_arkategoria_csoport_id]=?,[Alapértelmezett pt_t_penznemekesbankszamlak_id]=?," &
+            "[Ügyfél bankszámla száma]=?,[Ügyfél bank neve]=?,[Ügyfél bank SWIFT]=?,[Ügyfél bank IBAN]=?," &
+            "[Ügyfél példány küldése emailben]=?," &
+            "[Elektronikus számla kiállítása]=?,[Számlatovábbítás email]=?," &
+            "[EDI kód]=?,[EDI kód fogadáshoz]=?,[Számlabefogadó GLN]=?," &
+            "[EDI teszt üzemmód]=?,[Webes regisztráció]=?," &
+            "[Aktív]=?,[Utolsó módosítás időpontja]=NOW()" &
+            IIf(nID > 0, " WHERE [id]=?", "")
+        Dim aErtekek As New List(Of Object) From {pt.SLeft(pt.Strim(txt_Ugyfelkod.Text), 30), pt.Strim(txt_Ugyfelneve.Text),
+            pt.Strim(cmb_Orszag.Text), pt.Strim(cmb_Irszam.Text), pt.Strim(cmb_Telepules.Text), pt.Strim(txt_Cim.Text),
+            pt.Strim(txt_Ugyfelneve_p.Text), pt.Strim(cmb_Orszag_p.Text), pt.Strim(cmb_Irszam_p.Text), pt.Strim(cmb_Telepules_p.Text), pt.Strim(txt_Cim_p.Text),
+            pt.SLeft(pt.Strim(txt_Adoszam.Text), 30), pt.SLeft(pt.Strim(txt_EuAdoszam.Text), 30), pt.Strim(txt_CsoportazonositoSzam.Text),
+            pt.Strim(txt_CegjegyzekSzama.Text), pt.Strim(txt_SzemelyiIgazolvanySzama.Text), pt.Strim(txt_AdoazonositoJele.Text), pt.Strim(txt_Foglalkozas.Text),
+            pt.Strim(txt_KapcsolattartoNeve.Text), pt.Strim(txt_Telefon.Text), pt.Strim(txt_Email.Text),
+            pt.Strim(txt_Megjegyzes.Text), chk_MegjegyzesJelenjenmeg.CheckState = CheckState.Checked,
+            pt.SLeft(pt.Strim(txt_BeszallitoiAdatok.Text), 255), pt.Strim(txt_FokonyviSzam.Text), pt.Strim(txt_SzallitoKodPartnerRenszereben.Text),
+            chk_FolyamatosSzolgaltatastVeszIgenybe.CheckState = CheckState.Checked,
+            CInt(IIf(chk_AlapertelmezettFizetesiModNincs.Checked, 0, pt.Sval(cmb_AlapertelmezettFizetesiMod.SelectedValue))),
+            nud_AlapertelmezettFizetesihataridoNapokban.Value,
+            chk_CsakEzzelFizetesiModdal.CheckState = CheckState.Checked,
+            nud_KedvezmenySzazalek.Value, chk_KedvezmenyCsakSzamlanKeruljonLevonasra.CheckState = CheckState.Checked,
+            CInt(pt.Sval(cmb_Arkategoria.SelectedValue)), CInt(pt.Sval(cmb_AlapertelmezettPenznem.SelectedValue)),
+            pt.Strim(txt_BankSzamlaszam.Text), pt.Strim(txt_BankNeve.Text), pt.Strim(txt_BankSWIFT.Text), pt.Strim(txt_bankIBAN.Text),
+            chk_ElsoPeldanyKuldeseEmailben.CheckState = CheckState.Checked,
+            rdo_SzamlaModjaEszamla.Checked, pt.Strim(txt_SzamlaTovabbitasEmail.Text),
+            pt.Strim(txt_UgyfelEdiKodja.Text), pt.Strim(txt_UgyfelEdiKodja_fogadashoz.Text), pt.Strim(txt_UgyfelEdiKodja_kuldeshez.Text),
+            chk_EditesztUzemmod.CheckState = CheckState.Checked, chk_WebaruhazbaBelephet.CheckState = CheckState.Checked,
+            chk_Aktiv.CheckState = CheckState.Checked}
+        If nID > 0 Then aErtekek.Add(nID)
         Dim nUjId As Integer = 0
-        If pt.SQL.Sql2Execute(c, False, nUjId) <> 1 Then
+        If pt.SQL.Sql2ExecuteP(c, aErtekek.ToArray, False, nUjId) <> 1 Then
             pt.Dolgozom(Me, False)
             Exit Sub
         End If
@@ -192,7 +212,7 @@ Partial Public Class frm_t_Ugyfel_Adatlap
     Private Sub txt_Ugyfelneve_TextChanged(sender As Object, e As EventArgs) Handles txt_Ugyfelneve.TextChanged
         If chk_PostacimAzonosSzamlazassal.Checked Then txt_Ugyfelneve_p.Text = txt_Ugyfelneve.Text
         If Not lLoaded Then Exit Sub
-        pct_EgyediErtek_UgyfelNeve.Visible = pt.Sval(pt.SQL.Sql2DataTable("SELECT COUNT(*) FROM pt_t_ugyfel WHERE [Számlázási név]='" & pt.SqlT(txt_Ugyfelneve.Text) & "' AND [id]<>" & nID, False, Nothing).Rows(0)(0)) > 0
+        pct_EgyediErtek_UgyfelNeve.Visible = pt.Sval(pt.SQL.Sql2DataTableP("SELECT COUNT(*) FROM pt_t_ugyfel WHERE [Számlázási név]=? AND [id]<>?", {pt.Strim(txt_Ugyfelneve.Text), nID}, False).Rows(0)(0)) > 0
     End Sub
 
     Private Sub txt_Ugyfelneve_p_TextChanged(sender As Object, e As EventArgs) Handles txt_Ugyfelneve_p.TextChanged
@@ -223,7 +243,7 @@ Partial Public Class frm_t_Ugyfel_Adatlap
     ''' </summary>
     Private Sub TelepulesIrszamAlapjan(cmbOrszag As ComboBox, cmbIrszam As ComboBox, cmbTelepules As ComboBox)
         If Not lLoaded Or pt.Strim(cmbIrszam.Text, "", False) = "" Then Exit Sub
-        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT [Település neve] FROM pt_t_telepules WHERE [Ország]='" & pt.SqlT(cmbOrszag.Text) & "' AND [Irányítószám]='" & pt.SqlT(cmbIrszam.Text) & "' ORDER BY [Település neve]", False, Nothing)
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT [Település neve] FROM pt_t_telepules WHERE [Ország]=? AND [Irányítószám]=? ORDER BY [Település neve]", {pt.Strim(cmbOrszag.Text), pt.Strim(cmbIrszam.Text)}, False)
         If dt.Rows.Count = 0 Then Exit Sub
         For Each r As DataRow In dt.Rows
             If pt.Strim(r(0), "", False) = cmbTelepules.Text Then Exit Sub
@@ -236,7 +256,7 @@ Partial Public Class frm_t_Ugyfel_Adatlap
     ''' </summary>
     Private Sub IrszamTelepulesAlapjan(cmbOrszag As ComboBox, cmbIrszam As ComboBox, cmbTelepules As ComboBox)
         If Not lLoaded Or pt.Strim(cmbTelepules.Text, "", False) = "" Then Exit Sub
-        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT DISTINCT [Irányítószám] FROM pt_t_telepules WHERE [Ország]='" & pt.SqlT(cmbOrszag.Text) & "' AND [Település neve]='" & pt.SqlT(cmbTelepules.Text) & "'", False, Nothing)
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT DISTINCT [Irányítószám] FROM pt_t_telepules WHERE [Ország]=? AND [Település neve]=?", {pt.Strim(cmbOrszag.Text), pt.Strim(cmbTelepules.Text)}, False)
         If dt.Rows.Count = 1 And pt.Strim(cmbIrszam.Text, "", False) = "" Then cmbIrszam.Text = pt.Strim(dt.Rows(0)(0), "", False)
     End Sub
 
@@ -323,7 +343,7 @@ Partial Public Class frm_t_Ugyfel_Adatlap
     ''' </summary>
     Private Sub cmb_AlapertelmezettFizetesiMod_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cmb_AlapertelmezettFizetesiMod.SelectionChangeCommitted
         chk_AlapertelmezettFizetesiModNincs.Checked = False
-        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT [Alapértelmezett fizetési határidő napokban] FROM pt_t_fizetesimod WHERE [id]=" & pt.Sval(cmb_AlapertelmezettFizetesiMod.SelectedValue) & " LIMIT 1", False, Nothing)
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT [Alapértelmezett fizetési határidő napokban] FROM pt_t_fizetesimod WHERE [id]=? LIMIT 1", {CInt(pt.Sval(cmb_AlapertelmezettFizetesiMod.SelectedValue))}, False)
         If dt.Rows.Count = 1 Then nud_AlapertelmezettFizetesihataridoNapokban.Value = Math.Min(pt.Sval(dt.Rows(0)(0)), nud_AlapertelmezettFizetesihataridoNapokban.Maximum)
     End Sub
 
@@ -373,9 +393,9 @@ Partial Public Class frm_t_Ugyfel_Adatlap
             pt.SetError(sender, ErrorProvider1, pt_dic.x("Előbb az ügyfél adatait rögzíteni kell."))
             Exit Sub
         End If
-        pt.SQL.Sql2Execute("INSERT INTO pt_t_ugyfel_szallitasicim SET [pt_t_ugyfel_id]=" & nID & ",[Szállítási cím megnevezése]='" & pt.SqlT(cmb_Telepules.Text & " " & txt_Cim.Text) & "'," &
-                           "[Név]='" & pt.SqlT(txt_Ugyfelneve.Text) & "',[Ország]='" & pt.SqlT(cmb_Orszag.Text, -1, 50) & "',[Irányítószám]='" & pt.SqlT(cmb_Irszam.Text, -1, 50) & "'," &
-                           "[Helység]='" & pt.SqlT(cmb_Telepules.Text) & "',[Cím]='" & pt.SqlT(txt_Cim.Text) & "',[Email(ek)]='" & pt.SqlT(txt_Email.Text) & "'")
+        pt.SQL.Sql2ExecuteP("INSERT INTO pt_t_ugyfel_szallitasicim SET [pt_t_ugyfel_id]=?,[Szállítási cím megnevezése]=?,[Név]=?,[Ország]=?,[Irányítószám]=?,[Helység]=?,[Cím]=?,[Email(ek)]=?",
+                           {nID, pt.Strim(cmb_Telepules.Text & " " & txt_Cim.Text), pt.Strim(txt_Ugyfelneve.Text), pt.SLeft(pt.Strim(cmb_Orszag.Text), 50), pt.SLeft(pt.Strim(cmb_Irszam.Text), 50),
+                            pt.Strim(cmb_Telepules.Text), pt.Strim(txt_Cim.Text), pt.Strim(txt_Email.Text)})
         usrgrd_SzallitasiCimek.AdatFrissites(True)
     End Sub
 
@@ -392,7 +412,7 @@ Partial Public Class frm_t_Ugyfel_Adatlap
         Dim nSzallcimId As Integer = usrgrd_SzallitasiCimek.GetID("id")
         If nSzallcimId <= 0 Then Exit Sub
         If pt_MsgBox.MsgBox(pt.K(ToolTip1.GetToolTip(lnk_SzallCimTorles)), MsgBoxStyle.YesNo + MsgBoxStyle.Question, Me.Text) <> MsgBoxResult.Yes Then Exit Sub
-        pt.SQL.Sql2Execute("DELETE FROM pt_t_ugyfel_szallitasicim WHERE [id]=" & nSzallcimId & " AND [pt_t_ugyfel_id]=" & nID)
+        pt.SQL.Sql2ExecuteP("DELETE FROM pt_t_ugyfel_szallitasicim WHERE [id]=? AND [pt_t_ugyfel_id]=?", {nSzallcimId, nID})
         usrgrd_SzallitasiCimek.AdatFrissites(True)
     End Sub
 

@@ -25,22 +25,23 @@ Public Class frm_t_raktarak_urites
         If pt_MsgBox.MsgBox(pt.K(Me.Text) & vbCrLf & lbl_Raktar.Text & vbCrLf & vbCrLf & pt_dic.x("A törlés nem vonható vissza. Folytatja?"), MsgBoxStyle.Question + MsgBoxStyle.YesNo, Me.Text) <> MsgBoxResult.Yes Then Exit Sub
 
         pt.Dolgozom(Me, True)
-        Dim cRaktarFej As String = "([Alap pt_t_raktarak_id]=" & nPt_t_raktarak_id & " OR [Partner pt_t_raktarak_id]=" & nPt_t_raktarak_id & " OR [Bizonylat nélküli alap pt_t_raktarak_id]=" & nPt_t_raktarak_id & ")"
-        Dim cKeszletSorok As String = "(SELECT [id] FROM pt_raktar_keszlet WHERE [pt_t_raktarak_id]=" & nPt_t_raktarak_id & ")"
+        Dim cRaktarFej As String = "([Alap pt_t_raktarak_id]=? OR [Partner pt_t_raktarak_id]=? OR [Bizonylat nélküli alap pt_t_raktarak_id]=?)"
+        Dim cKeszletSorok As String = "(SELECT [id] FROM pt_raktar_keszlet WHERE [pt_t_raktarak_id]=?)"
         Dim nMozgas, nKeszlet, nFoglalas As Integer
         Dim lOk As Boolean = pt.SQL.BeginTransaction(Me.Text, IsolationLevel.ReadCommitted, Nothing)
         If lOk And chk_Mozgasok.Checked Then
-            Dim cFejek As String = "(SELECT [id] FROM pt_raktar_mozgas_fej WHERE " & cRaktarFej & " AND [Kelt]<='" & pt.SQL.SqlDatum(dtp_Eddig.Value, True) & "')"
-            lOk = pt.SQL.Add2Transaction("DELETE FROM pt_raktar_mozgas_tetel WHERE [pt_raktar_mozgas_fej_id] IN " & cFejek, -1, -1, True, "id")
-            If lOk Then lOk = pt.SQL.Add2Transaction("DELETE FROM pt_raktar_mozgas_fej WHERE [id] IN " & cFejek, -1, nMozgas, True, "id")
+            Dim cFejek As String = "(SELECT [id] FROM pt_raktar_mozgas_fej WHERE " & cRaktarFej & " AND [Kelt]<=?)"
+            Dim aFejek() As Object = {nPt_t_raktarak_id, nPt_t_raktarak_id, nPt_t_raktarak_id, dtp_Eddig.Value.Date.AddDays(1).AddSeconds(-1)}
+            lOk = pt.SQL.Add2TransactionP("DELETE FROM pt_raktar_mozgas_tetel WHERE [pt_raktar_mozgas_fej_id] IN " & cFejek, aFejek, -1, -1, True, "id")
+            If lOk Then lOk = pt.SQL.Add2TransactionP("DELETE FROM pt_raktar_mozgas_fej WHERE [id] IN " & cFejek, aFejek, -1, nMozgas, True, "id")
         End If
         If lOk And chk_Keszlet.Checked Then
-            lOk = pt.SQL.Add2Transaction("DELETE FROM pt_raktar_keszlet_lejaratidatum WHERE [pt_raktar_keszlet_id] IN " & cKeszletSorok, -1, -1, True, "id")
-            If lOk Then lOk = pt.SQL.Add2Transaction("DELETE FROM pt_raktar_keszlet_gyariszam WHERE [pt_raktar_keszlet_id] IN " & cKeszletSorok, -1, -1, True, "id")
-            If lOk Then lOk = pt.SQL.Add2Transaction("DELETE FROM pt_raktar_keszlet WHERE [pt_t_raktarak_id]=" & nPt_t_raktarak_id, -1, nKeszlet, True, "id")
+            lOk = pt.SQL.Add2TransactionP("DELETE FROM pt_raktar_keszlet_lejaratidatum WHERE [pt_raktar_keszlet_id] IN " & cKeszletSorok, {nPt_t_raktarak_id}, -1, -1, True, "id")
+            If lOk Then lOk = pt.SQL.Add2TransactionP("DELETE FROM pt_raktar_keszlet_gyariszam WHERE [pt_raktar_keszlet_id] IN " & cKeszletSorok, {nPt_t_raktarak_id}, -1, -1, True, "id")
+            If lOk Then lOk = pt.SQL.Add2TransactionP("DELETE FROM pt_raktar_keszlet WHERE [pt_t_raktarak_id]=?", {nPt_t_raktarak_id}, -1, nKeszlet, True, "id")
         End If
         If lOk And chk_Foglalasok.Checked Then
-            lOk = pt.SQL.Add2Transaction("DELETE FROM pt_gy_keszlet_foglalas WHERE [pt_t_raktarak_id]=" & nPt_t_raktarak_id, -1, nFoglalas, True, "id")
+            lOk = pt.SQL.Add2TransactionP("DELETE FROM pt_gy_keszlet_foglalas WHERE [pt_t_raktarak_id]=?", {nPt_t_raktarak_id}, -1, nFoglalas, True, "id")
         End If
         If lOk AndAlso pt.SQL.EndTransaction() Then
             pt.Dolgozom(Me, False)

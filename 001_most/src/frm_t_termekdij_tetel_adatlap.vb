@@ -18,8 +18,8 @@ Public Class frm_t_termekdij_tetel_adatlap
         If pt.TextBoxUres(txt_Megnevezes, ErrorProvider1) Then Exit Sub
 
         ' Egy díjtételt a kódcsoport, a pozíció és a kód együtt azonosít.
-        Dim cFeltetel As String = "[Kódcsoport]='" & pt.SqlT(cmb_Kodcsoport.Text) & "' AND [Pozíció]='" & pt.SqlT(txt_Pozicio.Text) & "' AND [Kód]='" & pt.SqlT(txt_Kod.Text) & "'"
-        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT [id] FROM pt_t_termekdijtetelek WHERE " & cFeltetel & " LIMIT 1", False, Nothing)
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT [id] FROM pt_t_termekdijtetelek WHERE [Kódcsoport]=? AND [Pozíció]=? AND [Kód]=? LIMIT 1",
+                                                    {pt.Strim(cmb_Kodcsoport.Text), pt.Strim(txt_Pozicio.Text), pt.Strim(txt_Kod.Text)}, False)
         Dim lVanMar As Boolean = dt.Rows.Count > 0
         dt.Dispose()
         If lVanMar Then
@@ -27,13 +27,9 @@ Public Class frm_t_termekdij_tetel_adatlap
             Exit Sub
         End If
 
-        Dim t As String = "INSERT INTO pt_t_termekdijtetelek SET "
-        t &= "[Kódcsoport]='" & pt.SqlT(cmb_Kodcsoport.Text) & "'"
-        t &= ",[Pozíció]='" & pt.SqlT(txt_Pozicio.Text) & "'"
-        t &= ",[Kód]='" & pt.SqlT(txt_Kod.Text) & "'"
-        t &= ",[Kategória]='" & pt.SqlT(cmb_Kategoria.Text) & "'"
-        t &= ",[Megnevezés]='" & pt.SqlT(txt_Megnevezes.Text) & "'"
-        If pt.SQL.Sql2Execute(t, False, -1, True, 60, -1, "", "id") = 1 Then
+        Dim t As String = "INSERT INTO pt_t_termekdijtetelek SET [Kódcsoport]=?,[Pozíció]=?,[Kód]=?,[Kategória]=?,[Megnevezés]=?"
+        If pt.SQL.Sql2ExecuteP(t, {pt.Strim(cmb_Kodcsoport.Text), pt.Strim(txt_Pozicio.Text), pt.Strim(txt_Kod.Text), pt.Strim(cmb_Kategoria.Text), pt.Strim(txt_Megnevezes.Text)},
+                               False, -1, True, 60, -1, "", "id") = 1 Then
             Me.DialogResult = Windows.Forms.DialogResult.OK
             Me.Close()
         End If

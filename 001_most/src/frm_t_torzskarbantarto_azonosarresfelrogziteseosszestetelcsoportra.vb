@@ -13,13 +13,13 @@ Public Class frm_t_torzskarbantarto_azonosarresfelrogziteseosszestetelcsoportra
         ErrorProvider1.Clear()
         If pt.ComboBoxUres(cmb_Arkategoria, ErrorProvider1, False, lbl_Arkategoria) Then Exit Sub
 
-        Dim cArkategoria As String = CStr(cmb_Arkategoria.SelectedValue)
-        Dim cArres As String = pt.SqlSzam(nud_ArresSzazalek.Value)
+        Dim nArkategoria As Integer = CInt(cmb_Arkategoria.SelectedValue)
+        Dim nArres As Decimal = nud_ArresSzazalek.Value
         pt.Dolgozom(Me, True)
         pt.SQL.BeginTransaction(Me.Text, IsolationLevel.ReadCommitted, Nothing)
         ' A már meglévő tételcsoport-árkategória párok módosulnak, a hiányzók felvitelre kerülnek.
-        pt.SQL.Add2Transaction("UPDATE pt_t_tetel_csoport_es_pt_t_arkategoria_csoport_arres SET [Árrés százalék]=" & cArres & " WHERE [pt_t_arkategoria_csoport_id]=" & cArkategoria, -1, -1, False, "id")
-        pt.SQL.Add2Transaction("INSERT INTO pt_t_tetel_csoport_es_pt_t_arkategoria_csoport_arres ([pt_t_tetel_csoport_id],[pt_t_arkategoria_csoport_id],[Árrés százalék]) SELECT cs.[id]," & cArkategoria & "," & cArres & " FROM pt_t_tetel_csoport cs WHERE NOT EXISTS (SELECT 1 FROM pt_t_tetel_csoport_es_pt_t_arkategoria_csoport_arres a WHERE a.[pt_t_tetel_csoport_id]=cs.[id] AND a.[pt_t_arkategoria_csoport_id]=" & cArkategoria & ")", -1, -1, False, "id")
+        pt.SQL.Add2TransactionP("UPDATE pt_t_tetel_csoport_es_pt_t_arkategoria_csoport_arres SET [Árrés százalék]=? WHERE [pt_t_arkategoria_csoport_id]=?", {nArres, nArkategoria}, -1, -1, False, "id")
+        pt.SQL.Add2TransactionP("INSERT INTO pt_t_tetel_csoport_es_pt_t_arkategoria_csoport_arres ([pt_t_tetel_csoport_id],[pt_t_arkategoria_csoport_id],[Árrés százalék]) SELECT cs.[id],?,? FROM pt_t_tetel_csoport cs WHERE NOT EXISTS (SELECT 1 FROM pt_t_tetel_csoport_es_pt_t_arkategoria_csoport_arres a WHERE a.[pt_t_tetel_csoport_id]=cs.[id] AND a.[pt_t_arkategoria_csoport_id]=?)", {nArkategoria, nArres, nArkategoria}, -1, -1, False, "id")
         Dim lSikeres As Boolean = pt.SQL.EndTransaction()
         pt.Dolgozom(Me, False)
 

@@ -48,12 +48,13 @@ Public Class frm_t_torzskarbantarto_kepekbeolvasasafilebol
             pt.frm_Main_ref.ProgressBarLepj()
             Dim cNev As String = IO.Path.GetFileNameWithoutExtension(cFajl)
             Dim cFeltetel As String
+            Dim oErtek As Object
             If cMezo = "id" Then
-                cFeltetel = "[id]=" & pt.Sval(cNev)
+                cFeltetel = "[id]=?" : oErtek = pt.Sval(cNev)
             Else
-                cFeltetel = "[" & cMezo & "]='" & pt.SqlT(cNev) & "' AND [" & cMezo & "]<>''"
+                cFeltetel = "[" & cMezo & "]=? AND [" & cMezo & "]<>''" : oErtek = pt.Strim(cNev)
             End If
-            Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT [id] FROM pt_t_tetel WHERE " & cFeltetel, False, Nothing)
+            Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT [id] FROM pt_t_tetel WHERE " & cFeltetel, {oErtek}, False)
             If dt.Rows.Count = 0 Then aNemTalalt.Add(IO.Path.GetFileName(cFajl))
             For i As Integer = 0 To dt.Rows.Count - 1
                 Dim nTetelId As Integer = dt.Rows(i)("id")

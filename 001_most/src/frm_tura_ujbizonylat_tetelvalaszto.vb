@@ -20,7 +20,7 @@ Public Class frm_tura_ujbizonylat_tetelvalaszto
         Dim lLejarat As Boolean = BVal(EgyBeallitasVisszaolvasasaVezerloNeveAlapjan("set_sql_chk_lejaratiDatumKezelese", ""))
 
         If nPt_raktar_mozgas_tetel_id > 0 Then
-            Dim dt As DataTable = SQL.Sql2DataTable("SELECT * FROM pt_raktar_mozgas_tetel WHERE [id]=" & nPt_raktar_mozgas_tetel_id & " LIMIT 1")
+            Dim dt As DataTable = SQL.Sql2DataTableP("SELECT * FROM pt_raktar_mozgas_tetel WHERE [id]=? LIMIT 1", {nPt_raktar_mozgas_tetel_id})
             If dt.Rows.Count = 1 Then
                 With dt.Rows(0)
                     Usr_cmbTetel.SelectedValue = Sval(!pt_t_tetel_id)
@@ -42,9 +42,9 @@ Public Class frm_tura_ujbizonylat_tetelvalaszto
 
     Private Sub Usr_cmbTetel_SelectedValueChanged(sender As Object, e As EventArgs) Handles Usr_cmbTetel.SelectedValueChanged
         If lBetoltes OrElse Usr_cmbTetel.SelectedValue <= 0 Then Exit Sub
-        Dim dt As DataTable = SQL.Sql2DataTable("SELECT pt_t_tetel.[Cikkszám],pt_t_tetel.[pt_t_afakulcs_id],pt_t_mennyisegiegyseg.[Mértékegység] FROM pt_t_tetel " &
+        Dim dt As DataTable = SQL.Sql2DataTableP("SELECT pt_t_tetel.[Cikkszám],pt_t_tetel.[pt_t_afakulcs_id],pt_t_mennyisegiegyseg.[Mértékegység] FROM pt_t_tetel " &
                                                 "LEFT JOIN pt_t_mennyisegiegyseg ON pt_t_mennyisegiegyseg.[id]=pt_t_tetel.[pt_t_mennyisegiegyseg_id] " &
-                                                "WHERE pt_t_tetel.[id]=" & Usr_cmbTetel.SelectedValue & " LIMIT 1")
+                                                "WHERE pt_t_tetel.[id]=? LIMIT 1", {Usr_cmbTetel.SelectedValue})
         If dt.Rows.Count = 0 Then Exit Sub
         cCikkszam = Strim(dt.Rows(0)("Cikkszám"))
         txt_Mertekegyseg.Text = Strim(dt.Rows(0)("Mértékegység"))
@@ -61,7 +61,7 @@ Public Class frm_tura_ujbizonylat_tetelvalaszto
     End Sub
 
     Private Sub AfaKulcsBeallitas()
-        dtPt_t_afakulcs = SQL.Sql2DataTable("SELECT * FROM pt_t_afakulcs WHERE [id]=" & Sval(cmb_Afa.SelectedValue) & " LIMIT 1")
+        dtPt_t_afakulcs = SQL.Sql2DataTableP("SELECT * FROM pt_t_afakulcs WHERE [id]=? LIMIT 1", {CInt(Sval(cmb_Afa.SelectedValue))})
         Szamolas(True)
     End Sub
 

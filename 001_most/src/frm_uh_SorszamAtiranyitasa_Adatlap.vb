@@ -14,8 +14,8 @@ Public Class frm_uh_SorszamAtiranyitasa_Adatlap
 
         ' A [Kelt] alapértéke a mostani időpont, a [Behívta pt_t_felhasznalo_id] 0: az új
         ' szolgáltatás várakozói között jelenik meg.
-        If SQL.Sql2Execute("INSERT INTO pt_uh_sorszam SET [pt_uh_szolgaltatas_id]=" & Sval(cmb_Szolgaltatas.SelectedValue) & "," &
-                           "[Sorszám]=" & Sval(txt_AtiranyitasraKivalasztottSorszam.Text), False, -1, True, 60, -1, "", "id") <> 1 Then Exit Sub
+        If SQL.Sql2ExecuteP("INSERT INTO pt_uh_sorszam SET [pt_uh_szolgaltatas_id]=?,[Sorszám]=?",
+                           {CInt(Sval(cmb_Szolgaltatas.SelectedValue)), Sval(txt_AtiranyitasraKivalasztottSorszam.Text)}, False, -1, True, 60, -1, "", "id") <> 1 Then Exit Sub
 
         Me.DialogResult = DialogResult.OK
         Me.Close()

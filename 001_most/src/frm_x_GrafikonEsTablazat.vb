@@ -57,7 +57,7 @@ Public Class frm_x_GrafikonEsTablazat
         lbl_Szures.Text = cSzuresSzoveges
     End Sub
 
-    Private Function SqlOsszeallitas() As String
+    Private Function SqlOsszeallitas(aErtekek As List(Of Object)) As String
         Dim aSel As New List(Of String), aGroup As New List(Of String), aWhere As New List(Of String)
         Dim cDatumKif As String = ""
         If lIdosor And cDatumMezo <> "" Then cDatumKif = "DATE_TRUNC('" & {"day", "week", "month", "year"}(Math.Max(cmb_Idoszak.SelectedIndex, 0)) & "',[" & cDatumMezo & "])::date"
@@ -78,8 +78,14 @@ Public Class frm_x_GrafikonEsTablazat
         Dim cW As String = Trim(cSQL_cWhereKifejezes)
         If UCase(pt.SLeft(cW, 6)) = "WHERE " Then cW = Mid(cW, 7)
         If cW <> "" Then aWhere.Add("(" & cW & ")")
-        If cDatumMezo <> "" Then aWhere.Add("[" & cDatumMezo & "]>='" & pt.SQL.SqlDatum(dtp_Tol.Value, False, False) & "' AND [" & cDatumMezo & "]<='" & pt.SQL.SqlDatum(dtp_Ig.Value, True, False) & "'")
-        If cmb_SzuroMezo.SelectedIndex > 0 And pt.Strim(txt_SzuroErtek.Text) <> "" Then aWhere.Add("CAST([" & cmb_SzuroMezo.Text & "] AS TEXT) ILIKE '%" & pt.SqlT(txt_SzuroErtek.Text) & "%'")
+        If cDatumMezo <> "" Then
+            aWhere.Add("[" & cDatumMezo & "]>=? AND [" & cDatumMezo & "]<=?")
+            aErtekek.AddRange({dtp_Tol.Value.Date, dtp_Ig.Value.Date.AddDays(1).AddSeconds(-1)})
+        End If
+        If cmb_SzuroMezo.SelectedIndex > 0 And pt.Strim(txt_SzuroErtek.Text) <> "" Then
+            aWhere.Add("CAST([" & cmb_SzuroMezo.Text & "] AS TEXT) ILIKE ?")
+            aErtekek.Add("%" & pt.Strim(txt_SzuroErtek.Text) & "%")
+        End If
         Dim cOrder As String
         If Not IsNothing(aSQL_OrderByMezok) Then
             cOrder = String.Join(",", aSQL_OrderByMezok)
@@ -88,8 +94,9 @@ Public Class frm_x_GrafikonEsTablazat
         Else
             cOrder = "1"
         End If
+        If nSQL_LIMIT > 0 Then aErtekek.Add(nSQL_LIMIT)
         Return "SELECT " & String.Join(",", aSel) & " FROM " & cTablaNeve & IIf(aWhere.Count > 0, " WHERE " & String.Join(" AND ", aWhere), "") &
-               " GROUP BY " & String.Join(",", aGroup) & " ORDER BY " & cOrder & IIf(nSQL_LIMIT > 0, " LIMIT " & nSQL_LIMIT, "")
+               " GROUP BY " & String.Join(",", aGroup) & " ORDER BY " & cOrder & IIf(nSQL_LIMIT > 0, " LIMIT ?", "")
     End Function
 
     Private Sub Frissites()
@@ -100,7 +107,8 @@ Public Class frm_x_GrafikonEsTablazat
             Exit Sub
         End If
         pt.Dolgozom(Me, True)
-        Dim dt As DataTable = pt.SQL.Sql2DataTable(SqlOsszeallitas())
+        Dim aErtekek As New List(Of Object)
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP(SqlOsszeallitas(aErtekek), aErtekek.ToArray)
         pt.Dolgozom(Me, False)
         If IsNothing(dt) Then Exit Sub
         grd_Tablazat.DataSource = dt

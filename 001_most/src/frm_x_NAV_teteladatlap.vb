@@ -7,7 +7,7 @@ Public Class frm_x_NAV_teteladatlap
     Public nPt_m_bizonylat_tetel_id As Integer = 0
 
     Private Sub frm_x_NAV_teteladatlap_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT [Tétel megnevezés],[Besorolási szám],[Közvetített szolgáltatás],[NETA mértéke],[NETA számításhoz termékegység mennyisége],[NAV Online Számla lineModificationReference] FROM pt_m_bizonylat_tetel WHERE [id]=" & nPt_m_bizonylat_tetel_id & " LIMIT 1")
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT [Tétel megnevezés],[Besorolási szám],[Közvetített szolgáltatás],[NETA mértéke],[NETA számításhoz termékegység mennyisége],[NAV Online Számla lineModificationReference] FROM pt_m_bizonylat_tetel WHERE [id]=? LIMIT 1", {nPt_m_bizonylat_tetel_id})
         If dt.Rows.Count = 0 Then Exit Sub
         With dt.Rows(0)
             lbl_Tetel.Text = pt.Strim(.Item("Tétel megnevezés"))
@@ -32,12 +32,10 @@ Public Class frm_x_NAV_teteladatlap
             pt.SetError(txt_BesorolasiSzam, ErrorProvider1, pt_dic.x("Legalább négy számból kell állnia vagy egy - jelnek lennie."))
             Exit Sub
         End If
-        pt.SQL.Sql2Execute("UPDATE pt_m_bizonylat_tetel SET [Besorolási szám]='" & pt.SqlT(cBesorolas) & "'," &
-                           "[Közvetített szolgáltatás]=" & pt.CheckState2SqlBool(chk_KozvetitettSzolgaltatas.CheckState) & "," &
-                           "[NETA mértéke]=" & pt.SqlSzam(nud_NetaMerteke.Value, False) & "," &
-                           "[NETA számításhoz termékegység mennyisége]=" & pt.SqlSzam(nud_NetaTermekegysegMennyisege.Value, False) & "," &
-                           "[NAV Online Számla lineModificationReference]=" & pt.SqlSzam(nud_LineModificationReference.Value, False) & " " &
-                           "WHERE [id]=" & nPt_m_bizonylat_tetel_id)
+        pt.SQL.Sql2ExecuteP("UPDATE pt_m_bizonylat_tetel SET [Besorolási szám]=?,[Közvetített szolgáltatás]=?,[NETA mértéke]=?," &
+                           "[NETA számításhoz termékegység mennyisége]=?,[NAV Online Számla lineModificationReference]=? WHERE [id]=?",
+                           {cBesorolas, chk_KozvetitettSzolgaltatas.CheckState = CheckState.Checked, nud_NetaMerteke.Value, nud_NetaTermekegysegMennyisege.Value,
+                            nud_LineModificationReference.Value, nPt_m_bizonylat_tetel_id})
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub

@@ -96,7 +96,7 @@ hiba:
             If dRegGyorstar.TryGetValue(nGazda & vbTab & Strim(cKulcs), g) Then Return g.cErtek
             Return CStr(xAlapertelmezett)
         End If
-        Dim dt As DataTable = SQL.Sql2DataTable("SELECT [Érték] FROM pt_x_reg WHERE [pt_t_felhasznalo_id]=" & nGazda & " AND [Kulcs]='" & SqlT(cKulcs) & "' ORDER BY [id] DESC LIMIT 1", True, Nothing)
+        Dim dt As DataTable = SQL.Sql2DataTableP("SELECT [Érték] FROM pt_x_reg WHERE [pt_t_felhasznalo_id]=? AND [Kulcs]=? ORDER BY [id] DESC LIMIT 1", {nGazda, Strim(cKulcs)}, True)
         If dt.Rows.Count = 0 Then Return CStr(xAlapertelmezett)
         Return Strim(dt.Rows(0)("Érték"))
 hiba:
@@ -108,8 +108,8 @@ hiba:
         Dim nGazda As Integer = RegAB_Gazda(lMindenki, xBeallitasCsoportId)
         Dim cErtek As String = Strim(xErtek)
         Dim nDb As Integer = 0
-        SQL.Sql2Execute("UPDATE pt_x_reg SET [Érték]='" & SqlT(cErtek) & "' WHERE [pt_t_felhasznalo_id]=" & nGazda & " AND [Kulcs]='" & SqlT(cKulcs) & "'", True, -1, True, 60, nDb, "", "id")
-        If nDb <= 0 Then SQL.Sql2Execute("INSERT INTO pt_x_reg SET [pt_t_felhasznalo_id]=" & nGazda & ",[Kulcs]='" & SqlT(cKulcs) & "',[Érték]='" & SqlT(cErtek) & "'", True, -1, True, 60, -1, "", "id")
+        SQL.Sql2ExecuteP("UPDATE pt_x_reg SET [Érték]=? WHERE [pt_t_felhasznalo_id]=? AND [Kulcs]=?", {cErtek, nGazda, Strim(cKulcs)}, True, -1, True, 60, nDb, "", "id")
+        If nDb <= 0 Then SQL.Sql2ExecuteP("INSERT INTO pt_x_reg SET [pt_t_felhasznalo_id]=?,[Kulcs]=?,[Érték]=?", {nGazda, Strim(cKulcs), cErtek}, True, -1, True, 60, -1, "", "id")
         If RegAB_Gyorstarban(nGazda) Then
             Dim g As RegRead_AB_gyorstar
             g.cKulcs = Strim(cKulcs) : g.cErtek = cErtek : g.nBeallitasCsoportId = nGazda
@@ -127,7 +127,7 @@ hiba:
     Public Sub RegRead_AB_gyorstar_ini()
         On Error GoTo hiba
         nRegGyorstarFelhasznalo = RegAB_Gazda(False, 0)
-        Dim dt As DataTable = SQL.Sql2DataTable("SELECT [pt_t_felhasznalo_id],[Kulcs],[Érték] FROM pt_x_reg WHERE [pt_t_felhasznalo_id]<=0 OR [pt_t_felhasznalo_id]=" & nRegGyorstarFelhasznalo & " ORDER BY [id]", False, Nothing)
+        Dim dt As DataTable = SQL.Sql2DataTableP("SELECT [pt_t_felhasznalo_id],[Kulcs],[Érték] FROM pt_x_reg WHERE [pt_t_felhasznalo_id]<=0 OR [pt_t_felhasznalo_id]=? ORDER BY [id]", {nRegGyorstarFelhasznalo}, False)
         If IsNothing(dt) Then GoTo hiba
         Dim d As New Dictionary(Of String, RegRead_AB_gyorstar)
         For Each r As DataRow In dt.Rows

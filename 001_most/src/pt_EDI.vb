@@ -8,7 +8,7 @@ Module pt_EDI
     ''' </summary>
     Public Function GlnKodAlza(cGln As String) As Boolean
         If Strim(cGln) = "" Then Return False
-        Dim dt As DataTable = SQL.Sql2DataTable("SELECT [Számlázási név] FROM pt_t_ugyfel WHERE [EDI kód]='" & SqlT(cGln) & "' LIMIT 1", True, Nothing)
+        Dim dt As DataTable = SQL.Sql2DataTableP("SELECT [Számlázási név] FROM pt_t_ugyfel WHERE [EDI kód]=? LIMIT 1", {Strim(cGln)}, True)
         If dt.Rows.Count = 0 Then Return False
         Return UA(dt.Rows(0)(0)).StartsWith("ALZA")
     End Function

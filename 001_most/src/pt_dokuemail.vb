@@ -28,14 +28,14 @@ hiba:
         If Strim(cCimzett) <> "" Then
             aCimzett.Add(Strim(cCimzett))
         Else
-            Dim dtC As DataTable = SQL.Sql2DataTable("SELECT DISTINCT f.[Email] FROM pt_doku_iktatas_kaptak k LEFT JOIN pt_v_t_felhasznalo f ON f.[id]=k.[pt_t_felhasznalo_id] WHERE k.[pt_doku_iktatas_id]=" & nPt_doku_iktatas_id & " AND k.[Elintézve vagy átadva]=FALSE AND COALESCE(f.[Email],'')<>''", False, Nothing)
+            Dim dtC As DataTable = SQL.Sql2DataTableP("SELECT DISTINCT f.[Email] FROM pt_doku_iktatas_kaptak k LEFT JOIN pt_v_t_felhasznalo f ON f.[id]=k.[pt_t_felhasznalo_id] WHERE k.[pt_doku_iktatas_id]=? AND k.[Elintézve vagy átadva]=FALSE AND COALESCE(f.[Email],'')<>''", {nPt_doku_iktatas_id}, False)
             For Each r As DataRow In dtC.Rows
                 aCimzett.Add(Strim(r("Email")))
             Next
         End If
         If aCimzett.Count = 0 Then Err.Raise(1, , "A dokumentum címzettjének nincs email címe.")
 
-        Dim dt As DataTable = SQL.Sql2DataTable("SELECT d.[Sorszám],d.[Tárgy],d.[Iktatás dátuma],d.[Elintézés határideje],i.[Iktatókönyv neve] FROM pt_doku_iktatas d LEFT JOIN pt_t_doku_iktatokonyv i ON i.[id]=d.[pt_t_doku_iktatokonyv_id] WHERE d.[id]=" & nPt_doku_iktatas_id & " LIMIT 1", False, Nothing)
+        Dim dt As DataTable = SQL.Sql2DataTableP("SELECT d.[Sorszám],d.[Tárgy],d.[Iktatás dátuma],d.[Elintézés határideje],i.[Iktatókönyv neve] FROM pt_doku_iktatas d LEFT JOIN pt_t_doku_iktatokonyv i ON i.[id]=d.[pt_t_doku_iktatokonyv_id] WHERE d.[id]=? LIMIT 1", {nPt_doku_iktatas_id}, False)
         If dt.Rows.Count = 0 Then Err.Raise(1, , "Nincs ilyen iktatott dokumentum: " & nPt_doku_iktatas_id)
         Dim d As DataRow = dt.Rows(0)
         Dim cTargy As String = "Iktatott dokumentum: " & Strim(d("Iktatókönyv neve")) & " " & Strim(d("Sorszám")) & " - " & Strim(d("Tárgy"))
@@ -50,7 +50,7 @@ hiba:
         Dim aFajlok As New List(Of String)
         If Not IsNothing(aCsatolmanyok) Then aFajlok.AddRange(aCsatolmanyok)
         If lFajlokCsatolasa Then
-            Dim dtF As DataTable = SQL.Sql2DataTable("SELECT [id] FROM pt_fajltarolo WHERE [Megnevezés] LIKE 'D_" & Format(nPt_doku_iktatas_id, "00000000") & "_%' ORDER BY [id]", False, Nothing)
+            Dim dtF As DataTable = SQL.Sql2DataTableP("SELECT [id] FROM pt_fajltarolo WHERE [Megnevezés] LIKE ? ORDER BY [id]", {"D_" & Format(nPt_doku_iktatas_id, "00000000") & "_%"}, False)
             For Each r As DataRow In dtF.Rows
                 aFajlok.Add(GetFile2Database(r("id")))
             Next

@@ -8,20 +8,17 @@ Module pt_drs
     ''' Ha még nincs, szolgáltatásként létrejön a palacktípus díjával és ÁFÁ-jával.
     ''' </summary>
     Public Function DrsPalacktipus2DtPt_t_tetel(nPt_x_drs_palacktipus_id As Integer) As DataTable
-        Dim dtP As DataTable = SQL.Sql2DataTable("SELECT * FROM pt_x_drs_palacktipus WHERE [id]=" & nPt_x_drs_palacktipus_id & " LIMIT 1", False, Nothing)
+        Dim dtP As DataTable = SQL.Sql2DataTableP("SELECT * FROM pt_x_drs_palacktipus WHERE [id]=? LIMIT 1", {nPt_x_drs_palacktipus_id}, False)
         Dim cMegnevezes As String = Strim(dtP.Rows(0)("DRS díjtétel megnevezése"))
-        Dim cSql As String = "SELECT * FROM pt_v_t_tetel WHERE [Megnevezés]='" & SqlT(cMegnevezes) & "' ORDER BY [Aktív] DESC,[id] LIMIT 1"
-        Dim dt As DataTable = SQL.Sql2DataTable(cSql, False, Nothing)
+        Dim cSql As String = "SELECT * FROM pt_v_t_tetel WHERE [Megnevezés]=? ORDER BY [Aktív] DESC,[id] LIMIT 1"
+        Dim dt As DataTable = SQL.Sql2DataTableP(cSql, {cMegnevezes}, False)
         If dt.Rows.Count = 0 Then
             Dim dtAfa As DataTable = PalackAfakulcsaDt(dtP.Rows(0)("DRS NAV ÁFA kód"), 0)
             Dim nNetto As Double = Sval(dtP.Rows(0)("DRS italcsomagolás visszaváltási nettó díj"))
-            SQL.Sql2Execute("INSERT INTO pt_t_tetel SET [Megnevezés]='" & SqlT(cMegnevezes) & "'," &
-                            "[pt_t_mennyisegiegyseg_id]=" & Megnevezes2Id("db", "pt_t_mennyisegiegyseg", "Mértékegység", "id", True) & "," &
-                            "[Szolgáltatás]=TRUE,[Pénznem]='HUF',[Aktív]=TRUE," &
-                            "[pt_t_afakulcs_id]=" & dtAfa.Rows(0)("id") & "," &
-                            "[Eladási nettó egységár]=" & SqlSzam(nNetto) & "," &
-                            "[Eladási bruttó egységár]=" & SqlSzam(Brutto(nNetto, Sval(dtAfa.Rows(0)("ÁFA kulcs")))), False)
-            dt = SQL.Sql2DataTable(cSql, False, Nothing)
+            SQL.Sql2ExecuteP("INSERT INTO pt_t_tetel SET [Megnevezés]=?,[pt_t_mennyisegiegyseg_id]=?,[Szolgáltatás]=TRUE,[Pénznem]='HUF',[Aktív]=TRUE," &
+                            "[pt_t_afakulcs_id]=?,[Eladási nettó egységár]=?,[Eladási bruttó egységár]=?",
+                            {cMegnevezes, Megnevezes2Id("db", "pt_t_mennyisegiegyseg", "Mértékegység", "id", True), dtAfa.Rows(0)("id"), nNetto, Brutto(nNetto, Sval(dtAfa.Rows(0)("ÁFA kulcs")))}, False)
+            dt = SQL.Sql2DataTableP(cSql, {cMegnevezes}, False)
         End If
         Return dt
     End Function
@@ -34,10 +31,10 @@ Module pt_drs
         Dim cKod As String = Strim(cDrsNavAfaKod)
         Dim dt As DataTable
         If cKod <> "" Then
-            dt = SQL.Sql2DataTable("SELECT * FROM pt_v_t_afakulcs WHERE [ÁFA neve]='" & SqlT(cKod) & "' OR [NAV OSZ30 ÁFA mentesség oka érték]='" & SqlT(cKod) & "' ORDER BY [id] LIMIT 1", False, Nothing)
+            dt = SQL.Sql2DataTableP("SELECT * FROM pt_v_t_afakulcs WHERE [ÁFA neve]=? OR [NAV OSZ30 ÁFA mentesség oka érték]=? ORDER BY [id] LIMIT 1", {cKod, cKod}, False)
             If dt.Rows.Count > 0 Then Return dt
         End If
-        Return SQL.Sql2DataTable("SELECT * FROM pt_v_t_afakulcs WHERE [id]=" & nPt_t_afakulcs_id & " LIMIT 1", False, Nothing)
+        Return SQL.Sql2DataTableP("SELECT * FROM pt_v_t_afakulcs WHERE [id]=? LIMIT 1", {nPt_t_afakulcs_id}, False)
     End Function
 
     ''' <summary>

@@ -25,7 +25,7 @@ Module pt_pritefen
                 cmd.ExecuteNonQuery()
             End Using
             For i As Integer = 0 To UBound(aPt_t_tetel_id)
-                Dim dt As DataTable = SQL.Sql2DataTable("SELECT [Cikkszám] FROM pt_t_tetel WHERE [id]=" & aPt_t_tetel_id(i) & " LIMIT 1", False, Nothing)
+                Dim dt As DataTable = SQL.Sql2DataTableP("SELECT [Cikkszám] FROM pt_t_tetel WHERE [id]=? LIMIT 1", {aPt_t_tetel_id(i)}, False)
                 If dt.Rows.Count = 0 OrElse Strim(dt.Rows(0)(0)) = "" Then Continue For
                 Using cmd As New MySqlCommand("INSERT INTO most_keszlet (cikkszam, mennyiseg, modositva) VALUES (@cikkszam, @mennyiseg, NOW()) ON DUPLICATE KEY UPDATE mennyiseg=@mennyiseg, modositva=NOW()", con)
                     cmd.Parameters.AddWithValue("@cikkszam", Strim(dt.Rows(0)(0)))

@@ -87,9 +87,9 @@ Partial Module pt_raktar
 
             If nRaktarId <> _tvCsAtlag_History.nPt_t_raktar_id OrElse Not kAtlag.ContainsKey(cKulcs) Then Exit Sub
             If kKihagyjuk.ContainsKey(cKulcs) AndAlso kKihagyjuk.Item(cKulcs) Then Exit Sub
-            Dim cDatum As String = SQL.SqlDatum(dDatum, False, True)
-            SQL.Add2Transaction("DELETE FROM pt_raktar_tetel_atlagar WHERE [pt_raktar_mozgas_tetel_id]=" & nPt_raktar_mozgas_tetel_id & " AND [pt_t_raktarak_id]=" & nRaktarId, -1, -1, False, "id")
-            SQL.Add2Transaction("INSERT INTO pt_raktar_tetel_atlagar SET [Dátum]='" & cDatum & "',[pt_raktar_mozgas_tetel_id]=" & nPt_raktar_mozgas_tetel_id & ",[pt_t_tetel_id]=" & nTetelId & ",[pt_t_raktarak_id]=" & nRaktarId & ",[Csúsztatott nettó beszerzési átlagár KV]=" & SqlSzam(kAtlag.Item(cKulcs), False) & ",[Pénznem KV]='" & SqlT(cPenznemKV, -1, -1) & "'", -1, -1, False, "id")
+            SQL.Add2TransactionP("DELETE FROM pt_raktar_tetel_atlagar WHERE [pt_raktar_mozgas_tetel_id]=? AND [pt_t_raktarak_id]=?", {nPt_raktar_mozgas_tetel_id, nRaktarId}, -1, -1, False, "id")
+            SQL.Add2TransactionP("INSERT INTO pt_raktar_tetel_atlagar SET [Dátum]=?,[pt_raktar_mozgas_tetel_id]=?,[pt_t_tetel_id]=?,[pt_t_raktarak_id]=?,[Csúsztatott nettó beszerzési átlagár KV]=?,[Pénznem KV]=?",
+                                 {dDatum, nPt_raktar_mozgas_tetel_id, nTetelId, nRaktarId, kAtlag.Item(cKulcs), Strim(cPenznemKV)}, -1, -1, False, "id")
             nCsusztatottAtlagArRekordokSzama += 1
         End Sub
 

@@ -185,7 +185,7 @@ Public Class usr_ComboKeresovel
         If nID <= 0 Then Exit Sub
         If lCsakHaValtozott And nID = nMegjelenitettUgyfel_id Then Exit Sub
         nMegjelenitettUgyfel_id = nID
-        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT [Számlázási név],[Megjegyzés] FROM pt_t_ugyfel WHERE [id]=" & pt.SqlSzam(nID) & " AND [Megjegyzés megjelenítése bizonylat készítésekor]=TRUE LIMIT 1", False, Nothing)
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT [Számlázási név],[Megjegyzés] FROM pt_t_ugyfel WHERE [id]=? AND [Megjegyzés megjelenítése bizonylat készítésekor]=TRUE LIMIT 1", {nID}, False)
         If dt.Rows.Count = 1 AndAlso pt.Strim(dt.Rows(0)("Megjegyzés")) <> "" Then
             pt_MsgBox.MsgBox(pt.Strim(dt.Rows(0)("Megjegyzés")), MsgBoxStyle.Information, pt.Strim(dt.Rows(0)("Számlázási név")))
         End If
@@ -261,7 +261,7 @@ Public Class usr_ComboKeresovel
         UgyfelreBellitottSzovegMegjelenitese(True)
         If Not lNavEllenorzesSzukseges Then Exit Sub
         If pt.BVal(pt.lDemo) OrElse Not pt.SzamlakibocstoNavOnlineSzamlaAlanya() Then Exit Sub
-        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT [Számlázási ország],[Számlázási név],[Adószám] FROM pt_t_ugyfel WHERE [id]=" & pt.SqlSzam(SelectedValue) & " LIMIT 1", False, Nothing)
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT [Számlázási ország],[Számlázási név],[Adószám] FROM pt_t_ugyfel WHERE [id]=? LIMIT 1", {SelectedValue}, False)
         If dt.Rows.Count = 1 Then
             Dim cUzenet As String = ""
             If Not pt.UgyfelnevEsAdoszamKomplexEllenorzese(pt.Strim(dt.Rows(0)("Számlázási ország")), pt.Strim(dt.Rows(0)("Számlázási név")), pt.Strim(dt.Rows(0)("Adószám")), cUzenet, , , pt.BVal(pt.RegRead_AB("OnlineNav2018_AdoszaobvoZozesKikapcsolva", 0))) And cUzenet <> "" Then

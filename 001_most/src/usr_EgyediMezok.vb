@@ -19,10 +19,10 @@ Public Class usr_EgyediMezok
             Me.Controls(i).Dispose()
         Next
 
-        dtMezok = pt.SQL.Sql2DataTable("SELECT * FROM pt_x_egyedimezo WHERE [Tábla neve]='" & pt.SqlT(cAlapTablaNeve, -1, -1) & "' ORDER BY [id]", False, Nothing)
+        dtMezok = pt.SQL.Sql2DataTableP("SELECT * FROM pt_x_egyedimezo WHERE [Tábla neve]=? ORDER BY [id]", {pt.Strim(cAlapTablaNeve)}, False)
         Dim drErtekek As DataRow = Nothing
         If nID > 0 And dtMezok.Rows.Count > 0 Then
-            Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT * FROM " & cAlapTablaNeve & "_egyedimezo WHERE [egyedimezo_" & cAlapTablaNeve & "_id]=" & pt.SqlSzam(nID) & " LIMIT 1", True, Nothing)
+            Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT * FROM " & cAlapTablaNeve & "_egyedimezo WHERE [egyedimezo_" & cAlapTablaNeve & "_id]=? LIMIT 1", {nID}, True)
             If dt.Rows.Count = 1 Then drErtekek = dt.Rows(0)
         End If
 
@@ -128,35 +128,37 @@ Public Class usr_EgyediMezok
         If IsNothing(dtMezok) OrElse dtMezok.Rows.Count = 0 Then Exit Sub
         Dim cTabla As String = cAlapTablaNeve & "_egyedimezo"
         Dim cKapcsolo As String = "[egyedimezo_" & cAlapTablaNeve & "_id]"
-        Dim d As DataTable = pt.SQL.Sql2DataTable("SELECT [egyedimezo_id] FROM " & cTabla & " WHERE " & cKapcsolo & "=" & pt.SqlSzam(nAlapRekordId) & " LIMIT 1", False, Nothing)
+        Dim d As DataTable = pt.SQL.Sql2DataTableP("SELECT [egyedimezo_id] FROM " & cTabla & " WHERE " & cKapcsolo & "=? LIMIT 1", {nAlapRekordId}, False)
         Dim cErtekek As String = ""
+        Dim aErtekek As New List(Of Object)
         For n As Integer = 0 To dtMezok.Rows.Count - 1
             Dim c As Control = BeviteliMezo(n)
             If IsNothing(c) Then Continue For
-            cErtekek &= "[" & Replace(c.Tag, "]", "]]") & "]="
+            cErtekek &= "[" & Replace(c.Tag, "]", "]]") & "]=?,"
             If TypeOf c Is NumericUpDown Then
-                cErtekek &= pt.SqlSzam(CType(c, NumericUpDown).Value, False)
+                aErtekek.Add(CType(c, NumericUpDown).Value)
             ElseIf TypeOf c Is DateTimePicker Then
-                cErtekek &= IIf(CType(c, DateTimePicker).Checked, "'" & pt.SQL.SqlDatum(CType(c, DateTimePicker).Value) & "'", "NULL")
+                aErtekek.Add(IIf(CType(c, DateTimePicker).Checked, CType(c, DateTimePicker).Value.Date, DBNull.Value))
             ElseIf TypeOf c Is CheckBox Then
-                cErtekek &= IIf(CType(c, CheckBox).CheckState = CheckState.Checked, "TRUE", "FALSE")
+                aErtekek.Add(CType(c, CheckBox).CheckState = CheckState.Checked)
             Else
-                cErtekek &= "'" & pt.SqlT(c.Text, -1, -1) & "'"
+                aErtekek.Add(pt.Strim(c.Text))
             End If
-            cErtekek &= ","
         Next
         cErtekek = pt.SLeft(cErtekek, cErtekek.Length - 1) & " "
 
         Dim cSql As String
         If d.Rows.Count = 0 Then
-            cSql = "INSERT INTO " & cTabla & " SET " & cKapcsolo & "=" & pt.SqlSzam(nAlapRekordId) & "," & cErtekek
+            cSql = "INSERT INTO " & cTabla & " SET " & cKapcsolo & "=?," & cErtekek
+            aErtekek.Insert(0, nAlapRekordId)
         Else
-            cSql = "UPDATE " & cTabla & " SET " & cErtekek & "WHERE [egyedimezo_id]=" & d.Rows(0)("egyedimezo_id")
+            cSql = "UPDATE " & cTabla & " SET " & cErtekek & "WHERE [egyedimezo_id]=?"
+            aErtekek.Add(d.Rows(0)("egyedimezo_id"))
         End If
         If pt.SQL.lTransactionActive Then
-            pt.SQL.Add2Transaction(cSql, -1, -1, False, "egyedimezo_id")
+            pt.SQL.Add2TransactionP(cSql, aErtekek.ToArray, -1, -1, False, "egyedimezo_id")
         Else
-            pt.SQL.Sql2Execute(cSql, False, -1, True, 60, -1, "", "egyedimezo_id")
+            pt.SQL.Sql2ExecuteP(cSql, aErtekek.ToArray, False, -1, True, 60, -1, "", "egyedimezo_id")
         End If
     End Sub
 

@@ -17,11 +17,13 @@ Module vb_t_telepules_feltoltese
             "8000 Székesfehérvár;8200 Veszprém;8360 Keszthely;8400 Ajka;8500 Pápa;8600 Siófok;8800 Nagykanizsa;" &
             "8900 Zalaegerszeg;9021 Győr;9200 Mosonmagyaróvár;9400 Sopron;9700 Szombathely", ";")
         Dim cErtekek As String = ""
+        Dim aErtekek As New List(Of Object)
         For Each c As String In aTelepulesek
-            cErtekek &= IIf(cErtekek = "", "", ",") & "('" & SqlT(SLeft(c, 4)) & "','" & SqlT(Mid(c, 6)) & "','Magyarország')"
+            cErtekek &= IIf(cErtekek = "", "", ",") & "(?,?,'Magyarország')"
+            aErtekek.Add(SLeft(c, 4)) : aErtekek.Add(Mid(c, 6))
         Next
         ' A ; a végén: INSERT ... VALUES több sorral, RETURNING nélkül.
-        SQL.Sql2Execute("INSERT INTO pt_t_telepules ([Irányítószám],[Település neve],[Ország]) VALUES " & cErtekek & ";")
+        SQL.Sql2ExecuteP("INSERT INTO pt_t_telepules ([Irányítószám],[Település neve],[Ország]) VALUES " & cErtekek & ";", aErtekek.ToArray)
     End Sub
 
 End Module
