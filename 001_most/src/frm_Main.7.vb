@@ -113,7 +113,7 @@ Partial Public Class frm_Main
                 ' Automatic login is tried only against 127.0.0.1. A port of 0 or a non-number
                 ' falls back to 5432. If the connection fails, the login dialog is shown instead.
                 If pt.SQL.Kapcsolodas("127.0.0.1", IIf(pt.Sval(pt.RegRead("SQL_PORT", 5432)) = 0, 5432, pt.RegRead("SQL_PORT", 5432)), pt.RegRead("SQL_DATABASE", "pt_most"), most_runtime.Class1.BelepesiAdatok.PostgreSqlLocalhost.Password, True, "") Then
-
+                    lBelepve = True ' A belépési képernyő átlépésével is bejelentkezett (a betöltés utáni kezelők ezt nézik).
                 Else
                     lDirekt = True
                 End If

@@ -58,9 +58,10 @@ Public Class MostProgram
 
     ''' <summary>
     ''' A program indítása: az frm_Main alapértelmezett példánya új STA szálon, üzenetkezeléssel. A
-    ''' megjelent (betöltött) bejelentkező ablakkal tér vissza.
+    ''' megjelent (betöltött) bejelentkező ablakkal tér vissza; lBejelentkezoAblak = False esetén
+    ''' (belépési képernyő átlépése) nem vár rá, Nothing-gal tér vissza.
     ''' </summary>
-    Public Function Inditas() As frm_Login
+    Public Function Inditas(Optional lBejelentkezoAblak As Boolean = True) As frm_Login
         Foablak = Nothing
         Hivo = Nothing
         nFigyeles = 0
@@ -81,6 +82,7 @@ Public Class MostProgram
         UISzal.IsBackground = True
         UISzal.Start()
         Varj(Function() Foablak IsNot Nothing)
+        If Not lBejelentkezoAblak Then Return Nothing
         Dim f = Ablak(Of frm_Login)()
         Varj(Function() UI(Function() Not f.tmr_Load.Enabled))
         Return f
