@@ -281,6 +281,9 @@ Partial Public Class cls_sql
                 dt.Dispose()
             End If
         End If
+        ' Táblák nélkül (visszatöltéskor a táblák törlése után) nincs mihez nézetet készíteni.
+        dt = Sql2DataTable("SELECT 1 FROM pg_tables WHERE schemaname='public' LIMIT 1", True)
+        If IsNothing(dt) OrElse dt.Rows.Count = 0 Then Exit Sub
 
         ' A # jel helyére kerülnek az alaptábla egyedi mezői (pt_crm.SqlEgyediMezokNezetLetrehozasakor).
         Dim aNezetek(,) As String = {

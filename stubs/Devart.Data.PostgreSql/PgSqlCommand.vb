@@ -72,9 +72,7 @@ Public Class PgSqlCommand
     Public Function ExecuteReader() As DbDataReader
         Return Futtat(Function(c)
                           Dim dt As New DataTable
-                          Using da As New NpgsqlDataAdapter(c)
-                              da.Fill(dt)
-                          End Using
+                          Kitoltes(c, dt)
                           Return CType(dt.CreateDataReader(), DbDataReader)
                       End Function)
     End Function
@@ -86,6 +84,25 @@ Public Class PgSqlCommand
                                          Return f(c)
                                      End Using
                                  End Function)
+    End Function
+
+    ''' <summary>
+    ''' Fills the table from the command. A column of a type Npgsql cannot read (e.g. aclitem[] of
+    ''' "SELECT * FROM pg_class") comes as text, as Devart reads such types: the command runs again with
+    ''' every column as text.
+    ''' </summary>
+    Friend Shared Function Kitoltes(c As NpgsqlCommand, dt As DataTable) As Integer
+        Try
+            Using da As New NpgsqlDataAdapter(c)
+                Return da.Fill(dt)
+            End Using
+        Catch ex As Exception When (TypeOf ex Is InvalidCastException OrElse TypeOf ex Is NotSupportedException) AndAlso Not c.AllResultTypesAreUnknown
+            dt.Reset()
+            c.AllResultTypesAreUnknown = True
+            Using da As New NpgsqlDataAdapter(c)
+                Return da.Fill(dt)
+            End Using
+        End Try
     End Function
 
     Private Function NpgParancs(npg As NpgsqlConnection) As NpgsqlCommand
@@ -146,11 +163,7 @@ Public Class PgSqlDataAdapter
     End Sub
 
     Public Function Fill(dataTable As DataTable) As Integer
-        Return SelectCommand.Futtat(Function(c)
-                                        Using da As New NpgsqlDataAdapter(c)
-                                            Return da.Fill(dataTable)
-                                        End Using
-                                    End Function)
+        Return SelectCommand.Futtat(Function(c) PgSqlCommand.Kitoltes(c, dataTable))
     End Function
 
 End Class

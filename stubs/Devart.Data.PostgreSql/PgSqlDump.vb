@@ -1,8 +1,10 @@
 ' Replacement for Devart's dotConnect for PostgreSQL (Devart.Data.PostgreSql): PgSqlDump. Backup runs
 ' Debian's pg_dump (plain SQL, one INSERT per row) and writes its statements without the comment
 ' header, so the file starts with the "SET …" lines the program's restore check looks for, and in a
-' form that restores into a database that already has the program's functions. Restore runs a
-' script through Npgsql statement by statement (COPY … FROM stdin blocks included).
+' form that restores into a database that already has the program's functions. Each statement
+' stands on one line (line breaks inside texts as E'…\n' escapes), as the program's own restore
+' reads a dump line by line, a statement ending with its line's ";". Restore runs a script
+' through Npgsql statement by statement (COPY … FROM stdin blocks included).
 Imports System.IO
 Imports System.Text
 Imports System.Text.RegularExpressions
@@ -57,7 +59,7 @@ Public Class PgSqlDump
                 If cUtasitas = "SELECT pg_catalog.set_config('search_path', '', false);" Then Continue For
                 cUtasitas = Regex.Replace(cUtasitas, "^CREATE (FUNCTION|PROCEDURE) ", "CREATE OR REPLACE $1 ")
                 cUtasitas = Regex.Replace(cUtasitas, "^CREATE (SCHEMA|SEQUENCE) (?!IF NOT EXISTS )", "CREATE $1 IF NOT EXISTS ")
-                w.WriteLine(cUtasitas)
+                w.WriteLine(If(u.Value Is Nothing, EgySorban(cUtasitas), cUtasitas))
                 If u.Value IsNot Nothing Then
                     w.Write(u.Value)
                     w.WriteLine("\.")
@@ -105,6 +107,48 @@ Public Class PgSqlDump
     Public Sub EndRestore(result As IAsyncResult)
         DirectCast(result, Task).GetAwaiter().GetResult()
     End Sub
+
+    ''' <summary>
+    ''' The statement on one line: line breaks between tokens become spaces, comments are dropped, a
+    ''' quoted or dollar-quoted text with a line break becomes an E'…' text with \n, \r escapes.
+    ''' </summary>
+    Friend Shared Function EgySorban(s As String) As String
+        Dim sb As New StringBuilder
+        Dim i As Integer = 0
+        While i < s.Length
+            Dim h As Integer = PgSqlSzkript.KihagyandoHossza(s, i)
+            If h < 0 Then h = s.Length - i
+            If h > 0 AndAlso s(i) = "'"c Then
+                ' A '' inside the text is its quote: the text goes on.
+                While i + h < s.Length AndAlso s(i + h) = "'"c
+                    Dim n As Integer = PgSqlSzkript.KihagyandoHossza(s, i + h)
+                    h += If(n < 0, s.Length - i - h, n)
+                End While
+            End If
+            If h = 0 Then
+                sb.Append(If(s(i) = ControlChars.Cr OrElse s(i) = ControlChars.Lf, " "c, s(i)))
+                i += 1
+                Continue While
+            End If
+            Dim cResz As String = s.Substring(i, h)
+            If s(i) = "-"c OrElse s(i) = "/"c Then
+                sb.Append(" "c)
+            ElseIf s(i) = """"c OrElse cResz.IndexOfAny({ControlChars.Cr, ControlChars.Lf}) < 0 Then
+                sb.Append(cResz)
+            Else
+                Dim cBelso As String
+                If s(i) = "'"c Then
+                    cBelso = cResz.Substring(1, cResz.Length - 2)
+                Else
+                    Dim nJel As Integer = cResz.IndexOf("$"c, 1) + 1
+                    cBelso = cResz.Substring(nJel, cResz.Length - 2 * nJel).Replace("'", "''")
+                End If
+                sb.Append("E'").Append(cBelso.Replace("\", "\\").Replace(vbCr, "\r").Replace(vbLf, "\n")).Append("'"c)
+            End If
+            i += h
+        End While
+        Return sb.ToString().Trim()
+    End Function
 
     Private Shared Function Idez(s As String) As String
         Return """" & s.Replace("""", "\""") & """"

@@ -385,6 +385,47 @@ Public Class MostProgram
         f.Controls.OfType(Of Button)().First(Function(b) b.DialogResult = gomb OrElse b.Text.Replace("&", "") = gomb.ToString()).PerformClick()
     End Sub
 
+    ''' <summary>
+    ''' Megvárja a fájlválasztó ablakot (Open/SaveFileDialog; Mono: CommonDialog+DialogForm), a
+    ''' fájlnév mezőbe írja az útvonalat, és megnyomja a Megnyitás/Mentés gombját.
+    ''' </summary>
+    Public Sub FajlValasztas(cUtvonal As String)
+        Dim f As Form = Nothing
+        Varj(Function()
+                 f = UI(Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().DeclaringType Is GetType(CommonDialog)))
+                 Return f IsNot Nothing
+             End Function)
+        Thread.Sleep(200)
+        Dim d As Object = f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
+        Dim Mezo = Function(cNev As String) GetType(FileDialog).GetField(cNev, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(d)
+        UI(Sub() CType(Mezo("fileNameComboBox"), ComboBox).Text = cUtvonal)
+        Indit(Sub() CType(Mezo("openSaveButton"), Button).PerformClick())
+        Varj(Function() UI(Function() f.IsDisposed OrElse Not f.Visible))
+    End Sub
+
+    ''' <summary>
+    ''' A program újraindulása (Application.Restart): a tesztfuttatóban nincs belépési assembly, így a
+    ''' Restart NotSupportedException-t dob. Ezt megvárja és törli, majd a program helyett kilép,
+    ''' újraindítja és bejelentkezik a felhasználó módján.
+    ''' </summary>
+    Public Sub Ujraindulas()
+        Const cRestart As String = "System.NotSupportedException: The method 'Restart' is not supported"
+        Dim nRestart As Integer = 0
+        Dim dVege As Date = Now.AddSeconds(120)
+        While nRestart = 0 AndAlso Now < dVege
+            HibaAblakokFigyelese()
+            Thread.Sleep(100)
+            SyncLock Hibak
+                nRestart = Hibak.RemoveAll(Function(c) c.StartsWith(cRestart))
+            End SyncLock
+        End While
+        NincsHiba()
+        Assert.True(nRestart = 1, "A program nem indult újra.")
+        Kilepes()
+        Bejelentkezes(Inditas())
+        InditasBefejezese()
+    End Sub
+
     ''' <summary>Kattintás egy hivatkozáscímkén, ahogy a felhasználó teszi (a UI szálon hívandó).</summary>
     Public Shared Sub Kattint(lnk As LinkLabel)
         GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(lnk, {New LinkLabelLinkClickedEventArgs(lnk.Links(0))})
