@@ -236,6 +236,8 @@ Partial Public Class usr_datagridview
         table = SQL.Sql2DataTable(cSQL_GRIDBEN)
         Try
             BindingSource1.DataSource = table
+            ' Monón az adatforrás nélkül kötött BindingSource új adataiból a rács nem készít oszlopot: újrakötés.
+            If DataGridView1.Columns.Count = 0 AndAlso Not IsNothing(table) AndAlso table.Columns.Count > 0 Then DataGridView1.DataSource = Nothing : DataGridView1.DataSource = BindingSource1
         Catch ex As Exception
             If Fejlesztes() Then pt_MsgBox.MsgBox("fejlesztésnen!!!" & vbCrLf & Err.Description, MsgBoxStyle.Exclamation, "usr_datagridview.vb")
         End Try
