@@ -61,7 +61,8 @@ Public Class frm_t_Torzskarbantarto_Adatlap
             If IsNothing(c) Then Continue For
             If k_mind(i).lNemModosithatoMezoHaIdEgyenloEgy And nID = 1 Then c.Enabled = False
             ' Az adatlapon rejtett mező vezérlője is elkészül (értéke olvasható), de nem látszik.
-            If k_mind(i).lElrejteniAdatlapon Then c.Visible = False
+            ' Az "id" mező (a kulcs) vezérlője is elkészül (cKontroll nélkül MaskedTextBox), de nem látszik és nem mentődik.
+            If k_mind(i).lElrejteniAdatlapon Or UCase(k_mind(i).cText) = "ID" Then c.Visible = False
             If TypeOf c Is ComboBox AndAlso pt.Strim(k_mind(i).cComboBox_SqlIdCel) = "pt_t_afakulcs_id" Then
                 cmbAfa = c
                 AddHandler cmbAfa.SelectedIndexChanged, AddressOf Afa_SelectedIndexChanged
@@ -276,7 +277,7 @@ Public Class frm_t_Torzskarbantarto_Adatlap
 
     ''' <summary>Mentendő-e az i. mező: van vezérlője, és csoportos módosításnál módosításra jelölték.</summary>
     Private Function Mentendo(i As Integer, c As Control) As Boolean
-        If IsNothing(c) Or k_mind(i).lCsoportosModositasMiattElrejtve Then Return False
+        If IsNothing(c) Or k_mind(i).lCsoportosModositasMiattElrejtve Or UCase(k_mind(i).cText) = "ID" Then Return False
         ' Rejtett mező csak új rekordba, és csak megadott alapértékkel kerül (pl. új felhasználó kezdő jelszava).
         If k_mind(i).lElrejteniAdatlapon Then Return nID <= 0 And Not lCsoportosModositas And pt.Strim(k_mind(i).cAlapertelmezett) <> ""
         If lCsoportosModositas Then

@@ -236,6 +236,8 @@ Partial Public Class usr_datagridview
         table = SQL.Sql2DataTable(cSQL_GRIDBEN)
         Try
             BindingSource1.DataSource = table
+            ' Monón a rács nem követi a BindingSource új adatforrását (se oszlop, se sor): újra kell kötni.
+            DataGridView1.DataSource = Nothing : DataGridView1.DataSource = BindingSource1
         Catch ex As Exception
             If Fejlesztes() Then pt_MsgBox.MsgBox("fejlesztésnen!!!" & vbCrLf & Err.Description, MsgBoxStyle.Exclamation, "usr_datagridview.vb")
         End Try
