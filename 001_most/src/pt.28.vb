@@ -136,7 +136,8 @@ Partial Module pt
         CheckedListBox_textbox = Kontrollok.TextBox
         combobox = Kontrollok.ComboBox
         NumericUpDown = Kontrollok.NumericUpDown
-        textbox = Kontrollok.TextBox
+        ' A maszkot is fogadó szövegmező (pl. Pénznem: >L>L>L): MaskedTextBox.
+        textbox = Kontrollok.MaskedTextBox
     End Enum
 
     Public Enum eFormUsrCntrlTipus As Integer

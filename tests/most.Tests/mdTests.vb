@@ -11,6 +11,12 @@ Public Class mdTests
 
     Public Sub New(program As MostProgram)
         p = program
+        ' Az előző teszt nyitva hagyott ablakai (felülről lefelé) bezárulnak.
+        p.UI(Sub()
+                 For Each f In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
+                     If f IsNot p.Foablak AndAlso Not TypeOf f Is frm_x_MostAsztal AndAlso Not TypeOf f Is frm_X_Dolgozom AndAlso f.Visible Then f.Close()
+                 Next
+             End Sub)
     End Sub
 
 #Region "A törzskarbantartó kezelése"
@@ -83,7 +89,8 @@ Public Class mdTests
     Private Sub Kijelol(f As frm_t_Torzskarbantarto, cOszlop As String, cErtek As String)
         p.UI(Sub()
                  Dim g = f.Usr_datagridview1.DataGridView1
-                 Dim r = g.Rows.Cast(Of DataGridViewRow)().First(Function(x) CStr(x.Cells(cOszlop).FormattedValue) = cErtek)
+                 Dim r = g.Rows.Cast(Of DataGridViewRow)().FirstOrDefault(Function(x) CStr(x.Cells(cOszlop).Value) = cErtek)
+                 Assert.True(r IsNot Nothing, "Nincs ilyen sor: " & cErtek & " (" & String.Join(",", g.Rows.Cast(Of DataGridViewRow)().Select(Function(x) CStr(x.Cells(cOszlop).Value))) & ")")
                  g.ClearSelection()
                  g.CurrentCell = r.Cells(cOszlop)
                  r.Selected = True
@@ -107,6 +114,211 @@ Public Class mdTests
         p.UI(Sub() a.cmd_Megsem.PerformClick())
         Assert.Equal({"Bosch", "Makita"}, Oszlop(f, "Gyártmány").OrderBy(Function(x) x))
         Assert.Equal(2L, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_t_tetel_gyartmany WHERE [Gyártmány] IN ('Bosch','Makita')")))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_02_Tetelcsoportok_kotelezo_nev()
+        Dim f = Torzs("TételÉsSzolgáltatásCsoportokToolStripMenuItem")
+        Felvisz(f, "Tétel csoport", "Alkatrészek", "Rendezési sorrend", 2)
+        Felvisz(f, "Tétel csoport", "Munkadíjak", "Rendezési sorrend", 1, "Aktív", False)
+        Dim a = Adatlap(f)
+        Assert.Contains("Kötelező adat hiányzik", Rendben(a))
+        p.UI(Sub() a.cmd_Megsem.PerformClick())
+        Dim dt = p.Sql("SELECT [Tétel csoport],[Rendezési sorrend],[Aktív] FROM pt_t_tetel_csoport ORDER BY [Rendezési sorrend]")
+        Assert.Equal("Munkadíjak|1|False;Alkatrészek|2|True", String.Join(";", dt.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray))))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_04_Mennyisegi_egysegek_NAV_megfeleltetessel_egy_alapertelmezett()
+        Dim f = Torzs("MennyiségiEgységekToolStripMenuItem")
+        Felvisz(f, "Mértékegység", "Doboz", "NAV Mennyiségi egység", "Karton - CARTON", "Csak egész lehet", True, "Alapértelmezett", True)
+        Felvisz(f, "Mértékegység", "Liter", "NAV Mennyiségi egység", "Liter - LITER", "Alapértelmezett", True)
+        Dim a = Adatlap(f)
+        Kitolt(a, "Mértékegység", "Doboz", "NAV Mennyiségi egység", "Saját - OWN")
+        Assert.Contains("Egyedi értéket vár", Rendben(a))
+        p.UI(Sub() a.cmd_Megsem.PerformClick())
+        Assert.Equal("CARTON|True|False", String.Join("|", p.Sql("SELECT [NAV UnitOfMeasureType],[Csak egész lehet],[Alapértelmezett] FROM pt_v_t_mennyisegiegyseg WHERE [Mértékegység]='Doboz'").Rows(0).ItemArray))
+        Assert.Equal("Liter", p.SqlErtek("SELECT string_agg([Mértékegység],',') FROM pt_t_mennyisegiegyseg WHERE [Alapértelmezett]"))
+        Assert.Contains("Doboz", Oszlop(f, "Mértékegység"))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_05_Penznemek_harom_betus_kod()
+        Dim f = Torzs("PénznemekÉsBankszámlákToolStripMenuItem")
+        Felvisz(f, "Pénznem", "usd", "Bankszámlaszám", "12345678-87654321", "Tizedesek használata", True)
+        Dim a = Adatlap(f)
+        Kitolt(a, "Pénznem", "CH")
+        Assert.Contains("Legalább 3 karakter", Rendben(a))
+        p.UI(Sub() a.cmd_Megsem.PerformClick())
+        Assert.Equal("12345678-87654321|True", String.Join("|", p.Sql("SELECT [Bankszámlaszám],[Tizedesek használata] FROM pt_t_penznemekesbankszamlak WHERE [Pénznem]='USD'").Rows(0).ItemArray))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_06_Fizetesi_modok()
+        Dim f = Torzs("FizetésiMódokToolStripMenuItem")
+        Felvisz(f, "Fizetési mód", "Bankkártya", "Sárga csekk nyomtatása", "Nincs", "Számlát állítsa kifizetettre", True, "Alapértelmezett fizetési határidő napokban", 0)
+        Felvisz(f, "Fizetési mód", "Halasztott", "Sárga csekk nyomtatása", "Nincs", "Alapértelmezett fizetési határidő napokban", 30)
+        Dim a = Adatlap(f)
+        Kitolt(a, "Fizetési mód", "Készpénz")
+        Assert.Contains("Egyedi értéket vár", Rendben(a))
+        p.UI(Sub() a.cmd_Megsem.PerformClick())
+        Assert.Equal("30|False|True", String.Join("|", p.Sql("SELECT [Alapértelmezett fizetési határidő napokban],[Számlát állítsa kifizetettre],[eid]=[id] FROM pt_t_fizetesimod WHERE [Fizetési mód]='Halasztott'").Rows(0).ItemArray))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_07_AFA_kulcsok_NAV_mentesseggel()
+        Dim f = Torzs("ÁFAKulcsokToolStripMenuItem")
+        Felvisz(f, "ÁFA neve", "12%", "ÁFA kulcs", 12)
+        Felvisz(f, "ÁFA neve", "KBAET", "ÁFA kulcs", 0, "NAV OSZ30 ÁFA mentesség oka jelentés", "vatExemption KBAET - Adómentes Közösségen belüli termékértékesítés")
+        Dim a = Adatlap(f)
+        Kitolt(a, "ÁFA neve", "27%", "ÁFA kulcs", 27)
+        Assert.Contains("Egyedi értéket vár", Rendben(a))
+        p.UI(Sub() a.cmd_Megsem.PerformClick())
+        Assert.Equal("KBAET", p.SqlErtek("SELECT c.[Érték] FROM pt_t_afakulcs a JOIN pt_x_navosz30_vatrate0_case c ON c.[id]=a.[pt_x_navosz30_vatrate0_case_id] WHERE a.[ÁFA neve]='KBAET'"))
+        Assert.Equal(12D, CDec(p.SqlErtek("SELECT [ÁFA kulcs] FROM pt_t_afakulcs WHERE [ÁFA neve]='12%'")))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_12_Felhasznaloi_csoportok_a_rendszergazda_csoport_nem_torolheto()
+        Dim f = Torzs("FelhasználóiCsoportokToolStripMenuItem")
+        Felvisz(f, "Felhasználó csoport elnevezése", "Raktárosok")
+        Felvisz(f, "Felhasználó csoport elnevezése", "Pénztárosok")
+        Kijelol(f, "id", "1")
+        p.Indit(Sub() f.cmd_Torles.PerformClick())
+        p.Valasz("sor lesz törölve", DialogResult.Yes)
+        p.Valasz("A kijelölt sor nem törölhető!", DialogResult.OK)
+        Assert.Equal(3L, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_t_felhasznalocsoportok")))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_15_Hazipenztar_alapadatok()
+        Dim f = Torzs("HázipénztárAlapadatokToolStripMenuItem")
+        Felvisz(f, "Pénztár neve", "Valuta pénztár", "Pénztár jel", "V1", "Pénznem", "EUR", "Első bevételi bizonylat sorszáma", 1, "Első kiadási bizonylat sorszáma", 1, "Kezdő pénzkészlet", 150.5)
+        Dim a = Adatlap(f)
+        Kitolt(a, "Pénztár neve", "Valuta pénztár 2", "Pénztár jel", "V1", "Pénznem", "EUR")
+        Assert.Contains("Egyedi értéket vár", Rendben(a))
+        p.UI(Sub() a.cmd_Megsem.PerformClick())
+        Assert.Equal("EUR|150.50", String.Join("|", p.Sql("SELECT [Pénznem],[Kezdő pénzkészlet] FROM pt_t_hazipenztar_alapadatok WHERE [Pénztár jel]='V1'").Rows(0).ItemArray).Replace(",", "."))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_16_Raktarak()
+        Dim f = Torzs("RaktárakToolStripMenuItem")
+        Felvisz(f, "Raktár elnevezése", "Külső raktár", "Raktár ország ISO Kód2", "HU", "Raktár helység", "Zalaegerszeg", "Negatív készlet megengedett", True)
+        Dim a = Adatlap(f)
+        Kitolt(a, "Raktár elnevezése", "Külső raktár")
+        Assert.Contains("Egyedi értéket vár", Rendben(a))
+        p.UI(Sub() a.cmd_Megsem.PerformClick())
+        Assert.Equal("HU|Zalaegerszeg|True|True", String.Join("|", p.Sql("SELECT [Raktár ország ISO Kód2],[Raktár helység],[Negatív készlet megengedett],[Aktív] FROM pt_t_raktarak WHERE [Raktár elnevezése]='Külső raktár'").Rows(0).ItemArray))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_19_Keszlet_korrekcio_okok()
+        Dim f = Torzs("RaktárKészletKorrekcióOkokToolStripMenuItem")
+        Felvisz(f, "Korrekció megjegyzés", "Selejtezés")
+        Felvisz(f, "Korrekció megjegyzés", "Leltárhiány", "Alapértelmezett", True)
+        Dim a = Adatlap(f)
+        Assert.Contains("Kötelező adat hiányzik", Rendben(a))
+        p.UI(Sub() a.cmd_Megsem.PerformClick())
+        Assert.Equal("Leltárhiány|True;Selejtezés|False", String.Join(";", p.Sql("SELECT [Korrekció megjegyzés],[Alapértelmezett] FROM pt_t_raktarak_leltarkorrekcio_megjegyzes ORDER BY 1").Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray))))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_20_Arkategoria_elnevezesek()
+        Dim f = Torzs("ÁrkategóriaElnevezésekToolStripMenuItem")
+        Felvisz(f, "Árkategória", "Nagyker", "Pénznem", "HUF", "Súly a megjelenítéshez", 1)
+        Felvisz(f, "Árkategória", "Kisker", "Pénznem", "HUF", "Súly a megjelenítéshez", 2, "Alapértelmezett", True)
+        Dim a = Adatlap(f)
+        Kitolt(a, "Árkategória", "Export")
+        Assert.Contains("Kötelező adat hiányzik", Rendben(a))
+        p.UI(Sub() a.cmd_Megsem.PerformClick())
+        Assert.Equal("Nagyker|HUF|False;Kisker|HUF|True", String.Join(";", p.Sql("SELECT [Árkategória],[Pénznem],[Alapértelmezett] FROM pt_t_arkategoria_csoport ORDER BY [Súly a megjelenítéshez]").Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray))))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_26_Orszaglista_ISO_kodok()
+        Dim f = Torzs("OrszágListaToolStripMenuItem")
+        Felvisz(f, "Ország", "Ausztria", "Ország ENG", "Austria", "Saját nyelvén", "Österreich", "ISO Kód2", "at", "ISO Kód3", "aut", "EU tagállam", True)
+        Dim a = Adatlap(f)
+        Kitolt(a, "Ország", "Szerbia", "Ország ENG", "Serbia", "Saját nyelvén", "Srbija", "ISO Kód2", "R", "ISO Kód3", "SRB")
+        Assert.Contains("Legalább 2 karakter", Rendben(a))
+        p.UI(Sub() a.cmd_Megsem.PerformClick())
+        Assert.Equal("AT|AUT|True", String.Join("|", p.Sql("SELECT [ISO Kód2],[ISO Kód3],[EU tagállam] FROM pt_t_orszag WHERE [Ország]='Ausztria'").Rows(0).ItemArray))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_27_Telepulesjegyzek()
+        Dim f = Torzs("TelepülésJegyzékToolStripMenuItem")
+        Felvisz(f, "Irányítószám", "8999", "Település neve", "Zalalövő", "Ország", "Magyarország")
+        Dim a = Adatlap(f)
+        Kitolt(a, "Település neve", "Csesztreg")
+        Assert.Contains("Kötelező adat hiányzik", Rendben(a))
+        p.UI(Sub() a.cmd_Megsem.PerformClick())
+        Assert.Equal("Zalalövő", p.SqlErtek("SELECT [Település neve] FROM pt_t_telepules WHERE [Irányítószám]='8999'"))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_29_Gepkocsik_egyedi_rendszam()
+        Dim f = Torzs("GépkocsiToolStripMenuItem")
+        Felvisz(f, "Rendszám", "ABC-123", "Megjegyzés", "Furgon")
+        Dim a = Adatlap(f)
+        Kitolt(a, "Rendszám", "ABC-123")
+        Assert.Contains("Egyedi értéket vár", Rendben(a))
+        p.UI(Sub() a.cmd_Megsem.PerformClick())
+        Assert.Equal("Furgon|True", String.Join("|", p.Sql("SELECT [Megjegyzés],[Aktív] FROM pt_t_szallitoeszkoz WHERE [Rendszám]='ABC-123'").Rows(0).ItemArray))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_34_Veteli_jegy_tombok()
+        Dim f = Torzs("VételiJegyTömbökToolStripMenuItem")
+        Felvisz(f, "Tömb elnevezése", "Vételi jegyek 2026", "Pénznem", "HUF", "Első bizonylat sorszáma", 100, "Sorszám előtag", "VJ-", "1-levonás százaléka", 10)
+        Dim a = Adatlap(f)
+        Kitolt(a, "Tömb elnevezése", "Vételi jegyek 2026", "Pénznem", "HUF")
+        Assert.Contains("Egyedi értéket vár", Rendben(a))
+        p.UI(Sub() a.cmd_Megsem.PerformClick())
+        Assert.Equal("HUF|100|VJ-|10.00", String.Join("|", p.Sql("SELECT [Pénznem],[Első bizonylat sorszáma],[Sorszám előtag],[1-levonás százaléka] FROM pt_t_vetelijegy_tomb").Rows(0).ItemArray).Replace(",", "."))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_35_Rogzitett_arfolyamok()
+        Dim f = Torzs("RögzítettÁrfolyamokÁrszámoláshozToolStripMenuItem")
+        Felvisz(f, "Pénznem", "EUR", "Rögzített eladási árfolyam", 400.5, "Rögzített vételi árfolyam", 390.25)
+        Dim a = Adatlap(f)
+        Kitolt(a, "Pénznem", "EUR", "Rögzített eladási árfolyam", 1)
+        Assert.Contains("Egyedi értéket vár", Rendben(a))
+        p.UI(Sub() a.cmd_Megsem.PerformClick())
+        Dim r = p.Sql("SELECT [Rögzített eladási árfolyam],[Rögzített vételi árfolyam] FROM pt_t_rogzitett_arfolyam WHERE [Pénznem]='EUR'").Rows.Cast(Of DataRow).Single()
+        Assert.Equal({400.5D, 390.25D}, {CDec(r(0)), CDec(r(1))})
         Bezar(f)
         p.NincsHiba()
     End Sub
