@@ -11,7 +11,7 @@ Public Class frm_Telefon
     Public Const nUnMute As Integer = 0                                         ' Hang vétel engedélyezése
 
     Public lOnRecordFinished As Boolean
-    Public AbtoPhone As CAbtoPhoneClass                                         ' Abto telefon objektum
+    Public WithEvents AbtoPhone As New CAbtoPhoneClass                          ' Abto telefon objektum
     Private lOnPlayFinished As Boolean
     Private nLineId As Integer                                                  'ConnactionId a bejövő vagy éppen aktív hívás kapcsolat objektumra mutat
     Private nConnectionId As Integer
@@ -53,7 +53,12 @@ Public Class frm_Telefon
     ''' </summary>
     Private Sub PreventSleep()
         ' Küldés az Operációs rendszernek, hogy a rendszer és a képernyő ne kerüljön alvó módba.
-        Dim result As EXECUTION_STATE = SetThreadExecutionState(EXECUTION_STATE.ES_CONTINUOUS Or EXECUTION_STATE.ES_DISPLAY_REQUIRED Or EXECUTION_STATE.ES_SYSTEM_REQUIRED)
+        Dim result As EXECUTION_STATE
+        Try
+            result = SetThreadExecutionState(EXECUTION_STATE.ES_CONTINUOUS Or EXECUTION_STATE.ES_DISPLAY_REQUIRED Or EXECUTION_STATE.ES_SYSTEM_REQUIRED)
+        Catch ex As TypeLoadException
+            Exit Sub ' Windows (kernel32) nélkül (Monón DllNotFound/EntryPointNotFound) nincs mit kérni az operációs rendszertől.
+        End Try
         If result = 0 Then
             ' Hiba kezelése
             Dim hibakod As Integer = Marshal.GetLastWin32Error()
@@ -62,7 +67,10 @@ Public Class frm_Telefon
     End Sub
 
     Private Sub AllowSleep()
-        SetThreadExecutionState(EXECUTION_STATE.ES_CONTINUOUS)
+        Try
+            SetThreadExecutionState(EXECUTION_STATE.ES_CONTINUOUS)
+        Catch ex As TypeLoadException
+        End Try
     End Sub
 
 
@@ -74,13 +82,13 @@ Public Class frm_Telefon
     ''' <summary>
     ''' Cancelling keeps the form and the SDK alive. TelefonKilep is the path that disposes it.
     ''' </summary>
-    Private Sub frm_Telefon_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub frm_Telefon_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         'Az ablak bezárása helyett elrejtjük
         Me.Hide()
         e.Cancel = True
     End Sub
 
-    Private Sub frm_Telefon_Load(sender As Object, e As EventArgs)
+    Private Sub frm_Telefon_Load(sender As Object, e As EventArgs) Handles Me.Load
         PreventSleep()
 
         If lDemo Then
@@ -170,7 +178,7 @@ Public Class frm_Telefon
         Application.DoEvents()
     End Sub
 
-    Private Sub AbtoPhone_OnInitialized(Msg As String)
+    Private Sub AbtoPhone_OnInitialized(Msg As String) Handles AbtoPhone.OnInitialized
         StatusLog("VoIP komponens inicializálva: " & Msg & " (OnInitialized)")
 
         Delay(1000)
@@ -180,14 +188,14 @@ Public Class frm_Telefon
         fRef_frm_Telefon.AbtoPhone.RecordMuted = nMuted
     End Sub
 
-    Private Sub AbtoPhone_OnEstablishedConnection(addrFrom As String, addrTo As String, connectionId As Integer, lineId As Integer)
+    Private Sub AbtoPhone_OnEstablishedConnection(addrFrom As String, addrTo As String, connectionId As Integer, lineId As Integer) Handles AbtoPhone.OnEstablishedConnection
         StatusLog("Kapcsolat létrejött. addrFor=" & addrFrom & ", addrTo=" & addrTo & ", connectionId=" & connectionId & ", lineId=" & lineId & " (OnEstablishedConnection)")
         nLineId = lineId
         nConnectionId = connectionId
         lOnEstablishedConnection = True
     End Sub
 
-    Private Sub AbtoPhone_OnClearedConnection(connectionId As Integer, lineId As Integer)
+    Private Sub AbtoPhone_OnClearedConnection(connectionId As Integer, lineId As Integer) Handles AbtoPhone.OnClearedConnection
         StatusLog("Kapcsolat megszakadt, connectionId=" & connectionId & ", lineId=" & nLineId & " (OnClearedConnection)")
 
         tmr_KimenioHivasBeepBeep.Enabled = False
@@ -213,7 +221,7 @@ Public Class frm_Telefon
         FelhasznaloStatuszKozzetesz(-1)
     End Sub
 
-    Private Sub AbtoPhone_OnIncomingCall(adress As String, lineId As Integer)
+    Private Sub AbtoPhone_OnIncomingCall(adress As String, lineId As Integer) Handles AbtoPhone.OnIncomingCall
         ' Bejövő hívás van.
         StatusLog("Bejövő hívás. adress=" & adress & ", lineId=" & lineId & " (OnIncomingCall)")
         ' In do-not-disturb mode the call is only recorded as missed, not rejected, and the
@@ -392,7 +400,7 @@ Public Class frm_Telefon
 
     End Sub
 
-    Private Sub AbtoPhone_OnEstablishedCall(adress As String, lineId As Integer)
+    Private Sub AbtoPhone_OnEstablishedCall(adress As String, lineId As Integer) Handles AbtoPhone.OnEstablishedCall
         ' Beszéd kapcsolat létrejött.
         tmr_KimenioHivasBeepBeep.Enabled = False
 
@@ -446,7 +454,7 @@ Public Class frm_Telefon
 
     End Sub
 
-    Private Sub AbtoPhone_OnClearedCall(Msg As String, status As Integer, lineId As Integer)
+    Private Sub AbtoPhone_OnClearedCall(Msg As String, status As Integer, lineId As Integer) Handles AbtoPhone.OnClearedCall
         ' Hívás záródott.
         StatusLog("Hívás záródott. Msg=" & Msg & ", status=" & status & ", lineId=" & lineId & " (OnClearedCall)")
         tmr_KimenioHivasBeepBeep.Enabled = False
@@ -468,7 +476,7 @@ Public Class frm_Telefon
         FelhasznaloStatuszKozzetesz(-1)
     End Sub
 
-    Private Sub AbtoPhone_OnRegistered(Msg As String)
+    Private Sub AbtoPhone_OnRegistered(Msg As String) Handles AbtoPhone.OnRegistered
         ' Sikeres bejelentkezés a szerveren.
         If InStr(UCase(Msg), "200 OK") = 0 Then
             StatusLog("Sikertelen VoIP bejelentkezés! " & Msg)
@@ -478,7 +486,7 @@ Public Class frm_Telefon
         End If
     End Sub
 
-    Private Sub AbtoPhone_OnUnRegistered(Msg As String)
+    Private Sub AbtoPhone_OnUnRegistered(Msg As String) Handles AbtoPhone.OnUnRegistered
         ' Kijelentkezés a szerverről.
         StatusLog("Kijelentkezés. " & Msg & " (OnUnRegistered)")
     End Sub
@@ -522,7 +530,7 @@ Public Class frm_Telefon
     End Sub
 
 
-    Private Sub AbtoPhone_OnPlayFinished(Msg As String)
+    Private Sub AbtoPhone_OnPlayFinished(Msg As String) Handles AbtoPhone.OnPlayFinished
         ' Hangfájl lejátszás vége.
         StatusLog("Hangfájl lejátszás vége. " & Msg & " (OnPlayFinished)")
         lOnPlayFinished = True
@@ -896,13 +904,13 @@ Public Class frm_Telefon
         End If
     End Sub
 
-    Private Sub AbtoPhone_OnRecordFinished(Msg As String)
+    Private Sub AbtoPhone_OnRecordFinished(Msg As String) Handles AbtoPhone.OnRecordFinished
         ' Hang rögzítés vége.
         StatusLog("Hangrögzítés vége. " & Msg & " (OnRecordFinished)")
         lOnRecordFinished = True
     End Sub
 
-    Private Sub AbtoPhone_OnDetectedAnswerTime(nTimeStamp As Integer, lineId As Integer)
+    Private Sub AbtoPhone_OnDetectedAnswerTime(nTimeStamp As Integer, lineId As Integer) Handles AbtoPhone.OnDetectedAnswerTime
     End Sub
 
     ''' <summary>
@@ -1028,7 +1036,7 @@ L0:
 
     End Sub
 
-    Private Sub AbtoPhone_OnRemoteAlerting(nConnectuionId As Integer, nResponseCode As Integer, cReasonMsg As String)
+    Private Sub AbtoPhone_OnRemoteAlerting(nConnectuionId As Integer, nResponseCode As Integer, cReasonMsg As String) Handles AbtoPhone.OnRemoteAlerting
         StatusLog("Távoli figyelmeztetés. " & cReasonMsg & ",ConnectionId=" & nConnectuionId & ",ResponseCode=" & nResponseCode & " (OnRemoteAlerting)")
 
     End Sub

@@ -160,6 +160,7 @@ hiba:
             If fRef_frm_Telefon.Text = "" Then
                 fRef_frm_Telefon = New frm_Telefon
             End If
+            fRef_frm_Telefon.dtPt_telefon_voip_kapcsolat = Rs ' A Load ezzel a kapcsolattal állítja be a telefont.
             Try
                 fRef_frm_Telefon.Show()
                 fRef_frm_Telefon.BringToFront()

@@ -234,6 +234,26 @@ Public Class MostProgram
         Assert.True(a.Length = 0, "A program hibát jelzett:" & vbCrLf & String.Join(vbCrLf, a))
     End Sub
 
+    ''' <summary>
+    ''' Megvárja a program várt hibajelzését (frm_x_HibaUz vagy el nem kapott kivétel), amelynek
+    ''' szövegében a részlet szerepel; kiveszi a hibák közül, és visszaadja a szövegét.
+    ''' </summary>
+    Public Function VartHiba(cReszlet As String, Optional nMasodperc As Integer = 60) As String
+        Dim dVege As Date = Now.AddSeconds(nMasodperc)
+        Do
+            HibaAblakokFigyelese()
+            SyncLock Hibak
+                Dim c As String = Hibak.FirstOrDefault(Function(x) x.Contains(cReszlet))
+                If c IsNot Nothing Then
+                    Hibak.Remove(c)
+                    Return c
+                End If
+            End SyncLock
+            If Now > dVege Then Throw New TimeoutException("A várt hibajelzés nem jelent meg: " & cReszlet & HibakSzovege())
+            Thread.Sleep(100)
+        Loop
+    End Function
+
     Public Sub UI(a As Action)
         UI(Function()
                a()

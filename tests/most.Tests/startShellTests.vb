@@ -26,6 +26,73 @@ Public Class startShellTests
         Return p.UI(Function() g.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(cOszlop).FormattedValue)).ToList())
     End Function
 
+    ' A beállítások ablakban (Fájl > Beállítások) a megnevezett vezérlők értéke, majd Rendben.
+    Private Sub Beallitasok(ParamArray aErtekek() As Object)
+        p.Menu("BeállításokToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_F_Beallitasok)()
+        p.UI(Sub()
+                 For n As Integer = 0 To aErtekek.Length - 1 Step 2
+                     Dim c = f.Controls.Find(CStr(aErtekek(n)), True).Single(), v = aErtekek(n + 1)
+                     If TypeOf c Is CheckBox Then
+                         CType(c, CheckBox).Checked = CBool(v)
+                     ElseIf TypeOf c Is NumericUpDown Then
+                         CType(c, NumericUpDown).Value = CDec(v)
+                     Else
+                         c.Text = CStr(v)
+                     End If
+                 Next
+             End Sub)
+        p.Indit(Sub() f.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() f.IsDisposed OrElse Not f.Visible))
+    End Sub
+
+    ' Helyi SMTP kiszolgáló a teszt idejére: minden kapcsolat teljes párbeszédét (parancsok és levél) gyűjti.
+    Private Class SmtpFogado
+        Implements IDisposable
+        Private ReadOnly l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Public ReadOnly Levelek As New Concurrent.ConcurrentQueue(Of String)
+        Public ReadOnly Port As Integer
+
+        Public Sub New()
+            l.Start()
+            Port = CType(l.LocalEndpoint, Net.IPEndPoint).Port
+            Call New Threading.Thread(AddressOf Fut) With {.IsBackground = True}.Start()
+        End Sub
+
+        Private Sub Fut()
+            Try
+                Do
+                    Using c = l.AcceptTcpClient(), s = c.GetStream(), r As New IO.StreamReader(s), w As New IO.StreamWriter(s) With {.AutoFlush = True, .NewLine = vbCrLf}
+                        Dim sb As New Text.StringBuilder
+                        w.WriteLine("220 teszt ESMTP")
+                        Dim cSor As String = r.ReadLine()
+                        Dim lAdat As Boolean = False
+                        Do Until cSor Is Nothing
+                            sb.AppendLine(cSor)
+                            If lAdat Then
+                                If cSor = "." Then lAdat = False : w.WriteLine("250 ok")
+                            ElseIf cSor.ToUpperInvariant().StartsWith("DATA") Then
+                                lAdat = True : w.WriteLine("354 tovabb")
+                            ElseIf cSor.ToUpperInvariant().StartsWith("QUIT") Then
+                                w.WriteLine("221 viszlat")
+                                Exit Do
+                            Else
+                                w.WriteLine("250 ok")
+                            End If
+                            cSor = r.ReadLine()
+                        Loop
+                        Levelek.Enqueue(sb.ToString())
+                    End Using
+                Loop
+            Catch
+            End Try
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            l.Stop()
+        End Sub
+    End Class
+
     <Fact>
     Public Sub J_START_03_Belepesi_kepernyo_atlepese_a_kovetkezo_inditaskor_bejelentkezo_ablak_nelkul_lep_be()
         Dim m = CType(p.Menu("BelepesiKepernyoAtlepeseToolStripMenuItem"), ToolStripMenuItem)
@@ -152,6 +219,130 @@ Public Class startShellTests
         p.Indit(Sub() n.cmd_Rendben.PerformClick())
         p.Varj(Function() p.UI(Function() n.IsDisposed OrElse Not n.Visible))
         Assert.True(p.UI(Function() p.Foablak.Visible AndAlso Not p.Foablak.IsDisposed))
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_COMM_04_Teszt_email_kuldese_a_beallitott_SMTP_kiszolgalon_at()
+        Using smtp As New SmtpFogado
+            Beallitasok("set_sql_txt_EmailSmtpSzerver", "127.0.0.1", "set_sql_nud_EmailSmtpPort", smtp.Port, "set_sql_txt_EmailSmtpEmail", "iroda@pelda.example", "set_sql_chk_EmailSmtpSSLTLS", False)
+            p.Menu("TesztEmailKüldéseToolStripMenuItem")
+            ' Üres címzett: a bekérő ablak nem engedi tovább.
+            Dim f = p.Ablak(Of frm_x_SzovegBeker)()
+            p.UI(Sub() f.TextBox1.Text = "")
+            p.UI(Sub() f.cmd_Rendben.PerformClick())
+            Assert.True(p.UI(Function() f.Visible AndAlso f.ErrorProvider1.GetError(f.TextBox1) <> ""))
+            SzovegetBeir("vevo@pelda.example")
+            Assert.Contains("A teszt e-mail elküldve: vevo@pelda.example", p.Valasz("A teszt e-mail elküldve", DialogResult.OK))
+            Dim cLevel As String = Nothing
+            p.Varj(Function() smtp.Levelek.TryPeek(cLevel))
+            Assert.Contains("MAIL FROM:<iroda@pelda.example>", cLevel)
+            Assert.Contains("RCPT TO:<vevo@pelda.example>", cLevel)
+        End Using
+        Dim dt = p.Sql("SELECT [Címzett email címek],[Tárgy],[Sikeres],[SMTP szerver neve] FROM pt_email_kuldes_naplo ORDER BY [id] DESC LIMIT 1")
+        Assert.Equal("vevo@pelda.example", dt.Rows(0)(0))
+        Assert.StartsWith("Teszt email - ", CStr(dt.Rows(0)(1)))
+        Assert.True(CBool(dt.Rows(0)(2)))
+        Assert.Equal("127.0.0.1", dt.Rows(0)(3))
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_COMM_04_Email_kuldes_beallitas_nelkul_es_eleretlen_kiszolgalonal()
+        ' Nincs SMTP kiszolgáló: a program a beállítást kínálja, küldés és napló nincs.
+        Beallitasok("set_sql_txt_EmailSmtpSzerver", "")
+        Dim nNaplo = CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_email_kuldes_naplo"))
+        p.Menu("TesztEmailKüldéseToolStripMenuItem")
+        SzovegetBeir("vevo@pelda.example")
+        p.Valasz("nincsenek megadva, beállítja most?", DialogResult.No)
+        Assert.Equal(nNaplo, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_email_kuldes_naplo")))
+        ' A kiszolgáló nem érhető el: hibajelzés, a napló sikertelen küldést és az okát őrzi.
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        Dim nPort = CType(l.LocalEndpoint, Net.IPEndPoint).Port
+        l.Stop()
+        Beallitasok("set_sql_txt_EmailSmtpSzerver", "127.0.0.1", "set_sql_nud_EmailSmtpPort", nPort, "set_sql_txt_EmailSmtpEmail", "iroda@pelda.example")
+        p.Menu("TesztEmailKüldéseToolStripMenuItem")
+        SzovegetBeir("vevo@pelda.example")
+        p.VartHiba("Email küldése NEM sikerült!")
+        p.Varj(Function() CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_email_kuldes_naplo")) = nNaplo + 1)
+        Dim dt = p.Sql("SELECT [Sikeres],[Hibaüzenet] FROM pt_email_kuldes_naplo ORDER BY [id] DESC LIMIT 1")
+        Assert.False(CBool(dt.Rows(0)(0)))
+        Assert.NotEqual("", CStr(dt.Rows(0)(1)))
+        Assert.Empty(p.UI(Function() Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso If(MostProgram.UzenetSzovege(x), "").Contains("elküldve")).ToList()))
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_COMM_03_VoIP_kapcsolat_felvitele()
+        p.Menu("VoIPKapcsolatToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_t_Torzskarbantarto)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled AndAlso f.cmd_Felvitel.Enabled))
+        p.Indit(Sub() f.cmd_Felvitel.PerformClick())
+        Dim a = p.Ablak(Of frm_t_Torzskarbantarto_Adatlap)()
+        Dim Mezo = Function(cText As String) a.Controls.Find("input_" & Array.FindIndex(a.k_mind, Function(k) k.cText = cText), True).Single()
+        p.UI(Sub()
+                 Mezo("Kijelzett név").Text = "Iroda 1"
+                 Mezo("Felhasználó").Text = "101"
+                 Mezo("Jelszó").Text = "titok"
+                 Dim cmb = CType(Mezo("MOST Felhasználó"), ComboBox)
+                 cmb.SelectedIndex = cmb.FindStringExact(CStr(p.SqlErtek("SELECT [Név] FROM pt_t_felhasznalo WHERE [Bejelentkező név]=?", MostProgram.Felhasznalo)))
+             End Sub)
+        ' A SIP szerver kötelező.
+        p.UI(Sub() a.cmd_Rendben.PerformClick())
+        Assert.True(p.UI(Function() a.Visible AndAlso a.ErrorProvider1.GetError(Mezo("Proxy vagy szerver")) <> ""))
+        p.UI(Sub() Mezo("Proxy vagy szerver").Text = "sip.pelda.example")
+        p.UI(Sub() a.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() a.IsDisposed OrElse Not a.Visible))
+        Dim dt = p.Sql("SELECT [Kijelzett név],[Port],[Proxy vagy szerver],[MOST Felhasználó pt_t_felhasznalo_id] FROM pt_telefon_voip_kapcsolat WHERE [Felhasználó]='101'")
+        Assert.Equal(1, dt.Rows.Count)
+        Assert.Equal("Iroda 1", dt.Rows(0)(0))
+        Assert.Equal("5060", dt.Rows(0)(1))
+        Assert.Equal("sip.pelda.example", dt.Rows(0)(2))
+        Assert.Equal(CInt(p.SqlErtek("SELECT [id] FROM pt_t_felhasznalo WHERE [Bejelentkező név]=?", MostProgram.Felhasznalo)), CInt(dt.Rows(0)(3)))
+        p.Varj(Function() RacsErtekek(f.Usr_datagridview1.DataGridView1, "Kijelzett név").Contains("Iroda 1"))
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_COMM_01_Hivaskezelo_inditasa_a_felhasznalo_VoIP_kapcsolataval()
+        Dim nFelh = CInt(p.SqlErtek("SELECT [id] FROM pt_t_felhasznalo WHERE [Bejelentkező név]=?", MostProgram.Felhasznalo))
+        p.Sql("DELETE FROM pt_telefon_voip_kapcsolat WHERE [MOST Felhasználó pt_t_felhasznalo_id]=? RETURNING [id]", nFelh)
+        ' A telefon SDK a futtató program mellett keresendő (itt a tesztfuttató): nélküle a telepítést kínálja.
+        Dim cSdk = IO.Path.Combine(Application.StartupPath, "SIPVoIPSDK.dll")
+        IO.File.Delete(cSdk)
+        p.Menu("HíváskezelőIndításaToolStripMenuItem")
+        p.Valasz("A Telefon Modul nincs telepítve.", DialogResult.No)
+        IO.File.Copy(GetType(SIPVoipSDK.CAbtoPhoneClass).Assembly.Location, cSdk)
+        Try
+            ' Kapcsolat nélkül a program megmondja, hol kell beállítani.
+            p.Menu("HíváskezelőIndításaToolStripMenuItem")
+            p.Valasz("Telefon / Beállítás / VoIP kapcsolat", DialogResult.OK)
+            p.Sql("INSERT INTO pt_telefon_voip_kapcsolat ([Kijelzett név],[Felhasználó],[Proxy vagy szerver],[Port],[MOST Felhasználó pt_t_felhasznalo_id]) VALUES ('Recepció','102','sip.pelda.example','5060',?) RETURNING [id]", nFelh)
+            p.Menu("HíváskezelőIndításaToolStripMenuItem")
+            p.Valasz("bemutató változatát", DialogResult.OK)
+            ' Nincs SIP kiszolgáló: a regisztráció sikertelen, ahogy a program jelzi.
+            Assert.Contains("Sikertelen VoIP bejelentkezés!", p.VartHiba("Sikertelen VoIP bejelentkezés!"))
+            Dim t = p.Ablak(Of frm_Telefon)()
+            Assert.Equal("Híváskezelő - Recepció", p.UI(Function() t.Text))
+            p.Varj(Function() CInt(p.SqlErtek("SELECT [pt_x_telefonstatusz_id] FROM pt_telefon_voip_kapcsolat WHERE [Felhasználó]='102'")) = 2)
+            ' Bezárásra a híváskezelő a háttérben marad; a menüből újra előjön.
+            p.UI(Sub() t.Close())
+            Assert.False(p.UI(Function() t.Visible OrElse t.IsDisposed))
+            p.Menu("HíváskezelőIndításaToolStripMenuItem")
+            p.Varj(Function() p.UI(Function() t.Visible))
+            ' Kilépéskor a program figyelmeztet, hogy a híváskezelő is bezárul.
+            Dim fRegi = p.Foablak
+            p.Menu("KilépésToolStripMenuItem")
+            p.Valasz("Biztosan kilép?", DialogResult.Yes)
+            p.Varj(Function() fRegi.IsDisposed, 60)
+            Assert.Equal(1, CInt(p.SqlErtek("SELECT [pt_x_telefonstatusz_id] FROM pt_telefon_voip_kapcsolat WHERE [Felhasználó]='102'")))
+            p.Bejelentkezes(p.Inditas())
+            p.InditasBefejezese()
+        Finally
+            IO.File.Delete(cSdk)
+        End Try
         p.NincsHiba()
     End Sub
 
