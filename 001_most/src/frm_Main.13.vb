@@ -1213,12 +1213,15 @@ hiba:
         InputElem.lKotelezo = True
         FrmTorzskarbantarto.AddFormInputElem(InputElem)
 
+        ' Az AddFormInputElem minden felvett elem után üríti az InputElem-et: a vezérlő típusa mezőnként kell.
         InputElem.cText = "Felhasználó"
+        InputElem.cKontroll = frm_t_Torzskarbantarto.kontroll_AlapErtelmezett
         InputElem.cTooltip = "A SIP fiók felhasználóneve (mellék)."
         InputElem.lEgyediErtek = True
         FrmTorzskarbantarto.AddFormInputElem(InputElem)
 
         InputElem.cText = "Jelszó"
+        InputElem.cKontroll = frm_t_Torzskarbantarto.kontroll_AlapErtelmezett
         InputElem.cTooltip = "A SIP fiók jelszava."
         InputElem.lJelszoMegtekinthetoAdatlapon = True
         InputElem.lEgyediErtek = False
@@ -1226,12 +1229,14 @@ hiba:
         FrmTorzskarbantarto.AddFormInputElem(InputElem)
 
         InputElem.cText = "Proxy vagy szerver"
+        InputElem.cKontroll = frm_t_Torzskarbantarto.kontroll_AlapErtelmezett
         InputElem.cTooltip = "A SIP szerver vagy proxy címe."
         InputElem.lJelszoMegtekinthetoAdatlapon = False
         InputElem.lKotelezo = True
         FrmTorzskarbantarto.AddFormInputElem(InputElem)
 
         InputElem.cText = "Port"
+        InputElem.cKontroll = frm_t_Torzskarbantarto.kontroll_AlapErtelmezett
         InputElem.nTextBox_Maxlength = 5
         InputElem.cTooltip = "A SIP szerver portja, általában 5060."
         InputElem.cAlapertelmezett = "5060"
