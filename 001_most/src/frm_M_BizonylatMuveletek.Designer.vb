@@ -90,6 +90,8 @@ Partial Class frm_M_BizonylatMuveletek
         Me.ÖsszesítőListaNyomtatásaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ÁFAÖsszesítőListaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.TételesListaExportálásaTruckRepairToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        ' A Shown elrejti (csak egy cég egyedi menüpontja): létezni kell.
+        Me.TételesListaExportálásaObnoVikToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem() With {.Name = "TételesListaExportálásaObnoVikToolStripMenuItem", .Text = "Tételes lista exportálása (ObnoVik)"}
         Me.NETA_elvalaszto = New System.Windows.Forms.ToolStripSeparator()
         Me.NETAÖsszesítésBizonylatraToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem7 = New System.Windows.Forms.ToolStripSeparator()

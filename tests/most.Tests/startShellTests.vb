@@ -346,4 +346,50 @@ Public Class startShellTests
         p.NincsHiba()
     End Sub
 
+    <Fact>
+    Public Sub J_COMM_05_Altalanos_email_a_kijelolt_bizonylatok_ugyfeleinek()
+        Dim nU1 = CInt(p.SqlErtek("INSERT INTO pt_t_ugyfel ([Számlázási név],[Email]) VALUES ('Levél Kft.','level@pelda.example') RETURNING [id]"))
+        Dim nU2 = CInt(p.SqlErtek("INSERT INTO pt_t_ugyfel ([Számlázási név],[Email]) VALUES ('Posta Bt.','posta@pelda.example') RETURNING [id]"))
+        For Each u In {nU1, nU2, nU1}
+            p.Sql("WITH f AS (INSERT INTO pt_m_bizonylat_fej ([pt_x_bizonylattipus_id],[pt_t_bizonylat_tombok_id],[Kelt],[Teljesítés dátuma],[Fizetési határidő],[pt_t_ugyfel_id],[Ügyfél neve],[Bizonylat sorszám],[tmp],[Érvénytelen],[Érvénytelenített számla pt_m_bizonylat_fej_id],[Pénznem]) " &
+                  "VALUES (4,5,CURRENT_DATE,CURRENT_DATE,CURRENT_DATE,?,'x','EMAIL-'||?,FALSE,FALSE,0,'HUF') RETURNING [id]) INSERT INTO pt_m_bizonylat_tetel ([pt_m_bizonylat_fej_id],[Tétel megnevezés],[Mennyiség]) SELECT [id],'Munkadíj',1 FROM f RETURNING [id]", u, u)
+        Next
+        Using smtp As New SmtpFogado
+            Beallitasok("set_sql_txt_EmailSmtpSzerver", "127.0.0.1", "set_sql_nud_EmailSmtpPort", smtp.Port, "set_sql_txt_EmailSmtpEmail", "iroda@pelda.example", "set_sql_chk_EmailSmtpSSLTLS", False)
+            p.Menu("ÁrajánlatokMegtekintéseToolStripMenuItem")
+            Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
+            Dim g = f.UsrGrd_Bizonylatok.DataGridView1
+            p.Varj(Function() RacsErtekek(g, "Bizonylat sorszám").Where(Function(c) c.StartsWith("EMAIL-")).Count() = 3)
+            ' A három bizonylat kijelölése (két ügyfél, az egyiknek két bizonylata).
+            p.UI(Sub()
+                     g.ClearSelection()
+                     For Each sor In g.Rows.Cast(Of DataGridViewRow)().Where(Function(x) CStr(x.Cells("Bizonylat sorszám").Value).StartsWith("EMAIL-"))
+                         sor.Selected = True
+                     Next
+                 End Sub)
+            Assert.Equal(3, p.UI(Function() g.SelectedRows.Count))
+            p.Indit(Sub() f.ÁltalánosEmailKüldéseToolStripMenuItem.PerformClick())
+            Dim e = p.Ablak(Of frm_X_EmailKuldese)()
+            Assert.Equal({"level@pelda.example", "posta@pelda.example"}, p.UI(Function() e.lst_EmailCimlista.Items.Cast(Of String)().ToArray()))
+            ' Tárgy nélkül nem küld.
+            p.UI(Sub() e.cmd_Rendben.PerformClick())
+            Assert.True(p.UI(Function() e.Visible AndAlso e.ErrorProvider1.GetError(e.txt_Targy) <> ""))
+            p.UI(Sub()
+                     e.txt_Targy.Text = "Ajánlatunk"
+                     e.UsrRichText_Szoveg.RichTextBox1.Text = "Tisztelt Partnerünk!"
+                     e.rdo_TobbEmeailEgyesevel.Checked = True
+                 End Sub)
+            p.Indit(Sub() e.cmd_Rendben.PerformClick())
+            p.Valasz(p.UI(Function() e.rdo_TobbEmeailEgyesevel.Text), DialogResult.Yes)
+            Assert.Contains("Összesen 2 email lett kiküldve.", p.Valasz("email lett kiküldve", DialogResult.OK))
+            p.Varj(Function() smtp.Levelek.Count = 2)
+            ' Címenként külön levél.
+            Assert.Single(smtp.Levelek, Function(l) l.Contains("RCPT TO:<level@pelda.example>") AndAlso Not l.Contains("posta@"))
+            Assert.Single(smtp.Levelek, Function(l) l.Contains("RCPT TO:<posta@pelda.example>"))
+            Assert.Equal({"level@pelda.example|Ajánlatunk", "posta@pelda.example|Ajánlatunk"}, p.Sql("SELECT [Címzett email címek] || '|' || [Tárgy] FROM pt_email_kuldes_naplo WHERE [Sikeres] ORDER BY [id] DESC LIMIT 2").Rows.Cast(Of DataRow)().Select(Function(x) CStr(x(0))).OrderBy(Function(x) x).ToArray())
+            p.UI(Sub() f.Close())
+        End Using
+        p.NincsHiba()
+    End Sub
+
 End Class
