@@ -392,4 +392,41 @@ Public Class startShellTests
         p.NincsHiba()
     End Sub
 
+    <Fact>
+    Public Sub J_START_21_Ertesitesek_lejart_befizetetlen_szamla_es_beallitasa()
+        Dim m = p.Foablak.BefizetetlenKimenőSzámlákToolStripMenuItem
+        Dim Darab = Function() CInt(p.SqlErtek("SELECT COUNT(DISTINCT [pt_m_bizonylat_fej_id]) FROM pt_v_m_bizonylat_tetel WHERE [pt_x_bizonylattipus_id]=3 AND [tmp]=FALSE AND [Érvénytelen]=FALSE AND ABS([Hátralék])>=1 AND [Fizetési határidő]<CURRENT_DATE"))
+        Dim nElotte = Darab()
+        ' Lejárt, ki nem fizetett és még le nem járt kimenő számla: csak az első számít.
+        For Each n In {-5, 10}
+            p.Sql("WITH f AS (INSERT INTO pt_m_bizonylat_fej ([pt_x_bizonylattipus_id],[pt_t_bizonylat_tombok_id],[Kelt],[Teljesítés dátuma],[Fizetési határidő],[Ügyfél neve],[Bizonylat sorszám],[tmp],[Érvénytelen],[Érvénytelenített számla pt_m_bizonylat_fej_id],[Pénznem],[Bizonylat bruttó érték]) " &
+                  "VALUES (3,3,CURRENT_DATE-20,CURRENT_DATE-20,CURRENT_DATE+?,'Késő Kft.','ERT-'||?,FALSE,FALSE,0,'HUF',12700) RETURNING [id]) INSERT INTO pt_m_bizonylat_tetel ([pt_m_bizonylat_fej_id],[Tétel megnevezés],[Mennyiség]) SELECT [id],'Szerviz',1 FROM f RETURNING [id]", n, n)
+        Next
+        Assert.Equal(nElotte + 1, Darab())
+        p.UI(Sub() p.Foablak.cmd_Ertesitesek.PerformButtonClick())
+        p.Varj(Function() p.UI(Function() p.Foablak.cmd_Ertesitesek.DropDown.Visible))
+        Assert.True(p.UI(Function() m.Visible))
+        Assert.Equal("Befizetetlen kimenő számlák (" & nElotte + 1 & ")", p.UI(Function() m.Text))
+        Assert.StartsWith("Értesítések (", p.UI(Function() p.Foablak.cmd_Ertesitesek.Text))
+        ' A beállításban kikapcsolva nem jelenik meg, a darabszámba sem számít.
+        p.UI(Sub() p.Foablak.cmd_Ertesitesek.HideDropDown())
+        Dim cOsszesElotte = p.UI(Function() p.Foablak.cmd_Ertesitesek.Text)
+        p.Indit(Sub() p.Foablak.BeállításToolStripMenuItem1.PerformClick())
+        Dim b = p.Ablak(Of frm_Main_ErtesitesekBeallitasa)()
+        Assert.True(p.UI(Function() b.chk_BefizetetlenKimenőSzámlákToolStripMenuItem.Checked))
+        p.UI(Sub() b.chk_BefizetetlenKimenőSzámlákToolStripMenuItem.Checked = False)
+        p.Indit(Sub() b.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() b.IsDisposed OrElse Not b.Visible))
+        p.Varj(Function() p.UI(Function() Not m.Available AndAlso p.Foablak.cmd_Ertesitesek.Text <> cOsszesElotte))
+        ' Visszakapcsolva újra látszik.
+        p.Indit(Sub() p.Foablak.BeállításToolStripMenuItem1.PerformClick())
+        b = p.Ablak(Of frm_Main_ErtesitesekBeallitasa)()
+        Assert.False(p.UI(Function() b.chk_BefizetetlenKimenőSzámlákToolStripMenuItem.Checked))
+        p.UI(Sub() b.chk_BefizetetlenKimenőSzámlákToolStripMenuItem.Checked = True)
+        p.Indit(Sub() b.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() b.IsDisposed OrElse Not b.Visible))
+        p.Varj(Function() p.UI(Function() m.Available AndAlso p.Foablak.cmd_Ertesitesek.Text = cOsszesElotte))
+        p.NincsHiba()
+    End Sub
+
 End Class
