@@ -102,6 +102,9 @@ l0:
                 ' example, "Fájl" and "Mentés" become "Fájl<tab>Mentés".
                 egyedi.Add(R(Convert.ToString(sor("Főmenü neve"))) & ControlChars.Tab & R(Convert.ToString(sor("Menüpont neve"))))
             Next
+            ' Monón a modális ablak alatt a főablak, így minden menüpontja is tiltottnak látszik: a bejárás idejére engedélyezett.
+            Dim lFoablakEngedelyezett As Boolean = frm_Main_ref.Enabled
+            frm_Main_ref.Enabled = True
             Me.TreeView1.BeginUpdate()
             Try
                 Me.TreeView1.Nodes.Clear()
@@ -131,6 +134,7 @@ l0:
                 Next
             Finally
                 Me.TreeView1.EndUpdate()
+                frm_Main_ref.Enabled = lFoablakEngedelyezett
             End Try
         End Using
     End Sub

@@ -429,4 +429,49 @@ Public Class startShellTests
         p.NincsHiba()
     End Sub
 
+    <Fact>
+    Public Sub J_START_16_Egyedi_eszkoztar_beallitasa_gombja_es_eredeti_allapota()
+        Dim nFelh = CInt(p.SqlErtek("SELECT [id] FROM pt_t_felhasznalo WHERE [Bejelentkező név]=?", MostProgram.Felhasznalo))
+        p.Indit(Sub() p.Foablak.cmd_fix_EgyediToolbarBeallitasa.PerformClick())
+        Dim f = p.Ablak(Of frm_x_Menubartestreszabasa)()
+        ' Semmi sincs bejelölve: nem menti.
+        p.UI(Sub() f.cmd_Rendben.PerformClick())
+        Assert.True(p.UI(Function() f.Visible AndAlso f.ErrorProvider1.GetError(f.Label2) <> ""))
+        p.UI(Sub()
+                 Dim t = f.TreeView1.Nodes.Cast(Of TreeNode)().Single(Function(n) n.Text = "Telefon")
+                 t.Nodes.Cast(Of TreeNode)().Single(Function(n) n.Text = "Hívásnapló").Checked = True
+                 t.Nodes.Cast(Of TreeNode)().Single(Function(n) n.Text = "Híváskezelő indítása").Checked = True
+             End Sub)
+        p.Indit(Sub() f.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() f.IsDisposed OrElse Not f.Visible))
+        Assert.Equal({"Telefon|Híváskezelő indítása", "Telefon|Hívásnapló"}, p.Sql("SELECT [Főmenü neve] || '|' || [Menüpont neve] FROM pt_x_egyeditoolbar WHERE [pt_t_felhasznalo_id]=? ORDER BY 1", nFelh).Rows.Cast(Of DataRow)().Select(Function(x) CStr(x(0))).ToArray())
+        ' Az eszköztáron az egyedi gombok állnak elöl, a gyári gombok helyett; a gomb a menüpontot indítja.
+        p.Varj(Function() p.UI(Function() p.Foablak.ToolStrip1.Items(0).Name = "egyedi_HíváskezelőIndításaToolStripMenuItem" AndAlso p.Foablak.ToolStrip1.Items(1).Name = "egyedi_HívásnaplóToolStripMenuItem"))
+        Assert.False(p.UI(Function() p.Foablak.cmd_ÚjSzámlaKészítéseToolStripMenuItem.Available))
+        p.Indit(Sub() p.Foablak.ToolStrip1.Items(1).PerformClick())
+        Dim h = p.Ablak(Of frm_x_datagridview)()
+        Assert.Equal(p.UI(Function() p.Foablak.HívásnaplóToolStripMenuItem.Text), p.UI(Function() h.Text))
+        p.UI(Sub() h.Close())
+        ' Eredeti állapot: a sorok törlődnek, a program újraindul a gyári eszköztárral.
+        p.Indit(Sub() p.Foablak.cmd_fix_EgyediToolbarBeallitasa.PerformClick())
+        f = p.Ablak(Of frm_x_Menubartestreszabasa)()
+        Dim cKerdes = p.UI(Function() f.ToolTip1.GetToolTip(f.lnk_EredetiAllapot))
+        ' A hivatkozás kezelőjéből jövő újraindítási kivétel (Restart) a program saját hibájaként jelenjen meg.
+        p.Indit(Sub()
+                    Try
+                        MostProgram.Kattint(f.lnk_EredetiAllapot)
+                    Catch ex As Reflection.TargetInvocationException
+                        Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex.InnerException).Throw()
+                    End Try
+                End Sub)
+        p.Valasz(cKerdes.Substring(0, Math.Min(20, cKerdes.Length)), DialogResult.Yes)
+        p.Valasz("A program most újraindul.", DialogResult.OK)
+        ' A tesztfuttatóban az újraindítás nem zárja be a programot: a nyitva maradt ablakot a felhasználó zárja be.
+        p.Indit(Sub() f.cmd_Megsem.PerformClick())
+        p.Ujraindulas()
+        Assert.Equal(0L, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_x_egyeditoolbar WHERE [pt_t_felhasznalo_id]=?", nFelh)))
+        Assert.Empty(p.UI(Function() p.Foablak.ToolStrip1.Items.Cast(Of ToolStripItem)().Where(Function(x) x.Name.StartsWith("egyedi_")).ToList()))
+        p.NincsHiba()
+    End Sub
+
 End Class
