@@ -186,8 +186,8 @@ hiba:
         Dim ofd = New OpenFileDialog()
         ofd.Filter = "Képek(*.BMP;*.JPG;*.GIF,*.PNG)|*.BMP;*.JPG;*.GIF;*.PNG"
         If ofd.ShowDialog() = DialogResult.OK Then
+            Me.set_sql_rdo_HatterEgyedi.Checked = True ' előbb: bejelöléskor a tárolt képet veszi elő, a választott fájl ezután kerül a helyére
             cEgyebekHatterkepFileNeve = ofd.FileName
-            Me.set_sql_rdo_HatterEgyedi.Checked = True
             HatterkepMutat()
         End If
     End Sub

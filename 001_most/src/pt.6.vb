@@ -118,7 +118,8 @@ Partial Module pt
                 Else
                     cFileName = Format(dt2.Rows(0)("id"), "00000000")
                 End If
-                cTempFile = cTempFName & "\" & ErvenyesFileNevben(cFileName, False)
+                ' Path.Combine: a képet a GDI+ (Monón natív könyvtár) a "\" elválasztós utat nem találná meg.
+                cTempFile = IO.Path.Combine(cTempFName, ErvenyesFileNevben(cFileName, False))
                 If IO.File.Exists(cTempFile) Then IO.File.Delete(cTempFile)
                 Dim fs As New FileStream(cTempFile, FileMode.CreateNew, FileAccess.ReadWrite)
                 If IsDBNull(dt2.Rows(0)(cFileTartalmaMezoNeve)) = False Then

@@ -474,4 +474,36 @@ Public Class startShellTests
         p.NincsHiba()
     End Sub
 
+    <Fact>
+    Public Sub J_START_14_MOST_Asztal_egyedi_hatterkepe_es_egyszinu_hattere()
+        Dim cKep = IO.Path.Combine(IO.Path.GetTempPath(), "most_start_hatter.png")
+        Using b As New Drawing.Bitmap(40, 30)
+            Drawing.Graphics.FromImage(b).Clear(Drawing.Color.Red)
+            b.Save(cKep, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Dim a = p.Ablak(Of frm_x_MostAsztal)()
+        ' Az asztal hivatkozása a beállítások Megjelenés fülét nyitja; egyedi kép a fájlválasztóból.
+        p.Indit(Sub() MostProgram.Kattint(a.lnk_Hatterkep))
+        Dim f = p.Ablak(Of frm_F_Beallitasok)()
+        p.Indit(Sub() MostProgram.Kattint(f.lnk_EgyediKepMegadasa))
+        p.FajlValasztas(cKep)
+        p.Varj(Function() p.UI(Function() f.set_sql_rdo_HatterEgyedi.Checked AndAlso f.pct_Hatterkep.Image IsNot Nothing))
+        p.Indit(Sub() f.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() f.IsDisposed OrElse Not f.Visible))
+        Dim dt = p.Sql("SELECT [Fájl tartalma],[Fájl mérete (bájt)],[Fájl neve] FROM pt_fajltarolo WHERE [Megnevezés]='programhatter'")
+        Assert.Equal(1, dt.Rows.Count)
+        Assert.Equal(IO.File.ReadAllBytes(cKep), CType(dt.Rows(0)(0), Byte()).Take(CInt(dt.Rows(0)(1))).ToArray())
+        Assert.Equal("most_start_hatter.png", dt.Rows(0)(2))
+        p.Varj(Function() p.UI(Function() a.BackgroundImage IsNot Nothing AndAlso a.BackgroundImage.Size = New Drawing.Size(40, 30)))
+        ' Egyszínű háttér: a kép eltűnik, a mentett szín látszik.
+        p.Indit(Sub() MostProgram.Kattint(a.lnk_Hatterkep))
+        f = p.Ablak(Of frm_F_Beallitasok)()
+        p.UI(Sub() f.set_sql_rdo_HatterSzin.Checked = True)
+        p.Indit(Sub() f.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() f.IsDisposed OrElse Not f.Visible))
+        p.Varj(Function() p.UI(Function() a.BackgroundImage Is Nothing))
+        Assert.Equal(pt.Integer2Color(p.UI(Function() pt.RegRead_AB("AsztalHatterénekSzíne", 0, True, 0))).ToArgb(), p.UI(Function() a.BackColor.ToArgb()))
+        p.NincsHiba()
+    End Sub
+
 End Class
