@@ -506,4 +506,28 @@ Public Class startShellTests
         p.NincsHiba()
     End Sub
 
+    <Fact>
+    Public Sub J_START_13_Foablak_helye_es_merete_a_kovetkezo_inditaskor()
+        Dim rRegi = p.UI(Function() p.Foablak.Bounds), nRegiAllapot = p.UI(Function() p.Foablak.WindowState)
+        Dim rUj As New Drawing.Rectangle(30, 40, 1100, 700)
+        ' A legkisebb méret 1024 x 600: kisebbre nem húzható.
+        p.UI(Sub()
+                 p.Foablak.WindowState = FormWindowState.Normal
+                 p.Foablak.Size = New Drawing.Size(800, 500)
+             End Sub)
+        Assert.Equal(New Drawing.Size(1024, 600), p.UI(Function() p.Foablak.Size))
+        ' Áthelyezéskor a helyét és méretét megjegyzi.
+        p.UI(Sub() p.Foablak.Bounds = rUj)
+        p.Varj(Function() p.UI(Function() pt.RegRead("FORM_MAIN_LEFT", "") = "30" AndAlso pt.RegRead("FORM_MAIN_TOP,", "") = "40" AndAlso pt.RegRead("FORM_MAIN_WIDTH", "") = "1100" AndAlso pt.RegRead("FORM_MAIN_HEIGHT", "") = "700"))
+        p.Ujrainditas()
+        Assert.Equal(rUj, p.UI(Function() p.Foablak.Bounds))
+        ' A MOST Asztal az új főablakban is kitölti a munkaterületet.
+        Assert.Equal(FormWindowState.Maximized, p.UI(Function() p.Ablak(Of frm_x_MostAsztal)().WindowState))
+        p.UI(Sub()
+                 p.Foablak.Bounds = rRegi
+                 p.Foablak.WindowState = nRegiAllapot
+             End Sub)
+        p.NincsHiba()
+    End Sub
+
 End Class
