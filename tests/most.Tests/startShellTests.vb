@@ -530,4 +530,25 @@ Public Class startShellTests
         p.NincsHiba()
     End Sub
 
+    <Fact>
+    Public Sub J_START_11_Napi_elso_belepeskor_automata_biztonsagi_mentes()
+        Dim cKonyvtar = IO.Path.Combine(IO.Path.GetTempPath(), "most_start_mentes")
+        If IO.Directory.Exists(cKonyvtar) Then IO.Directory.Delete(cKonyvtar, True)
+        IO.Directory.CreateDirectory(cKonyvtar)
+        Beallitasok("set_reg_txt_BiztonsagiMentesKonyvtara", cKonyvtar, "set_reg_chk_NekeszuljonBiztonsagiMentes", False)
+        Try
+            p.Ujrainditas()
+            Dim cFajl = IO.Path.Combine(cKonyvtar, "pt_most_" & MostProgram.Adatbazis & "_" & If(Now.DayOfWeek = DayOfWeek.Sunday, 7, CInt(Now.DayOfWeek)) & ".mostbak")
+            ' A teljes adatbázis mentése (a program saját mentés formátumában).
+            p.Varj(Function() IO.File.Exists(cFajl) AndAlso New IO.FileInfo(cFajl).Length > 10000, 120)
+            ' A mai mentés már elkészült: a következő belépés nem menti újra.
+            IO.File.WriteAllText(cFajl, "mai mentés")
+            p.Ujrainditas()
+            Assert.Equal("mai mentés", IO.File.ReadAllText(cFajl))
+        Finally
+            Beallitasok("set_reg_txt_BiztonsagiMentesKonyvtara", "")
+        End Try
+        p.NincsHiba()
+    End Sub
+
 End Class
