@@ -551,4 +551,19 @@ Public Class startShellTests
         p.NincsHiba()
     End Sub
 
+    <Fact>
+    Public Sub J_START_08_Kapcsolat_eletben_tartasa_idozitovel()
+        Assert.Equal(300000, p.UI(Function() p.Foablak.tmr_KeepAlive.Interval))
+        Assert.True(p.UI(Function() p.Foablak.tmr_KeepAlive.Enabled))
+        ' Az 5 perces időzítő helyett most rögtön: a program kapcsolatán fut a kérés.
+        p.UI(Sub() p.Foablak.tmr_KeepAlive.Interval = 300)
+        Try
+            p.Varj(Function() p.Sql("SELECT 1 FROM pg_stat_activity WHERE [datname]=? AND [pid]<>pg_backend_pid() AND lower([query])='select current_date'", MostProgram.Adatbazis).Rows.Count > 0)
+        Finally
+            p.UI(Sub() p.Foablak.tmr_KeepAlive.Interval = 300000)
+        End Try
+        Assert.True(p.UI(Function() p.Foablak.tmr_KeepAlive.Enabled))
+        p.NincsHiba()
+    End Sub
+
 End Class
