@@ -566,4 +566,27 @@ Public Class startShellTests
         p.NincsHiba()
     End Sub
 
+    <Fact>
+    Public Sub J_START_09_Indulaskor_a_lejart_keszletfoglalasok_torlese_es_a_belepesi_naplo()
+        Dim Foglalas = Function(nNap As Integer) CInt(p.SqlErtek("INSERT INTO pt_gy_keszlet_foglalas ([Lefoglalt mennyiség],[Lefoglalva eddig],[Megjegyzés]) VALUES (1,CURRENT_DATE+?,'indulás') RETURNING [id]", nNap))
+        Dim Van = Function(nId As Integer) CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_gy_keszlet_foglalas WHERE [id]=?", nId)) = 1
+        Dim nLejart = Foglalas(-1), nErvenyes = Foglalas(1)
+        Dim nBelepes = CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_x_login_naplo"))
+        p.Ujrainditas()
+        Assert.False(Van(nLejart))
+        Assert.True(Van(nErvenyes))
+        Assert.Equal(nBelepes + 1, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_x_login_naplo")))
+        ' Beállítva a lejártakat is megtartja.
+        Beallitasok("set_sql_chk_RaktarFoglalasokatNeToroljeAutomatikusan", True)
+        Try
+            nLejart = Foglalas(-3)
+            p.Ujrainditas()
+            Assert.True(Van(nLejart))
+        Finally
+            Beallitasok("set_sql_chk_RaktarFoglalasokatNeToroljeAutomatikusan", False)
+        End Try
+        p.Sql("DELETE FROM pt_gy_keszlet_foglalas WHERE [Megjegyzés]='indulás' RETURNING [id]")
+        p.NincsHiba()
+    End Sub
+
 End Class
