@@ -101,7 +101,7 @@ Public Class frm_x_webview2
             WebView21.CoreWebView2.Navigate("https://most.example/most/ai/?token=" & cToken)
         Catch ex As Exception
             pt_MsgBox.MsgBox("A MOST AI felület megnyitása nem sikerült." & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly, "MOST AI")
-            Me.Close()
+            BeginInvoke(New MethodInvoker(AddressOf Close)) ' a Load után: Monón a betöltés közben bezárt MDI ablak hibát okoz
         End Try
     End Sub
 

@@ -589,4 +589,14 @@ Public Class startShellTests
         p.NincsHiba()
     End Sub
 
+    <Fact>
+    Public Sub J_START_19_MOST_AI_megnyitasa_WebView2_futtatokornyezet_nelkul()
+        ' A WebView2 megjelenítő itt nem tölthető be: a program jelzi, és az ablak bezárul.
+        p.Indit(Sub() p.Foablak.cmd_mostai.PerformClick())
+        Assert.Contains("A MOST AI felület megnyitása nem sikerült.", p.Valasz("A MOST AI felület megnyitása nem sikerült.", DialogResult.OK))
+        p.Varj(Function() p.UI(Function() Not Application.OpenForms.OfType(Of frm_x_webview2)().Any(Function(f) f.Visible)))
+        Assert.False(p.UI(Function() p.Foablak.pnl_MostAiMarketing.Visible))
+        p.NincsHiba()
+    End Sub
+
 End Class
