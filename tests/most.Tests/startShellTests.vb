@@ -599,4 +599,21 @@ Public Class startShellTests
         p.NincsHiba()
     End Sub
 
+    <Fact>
+    Public Sub J_START_10_Arfolyamfrissites_belepeskor_MNB_kiszolgalo_nelkul()
+        Dim nArfolyam = CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_arfolyam"))
+        Beallitasok("set_reg_chk_ArfolyamFrissitesbelepeskor", True)
+        Try
+            p.UI(Sub() pt.RegWrite_AB("ArfolyamFrissitesbelepeskor_FrissitveDatum", "", True, 0))
+            p.Ujrainditas()
+            ' Déltől, naponta egyszer: az MNB szolgáltatás itt nem érhető el, ezért új árfolyam nem kerül be,
+            ' de a mai frissítés megtörtént (hibaüzenet nélkül); délelőtt még nem próbálkozik.
+            Assert.Equal(If(Now.Hour >= 12, Format(Now, "yyyy.MM.dd"), ""), p.UI(Function() pt.RegRead_AB("ArfolyamFrissitesbelepeskor_FrissitveDatum", "", True, 0)))
+            Assert.Equal(nArfolyam, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_arfolyam")))
+        Finally
+            Beallitasok("set_reg_chk_ArfolyamFrissitesbelepeskor", False)
+        End Try
+        p.NincsHiba()
+    End Sub
+
 End Class
