@@ -54,6 +54,8 @@ Partial Class frm_F_Beallitasok
     Friend WithEvents GroupBox18 As System.Windows.Forms.GroupBox
     Friend WithEvents set_reg_cmb_Vonalkod_Nyomtato As System.Windows.Forms.ComboBox
     Friend WithEvents set_reg_chk_Vonalkod_Nyomtato_Bekapcsolva As System.Windows.Forms.CheckBox
+    ' A főablak ezzel indítja a mobil vonalkódolvasó figyelőjét (bgw_MobilVonalkodolvaso).
+    Friend WithEvents set_reg_chk_MostVonalkodolvasoMobilBekapcs As New System.Windows.Forms.CheckBox With {.Name = "set_reg_chk_MostVonalkodolvasoMobilBekapcs", .Text = "Mobil vonalkódolvasó (telefon) fogadása", .AutoSize = True, .Location = New System.Drawing.Point(200, 24)}
     Friend WithEvents set_reg_chk_NekeszuljonBiztonsagiMentes As CheckBox
     Friend WithEvents lbl_BiztonsagiMentesKonyvtara As Label
     Friend WithEvents set_sql_chk_EmailKikapcsolva As CheckBox

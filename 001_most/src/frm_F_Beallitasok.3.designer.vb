@@ -137,6 +137,7 @@ Partial Class frm_F_Beallitasok
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.GroupBox18.Controls.Add(Me.set_reg_cmb_Vonalkod_Nyomtato)
         Me.GroupBox18.Controls.Add(Me.set_reg_chk_Vonalkod_Nyomtato_Bekapcsolva)
+        Me.GroupBox18.Controls.Add(Me.set_reg_chk_MostVonalkodolvasoMobilBekapcs)
         Me.GroupBox18.Location = New System.Drawing.Point(16, 659)
         Me.GroupBox18.Name = "GroupBox18"
         Me.GroupBox18.Size = New System.Drawing.Size(884, 80)

@@ -174,7 +174,8 @@ Partial Public Class frm_Main
                     Dim cSor As String = oOlvaso.ReadLine()
                     Do Until IsNothing(cSor)
                         Dim cKod As String = cSor.Trim()
-                        If cKod <> "" Then Invoke(Sub() SendKeys.SendWait(System.Text.RegularExpressions.Regex.Replace(cKod, "[+^%~(){}\[\]]", "{$0}") & "{ENTER}"))
+                        ' Aktív ablak nélkül (Monón ablakkezelő hiányában) nincs hová írni: a célt vesztett billentyűk a kilépést megakasztanák.
+                        If cKod <> "" Then Invoke(Sub() If Not IsNothing(Form.ActiveForm) Then SendKeys.SendWait(System.Text.RegularExpressions.Regex.Replace(cKod, "[+^%~(){}\[\]]", "{$0}") & "{ENTER}"))
                         cSor = oOlvaso.ReadLine()
                     Loop
                 End Using

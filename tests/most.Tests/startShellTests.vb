@@ -616,4 +616,24 @@ Public Class startShellTests
         p.NincsHiba()
     End Sub
 
+    <Fact>
+    Public Sub J_START_20_Mobil_vonalkodolvaso_figyeloje_a_beallitas_szerint_indul()
+        ' A kódot a program SendKeys-szel az aktív ablakba írja: ablakkezelő nélküli X kiszolgálón nincs
+        ' aktív ablak, ezért itt a figyelő indulása és a kapcsolat fogadása ellenőrizhető.
+        Beallitasok("set_reg_chk_MostVonalkodolvasoMobilBekapcs", True)
+        Try
+            p.Ujrainditas()
+            Assert.True(p.UI(Function() p.Foablak.tsl_MostVonalkodolvasoMobil.Visible))
+            p.Varj(Function() p.UI(Function() p.Foablak.tsl_MostVonalkodolvasoMobil.ToolTipText).EndsWith(":8123"))
+            Using c As New Net.Sockets.TcpClient("127.0.0.1", 8123), w As New IO.StreamWriter(c.GetStream()) With {.AutoFlush = True}
+                w.Write("SZ-4711" & vbLf)
+            End Using
+        Finally
+            Beallitasok("set_reg_chk_MostVonalkodolvasoMobilBekapcs", False)
+        End Try
+        p.Ujrainditas()
+        Assert.False(p.UI(Function() p.Foablak.tsl_MostVonalkodolvasoMobil.Visible))
+        p.NincsHiba()
+    End Sub
+
 End Class
