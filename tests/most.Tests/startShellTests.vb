@@ -320,8 +320,10 @@ Public Class startShellTests
             p.Menu("HíváskezelőIndításaToolStripMenuItem")
             p.Valasz("Telefon / Beállítás / VoIP kapcsolat", DialogResult.OK)
             p.Sql("INSERT INTO pt_telefon_voip_kapcsolat ([Kijelzett név],[Felhasználó],[Proxy vagy szerver],[Port],[MOST Felhasználó pt_t_felhasznalo_id]) VALUES ('Recepció','102','sip.pelda.example','5060',?) RETURNING [id]", nFelh)
+            ' Bemutató üzemmódban (a program pillanatnyi lDemo állapota szerint) a 3 perces korlátot jelzi.
+            Dim lDemo = p.UI(Function() pt.lDemo)
             p.Menu("HíváskezelőIndításaToolStripMenuItem")
-            p.Valasz("bemutató változatát", DialogResult.OK)
+            If lDemo Then p.Valasz("bemutató változatát", DialogResult.OK)
             ' Nincs SIP kiszolgáló: a regisztráció sikertelen, ahogy a program jelzi.
             Assert.Contains("Sikertelen VoIP bejelentkezés!", p.VartHiba("Sikertelen VoIP bejelentkezés!"))
             Dim t = p.Ablak(Of frm_Telefon)()
@@ -508,25 +510,34 @@ Public Class startShellTests
 
     <Fact>
     Public Sub J_START_13_Foablak_helye_es_merete_a_kovetkezo_inditaskor()
+        Dim aKulcsok = {"FORM_MAIN_LEFT", "FORM_MAIN_TOP,", "FORM_MAIN_WIDTH", "FORM_MAIN_HEIGHT", "FORM_MAIN_WINDOWSTATE"}
+        Dim aRegi = p.UI(Function() aKulcsok.Select(Function(k) CStr(pt.RegRead(k, ""))).ToArray())
         Dim rRegi = p.UI(Function() p.Foablak.Bounds), nRegiAllapot = p.UI(Function() p.Foablak.WindowState)
         Dim rUj As New Drawing.Rectangle(30, 40, 1100, 700)
-        ' A legkisebb méret 1024 x 600: kisebbre nem húzható.
-        p.UI(Sub()
-                 p.Foablak.WindowState = FormWindowState.Normal
-                 p.Foablak.Size = New Drawing.Size(800, 500)
-             End Sub)
-        Assert.Equal(New Drawing.Size(1024, 600), p.UI(Function() p.Foablak.Size))
-        ' Áthelyezéskor a helyét és méretét megjegyzi.
-        p.UI(Sub() p.Foablak.Bounds = rUj)
-        p.Varj(Function() p.UI(Function() pt.RegRead("FORM_MAIN_LEFT", "") = "30" AndAlso pt.RegRead("FORM_MAIN_TOP,", "") = "40" AndAlso pt.RegRead("FORM_MAIN_WIDTH", "") = "1100" AndAlso pt.RegRead("FORM_MAIN_HEIGHT", "") = "700"))
-        p.Ujrainditas()
-        Assert.Equal(rUj, p.UI(Function() p.Foablak.Bounds))
-        ' A MOST Asztal az új főablakban is kitölti a munkaterületet.
-        Assert.Equal(FormWindowState.Maximized, p.UI(Function() p.Ablak(Of frm_x_MostAsztal)().WindowState))
-        p.UI(Sub()
-                 p.Foablak.Bounds = rRegi
-                 p.Foablak.WindowState = nRegiAllapot
-             End Sub)
+        Try
+            ' A legkisebb méret 1024 x 600: kisebbre nem húzható.
+            p.UI(Sub()
+                     p.Foablak.WindowState = FormWindowState.Normal
+                     p.Foablak.Size = New Drawing.Size(800, 500)
+                 End Sub)
+            Assert.Equal(New Drawing.Size(1024, 600), p.UI(Function() p.Foablak.Size))
+            ' Áthelyezéskor a helyét és méretét megjegyzi.
+            p.UI(Sub() p.Foablak.Bounds = rUj)
+            p.Varj(Function() p.UI(Function() pt.RegRead("FORM_MAIN_LEFT", "") = "30" AndAlso pt.RegRead("FORM_MAIN_TOP,", "") = "40" AndAlso pt.RegRead("FORM_MAIN_WIDTH", "") = "1100" AndAlso pt.RegRead("FORM_MAIN_HEIGHT", "") = "700"))
+            p.Ujrainditas()
+            Assert.Equal(rUj, p.UI(Function() p.Foablak.Bounds))
+            ' A MOST Asztal az új főablakban is kitölti a munkaterületet.
+            Assert.Equal(FormWindowState.Maximized, p.UI(Function() p.Ablak(Of frm_x_MostAsztal)().WindowState))
+        Finally
+            ' A többi teszt a korábbi ablakkal és beállítással fut tovább.
+            p.UI(Sub()
+                     p.Foablak.Bounds = rRegi
+                     p.Foablak.WindowState = nRegiAllapot
+                     For i = 0 To aKulcsok.Length - 1
+                         pt.RegWrite(aKulcsok(i), aRegi(i))
+                     Next
+                 End Sub)
+        End Try
         p.NincsHiba()
     End Sub
 
@@ -624,7 +635,12 @@ Public Class startShellTests
         Try
             p.Ujrainditas()
             Assert.True(p.UI(Function() p.Foablak.tsl_MostVonalkodolvasoMobil.Visible))
-            p.Varj(Function() p.UI(Function() p.Foablak.tsl_MostVonalkodolvasoMobil.ToolTipText).EndsWith(":8123"))
+            Dim cCim As String = ""
+            p.Varj(Function()
+                       cCim = p.UI(Function() p.Foablak.tsl_MostVonalkodolvasoMobil.ToolTipText)
+                       Return cCim.EndsWith(":8123") OrElse cCim.Contains(":")
+                   End Function, 90)
+            Assert.EndsWith(":8123", cCim)
             Using c As New Net.Sockets.TcpClient("127.0.0.1", 8123), w As New IO.StreamWriter(c.GetStream()) With {.AutoFlush = True}
                 w.Write("SZ-4711" & vbLf)
             End Using
