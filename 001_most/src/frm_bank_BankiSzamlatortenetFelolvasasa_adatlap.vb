@@ -198,7 +198,8 @@ Public Class frm_bank_BankiSzamlatortenetFelolvasasa_adatlap
                                             & "[Kifizetetés dátuma]='" & pt.SQL.SqlDatum(dErtekNap) & "' " _
                                             & "")
 
-                    pt.SQL.Add2Transaction("INSERT INTO pt_b_bankibefizetes SET [Rögzítés időpontja]='" & pt.SQL.SqlDatum(dRogzitesiIdopot, , True) & "',[Jóváírás dátuma]='" & pt.SQL.SqlDatum(dErtekNap) & "',[Pénznem]='" & pt.SqlT(cPenznem) & "',[Összeg]=" & pt.SqlSzam(nOsszeg) & ",[Közlemény]='" & pt.SqlT(cKozlemeny) & "',[Kapcsolt pt_t_ugyfel_id]=" & dt.Rows(0)!id & ",[Kapcsolt pt_m_bizonylat_fej_id]=" & dt_m.Rows(0)!id)
+                    ' A napló a tranzakció időpontja szerint szűr: a fájlban ez az értéknap.
+                    pt.SQL.Add2Transaction("INSERT INTO pt_b_bankibefizetes SET [Rögzítés időpontja]='" & pt.SQL.SqlDatum(dRogzitesiIdopot, , True) & "',[Jóváírás dátuma]='" & pt.SQL.SqlDatum(dErtekNap) & "',[Tranzakció időpontja]='" & pt.SQL.SqlDatum(dErtekNap) & "',[Pénznem]='" & pt.SqlT(cPenznem) & "',[Összeg]=" & pt.SqlSzam(nOsszeg) & ",[Közlemény]='" & pt.SqlT(cKozlemeny) & "',[Kapcsolt pt_t_ugyfel_id]=" & dt.Rows(0)!id & ",[Kapcsolt pt_m_bizonylat_fej_id]=" & dt_m.Rows(0)!id)
 
                 Else
 

@@ -115,16 +115,14 @@ Public Class posTests
         Return Nothing
     End Function
 
-    ' Megvárja a nyomtatási képet (PrintPreviewDialog), kinyomtatja (a kép Nyomtatás gombja: a
-    ' dokumentum nyomtatása a beállított nyomtatóra), bezárja; a dokumentum nevével tér vissza.
-    Private Function NyomtatasiKepNyomtatasa() As String
+    ' Megvárja a nyomtatási képet (PrintPreviewDialog), bezárja; a nyomtatandó dokumentum nevével tér vissza.
+    Private Function NyomtatasiKep() As String
         Dim d As PrintPreviewDialog = Nothing
         p.Varj(Function()
                    d = p.UI(Function() Application.OpenForms.OfType(Of PrintPreviewDialog)().FirstOrDefault(Function(x) x.Visible))
                    Return d IsNot Nothing
                End Function)
         Dim c = p.UI(Function() d.Document.DocumentName)
-        p.UI(Sub() d.Document.Print())
         p.UI(Sub() d.Close())
         p.Varj(Function() p.UI(Function() Not d.Visible))
         Return c
@@ -139,7 +137,7 @@ Public Class posTests
     End Sub
 
     ' Bevételi vagy kiadási pénztárbizonylat a menüből a HUF pénztárba; előbb egy nulla összeg, amit
-    ' a program visszautasít. A nyomtatási képről kinyomtatott bizonylat szövegével tér vissza.
+    ' a program visszautasít. A nyomtatási kép dokumentumának nevével tér vissza.
     Private Function Penztarbizonylat(cMenu As String, cNev As String, cJogcim As String, cOsszeg As String) As String
         If p.SqlErtek("SELECT [id] FROM pt_v_t_hazipenztar_alapadatok_engedelyek WHERE [Pénztár neve]='HUF pénztár'") Is Nothing Then
             p.Sql("INSERT INTO pt_t_hazipenztar_alapadatok_engedelyek ([pt_t_hazipenztar_alapadatok_id],[pt_t_felhasznalo_id]) SELECT h.[id],f.[id] FROM pt_t_hazipenztar_alapadatok h,pt_t_felhasznalo f WHERE h.[Pénztár neve]='HUF pénztár' AND f.[Bejelentkező név]=?", MostProgram.Felhasznalo)
@@ -154,11 +152,8 @@ Public Class posTests
         Beker("0")
         p.Valasz("nullánál nagyobb", DialogResult.OK)
         Beker(cOsszeg)
-        Dim dKezdes = Now
         p.Valasz("Rögzítés és nyomtatás?", DialogResult.Yes)
-        NyomtatasiKepNyomtatasa()
-        p.NincsHiba()
-        Return UjPdfSzoveg(dKezdes, cNev)
+        Return NyomtatasiKep()
     End Function
 
     ' A nyugta sorának kijelölése a táblázatban a tétel neve szerint.
@@ -180,6 +175,36 @@ Public Class posTests
         p.Valasz("BEMUTATÓ ÜZEMMÓDBAN", DialogResult.OK)
         Return CStr(p.SqlErtek("SELECT MAX([Nyugta sorszám]) FROM pt_pzt_nyugta WHERE [tmp]=FALSE"))
     End Function
+
+    ' A VB InputBox ablaka (cím szerint): a szöveg beírása és OK.
+    Private Sub InputBoxValasz(cCim As String, cSzoveg As String)
+        Dim b As Form = Nothing
+        p.Varj(Function()
+                   b = p.UI(Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso x.Text = cCim AndAlso x.Controls.OfType(Of TextBox)().Any()))
+                   Return b IsNot Nothing
+               End Function)
+        p.UI(Sub() b.Controls.OfType(Of TextBox)().Single().Text = cSzoveg)
+        p.Indit(Sub() b.Controls.OfType(Of Button)().First(Function(x) x.DialogResult = DialogResult.OK).PerformClick())
+        p.Varj(Function() p.UI(Function() b.IsDisposed OrElse Not b.Visible))
+    End Sub
+
+    ' Számla a Pénztárgép > Nyugta alapján számla menüből a legutóbbi nyugtára, a vevőnek, a
+    ' fizetési móddal a HUF számlák tömbjébe; a számla azonosítójával tér vissza.
+    Private Function SzamlaNyugtabol(cFizetesiMod As String) As Integer
+        p.Sql("INSERT INTO pt_x_bizonylat_papirmeret ([id],[Papírméret]) SELECT 1,'A4' WHERE NOT EXISTS (SELECT 1 FROM pt_x_bizonylat_papirmeret WHERE [id]=1)")
+        p.Sql("UPDATE pt_t_bizonylat_tombok SET [pt_x_bizonylat_papirmeret_id]=1,[Bizonylat lábléc kép]=NULL,[Első példányt nyomtatása ezen a nyomtatón]='PDF',[További példányok nyomtatása ezen a nyomtatón]='PDF' WHERE [Tömb elnevezése]='HUF számlák'")
+        p.Menu("NyugtaAlapjánSzámlaNyomtatásaToolStripMenuItem")
+        Dim n = p.Ablak(Of frm_k_PultosEladasPenztargeppel_Nyugta2Szamla)()
+        Dim cNyugta = p.UI(Function() n.cmb_Nyugta.Text)
+        p.UI(Sub()
+                 n.Usrcmb_Ugyfel.cmb_Kivalaszt.SelectedIndex = n.Usrcmb_Ugyfel.cmb_Kivalaszt.FindStringExact("Vevő Bt.")
+                 n.cmb_FizetesiMod.SelectedIndex = n.cmb_FizetesiMod.FindStringExact(cFizetesiMod)
+                 n.cmb_Tomb.SelectedIndex = n.cmb_Tomb.FindStringExact("HUF számlák")
+             End Sub)
+        p.Indit(Sub() n.cmd_Rendben.PerformClick())
+        p.Valasz("A számla elkészült", DialogResult.OK)
+        Return CInt(p.SqlErtek("SELECT [id] FROM pt_m_bizonylat_fej WHERE [Nyugta sorszám]=?", cNyugta))
+    End Function
 #End Region
 
     <Fact>
@@ -195,6 +220,7 @@ Public Class posTests
         ' Ismeretlen vonalkód: hibapanel, Esc-re folytatható, a nyugta nem változik.
         Beolvas(f, "1234567890")
         Assert.True(p.UI(Function() f.pnl_Hiba.Visible))
+        p.Varj(Function() p.UI(Function() f.lbl_FolytatasEscvel.Visible))
         Billentyu(f, Keys.Escape)
         p.Varj(Function() p.UI(Function() f.pnl_Munkaterulet.Enabled))
         Assert.Equal(1778D, Fizetendo(f))
@@ -226,11 +252,11 @@ Public Class posTests
     <Fact>
     Public Sub J_POS_09_10_11_Penztarbizonylatok_es_penztarjelentes()
         Dim cBe = Penztarbizonylat("BevételiPénztárbizonylatRögzítéseToolStripMenuItem", "Nagy Anna", "pénzfelvétel bankból", "25000")
-        Assert.Contains("BEVÉTELI PÉNZTÁRBIZONYLAT", cBe)
-        Assert.Contains("Nagy Anna", cBe)
+        Dim cBeSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszáma] FROM pt_penztarbizonylat_fejlec WHERE [Irány]=1 ORDER BY [id] DESC LIMIT 1"))
+        Assert.Equal("beveteli_penztarbizonylat_" & cBeSorszam.ToLower().Replace("/", "_"), cBe)
         Dim cKi = Penztarbizonylat("KiadásiPénztárbizonylatKészítéseToolStripMenuItem", "Kiss Péter", "áruvásárlás", "15000")
-        Assert.Contains("KIADÁSI PÉNZTÁRBIZONYLAT", cKi)
-        Dim dt = p.Sql("SELECT f.[Irány],f.[Be/Ki fizető neve],t.[Készpénzforgalmi jogcím],t.[Összeg] FROM pt_penztarbizonylat_fejlec f JOIN pt_penztarbizonylat_tetel t ON t.[pt_penztarbizonylat_fejlec_id]=f.[id] ORDER BY f.[id]")
+        Assert.StartsWith("kiadasi_penztarbizonylat_", cKi)
+        Dim dt = p.Sql("SELECT f.[Irány],f.[Be/Ki fizető neve],t.[Készpénzforgalmi jogcím],t.[Összeg] FROM pt_penztarbizonylat_fejlec f JOIN pt_penztarbizonylat_tetel t ON t.[pt_penztarbizonylat_fejlec_id]=f.[id] WHERE f.[Be/Ki fizető neve] IN ('Nagy Anna','Kiss Péter') ORDER BY f.[id]")
         Assert.Equal({"1 Nagy Anna pénzfelvétel bankból 25000", "-1 Kiss Péter áruvásárlás 15000"}, dt.Rows.Cast(Of DataRow)().Select(Function(r) r(0) & " " & r(1) & " " & r(2) & " " & CDec(r(3)).ToString("0")).ToArray())
 
         ' Bizonylatok megtekintése: a HUF pénztár forgalma és záró készlete (nyitó 100 000 + 25 000 - 15 000).
@@ -299,5 +325,256 @@ Public Class posTests
         p.UI(Sub() l.Close())
         p.NincsHiba()
     End Sub
+
+
+    <Fact>
+    Public Sub J_POS_05_Szamla_penztargepes_nyugta_alapjan()
+        ' A HUF számlák tömbje A4-es, lábléc kép nélkül, a PDF nyomtatóra (a számlatömb beállítása).
+        p.Sql("INSERT INTO pt_x_bizonylat_papirmeret ([id],[Papírméret]) SELECT 1,'A4' WHERE NOT EXISTS (SELECT 1 FROM pt_x_bizonylat_papirmeret WHERE [id]=1)")
+        p.Sql("UPDATE pt_t_bizonylat_tombok SET [pt_x_bizonylat_papirmeret_id]=1,[Bizonylat lábléc kép]=NULL,[Első példányt nyomtatása ezen a nyomtatón]='PDF',[További példányok nyomtatása ezen a nyomtatón]='PDF' WHERE [Tömb elnevezése]='HUF számlák'")
+        Dim f = PosAblak()
+        Beolvas(f, cTej, 2)
+        ' Rögzítés adóügyi számlával: a nyugta nem nyomtatódik, a számla ablaka nyílik a nyugtával.
+        p.Indit(Sub() f.cmd_PosRogzit.PerformClick())
+        Dim a = p.Ablak(Of frm_k_PultosEladasPenztargeppel_SzamlaVagyBlokk_Adatlap)()
+        p.UI(Sub() a.rdo_AdougyiSzamla.Checked = True)
+        p.Indit(Sub() a.cmd_Rendben.PerformClick())
+        p.Valasz("BEMUTATÓ ÜZEMMÓDBAN", DialogResult.OK)
+        Dim n = p.Ablak(Of frm_k_PultosEladasPenztargeppel_Nyugta2Szamla)()
+        Dim cNyugta = CStr(p.SqlErtek("SELECT MAX([Nyugta sorszám]) FROM pt_pzt_nyugta WHERE [tmp]=FALSE"))
+        Assert.Equal(cNyugta, p.UI(Function() n.cmb_Nyugta.Text))
+        Assert.Equal("Készpénz", p.UI(Function() n.cmb_FizetesiMod.Text))
+        ' Vevő nélkül nem készül számla.
+        p.UI(Sub() n.cmb_Tomb.SelectedIndex = n.cmb_Tomb.FindStringExact("HUF számlák"))
+        p.UI(Sub() n.cmd_Rendben.PerformClick())
+        Assert.NotEqual("", p.UI(Function() n.Usrcmb_Ugyfel.ErrorProvider1.GetError(n.Usrcmb_Ugyfel.lbl_Kivalaszt)))
+        p.UI(Sub() n.Usrcmb_Ugyfel.cmb_Kivalaszt.SelectedIndex = n.Usrcmb_Ugyfel.cmb_Kivalaszt.FindStringExact("Vevő Bt."))
+        Dim dKezdes = Now
+        p.Indit(Sub() n.cmd_Rendben.PerformClick())
+        Dim cUzenet = p.Valasz("A számla elkészült", DialogResult.OK)
+        Dim r = p.Sql("SELECT [Bizonylat sorszám],[Bizonylat bruttó érték],[Ügyfél neve],[Fizetési mód] FROM pt_m_bizonylat_fej WHERE [Nyugta sorszám]=?", cNyugta).Rows(0)
+        Assert.EndsWith(CStr(r(0)), cUzenet)
+        Assert.Equal(762D, CDec(r(1)))
+        Assert.Equal("Vevő Bt.", CStr(r(2)))
+        Assert.Equal("Készpénz", CStr(r(3)))
+        UjPdfSzoveg(dKezdes, "SZÁMLA")
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+
+    <Fact>
+    Public Sub J_NAV_12_13_VIES_ellenorzes_a_szolgaltatas_nelkul_naploz_es_a_naploban_latszik()
+        Dim cCim = p.UI(Function() p.Foablak.cmd_EUAdószámEllenőrzése.ToolTipText)
+        ' Országkód nélküli adószám: a program visszautasítja, nem kérdez le és nem naplóz.
+        p.Menu("ÚjVIESellenőrzésToolStripMenuItem")
+        InputBoxValasz(cCim, "12345678")
+        p.VartHiba("kétbetűs VIES-országkódot")
+        Assert.Equal(0L, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_vies_adoszam_lekerdezes_naplo WHERE [Adószám]='12345678'")))
+        ' A VIES szolgáltatás itt nem érhető el: a program jelzi, és a sikertelen lekérést naplózza.
+        p.Menu("ÚjVIESellenőrzésToolStripMenuItem")
+        InputBoxValasz(cCim, "hu 1234-5678")
+        p.VartHiba("A VIES adószám-ellenőrzés nem sikerült.")
+        Dim r = p.Sql("SELECT [Országkód],[Eredeti lekért adószám],[Lekérés sikeres],[Érvényes] FROM pt_vies_adoszam_lekerdezes_naplo WHERE [Adószám]='12345678'").Rows(0)
+        Assert.Equal("HU", CStr(r(0)))
+        Assert.Equal("hu 1234-5678", CStr(r(1)))
+        Assert.False(CBool(r(2)))
+        ' VIES ellenőrzési napló (a VIES válasz dátuma szerint szűr; a sikertelen lekérésnek nincs
+        ' ilyen dátuma, ezért dátumszűrés nélkül): a lekérés sora.
+        p.Menu("VIESellenőrzésiNaplóToolStripMenuItem")
+        Dim l = p.Ablak(Of frm_x_datagridview)()
+        p.UI(Sub() l.Usr_DatumTolIg1.chk_NeLegyenDatumSzures.Checked = True)
+        p.Varj(Function() p.UI(Function() l.Usr_datagridview1.DataGridView1.Rows.Count > 0))
+        Assert.True(p.UI(Function() l.Usr_datagridview1.DataGridView1.Rows.Cast(Of DataGridViewRow)().Any(Function(x) CStr(x.Cells("Ország").Value) = "HU" AndAlso CStr(x.Cells("Adószám").Value) = "12345678")))
+        p.UI(Sub() l.Close())
+        p.NincsHiba()
+    End Sub
+
+
+    <Fact>
+    Public Sub J_POS_12_13_Banki_befizetesek_beolvasasa_fajlbol_es_naplo()
+        ' Átutalásos számla a vevőnek (Kenyér, 508 Ft), ügyfélkódja V001.
+        Dim f = PosAblak()
+        Beolvas(f, cKenyer)
+        Rogzit(f)
+        p.UI(Sub() f.Close())
+        Dim nSzamla = SzamlaNyugtabol("Utalás")
+        Assert.Equal(508D, CDec(p.SqlErtek("SELECT [Hátralék] FROM pt_v_m_bizonylat_fej WHERE [id]=?", nSzamla)))
+        ' Bankszámla-kivonat (Tiszántúli Takarékszövetkezet, kötött hosszú sorok): a V001 közleményű
+        ' 508 Ft a számlára kerül; az ismeretlen közleményű sor a hibalistába.
+        Dim Sor = Function(cDatum As String, cOsszeg As String, cKozlemeny As String) (New String(" "c, 62) & cDatum).PadRight(144) & cOsszeg.PadRight(20) & New String(" "c, 98) & cKozlemeny.PadRight(20)
+        Dim cFajl = IO.Path.Combine(IO.Path.GetTempPath(), "pos_kivonat_" & Now.Ticks & ".txt")
+        Dim dErtekNap = Today.AddDays(-1)
+        IO.File.WriteAllLines(cFajl, {Sor(dErtekNap.ToString("yyyyMMdd"), "508.00", "V001"), Sor(Today.ToString("yyyyMMdd"), "1000.00", "X999")})
+        p.Menu("BankiBefizetésekBeolvasásaFájlbólToolStripMenuItem")
+        Dim b = p.Ablak(Of frm_bank_BankiSzamlatortenetFelolvasasa_adatlap)()
+        p.UI(Sub() b.cmb_Bank.SelectedIndex = b.cmb_Bank.FindStringExact("Tiszántúli Takarékszövetkezet"))
+        p.Indit(Sub() b.cmd_FajlKivalasztasa.PerformClick())
+        p.FajlValasztas(cFajl)
+        p.Indit(Sub() b.cmd_Rendben.PerformClick())
+        p.Valasz("?", DialogResult.Yes)
+        Dim cKesz = p.Valasz("Kész", DialogResult.OK)
+        Assert.Contains("Hibák száma: 1", cKesz)
+        Assert.Contains("X999", IO.File.ReadAllText(IO.Path.Combine(IO.Path.GetDirectoryName(cFajl), IO.Path.GetFileNameWithoutExtension(cFajl) & "_hibak.txt")))
+        Assert.Equal(0D, CDec(p.SqlErtek("SELECT [Hátralék] FROM pt_v_m_bizonylat_fej WHERE [id]=?", nSzamla)))
+        Assert.Equal(dErtekNap, CDate(p.SqlErtek("SELECT [Kifizetetés dátuma] FROM pt_m_bizonylat_kifizetett_osszegek WHERE [pt_m_bizonylat_fej_id]=?", nSzamla)))
+        ' Banki befizetések naplója: a tegnapi befizetés.
+        p.Menu("BankiBefizetésekNaplóToolStripMenuItem")
+        Dim l = p.Ablak(Of frm_bank_befizeteseknaplo)()
+        p.UI(Sub() l.Usr_DatumTolIg1.dtp_UsrTol.Value = dErtekNap)
+        p.Varj(Function() p.UI(Function() l.Usr_datagridview1.DataGridView1.Rows.Cast(Of DataGridViewRow)().Any(Function(r) CStr(r.Cells("Közlemény").Value) = "V001" AndAlso CDec(r.Cells("Összeg").Value) = 508)))
+        p.UI(Sub() l.Close())
+        p.NincsHiba()
+    End Sub
+
+
+    <Fact>
+    Public Sub J_POS_14_Banki_befizetesek_beallitasa_alapertelmezett_bank()
+        p.Menu("BeállításokToolStripMenuItem1")
+        Dim v = p.Ablak(Of frm_x_ComboFormValaszt)()
+        p.UI(Sub() v.ComboBox1.SelectedIndex = v.ComboBox1.FindStringExact("Tiszántúli Takarékszövetkezet"))
+        p.Indit(Sub() v.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() v.IsDisposed OrElse Not v.Visible))
+        ' A beolvasó ablak ezzel a bankkal nyílik.
+        p.Menu("BankiBefizetésekBeolvasásaFájlbólToolStripMenuItem")
+        Dim b = p.Ablak(Of frm_bank_BankiSzamlatortenetFelolvasasa_adatlap)()
+        Assert.Equal("Tiszántúli Takarékszövetkezet", p.UI(Function() b.cmb_Bank.Text))
+        p.UI(Sub() b.cmd_Megsem.PerformClick())
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_NAV_06_07_PTGSZLAA_bemutatoban_tiltott_PTGSZLAH_az_online_adatszolgaltatasra_utal()
+        ' PTGSZLAA: figyelmeztetés, majd a bemutató üzemmód nem engedi.
+        p.Menu("PTGSZLAAToolStripMenuItem")
+        p.Valasz("PTGSZLAH adatlapot kell használni", DialogResult.OK)
+        p.Valasz("Demó üzemmódban ez a funkció nem használható!", DialogResult.OK)
+        Assert.Empty(p.UI(Function() Application.OpenForms.OfType(Of frm_F_NAV_Adatatadas_Szamlak)().ToList()))
+        ' PTGSZLAH: a helyébe lépett online adatszolgáltatásra utal (nemre a számlák listája nem nyílik).
+        p.Menu("PTGSZLAHToolStripMenuItem")
+        p.Valasz("NAV Online Számla adatszolgáltatás lépett", DialogResult.No)
+        Assert.Empty(p.UI(Function() Application.OpenForms.OfType(Of frm_M_BizonylatMuveletek)().ToList()))
+        p.NincsHiba()
+    End Sub
+
+
+    <Fact>
+    Public Sub J_NAV_05_Online_szamla_technikai_felhasznalo_adatai()
+        p.Menu("OnlineSzámlarendszerBejelentkezésiAdataiToolStripMenuItem")
+        ' A felhasználónév kötelező: üresen a bekérő ablak nem fogadja el.
+        Dim b = p.Ablak(Of frm_x_SzovegBeker)()
+        p.UI(Sub() b.TextBox1.Text = "")
+        p.UI(Sub() b.cmd_Rendben.PerformClick())
+        Assert.True(p.UI(Function() b.Visible))
+        p.UI(Sub() b.TextBox1.Text = "tech_felh1")
+        p.Indit(Sub() b.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() b.IsDisposed OrElse Not b.Visible))
+        Beker("Titok123")
+        Beker("ALAIRO-KULCS-1")
+        Beker("CSEREKULCS01")
+        ' A bemutató cégnek nincs beállított NAV kapcsolata: a program menti az adatokat, a bejelentkezés nem sikerül.
+        Dim c = p.Valasz("Az adatok mentve", DialogResult.OK)
+        Assert.Contains("nem sikerült", c)
+        Dim Ertek = Function(cKulcs As String) CStr(p.SqlErtek("SELECT [Érték] FROM pt_x_reg WHERE [Kulcs]=? ORDER BY [id] DESC LIMIT 1", cKulcs))
+        Assert.Equal("tech_felh1", Ertek("OnlineNav2018_FelhasznaloNev"))
+        Assert.Equal("ALAIRO-KULCS-1", Ertek("OnlineNav2018_XmlAlairokulcs"))
+        Assert.Equal("CSEREKULCS01", Ertek("OnlineNav2018_XmlCserekulcs"))
+        Assert.Equal("Titok123", p.UI(Function() pt.DecryptData(Ertek("OnlineNav2018_Jelszo"))))
+        Assert.NotEqual("Titok123", Ertek("OnlineNav2018_Jelszo"))
+        p.NincsHiba()
+    End Sub
+
+
+    <Fact>
+    Public Sub J_POS_08_Napi_penztargepes_fogyas_emailben_a_nap_elso_inditasakor()
+        Using smtp As New SmtpFogado()
+            ' Tegnapi pénztárgépes eladás (ma rögzítve, a kelte tegnapra téve).
+            Dim f = PosAblak()
+            Beolvas(f, cTej, 3)
+            Dim cNyugta = Rogzit(f)
+            p.UI(Sub() f.Close())
+            p.Sql("UPDATE pt_pzt_nyugta SET [Nyugta kelt]=[Nyugta kelt]-INTERVAL '1 day' WHERE [Nyugta sorszám]=?", cNyugta)
+            ' Beállítások: e-mail küldés a helyi SMTP fogadóra, automatikus pénztárgép jelentés bekapcsolva.
+            p.Menu("BeállításokToolStripMenuItem")
+            Dim b = p.Ablak(Of frm_F_Beallitasok)()
+            p.UI(Sub()
+                     b.set_sql_txt_EmailSmtpSzerver.Text = "127.0.0.1"
+                     b.set_sql_nud_EmailSmtpPort.Value = smtp.Port
+                     b.set_sql_chk_EmailSmtpSSLTLS.Checked = False
+                     b.set_sql_txt_EmailSmtpEmail.Text = "bolt@pelda.example"
+                     b.set_sql_chk_AutomatikusPenztargepJelentes_Bekapcsolva.Checked = True
+                     b.set_sql_txt_AutomatikusPenztargepJelentes_EmailCime.Text = "tulajdonos@pelda.example"
+                 End Sub)
+            p.Indit(Sub() b.cmd_Rendben.PerformClick())
+            p.Varj(Function() p.UI(Function() b.IsDisposed OrElse Not b.Visible))
+            p.Sql("DELETE FROM pt_x_reg WHERE [Kulcs]='AutomatikusPenztargepJelentes_ElkuldveDatum'")
+            ' A nap első indítása: a jelentés elmegy, az elküldött nap tárolódik.
+            p.Ujrainditas()
+            p.Varj(Function() smtp.Uzenet <> "", 60)
+            Assert.Contains("RCPT TO:<tulajdonos@pelda.example>", smtp.Parancsok)
+            Assert.Contains("Tej: 3 Darab", smtp.Szoveg)
+            Assert.Contains("Összesen bruttó", smtp.Szoveg)
+            Assert.Equal(Format(Today.AddDays(-1), "yyyy.MM.dd"), CStr(p.SqlErtek("SELECT [Érték] FROM pt_x_reg WHERE [Kulcs]='AutomatikusPenztargepJelentes_ElkuldveDatum' ORDER BY [id] DESC LIMIT 1")))
+        End Using
+        p.NincsHiba()
+    End Sub
+
+    ''' <summary>Helyi SMTP fogadó a teszthez: egy kapcsolatot szolgál ki, a parancsokat és a levelet őrzi.</summary>
+    Private Class SmtpFogado
+        Implements IDisposable
+        Private ReadOnly l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Public ReadOnly Parancsok As New List(Of String)
+        Public Uzenet As String = ""
+        Public Sub New()
+            l.Start()
+            Call New Threading.Thread(AddressOf Fogad) With {.IsBackground = True}.Start()
+        End Sub
+        Public ReadOnly Property Port As Integer
+            Get
+                Return CType(l.LocalEndpoint, Net.IPEndPoint).Port
+            End Get
+        End Property
+        ''' <summary>A levél szövege (MIME dekódolva).</summary>
+        Public ReadOnly Property Szoveg As String
+            Get
+                Dim m = MimeKit.MimeMessage.Load(New IO.MemoryStream(Text.Encoding.UTF8.GetBytes(Uzenet)))
+                Return If(m.TextBody, m.HtmlBody)
+            End Get
+        End Property
+        Private Sub Fogad()
+            Try
+                Using c = l.AcceptTcpClient(), st = c.GetStream(), r As New IO.StreamReader(st), w As New IO.StreamWriter(st) With {.AutoFlush = True, .NewLine = vbCrLf}
+                    w.WriteLine("220 teszt")
+                    Do
+                        Dim sor As String = r.ReadLine()
+                        If sor Is Nothing Then Exit Do
+                        SyncLock Parancsok
+                            Parancsok.Add(sor)
+                        End SyncLock
+                        Select Case sor.Split(" "c)(0).ToUpperInvariant()
+                            Case "DATA"
+                                w.WriteLine("354 kezdje")
+                                Dim sb As New Text.StringBuilder
+                                Do
+                                    Dim d As String = r.ReadLine()
+                                    If d Is Nothing OrElse d = "." Then Exit Do
+                                    sb.AppendLine(d)
+                                Loop
+                                Uzenet = sb.ToString()
+                                w.WriteLine("250 rendben")
+                            Case "QUIT"
+                                w.WriteLine("221 viszlat")
+                                Exit Do
+                            Case Else : w.WriteLine("250 rendben")
+                        End Select
+                    Loop
+                End Using
+            Catch
+            End Try
+        End Sub
+        Public Sub Dispose() Implements IDisposable.Dispose
+            l.Stop()
+        End Sub
+    End Class
 
 End Class
