@@ -872,6 +872,7 @@ Partial Public Class frm_Main
         Dim cCim As String = pt.R(AdóhatóságiEllenőrzésiAdatszolgáltatásToolStripMenuItem.Text)
         Dim dTol As DateTime = New Date(Today.Year, Today.Month, 1).AddMonths(-1), dIg As DateTime = New Date(Today.Year, Today.Month, 1).AddDays(-1)
         If Not pt.DatumBekerese(cCim & vbCrLf & pt_dic.x("Időszak első napja:"), New Date(2000, 1, 1), Today, dTol) Then Exit Sub
+        If dIg < dTol Then dIg = dTol   ' a felkínált utolsó nap nem lehet az első nap előtt
         If Not pt.DatumBekerese(cCim & vbCrLf & pt_dic.x("Időszak utolsó napja:"), dTol, Today, dIg) Then Exit Sub
         Dim fbd As New FolderBrowserDialog
         fbd.Description = cCim

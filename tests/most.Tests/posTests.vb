@@ -519,6 +519,48 @@ Public Class posTests
         p.NincsHiba()
     End Sub
 
+    <Fact>
+    Public Sub J_NAV_08_Adohatosagi_ellenorzesi_adatszolgaltatas_szamlankent_XML()
+        ' A mai nap egy számlája (nyugta alapján, átutalással).
+        Dim f = PosAblak()
+        Beolvas(f, cKenyer, 2)
+        Rogzit(f)
+        p.UI(Sub() f.Close())
+        Dim nSzamla = SzamlaNyugtabol("Utalás")
+        Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nSzamla))
+        Dim nDb = CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_m_bizonylat_fej WHERE [pt_x_bizonylattipus_id]=3 AND [tmp]=FALSE AND [Kelt]>=CURRENT_DATE"))
+        Dim cMappa = IO.Path.Combine(IO.Path.GetTempPath(), "pos_adohatosagi_" & Now.Ticks)
+        IO.Directory.CreateDirectory(cMappa)
+        ' A mappaválasztó a legutóbb használt mappával nyílik.
+        p.UI(Sub() pt.RegWrite("AdohatosagiEllenorzesiAdatszolgaltatas_Mappa", cMappa))
+        p.Menu("AdóhatóságiEllenőrzésiAdatszolgáltatásToolStripMenuItem")
+        For Each cCimke In {"első napja", "utolsó napja"}
+            Dim d = p.Ablak(Of frm_x_DatumBekerese)()
+            Assert.Contains(cCimke, p.UI(Function() d.lbl_Kiir.Text))
+            p.UI(Sub() d.dtp_Datum.Value = Today)
+            p.Indit(Sub() d.cmd_Rendben.PerformClick())
+            p.Varj(Function() p.UI(Function() d.IsDisposed OrElse Not d.Visible))
+        Next
+        ' Mappaválasztó: Rendben a felkínált mappára.
+        Dim m As Form = Nothing
+        p.Varj(Function()
+                   m = p.UI(Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().DeclaringType Is GetType(CommonDialog)))
+                   Return m IsNot Nothing
+               End Function)
+        Threading.Thread.Sleep(300)
+        p.Indit(Sub() Gombok(m).First(Function(x) x.DialogResult = DialogResult.OK OrElse x.Text.Replace("&", "") = "OK").PerformClick())
+        Dim c = p.Valasz("Elkészült XML fájlok száma", DialogResult.OK)
+        Assert.Contains(": " & nDb & " / " & nDb, c)
+        Dim aXml = IO.Directory.GetFiles(cMappa, "*.xml")
+        Assert.Equal(CInt(nDb), aXml.Length)
+        Assert.Contains(aXml.Select(Function(x) IO.File.ReadAllText(x)), Function(x) x.Contains(cSorszam) AndAlso x.Contains("Vevő Bt."))
+        p.NincsHiba()
+    End Sub
+
+    Private Shared Function Gombok(c As Control) As IEnumerable(Of Button)
+        Return c.Controls.OfType(Of Button)().Concat(c.Controls.Cast(Of Control)().SelectMany(Function(x) Gombok(x)))
+    End Function
+
     ''' <summary>Helyi SMTP fogadó a teszthez: egy kapcsolatot szolgál ki, a parancsokat és a levelet őrzi.</summary>
     Private Class SmtpFogado
         Implements IDisposable
