@@ -299,7 +299,9 @@ Public Class frm_t_Torzskarbantarto_Adatlap
             If TypeOf c Is usr_ComboKeresovel Then
                 If CType(c, usr_ComboKeresovel).NincsKivalasztva Then LapraLep(c) : Return True
             ElseIf TypeOf c Is ComboBox Then
-                If IIf(pt.Strim(k_mind(i).cComboBox_SqlIdCel) <> "", CType(c, ComboBox).SelectedIndex < 0, pt.Strim(c.Text) = "") Then Return Hiba(c, "Kötelező adat hiányzik.")
+                Dim cmb As ComboBox = c
+                ' Monón a beírt, listában nem szereplő szöveg nem törli a kiválasztást: az is hiányzó választás.
+                If IIf(pt.Strim(k_mind(i).cComboBox_SqlIdCel) <> "", cmb.SelectedIndex < 0 OrElse (cmb.DropDownStyle <> ComboBoxStyle.DropDownList AndAlso cmb.FindStringExact(cmb.Text) < 0), pt.Strim(c.Text) = "") Then Return Hiba(c, "Kötelező adat hiányzik.")
             ElseIf TypeOf c Is usr_CimAdat Then
                 Dim ca As usr_CimAdat = c
                 If pt.Strim(ca.txt_Orszag.Text) = "" Or pt.Strim(ca.txt_Iranyitoszam.Text) = "" Or pt.Strim(ca.txt_Telepules.Text) = "" Or pt.Strim(ca.txt_Cim.Text) = "" Then Return Hiba(c, "Kötelező adat hiányzik.")
@@ -405,10 +407,12 @@ Public Class frm_t_Torzskarbantarto_Adatlap
             lOk = pt.SQL.lTransactionActive
         End If
         If lOk And cSqlTableName = "pt_v_t_tetel" And Not lCsoportosModositas Then lOk = KeresztreferenciakMentese(nLastInsertedId)
-        ' Az "Alapértelmezett" jelölés egyszerre csak egy rekordon lehet.
+        ' Az "Alapértelmezett" jelölés egyszerre csak egy rekordon lehet (bizonylattípusonként külön, ahol a tábla típushoz kötött).
         Dim nAlap As Integer = MezoIndex("Alapértelmezett")
         If lOk And nAlap >= 0 And Not lCsoportosModositas AndAlso dtTabla.Columns.Contains("Alapértelmezett") AndAlso TypeOf InputElem(nAlap) Is CheckBox AndAlso CType(InputElem(nAlap), CheckBox).Checked Then
-            lOk = pt.SQL.Add2TransactionP("UPDATE " & cTabla & " SET [Alapértelmezett]=FALSE WHERE [id]<>?", {nLastInsertedId}, -1, -1, True, "id")
+            Dim lTipusonkent As Boolean = dtTabla.Columns.Contains("pt_x_bizonylattipus_id")
+            lOk = pt.SQL.Add2TransactionP("UPDATE " & cTabla & " SET [Alapértelmezett]=FALSE WHERE [id]<>?" & IIf(lTipusonkent, " AND [pt_x_bizonylattipus_id]=(SELECT [pt_x_bizonylattipus_id] FROM " & cTabla & " WHERE [id]=?)", ""),
+                                          IIf(lTipusonkent, New Object() {nLastInsertedId, nLastInsertedId}, New Object() {nLastInsertedId}), -1, -1, True, "id")
         End If
         If lOk And cTabla = "pt_t_tetel" Then pt.ArtortenetRekordokAktualizalasa(aIdk)
 

@@ -92,7 +92,7 @@ Public Class mdTests
                  Dim r = g.Rows.Cast(Of DataGridViewRow)().FirstOrDefault(Function(x) CStr(x.Cells(cOszlop).Value) = cErtek)
                  Assert.True(r IsNot Nothing, "Nincs ilyen sor: " & cErtek & " (" & String.Join(",", g.Rows.Cast(Of DataGridViewRow)().Select(Function(x) CStr(x.Cells(cOszlop).Value))) & ")")
                  g.ClearSelection()
-                 g.CurrentCell = r.Cells(cOszlop)
+                 g.CurrentCell = If(r.Cells(cOszlop).Visible, r.Cells(cOszlop), r.Cells.Cast(Of DataGridViewCell)().First(Function(x) x.Visible))
                  r.Selected = True
              End Sub)
     End Sub
@@ -126,7 +126,7 @@ Public Class mdTests
         Dim a = Adatlap(f)
         Assert.Contains("Kötelező adat hiányzik", Rendben(a))
         p.UI(Sub() a.cmd_Megsem.PerformClick())
-        Dim dt = p.Sql("SELECT [Tétel csoport],[Rendezési sorrend],[Aktív] FROM pt_t_tetel_csoport ORDER BY [Rendezési sorrend]")
+        Dim dt = p.Sql("SELECT [Tétel csoport],[Rendezési sorrend],[Aktív] FROM pt_t_tetel_csoport WHERE [Tétel csoport] IN ('Munkadíjak','Alkatrészek') ORDER BY [Rendezési sorrend]")
         Assert.Equal("Munkadíjak|1|False;Alkatrészek|2|True", String.Join(";", dt.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray))))
         Bezar(f)
         p.NincsHiba()
@@ -320,6 +320,178 @@ Public Class mdTests
         Dim r = p.Sql("SELECT [Rögzített eladási árfolyam],[Rögzített vételi árfolyam] FROM pt_t_rogzitett_arfolyam WHERE [Pénznem]='EUR'").Rows.Cast(Of DataRow).Single()
         Assert.Equal({400.5D, 390.25D}, {CDec(r(0)), CDec(r(1))})
         Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_08_Bizonylat_tombok_modositasa_uj_valtozatot_hoz_letre()
+        Dim f = Torzs("BizonylatTömbökToolStripMenuItem")
+        Felvisz(f, "Bizonylattípus megnevezése", "Számla", "Tömb elnevezése", "Export számlák", "Pénznem", "USD", "Első bizonylat sorszáma", 100, "Sorszám előtti egyéb karakterek", "EX-")
+        Dim a = Adatlap(f)
+        Kitolt(a, "Bizonylattípus megnevezése", "Számla", "Tömb elnevezése", "Üres pénznem")
+        Assert.Contains("Kötelező adat hiányzik", Rendben(a))
+        p.UI(Sub() a.cmd_Megsem.PerformClick())
+        Dim nId = CInt(p.SqlErtek("SELECT [id] FROM pt_t_bizonylat_tombok WHERE [Tömb elnevezése]='Export számlák'"))
+        Assert.Equal(nId, CInt(p.SqlErtek("SELECT [eid] FROM pt_t_bizonylat_tombok WHERE [id]=?", nId)))
+        ' A díjbekérő tömb kikapcsolása: új változat (azonos eid), a régi Módosítva jelet kap, a táblázatban csak az új látszik.
+        Dim nDijbekero = CInt(p.SqlErtek("SELECT [id] FROM pt_t_bizonylat_tombok WHERE [pt_x_bizonylattipus_id]=1 AND NOT [Módosítva]"))
+        Kijelol(f, "id", CStr(nDijbekero))
+        a = Adatlap(f, True)
+        Kitolt(a, "Aktív", False)
+        Assert.Equal("", Rendben(a))
+        Assert.Equal("True|True;False|False", String.Join(";", p.Sql("SELECT [Módosítva],[Aktív] FROM pt_t_bizonylat_tombok WHERE [eid]=? ORDER BY [id]", nDijbekero).Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray))))
+        p.Varj(Function() Not Oszlop(f, "id").Contains(CStr(nDijbekero)))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_09_Bizonylat_tombok_engedelyei()
+        Dim f = Torzs("BizonylatTömbökEngedélyeiToolStripMenuItem")
+        Felvisz(f, "Felhasználó csoport elnevezése", "Rendszergazdák", "Tömb elnevezése", "HUF számlák (HUF)")
+        Assert.Equal("HUF számlák", p.SqlErtek("SELECT t.[Tömb elnevezése] FROM pt_t_bizonylat_tombok_engedelyek e JOIN pt_t_bizonylat_tombok t ON t.[id]=e.[pt_t_bizonylat_tombok_id] WHERE e.[pt_t_felhasznalocsoportok_id]=1"))
+        Assert.Equal({"HUF számlák"}, Oszlop(f, "Tömb elnevezése"))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_10_Bizonylatzaro_szovegek_alapertelmezett_bizonylattipusonkent()
+        Dim f = Torzs("BizonylatzáróSzövegekToolStripMenuItem")
+        Felvisz(f, "Bizonylattípus megnevezése", "Számla", "Bizonylatzáró szöveg megnevezése", "Köszönet", "Szöveg", "Köszönjük a vásárlást!", "Alapértelmezett", True)
+        Felvisz(f, "Bizonylattípus megnevezése", "Árajánlat", "Bizonylatzáró szöveg megnevezése", "Érvényesség", "Szöveg", "Az ajánlat 30 napig érvényes.", "Alapértelmezett", True)
+        Dim a = Adatlap(f)
+        Kitolt(a, "Bizonylattípus megnevezése", "Számla", "Bizonylatzáró szöveg megnevezése", "Üres")
+        Assert.Contains("Kötelező adat hiányzik", Rendben(a))
+        p.UI(Sub() a.cmd_Megsem.PerformClick())
+        Assert.Equal("Köszönjük a vásárlást!", p.SqlErtek("SELECT [Szöveg] FROM pt_t_bizonylatzaroszovegek WHERE [pt_x_bizonylattipus_id]=3 AND [Alapértelmezett]"))
+        Assert.Equal("Az ajánlat 30 napig érvényes.", p.SqlErtek("SELECT [Szöveg] FROM pt_t_bizonylatzaroszovegek WHERE [pt_x_bizonylattipus_id]=4 AND [Alapértelmezett]"))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_11_Bizonylatkisero_szovegek_emailben()
+        Dim f = Torzs("BzonylatkísárőSzövegekEmailbenToolStripMenuItem")
+        Felvisz(f, "Bizonylattípus megnevezése", "Számla", "Bizonylatkísérő szöveg megnevezése", "Utalásos", "Fizetési mód", "Utalás", "Tárgy", "Számla", "Szöveg", "Csatolva küldjük számlánkat.", "Alapértelmezett", True)
+        Dim a = Adatlap(f)
+        Kitolt(a, "Bizonylattípus megnevezése", "Számla", "Bizonylatkísérő szöveg megnevezése", "Tárgy nélkül", "Szöveg", "x")
+        Assert.Contains("Kötelező adat hiányzik", Rendben(a))
+        p.UI(Sub() a.cmd_Megsem.PerformClick())
+        Assert.Equal("Számla|Csatolva küldjük számlánkat.|Utalás|True", String.Join("|", p.Sql("SELECT [Tárgy],[Szöveg],[Fizetési mód],[Alapértelmezett] FROM pt_v_t_bizonylatkiseroszovegek WHERE [pt_x_bizonylattipus_id]=3").Rows(0).ItemArray))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_13_Felhasznalok_uj_felhasznalo_kezdo_jelszava()
+        Dim f = Torzs("FelhasználókToolStripMenuItem")
+        Felvisz(f, "Név", "Kovács Anna", "Bejelentkező név", "kanna", "Felhasználó csoport elnevezése", "Rendszergazdák", "Email", "anna@example.com", "Beszerzési árak elrejtése", True)
+        Dim a = Adatlap(f)
+        Kitolt(a, "Név", "Másik Anna", "Bejelentkező név", "kanna", "Felhasználó csoport elnevezése", "Rendszergazdák")
+        Assert.Contains("Egyedi értéket vár", Rendben(a))
+        p.UI(Sub() a.cmd_Megsem.PerformClick())
+        Dim r = p.Sql("SELECT [Jelszó],[Beszerzési árak elrejtése],[Aktív],[pt_t_felhasznalocsoportok_id] FROM pt_t_felhasznalo WHERE [Bejelentkező név]='kanna'").Rows.Cast(Of DataRow).Single()
+        Assert.Equal(pt.EncryptData("1234"), CStr(r(0)))
+        Assert.Equal("True|True|1", String.Join("|", r.ItemArray.Skip(1)))
+        ' Általános beállítás: az 1234 jelszó tiltása.
+        p.Indit(Sub() f.cmd_Extra2.PerformClick())
+        Dim b = p.Ablak(Of frm_t_Torzskarbantarto_FelhasznalokAltalanosBeallitasai_Adatlap)()
+        p.UI(Sub() b.chk_1234JelszoTiltasa.Checked = True)
+        p.UI(Sub() b.cmd_Rendben.PerformClick())
+        Assert.Equal("1", p.UI(Function() CStr(pt.RegRead_AB("1234_JelszoTiltasa", "0", True, 0))))
+        p.UI(Sub() pt.RegWrite_AB("1234_JelszoTiltasa", "0", True, 0))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_17_Raktarak_engedelyei()
+        Dim f = Torzs("RaktárakEngedélyeiToolStripMenuItem")
+        Dim cRaktar = CStr(p.SqlErtek("SELECT [Raktár elnevezése] FROM pt_t_raktarak ORDER BY [id] LIMIT 1"))
+        Felvisz(f, "Raktár elnevezése", cRaktar, "Felhasználó csoport elnevezése", "Rendszergazdák")
+        Assert.Equal(1L, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_v_t_raktarak_engedelyek WHERE [Raktár elnevezése]=? AND [pt_t_felhasznalocsoportok_id]=1", cRaktar)))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_18_Raktar_polchelyek()
+        Dim f = Torzs("RaktárPolchelyekToolStripMenuItem")
+        Dim cRaktar = CStr(p.SqlErtek("SELECT [Raktár elnevezése] FROM pt_t_raktarak ORDER BY [id] LIMIT 1"))
+        Felvisz(f, "Raktár elnevezése", cRaktar, "Polchely", "A-01-03")
+        Felvisz(f, "Raktár elnevezése", cRaktar, "Polchely", "B-02-01")
+        Dim a = Adatlap(f)
+        Kitolt(a, "Raktár elnevezése", cRaktar)
+        Assert.Contains("Kötelező adat hiányzik", Rendben(a))
+        p.UI(Sub() a.cmd_Megsem.PerformClick())
+        Assert.Equal({"A-01-03", "B-02-01"}, Oszlop(f, "Polchely").OrderBy(Function(x) x))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_22_Arkategoria_es_tetelcsoport_arres()
+        p.Sql("INSERT INTO pt_t_tetel_csoport ([Tétel csoport],[Aktív]) VALUES ('Árrés csoport 1',TRUE),('Árrés csoport 2',TRUE)")
+        p.Sql("INSERT INTO pt_t_arkategoria_csoport ([Árkategória],[Pénznem],[Aktív],[Súly a megjelenítéshez]) VALUES ('Árrés nagyker','HUF',TRUE,1),('Árrés kisker','HUF',TRUE,2)")
+        Dim f = Torzs("ÁrkategóriaÉsTételcsoportÁrrésToolStripMenuItem")
+        Felvisz(f, "Tétel csoport", "Árrés csoport 1", "Árkategória", "Árrés nagyker", "Árrés százalék", 15)
+        ' Minden tételcsoportra azonos árrés a kisker árkategóriában.
+        p.Indit(Sub() f.cmd_Extra2.PerformClick())
+        Dim o = p.Ablak(Of frm_t_torzskarbantarto_azonosarresfelrogziteseosszestetelcsoportra)()
+        p.UI(Sub()
+                 o.cmb_Arkategoria.SelectedIndex = o.cmb_Arkategoria.FindStringExact("Árrés kisker")
+                 o.nud_ArresSzazalek.Value = 25
+             End Sub)
+        p.UI(Sub() o.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() o.IsDisposed OrElse Not o.Visible))
+        Assert.Equal("Árrés csoport 1|Árrés kisker|25.00;Árrés csoport 1|Árrés nagyker|15.00;Árrés csoport 2|Árrés kisker|25.00",
+                     String.Join(";", p.Sql("SELECT [Tétel csoport],[Árkategória],[Árrés százalék] FROM pt_v_t_tetel_csoport_es_pt_t_arkategoria_csoport_arres WHERE [Tétel csoport] LIKE 'Árrés%' ORDER BY 1,2").Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray))).Replace(",", "."))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_24_Ugyfel_kedvezmenyek_tetelcsoportokra()
+        p.Sql("INSERT INTO pt_t_tetel_csoport ([Tétel csoport],[Aktív]) VALUES ('Kedvezmény csoport',TRUE)")
+        p.Sql("INSERT INTO pt_t_ugyfel ([Számlázási név]) VALUES ('Kedvezményes Bt.'),('Másik Kft.')")
+        Dim cUgyfel = "Kedvezményes Bt."
+        Dim f = Torzs("ÜgyfélKedvezményekTételÉsSzolgáltatásCsoportokraToolStripMenuItem")
+        Felvisz(f, "Számlázási név", cUgyfel, "Tétel csoport", "Kedvezmény csoport", "Kedvezmény", 12.5)
+        Dim a = Adatlap(f)
+        Kitolt(a, "Számlázási név", "Nincs ilyen ügyfél", "Tétel csoport", "Kedvezmény csoport", "Kedvezmény", -5)
+        Assert.Contains("Kötelező adat hiányzik", Rendben(a))
+        p.UI(Sub() a.cmd_Megsem.PerformClick())
+        Assert.Equal(12.5D, CDec(p.SqlErtek("SELECT [Kedvezmény] FROM pt_v_t_ugyfel_tetelcsoport_kedvezmeny WHERE [Számlázási név]=? AND [Tétel csoport]='Kedvezmény csoport'", cUgyfel)))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_32_ADR_UN_szamok_osztalyok_kategoriak()
+        Dim f = Torzs("UNSzámokToolStripMenuItem")
+        Felvisz(f, "UN-szám", "1203", "UN szerinti megnevezés", "Benzin", "UN osztály", "3", "Szállítási kategória", "2", "Szorzó", 3)
+        Felvisz(f, "UN-szám", "1202", "UN szerinti megnevezés", "Gázolaj", "UN osztály", "3", "Szállítási kategória", "3", "Szorzó", 1)
+        Dim a = Adatlap(f)
+        Kitolt(a, "UN-szám", "1203", "UN szerinti megnevezés", "Benzin", "UN osztály", "3", "Szállítási kategória", "2")
+        Assert.Contains("Egyedi értéket vár", Rendben(a))
+        p.UI(Sub() a.cmd_Megsem.PerformClick())
+        Bezar(f)
+        p.Menu("UNSzerintiOsztályokToolStripMenuItem")
+        Dim o = p.Ablak(Of frm_x_datagridview)()
+        Assert.Equal("2", p.UI(Function() CStr(o.Usr_datagridview1.DataGridView1.Rows(0).Cells("UN számok száma").Value)))
+        Bezar(o)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_33_ADR_fuvarokmany_szovege()
+        p.Menu("ADRFufarokmányraNyomtatandóSzövegToolStripMenuItem")
+        Dim b = p.Ablak(Of frm_x_SzovegBeker)()
+        p.UI(Sub() b.TextBox1.Text = "Szállítás az ADR 1.1.3.6 szerint")
+        p.UI(Sub() b.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() b.IsDisposed OrElse Not b.Visible))
+        Assert.Equal("Szállítás az ADR 1.1.3.6 szerint", p.UI(Function() CStr(pt.RegRead_AB("ADR_fuvarokmany_szovege", "", True, 0))))
         p.NincsHiba()
     End Sub
 
