@@ -34,6 +34,17 @@ Public Class frm_t_Torzskarbantarto_Adatlap
         Return -1
     End Function
 
+    ''' <summary>
+    ''' A választó azonosítójának célmezője. A hívók egy FormInputElem-et töltenek újra mezőről mezőre, így
+    ''' egy későbbi választó a korábbi célmezőjét is örökölheti (pl. a tételtörzs Pénznem mezője, amelynek
+    ''' listája azonosító nélküli): a cél csak a lista saját táblájának azonosítója lehet, különben a szöveg mentődik.
+    ''' </summary>
+    Private Function IdCel(i As Integer) As String
+        Dim cIdMezo As String = pt.Strim(k_mind(i).cComboBox_SqlIdCel)
+        If cIdMezo = "" OrElse pt.Strim(k_mind(i).cComboBox_SqlCommand) = "" Then Return cIdMezo
+        Return IIf(cIdMezo.EndsWith(pt.SQL.TablaNeve(k_mind(i).cComboBox_SqlCommand) & "_id"), cIdMezo, "")
+    End Function
+
     Private Sub frm_t_Torzskarbantarto_Adatlap_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ErrorProvider1.Clear()
         If IsNothing(k_mind) Then Exit Sub
@@ -102,7 +113,7 @@ Public Class frm_t_Torzskarbantarto_Adatlap
         If IsNothing(c) Then Exit Sub
         Dim r As DataRow = dt.Rows(0)
         Dim cMezo As String = k_mind(i).cText
-        Dim cIdMezo As String = pt.Strim(k_mind(i).cComboBox_SqlIdCel)
+        Dim cIdMezo As String = IdCel(i)
 
         If TypeOf c Is usr_CimAdat Then
             Dim ca As usr_CimAdat = c
@@ -237,7 +248,7 @@ Public Class frm_t_Torzskarbantarto_Adatlap
     Private Function MezoErtekei(i As Integer, c As Control) As List(Of Object())
         Dim l As New List(Of Object())
         Dim cMezo As String = k_mind(i).cText
-        Dim cIdMezo As String = pt.Strim(k_mind(i).cComboBox_SqlIdCel)
+        Dim cIdMezo As String = IdCel(i)
         If TypeOf c Is usr_CimAdat Then
             Dim ca As usr_CimAdat = c
             l.Add({cMezo & " ország", pt.Strim(ca.txt_Orszag.Text)})
@@ -301,7 +312,7 @@ Public Class frm_t_Torzskarbantarto_Adatlap
             ElseIf TypeOf c Is ComboBox Then
                 Dim cmb As ComboBox = c
                 ' Monón a beírt, listában nem szereplő szöveg nem törli a kiválasztást: az is hiányzó választás.
-                If IIf(pt.Strim(k_mind(i).cComboBox_SqlIdCel) <> "", cmb.SelectedIndex < 0 OrElse (cmb.DropDownStyle <> ComboBoxStyle.DropDownList AndAlso cmb.FindStringExact(cmb.Text) < 0), pt.Strim(c.Text) = "") Then Return Hiba(c, "Kötelező adat hiányzik.")
+                If IIf(IdCel(i) <> "", cmb.SelectedIndex < 0 OrElse (cmb.DropDownStyle <> ComboBoxStyle.DropDownList AndAlso cmb.FindStringExact(cmb.Text) < 0), pt.Strim(c.Text) = "") Then Return Hiba(c, "Kötelező adat hiányzik.")
             ElseIf TypeOf c Is usr_CimAdat Then
                 Dim ca As usr_CimAdat = c
                 If pt.Strim(ca.txt_Orszag.Text) = "" Or pt.Strim(ca.txt_Iranyitoszam.Text) = "" Or pt.Strim(ca.txt_Telepules.Text) = "" Or pt.Strim(ca.txt_Cim.Text) = "" Then Return Hiba(c, "Kötelező adat hiányzik.")

@@ -103,6 +103,29 @@ Public Class mdTests
 #End Region
 
     <Fact>
+    Public Sub J_MD_01_Tetelek_felvitele_modositasa_brutto_ar_szamitassal()
+        p.Sql("INSERT INTO pt_t_tetel_csoport ([Tétel csoport],[Aktív]) VALUES ('Csavarok',TRUE)")
+        Dim f = Torzs("TételekÉsSzolgáltatásokToolStripMenuItem")
+        Felvisz(f, "Tétel csoport", "Csavarok", "Megnevezés", "Csavar M6", "Pénznem", "HUF", "ÁFA neve", "27%", "Eladási nettó egységár", 100)
+        Felvisz(f, "Tétel csoport", "Csavarok", "Megnevezés", "Szerelési díj", "Szolgáltatás", True, "Pénznem", "HUF", "ÁFA neve", "27%", "Eladási nettó egységár", 5000)
+        ' Ugyanaz a megnevezés másodszor nem vihető fel.
+        Dim a = Adatlap(f)
+        Kitolt(a, "Megnevezés", "Csavar M6", "Pénznem", "HUF")
+        Assert.Contains("Egyedi értéket vár", Rendben(a))
+        p.UI(Sub() a.cmd_Megsem.PerformClick())
+        ' Módosítás: a bruttó árból a nettó számolódik.
+        Kijelol(f, "Megnevezés", "Csavar M6")
+        a = Adatlap(f, True)
+        Kitolt(a, "Eladási bruttó egységár", 254)
+        Assert.Equal("", Rendben(a))
+        Assert.Equal("Csavar M6|HUF|200.0000|254.0000|False;Szerelési díj|HUF|5000.0000|6350.0000|True",
+                     String.Join(";", p.Sql("SELECT t.[Megnevezés],t.[Pénznem],t.[Eladási nettó egységár],t.[Eladási bruttó egységár],t.[Szolgáltatás] FROM pt_t_tetel t JOIN pt_t_tetel_csoport c ON c.[id]=t.[pt_t_tetel_csoport_id] WHERE c.[Tétel csoport]='Csavarok' ORDER BY 1").Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray))).Replace(",", "."))
+        p.Varj(Function() Oszlop(f, "Megnevezés").Contains("Szerelési díj"))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
     Public Sub J_MD_03_Gyartmany_felvitele_egyedi_erteket_var()
         Dim f = Torzs("GyártmányToolStripMenuItem")
         Felvisz(f, "Gyártmány", "Bosch")
