@@ -7,13 +7,16 @@
 Public Class frm_t_TelelTorzs_ArkategoriaArak_SzorzasAdatlap
 
     Public grd As usr_datagridview
+    ' A megnyitáskor kijelölt tételek: a hívó nem modálisan nyit, és utána frissíti a rácsot, ami a kijelölést törli.
+    Private aTetelIdk() As Integer = {}
 
     Private Sub frm_t_TelelTorzs_ArkategoriaArak_SzorzasAdatlap_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         TabPage1.Text = Me.Text
         Dim cSql As String = "SELECT [Árkategória] || ' (' || [Pénznem] || ')',[id] FROM pt_t_arkategoria_csoport WHERE [Aktív]=TRUE ORDER BY [Súly a megjelenítéshez]"
         pt.SQL.Sql2ComboBox(cSql, cmb_Arkategoria, "", False, "", "Összes")
         pt.SQL.Sql2ComboBox(cSql, cmb_Forras, Nothing, True, "", "Alap eladási nettó egységár")
-        lbl_Kijelolve.Text = pt_dic.x("Kijelölt tételek száma:") & " " & grd.DataGridView1.SelectedRows.Count
+        aTetelIdk = grd.GetIDFromAllSelectedRows("id")
+        lbl_Kijelolve.Text = pt_dic.x("Kijelölt tételek száma:") & " " & aTetelIdk.Length
     End Sub
 
     Private Sub cmd_Rendben_Click(sender As Object, e As EventArgs) Handles cmd_Rendben.Click
@@ -38,8 +41,7 @@ Public Class frm_t_TelelTorzs_ArkategoriaArak_SzorzasAdatlap
 
         pt.Dolgozom(Me, True)
         pt.SQL.BeginTransaction(Me.Text, IsolationLevel.ReadCommitted, Nothing)
-        For i As Integer = 0 To grd.DataGridView1.SelectedRows.Count - 1
-            Dim nTetel As Integer = grd.GetIDFromSelectedRows(i, "id")
+        For Each nTetel As Integer In aTetelIdk
             Dim dt As DataTable
             If nForras = 0 Then
                 dt = pt.SQL.Sql2DataTableTranzakciobanP("SELECT [Eladási nettó egységár],[Pénznem] FROM pt_t_tetel WHERE [id]=? LIMIT 1", {nTetel})

@@ -82,13 +82,21 @@ Public Class mdTests
 
     ' A táblázat sorai: az adott oszlop értékei.
     Private Function Oszlop(f As frm_t_Torzskarbantarto, cOszlop As String) As List(Of String)
-        Return p.UI(Function() f.Usr_datagridview1.DataGridView1.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(cOszlop).FormattedValue)).ToList())
+        Return Oszlop(f.Usr_datagridview1, cOszlop)
+    End Function
+
+    Private Function Oszlop(u As usr_datagridview, cOszlop As String) As List(Of String)
+        Return p.UI(Function() u.DataGridView1.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(cOszlop).FormattedValue)).ToList())
     End Function
 
     ' A táblázat sorának kijelölése az oszlop értéke szerint.
     Private Sub Kijelol(f As frm_t_Torzskarbantarto, cOszlop As String, cErtek As String)
+        Kijelol(f.Usr_datagridview1, cOszlop, cErtek)
+    End Sub
+
+    Private Sub Kijelol(u As usr_datagridview, cOszlop As String, cErtek As String)
         p.UI(Sub()
-                 Dim g = f.Usr_datagridview1.DataGridView1
+                 Dim g = u.DataGridView1
                  Dim r = g.Rows.Cast(Of DataGridViewRow)().FirstOrDefault(Function(x) CStr(x.Cells(cOszlop).Value) = cErtek)
                  Assert.True(r IsNot Nothing, "Nincs ilyen sor: " & cErtek & " (" & String.Join(",", g.Rows.Cast(Of DataGridViewRow)().Select(Function(x) CStr(x.Cells(cOszlop).Value))) & ")")
                  g.ClearSelection()
@@ -449,6 +457,46 @@ Public Class mdTests
         Assert.Contains("Kötelező adat hiányzik", Rendben(a))
         p.UI(Sub() a.cmd_Megsem.PerformClick())
         Assert.Equal({"A-01-03", "B-02-01"}, Oszlop(f, "Polchely").OrderBy(Function(x) x))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_21_Tetelek_arkategoria_arai_es_arszorzo()
+        p.Sql("INSERT INTO pt_t_arkategoria_csoport ([Árkategória],[Pénznem],[Aktív],[Súly a megjelenítéshez]) VALUES ('Viszonteladó','HUF',TRUE,1),('Export ár','HUF',TRUE,2)")
+        p.Sql("INSERT INTO pt_t_tetel ([Megnevezés],[Pénznem],[Eladási nettó egységár],[Aktív]) VALUES ('Ütvefúró','HUF',1000,TRUE),('Fúrószár','HUF',0,TRUE)")
+        Dim nViszont = CInt(p.SqlErtek("SELECT [id] FROM pt_t_arkategoria_csoport WHERE [Árkategória]='Viszonteladó'"))
+        Dim nExport = CInt(p.SqlErtek("SELECT [id] FROM pt_t_arkategoria_csoport WHERE [Árkategória]='Export ár'"))
+        p.Menu("TételekÁrkategóriaÁraiToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_t_TelelTorzs_ArkategoriaArak)()
+        p.Varj(Function() Oszlop(f.Usr_datagridview1, "Megnevezés").Contains("Ütvefúró"))
+        ' Ár adatlap: a viszonteladói ár.
+        Kijelol(f.Usr_datagridview1, "Megnevezés", "Ütvefúró")
+        p.Indit(Sub() f.cmd_Modositas.PerformClick())
+        Dim a = p.Ablak(Of frm_t_TelelTorzs_ArkategoriaArak_Adatlap)()
+        p.UI(Sub() CType(a.Controls.Find("nud_Arkategoria_" & nViszont, True).Single(), NumericUpDown).Value = 850)
+        p.UI(Sub() a.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() a.IsDisposed OrElse Not a.Visible))
+        p.Varj(Function() Oszlop(f.Usr_datagridview1, "Viszonteladó HUF").Any(Function(x) x.Trim() = "850.00"))
+        ' Árszorzó: az export ár az alapár 1,2-szerese; a forrás és a cél nem lehet azonos; a 0 alapárú tétel kimarad.
+        p.UI(Sub()
+                 For Each r As DataGridViewRow In f.Usr_datagridview1.DataGridView1.Rows
+                     r.Selected = {"Ütvefúró", "Fúrószár"}.Contains(CStr(r.Cells("Megnevezés").Value))
+                 Next
+             End Sub)
+        p.Indit(Sub() f.Button1.PerformClick())
+        Dim sz = p.Ablak(Of frm_t_TelelTorzs_ArkategoriaArak_SzorzasAdatlap)()
+        p.UI(Sub()
+                 sz.cmb_Arkategoria.SelectedValue = nExport
+                 sz.cmb_Forras.SelectedValue = nExport
+                 sz.nud_Szorzo.Value = 1.2D
+                 sz.cmd_Rendben.PerformClick()
+             End Sub)
+        Assert.Contains("nem lehet azonos", p.UI(Function() sz.ErrorProvider1.GetError(sz.cmb_Forras)))
+        p.UI(Sub() sz.cmb_Forras.SelectedIndex = 0)
+        p.Indit(Sub() sz.cmd_Rendben.PerformClick())
+        Assert.Contains("Kihagyott tételek", p.Valasz("Rögzített árak száma: 1", DialogResult.OK))
+        Assert.Equal("850.0000|1200.0000", String.Join("|", p.Sql("SELECT a.[Eladási nettó egységár] FROM pt_t_tetel_arkategoria_csoport a JOIN pt_t_tetel t ON t.[id]=a.[pt_t_tetel_id] WHERE t.[Megnevezés]='Ütvefúró' ORDER BY a.[pt_t_arkategoria_csoport_id]").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)))).Replace(",", "."))
         Bezar(f)
         p.NincsHiba()
     End Sub
