@@ -523,6 +523,40 @@ Public Class mdTests
     End Sub
 
     <Fact>
+    Public Sub J_MD_23_Ugyfel_egyedi_arak()
+        p.Sql("INSERT INTO pt_t_ugyfel ([Számlázási név],[Ügyfélkód]) VALUES ('Egyedi Ár Kft.','EA1')")
+        p.Sql("INSERT INTO pt_t_tetel ([Megnevezés],[Pénznem],[Eladási nettó egységár],[Eladási bruttó egységár],[Aktív],[pt_t_afakulcs_id]) SELECT 'Sarokcsiszoló','HUF',20000,25400,TRUE,[id] FROM pt_t_afakulcs WHERE [ÁFA kulcs]=27 LIMIT 1")
+        Dim nUgyfel = CInt(p.SqlErtek("SELECT [id] FROM pt_t_ugyfel WHERE [Ügyfélkód]='EA1'"))
+        Dim nTetel = CInt(p.SqlErtek("SELECT [id] FROM pt_t_tetel WHERE [Megnevezés]='Sarokcsiszoló'"))
+        p.Menu("ÜgyfélEgyediÁrakToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_t_UgyfelEgyediArak)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
+        p.UI(Sub() f.Usrcmb_Ugyfel.SelectedValue = nUgyfel)
+        p.Indit(Sub() f.cmd_Felvitel.PerformClick())
+        Dim a = p.Ablak(Of frm_t_UgyfelEgyediArak_Adatlap)()
+        p.Varj(Function() p.UI(Function() Not a.tmr_Load.Enabled))
+        p.UI(Sub()
+                 a.Usrcmb_Tetel.SelectedValue = nTetel
+                 a.nud_NettoEgysegar.Value = 18000
+                 a.dtp_Ig.Value = a.dtp_Tol.Value.AddDays(-1)
+                 a.cmd_Rendben.PerformClick()
+             End Sub)
+        ' A záró nap nem lehet a kezdő előtt.
+        Assert.Equal("A beállított intervallum hibás.", p.UI(Function() a.ErrorProvider1.GetError(a.dtp_Ig)))
+        Assert.Equal(22860D, p.UI(Function() a.nud_BruttoEgysegar.Value))
+        p.UI(Sub()
+                 a.dtp_Ig.Value = a.dtp_Tol.Value.AddYears(1)
+                 a.cmd_Rendben.PerformClick()
+             End Sub)
+        p.Varj(Function() Oszlop(f.Usr_datagridview1, "Megnevezés").Contains("Sarokcsiszoló"))
+        Assert.Equal("18000.0000|22860.0000|HUF", String.Join("|", p.Sql("SELECT [Eladási nettó egységár],[Eladási bruttó egységár],[Pénznem] FROM pt_t_tetel_ugyfel_egyediarak WHERE [pt_t_ugyfel_id]=? AND [pt_t_tetel_id]=?", nUgyfel, nTetel).Rows(0).ItemArray).Replace(",", "."))
+        ' Az egyedi ár az ügyfélnek adható ár (a bizonylatok ármezőjének forrása).
+        Assert.Equal(18000D, CDec(p.SqlErtek("SELECT ugyfelegyedinettoara(?,?,'HUF')", nUgyfel, nTetel)))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
     Public Sub J_MD_24_Ugyfel_kedvezmenyek_tetelcsoportokra()
         p.Sql("INSERT INTO pt_t_tetel_csoport ([Tétel csoport],[Aktív]) VALUES ('Kedvezmény csoport',TRUE)")
         p.Sql("INSERT INTO pt_t_ugyfel ([Számlázási név]) VALUES ('Kedvezményes Bt.'),('Másik Kft.')")
