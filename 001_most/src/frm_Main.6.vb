@@ -586,6 +586,8 @@ L0:
             frmAkcio.AddFormInputElem(InputElem)
         End If
 
+        ' A rejtett és egyedi jelölés csak a tétel mezőit illeti: az akció adatai látszanak, és nem egyediek.
+        InputElem.lElrejteniAdatlapon = False : InputElem.lEgyediErtek = False
         InputElem.cText = "Megjegyzés"
         InputElem.cKontroll = frm_t_Torzskarbantarto.kontroll_AlapErtelmezett ' Szövegbox
         InputElem.cTooltip = "Akció megnevezése, stb."

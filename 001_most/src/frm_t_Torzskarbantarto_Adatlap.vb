@@ -51,6 +51,14 @@ Public Class frm_t_Torzskarbantarto_Adatlap
         ' Meglévő rekordnál nincs nyitó készlet (a Modositas az nID-t a felépítés után adja meg).
         If nID > 0 AndAlso TabControl1.TabPages.Contains(tp_KeszletMegadasaUjTetelFelvitelekor) Then TabControl1.TabPages.Remove(tp_KeszletMegadasaUjTetelFelvitelekor)
 
+        ' Monón a letiltott (csak olvasható) adatkötött választó lista nélkül marad, bár az adatforrása él: újrakötés.
+        For i As Integer = 0 To UBound(k_mind)
+            Dim cmb As ComboBox = TryCast(InputElem(i), ComboBox)
+            If IsNothing(cmb) OrElse IsNothing(cmb.DataSource) OrElse cmb.Items.Count > 0 OrElse cmb.BindingContext(cmb.DataSource).Count = 0 Then Continue For
+            Dim ds As Object = cmb.DataSource, cDm As String = cmb.DisplayMember, cVm As String = cmb.ValueMember
+            cmb.DataSource = Nothing : cmb.DisplayMember = cDm : cmb.ValueMember = cVm : cmb.DataSource = ds
+        Next
+
         Dim nBetoltendo As Integer = IIf(nID > 0, nID, nID_klone)
         If nBetoltendo > 0 Then
             Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT * FROM " & cSqlTableName & " WHERE [id]=? LIMIT 1", {nBetoltendo}, False)
@@ -228,7 +236,7 @@ Public Class frm_t_Torzskarbantarto_Adatlap
 
     Private Sub Afa_SelectedIndexChanged(sender As Object, e As EventArgs)
         If Not lBetoltve Then Exit Sub
-        For Each nudN As NumericUpDown In dNettoBrutto.Keys
+        For Each nudN As NumericUpDown In dNettoBrutto.Keys.ToList() ' a NudSetValue ByRef paramétere visszaírja a szótár elemét
             Ar_ValueChanged(nudN, EventArgs.Empty)
         Next
     End Sub

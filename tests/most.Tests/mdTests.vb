@@ -48,6 +48,8 @@ Public Class mdTests
                      Dim c = Mezo(a, CStr(aErtekek(n))), v = aErtekek(n + 1)
                      If TypeOf c Is CheckBox Then
                          CType(c, CheckBox).Checked = CBool(v)
+                     ElseIf TypeOf c Is DateTimePicker Then
+                         CType(c, DateTimePicker).Value = CDate(v)
                      ElseIf TypeOf c Is NumericUpDown Then
                          CType(c, NumericUpDown).Value = CDec(v)
                      ElseIf TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDownList Then
@@ -284,6 +286,32 @@ Public Class mdTests
         Assert.Contains("Kötelező adat hiányzik", Rendben(a))
         p.UI(Sub() a.cmd_Megsem.PerformClick())
         Assert.Equal("Nagyker|HUF|False;Kisker|HUF|True", String.Join(";", p.Sql("SELECT [Árkategória],[Pénznem],[Alapértelmezett] FROM pt_t_arkategoria_csoport ORDER BY [Súly a megjelenítéshez]").Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray))))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_25_Akcios_arak_tetelenkent_egyszer()
+        p.Sql("INSERT INTO pt_t_tetel ([Megnevezés],[Pénznem],[Eladási nettó egységár],[Eladási bruttó egységár],[Aktív],[pt_t_afakulcs_id]) SELECT 'Akciós fúró','HUF',10000,12700,TRUE,[id] FROM pt_t_afakulcs WHERE [ÁFA kulcs]=27 LIMIT 1")
+        Dim nTetel = CInt(p.SqlErtek("SELECT [id] FROM pt_t_tetel WHERE [Megnevezés]='Akciós fúró'"))
+        Dim f = Torzs("AkciósÁrakToolStripMenuItem")
+        For Each nAr In {8000, 7000}
+            Dim a = Adatlap(f)
+            p.UI(Sub() CType(Mezo(a, "Megnevezés"), usr_ComboKeresovel).SelectedValue = nTetel)
+            Kitolt(a, "Megjegyzés", "Téli akció", "Kezdő időpont", Now.AddDays(-1), "Befejező időpont", Now.AddDays(7), "Akciós ár nettó", nAr)
+            If nAr = 8000 Then
+                Assert.Equal("27%|10160", p.UI(Function() Mezo(a, "ÁFA neve").Text & "|" & CType(Mezo(a, "Akciós ár bruttó"), NumericUpDown).Value.ToString("0")))
+                Assert.Equal("", Rendben(a))
+            Else
+                ' Egy tételnek egyszerre egy akciós ára lehet.
+                Assert.Contains("Egyedi értéket vár", Rendben(a))
+                p.UI(Sub() a.cmd_Megsem.PerformClick())
+            End If
+        Next
+        Assert.Equal("Téli akció|8000.00|10160.00|27%", String.Join("|", p.Sql("SELECT [Megjegyzés],[Akciós ár nettó],[Akciós ár bruttó],[ÁFA neve] FROM pt_v_t_tetel_akciosar WHERE [pt_t_tetel_id]=?", nTetel).Rows(0).ItemArray).Replace(",", "."))
+        ' Az érvényes akciós ár az ügyfélnek adható ár.
+        Assert.Equal(8000D, CDec(p.SqlErtek("SELECT ugyfelegyedinettoara(0,?,'HUF')", nTetel)))
+        p.Varj(Function() Oszlop(f, "Megnevezés").Contains("Akciós fúró"))
         Bezar(f)
         p.NincsHiba()
     End Sub
