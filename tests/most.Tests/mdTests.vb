@@ -343,6 +343,34 @@ Public Class mdTests
     End Sub
 
     <Fact>
+    Public Sub J_MD_28_Osszeallitasi_listak()
+        p.Sql("INSERT INTO pt_t_tetel ([Megnevezés],[Pénznem],[Aktív]) VALUES ('Szerelt asztal','HUF',TRUE),('Asztalláb','HUF',TRUE),('Asztallap','HUF',TRUE)")
+        Dim Id = Function(c As String) CInt(p.SqlErtek("SELECT [id] FROM pt_t_tetel WHERE [Megnevezés]=?", c))
+        Dim f = Torzs("ÖsszeállításiListákToolStripMenuItem")
+        For Each sor In {New With {.Gyermek = "Asztalláb", .Db = 4D}, New With {.Gyermek = "Asztallap", .Db = 1D}, New With {.Gyermek = "", .Db = 2D}}
+            Dim a = Adatlap(f)
+            p.UI(Sub()
+                     CType(Mezo(a, "Szülő megnevezés"), usr_ComboKeresovel).SelectedValue = Id("Szerelt asztal")
+                     If sor.Gyermek <> "" Then CType(Mezo(a, "Gyermek megnevezés"), usr_ComboKeresovel).SelectedValue = Id(sor.Gyermek)
+                 End Sub)
+            Kitolt(a, "Beépülő mennyiség", sor.Db)
+            If sor.Gyermek <> "" Then
+                Assert.Equal("", Rendben(a))
+            Else
+                ' A beépülő tétel nélkül nem menthető: a választó jelzi.
+                p.UI(Sub() a.cmd_Rendben.PerformClick())
+                Dim u = CType(Mezo(a, "Gyermek megnevezés"), usr_ComboKeresovel)
+                Assert.Contains("Nincs kiválasztva", p.UI(Function() u.ErrorProvider1.GetError(u.lbl_Kivalaszt)))
+                p.UI(Sub() a.cmd_Megsem.PerformClick())
+            End If
+        Next
+        Assert.Equal("Asztalláb|4.00;Asztallap|1.00", String.Join(";", p.Sql("SELECT [Gyermek megnevezés],[Beépülő mennyiség] FROM pt_v_t_tetel_darabjegyzek WHERE [Szülő megnevezés]='Szerelt asztal' ORDER BY 2 DESC").Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray))).Replace(",", "."))
+        p.Varj(Function() Oszlop(f, "Gyermek megnevezés").Contains("Asztallap"))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
     Public Sub J_MD_29_Gepkocsik_egyedi_rendszam()
         Dim f = Torzs("GépkocsiToolStripMenuItem")
         Felvisz(f, "Rendszám", "ABC-123", "Megjegyzés", "Furgon")
