@@ -238,6 +238,35 @@ Public Class mdTests
     End Sub
 
     <Fact>
+    Public Sub J_MD_14_Csoport_engedelyek_menupontonkent()
+        p.Sql("INSERT INTO pt_t_felhasznalocsoportok ([Felhasználó csoport elnevezése],[Aktív]) VALUES ('Könyvelők',TRUE)")
+        Dim nCsoport = CInt(p.SqlErtek("SELECT [id] FROM pt_t_felhasznalocsoportok WHERE [Felhasználó csoport elnevezése]='Könyvelők'"))
+        p.Menu("EngedélyekToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_t_CsoportEngedelyek)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
+        p.UI(Sub() f.cmb_Csoport.SelectedValue = nCsoport)
+        p.Varj(Function() Oszlop(f.Usr_datagridview1, "Almenü elem szövege").Contains("Gyártmány"))
+        Assert.Equal({"Könyvelők"}, Oszlop(f.Usr_datagridview1, "Felhasználó csoport elnevezése").Distinct())
+        ' A megtekintés tiltása a többi jogot is elveszi.
+        Kijelol(f.Usr_datagridview1, "Almenü elem szövege", "Gyártmány")
+        p.Indit(Sub() f.cmd_Modositas.PerformClick())
+        Dim a = p.Ablak(Of frm_t_CsoportEngedelyek_Adatlap)()
+        p.UI(Sub()
+                 a.chk_OsszesEgy.Checked = True
+                 a.chk_Megtekintes.Checked = False
+             End Sub)
+        Assert.Equal("False|False|False", p.UI(Function() a.chk_Felvitel.Checked & "|" & a.chk_Modositas.Checked & "|" & a.chk_Torles.Checked))
+        p.UI(Sub() a.chk_Felvitel.Checked = True)
+        p.UI(Sub() a.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() a.IsDisposed OrElse Not a.Visible))
+        Assert.Equal("True|True|False|False", String.Join("|", p.Sql("SELECT e.[Megtekintés],e.[Felvitel],e.[Módosítás],e.[Törlés] FROM pt_v_t_felhasznalocsoportok_engedelyek e WHERE e.[pt_t_felhasznalocsoportok_id]=? AND e.[Almenü elem szövege]='Gyártmány'", nCsoport).Rows(0).ItemArray))
+        ' A rendszergazda csoportnak nincs soronkénti engedélye.
+        Assert.Equal(0L, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_t_felhasznalocsoportok_engedelyek WHERE [pt_t_felhasznalocsoportok_id]=1")))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
     Public Sub J_MD_15_Hazipenztar_alapadatok()
         Dim f = Torzs("HázipénztárAlapadatokToolStripMenuItem")
         Felvisz(f, "Pénztár neve", "Valuta pénztár", "Pénztár jel", "V1", "Pénznem", "EUR", "Első bevételi bizonylat sorszáma", 1, "Első kiadási bizonylat sorszáma", 1, "Kezdő pénzkészlet", 150.5)
