@@ -8,4 +8,12 @@ Public Class frm_t_termekdij_tetel
 
     End Sub
 
+    ''' <summary>
+    ''' A díjtételek listája; az üres díjtétel törzset előbb a beépített díjtétel-listával tölti fel.
+    ''' </summary>
+    Private Sub frm_t_termekdij_tetel_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        If pt.SQL.Sql2DataTable("SELECT [id] FROM pt_t_termekdijtetelek LIMIT 1", False, Nothing).Rows.Count = 0 Then termekdij.DijtetelTorzsFeltoltese()
+        Usr_datagridview1.Adatfeltoltes("SELECT [Kódcsoport],[Pozíció],[Kód],[Kategória],[Megnevezés],[id] FROM pt_t_termekdijtetelek ORDER BY [Kódcsoport],LENGTH([Pozíció]),[Pozíció],[Kód]")
+    End Sub
+
 End Class

@@ -658,6 +658,36 @@ Public Class mdTests
     End Sub
 
     <Fact>
+    Public Sub J_MD_31_Termekdij_dijtetelek()
+        p.Menu("DíjtételekToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_t_termekdij_tetel)()
+        ' Az üres törzs a beépített díjtétel-listával töltődik.
+        p.Varj(Function() p.UI(Function() f.Usr_datagridview1.DataGridView1.RowCount) > 100)
+        Dim nDb = CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_t_termekdijtetelek"))
+        For Each cKod In {"A", "X9"}
+            p.Indit(Sub() f.cmd_Felvitel.PerformClick())
+            Dim a = p.Ablak(Of frm_t_termekdij_tetel_adatlap)()
+            p.UI(Sub()
+                     a.cmb_Kodcsoport.Text = "CSK"
+                     a.txt_Pozicio.Text = "1"
+                     a.txt_Kod.Text = cKod
+                     a.txt_Megnevezes.Text = "Saját csomagolószer"
+                     a.cmd_Rendben.PerformClick()
+                 End Sub)
+            If cKod = "A" Then
+                ' Kódcsoport, pozíció és kód együtt egyedi.
+                Assert.Contains("már szerepel", p.UI(Function() a.ErrorProvider1.GetError(a.txt_Kod)))
+                p.UI(Sub() a.cmd_Megsem.PerformClick())
+            End If
+            p.Varj(Function() p.UI(Function() a.IsDisposed OrElse Not a.Visible))
+        Next
+        Assert.Equal(nDb + 1, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_t_termekdijtetelek")))
+        p.Varj(Function() Oszlop(f.Usr_datagridview1, "Kód").Contains("X9"))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
     Public Sub J_MD_32_ADR_UN_szamok_osztalyok_kategoriak()
         Dim f = Torzs("UNSzámokToolStripMenuItem")
         Felvisz(f, "UN-szám", "1203", "UN szerinti megnevezés", "Benzin", "UN osztály", "3", "Szállítási kategória", "2", "Szorzó", 3)
