@@ -658,6 +658,40 @@ Public Class mdTests
     End Sub
 
     <Fact>
+    Public Sub J_MD_30_Dokumentum_kitolto_sablonok()
+        p.Menu("DokumentumKitöltőSablonokToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_t_DokumentumKitoltoSablonok)()
+        ' Adatforrás nélkül nincs új sablon.
+        p.UI(Sub() f.cmd_Felvitel.PerformClick())
+        Assert.Contains("adatforrást", p.UI(Function() f.ErrorProvider1.GetError(f.cmb_BizonylatAlapja)))
+        p.UI(Sub() f.cmb_BizonylatAlapja.SelectedValue = 1)
+        For Each cNev In {"Megbízási szerződés", "Megbízási szerződés"}
+            p.Indit(Sub() f.cmd_Felvitel.PerformClick())
+            Dim a = p.Ablak(Of frm_t_DokumentumKitoltoSablonok_Adatlap)()
+            p.Varj(Function() p.UI(Function() Not a.tmr_Load.Enabled AndAlso a.cmb_Adatmezo.Items.Count > 1))
+            p.UI(Sub()
+                     a.txt_DokuSablonNeve.Text = cNev
+                     a.Usr_RichTextBox1.RichTextBox1.Text = "Megbízó: "
+                     a.Usr_RichTextBox1.RichTextBox1.SelectionStart = a.Usr_RichTextBox1.RichTextBox1.TextLength
+                     a.cmb_Adatmezo.SelectedIndex = a.cmb_Adatmezo.Items.IndexOf("---") + 1
+                     a.cmd_Beszur.PerformClick()
+                     a.cmd_Rendben.PerformClick()
+                 End Sub)
+            If p.UI(Function() a.Visible) Then
+                Assert.Equal("Van már ilyen elnevezésű sablon.", p.UI(Function() a.ErrorProvider1.GetError(a.txt_DokuSablonNeve)))
+                p.UI(Sub() a.cmd_Megsem.PerformClick())
+            End If
+            p.Varj(Function() p.UI(Function() a.IsDisposed OrElse Not a.Visible))
+        Next
+        Dim r = p.Sql("SELECT [BizonylatAlapja id],[Szöveg],[Aktív] FROM pt_t_dokumentum_sablon WHERE [Dokumentum sablon elnevezése]='Megbízási szerződés'").Rows.Cast(Of DataRow).Single()
+        Assert.Equal(1, CInt(r(0)))
+        Assert.Matches("^Megbízó: <.+>$", CStr(r(1)).Trim())
+        p.Varj(Function() Oszlop(f.Usr_datagridview1, "Dokumentum sablon elnevezése").Contains("Megbízási szerződés"))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
     Public Sub J_MD_31_Termekdij_dijtetelek()
         p.Menu("DíjtételekToolStripMenuItem")
         Dim f = p.Ablak(Of frm_t_termekdij_tetel)()
