@@ -113,6 +113,36 @@ Public Class mdTests
 #End Region
 
     <Fact>
+    Public Sub Torles_hivatkozott_torzsadat_vedett_a_tobbi_torolheto()
+        p.Sql("INSERT INTO pt_t_arkategoria_csoport ([Árkategória],[Pénznem],[Aktív]) VALUES ('Törlendő kat','HUF',TRUE),('Ügyfélé kat','HUF',TRUE)")
+        p.Sql("INSERT INTO pt_t_ugyfel ([Számlázási név],[pt_t_arkategoria_csoport_id]) SELECT 'Kategóriás Kft.',[id] FROM pt_t_arkategoria_csoport WHERE [Árkategória]='Ügyfélé kat'")
+        Dim f = Torzs("ÁrkategóriaElnevezésekToolStripMenuItem")
+        ' Ügyfélhez rendelt árkategória nem törölhető.
+        Kijelol(f, "Árkategória", "Ügyfélé kat")
+        p.Indit(Sub() f.cmd_Torles.PerformClick())
+        Assert.Contains("1 sor az ügyféltörzsben", p.Valasz("nem törölhető", DialogResult.OK))
+        ' A nem hivatkozott törlése: megerősítés, majd a törlés folyamatablaka.
+        Kijelol(f, "Árkategória", "Törlendő kat")
+        p.Indit(Sub() f.cmd_Torles.PerformClick())
+        p.Valasz("1 sor lesz törölve", DialogResult.Yes)
+        p.Varj(Function() Not Oszlop(f, "Árkategória").Contains("Törlendő kat"))
+        Assert.Equal("Ügyfélé kat", p.SqlErtek("SELECT string_agg([Árkategória],',') FROM pt_t_arkategoria_csoport WHERE [Árkategória] IN ('Törlendő kat','Ügyfélé kat')"))
+        Bezar(f)
+        ' Számlán használt ÁFA kulcs sem törölhető.
+        p.Sql("INSERT INTO pt_t_afakulcs ([ÁFA neve],[ÁFA kulcs],[Aktív]) VALUES ('Számlás 5%',5,TRUE)")
+        p.Sql("INSERT INTO pt_m_bizonylat_tetel ([pt_t_afakulcs_id]) SELECT [id] FROM pt_t_afakulcs WHERE [ÁFA neve]='Számlás 5%'")
+        f = Torzs("ÁFAKulcsokToolStripMenuItem")
+        Kijelol(f, "ÁFA neve", "Számlás 5%")
+        p.Indit(Sub() f.cmd_Torles.PerformClick())
+        p.Valasz("1 sor lesz törölve", DialogResult.Yes)
+        p.Valasz("Az ÁFA kulcs nem törölhető", DialogResult.OK)
+        Assert.Equal(1L, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_t_afakulcs WHERE [ÁFA neve]='Számlás 5%'")))
+        p.Varj(Function() p.UI(Function() Not Application.OpenForms.OfType(Of frm_X_Dolgozom)().Any(Function(x) x.Visible AndAlso x.Modal)))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
     Public Sub J_MD_01_Tetelek_felvitele_modositasa_brutto_ar_szamitassal()
         p.Sql("INSERT INTO pt_t_tetel_csoport ([Tétel csoport],[Aktív]) VALUES ('Csavarok',TRUE)")
         Dim f = Torzs("TételekÉsSzolgáltatásokToolStripMenuItem")
@@ -314,7 +344,7 @@ Public Class mdTests
         Kitolt(a, "Árkategória", "Export")
         Assert.Contains("Kötelező adat hiányzik", Rendben(a))
         p.UI(Sub() a.cmd_Megsem.PerformClick())
-        Assert.Equal("Nagyker|HUF|False;Kisker|HUF|True", String.Join(";", p.Sql("SELECT [Árkategória],[Pénznem],[Alapértelmezett] FROM pt_t_arkategoria_csoport ORDER BY [Súly a megjelenítéshez]").Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray))))
+        Assert.Equal("Nagyker|HUF|False;Kisker|HUF|True", String.Join(";", p.Sql("SELECT [Árkategória],[Pénznem],[Alapértelmezett] FROM pt_t_arkategoria_csoport WHERE [Árkategória] IN ('Nagyker','Kisker') ORDER BY [Súly a megjelenítéshez]").Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray))))
         Bezar(f)
         p.NincsHiba()
     End Sub
