@@ -166,6 +166,33 @@ Public Class mdTests
     End Sub
 
     <Fact>
+    Public Sub J_MD_01_Tetel_tovabbi_vonalkodjai_egyediek()
+        p.Sql("INSERT INTO pt_t_tetel ([Megnevezés],[Pénznem],[Vonalkód],[Aktív]) VALUES ('Vonalkódos tétel','HUF','5990000000017',TRUE),('Másik vonalkódos','HUF','5990000000024',TRUE)")
+        Dim f = Torzs("TételekÉsSzolgáltatásokToolStripMenuItem")
+        Kijelol(f, "Megnevezés", "Vonalkódos tétel")
+        p.Indit(Sub() f.TételtAzonosítóVonalkódokMegadásaToolStripMenuItem.PerformClick())
+        Dim v = p.Ablak(Of frm_t_Torzskarbantarto_Vonalkodok)()
+        For Each cKod In {"5990000000031", "5990000000024", "5990000000017"}
+            p.UI(Sub()
+                     v.txt_Vonalkod.Text = cKod
+                     v.cmd_Felvitel.PerformClick()
+                 End Sub)
+        Next
+        ' Másik tétel fő vonalkódja és a saját fő vonalkód nem vihető fel.
+        Assert.Equal("Ez a tétel fő vonalkódja.", p.UI(Function() v.ErrorProvider1.GetError(v.txt_Vonalkod)))
+        p.UI(Sub()
+                 v.txt_Vonalkod.Text = "5990000000024"
+                 v.cmd_Felvitel.PerformClick()
+             End Sub)
+        Assert.Contains("Másik vonalkódos", p.UI(Function() v.ErrorProvider1.GetError(v.txt_Vonalkod)))
+        Assert.Equal({"5990000000031"}, Oszlop(v.Usr_datagridview1, "Vonalkód"))
+        Assert.Equal("5990000000031", p.SqlErtek("SELECT string_agg(b.[Vonalkód],',') FROM pt_t_tetel_vonalkodok b JOIN pt_t_tetel t ON t.[id]=b.[pt_t_tetel_id] WHERE t.[Megnevezés]='Vonalkódos tétel'"))
+        Bezar(v)
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
     Public Sub J_MD_03_Gyartmany_felvitele_egyedi_erteket_var()
         Dim f = Torzs("GyártmányToolStripMenuItem")
         Felvisz(f, "Gyártmány", "Bosch")
