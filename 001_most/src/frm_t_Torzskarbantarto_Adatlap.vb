@@ -34,11 +34,30 @@ Public Class frm_t_Torzskarbantarto_Adatlap
         Return -1
     End Function
 
+    ''' <summary>
+    ''' A választó azonosítójának célmezője. A hívók egy FormInputElem-et töltenek újra mezőről mezőre, így
+    ''' egy későbbi választó a korábbi célmezőjét is örökölheti (pl. a tételtörzs Pénznem mezője, amelynek
+    ''' listája azonosító nélküli): a cél csak a lista saját táblájának azonosítója lehet, különben a szöveg mentődik.
+    ''' </summary>
+    Private Function IdCel(i As Integer) As String
+        Dim cIdMezo As String = pt.Strim(k_mind(i).cComboBox_SqlIdCel)
+        If cIdMezo = "" OrElse pt.Strim(k_mind(i).cComboBox_SqlCommand) = "" Then Return cIdMezo
+        Return IIf(cIdMezo.EndsWith(pt.SQL.TablaNeve(k_mind(i).cComboBox_SqlCommand) & "_id"), cIdMezo, "")
+    End Function
+
     Private Sub frm_t_Torzskarbantarto_Adatlap_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ErrorProvider1.Clear()
         If IsNothing(k_mind) Then Exit Sub
         ' Meglévő rekordnál nincs nyitó készlet (a Modositas az nID-t a felépítés után adja meg).
         If nID > 0 AndAlso TabControl1.TabPages.Contains(tp_KeszletMegadasaUjTetelFelvitelekor) Then TabControl1.TabPages.Remove(tp_KeszletMegadasaUjTetelFelvitelekor)
+
+        ' Monón a letiltott (csak olvasható) adatkötött választó lista nélkül marad, bár az adatforrása él: újrakötés.
+        For i As Integer = 0 To UBound(k_mind)
+            Dim cmb As ComboBox = TryCast(InputElem(i), ComboBox)
+            If IsNothing(cmb) OrElse IsNothing(cmb.DataSource) OrElse cmb.Items.Count > 0 OrElse cmb.BindingContext(cmb.DataSource).Count = 0 Then Continue For
+            Dim ds As Object = cmb.DataSource, cDm As String = cmb.DisplayMember, cVm As String = cmb.ValueMember
+            cmb.DataSource = Nothing : cmb.DisplayMember = cDm : cmb.ValueMember = cVm : cmb.DataSource = ds
+        Next
 
         Dim nBetoltendo As Integer = IIf(nID > 0, nID, nID_klone)
         If nBetoltendo > 0 Then
@@ -102,7 +121,7 @@ Public Class frm_t_Torzskarbantarto_Adatlap
         If IsNothing(c) Then Exit Sub
         Dim r As DataRow = dt.Rows(0)
         Dim cMezo As String = k_mind(i).cText
-        Dim cIdMezo As String = pt.Strim(k_mind(i).cComboBox_SqlIdCel)
+        Dim cIdMezo As String = IdCel(i)
 
         If TypeOf c Is usr_CimAdat Then
             Dim ca As usr_CimAdat = c
@@ -217,7 +236,7 @@ Public Class frm_t_Torzskarbantarto_Adatlap
 
     Private Sub Afa_SelectedIndexChanged(sender As Object, e As EventArgs)
         If Not lBetoltve Then Exit Sub
-        For Each nudN As NumericUpDown In dNettoBrutto.Keys
+        For Each nudN As NumericUpDown In dNettoBrutto.Keys.ToList() ' a NudSetValue ByRef paramétere visszaírja a szótár elemét
             Ar_ValueChanged(nudN, EventArgs.Empty)
         Next
     End Sub
@@ -237,7 +256,7 @@ Public Class frm_t_Torzskarbantarto_Adatlap
     Private Function MezoErtekei(i As Integer, c As Control) As List(Of Object())
         Dim l As New List(Of Object())
         Dim cMezo As String = k_mind(i).cText
-        Dim cIdMezo As String = pt.Strim(k_mind(i).cComboBox_SqlIdCel)
+        Dim cIdMezo As String = IdCel(i)
         If TypeOf c Is usr_CimAdat Then
             Dim ca As usr_CimAdat = c
             l.Add({cMezo & " ország", pt.Strim(ca.txt_Orszag.Text)})
@@ -299,7 +318,9 @@ Public Class frm_t_Torzskarbantarto_Adatlap
             If TypeOf c Is usr_ComboKeresovel Then
                 If CType(c, usr_ComboKeresovel).NincsKivalasztva Then LapraLep(c) : Return True
             ElseIf TypeOf c Is ComboBox Then
-                If IIf(pt.Strim(k_mind(i).cComboBox_SqlIdCel) <> "", CType(c, ComboBox).SelectedIndex < 0, pt.Strim(c.Text) = "") Then Return Hiba(c, "Kötelező adat hiányzik.")
+                Dim cmb As ComboBox = c
+                ' Monón a beírt, listában nem szereplő szöveg nem törli a kiválasztást: az is hiányzó választás.
+                If IIf(IdCel(i) <> "", cmb.SelectedIndex < 0 OrElse (cmb.DropDownStyle <> ComboBoxStyle.DropDownList AndAlso cmb.FindStringExact(cmb.Text) < 0), pt.Strim(c.Text) = "") Then Return Hiba(c, "Kötelező adat hiányzik.")
             ElseIf TypeOf c Is usr_CimAdat Then
                 Dim ca As usr_CimAdat = c
                 If pt.Strim(ca.txt_Orszag.Text) = "" Or pt.Strim(ca.txt_Iranyitoszam.Text) = "" Or pt.Strim(ca.txt_Telepules.Text) = "" Or pt.Strim(ca.txt_Cim.Text) = "" Then Return Hiba(c, "Kötelező adat hiányzik.")
@@ -405,10 +426,12 @@ Public Class frm_t_Torzskarbantarto_Adatlap
             lOk = pt.SQL.lTransactionActive
         End If
         If lOk And cSqlTableName = "pt_v_t_tetel" And Not lCsoportosModositas Then lOk = KeresztreferenciakMentese(nLastInsertedId)
-        ' Az "Alapértelmezett" jelölés egyszerre csak egy rekordon lehet.
+        ' Az "Alapértelmezett" jelölés egyszerre csak egy rekordon lehet (bizonylattípusonként külön, ahol a tábla típushoz kötött).
         Dim nAlap As Integer = MezoIndex("Alapértelmezett")
         If lOk And nAlap >= 0 And Not lCsoportosModositas AndAlso dtTabla.Columns.Contains("Alapértelmezett") AndAlso TypeOf InputElem(nAlap) Is CheckBox AndAlso CType(InputElem(nAlap), CheckBox).Checked Then
-            lOk = pt.SQL.Add2TransactionP("UPDATE " & cTabla & " SET [Alapértelmezett]=FALSE WHERE [id]<>?", {nLastInsertedId}, -1, -1, True, "id")
+            Dim lTipusonkent As Boolean = dtTabla.Columns.Contains("pt_x_bizonylattipus_id")
+            lOk = pt.SQL.Add2TransactionP("UPDATE " & cTabla & " SET [Alapértelmezett]=FALSE WHERE [id]<>?" & IIf(lTipusonkent, " AND [pt_x_bizonylattipus_id]=(SELECT [pt_x_bizonylattipus_id] FROM " & cTabla & " WHERE [id]=?)", ""),
+                                          IIf(lTipusonkent, New Object() {nLastInsertedId, nLastInsertedId}, New Object() {nLastInsertedId}), -1, -1, True, "id")
         End If
         If lOk And cTabla = "pt_t_tetel" Then pt.ArtortenetRekordokAktualizalasa(aIdk)
 

@@ -48,6 +48,8 @@ Public Class mdTests
                      Dim c = Mezo(a, CStr(aErtekek(n))), v = aErtekek(n + 1)
                      If TypeOf c Is CheckBox Then
                          CType(c, CheckBox).Checked = CBool(v)
+                     ElseIf TypeOf c Is DateTimePicker Then
+                         CType(c, DateTimePicker).Value = CDate(v)
                      ElseIf TypeOf c Is NumericUpDown Then
                          CType(c, NumericUpDown).Value = CDec(v)
                      ElseIf TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDownList Then
@@ -82,17 +84,25 @@ Public Class mdTests
 
     ' A táblázat sorai: az adott oszlop értékei.
     Private Function Oszlop(f As frm_t_Torzskarbantarto, cOszlop As String) As List(Of String)
-        Return p.UI(Function() f.Usr_datagridview1.DataGridView1.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(cOszlop).FormattedValue)).ToList())
+        Return Oszlop(f.Usr_datagridview1, cOszlop)
+    End Function
+
+    Private Function Oszlop(u As usr_datagridview, cOszlop As String) As List(Of String)
+        Return p.UI(Function() u.DataGridView1.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(cOszlop).FormattedValue)).ToList())
     End Function
 
     ' A táblázat sorának kijelölése az oszlop értéke szerint.
     Private Sub Kijelol(f As frm_t_Torzskarbantarto, cOszlop As String, cErtek As String)
+        Kijelol(f.Usr_datagridview1, cOszlop, cErtek)
+    End Sub
+
+    Private Sub Kijelol(u As usr_datagridview, cOszlop As String, cErtek As String)
         p.UI(Sub()
-                 Dim g = f.Usr_datagridview1.DataGridView1
+                 Dim g = u.DataGridView1
                  Dim r = g.Rows.Cast(Of DataGridViewRow)().FirstOrDefault(Function(x) CStr(x.Cells(cOszlop).Value) = cErtek)
                  Assert.True(r IsNot Nothing, "Nincs ilyen sor: " & cErtek & " (" & String.Join(",", g.Rows.Cast(Of DataGridViewRow)().Select(Function(x) CStr(x.Cells(cOszlop).Value))) & ")")
                  g.ClearSelection()
-                 g.CurrentCell = r.Cells(cOszlop)
+                 g.CurrentCell = If(r.Cells(cOszlop).Visible, r.Cells(cOszlop), r.Cells.Cast(Of DataGridViewCell)().First(Function(x) x.Visible))
                  r.Selected = True
              End Sub)
     End Sub
@@ -101,6 +111,86 @@ Public Class mdTests
         p.UI(Sub() f.Close())
     End Sub
 #End Region
+
+    <Fact>
+    Public Sub Torles_hivatkozott_torzsadat_vedett_a_tobbi_torolheto()
+        p.Sql("INSERT INTO pt_t_arkategoria_csoport ([Árkategória],[Pénznem],[Aktív]) VALUES ('Törlendő kat','HUF',TRUE),('Ügyfélé kat','HUF',TRUE)")
+        p.Sql("INSERT INTO pt_t_ugyfel ([Számlázási név],[pt_t_arkategoria_csoport_id]) SELECT 'Kategóriás Kft.',[id] FROM pt_t_arkategoria_csoport WHERE [Árkategória]='Ügyfélé kat'")
+        Dim f = Torzs("ÁrkategóriaElnevezésekToolStripMenuItem")
+        ' Ügyfélhez rendelt árkategória nem törölhető.
+        Kijelol(f, "Árkategória", "Ügyfélé kat")
+        p.Indit(Sub() f.cmd_Torles.PerformClick())
+        Assert.Contains("1 sor az ügyféltörzsben", p.Valasz("nem törölhető", DialogResult.OK))
+        ' A nem hivatkozott törlése: megerősítés, majd a törlés folyamatablaka.
+        Kijelol(f, "Árkategória", "Törlendő kat")
+        p.Indit(Sub() f.cmd_Torles.PerformClick())
+        p.Valasz("1 sor lesz törölve", DialogResult.Yes)
+        p.Varj(Function() Not Oszlop(f, "Árkategória").Contains("Törlendő kat"))
+        Assert.Equal("Ügyfélé kat", p.SqlErtek("SELECT string_agg([Árkategória],',') FROM pt_t_arkategoria_csoport WHERE [Árkategória] IN ('Törlendő kat','Ügyfélé kat')"))
+        Bezar(f)
+        ' Számlán használt ÁFA kulcs sem törölhető.
+        p.Sql("INSERT INTO pt_t_afakulcs ([ÁFA neve],[ÁFA kulcs],[Aktív]) VALUES ('Számlás 5%',5,TRUE)")
+        p.Sql("INSERT INTO pt_m_bizonylat_tetel ([pt_t_afakulcs_id]) SELECT [id] FROM pt_t_afakulcs WHERE [ÁFA neve]='Számlás 5%'")
+        f = Torzs("ÁFAKulcsokToolStripMenuItem")
+        Kijelol(f, "ÁFA neve", "Számlás 5%")
+        p.Indit(Sub() f.cmd_Torles.PerformClick())
+        p.Valasz("1 sor lesz törölve", DialogResult.Yes)
+        p.Valasz("Az ÁFA kulcs nem törölhető", DialogResult.OK)
+        Assert.Equal(1L, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_t_afakulcs WHERE [ÁFA neve]='Számlás 5%'")))
+        p.Varj(Function() p.UI(Function() Not Application.OpenForms.OfType(Of frm_X_Dolgozom)().Any(Function(x) x.Visible AndAlso x.Modal)))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_01_Tetelek_felvitele_modositasa_brutto_ar_szamitassal()
+        p.Sql("INSERT INTO pt_t_tetel_csoport ([Tétel csoport],[Aktív]) VALUES ('Csavarok',TRUE)")
+        Dim f = Torzs("TételekÉsSzolgáltatásokToolStripMenuItem")
+        Felvisz(f, "Tétel csoport", "Csavarok", "Megnevezés", "Csavar M6", "Pénznem", "HUF", "ÁFA neve", "27%", "Eladási nettó egységár", 100)
+        Felvisz(f, "Tétel csoport", "Csavarok", "Megnevezés", "Szerelési díj", "Szolgáltatás", True, "Pénznem", "HUF", "ÁFA neve", "27%", "Eladási nettó egységár", 5000)
+        ' Ugyanaz a megnevezés másodszor nem vihető fel.
+        Dim a = Adatlap(f)
+        Kitolt(a, "Megnevezés", "Csavar M6", "Pénznem", "HUF")
+        Assert.Contains("Egyedi értéket vár", Rendben(a))
+        p.UI(Sub() a.cmd_Megsem.PerformClick())
+        ' Módosítás: a bruttó árból a nettó számolódik.
+        Kijelol(f, "Megnevezés", "Csavar M6")
+        a = Adatlap(f, True)
+        Kitolt(a, "Eladási bruttó egységár", 254)
+        Assert.Equal("", Rendben(a))
+        Assert.Equal("Csavar M6|HUF|200.0000|254.0000|False;Szerelési díj|HUF|5000.0000|6350.0000|True",
+                     String.Join(";", p.Sql("SELECT t.[Megnevezés],t.[Pénznem],t.[Eladási nettó egységár],t.[Eladási bruttó egységár],t.[Szolgáltatás] FROM pt_t_tetel t JOIN pt_t_tetel_csoport c ON c.[id]=t.[pt_t_tetel_csoport_id] WHERE c.[Tétel csoport]='Csavarok' ORDER BY 1").Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray))).Replace(",", "."))
+        p.Varj(Function() Oszlop(f, "Megnevezés").Contains("Szerelési díj"))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_01_Tetel_tovabbi_vonalkodjai_egyediek()
+        p.Sql("INSERT INTO pt_t_tetel ([Megnevezés],[Pénznem],[Vonalkód],[Aktív]) VALUES ('Vonalkódos tétel','HUF','5990000000017',TRUE),('Másik vonalkódos','HUF','5990000000024',TRUE)")
+        Dim f = Torzs("TételekÉsSzolgáltatásokToolStripMenuItem")
+        Kijelol(f, "Megnevezés", "Vonalkódos tétel")
+        p.Indit(Sub() f.TételtAzonosítóVonalkódokMegadásaToolStripMenuItem.PerformClick())
+        Dim v = p.Ablak(Of frm_t_Torzskarbantarto_Vonalkodok)()
+        For Each cKod In {"5990000000031", "5990000000024", "5990000000017"}
+            p.UI(Sub()
+                     v.txt_Vonalkod.Text = cKod
+                     v.cmd_Felvitel.PerformClick()
+                 End Sub)
+        Next
+        ' Másik tétel fő vonalkódja és a saját fő vonalkód nem vihető fel.
+        Assert.Equal("Ez a tétel fő vonalkódja.", p.UI(Function() v.ErrorProvider1.GetError(v.txt_Vonalkod)))
+        p.UI(Sub()
+                 v.txt_Vonalkod.Text = "5990000000024"
+                 v.cmd_Felvitel.PerformClick()
+             End Sub)
+        Assert.Contains("Másik vonalkódos", p.UI(Function() v.ErrorProvider1.GetError(v.txt_Vonalkod)))
+        Assert.Equal({"5990000000031"}, Oszlop(v.Usr_datagridview1, "Vonalkód"))
+        Assert.Equal("5990000000031", p.SqlErtek("SELECT string_agg(b.[Vonalkód],',') FROM pt_t_tetel_vonalkodok b JOIN pt_t_tetel t ON t.[id]=b.[pt_t_tetel_id] WHERE t.[Megnevezés]='Vonalkódos tétel'"))
+        Bezar(v)
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
 
     <Fact>
     Public Sub J_MD_03_Gyartmany_felvitele_egyedi_erteket_var()
@@ -126,7 +216,7 @@ Public Class mdTests
         Dim a = Adatlap(f)
         Assert.Contains("Kötelező adat hiányzik", Rendben(a))
         p.UI(Sub() a.cmd_Megsem.PerformClick())
-        Dim dt = p.Sql("SELECT [Tétel csoport],[Rendezési sorrend],[Aktív] FROM pt_t_tetel_csoport ORDER BY [Rendezési sorrend]")
+        Dim dt = p.Sql("SELECT [Tétel csoport],[Rendezési sorrend],[Aktív] FROM pt_t_tetel_csoport WHERE [Tétel csoport] IN ('Munkadíjak','Alkatrészek') ORDER BY [Rendezési sorrend]")
         Assert.Equal("Munkadíjak|1|False;Alkatrészek|2|True", String.Join(";", dt.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray))))
         Bezar(f)
         p.NincsHiba()
@@ -205,6 +295,35 @@ Public Class mdTests
     End Sub
 
     <Fact>
+    Public Sub J_MD_14_Csoport_engedelyek_menupontonkent()
+        p.Sql("INSERT INTO pt_t_felhasznalocsoportok ([Felhasználó csoport elnevezése],[Aktív]) VALUES ('Könyvelők',TRUE)")
+        Dim nCsoport = CInt(p.SqlErtek("SELECT [id] FROM pt_t_felhasznalocsoportok WHERE [Felhasználó csoport elnevezése]='Könyvelők'"))
+        p.Menu("EngedélyekToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_t_CsoportEngedelyek)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
+        p.UI(Sub() f.cmb_Csoport.SelectedValue = nCsoport)
+        p.Varj(Function() Oszlop(f.Usr_datagridview1, "Almenü elem szövege").Contains("Gyártmány"))
+        Assert.Equal({"Könyvelők"}, Oszlop(f.Usr_datagridview1, "Felhasználó csoport elnevezése").Distinct())
+        ' A megtekintés tiltása a többi jogot is elveszi.
+        Kijelol(f.Usr_datagridview1, "Almenü elem szövege", "Gyártmány")
+        p.Indit(Sub() f.cmd_Modositas.PerformClick())
+        Dim a = p.Ablak(Of frm_t_CsoportEngedelyek_Adatlap)()
+        p.UI(Sub()
+                 a.chk_OsszesEgy.Checked = True
+                 a.chk_Megtekintes.Checked = False
+             End Sub)
+        Assert.Equal("False|False|False", p.UI(Function() a.chk_Felvitel.Checked & "|" & a.chk_Modositas.Checked & "|" & a.chk_Torles.Checked))
+        p.UI(Sub() a.chk_Felvitel.Checked = True)
+        p.UI(Sub() a.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() a.IsDisposed OrElse Not a.Visible))
+        Assert.Equal("True|True|False|False", String.Join("|", p.Sql("SELECT e.[Megtekintés],e.[Felvitel],e.[Módosítás],e.[Törlés] FROM pt_v_t_felhasznalocsoportok_engedelyek e WHERE e.[pt_t_felhasznalocsoportok_id]=? AND e.[Almenü elem szövege]='Gyártmány'", nCsoport).Rows(0).ItemArray))
+        ' A rendszergazda csoportnak nincs soronkénti engedélye.
+        Assert.Equal(0L, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_t_felhasznalocsoportok_engedelyek WHERE [pt_t_felhasznalocsoportok_id]=1")))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
     Public Sub J_MD_15_Hazipenztar_alapadatok()
         Dim f = Torzs("HázipénztárAlapadatokToolStripMenuItem")
         Felvisz(f, "Pénztár neve", "Valuta pénztár", "Pénztár jel", "V1", "Pénznem", "EUR", "Első bevételi bizonylat sorszáma", 1, "Első kiadási bizonylat sorszáma", 1, "Kezdő pénzkészlet", 150.5)
@@ -252,7 +371,33 @@ Public Class mdTests
         Kitolt(a, "Árkategória", "Export")
         Assert.Contains("Kötelező adat hiányzik", Rendben(a))
         p.UI(Sub() a.cmd_Megsem.PerformClick())
-        Assert.Equal("Nagyker|HUF|False;Kisker|HUF|True", String.Join(";", p.Sql("SELECT [Árkategória],[Pénznem],[Alapértelmezett] FROM pt_t_arkategoria_csoport ORDER BY [Súly a megjelenítéshez]").Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray))))
+        Assert.Equal("Nagyker|HUF|False;Kisker|HUF|True", String.Join(";", p.Sql("SELECT [Árkategória],[Pénznem],[Alapértelmezett] FROM pt_t_arkategoria_csoport WHERE [Árkategória] IN ('Nagyker','Kisker') ORDER BY [Súly a megjelenítéshez]").Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray))))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_25_Akcios_arak_tetelenkent_egyszer()
+        p.Sql("INSERT INTO pt_t_tetel ([Megnevezés],[Pénznem],[Eladási nettó egységár],[Eladási bruttó egységár],[Aktív],[pt_t_afakulcs_id]) SELECT 'Akciós fúró','HUF',10000,12700,TRUE,[id] FROM pt_t_afakulcs WHERE [ÁFA kulcs]=27 LIMIT 1")
+        Dim nTetel = CInt(p.SqlErtek("SELECT [id] FROM pt_t_tetel WHERE [Megnevezés]='Akciós fúró'"))
+        Dim f = Torzs("AkciósÁrakToolStripMenuItem")
+        For Each nAr In {8000, 7000}
+            Dim a = Adatlap(f)
+            p.UI(Sub() CType(Mezo(a, "Megnevezés"), usr_ComboKeresovel).SelectedValue = nTetel)
+            Kitolt(a, "Megjegyzés", "Téli akció", "Kezdő időpont", Now.AddDays(-1), "Befejező időpont", Now.AddDays(7), "Akciós ár nettó", nAr)
+            If nAr = 8000 Then
+                Assert.Equal("27%|10160", p.UI(Function() Mezo(a, "ÁFA neve").Text & "|" & CType(Mezo(a, "Akciós ár bruttó"), NumericUpDown).Value.ToString("0")))
+                Assert.Equal("", Rendben(a))
+            Else
+                ' Egy tételnek egyszerre egy akciós ára lehet.
+                Assert.Contains("Egyedi értéket vár", Rendben(a))
+                p.UI(Sub() a.cmd_Megsem.PerformClick())
+            End If
+        Next
+        Assert.Equal("Téli akció|8000.00|10160.00|27%", String.Join("|", p.Sql("SELECT [Megjegyzés],[Akciós ár nettó],[Akciós ár bruttó],[ÁFA neve] FROM pt_v_t_tetel_akciosar WHERE [pt_t_tetel_id]=?", nTetel).Rows(0).ItemArray).Replace(",", "."))
+        ' Az érvényes akciós ár az ügyfélnek adható ár.
+        Assert.Equal(8000D, CDec(p.SqlErtek("SELECT ugyfelegyedinettoara(0,?,'HUF')", nTetel)))
+        p.Varj(Function() Oszlop(f, "Megnevezés").Contains("Akciós fúró"))
         Bezar(f)
         p.NincsHiba()
     End Sub
@@ -279,6 +424,34 @@ Public Class mdTests
         Assert.Contains("Kötelező adat hiányzik", Rendben(a))
         p.UI(Sub() a.cmd_Megsem.PerformClick())
         Assert.Equal("Zalalövő", p.SqlErtek("SELECT [Település neve] FROM pt_t_telepules WHERE [Irányítószám]='8999'"))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_28_Osszeallitasi_listak()
+        p.Sql("INSERT INTO pt_t_tetel ([Megnevezés],[Pénznem],[Aktív]) VALUES ('Szerelt asztal','HUF',TRUE),('Asztalláb','HUF',TRUE),('Asztallap','HUF',TRUE)")
+        Dim Id = Function(c As String) CInt(p.SqlErtek("SELECT [id] FROM pt_t_tetel WHERE [Megnevezés]=?", c))
+        Dim f = Torzs("ÖsszeállításiListákToolStripMenuItem")
+        For Each sor In {New With {.Gyermek = "Asztalláb", .Db = 4D}, New With {.Gyermek = "Asztallap", .Db = 1D}, New With {.Gyermek = "", .Db = 2D}}
+            Dim a = Adatlap(f)
+            p.UI(Sub()
+                     CType(Mezo(a, "Szülő megnevezés"), usr_ComboKeresovel).SelectedValue = Id("Szerelt asztal")
+                     If sor.Gyermek <> "" Then CType(Mezo(a, "Gyermek megnevezés"), usr_ComboKeresovel).SelectedValue = Id(sor.Gyermek)
+                 End Sub)
+            Kitolt(a, "Beépülő mennyiség", sor.Db)
+            If sor.Gyermek <> "" Then
+                Assert.Equal("", Rendben(a))
+            Else
+                ' A beépülő tétel nélkül nem menthető: a választó jelzi.
+                p.UI(Sub() a.cmd_Rendben.PerformClick())
+                Dim u = CType(Mezo(a, "Gyermek megnevezés"), usr_ComboKeresovel)
+                Assert.Contains("Nincs kiválasztva", p.UI(Function() u.ErrorProvider1.GetError(u.lbl_Kivalaszt)))
+                p.UI(Sub() a.cmd_Megsem.PerformClick())
+            End If
+        Next
+        Assert.Equal("Asztalláb|4.00;Asztallap|1.00", String.Join(";", p.Sql("SELECT [Gyermek megnevezés],[Beépülő mennyiség] FROM pt_v_t_tetel_darabjegyzek WHERE [Szülő megnevezés]='Szerelt asztal' ORDER BY 2 DESC").Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray))).Replace(",", "."))
+        p.Varj(Function() Oszlop(f, "Gyermek megnevezés").Contains("Asztallap"))
         Bezar(f)
         p.NincsHiba()
     End Sub
@@ -320,6 +493,316 @@ Public Class mdTests
         Dim r = p.Sql("SELECT [Rögzített eladási árfolyam],[Rögzített vételi árfolyam] FROM pt_t_rogzitett_arfolyam WHERE [Pénznem]='EUR'").Rows.Cast(Of DataRow).Single()
         Assert.Equal({400.5D, 390.25D}, {CDec(r(0)), CDec(r(1))})
         Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_08_Bizonylat_tombok_modositasa_uj_valtozatot_hoz_letre()
+        Dim f = Torzs("BizonylatTömbökToolStripMenuItem")
+        Felvisz(f, "Bizonylattípus megnevezése", "Számla", "Tömb elnevezése", "Export számlák", "Pénznem", "USD", "Első bizonylat sorszáma", 100, "Sorszám előtti egyéb karakterek", "EX-")
+        Dim a = Adatlap(f)
+        Kitolt(a, "Bizonylattípus megnevezése", "Számla", "Tömb elnevezése", "Üres pénznem")
+        Assert.Contains("Kötelező adat hiányzik", Rendben(a))
+        p.UI(Sub() a.cmd_Megsem.PerformClick())
+        Dim nId = CInt(p.SqlErtek("SELECT [id] FROM pt_t_bizonylat_tombok WHERE [Tömb elnevezése]='Export számlák'"))
+        Assert.Equal(nId, CInt(p.SqlErtek("SELECT [eid] FROM pt_t_bizonylat_tombok WHERE [id]=?", nId)))
+        ' A díjbekérő tömb kikapcsolása: új változat (azonos eid), a régi Módosítva jelet kap, a táblázatban csak az új látszik.
+        Dim nDijbekero = CInt(p.SqlErtek("SELECT [id] FROM pt_t_bizonylat_tombok WHERE [pt_x_bizonylattipus_id]=1 AND NOT [Módosítva]"))
+        Kijelol(f, "id", CStr(nDijbekero))
+        a = Adatlap(f, True)
+        Kitolt(a, "Aktív", False)
+        Assert.Equal("", Rendben(a))
+        Assert.Equal("True|True;False|False", String.Join(";", p.Sql("SELECT [Módosítva],[Aktív] FROM pt_t_bizonylat_tombok WHERE [eid]=? ORDER BY [id]", nDijbekero).Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray))))
+        p.Varj(Function() Not Oszlop(f, "id").Contains(CStr(nDijbekero)))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_09_Bizonylat_tombok_engedelyei()
+        Dim f = Torzs("BizonylatTömbökEngedélyeiToolStripMenuItem")
+        Felvisz(f, "Felhasználó csoport elnevezése", "Rendszergazdák", "Tömb elnevezése", "HUF számlák (HUF)")
+        Assert.Equal("HUF számlák", p.SqlErtek("SELECT t.[Tömb elnevezése] FROM pt_t_bizonylat_tombok_engedelyek e JOIN pt_t_bizonylat_tombok t ON t.[id]=e.[pt_t_bizonylat_tombok_id] WHERE e.[pt_t_felhasznalocsoportok_id]=1"))
+        Assert.Equal({"HUF számlák"}, Oszlop(f, "Tömb elnevezése"))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_10_Bizonylatzaro_szovegek_alapertelmezett_bizonylattipusonkent()
+        Dim f = Torzs("BizonylatzáróSzövegekToolStripMenuItem")
+        Felvisz(f, "Bizonylattípus megnevezése", "Számla", "Bizonylatzáró szöveg megnevezése", "Köszönet", "Szöveg", "Köszönjük a vásárlást!", "Alapértelmezett", True)
+        Felvisz(f, "Bizonylattípus megnevezése", "Árajánlat", "Bizonylatzáró szöveg megnevezése", "Érvényesség", "Szöveg", "Az ajánlat 30 napig érvényes.", "Alapértelmezett", True)
+        Dim a = Adatlap(f)
+        Kitolt(a, "Bizonylattípus megnevezése", "Számla", "Bizonylatzáró szöveg megnevezése", "Üres")
+        Assert.Contains("Kötelező adat hiányzik", Rendben(a))
+        p.UI(Sub() a.cmd_Megsem.PerformClick())
+        Assert.Equal("Köszönjük a vásárlást!", p.SqlErtek("SELECT [Szöveg] FROM pt_t_bizonylatzaroszovegek WHERE [pt_x_bizonylattipus_id]=3 AND [Alapértelmezett]"))
+        Assert.Equal("Az ajánlat 30 napig érvényes.", p.SqlErtek("SELECT [Szöveg] FROM pt_t_bizonylatzaroszovegek WHERE [pt_x_bizonylattipus_id]=4 AND [Alapértelmezett]"))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_11_Bizonylatkisero_szovegek_emailben()
+        Dim f = Torzs("BzonylatkísárőSzövegekEmailbenToolStripMenuItem")
+        Felvisz(f, "Bizonylattípus megnevezése", "Számla", "Bizonylatkísérő szöveg megnevezése", "Utalásos", "Fizetési mód", "Utalás", "Tárgy", "Számla", "Szöveg", "Csatolva küldjük számlánkat.", "Alapértelmezett", True)
+        Dim a = Adatlap(f)
+        Kitolt(a, "Bizonylattípus megnevezése", "Számla", "Bizonylatkísérő szöveg megnevezése", "Tárgy nélkül", "Szöveg", "x")
+        Assert.Contains("Kötelező adat hiányzik", Rendben(a))
+        p.UI(Sub() a.cmd_Megsem.PerformClick())
+        Assert.Equal("Számla|Csatolva küldjük számlánkat.|Utalás|True", String.Join("|", p.Sql("SELECT [Tárgy],[Szöveg],[Fizetési mód],[Alapértelmezett] FROM pt_v_t_bizonylatkiseroszovegek WHERE [pt_x_bizonylattipus_id]=3").Rows(0).ItemArray))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_13_Felhasznalok_uj_felhasznalo_kezdo_jelszava()
+        Dim f = Torzs("FelhasználókToolStripMenuItem")
+        Felvisz(f, "Név", "Kovács Anna", "Bejelentkező név", "kanna", "Felhasználó csoport elnevezése", "Rendszergazdák", "Email", "anna@example.com", "Beszerzési árak elrejtése", True)
+        Dim a = Adatlap(f)
+        Kitolt(a, "Név", "Másik Anna", "Bejelentkező név", "kanna", "Felhasználó csoport elnevezése", "Rendszergazdák")
+        Assert.Contains("Egyedi értéket vár", Rendben(a))
+        p.UI(Sub() a.cmd_Megsem.PerformClick())
+        Dim r = p.Sql("SELECT [Jelszó],[Beszerzési árak elrejtése],[Aktív],[pt_t_felhasznalocsoportok_id] FROM pt_t_felhasznalo WHERE [Bejelentkező név]='kanna'").Rows.Cast(Of DataRow).Single()
+        Assert.Equal(pt.EncryptData("1234"), CStr(r(0)))
+        Assert.Equal("True|True|1", String.Join("|", r.ItemArray.Skip(1)))
+        ' Általános beállítás: az 1234 jelszó tiltása.
+        p.Indit(Sub() f.cmd_Extra2.PerformClick())
+        Dim b = p.Ablak(Of frm_t_Torzskarbantarto_FelhasznalokAltalanosBeallitasai_Adatlap)()
+        p.UI(Sub() b.chk_1234JelszoTiltasa.Checked = True)
+        p.UI(Sub() b.cmd_Rendben.PerformClick())
+        Assert.Equal("1", p.UI(Function() CStr(pt.RegRead_AB("1234_JelszoTiltasa", "0", True, 0))))
+        p.UI(Sub() pt.RegWrite_AB("1234_JelszoTiltasa", "0", True, 0))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_17_Raktarak_engedelyei()
+        Dim f = Torzs("RaktárakEngedélyeiToolStripMenuItem")
+        Dim cRaktar = CStr(p.SqlErtek("SELECT [Raktár elnevezése] FROM pt_t_raktarak ORDER BY [id] LIMIT 1"))
+        Felvisz(f, "Raktár elnevezése", cRaktar, "Felhasználó csoport elnevezése", "Rendszergazdák")
+        Assert.Equal(1L, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_v_t_raktarak_engedelyek WHERE [Raktár elnevezése]=? AND [pt_t_felhasznalocsoportok_id]=1", cRaktar)))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_18_Raktar_polchelyek()
+        Dim f = Torzs("RaktárPolchelyekToolStripMenuItem")
+        Dim cRaktar = CStr(p.SqlErtek("SELECT [Raktár elnevezése] FROM pt_t_raktarak ORDER BY [id] LIMIT 1"))
+        Felvisz(f, "Raktár elnevezése", cRaktar, "Polchely", "A-01-03")
+        Felvisz(f, "Raktár elnevezése", cRaktar, "Polchely", "B-02-01")
+        Dim a = Adatlap(f)
+        Kitolt(a, "Raktár elnevezése", cRaktar)
+        Assert.Contains("Kötelező adat hiányzik", Rendben(a))
+        p.UI(Sub() a.cmd_Megsem.PerformClick())
+        Assert.Equal({"A-01-03", "B-02-01"}, Oszlop(f, "Polchely").OrderBy(Function(x) x))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_21_Tetelek_arkategoria_arai_es_arszorzo()
+        p.Sql("INSERT INTO pt_t_arkategoria_csoport ([Árkategória],[Pénznem],[Aktív],[Súly a megjelenítéshez]) VALUES ('Viszonteladó','HUF',TRUE,1),('Export ár','HUF',TRUE,2)")
+        p.Sql("INSERT INTO pt_t_tetel ([Megnevezés],[Pénznem],[Eladási nettó egységár],[Aktív]) VALUES ('Ütvefúró','HUF',1000,TRUE),('Fúrószár','HUF',0,TRUE)")
+        Dim nViszont = CInt(p.SqlErtek("SELECT [id] FROM pt_t_arkategoria_csoport WHERE [Árkategória]='Viszonteladó'"))
+        Dim nExport = CInt(p.SqlErtek("SELECT [id] FROM pt_t_arkategoria_csoport WHERE [Árkategória]='Export ár'"))
+        p.Menu("TételekÁrkategóriaÁraiToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_t_TelelTorzs_ArkategoriaArak)()
+        p.Varj(Function() Oszlop(f.Usr_datagridview1, "Megnevezés").Contains("Ütvefúró"))
+        ' Ár adatlap: a viszonteladói ár.
+        Kijelol(f.Usr_datagridview1, "Megnevezés", "Ütvefúró")
+        p.Indit(Sub() f.cmd_Modositas.PerformClick())
+        Dim a = p.Ablak(Of frm_t_TelelTorzs_ArkategoriaArak_Adatlap)()
+        p.UI(Sub() CType(a.Controls.Find("nud_Arkategoria_" & nViszont, True).Single(), NumericUpDown).Value = 850)
+        p.UI(Sub() a.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() a.IsDisposed OrElse Not a.Visible))
+        p.Varj(Function() Oszlop(f.Usr_datagridview1, "Viszonteladó HUF").Any(Function(x) x.Trim() = "850.00"))
+        ' Árszorzó: az export ár az alapár 1,2-szerese; a forrás és a cél nem lehet azonos; a 0 alapárú tétel kimarad.
+        p.UI(Sub()
+                 For Each r As DataGridViewRow In f.Usr_datagridview1.DataGridView1.Rows
+                     r.Selected = {"Ütvefúró", "Fúrószár"}.Contains(CStr(r.Cells("Megnevezés").Value))
+                 Next
+             End Sub)
+        p.Indit(Sub() f.Button1.PerformClick())
+        Dim sz = p.Ablak(Of frm_t_TelelTorzs_ArkategoriaArak_SzorzasAdatlap)()
+        p.UI(Sub()
+                 sz.cmb_Arkategoria.SelectedValue = nExport
+                 sz.cmb_Forras.SelectedValue = nExport
+                 sz.nud_Szorzo.Value = 1.2D
+                 sz.cmd_Rendben.PerformClick()
+             End Sub)
+        Assert.Contains("nem lehet azonos", p.UI(Function() sz.ErrorProvider1.GetError(sz.cmb_Forras)))
+        p.UI(Sub() sz.cmb_Forras.SelectedIndex = 0)
+        p.Indit(Sub() sz.cmd_Rendben.PerformClick())
+        Assert.Contains("Kihagyott tételek", p.Valasz("Rögzített árak száma: 1", DialogResult.OK))
+        Assert.Equal("850.0000|1200.0000", String.Join("|", p.Sql("SELECT a.[Eladási nettó egységár] FROM pt_t_tetel_arkategoria_csoport a JOIN pt_t_tetel t ON t.[id]=a.[pt_t_tetel_id] WHERE t.[Megnevezés]='Ütvefúró' ORDER BY a.[pt_t_arkategoria_csoport_id]").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)))).Replace(",", "."))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_22_Arkategoria_es_tetelcsoport_arres()
+        p.Sql("INSERT INTO pt_t_tetel_csoport ([Tétel csoport],[Aktív]) VALUES ('Árrés csoport 1',TRUE),('Árrés csoport 2',TRUE)")
+        p.Sql("INSERT INTO pt_t_arkategoria_csoport ([Árkategória],[Pénznem],[Aktív],[Súly a megjelenítéshez]) VALUES ('Árrés nagyker','HUF',TRUE,1),('Árrés kisker','HUF',TRUE,2)")
+        Dim f = Torzs("ÁrkategóriaÉsTételcsoportÁrrésToolStripMenuItem")
+        Felvisz(f, "Tétel csoport", "Árrés csoport 1", "Árkategória", "Árrés nagyker", "Árrés százalék", 15)
+        ' Minden tételcsoportra azonos árrés a kisker árkategóriában.
+        p.Indit(Sub() f.cmd_Extra2.PerformClick())
+        Dim o = p.Ablak(Of frm_t_torzskarbantarto_azonosarresfelrogziteseosszestetelcsoportra)()
+        p.UI(Sub()
+                 o.cmb_Arkategoria.SelectedIndex = o.cmb_Arkategoria.FindStringExact("Árrés kisker")
+                 o.nud_ArresSzazalek.Value = 25
+             End Sub)
+        p.UI(Sub() o.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() o.IsDisposed OrElse Not o.Visible))
+        Assert.Equal("Árrés csoport 1|Árrés kisker|25.00;Árrés csoport 1|Árrés nagyker|15.00;Árrés csoport 2|Árrés kisker|25.00",
+                     String.Join(";", p.Sql("SELECT [Tétel csoport],[Árkategória],[Árrés százalék] FROM pt_v_t_tetel_csoport_es_pt_t_arkategoria_csoport_arres WHERE [Tétel csoport] LIKE 'Árrés%' ORDER BY 1,2").Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray))).Replace(",", "."))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_23_Ugyfel_egyedi_arak()
+        p.Sql("INSERT INTO pt_t_ugyfel ([Számlázási név],[Ügyfélkód]) VALUES ('Egyedi Ár Kft.','EA1')")
+        p.Sql("INSERT INTO pt_t_tetel ([Megnevezés],[Pénznem],[Eladási nettó egységár],[Eladási bruttó egységár],[Aktív],[pt_t_afakulcs_id]) SELECT 'Sarokcsiszoló','HUF',20000,25400,TRUE,[id] FROM pt_t_afakulcs WHERE [ÁFA kulcs]=27 LIMIT 1")
+        Dim nUgyfel = CInt(p.SqlErtek("SELECT [id] FROM pt_t_ugyfel WHERE [Ügyfélkód]='EA1'"))
+        Dim nTetel = CInt(p.SqlErtek("SELECT [id] FROM pt_t_tetel WHERE [Megnevezés]='Sarokcsiszoló'"))
+        p.Menu("ÜgyfélEgyediÁrakToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_t_UgyfelEgyediArak)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
+        p.UI(Sub() f.Usrcmb_Ugyfel.SelectedValue = nUgyfel)
+        p.Indit(Sub() f.cmd_Felvitel.PerformClick())
+        Dim a = p.Ablak(Of frm_t_UgyfelEgyediArak_Adatlap)()
+        p.Varj(Function() p.UI(Function() Not a.tmr_Load.Enabled))
+        p.UI(Sub()
+                 a.Usrcmb_Tetel.SelectedValue = nTetel
+                 a.nud_NettoEgysegar.Value = 18000
+                 a.dtp_Ig.Value = a.dtp_Tol.Value.AddDays(-1)
+                 a.cmd_Rendben.PerformClick()
+             End Sub)
+        ' A záró nap nem lehet a kezdő előtt.
+        Assert.Equal("A beállított intervallum hibás.", p.UI(Function() a.ErrorProvider1.GetError(a.dtp_Ig)))
+        Assert.Equal(22860D, p.UI(Function() a.nud_BruttoEgysegar.Value))
+        p.UI(Sub()
+                 a.dtp_Ig.Value = a.dtp_Tol.Value.AddYears(1)
+                 a.cmd_Rendben.PerformClick()
+             End Sub)
+        p.Varj(Function() Oszlop(f.Usr_datagridview1, "Megnevezés").Contains("Sarokcsiszoló"))
+        Assert.Equal("18000.0000|22860.0000|HUF", String.Join("|", p.Sql("SELECT [Eladási nettó egységár],[Eladási bruttó egységár],[Pénznem] FROM pt_t_tetel_ugyfel_egyediarak WHERE [pt_t_ugyfel_id]=? AND [pt_t_tetel_id]=?", nUgyfel, nTetel).Rows(0).ItemArray).Replace(",", "."))
+        ' Az egyedi ár az ügyfélnek adható ár (a bizonylatok ármezőjének forrása).
+        Assert.Equal(18000D, CDec(p.SqlErtek("SELECT ugyfelegyedinettoara(?,?,'HUF')", nUgyfel, nTetel)))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_24_Ugyfel_kedvezmenyek_tetelcsoportokra()
+        p.Sql("INSERT INTO pt_t_tetel_csoport ([Tétel csoport],[Aktív]) VALUES ('Kedvezmény csoport',TRUE)")
+        p.Sql("INSERT INTO pt_t_ugyfel ([Számlázási név]) VALUES ('Kedvezményes Bt.'),('Másik Kft.')")
+        Dim cUgyfel = "Kedvezményes Bt."
+        Dim f = Torzs("ÜgyfélKedvezményekTételÉsSzolgáltatásCsoportokraToolStripMenuItem")
+        Felvisz(f, "Számlázási név", cUgyfel, "Tétel csoport", "Kedvezmény csoport", "Kedvezmény", 12.5)
+        Dim a = Adatlap(f)
+        Kitolt(a, "Számlázási név", "Nincs ilyen ügyfél", "Tétel csoport", "Kedvezmény csoport", "Kedvezmény", -5)
+        Assert.Contains("Kötelező adat hiányzik", Rendben(a))
+        p.UI(Sub() a.cmd_Megsem.PerformClick())
+        Assert.Equal(12.5D, CDec(p.SqlErtek("SELECT [Kedvezmény] FROM pt_v_t_ugyfel_tetelcsoport_kedvezmeny WHERE [Számlázási név]=? AND [Tétel csoport]='Kedvezmény csoport'", cUgyfel)))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_30_Dokumentum_kitolto_sablonok()
+        p.Menu("DokumentumKitöltőSablonokToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_t_DokumentumKitoltoSablonok)()
+        ' Adatforrás nélkül nincs új sablon.
+        p.UI(Sub() f.cmd_Felvitel.PerformClick())
+        Assert.Contains("adatforrást", p.UI(Function() f.ErrorProvider1.GetError(f.cmb_BizonylatAlapja)))
+        p.UI(Sub() f.cmb_BizonylatAlapja.SelectedValue = 1)
+        For Each cNev In {"Megbízási szerződés", "Megbízási szerződés"}
+            p.Indit(Sub() f.cmd_Felvitel.PerformClick())
+            Dim a = p.Ablak(Of frm_t_DokumentumKitoltoSablonok_Adatlap)()
+            p.Varj(Function() p.UI(Function() Not a.tmr_Load.Enabled AndAlso a.cmb_Adatmezo.Items.Count > 1))
+            p.UI(Sub()
+                     a.txt_DokuSablonNeve.Text = cNev
+                     a.Usr_RichTextBox1.RichTextBox1.Text = "Megbízó: "
+                     a.Usr_RichTextBox1.RichTextBox1.SelectionStart = a.Usr_RichTextBox1.RichTextBox1.TextLength
+                     a.cmb_Adatmezo.SelectedIndex = a.cmb_Adatmezo.Items.IndexOf("---") + 1
+                     a.cmd_Beszur.PerformClick()
+                     a.cmd_Rendben.PerformClick()
+                 End Sub)
+            If p.UI(Function() a.Visible) Then
+                Assert.Equal("Van már ilyen elnevezésű sablon.", p.UI(Function() a.ErrorProvider1.GetError(a.txt_DokuSablonNeve)))
+                p.UI(Sub() a.cmd_Megsem.PerformClick())
+            End If
+            p.Varj(Function() p.UI(Function() a.IsDisposed OrElse Not a.Visible))
+        Next
+        Dim r = p.Sql("SELECT [BizonylatAlapja id],[Szöveg],[Aktív] FROM pt_t_dokumentum_sablon WHERE [Dokumentum sablon elnevezése]='Megbízási szerződés'").Rows.Cast(Of DataRow).Single()
+        Assert.Equal(1, CInt(r(0)))
+        Assert.Matches("^Megbízó: <.+>$", CStr(r(1)).Trim())
+        p.Varj(Function() Oszlop(f.Usr_datagridview1, "Dokumentum sablon elnevezése").Contains("Megbízási szerződés"))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_31_Termekdij_dijtetelek()
+        p.Menu("DíjtételekToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_t_termekdij_tetel)()
+        ' Az üres törzs a beépített díjtétel-listával töltődik.
+        p.Varj(Function() p.UI(Function() f.Usr_datagridview1.DataGridView1.RowCount) > 100)
+        Dim nDb = CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_t_termekdijtetelek"))
+        For Each cKod In {"A", "X9"}
+            p.Indit(Sub() f.cmd_Felvitel.PerformClick())
+            Dim a = p.Ablak(Of frm_t_termekdij_tetel_adatlap)()
+            p.UI(Sub()
+                     a.cmb_Kodcsoport.Text = "CSK"
+                     a.txt_Pozicio.Text = "1"
+                     a.txt_Kod.Text = cKod
+                     a.txt_Megnevezes.Text = "Saját csomagolószer"
+                     a.cmd_Rendben.PerformClick()
+                 End Sub)
+            If cKod = "A" Then
+                ' Kódcsoport, pozíció és kód együtt egyedi.
+                Assert.Contains("már szerepel", p.UI(Function() a.ErrorProvider1.GetError(a.txt_Kod)))
+                p.UI(Sub() a.cmd_Megsem.PerformClick())
+            End If
+            p.Varj(Function() p.UI(Function() a.IsDisposed OrElse Not a.Visible))
+        Next
+        Assert.Equal(nDb + 1, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_t_termekdijtetelek")))
+        p.Varj(Function() Oszlop(f.Usr_datagridview1, "Kód").Contains("X9"))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_32_ADR_UN_szamok_osztalyok_kategoriak()
+        Dim f = Torzs("UNSzámokToolStripMenuItem")
+        Felvisz(f, "UN-szám", "1203", "UN szerinti megnevezés", "Benzin", "UN osztály", "3", "Szállítási kategória", "2", "Szorzó", 3)
+        Felvisz(f, "UN-szám", "1202", "UN szerinti megnevezés", "Gázolaj", "UN osztály", "3", "Szállítási kategória", "3", "Szorzó", 1)
+        Dim a = Adatlap(f)
+        Kitolt(a, "UN-szám", "1203", "UN szerinti megnevezés", "Benzin", "UN osztály", "3", "Szállítási kategória", "2")
+        Assert.Contains("Egyedi értéket vár", Rendben(a))
+        p.UI(Sub() a.cmd_Megsem.PerformClick())
+        Bezar(f)
+        p.Menu("UNSzerintiOsztályokToolStripMenuItem")
+        Dim o = p.Ablak(Of frm_x_datagridview)()
+        Assert.Equal("2", p.UI(Function() CStr(o.Usr_datagridview1.DataGridView1.Rows(0).Cells("UN számok száma").Value)))
+        Bezar(o)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_MD_33_ADR_fuvarokmany_szovege()
+        p.Menu("ADRFufarokmányraNyomtatandóSzövegToolStripMenuItem")
+        Dim b = p.Ablak(Of frm_x_SzovegBeker)()
+        p.UI(Sub() b.TextBox1.Text = "Szállítás az ADR 1.1.3.6 szerint")
+        p.UI(Sub() b.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() b.IsDisposed OrElse Not b.Visible))
+        Assert.Equal("Szállítás az ADR 1.1.3.6 szerint", p.UI(Function() CStr(pt.RegRead_AB("ADR_fuvarokmany_szovege", "", True, 0))))
         p.NincsHiba()
     End Sub
 
