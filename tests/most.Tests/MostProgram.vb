@@ -220,25 +220,6 @@ Public Class MostProgram
         End Try
     End Sub
 
-    ''' <summary>
-    ''' Megvárja a program várt hibajelzését (frm_x_HibaUz ablak vagy el nem kapott hiba), amelynek
-    ''' szövegében a részlet szerepel, és kiveszi a hibák közül.
-    ''' </summary>
-    Public Sub VartHiba(cReszlet As String, Optional nMasodperc As Integer = 60)
-        Dim dVege As Date = Now.AddSeconds(nMasodperc)
-        Do
-            Try
-                UI(Sub() HibaAblakok())
-            Catch ex As InvalidOperationException
-            End Try
-            SyncLock Hibak
-                If Hibak.RemoveAll(Function(c) c.Contains(cReszlet)) > 0 Then Return
-            End SyncLock
-            If Now > dVege Then Throw New TimeoutException("Nem jelent meg a várt hibajelzés: " & cReszlet & HibakSzovege())
-            Thread.Sleep(100)
-        Loop
-    End Sub
-
     ''' <summary>Hibát dob a program eddig jelzett hibáinak szövegével, és üríti a listát. Minden teszt végén.</summary>
     Public Sub NincsHiba()
         Try
