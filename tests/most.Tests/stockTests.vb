@@ -1,0 +1,291 @@
+Imports most
+
+''' <summary>
+''' Raktár (J-STOCK-*): bevételezés/kiadás, készlet, raktárbizonylatok, leltár korrekció, foglalások,
+''' rendelésre feladott tételek és a mozgás összesítők, a menüből indítva, ahogy a felhasználó.
+''' A törzsadatok (ügyfél, tétel, raktár) tesztenként egyedi névvel SQL-lel kerülnek az adatbázisba.
+''' </summary>
+<Collection("Most")>
+Public Class stockTests
+
+    Private ReadOnly p As MostProgram
+    Private ReadOnly cJel As String = Guid.NewGuid().ToString("N").Substring(0, 6)
+
+    Public Sub New(program As MostProgram)
+        p = program
+        ' Az előző teszt nyitva hagyott ablakai (felülről lefelé) bezárulnak.
+        p.UI(Sub()
+                 For Each f In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
+                     If f IsNot p.Foablak AndAlso Not TypeOf f Is frm_x_MostAsztal AndAlso Not TypeOf f Is frm_X_Dolgozom AndAlso f.Visible Then f.Close()
+                 Next
+             End Sub)
+    End Sub
+
+#Region "Segédek"
+    Private Function Uj(cSql As String, ParamArray a() As Object) As Integer
+        Return CInt(p.SqlErtek(cSql & " RETURNING [id]", a))
+    End Function
+
+    Private Function Ugyfel(cNev As String) As Integer
+        Return Uj("INSERT INTO pt_t_ugyfel ([Számlázási név],[Aktív]) VALUES (?,TRUE)", cNev & " " & cJel)
+    End Function
+
+    Private Function Tetel(cNev As String, nBeszerzesiAr As Decimal, Optional lGyariSzam As Boolean = False, Optional cVonalkod As String = "") As Integer
+        Return Uj("INSERT INTO pt_t_tetel ([Megnevezés],[Cikkszám],[pt_t_mennyisegiegyseg_id],[pt_t_afakulcs_id],[Pénznem],[Beszerzési nettó egységár],[Eladási nettó egységár],[Gyári szám használata],[Vonalkód],[Aktív]) " &
+                  "VALUES (?,?,1,6,'HUF',?,?,?,?,TRUE)", cNev & " " & cJel, "C-" & cJel & "-" & cNev, nBeszerzesiAr, nBeszerzesiAr * 2, lGyariSzam, cVonalkod)
+    End Function
+
+    Private Function Raktar(cNev As String) As Integer
+        Return Uj("INSERT INTO pt_t_raktarak ([Raktár elnevezése],[Aktív],[Túra gépkocsi készlete],[Első raktárbizonylat sorszáma]) VALUES (?,TRUE,FALSE,1)", cNev & " " & cJel)
+    End Function
+
+    Private Function Keszlet(nTetel As Integer, Optional nRaktar As Integer = 1) As Decimal
+        Return CDec(If(p.SqlErtek("SELECT SUM([Mennyiség]) FROM pt_raktar_keszlet WHERE [pt_t_tetel_id]=? AND [pt_t_raktarak_id]=?", nTetel, nRaktar), 0D))
+    End Function
+
+    ' A rács sorai (látható oszlopfejek szerint) DataTable-ként.
+    Private Function Racs(g As usr_datagridview) As DataTable
+        Return p.UI(Function()
+                        Dim dt As New DataTable
+                        For Each c As DataGridViewColumn In g.DataGridView1.Columns
+                            dt.Columns.Add(c.HeaderText)
+                        Next
+                        For Each r As DataGridViewRow In g.DataGridView1.Rows
+                            dt.Rows.Add(r.Cells.Cast(Of DataGridViewCell).Select(Function(x) If(x.Value, DBNull.Value)).ToArray)
+                        Next
+                        Return dt
+                    End Function)
+    End Function
+
+    ' Megvárja, hogy a rácsban legyen sor, amelynek az oszlopában az érték áll; a sort kijelöli és visszaadja.
+    Private Function Sor(g As usr_datagridview, cOszlop As String, oErtek As Object) As DataRow
+        Dim r As DataRow = Nothing
+        p.Varj(Function()
+                   r = Racs(g).Rows.Cast(Of DataRow).FirstOrDefault(Function(x) x.Table.Columns.Contains(cOszlop) AndAlso CStr(If(IsDBNull(x(cOszlop)), "", x(cOszlop))) = CStr(oErtek))
+                   Return r IsNot Nothing
+               End Function)
+        Dim n = r.Table.Rows.IndexOf(r)
+        p.UI(Sub()
+                 Dim gr = g.DataGridView1.Rows(n)
+                 g.DataGridView1.CurrentCell = gr.Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+                 g.DataGridView1.ClearSelection()
+                 gr.Selected = True
+             End Sub)
+        Return r
+    End Function
+
+    ' Raktár > Bevételezés raktárba: a betöltött ablak.
+    Private Function Mozgas(Optional cMenu As String = "BevételezésRaktárbaToolStripMenuItem") As frm_r_BevetelezesKiadas
+        p.Menu(cMenu)
+        Dim f = p.Ablak(Of frm_r_BevetelezesKiadas)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
+        Return f
+    End Function
+
+    ' Felvitel (vagy Módosítás) gomb, a tétel adatlap kitöltése, Rendben; megvárja a rács nSorok sorát.
+    Private Sub TetelFelvitel(f As frm_r_BevetelezesKiadas, nTetel As Integer, nMenny As Decimal, nAr As Decimal, nSorok As Integer, Optional lModositas As Boolean = False)
+        p.Indit(Sub() If lModositas Then f.cmd_Modositas.PerformClick() Else f.cmd_Felvitel.PerformClick())
+        Dim t = p.Ablak(Of frm_M_UjBizonylatRogzitese_TetelAdatlap)()
+        p.Varj(Function() p.UI(Function() Not t.tmr_Load.Enabled))
+        p.UI(Sub()
+                 If Not lModositas Then t.Usrcmb_Tetel.SelectedValue = nTetel
+                 t.nud_Mennyiseg.Value = nMenny
+                 If nAr >= 0 Then t.nud_EarNetto.Value = nAr
+             End Sub)
+        p.Indit(Sub() t.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() t.IsDisposed OrElse Not t.Visible))
+        p.Varj(Function()
+                   Dim dt = Racs(f.Usr_datagridview1)
+                   Return dt.Rows.Count = nSorok AndAlso dt.Rows.Cast(Of DataRow).Any(Function(r) CInt(r("Tétel ID")) = nTetel AndAlso CDec(r("Mennyiség")) = nMenny)
+               End Function)
+    End Sub
+
+    ' Mozgás rögzítése: a nyomtatás kérdésre Nem; az ablak bezárul. A bizonylat fej id-jével tér vissza.
+    Private Function Rogzites(f As frm_r_BevetelezesKiadas) As Integer
+        Dim nFej = p.UI(Function() f.nPt_raktar_mozgas_fej_id)
+        p.Indit(Sub() f.cmd_MozgasRogzitese.PerformClick())
+        p.Valasz("Raktárbizonylat nyomtatása?", DialogResult.No)
+        p.Varj(Function() p.UI(Function() f.IsDisposed))
+        Return nFej
+    End Function
+
+    ' Bevételezés beszállítótól a központi raktárba: {tétel, mennyiség, ár} hármasok.
+    Private Function Bevetelezes(nSzallito As Integer, ParamArray aTetelek() As Decimal) As Integer
+        Dim f = Mozgas()
+        p.UI(Sub() f.usrcmb_Forras.SelectedValue = nSzallito)
+        For i = 0 To aTetelek.Length - 1 Step 3
+            TetelFelvitel(f, CInt(aTetelek(i)), aTetelek(i + 1), aTetelek(i + 2), i \ 3 + 1)
+        Next
+        Return Rogzites(f)
+    End Function
+
+    ' Az SqlMutat lista (frm_x_datagridview) a menüből; megvárja a betöltését.
+    Private Function Lista(cMenu As String) As frm_x_datagridview
+        p.Menu(cMenu)
+        Dim l = p.Ablak(Of frm_x_datagridview)()
+        p.Varj(Function() p.UI(Function() l.Usr_datagridview1.DataGridView1.Columns.Count > 0))
+        Return l
+    End Function
+
+    ' Megvárja a nyomtatási képet, kinyomtatja (a PDF nyomtatóra), bezárja, és a PDF szövegét adja vissza,
+    ' amelyben a részlet szerepel.
+    Private Function Nyomtatas(cReszlet As String) As String
+        Dim d As PrintPreviewDialog = Nothing
+        p.Varj(Function()
+                   d = p.UI(Function() Application.OpenForms.OfType(Of PrintPreviewDialog)().FirstOrDefault(Function(x) x.Visible))
+                   Return d IsNot Nothing
+               End Function)
+        Dim cMappa = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Dim dKezd = Now.AddSeconds(-1)
+        p.UI(Sub() d.Document.Print())
+        p.UI(Sub() d.Close())
+        Dim cSzoveg As String = Nothing
+        p.Varj(Function()
+                   For Each cFajl In If(IO.Directory.Exists(cMappa), IO.Directory.GetFiles(cMappa, "*.pdf"), {})
+                       If IO.File.GetLastWriteTime(cFajl) < dKezd Then Continue For
+                       Dim cTxt = cFajl & ".txt"
+                       Diagnostics.Process.Start("pdftotext", "-layout """ & cFajl & """ """ & cTxt & """").WaitForExit()
+                       If IO.File.Exists(cTxt) Then
+                           Dim c = IO.File.ReadAllText(cTxt)
+                           IO.File.Delete(cTxt)
+                           If c.Contains(cReszlet) Then cSzoveg = c : Return True
+                       End If
+                   Next
+                   Return False
+               End Function, 60)
+        Return cSzoveg
+    End Function
+    ' Fájl > Beállítások: a jelölőnégyzet beállítása és Rendben.
+    Private Sub Beallitas(cVezerlo As String, lErtek As Boolean)
+        p.Menu("BeállításokToolStripMenuItem")
+        Dim b = p.Ablak(Of frm_F_Beallitasok)()
+        p.UI(Sub()
+                 Dim c = CType(b.Controls.Find(cVezerlo, True)(0), CheckBox)
+                 Assert.True(c.Enabled, cVezerlo & " tiltott")
+                 c.Checked = lErtek
+             End Sub)
+        p.Indit(Sub() b.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() b.IsDisposed OrElse Not b.Visible))
+    End Sub
+#End Region
+
+    ''' <summary>J-STOCK-01: bevételezés beszállítótól két tétellel; forrás nélkül a Felvitel hibát jelez.</summary>
+    <Fact>
+    Public Sub Bevetelezes_BeszallitotolKeszletreEsBizonylatra()
+        Dim nSzallito = Ugyfel("Beszállító")
+        Dim nA = Tetel("Fúrógép", 10000), nB = Tetel("Tipli", 20)
+        Dim f = Mozgas()
+        p.UI(Sub() f.cmd_Felvitel.PerformClick())
+        Assert.Contains("Nincs kiválasztva", p.UI(Function() f.usrcmb_Forras.ErrorProvider1.GetError(f.usrcmb_Forras.lbl_Kivalaszt)))
+        p.UI(Sub() f.usrcmb_Forras.SelectedValue = nSzallito)
+        TetelFelvitel(f, nA, 2, 10000, 1)
+        TetelFelvitel(f, nB, 50, 20, 2)
+        Dim nFej = Rogzites(f)
+
+        Assert.Equal(2D, Keszlet(nA))
+        Assert.Equal(50D, Keszlet(nB))
+        Dim fej = p.Sql("SELECT [Irány],[tmp],[Partner pt_t_ugyfel_id],[Bizonylat nettó érték],[Bizonylat bruttó érték],[Bizonylat sorszáma] FROM pt_raktar_mozgas_fej WHERE [id]=?", nFej).Rows(0)
+        Assert.Equal(1, CInt(fej("Irány")))
+        Assert.False(CBool(fej("tmp")))
+        Assert.Equal(nSzallito, CInt(fej("Partner pt_t_ugyfel_id")))
+        Assert.Equal(21000D, CDec(fej("Bizonylat nettó érték")))
+        Assert.Equal(26670D, CDec(fej("Bizonylat bruttó érték")))
+        Assert.NotEqual("", CStr(fej("Bizonylat sorszáma")))
+        ' Az első beszállító lesz a tétel alapértelmezett beszállítója.
+        Assert.Equal(nSzallito, CInt(p.SqlErtek("SELECT [Alapértelmezett beszállító pt_t_ugyfel_id] FROM pt_t_tetel WHERE [id]=?", nA)))
+        p.NincsHiba()
+    End Sub
+
+    ''' <summary>J-STOCK-02: átadás saját raktárból egy másikba, majd átvétel a bizonylat alapján; azonos raktárra hibát jelez.</summary>
+    <Fact>
+    Public Sub Atadas_SajatRaktarbolMajdAtvetelBizonylatrol()
+        Dim nTetel = Tetel("Csavar", 5)
+        Bevetelezes(Ugyfel("Beszállító"), nTetel, 40, 5)
+        Dim nBolt = Raktar("Bolt")
+
+        Dim f = Mozgas()
+        p.UI(Sub() f.rdo_SajatRaktar.Checked = True)
+        p.UI(Sub() f.usrcmb_Forras.SelectedValue = 1)
+        p.UI(Sub() f.cmb_CelRaktar.SelectedValue = 1)
+        p.UI(Sub() f.cmd_Felvitel.PerformClick())
+        Assert.Equal("A forrás és a cél raktár nem lehet azonos!", p.UI(Function() f.ErrorProvider1.GetError(f.cmb_CelRaktar)))
+        p.UI(Sub() f.cmb_CelRaktar.SelectedValue = nBolt)
+        TetelFelvitel(f, nTetel, 15, -1, 1)
+        Dim nKi = Rogzites(f)
+        Assert.Equal(25D, Keszlet(nTetel))
+        Assert.Equal(0D, Keszlet(nTetel, nBolt))
+        Assert.Equal(-1, CInt(p.SqlErtek("SELECT [Irány] FROM pt_raktar_mozgas_fej WHERE [id]=?", nKi)))
+
+        f = Mozgas()
+        p.UI(Sub() f.rdo_Bizonylatrol.Checked = True)
+        p.UI(Sub() f.cmb_CelRaktar.SelectedValue = nBolt)
+        p.UI(Sub() f.usrcmb_Forras.SelectedValue = nKi)
+        p.Varj(Function() p.UI(Function() f.Usr_datagridview1.DataGridView1.Rows.Count = 1))
+        Rogzites(f)
+        Assert.Equal(15D, Keszlet(nTetel, nBolt))
+        Assert.Equal(25D, Keszlet(nTetel))
+        Assert.True(CBool(p.SqlErtek("SELECT [Célraktár bevételezte] FROM pt_raktar_mozgas_fej WHERE [id]=?", nKi)))
+        p.NincsHiba()
+    End Sub
+
+    ''' <summary>J-STOCK-03: tétel módosítása és törlése, felvitel vonalkóddal, gyári számok a tételhez.</summary>
+    <Fact>
+    Public Sub Bevetelezes_TetelModositasTorlesVonalkodGyariSzam()
+        Beallitas("set_sql_chk_GyariSzamHasznalata", True)
+        Try
+            TetelModositasTorlesVonalkodGyariSzam()
+        Finally
+            Beallitas("set_sql_chk_GyariSzamHasznalata", False)
+        End Try
+        p.NincsHiba()
+    End Sub
+
+    Private Sub TetelModositasTorlesVonalkodGyariSzam()
+        Dim nSzallito = Ugyfel("Beszállító")
+        Dim cVonalkod = "599" & CStr(DateTime.Now.Ticks Mod 10000000000L).PadLeft(10, "0"c)
+        Dim nGep = Tetel("Flex", 8000, True), nTipli = Tetel("Dübel", 10, False, cVonalkod)
+        Dim f = Mozgas()
+        p.UI(Sub() f.usrcmb_Forras.SelectedValue = nSzallito)
+        TetelFelvitel(f, nGep, 2, 8000, 1)
+        TetelFelvitel(f, nTipli, 50, 10, 2)
+        Sor(f.Usr_datagridview1, "Tétel ID", nTipli)
+        TetelFelvitel(f, nTipli, 40, -1, 2, True)
+        ' Vonalkóddal: egy beolvasás egy darab.
+        p.Indit(Sub() f.cmd_Vonalkoddal.PerformClick())
+        Dim v = p.Ablak(Of frm_M_UjBizonylatRogzitese_Vonalkoddal)()
+        p.Varj(Function() p.UI(Function() Not v.tmr_Load.Enabled))
+        p.UI(Sub()
+                 v.rdo_VonalkodBeolvasasa.Checked = True
+                 v.txt_Vonalkod.Text = cVonalkod
+                 GetType(Control).GetMethod("OnKeyUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(v.txt_Vonalkod, {New KeyEventArgs(Keys.Enter)})
+             End Sub)
+        p.UI(Sub() v.cmd_Megsem.PerformClick())
+        p.Varj(Function() p.UI(Function() f.Usr_datagridview1.DataGridView1.Rows.Count = 3))
+        ' A vonalkóddal felvitt sor törlése.
+        Dim r = Racs(f.Usr_datagridview1).Rows(2)
+        Assert.Equal(1D, CDec(r("Mennyiség")))
+        Sor(f.Usr_datagridview1, "id", r("id"))
+        p.Indit(Sub() f.cmd_Torles.PerformClick())
+        p.Valasz("Kijelölt tételek törlése?", DialogResult.Yes)
+        p.Varj(Function() p.UI(Function() f.Usr_datagridview1.DataGridView1.Rows.Count = 2))
+        ' Gyári számot nem használó tételnél hibajelzés, a gépnél két gyári szám.
+        Sor(f.Usr_datagridview1, "Tétel ID", nTipli)
+        p.UI(Sub() f.cmd_GyariSzamokmegadasa.PerformClick())
+        Assert.Equal("Ez a tétel nem használ gyári számot.", p.UI(Function() f.ErrorProvider1.GetError(f.cmd_GyariSzamokmegadasa)))
+        Sor(f.Usr_datagridview1, "Tétel ID", nGep)
+        p.Indit(Sub() f.cmd_GyariSzamokmegadasa.PerformClick())
+        Dim g = p.Ablak(Of frm_x_GyariszamokFelsorolasaTetelhez)()
+        p.UI(Sub()
+                 g.Panel1.Controls("txt_1").Text = "GY-" & cJel & "-1"
+                 g.Panel1.Controls("txt_2").Text = "GY-" & cJel & "-2"
+             End Sub)
+        p.Indit(Sub() g.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() g.IsDisposed OrElse Not g.Visible))
+        Rogzites(f)
+
+        Assert.Equal(2D, Keszlet(nGep))
+        Assert.Equal(40D, Keszlet(nTipli))
+        Dim dt = p.Sql("SELECT g.[Gyári szám] FROM pt_raktar_keszlet_gyariszam g JOIN pt_raktar_keszlet k ON k.[id]=g.[pt_raktar_keszlet_id] WHERE k.[pt_t_tetel_id]=? ORDER BY 1", nGep)
+        Assert.Equal({"GY-" & cJel & "-1", "GY-" & cJel & "-2"}, dt.Rows.Cast(Of DataRow).Select(Function(x) CStr(x(0))).ToArray)
+    End Sub
+End Class
