@@ -127,34 +127,19 @@ Public Class stockTests
         Return l
     End Function
 
-    ' Megvárja a nyomtatási képet, kinyomtatja (a PDF nyomtatóra), bezárja, és a PDF szövegét adja vissza,
-    ' amelyben a részlet szerepel.
-    Private Function Nyomtatas(cReszlet As String) As String
+    ' Megvárja a nyomtatási képet (PrintPreviewDialog), bezárja, és a nyomtatandó dokumentum nevét adja vissza.
+    Private Function NyomtatasiKep() As String
         Dim d As PrintPreviewDialog = Nothing
         p.Varj(Function()
                    d = p.UI(Function() Application.OpenForms.OfType(Of PrintPreviewDialog)().FirstOrDefault(Function(x) x.Visible))
                    Return d IsNot Nothing
                End Function)
-        Dim cMappa = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
-        Dim dKezd = Now.AddSeconds(-1)
-        p.UI(Sub() d.Document.Print())
+        Dim c = p.UI(Function() d.Document.DocumentName)
         p.UI(Sub() d.Close())
-        Dim cSzoveg As String = Nothing
-        p.Varj(Function()
-                   For Each cFajl In If(IO.Directory.Exists(cMappa), IO.Directory.GetFiles(cMappa, "*.pdf"), {})
-                       If IO.File.GetLastWriteTime(cFajl) < dKezd Then Continue For
-                       Dim cTxt = cFajl & ".txt"
-                       Diagnostics.Process.Start("pdftotext", "-layout """ & cFajl & """ """ & cTxt & """").WaitForExit()
-                       If IO.File.Exists(cTxt) Then
-                           Dim c = IO.File.ReadAllText(cTxt)
-                           IO.File.Delete(cTxt)
-                           If c.Contains(cReszlet) Then cSzoveg = c : Return True
-                       End If
-                   Next
-                   Return False
-               End Function, 60)
-        Return cSzoveg
+        p.Varj(Function() p.UI(Function() Not d.Visible))
+        Return c
     End Function
+
     ' Fájl > Beállítások: a jelölőnégyzet beállítása és Rendben.
     Private Sub Beallitas(cVezerlo As String, lErtek As Boolean)
         p.Menu("BeállításokToolStripMenuItem")
@@ -167,6 +152,30 @@ Public Class stockTests
         p.Indit(Sub() b.cmd_Rendben.PerformClick())
         p.Varj(Function() p.UI(Function() b.IsDisposed OrElse Not b.Visible))
     End Sub
+    ' Raktár > Készlet megtekintése (vagy Leltár korrekció): a tétel készlet sora kijelölve.
+    Private Function KeszletAblak(nTetel As Integer, Optional cMenu As String = "KészletMegtekintéseToolStripMenuItem") As (f As frm_R_Keszlet, r As DataRow)
+        p.Menu(cMenu)
+        Dim k = p.Ablak(Of frm_R_Keszlet)()
+        Return (k, Sor(k.Usr_datagridview1, "Tétel ID", nTetel))
+    End Function
+
+    ' A készlet ablak Foglalások gombja: foglalás ügyfélnek és/vagy rendelésre feladás; Rendben.
+    ' Hibánál a hibajelzés szövegével tér vissza (az adatlap Mégsem-mel zárul).
+    Private Function Foglalas(k As frm_R_Keszlet, nUgyfel As Integer, nFoglal As Decimal, nRendel As Decimal) As String
+        p.Indit(Sub() k.cmd_Foglalasok.PerformClick())
+        Dim fo = p.Ablak(Of frm_R_Foglalasokkezelese_TeteltFoglalasbaEsRendelesbeTesz)()
+        p.UI(Sub()
+                 fo.UsrCmb_Ugyfel.SelectedValue = nUgyfel
+                 fo.nud_FoglalasraMennyiseg.Value = nFoglal
+                 fo.nud_RendelesreMennyiseg.Value = nRendel
+             End Sub)
+        p.UI(Sub() fo.cmd_Rendben.PerformClick())
+        Dim c = p.UI(Function() If(fo.Visible, fo.ErrorProvider1.GetError(fo.nud_FoglalasraMennyiseg), ""))
+        If c <> "" Then p.UI(Sub() fo.cmd_Megsem.PerformClick())
+        p.Varj(Function() p.UI(Function() fo.IsDisposed OrElse Not fo.Visible))
+        Return c
+    End Function
+
 #End Region
 
     ''' <summary>J-STOCK-01: bevételezés beszállítótól két tétellel; forrás nélkül a Felvitel hibát jelez.</summary>
@@ -287,5 +296,158 @@ Public Class stockTests
         Assert.Equal(40D, Keszlet(nTipli))
         Dim dt = p.Sql("SELECT g.[Gyári szám] FROM pt_raktar_keszlet_gyariszam g JOIN pt_raktar_keszlet k ON k.[id]=g.[pt_raktar_keszlet_id] WHERE k.[pt_t_tetel_id]=? ORDER BY 1", nGep)
         Assert.Equal({"GY-" & cJel & "-1", "GY-" & cJel & "-2"}, dt.Rows.Cast(Of DataRow).Select(Function(x) CStr(x(0))).ToArray)
+    End Sub
+    ''' <summary>J-STOCK-04: a készlet lista a bevételezett tétel sorát mutatja raktárral, mennyiséggel, szabad mennyiséggel.</summary>
+    <Fact>
+    Public Sub Keszlet_MegtekinteseBevetelezesUtan()
+        Dim nTetel = Tetel("Kalapács", 1500)
+        Bevetelezes(Ugyfel("Beszállító"), nTetel, 12, 1500)
+        Dim k = KeszletAblak(nTetel)
+        Assert.Equal("Központi raktár", CStr(k.r("Raktár elnevezése")))
+        Assert.Equal(12D, CDec(k.r("Mennyiség")))
+        Assert.Equal(12D, CDec(k.r("Szabad mennyiség")))
+        Assert.Equal(1500D, CDec(k.r("Beszerzési nettó egységár")))
+        p.UI(Sub() k.f.Close())
+        p.NincsHiba()
+    End Sub
+
+    ''' <summary>J-STOCK-05: a raktárbizonylatok listája; a kijelölt bizonylat nyomtatási képe.</summary>
+    <Fact>
+    Public Sub RaktarBizonylatok_ListaEsNyomtatas()
+        Dim nTetel = Tetel("Vízmérték", 3000)
+        Dim nFej = Bevetelezes(Ugyfel("Beszállító"), nTetel, 4, 3000)
+        Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszáma] FROM pt_raktar_mozgas_fej WHERE [id]=?", nFej))
+        Dim l = Lista("RaktárBizonylatokToolStripMenuItem")
+        Dim r = Sor(l.Usr_datagridview1, "Raktárbizonylat ID", nFej)
+        Assert.Equal("Bejövő", CStr(r("Irány Be/Ki")))
+        Assert.Equal(cSorszam, CStr(r("Bizonylat sorszáma")))
+        Assert.StartsWith("Beszállító " & cJel, CStr(r("Partner ügyfél neve")))
+        p.Indit(Sub() l.cmd_Nyomtat.PerformClick())
+        Assert.Contains(cSorszam, NyomtatasiKep())
+        p.UI(Sub() l.Close())
+        p.NincsHiba()
+    End Sub
+
+    ''' <summary>J-STOCK-06: leltár korrekció: a készlet sor új mennyisége korrekciós bizonylatot ír; változatlan mennyiségre hibát jelez.</summary>
+    <Fact>
+    Public Sub LeltarKorrekcio_KeszletModositasBizonylattal()
+        Dim nTetel = Tetel("Fogó", 900)
+        Bevetelezes(Ugyfel("Beszállító"), nTetel, 10, 900)
+        Dim k = KeszletAblak(nTetel, "LeltárKorrekcióFelrögzítéseToolStripMenuItem")
+        p.Indit(Sub() k.f.cmd_KeszletModositas.PerformClick())
+        Dim m = p.Ablak(Of frm_R_Keszlet_MennyisegModositasa_Adatlap_2)()
+        Assert.Equal(10D, p.UI(Function() m.nud_KeszletMennyiseg.Value))
+        p.UI(Sub() m.cmd_Rendben.PerformClick())
+        Assert.Equal("Az új készlet mennyiség megegyezik a jelenlegivel.", p.UI(Function() m.ErrorProvider1.GetError(m.nud_KeszletMennyiseg)))
+        p.UI(Sub()
+                 m.nud_KeszletMennyiseg.Value = 8
+                 m.cmb_Megjegyzes.Text = "Leltár hiány"
+             End Sub)
+        p.Indit(Sub() m.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() m.IsDisposed OrElse Not m.Visible))
+        p.Varj(Function() Keszlet(nTetel) = 8D)
+        Dim t = p.Sql("SELECT t.[Mennyiség],f.[Bizonylat megjegyzés],f.[tmp] FROM pt_raktar_mozgas_tetel t JOIN pt_raktar_mozgas_fej f ON f.[id]=t.[pt_raktar_mozgas_fej_id] WHERE t.[pt_t_tetel_id]=? ORDER BY t.[id] DESC LIMIT 1", nTetel).Rows(0)
+        Assert.Equal(-2D, CDec(t("Mennyiség")))
+        Assert.Contains("Leltár hiány", CStr(t("Bizonylat megjegyzés")))
+        Assert.False(CBool(t("tmp")))
+        p.UI(Sub() k.f.Close())
+        p.NincsHiba()
+    End Sub
+
+    ''' <summary>J-STOCK-07: foglalás a készlet ablakból (üres mennyiségre hiba), a foglalások listája, a foglalás törlése.</summary>
+    <Fact>
+    Public Sub Foglalasok_FoglalasKeszletbolListaTorles()
+        Dim nTetel = Tetel("Csiszoló", 2000), nVevo = Ugyfel("Vevő")
+        Bevetelezes(Ugyfel("Beszállító"), nTetel, 10, 2000)
+        Dim k = KeszletAblak(nTetel)
+        Assert.Equal("Foglalandó vagy rendelendő mennyiség megadása szükséges.", Foglalas(k.f, nVevo, 0, 0))
+        Assert.Equal("", Foglalas(k.f, nVevo, 3, 0))
+        Assert.Equal(3D, CDec(p.SqlErtek("SELECT SUM([Lefoglalt mennyiség]) FROM pt_gy_keszlet_foglalas WHERE [pt_t_tetel_id]=? AND [pt_t_ugyfel_id]=?", nTetel, nVevo)))
+        Assert.Equal(7D, CDec(p.SqlErtek("SELECT [Szabad mennyiség] FROM pt_v_raktar_keszlet WHERE [pt_t_tetel_id]=?", nTetel)))
+        p.UI(Sub() k.f.Close())
+
+        p.Menu("FoglalásokKezeléseToolStripMenuItem")
+        Dim fk = p.Ablak(Of frm_R_Foglalasokkezelese)()
+        Dim r = Sor(fk.Usr_datagridview1, "pt_t_tetel_id", nTetel)
+        Assert.Equal(3D, CDec(r("Lefoglalt mennyiség")))
+        Assert.StartsWith("Vevő " & cJel, CStr(r("Számlázási név")))
+        p.Indit(Sub() fk.cmd_Torles.PerformClick())
+        p.Valasz("Kijelölt foglalások száma: 1", DialogResult.Yes)
+        p.Varj(Function() CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_gy_keszlet_foglalas WHERE [pt_t_tetel_id]=?", nTetel)) = 0)
+        p.UI(Sub() fk.Close())
+        p.NincsHiba()
+    End Sub
+
+    ''' <summary>J-STOCK-08: rendelésre feladás a készlet ablakból; a Rendelésre feladott tételek listája mutatja.</summary>
+    <Fact>
+    Public Sub RendelesreFeladottTetelek_Lista()
+        Dim nTetel = Tetel("Reszelő", 700), nVevo = Ugyfel("Vevő")
+        Bevetelezes(Ugyfel("Beszállító"), nTetel, 1, 700)
+        Dim k = KeszletAblak(nTetel)
+        Assert.Equal("", Foglalas(k.f, nVevo, 0, 5))
+        p.UI(Sub() k.f.Close())
+        Dim l = Lista("RendelésreFeladottTételekToolStripMenuItem")
+        Dim r = Sor(l.Usr_datagridview1, "Tétel ID", nTetel)
+        Assert.Equal(5D, CDec(r("Mennyiség")))
+        Assert.StartsWith("Vevő " & cJel, CStr(r("Számlázási név")))
+        Assert.StartsWith("Beszállító " & cJel, CStr(r("Alapértelmezett beszállító számlázási név")))
+        p.UI(Sub() l.Close())
+        p.NincsHiba()
+    End Sub
+
+    ''' <summary>J-STOCK-09: a kirendelt pozíció beérkezése: a beszállítói bevételezés a rendelés beérkezett mennyiségét növeli.</summary>
+    <Fact>
+    Public Sub RaktarRendelesPoziciok_BevetelezesTeljesiti()
+        Dim nTetel = Tetel("Olló", 400), nSzallito = Ugyfel("Beszállító")
+        ' A kirendelés (a rendelés bizonylat készítésekor) a pozíció kirendelési idejét írja.
+        Dim nPoz = Uj("INSERT INTO pt_r_rendelesre_feladott_tetelek ([Kelt],[pt_t_tetel_id],[pt_t_ugyfel_id],[Mennyiség],[Kirendelve időpont]) VALUES (NOW(),?,?,5,NOW())", nTetel, nSzallito)
+        Dim l = Lista("RaktárRendelésPozíciókToolStripMenuItem")
+        Assert.Equal(5D, CDec(Sor(l.Usr_datagridview1, "id", nPoz)("Hiányzó mennyiség")))
+        p.UI(Sub() l.Close())
+        Dim nFej = Bevetelezes(nSzallito, nTetel, 3, 400)
+        Dim poz = p.Sql("SELECT [Beérkezett mennyiség],[Utolsó beérkezés pt_raktar_mozgas_fej_id] FROM pt_r_rendelesre_feladott_tetelek WHERE [id]=?", nPoz).Rows(0)
+        Assert.Equal(3D, CDec(poz(0)))
+        Assert.Equal(nFej, CInt(poz(1)))
+        l = Lista("RaktárRendelésPozíciókToolStripMenuItem")
+        Assert.Equal(2D, CDec(Sor(l.Usr_datagridview1, "id", nPoz)("Hiányzó mennyiség")))
+        p.UI(Sub() l.Close())
+        p.NincsHiba()
+    End Sub
+
+    ''' <summary>J-STOCK-11: tételre összesített mozgások: első/utolsó mozgás, be- és kiadott mennyiség.</summary>
+    <Fact>
+    Public Sub TetelreOsszesitettMozgasok()
+        Dim nTetel = Tetel("Metszőolló", 2500), nBolt = Raktar("Bolt")
+        Bevetelezes(Ugyfel("Beszállító"), nTetel, 40, 2500)
+        Dim f = Mozgas()
+        p.UI(Sub() f.rdo_SajatRaktar.Checked = True)
+        p.UI(Sub() f.usrcmb_Forras.SelectedValue = 1)
+        p.UI(Sub() f.cmb_CelRaktar.SelectedValue = nBolt)
+        TetelFelvitel(f, nTetel, 15, -1, 1)
+        Rogzites(f)
+        p.Menu("TetelreOsszesitettMozgasokMenuItem")
+        Dim te = p.Ablak(Of frm_R_TetelElseEsUtolsoMozgas)()
+        Dim r = Sor(te.Usr_datagridview1, "Tétel ID", nTetel)
+        Assert.Equal(40D, CDec(r("Bevételezett mennyiség")))
+        Assert.Equal(15D, CDec(r("Kiadott mennyiség")))
+        Assert.Equal(2L, CLng(r("Mozgások száma")))
+        Assert.True(CDate(r("Első mozgás")) <= CDate(r("Utolsó mozgás")))
+        p.UI(Sub() te.Close())
+        p.NincsHiba()
+    End Sub
+
+    ''' <summary>J-STOCK-12: ügyfélre összesített mozgások: a beszállítóra a bevételezés és a visszáru egyenlege.</summary>
+    <Fact>
+    Public Sub UgyfelreOsszesitettMozgasok()
+        Dim nTetel = Tetel("Lapát", 3500), nSzallito = Ugyfel("Beszállító")
+        Bevetelezes(nSzallito, nTetel, 10, 3500)
+        Bevetelezes(nSzallito, nTetel, -3, 3500)
+        p.Menu("ÜgyfélreÖsszesítettMozgásokToolStripMenuItem")
+        Dim u = p.Ablak(Of frm_R_UgyfelreOsszesitettMozgasok)()
+        Dim r = Sor(u.Usr_datagridview1, "Tétel megnevezés", "Lapát " & cJel)
+        Assert.Equal("Beszállító " & cJel, CStr(r("Partner ügyfél neve")))
+        Assert.Equal(7D, CDec(r("Mennyiség")))
+        p.UI(Sub() u.Close())
+        p.NincsHiba()
     End Sub
 End Class
