@@ -891,7 +891,17 @@ Partial Public Class frm_Main
 
     Private Sub MunkabeosztásFelviteleToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles MunkabeosztásFelviteleToolStripMenuItem1.Click
         Dim f As New frm_i_MunkaBeosztasFelvitele_Adatlap
-        pt.ShowForm(f, f.ToolTip1, Me, MunkabeosztásFelviteleToolStripMenuItem1, True, True)
+        If pt.ShowForm(f, f.ToolTip1, Me, MunkabeosztásFelviteleToolStripMenuItem1, True, True) <> DialogResult.OK Then Exit Sub
+        ' A kijelölt napokra a kijelölt felhasználók beosztása; a napon meglévő beosztásuk helyébe lép.
+        Dim aId() As Integer = f.chklst_Felhasznalok.Tag
+        pt.SQL.BeginTransaction(pt.R(MunkabeosztásFelviteleToolStripMenuItem1.Text), IsolationLevel.ReadCommitted, Nothing)
+        For Each d As Date In f.Usr_Naptar1.KivalasztottNapok()
+            For Each i As Integer In f.chklst_Felhasznalok.CheckedIndices
+                pt.SQL.Add2TransactionP("DELETE FROM pt_i_munkabeosztas WHERE [Dátum]=? AND [pt_t_felhasznalo_id]=?", {d, aId(i)})
+                pt.SQL.Add2TransactionP("INSERT INTO pt_i_munkabeosztas SET [Dátum]=?,[pt_t_felhasznalo_id]=?,[Kezdés időpont]=?,[Befejezés időpont]=?", {d, aId(i), f.msk_Tol.Text, f.msk_Ig.Text})
+            Next
+        Next
+        pt.SQL.EndTransaction()
     End Sub
 
     Private Sub FoglalásNaplóMegtekintéseToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FoglalásNaplóMegtekintéseToolStripMenuItem.Click

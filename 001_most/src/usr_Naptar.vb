@@ -51,6 +51,11 @@ Public Class usr_Naptar
         Return lstKivalasztottNapok.Count
     End Function
 
+    ''' <summary>A kijelölt napok időrendben.</summary>
+    Public Function KivalasztottNapok() As Date()
+        Return lstKivalasztottNapok.OrderBy(Function(d) d).ToArray()
+    End Function
+
     Private Function Munkanap(d As Date) As Boolean
         Return d.DayOfWeek <> DayOfWeek.Saturday And d.DayOfWeek <> DayOfWeek.Sunday
     End Function
@@ -105,6 +110,8 @@ Public Class usr_Naptar
     End Sub
 
     Private Sub pnl_Napok_Resize(sender As Object, e As EventArgs) Handles pnl_Napok.Resize
+        ' Az InitializeComponent is átméretezi a panelt, amikor a napok címkéi még nem készültek el.
+        If IsNothing(aNapok(41)) Then Exit Sub
         Elrendezes()
     End Sub
 

@@ -450,4 +450,60 @@ Public Class stockTests
         p.UI(Sub() u.Close())
         p.NincsHiba()
     End Sub
+    ''' <summary>J-APPT-01: az időpontfoglaláshoz választható szolgáltatások bejelölése és a bejelölés visszavonása.</summary>
+    <Fact>
+    Public Sub Idopont_FoglalhatoSzolgaltatasok()
+        Dim nSzolg = Uj("INSERT INTO pt_t_tetel ([Megnevezés],[Szolgáltatás],[Aktív]) VALUES (?,TRUE,TRUE)", "Hajvágás " & cJel)
+        For Each lBe In {True, False}
+            p.Menu("IdőpontFoglaláshozKiválaszthatóSzolgáltatásokToolStripMenuItem1")
+            Dim c = p.Ablak(Of frm_x_CheckedListbox)()
+            p.Varj(Function() p.UI(Function() c.CheckedListBox1.FindStringExact("Hajvágás " & cJel) >= 0))
+            p.UI(Sub() c.CheckedListBox1.SetItemChecked(c.CheckedListBox1.FindStringExact("Hajvágás " & cJel), lBe))
+            p.Indit(Sub() c.cmd_Rendben.PerformClick())
+            p.Varj(Function() p.UI(Function() c.IsDisposed OrElse Not c.Visible))
+            p.Varj(Function() CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_i_foglalhato_szolgaltatas WHERE [pt_t_tetel_id]=?", nSzolg)) = If(lBe, 1, 0))
+        Next
+        p.NincsHiba()
+    End Sub
+
+    ''' <summary>J-APPT-03 és J-APPT-05: munkabeosztás két napra (nap nélkül hibát jelez); a foglalás napló mutatja.</summary>
+    <Fact>
+    Public Sub Idopont_MunkabeosztasEsNaplo()
+        Dim nFelh = CInt(p.SqlErtek("SELECT [id] FROM pt_t_felhasznalo WHERE [Név]=?", MostProgram.Felhasznalo))
+        If CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_t_felhasznalo_szolgaltatas WHERE [pt_t_felhasznalo_id]=?", nFelh)) = 0 Then
+            Uj("INSERT INTO pt_t_felhasznalo_szolgaltatas ([pt_t_felhasznalo_id],[pt_t_tetel_id]) VALUES (?,?)", nFelh, Uj("INSERT INTO pt_t_tetel ([Megnevezés],[Szolgáltatás],[Aktív]) VALUES (?,TRUE,TRUE)", "Masszázs " & cJel))
+        End If
+        Dim aNapok = {Today, If(Today.Day = 1, Today.AddDays(1), Today.AddDays(-1))}
+        p.Menu("MunkabeosztásFelviteleToolStripMenuItem1")
+        Dim f = p.Ablak(Of frm_i_MunkaBeosztasFelvitele_Adatlap)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled AndAlso f.chklst_Felhasznalok.Items.Count > 0))
+        p.UI(Sub()
+                 f.chklst_Felhasznalok.SetItemChecked(f.chklst_Felhasznalok.Items.IndexOf(MostProgram.Felhasznalo), True)
+                 f.msk_Tol.Text = "08:00"
+                 f.msk_Ig.Text = "16:30"
+                 f.cmd_Rendben.PerformClick()
+             End Sub)
+        Assert.Equal("Nincs kiválasztva egyetlen nap sem!", p.UI(Function() f.ErrorProvider1.GetError(f.Usr_Naptar1)))
+        p.UI(Sub()
+                 For Each d In aNapok
+                     If d.Month <> Today.Month Then f.Usr_Naptar1.cmd_Kovetkezo.PerformClick()
+                     Dim l = f.Usr_Naptar1.pnl_Napok.Controls.OfType(Of Label)().First(Function(x) d.Equals(x.Tag))
+                     GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l, {EventArgs.Empty})
+                 Next
+             End Sub)
+        Assert.Equal("17.00", p.UI(Function() f.txt_OsszesenOra.Text.Trim()))
+        p.Indit(Sub() f.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() f.IsDisposed OrElse Not f.Visible))
+        Dim dt = p.Sql("SELECT [Dátum],[Kezdés időpont],[Befejezés időpont] FROM pt_i_munkabeosztas WHERE [pt_t_felhasznalo_id]=? AND [Dátum] IN (?,?) ORDER BY [Dátum]", nFelh, aNapok(0), aNapok(1))
+        Assert.Equal(2, dt.Rows.Count)
+        Assert.All(dt.Rows.Cast(Of DataRow), Sub(x) Assert.Equal("08:00-16:30", x(1) & "-" & x(2)))
+
+        p.Menu("FoglalásNaplóMegtekintéseToolStripMenuItem")
+        Dim n = p.Ablak(Of frm_i_Idopontfoglalas_NaploMegtekintes)()
+        Dim r = Sor(n.Usr_datagridview1, "pt_t_felhasznalo_id", nFelh)
+        Assert.Equal(MostProgram.Felhasznalo, CStr(r("Név")))
+        Assert.Equal("08:00", CStr(r("Kezdés időpont")))
+        p.UI(Sub() n.Close())
+        p.NincsHiba()
+    End Sub
 End Class
