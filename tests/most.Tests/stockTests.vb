@@ -506,4 +506,86 @@ Public Class stockTests
         p.UI(Sub() n.Close())
         p.NincsHiba()
     End Sub
+    ' Vevői rendelés (bejövő rendelés bizonylat, ahogy a számlázás rögzíti) egy gyártandó tételre: a tétel id-je.
+    Private Function VevoiRendeles(nUgyfel As Integer, nTermek As Integer, nMenny As Decimal) As Integer
+        Dim nFej = Uj("INSERT INTO pt_m_bizonylat_fej ([tmp],[pt_x_bizonylattipus_id],[Kelt],[Határidő],[pt_t_ugyfel_id],[Ügyfél neve],[Bizonylat sorszám],[Érvénytelen]) VALUES (FALSE,5,CURRENT_DATE,CURRENT_DATE+7,?,?,?,FALSE)",
+                      nUgyfel, CStr(p.SqlErtek("SELECT [Számlázási név] FROM pt_t_ugyfel WHERE [id]=?", nUgyfel)), "BR-" & cJel)
+        Return Uj("INSERT INTO pt_m_bizonylat_tetel ([pt_m_bizonylat_fej_id],[pt_t_tetel_id],[Tétel megnevezés],[Mennyiség],[Mértékegység]) VALUES (?,?,(SELECT [Megnevezés] FROM pt_t_tetel WHERE [id]=?),?,'db')", nFej, nTermek, nTermek, nMenny)
+    End Function
+
+    ' Gyártandó termék darabjegyzékkel (2 db alapanyag / termék); a termék és az alapanyag id-je.
+    Private Function Termek(cNev As String) As (nTermek As Integer, nAlapanyag As Integer)
+        Dim nTermek = Tetel(cNev, 0), nAlapanyag = Tetel(cNev & " alapanyag", 100)
+        Uj("INSERT INTO pt_t_tetel_darabjegyzek ([Szülő pt_t_tetel_id],[Gyermek pt_t_tetel_id],[Beépülő mennyiség]) VALUES (?,?,2)", nTermek, nAlapanyag)
+        Return (nTermek, nAlapanyag)
+    End Function
+
+    ''' <summary>J-PROD-02: alapanyag igény gyártási tételenként; a hiányzó mennyiség rendelésre feladása, másodszor már kirendeltnek jelzi.</summary>
+    <Fact>
+    Public Sub Gyartas_AlapanyagIgenyTetelenkentRendelesbe()
+        Dim t = Termek("Asztal"), nVevo = Ugyfel("Vevő")
+        Bevetelezes(Ugyfel("Beszállító"), t.nAlapanyag, 4, 100)
+        Dim nRendTetel = VevoiRendeles(nVevo, t.nTermek, 3)
+        p.Menu("AlapanyagIgényGyártásiTételenkéntToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_Gy_AlapanyagIgenyGyartasiTetelenkent)()
+        Dim r = Sor(f.Usr_datagridview1, "Gyermek tétel ID", t.nAlapanyag)
+        Assert.Equal(6D, CDec(r("Szükséges beépülő mennyiség")))
+        Assert.Equal(4D, CDec(r("Készlet szabad mennyiség")))
+        Assert.Equal(2D, CDec(r("Hiányzó mennyiség")))
+        p.Indit(Sub() f.cmd_Rendelesbe.PerformClick())
+        Dim a = p.Ablak(Of frm_Gy_AlapanyagIgenyGyartasiTetelenkent_Rendelesbe_Adatlap)()
+        Assert.Equal(2D, p.UI(Function() a.nud_Mennyiseg.Value))
+        p.Indit(Sub() a.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() a.IsDisposed OrElse Not a.Visible))
+        p.Varj(Function() CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_r_rendelesre_feladott_tetelek WHERE [pt_t_tetel_id]=? AND [Vevői rendelés pt_m_bizonylat_tetel_id]=? AND [Mennyiség]=2 AND [pt_t_ugyfel_id]=?", t.nAlapanyag, nRendTetel, nVevo)) = 1)
+        p.Varj(Function() CDec(Racs(f.Usr_datagridview1).Rows.Cast(Of DataRow).First(Function(x) CInt(x("Gyermek tétel ID")) = t.nAlapanyag)("Rendelésre feladott beépülő mennyiség")) = 2D)
+        Sor(f.Usr_datagridview1, "Gyermek tétel ID", t.nAlapanyag)
+        p.Indit(Sub() f.cmd_Rendelesbe.PerformClick())
+        p.Valasz("Ez a tétel már ki van rendelve!", DialogResult.OK)
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    ''' <summary>J-PROD-03: alapanyag igény összesítve: a két vevői rendelés igénye egy sorban, a szabad készlettel.</summary>
+    <Fact>
+    Public Sub Gyartas_AlapanyagIgenyOsszesitve()
+        Dim t = Termek("Szék")
+        Bevetelezes(Ugyfel("Beszállító"), t.nAlapanyag, 5, 100)
+        VevoiRendeles(Ugyfel("Vevő"), t.nTermek, 3)
+        VevoiRendeles(Ugyfel("Vevő2"), t.nTermek, 1)
+        Dim l = Lista("AlapanyagIgényÖsszesítveToolStripMenuItem")
+        Dim r = Sor(l.Usr_datagridview1, "Tétel ID", t.nAlapanyag)
+        Assert.Equal(8D, CDec(r("Szükséges mennyiség")))
+        Assert.Equal(5D, CDec(r("Készlet szabad mennyiség")))
+        Assert.Equal(3D, CDec(r("Hiányzó mennyiség")))
+        p.UI(Sub() l.Close())
+        p.NincsHiba()
+    End Sub
+
+    ''' <summary>J-PROD-04 és J-PROD-06: gyártási utasítás nyomtatása a számával (ismeretlen számra hibaüzenet); a gyártási napló mutatja és újranyomtatja.</summary>
+    <Fact>
+    Public Sub Gyartas_UtasitasNyomtatasEsNaplo()
+        Dim t = Termek("Polc")
+        Dim nRendTetel = VevoiRendeles(Ugyfel("Vevő"), t.nTermek, 2)
+        Dim nSzam = CInt(If(p.SqlErtek("SELECT MAX([Gyártási utasítás sorszáma]) FROM pt_gy_gyartas_utasitas"), 0)) + 1
+        Uj("INSERT INTO pt_gy_gyartas_utasitas ([Gyártási utasítás sorszáma],[pt_m_bizonylat_tetel_id]) VALUES (?,?)", nSzam, nRendTetel)
+        For Each nBeirt In {nSzam + 1000, nSzam}
+            p.Menu("GyártásiUtasításToolStripMenuItem")
+            Dim sz = p.Ablak(Of frm_x_SzovegBeker)()
+            p.UI(Sub() sz.TextBox1.Text = CStr(nBeirt))
+            p.Indit(Sub() sz.cmd_Rendben.PerformClick())
+            If nBeirt <> nSzam Then p.Valasz("Nincs ilyen számú gyártási utasítás!", DialogResult.OK)
+        Next
+        Assert.StartsWith("gyartasi_utasitas", NyomtatasiKep())
+
+        Dim l = Lista("GyártásiNaplóMegtekintéseToolStripMenuItem")
+        Dim r = Sor(l.Usr_datagridview1, "Gyártási utasítás sorszáma", nSzam)
+        Assert.Equal("Polc " & cJel, CStr(r("Tétel megnevezés")))
+        Assert.Equal(2D, CDec(r("Mennyiség")))
+        Assert.Equal("BR-" & cJel, CStr(r("Bizonylat sorszám")))
+        p.Indit(Sub() l.cmd_Nyomtat.PerformClick())
+        Assert.StartsWith("gyartasi_utasitas", NyomtatasiKep())
+        p.UI(Sub() l.Close())
+        p.NincsHiba()
+    End Sub
 End Class
