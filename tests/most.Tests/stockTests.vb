@@ -508,7 +508,7 @@ Public Class stockTests
     End Sub
     ' Vevői rendelés (bejövő rendelés bizonylat, ahogy a számlázás rögzíti) egy gyártandó tételre: a tétel id-je.
     Private Function VevoiRendeles(nUgyfel As Integer, nTermek As Integer, nMenny As Decimal) As Integer
-        Dim nFej = Uj("INSERT INTO pt_m_bizonylat_fej ([tmp],[pt_x_bizonylattipus_id],[Kelt],[Határidő],[pt_t_ugyfel_id],[Ügyfél neve],[Bizonylat sorszám],[Érvénytelen]) VALUES (FALSE,5,CURRENT_DATE,CURRENT_DATE+7,?,?,?,FALSE)",
+        Dim nFej = Uj("INSERT INTO pt_m_bizonylat_fej ([tmp],[pt_x_bizonylattipus_id],[Kelt],[Határidő],[pt_t_ugyfel_id],[Ügyfél neve],[Bizonylat sorszám],[Érvénytelen],[Pénznem]) VALUES (FALSE,5,CURRENT_DATE,CURRENT_DATE+7,?,?,?,FALSE,'HUF')",
                       nUgyfel, CStr(p.SqlErtek("SELECT [Számlázási név] FROM pt_t_ugyfel WHERE [id]=?", nUgyfel)), "BR-" & cJel)
         Return Uj("INSERT INTO pt_m_bizonylat_tetel ([pt_m_bizonylat_fej_id],[pt_t_tetel_id],[Tétel megnevezés],[Mennyiség],[Mértékegység]) VALUES (?,?,(SELECT [Megnevezés] FROM pt_t_tetel WHERE [id]=?),?,'db')", nFej, nTermek, nTermek, nMenny)
     End Function
@@ -586,6 +586,44 @@ Public Class stockTests
         p.Indit(Sub() l.cmd_Nyomtat.PerformClick())
         Assert.StartsWith("gyartasi_utasitas", NyomtatasiKep())
         p.UI(Sub() l.Close())
+        p.NincsHiba()
+    End Sub
+    ''' <summary>J-PROD-01: a vevői rendelések kezelése a bizonylat műveleteket a bejövő rendelésekre szűrve nyitja.</summary>
+    <Fact>
+    Public Sub Gyartas_VevoiRendelesekKezelese()
+        Dim t = Termek("Ágy")
+        VevoiRendeles(Ugyfel("Vevő"), t.nTermek, 1)
+        p.Menu("VevőiRendelésekKezeléseToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
+        p.Varj(Function() p.UI(Function() CInt(f.cmb_BizonylatTipusok.SelectedValue) = 5), 10)
+        Dim r = Sor(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", "BR-" & cJel)
+        Assert.StartsWith("Vevő " & cJel, CStr(r("Ügyfél neve")))
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    ''' <summary>J-PROD-05: készre jelentés: saját raktárból a késztermék raktárba a gyártási utasítás számával; ismeretlen számra hibát jelez.</summary>
+    <Fact>
+    Public Sub Gyartas_KeszreJelentes()
+        Dim t = Termek("Szekrény"), nKesz = Raktar("Késztermék")
+        Bevetelezes(Ugyfel("Beszállító"), t.nTermek, 3, 0)
+        Dim nSzam = CInt(If(p.SqlErtek("SELECT MAX([Gyártási utasítás sorszáma]) FROM pt_gy_gyartas_utasitas"), 0)) + 1
+        Uj("INSERT INTO pt_gy_gyartas_utasitas ([Gyártási utasítás sorszáma],[pt_m_bizonylat_tetel_id]) VALUES (?,?)", nSzam, VevoiRendeles(Ugyfel("Vevő"), t.nTermek, 2))
+        Dim f = Mozgas("KészreJelentésToolStripMenuItem")
+        Assert.Equal("Készre jelentés", p.UI(Function() f.Text))
+        p.UI(Sub()
+                 f.rdo_SajatRaktar.Checked = True
+                 f.usrcmb_Forras.SelectedValue = 1
+                 f.cmb_CelRaktar.SelectedValue = nKesz
+                 f.txt_GyartasiUtasitasSzama.Text = CStr(nSzam + 1000)
+                 f.cmd_Felvitel.PerformClick()
+             End Sub)
+        Assert.Equal("Nincs ilyen számú gyártási utasítás!", p.UI(Function() f.ErrorProvider1.GetError(f.lbl_GyartasiUtasitasSzama)))
+        p.UI(Sub() f.txt_GyartasiUtasitasSzama.Text = CStr(nSzam))
+        TetelFelvitel(f, t.nTermek, 2, -1, 1)
+        Rogzites(f)
+        Assert.Equal(1D, Keszlet(t.nTermek))
+        Assert.Equal(-1, CInt(p.SqlErtek("SELECT [Irány] FROM pt_raktar_mozgas_fej WHERE [Partner pt_t_raktarak_id]=?", nKesz)))
         p.NincsHiba()
     End Sub
 End Class
