@@ -626,4 +626,40 @@ Public Class stockTests
         Assert.Equal(-1, CInt(p.SqlErtek("SELECT [Irány] FROM pt_raktar_mozgas_fej WHERE [Partner pt_t_raktarak_id]=?", nKesz)))
         p.NincsHiba()
     End Sub
+    ''' <summary>J-STOCK-13: lejárt termék a polcon: lejárati dátummal bevételezett tétel az értesítések között és a listájában.</summary>
+    <Fact>
+    Public Sub LejartTermekAPolcon_Ertesites()
+        Beallitas("set_sql_chk_lejaratiDatumKezelese", True)
+        Try
+            Dim nTetel = Tetel("Joghurt", 150)
+            p.Sql("UPDATE pt_t_tetel SET [Lejárati dátum kezelése]=TRUE WHERE [id]=?", nTetel)
+            Dim nSzallito = Ugyfel("Beszállító")
+            Dim f = Mozgas()
+            p.UI(Sub() f.usrcmb_Forras.SelectedValue = nSzallito)
+            p.Indit(Sub() f.cmd_Felvitel.PerformClick())
+            Dim t = p.Ablak(Of frm_M_UjBizonylatRogzitese_TetelAdatlap)()
+            p.Varj(Function() p.UI(Function() Not t.tmr_Load.Enabled))
+            p.UI(Sub()
+                     t.Usrcmb_Tetel.SelectedValue = nTetel
+                     t.nud_Mennyiseg.Value = 6
+                 End Sub)
+            Assert.True(p.UI(Function() t.dtp_LejaratiDatumBevetelezeskor.Visible AndAlso t.dtp_LejaratiDatumBevetelezeskor.Enabled))
+            p.UI(Sub() t.dtp_LejaratiDatumBevetelezeskor.Value = Today.AddDays(-10))
+            p.Indit(Sub() t.cmd_Rendben.PerformClick())
+            p.Varj(Function() p.UI(Function() f.Usr_datagridview1.DataGridView1.Rows.Count = 1))
+            Rogzites(f)
+            Assert.Equal(Today.AddDays(-10), CDate(p.SqlErtek("SELECT [MIN Lejárati dátum] FROM pt_v_raktar_keszlet WHERE [pt_t_tetel_id]=?", nTetel)))
+
+            p.UI(Sub() p.Foablak.cmd_Ertesitesek.PerformButtonClick())
+            p.Varj(Function() p.UI(Function() p.Foablak.LejártHatáridejűTermékAPolconToolStripMenuItem.Visible))
+            p.UI(Sub() p.Foablak.cmd_Ertesitesek.HideDropDown())
+            Dim l = Lista("LejártHatáridejűTermékAPolconToolStripMenuItem")
+            Dim r = Sor(l.Usr_datagridview1, "Tétel ID", nTetel)
+            Assert.Equal(6D, CDec(r("Mennyiség")))
+            p.UI(Sub() l.Close())
+        Finally
+            Beallitas("set_sql_chk_lejaratiDatumKezelese", False)
+        End Try
+        p.NincsHiba()
+    End Sub
 End Class
