@@ -508,9 +508,17 @@ Public Class stockTests
     End Sub
     ' Vevői rendelés (bejövő rendelés bizonylat, ahogy a számlázás rögzíti) egy gyártandó tételre: a tétel id-je.
     Private Function VevoiRendeles(nUgyfel As Integer, nTermek As Integer, nMenny As Decimal) As Integer
-        Dim nFej = Uj("INSERT INTO pt_m_bizonylat_fej ([tmp],[pt_x_bizonylattipus_id],[Kelt],[Határidő],[pt_t_ugyfel_id],[Ügyfél neve],[Bizonylat sorszám],[Érvénytelen],[Pénznem]) VALUES (FALSE,5,CURRENT_DATE,CURRENT_DATE+7,?,?,?,FALSE,'HUF')",
-                      nUgyfel, CStr(p.SqlErtek("SELECT [Számlázási név] FROM pt_t_ugyfel WHERE [id]=?", nUgyfel)), "BR-" & cJel)
-        Return Uj("INSERT INTO pt_m_bizonylat_tetel ([pt_m_bizonylat_fej_id],[pt_t_tetel_id],[Tétel megnevezés],[Mennyiség],[Mértékegység]) VALUES (?,?,(SELECT [Megnevezés] FROM pt_t_tetel WHERE [id]=?),?,'db')", nFej, nTermek, nTermek, nMenny)
+        Return BizonylatTetel(BizonylatFej(5, nUgyfel, "BR-" & cJel), nTermek, nMenny)
+    End Function
+
+    ' Kész bizonylat fejléce (ahogy a számlázás rögzíti): az id-je.
+    Private Function BizonylatFej(nBiztip As Integer, nUgyfel As Integer, cSorszam As String, Optional nCsomagok As Integer = 0) As Integer
+        Return Uj("INSERT INTO pt_m_bizonylat_fej ([tmp],[pt_x_bizonylattipus_id],[Kelt],[Határidő],[pt_t_ugyfel_id],[Ügyfél neve],[Bizonylat sorszám],[Érvénytelen],[Pénznem],[Csomagolás csomagok száma]) VALUES (FALSE,?,CURRENT_DATE,CURRENT_DATE+7,?,?,?,FALSE,'HUF',?)",
+                  nBiztip, nUgyfel, CStr(p.SqlErtek("SELECT [Számlázási név] FROM pt_t_ugyfel WHERE [id]=?", nUgyfel)), cSorszam, nCsomagok)
+    End Function
+
+    Private Function BizonylatTetel(nFej As Integer, nTetel As Integer, nMenny As Decimal) As Integer
+        Return Uj("INSERT INTO pt_m_bizonylat_tetel ([pt_m_bizonylat_fej_id],[pt_t_tetel_id],[Tétel megnevezés],[Mennyiség],[Mértékegység]) VALUES (?,?,(SELECT [Megnevezés] FROM pt_t_tetel WHERE [id]=?),?,'db')", nFej, nTetel, nTetel, nMenny)
     End Function
 
     ' Gyártandó termék darabjegyzékkel (2 db alapanyag / termék); a termék és az alapanyag id-je.
@@ -660,6 +668,47 @@ Public Class stockTests
         Finally
             Beallitas("set_sql_chk_lejaratiDatumKezelese", False)
         End Try
+        p.NincsHiba()
+    End Sub
+    ''' <summary>J-STOCK-16 és J-STOCK-17: csomag összeállítása vonalkód olvasással (ismeretlen és a szükségesnél több tételre hiba), a csomagolási adatok böngészése.</summary>
+    <Fact>
+    Public Sub Csomagolas_OsszeallitasEsBongeszes()
+        Dim nV = CLng(Now.Ticks Mod 100000000L)
+        Dim cKodA = "598" & (nV * 10 + 1).ToString().PadLeft(10, "0"c), cKodB = "598" & (nV * 10 + 2).ToString().PadLeft(10, "0"c)
+        Dim nA = Tetel("Doboz", 50, False, cKodA), nB = Tetel("Szalag", 30, False, cKodB)
+        Dim nFej = BizonylatFej(2, Ugyfel("Vevő"), "SZL-" & cJel, 1)
+        BizonylatTetel(nFej, nA, 2)
+        BizonylatTetel(nFej, nB, 1)
+        p.Menu("CsomagÖsszeállításToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_m_CsomagOsszeallitas)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
+        ' A bizonylat sorszámának beolvasása (Enter).
+        p.UI(Sub()
+                 f.cmb_BizonylatSorszam.Text = "SZL-" & cJel
+                 GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.cmb_BizonylatSorszam, {New KeyEventArgs(Keys.Return)})
+             End Sub)
+        p.Varj(Function() p.UI(Function() f.txt_TetelVonalkod.Enabled))
+        Dim Olvas = Function(cKod As String) As String
+                        Return p.UI(Function()
+                                        f.txt_TetelVonalkod.Text = cKod
+                                        GetType(Control).GetMethod("OnKeyUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.txt_TetelVonalkod, {New KeyEventArgs(Keys.Return)})
+                                        Return f.ErrorProvider1.GetError(f.lbl_TetelVonalkod)
+                                    End Function)
+                    End Function
+        Assert.Equal("Ismeretlen tétel", Olvas("5980000000000"))
+        Assert.Equal("", Olvas(cKodA))
+        Assert.Equal("", Olvas(cKodA))
+        Assert.Equal("A szükségesnél több mennyiség.", Olvas(cKodA))
+        p.Indit(Sub() Olvas(cKodB))
+        Assert.Contains("A csomag kész!", p.Valasz("A csomag kész!", DialogResult.OK))
+        p.Varj(Function() p.UI(Function() f.IsDisposed OrElse Not f.Visible))
+        Assert.Equal(3L, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_m_bizonylat_tetel_csomagolas WHERE [pt_m_bizonylat_fej_id]=? AND [Tétel elfogadva]=TRUE AND [Csomagolás befejezve kész]=TRUE", nFej)))
+
+        p.Menu("CsomagolásiAdatokBöngészéseToolStripMenuItem")
+        Dim b = p.Ablak(Of frm_M_CsomagOsszeallitas_Bongeszes)()
+        Dim r = Sor(b.Usr_datagridview1, "Beolvasott vonalkód", "5980000000000")
+        Assert.Equal("Ismeretlen tétel", CStr(r("Tétel állapot")))
+        p.UI(Sub() b.Close())
         p.NincsHiba()
     End Sub
 End Class
