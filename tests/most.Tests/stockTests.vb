@@ -711,4 +711,54 @@ Public Class stockTests
         p.UI(Sub() b.Close())
         p.NincsHiba()
     End Sub
+    ''' <summary>J-STOCK-14 és J-STOCK-15: ADR összesítő a szállítólevél UN-számos tételeiből (üres listára hiba), mentés és nyomtatás; a mentett összesítők böngészése és újranyomtatása.</summary>
+    <Fact>
+    Public Sub Adr_OsszesitoKeszitesEsMegtekintes()
+        Dim nUn = Uj("INSERT INTO pt_t_adr_un_szamok ([UN-szám],[UN szerinti megnevezés],[UN osztály],[Szállítási kategória],[Szorzó]) VALUES ('1203','BENZIN','3','2',3)")
+        Dim nKanna = Tetel("Benzinkanna", 2000), nTolcser = Tetel("Tölcsér", 300)
+        p.Sql("UPDATE pt_t_tetel SET [pt_t_adr_un_szamok_id]=?,[ADR egység súlya (kg vagy liter)]=5 WHERE [id]=?", nUn, nKanna)
+        Dim nVevo = Ugyfel("Vevő")
+        Dim nFej = BizonylatFej(2, nVevo, "SZL-ADR-" & cJel)
+        BizonylatTetel(nFej, nKanna, 4)
+        BizonylatTetel(nFej, nTolcser, 2)
+
+        p.Menu("ADRVeszélyesÁrukÖsszesítőToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_ADR_Veszelyes_aruk_osszesito_riport)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
+        p.UI(Sub() f.cmd_BizonylatElonezet.PerformClick())
+        Assert.Equal("A lista üres.", p.UI(Function() f.ErrorProvider1.GetError(f.cmd_BizonylatElonezet)))
+        p.UI(Sub()
+                 f.chk_Szamla.Checked = False
+                 f.chk_SzallitoLevel.Checked = True
+             End Sub)
+        p.Varj(Function() p.UI(Function() f.chk_Ugyfelek.Items.IndexOf("Vevő " & cJel) >= 0))
+        p.UI(Sub()
+                 f.chk_Ugyfelek.SetItemChecked(f.chk_Ugyfelek.Items.IndexOf("Vevő " & cJel), True)
+                 GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.chk_Ugyfelek, {EventArgs.Empty})
+                 f.cmb_Bizonylatok.Focus()
+                 GetType(Control).GetMethod("OnGotFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.cmb_Bizonylatok, {EventArgs.Empty})
+                 f.cmb_Bizonylatok.SelectedValue = nFej
+                 f.cmd_ADR_riportra_feltesz.PerformClick()
+             End Sub)
+        Dim r = Sor(f.Usr_datagridview1, "UN-szám", "1203")
+        Assert.Equal(1, Racs(f.Usr_datagridview1).Rows.Count)
+        Assert.Equal("Benzinkanna " & cJel, CStr(r("Tétel megnevezés")))
+        Assert.Equal("60", p.UI(Function() f.txt_AdrSzorzoOsszertek.Text.Trim()))
+        p.Indit(Sub() f.cmd_BizonylatNyomtatása.PerformClick())
+        p.Valasz("ADR bizonylat rögzítése és nyomtatása?", DialogResult.Yes)
+        Assert.StartsWith("fuvarokmany", NyomtatasiKep().ToLower())
+        p.Varj(Function() p.UI(Function() f.IsDisposed OrElse Not f.Visible))
+        Dim nAdr = CInt(p.SqlErtek("SELECT [ADR sorszám] FROM pt_v_m_adr_tetel WHERE [pt_m_bizonylat_fej_id]=? AND [tmp]=FALSE", nFej))
+        Assert.True(nAdr > 0)
+
+        p.Menu("ADRVeszélyesÁrukÖsszesítőkMegtekintéseToolStripMenuItem")
+        Dim k = p.Ablak(Of frm_ADR_Veszelyes_aruk_osszesito_keres_nyomtat)()
+        r = Sor(k.Usr_datagridview1, "Bizonylat sorszám", "SZL-ADR-" & cJel)
+        Assert.Equal(nAdr, CInt(r("ADR sorszám")))
+        Assert.Equal(60D, CDec(r("ADR érték")))
+        p.Indit(Sub() k.cmd_BizonylatNyomtatása.PerformClick())
+        NyomtatasiKep()
+        p.UI(Sub() k.Close())
+        p.NincsHiba()
+    End Sub
 End Class
