@@ -761,4 +761,30 @@ Public Class stockTests
         p.UI(Sub() k.Close())
         p.NincsHiba()
     End Sub
+    ''' <summary>J-STOCK-10: kiadás túra alapján: a túra bizonylatainak tételei a forrás raktárból a túra gépkocsi készletére kerülnek (gépkocsi nélkül hibát jelez).</summary>
+    <Fact>
+    Public Sub KiadasTuraAlapjan()
+        Dim nTetel = Tetel("Ásványvíz", 80)
+        Bevetelezes(Ugyfel("Beszállító"), nTetel, 10, 80)
+        Dim nFurgon = Raktar("Furgon")
+        p.Sql("UPDATE pt_t_raktarak SET [Túra gépkocsi készlete]=TRUE WHERE [id]=?", nFurgon)
+        Dim nFej = BizonylatFej(2, Ugyfel("Vevő"), "SZL-T-" & cJel)
+        p.Sql("UPDATE pt_m_bizonylat_fej SET [Túra dátum]=CURRENT_DATE,[Túra pt_t_raktarak_id]=? WHERE [id]=?", nFurgon, nFej)
+        p.Sql("UPDATE pt_m_bizonylat_tetel SET [Forrás pt_t_raktarak_id]=1 WHERE [id]=?", BizonylatTetel(nFej, nTetel, 3))
+
+        p.Menu("KiadásTúraAlapjánToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_t_TuraRakodas)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
+        p.UI(Sub() f.cmd_Felvitel.PerformClick())
+        Assert.Equal("Nincs kiválasztva!", p.UI(Function() f.ErrorProvider1.GetError(f.cmb_TuraElnevezese)))
+        p.UI(Sub() f.cmb_TuraElnevezese.SelectedValue = nFurgon)
+        Sor(f.Usr_datagridview1, "Bizonylat sorszám", "SZL-T-" & cJel)
+        p.Indit(Sub() f.cmd_Felvitel.PerformClick())
+        p.Valasz("Túra indítása", DialogResult.Yes)
+        p.Varj(Function() Keszlet(nTetel, nFurgon) = 3D)
+        Assert.Equal(7D, Keszlet(nTetel))
+        Assert.NotNull(p.SqlErtek("SELECT [Túra elindítás időpontja] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
 End Class
