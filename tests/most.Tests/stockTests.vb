@@ -494,8 +494,11 @@ Public Class stockTests
         Assert.Equal("17.00", p.UI(Function() f.txt_OsszesenOra.Text.Trim()))
         p.Indit(Sub() f.cmd_Rendben.PerformClick())
         p.Varj(Function() p.UI(Function() f.IsDisposed OrElse Not f.Visible))
-        Dim dt = p.Sql("SELECT [Dátum],[Kezdés időpont],[Befejezés időpont] FROM pt_i_munkabeosztas WHERE [pt_t_felhasznalo_id]=? AND [Dátum] IN (?,?) ORDER BY [Dátum]", nFelh, aNapok(0), aNapok(1))
-        Assert.Equal(2, dt.Rows.Count)
+        Dim dt As DataTable = Nothing
+        p.Varj(Function()
+                   dt = p.Sql("SELECT [Dátum],[Kezdés időpont],[Befejezés időpont] FROM pt_i_munkabeosztas WHERE [pt_t_felhasznalo_id]=? AND [Dátum] IN (?,?) ORDER BY [Dátum]", nFelh, aNapok(0), aNapok(1))
+                   Return dt.Rows.Count = 2
+               End Function)
         Assert.All(dt.Rows.Cast(Of DataRow), Sub(x) Assert.Equal("08:00-16:30", x(1) & "-" & x(2)))
 
         p.Menu("FoglalásNaplóMegtekintéseToolStripMenuItem")
