@@ -790,4 +790,33 @@ Public Class stockTests
         p.UI(Sub() f.Close())
         p.NincsHiba()
     End Sub
+    ''' <summary>J-STOCK-04 (szétbontás): a készlet ablakban a darabjegyzékes tétel szétbontása a beépülő tételekre; a százalékok összege 100 kell legyen.</summary>
+    <Fact>
+    Public Sub Keszlet_TetelSzetbontasa()
+        Dim nDoboz = Tetel("Ajándékdoboz", 1000), nBonbon = Tetel("Bonbon", 0), nKartya = Tetel("Képeslap", 0)
+        Uj("INSERT INTO pt_t_tetel_darabjegyzek ([Szülő pt_t_tetel_id],[Gyermek pt_t_tetel_id],[Beépülő mennyiség]) VALUES (?,?,2),(?,?,1)", nDoboz, nBonbon, nDoboz, nKartya)
+        Bevetelezes(Ugyfel("Beszállító"), nDoboz, 3, 1000)
+        Dim k = KeszletAblak(nDoboz)
+        p.Indit(Sub() k.f.cmd_Szetbont.PerformClick())
+        Dim a = p.Ablak(Of frm_R_Keszlet_TetelSzetbont_Adatlap)()
+        p.UI(Sub()
+                 a.nud_SzetbontaniSzuksegesMennyiseg.Value = 1
+                 a.nud_BeszerzesiErtekSz0.Value = 70
+                 a.nud_BeszerzesiErtekSz1.Value = 20
+                 a.cmd_Rendben.PerformClick()
+             End Sub)
+        Assert.Equal("A beszerzési érték százalékainak összege 100 kell legyen.", p.UI(Function() a.ErrorProvider1.GetError(a.txt_SzazalekOsszesen)))
+        p.UI(Sub() a.nud_BeszerzesiErtekSz1.Value = 30)
+        p.Indit(Sub() a.cmd_Rendben.PerformClick())
+        p.Valasz("Kész", DialogResult.OK)
+        Assert.Equal(2D, Keszlet(nDoboz))
+        Assert.Equal(2D, Keszlet(nBonbon))
+        Assert.Equal(1D, Keszlet(nKartya))
+        ' A bonbon beszerzési értéke a doboz árának 70%-a, két darabra elosztva.
+        Assert.Equal(350D, CDec(p.SqlErtek("SELECT [Tétel nettó egységár] FROM pt_raktar_mozgas_tetel WHERE [pt_t_tetel_id]=?", nBonbon)))
+        Dim aSorszam = p.Sql("SELECT f.[Bizonylat sorszáma] FROM pt_raktar_mozgas_fej f WHERE f.[Bizonylat megjegyzés]='Összekapcsolt tétel szétbontása' AND f.[id] IN (SELECT [pt_raktar_mozgas_fej_id] FROM pt_raktar_mozgas_tetel WHERE [pt_t_tetel_id] IN (?,?))", nDoboz, nBonbon).Rows.Cast(Of DataRow).Select(Function(x) CStr(x(0))).ToArray
+        Assert.Equal(2, aSorszam.Distinct().Count())
+        p.UI(Sub() k.f.Close())
+        p.NincsHiba()
+    End Sub
 End Class
