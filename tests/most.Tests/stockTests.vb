@@ -819,4 +819,48 @@ Public Class stockTests
         p.UI(Sub() k.f.Close())
         p.NincsHiba()
     End Sub
+    ''' <summary>J-STOCK-04 (lejárati dátumok): a készlet sor lejárati dátumainak szerkesztése (a készletnél többre hiba) és megtekintése.</summary>
+    <Fact>
+    Public Sub Keszlet_LejaratiDatumokSzerkesztese()
+        ' Bevételezés lejárati dátum nélkül, majd a lejárati dátum kezelés bekapcsolása.
+        Dim nTetel = Tetel("Tej", 250)
+        p.Sql("UPDATE pt_t_tetel SET [Lejárati dátum kezelése]=TRUE WHERE [id]=?", nTetel)
+        Bevetelezes(Ugyfel("Beszállító"), nTetel, 5, 250)
+        Beallitas("set_sql_chk_lejaratiDatumKezelese", True)
+        Try
+            LejaratiDatumokSzerkesztese(nTetel)
+        Finally
+            Beallitas("set_sql_chk_lejaratiDatumKezelese", False)
+        End Try
+        p.NincsHiba()
+    End Sub
+
+    Private Sub LejaratiDatumokSzerkesztese(nTetel As Integer)
+        Dim k = KeszletAblak(nTetel)
+        Assert.True(p.UI(Function() k.f.lnk_LejaratiDatumSzerkeszt.Enabled))
+        p.Indit(Sub() MostProgram.Kattint(k.f.lnk_LejaratiDatumSzerkeszt))
+        Dim e = p.Ablak(Of frm_R_Keszlet_LejaratiDatumokSzerkesztese)()
+        p.UI(Sub()
+                 e.dtp_LejaratiDatum.Value = Today.AddDays(20)
+                 e.dtp_LejaratiDatum.Checked = True
+                 e.nud_Mennyiseg.Value = 6
+                 e.cmd_Felvitel.PerformClick()
+             End Sub)
+        Assert.Equal("A lejárati dátumokhoz rendelt mennyiség nem lehet több a készletnél.", p.UI(Function() e.ErrorProvider1.GetError(e.nud_Mennyiseg)))
+        p.UI(Sub()
+                 e.nud_Mennyiseg.Value = 3
+                 e.cmd_Felvitel.PerformClick()
+             End Sub)
+        p.Varj(Function() p.UI(Function() e.Usr_datagridview1.DataGridView1.Rows.Count = 1))
+        p.UI(Sub() e.cmd_Bezaras.PerformClick())
+        p.Varj(Function() p.UI(Function() e.IsDisposed OrElse Not e.Visible))
+        Assert.Equal(Today.AddDays(20), CDate(p.SqlErtek("SELECT [MIN Lejárati dátum] FROM pt_v_raktar_keszlet WHERE [pt_t_tetel_id]=?", nTetel)))
+        Sor(k.f.Usr_datagridview1, "Tétel ID", nTetel)
+        p.Indit(Sub() k.f.cmd_LejaratiDatumokMegtekintese.PerformClick())
+        Dim l = p.Ablak(Of frm_x_datagridview)()
+        Dim r = Sor(l.Usr_datagridview1, "Mennyiség", "3.00")
+        Assert.Equal(Today.AddDays(20), CDate(r("Lejárati dátum")))
+        p.UI(Sub() l.Close())
+        p.UI(Sub() k.f.Close())
+    End Sub
 End Class
