@@ -863,4 +863,37 @@ Public Class stockTests
         p.UI(Sub() l.Close())
         p.UI(Sub() k.f.Close())
     End Sub
+    ''' <summary>Bevételezés szabályai: a beszállító külső bizonylatszáma nem ismétlődhet (kis-nagybetűtől függetlenül), tétel nélkül nincs rögzítés, a Mégsem a félkész bizonylatot készletmozgás nélkül törli.</summary>
+    <Fact>
+    Public Sub Bevetelezes_KulsoSorszamUresBizonylatMegsem()
+        Dim nSzallito = Ugyfel("Beszállító"), nTetel = Tetel("Csempe", 900)
+        Dim f = Mozgas()
+        p.UI(Sub()
+                 f.usrcmb_Forras.SelectedValue = nSzallito
+                 f.txt_EredetiBizonylatSorszama.Text = "SZ-" & cJel
+             End Sub)
+        TetelFelvitel(f, nTetel, 10, 900, 1)
+        Rogzites(f)
+
+        f = Mozgas()
+        p.UI(Sub()
+                 f.usrcmb_Forras.SelectedValue = nSzallito
+                 f.txt_EredetiBizonylatSorszama.Text = "sz-" & cJel
+                 f.cmd_Felvitel.PerformClick()
+             End Sub)
+        Assert.StartsWith("Ezzel a sorszámmal szerepel már egy raktár bizonylat ebből a forrásból.", p.UI(Function() f.ErrorProvider1.GetError(f.txt_EredetiBizonylatSorszama)))
+        p.UI(Sub()
+                 f.txt_EredetiBizonylatSorszama.Text = "SZ2-" & cJel
+                 f.cmd_MozgasRogzitese.PerformClick()
+             End Sub)
+        Assert.Equal("A bizonylaton nincs egyetlen tétel sem!", p.UI(Function() f.ErrorProvider1.GetError(f.cmd_Felvitel)))
+        TetelFelvitel(f, nTetel, 4, 900, 1)
+        Dim nFej = p.UI(Function() f.nPt_raktar_mozgas_fej_id)
+        p.Indit(Sub() f.cmd_Megsem.PerformClick())
+        p.Valasz("Félkész bevételezési bizonylat eldobása", DialogResult.Yes)
+        p.Varj(Function() p.UI(Function() f.IsDisposed))
+        Assert.Equal(10D, Keszlet(nTetel))
+        Assert.Equal(0L, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_raktar_mozgas_fej WHERE [id]=?", nFej)) + CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_raktar_mozgas_tetel WHERE [pt_raktar_mozgas_fej_id]=?", nFej)))
+        p.NincsHiba()
+    End Sub
 End Class
