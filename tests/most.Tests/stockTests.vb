@@ -79,6 +79,8 @@ Public Class stockTests
         p.Menu(cMenu)
         Dim f = p.Ablak(Of frm_r_BevetelezesKiadas)()
         p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
+        ' A célraktár a központi raktár (a lista az utoljára választottat ajánlja).
+        p.UI(Sub() f.cmb_CelRaktar.SelectedValue = 1)
         Return f
     End Function
 
