@@ -898,4 +898,24 @@ Public Class stockTests
         Assert.Equal(0L, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_raktar_mozgas_fej WHERE [id]=?", nFej)) + CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_raktar_mozgas_tetel WHERE [pt_raktar_mozgas_fej_id]=?", nFej)))
         p.NincsHiba()
     End Sub
+    ''' <summary>J-STOCK-06 és J-STOCK-04 (nyomtatás): leltárív csak egy kiválasztott raktárra (az összes raktárra hibát jelez), készlet lista nyomtatási képe.</summary>
+    <Fact>
+    Public Sub Keszlet_LeltarivEsKeszletListaNyomtatas()
+        Dim nTetel = Tetel("Létra", 12000)
+        Bevetelezes(Ugyfel("Beszállító"), nTetel, 2, 12000)
+        Dim k = KeszletAblak(nTetel, "LeltárKorrekcióFelrögzítéseToolStripMenuItem")
+        p.UI(Sub()
+                 k.f.cmb_Raktar.SelectedIndex = 0
+                 k.f.LeltárÍvNyomtatásaToolStripMenuItem.PerformClick()
+             End Sub)
+        Assert.Equal("Kérem válasszon ki egy raktárat!", p.UI(Function() k.f.ErrorProvider1.GetError(k.f.cmb_Raktar)))
+        p.UI(Sub() k.f.cmb_Raktar.SelectedValue = 1)
+        Sor(k.f.Usr_datagridview1, "Tétel ID", nTetel)
+        p.Indit(Sub() k.f.LeltárÍvNyomtatásaToolStripMenuItem.PerformClick())
+        Assert.StartsWith("leltarfelveteli", NyomtatasiKep().ToLower())
+        p.Indit(Sub() k.f.KészletListaNyomtatásaToolStripMenuItem.PerformClick())
+        Assert.StartsWith("keszlet_lista", NyomtatasiKep().ToLower())
+        p.UI(Sub() k.f.Close())
+        p.NincsHiba()
+    End Sub
 End Class
