@@ -918,4 +918,31 @@ Public Class stockTests
         p.UI(Sub() k.f.Close())
         p.NincsHiba()
     End Sub
+    ''' <summary>J-STOCK-02 (beszállító): a beszállító nem bevételezett kimenő rendelésére rákérdez, a kiválasztott rendelés tételei kerülnek a bevételezésre; bevételezés után nem kérdez újra.</summary>
+    <Fact>
+    Public Sub Bevetelezes_KimenoRendelesrol()
+        Dim nSzallito = Ugyfel("Beszállító"), nA = Tetel("Festék", 100), nB = Tetel("Ecset", 50)
+        Dim nFej = BizonylatFej(6, nSzallito, "KR-" & cJel)
+        p.Sql("UPDATE pt_m_bizonylat_tetel SET [Tétel nettó egységár]=100,[Tétel nettó érték]=500 WHERE [id]=?", BizonylatTetel(nFej, nA, 5))
+        p.Sql("UPDATE pt_m_bizonylat_tetel SET [Tétel nettó egységár]=50,[Tétel nettó érték]=100 WHERE [id]=?", BizonylatTetel(nFej, nB, 2))
+        Dim f = Mozgas()
+        p.Indit(Sub() f.usrcmb_Forras.SelectedValue = nSzallito)
+        p.Valasz("Az ügyfélnek van nem bevételezett kimenő rendelése.", DialogResult.Yes)
+        Dim v = p.Ablak(Of frm_x_ComboFormValaszt)()
+        p.UI(Sub() v.ComboBox1.SelectedIndex = v.ComboBox1.FindStringExact("KR-" & cJel))
+        p.Indit(Sub() v.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() f.Usr_datagridview1.DataGridView1.Rows.Count = 2))
+        Rogzites(f)
+        Assert.Equal(5D, Keszlet(nA))
+        Assert.Equal(2D, Keszlet(nB))
+        Assert.Equal(600D, CDec(p.SqlErtek("SELECT SUM([Tétel nettó érték]) FROM pt_raktar_mozgas_tetel WHERE [pt_t_tetel_id] IN (?,?)", nA, nB)))
+
+        f = Mozgas()
+        p.UI(Sub() f.usrcmb_Forras.SelectedValue = nSzallito)
+        Threading.Thread.Sleep(1000)
+        Assert.False(p.UI(Function() Application.OpenForms.Cast(Of Form).Any(Function(x) x.Visible AndAlso MostProgram.UzenetSzovege(x) IsNot Nothing)))
+        p.Indit(Sub() f.cmd_Megsem.PerformClick())
+        p.Varj(Function() p.UI(Function() f.IsDisposed))
+        p.NincsHiba()
+    End Sub
 End Class
