@@ -373,6 +373,13 @@ Public Class stockTests
         Dim r = Sor(fk.Usr_datagridview1, "pt_t_tetel_id", nTetel)
         Assert.Equal(3D, CDec(r("Lefoglalt mennyiség")))
         Assert.StartsWith("Vevő " & cJel, CStr(r("Számlázási név")))
+        ' A foglalás meghosszabbítása, majd törlése.
+        p.Indit(Sub() fk.cmd_Meghosszabbitas.PerformClick())
+        Dim d = p.Ablak(Of frm_x_DatumBekerese)()
+        p.UI(Sub() d.dtp_Datum.Value = Today.AddDays(90))
+        p.Indit(Sub() d.cmd_Rendben.PerformClick())
+        p.Varj(Function() CDate(p.SqlErtek("SELECT [Lefoglalva eddig] FROM pt_gy_keszlet_foglalas WHERE [pt_t_tetel_id]=?", nTetel)) = Today.AddDays(90))
+        Sor(fk.Usr_datagridview1, "pt_t_tetel_id", nTetel)
         p.Indit(Sub() fk.cmd_Torles.PerformClick())
         p.Valasz("Kijelölt foglalások száma: 1", DialogResult.Yes)
         p.Varj(Function() CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_gy_keszlet_foglalas WHERE [pt_t_tetel_id]=?", nTetel)) = 0)
