@@ -952,4 +952,31 @@ Public Class stockTests
         p.Varj(Function() p.UI(Function() f.IsDisposed))
         p.NincsHiba()
     End Sub
+    ''' <summary>J-PROD-02 (foglalás): a gyártáshoz szükséges alapanyag lefoglalása a vevői rendelés sorára a szabad készletből (nulla mennyiségre hiba).</summary>
+    <Fact>
+    Public Sub Gyartas_AlapanyagFoglalasba()
+        Dim t = Termek("Pad"), nVevo = Ugyfel("Vevő")
+        Bevetelezes(Ugyfel("Beszállító"), t.nAlapanyag, 10, 100)
+        Dim nRendTetel = VevoiRendeles(nVevo, t.nTermek, 3)
+        p.Menu("AlapanyagIgényGyártásiTételenkéntToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_Gy_AlapanyagIgenyGyartasiTetelenkent)()
+        Assert.Equal(0D, CDec(Sor(f.Usr_datagridview1, "Gyermek tétel ID", t.nAlapanyag)("Hiányzó mennyiség")))
+        p.Indit(Sub() f.cmd_Foglalasba.PerformClick())
+        Dim a = p.Ablak(Of frm_R_Foglalasokkezelese_TeteltFoglalasbaTesz)()
+        p.Varj(Function() p.UI(Function() a.Usr_datagridview1.DataGridView1.Rows.Count = 1))
+        p.UI(Sub()
+                 a.nud_Mennyiseg.Value = 0
+                 a.cmd_Rendben.PerformClick()
+             End Sub)
+        Assert.Equal("A mennyiség nem lehet nulla.", p.UI(Function() a.ErrorProvider1.GetError(a.nud_Mennyiseg)))
+        p.UI(Sub() a.nud_Mennyiseg.Value = 6)
+        p.Indit(Sub() a.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() a.IsDisposed OrElse Not a.Visible))
+        Dim r = p.Sql("SELECT [Lefoglalt mennyiség],[pt_t_ugyfel_id],[pt_t_raktarak_id] FROM pt_gy_keszlet_foglalas WHERE [pt_t_tetel_id]=? AND [pt_m_bizonylat_tetel_id]=?", t.nAlapanyag, nRendTetel).Rows(0)
+        Assert.Equal(6D, CDec(r(0)))
+        Assert.Equal(nVevo, CInt(r(1)))
+        Assert.Equal(1, CInt(r(2)))
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
 End Class
