@@ -142,18 +142,21 @@ Public Class stockTests
         Return c
     End Function
 
-    ' Fájl > Beállítások: a jelölőnégyzet beállítása és Rendben.
-    Private Sub Beallitas(cVezerlo As String, lErtek As Boolean)
+    ' Fájl > Beállítások: a jelölőnégyzet beállítása és Rendben; az előző értékével tér vissza.
+    Private Function Beallitas(cVezerlo As String, lErtek As Boolean) As Boolean
         p.Menu("BeállításokToolStripMenuItem")
         Dim b = p.Ablak(Of frm_F_Beallitasok)()
-        p.UI(Sub()
-                 Dim c = CType(b.Controls.Find(cVezerlo, True)(0), CheckBox)
-                 Assert.True(c.Enabled, cVezerlo & " tiltott")
-                 c.Checked = lErtek
-             End Sub)
+        Dim lElozo = p.UI(Function()
+                              Dim c = CType(b.Controls.Find(cVezerlo, True)(0), CheckBox)
+                              Assert.True(c.Enabled, cVezerlo & " tiltott")
+                              Dim l = c.Checked
+                              c.Checked = lErtek
+                              Return l
+                          End Function)
         p.Indit(Sub() b.cmd_Rendben.PerformClick())
         p.Varj(Function() p.UI(Function() b.IsDisposed OrElse Not b.Visible))
-    End Sub
+        Return lElozo
+    End Function
     ' Raktár > Készlet megtekintése (vagy Leltár korrekció): a tétel készlet sora kijelölve.
     Private Function KeszletAblak(nTetel As Integer, Optional cMenu As String = "KészletMegtekintéseToolStripMenuItem") As (f As frm_R_Keszlet, r As DataRow)
         p.Menu(cMenu)
@@ -242,11 +245,11 @@ Public Class stockTests
     ''' <summary>J-STOCK-03: tétel módosítása és törlése, felvitel vonalkóddal, gyári számok a tételhez.</summary>
     <Fact>
     Public Sub Bevetelezes_TetelModositasTorlesVonalkodGyariSzam()
-        Beallitas("set_sql_chk_GyariSzamHasznalata", True)
+        Dim lElozo = Beallitas("set_sql_chk_GyariSzamHasznalata", True)
         Try
             TetelModositasTorlesVonalkodGyariSzam()
         Finally
-            Beallitas("set_sql_chk_GyariSzamHasznalata", False)
+            Beallitas("set_sql_chk_GyariSzamHasznalata", lElozo)
         End Try
         p.NincsHiba()
     End Sub
@@ -649,7 +652,7 @@ Public Class stockTests
     ''' <summary>J-STOCK-13: lejárt termék a polcon: lejárati dátummal bevételezett tétel az értesítések között és a listájában.</summary>
     <Fact>
     Public Sub LejartTermekAPolcon_Ertesites()
-        Beallitas("set_sql_chk_lejaratiDatumKezelese", True)
+        Dim lElozo = Beallitas("set_sql_chk_lejaratiDatumKezelese", True)
         Try
             Dim nTetel = Tetel("Joghurt", 150)
             p.Sql("UPDATE pt_t_tetel SET [Lejárati dátum kezelése]=TRUE WHERE [id]=?", nTetel)
@@ -678,7 +681,7 @@ Public Class stockTests
             Assert.Equal(6D, CDec(r("Mennyiség")))
             p.UI(Sub() l.Close())
         Finally
-            Beallitas("set_sql_chk_lejaratiDatumKezelese", False)
+            Beallitas("set_sql_chk_lejaratiDatumKezelese", lElozo)
         End Try
         p.NincsHiba()
     End Sub
@@ -835,11 +838,11 @@ Public Class stockTests
         Dim nTetel = Tetel("Tej", 250)
         p.Sql("UPDATE pt_t_tetel SET [Lejárati dátum kezelése]=TRUE WHERE [id]=?", nTetel)
         Bevetelezes(Ugyfel("Beszállító"), nTetel, 5, 250)
-        Beallitas("set_sql_chk_lejaratiDatumKezelese", True)
+        Dim lElozo = Beallitas("set_sql_chk_lejaratiDatumKezelese", True)
         Try
             LejaratiDatumokSzerkesztese(nTetel)
         Finally
-            Beallitas("set_sql_chk_lejaratiDatumKezelese", False)
+            Beallitas("set_sql_chk_lejaratiDatumKezelese", lElozo)
         End Try
         p.NincsHiba()
     End Sub
