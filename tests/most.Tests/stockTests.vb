@@ -459,6 +459,12 @@ Public Class stockTests
         Dim r = Sor(u.Usr_datagridview1, "Tétel megnevezés", "Lapát " & cJel)
         Assert.Equal("Beszállító " & cJel, CStr(r("Partner ügyfél neve")))
         Assert.Equal(7D, CDec(r("Mennyiség")))
+        ' Egy ügyfélre szűrve csak az ő tételei látszanak, majd a lista nyomtatási képe.
+        p.UI(Sub() u.usrcmb_Ugyfel.SelectedValue = nSzallito)
+        p.Varj(Function() Not Racs(u.Usr_datagridview1).Columns.Contains("Partner ügyfél neve"))
+        Assert.Equal({"Lapát " & cJel}, Racs(u.Usr_datagridview1).Rows.Cast(Of DataRow).Select(Function(x) CStr(x("Tétel megnevezés"))).ToArray)
+        p.Indit(Sub() u.cmd_BizonylatNyomtatása.PerformClick())
+        NyomtatasiKep()
         p.UI(Sub() u.Close())
         p.NincsHiba()
     End Sub
