@@ -295,6 +295,8 @@ Public Class stockTests
              End Sub)
         p.Indit(Sub() g.cmd_Rendben.PerformClick())
         p.Varj(Function() p.UI(Function() g.IsDisposed OrElse Not g.Visible))
+        ' A gyári számokat az ablak bezárása után menti.
+        p.Varj(Function() CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_raktar_mozgas_tetel_gyariszam g JOIN pt_raktar_mozgas_tetel t ON t.[id]=g.[pt_raktar_mozgas_tetel_id] WHERE t.[pt_t_tetel_id]=?", nGep)) = 2)
         Rogzites(f)
 
         Assert.Equal(2D, Keszlet(nGep))
@@ -529,8 +531,11 @@ Public Class stockTests
     End Sub
     ' Vevői rendelés (bejövő rendelés bizonylat, ahogy a számlázás rögzíti) egy gyártandó tételre: a tétel id-je.
     Private Function VevoiRendeles(nUgyfel As Integer, nTermek As Integer, nMenny As Decimal) As Integer
-        Return BizonylatTetel(BizonylatFej(5, nUgyfel, "BR-" & cJel), nTermek, nMenny)
+        ' A bizonylat sorszáma egyedi: a teszt első rendelése BR-<jel>, a többi BR-<jel>-2, -3…
+        nRendelesek += 1
+        Return BizonylatTetel(BizonylatFej(5, nUgyfel, "BR-" & cJel & If(nRendelesek = 1, "", "-" & nRendelesek)), nTermek, nMenny)
     End Function
+    Private nRendelesek As Integer = 0
 
     ' Kész bizonylat fejléce (ahogy a számlázás rögzíti): az id-je.
     Private Function BizonylatFej(nBiztip As Integer, nUgyfel As Integer, cSorszam As String, Optional nCsomagok As Integer = 0) As Integer
