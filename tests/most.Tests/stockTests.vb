@@ -102,11 +102,13 @@ Public Class stockTests
                End Function)
     End Sub
 
-    ' Mozgás rögzítése: a nyomtatás kérdésre Nem; az ablak bezárul. A bizonylat fej id-jével tér vissza.
-    Private Function Rogzites(f As frm_r_BevetelezesKiadas) As Integer
+    ' Mozgás rögzítése: a nyomtatás kérdésre Nem (lNyomtat: Igen, a nyomtatási kép bezárul); az ablak
+    ' bezárul. A bizonylat fej id-jével tér vissza.
+    Private Function Rogzites(f As frm_r_BevetelezesKiadas, Optional lNyomtat As Boolean = False) As Integer
         Dim nFej = p.UI(Function() f.nPt_raktar_mozgas_fej_id)
         p.Indit(Sub() f.cmd_MozgasRogzitese.PerformClick())
-        p.Valasz("Raktárbizonylat nyomtatása?", DialogResult.No)
+        p.Valasz("Raktárbizonylat nyomtatása?", If(lNyomtat, DialogResult.Yes, DialogResult.No))
+        If lNyomtat Then NyomtatasiKep()
         p.Varj(Function() p.UI(Function() f.IsDisposed))
         Return nFej
     End Function
@@ -194,7 +196,7 @@ Public Class stockTests
         p.UI(Sub() f.usrcmb_Forras.SelectedValue = nSzallito)
         TetelFelvitel(f, nA, 2, 10000, 1)
         TetelFelvitel(f, nB, 50, 20, 2)
-        Dim nFej = Rogzites(f)
+        Dim nFej = Rogzites(f, True)
 
         Assert.Equal(2D, Keszlet(nA))
         Assert.Equal(50D, Keszlet(nB))
