@@ -367,6 +367,13 @@ Public Class MostProgram
                                             Return Nothing
                                         End Function)
         Assert.True(cNemElerheto Is Nothing, "A menüpont nem érhető el: " & cNemElerheto)
+        ' A felhasználó kattintása bezárja a nyitott lenyíló listát (pl. a belépéskor lenyílt Értesítéseket);
+        ' Monón a nyitva hagyott lista a főablak bezárásakor NullReferenceException-t dob.
+        UI(Sub()
+               For Each d In Savok(Foablak).SelectMany(Function(s) Elemek(s.Items.Cast(Of ToolStripItem)())).OfType(Of ToolStripDropDownItem)().Where(Function(x) x.DropDown.Visible).ToList()
+                   d.HideDropDown()
+               Next
+           End Sub)
         Indit(Sub() m.PerformClick())
         Return m
     End Function
