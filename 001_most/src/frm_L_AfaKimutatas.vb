@@ -97,7 +97,7 @@ Public Class frm_L_AfaKimutatas
         Szuresimezok(0).cCimke = "Kelt dátumtól:"
         Szuresimezok(0).cErtek = Format(Usr_DatumTolIg1.dtp_UsrTol.Value, "yyyy.MM.dd")
         Szuresimezok(1).cCimke = "Dátumig:"
-        Szuresimezok(1).cErtek = Format(Usr_DatumTolIg1.dtp_UsrTol.Value, "yyyy.MM.dd")
+        Szuresimezok(1).cErtek = Format(Usr_DatumTolIg1.dtp_UsrIg.Value, "yyyy.MM.dd")
 
         ' With date filtering turned off, both printed limits show "-".
         If Usr_DatumTolIg1.chk_NeLegyenDatumSzures.CheckState = System.Windows.Forms.CheckState.Checked Then

@@ -10,7 +10,8 @@ Public Class frm_l_TetelSzolgaltatasForgalomBizonylatokAlapjan
         tmr_Load.Enabled = False
 
         pt.SQL.Sql2ComboBox("SELECT [Bizonylattípus megnevezése],[id] FROM pt_x_bizonylattipus ORDER BY [Bizonylattípus megnevezése]", cmb_Biztip, Nothing, False, "", "Összes")
-        cmb_Biztip.SelectedValue = pt.Biztip.Szamla
+        ' Mono: a SelectedValue Equals-szel keres, az enum érték nem egyezik az Integer id-vel.
+        cmb_Biztip.SelectedValue = CInt(pt.Biztip.Szamla)
 
         pt.FillUgyfelCombo(UsrCmb_ugyfel, True)
 

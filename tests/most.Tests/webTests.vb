@@ -1,0 +1,269 @@
+Imports most
+
+''' <summary>
+''' Lekérdezések és kimutatások (J-REP-*): a menüpont a lekérdező ablakot nyitja; a kiállított
+''' számlák (2020. március, a többi teszt adataitól elkülönítve) egyszer kerülnek az adatbázisba,
+''' ahogy a számlázás menti őket (fej + tételek). A szűrőket a felhasználó módján állítja be.
+''' </summary>
+<Collection("Most")>
+Public Class webTests
+
+    Private ReadOnly p As MostProgram
+    Private Shared lAdatok As Boolean = False
+    Private Shared ReadOnly dTol As New Date(2020, 3, 1), dIg As New Date(2020, 3, 31)
+
+    Public Sub New(program As MostProgram)
+        p = program
+        p.UI(Sub()
+                 For Each f In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
+                     If f IsNot p.Foablak AndAlso Not TypeOf f Is frm_x_MostAsztal AndAlso Not TypeOf f Is frm_X_Dolgozom AndAlso f.Visible Then f.Close()
+                 Next
+             End Sub)
+        If Not lAdatok Then
+            Szamlak()
+            lAdatok = True
+        End If
+    End Sub
+
+#Region "Adatok és segédek"
+    ' Két ügyfél, egy tételcsoport, négy érvényes, egy érvénytelen és egy félbehagyott (tmp) számla.
+    ' Alfa: 2 számla, nettó 6000+500, bruttó 7620+635; Béta: 1 számla, nettó 10000, bruttó 12700.
+    Private Sub Szamlak()
+        Dim nAlfa = Beszur("INSERT INTO pt_t_ugyfel ([Számlázási név],[Ügyfélkód]) VALUES ('Alfa Webteszt Kft','WT1') RETURNING [id]")
+        Dim nBeta = Beszur("INSERT INTO pt_t_ugyfel ([Számlázási név],[Ügyfélkód]) VALUES ('Béta Webteszt Bt','WT2') RETURNING [id]")
+        Dim nCsop = Beszur("INSERT INTO pt_t_tetel_csoport ([Tétel csoport]) VALUES ('WT csavarok') RETURNING [id]")
+        Dim nCsavar = Beszur("INSERT INTO pt_t_tetel ([Megnevezés],[pt_t_tetel_csoport_id],[Beszerzési nettó egységár]) VALUES ('WT csavar',?,60) RETURNING [id]", nCsop)
+        Dim nMunka = Beszur("INSERT INTO pt_t_tetel ([Megnevezés],[Szolgáltatás (nem vezet készletet)]) VALUES ('WT munkadíj',TRUE) RETURNING [id]")
+        Szamla(nAlfa, "Alfa Webteszt Kft", "WT-1", New Date(2020, 3, 5), False, False, {nCsavar, 10, 1000}, {nMunka, 1, 5000})
+        Szamla(nAlfa, "Alfa Webteszt Kft", "WT-2", New Date(2020, 3, 10), False, False, {nCsavar, 5, 500})
+        Szamla(nBeta, "Béta Webteszt Bt", "WT-3", New Date(2020, 3, 12), False, False, {nMunka, 2, 10000})
+        Szamla(nBeta, "Béta Webteszt Bt", "WT-4", New Date(2020, 3, 15), True, False, {nCsavar, 100, 9000})
+        Szamla(nBeta, "Béta Webteszt Bt", "", New Date(2020, 3, 16), False, True, {nCsavar, 100, 9000})
+        ' Bejövő számla: nettó 2000, bruttó 2540, levonható ÁFA 540.
+        Dim nBe = Beszur("INSERT INTO pt_bejovoszamla_fej ([Bizonylat sorszám],[Kelt],[Teljesítés dátuma],[Fizetési határidő],[Ügyfél neve],[Pénznem],[Pénznem KV],[Árfolyam],[Bizonylat nettó érték],[Bizonylat ÁFA érték],[Bizonylat bruttó érték],[Bizonylat levonható ÁFA],[Törölt]) " &
+                         "VALUES ('WT-B1','2020-03-20','2020-03-20','2020-03-28','Gamma Webteszt Zrt','HUF','HUF',1,2000,540,2540,540,FALSE) RETURNING [id]")
+        p.Sql("INSERT INTO pt_bejovoszamla_tetel ([pt_bejovoszamla_fej_id],[ÁFA kulcs],[Nettó érték],[ÁFA érték],[Bruttó érték],[Levonható ÁFA]) VALUES (?,27,2000,540,2540,540)", nBe)
+    End Sub
+
+    Private Function Beszur(cSql As String, ParamArray a() As Object) As Integer
+        Return CInt(p.SqlErtek(cSql, a))
+    End Function
+
+    ' Számla fej és tételei (27%-os ÁFA, forintban): {tétel id, mennyiség, nettó érték} sorok.
+    Private Sub Szamla(nUgyfel As Integer, cUgyfel As String, cSorszam As String, dKelt As Date, lErvenytelen As Boolean, lTmp As Boolean, ParamArray aTetelek()() As Object)
+        Dim nNetto = aTetelek.Sum(Function(x) CDec(x(2)))
+        Dim nFej = Beszur("INSERT INTO pt_m_bizonylat_fej ([tmp],[pt_x_bizonylattipus_id],[Kelt],[Teljesítés dátuma],[Fizetési határidő],[pt_t_ugyfel_id],[Ügyfél neve],[Pénznem],[Pénznem KV],[Bizonylat sorszám],[Érvénytelen]," &
+                          "[Bizonylat nettó érték],[Bizonylat ÁFA érték],[Bizonylat bruttó érték],[Bizonylat nettó érték HUF],[Bizonylat bruttó érték HUF],[Bizonylat nettó érték KV],[Bizonylat ÁFA érték KV],[Bizonylat bruttó érték KV],[Fizetési mód]) " &
+                          "VALUES (?,3,?,?,?,?,?,'HUF','HUF',?,?,?,?,?,?,?,?,?,?,'Átutalás') RETURNING [id]",
+                          lTmp, dKelt, dKelt, dKelt.AddDays(8), nUgyfel, cUgyfel, cSorszam, lErvenytelen, nNetto, nNetto * 0.27D, nNetto * 1.27D, nNetto, nNetto * 1.27D, nNetto, nNetto * 0.27D, nNetto * 1.27D)
+        For Each sor In aTetelek
+            Dim n = CDec(sor(2))
+            p.Sql("INSERT INTO pt_m_bizonylat_tetel ([pt_m_bizonylat_fej_id],[pt_t_tetel_id],[Tétel megnevezés],[Mértékegység],[Mennyiség],[Tétel nettó egységár],[Tétel nettó érték],[Tétel ÁFA érték],[Tétel bruttó érték]," &
+                  "[Tétel nettó érték HUF],[Tétel bruttó érték HUF],[Tétel nettó érték KV],[Tétel ÁFA érték KV],[Tétel bruttó érték KV],[ÁFA kulcs],[ÁFA neve]) " &
+                  "SELECT ?,[id],[Megnevezés],'db',?,?,?,?,?,?,?,?,?,?,27,'27%' FROM pt_t_tetel WHERE [id]=?",
+                  nFej, sor(1), n / CDec(sor(1)), n, n * 0.27D, n * 1.27D, n, n * 1.27D, n, n * 0.27D, n * 1.27D, sor(0))
+        Next
+    End Sub
+
+    ' A menüpont megnyitja a lekérdező ablakot; megvárja, hogy a betöltése (tmr_Load) lefusson.
+    Private Function Lekerdezes(Of T As Form)(cMenu As String) As T
+        p.Menu(cMenu)
+        Dim f = p.Ablak(Of T)()
+        Dim tmr = CType(f.GetType().GetProperty("tmr_Load", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(f), Timer)
+        p.Varj(Function() p.UI(Function() Not tmr.Enabled))
+        Return f
+    End Function
+
+    ' Az időszak beállítása a dátumválasztókon (a felhasználó módján, minden változás frissít).
+    Private Sub Idoszak(d As usr_DatumTolIg, Optional dT As Date = Nothing, Optional dI As Date = Nothing)
+        p.UI(Sub()
+                 d.chk_NeLegyenDatumSzures.Checked = False
+                 d.dtp_UsrTol.Value = If(dT = Nothing, dTol, dT)
+                 d.dtp_UsrIg.Value = If(dI = Nothing, dIg, dI)
+             End Sub)
+    End Sub
+
+    ' A táblázat sorai "oszlop1|oszlop2|…" alakban (a megadott oszlopok értékei, számok kerekítve).
+    Private Function Sorok(g As usr_datagridview, ParamArray aOszlopok() As String) As List(Of String)
+        Return p.UI(Function() g.DataGridView1.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(
+            Function(r) String.Join("|", aOszlopok.Select(Function(c) Ertek(r.Cells(c).Value)))).ToList())
+    End Function
+
+    Private Shared Function Ertek(v As Object) As String
+        If IsDBNull(v) OrElse v Is Nothing Then Return ""
+        If TypeOf v Is Decimal OrElse TypeOf v Is Double OrElse TypeOf v Is Single Then Return CDec(v).ToString("0.##", Globalization.CultureInfo.InvariantCulture)
+        Return CStr(v)
+    End Function
+
+    ' Vár, amíg a táblázat a várt sorokat mutatja (a frissítés a UI szálon fut), és visszaadja őket
+    ' (csak azokat a sorokat, amelyek első oszlopa a vártak között szerepel: a többi teszt adatai kimaradnak).
+    Private Function VarSorok(g As usr_datagridview, aVart As IEnumerable(Of String), ParamArray aOszlopok() As String) As List(Of String)
+        Dim a As List(Of String) = Nothing
+        Try
+            p.Varj(Function()
+                       a = Sorok(g, aOszlopok).Where(Function(s) aVart.Any(Function(v) v.Split("|"c)(0) = s.Split("|"c)(0))).ToList()
+                       Return a.OrderBy(Function(x) x).SequenceEqual(aVart.OrderBy(Function(x) x))
+                   End Function, 15)
+        Catch ex As TimeoutException
+        End Try
+        Return a
+    End Function
+#End Region
+
+    <Fact>
+    Public Sub J_REP_09_Vevo_forgalom_bizonylatok_alapjan()
+        Dim f = Lekerdezes(Of frm_l_VevoForgalomBizonylatokAlapjan)("VevőForgalomBizonylatokAlapjánToolStripMenuItem1")
+        Idoszak(f.Usr_DatumTolIg1)
+        Assert.Equal({"Alfa Webteszt Kft|6500|8255", "Béta Webteszt Bt|10000|12700"},
+                     VarSorok(f.Usr_datagridview1, {"Alfa Webteszt Kft|6500|8255", "Béta Webteszt Bt|10000|12700"}, "Ügyfél neve", "Nettó érték KV", "Bruttó érték KV").OrderBy(Function(x) x))
+        ' Ügyfélre szűrve csak az övé marad.
+        p.UI(Sub() f.Usr_ComboKeresovel1.SelectedValue = CInt(p.SqlErtek("SELECT [id] FROM pt_t_ugyfel WHERE [Ügyfélkód]='WT2'")))
+        Assert.Equal({"Béta Webteszt Bt|10000|12700"}, VarSorok(f.Usr_datagridview1, {"Béta Webteszt Bt|10000|12700"}, "Ügyfél neve", "Nettó érték KV", "Bruttó érték KV"))
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_REP_10_Tetel_forgalom_bizonylatok_alapjan()
+        Dim f = Lekerdezes(Of frm_l_TetelSzolgaltatasForgalomBizonylatokAlapjan)("TételÉsSzolgáltatásForgalomBizonylatokAlapjánToolStripMenuItem")
+        Idoszak(f.Usr_DatumTolIg1)
+        ' A tételforgalom az érvénytelenített számla tételeit is számolja (csak a félbehagyottat nem).
+        Dim aVart = {"WT csavar|115|10500", "WT munkadíj|3|15000"}
+        Assert.Equal(aVart, VarSorok(f.Usrgrd_Tetelre, aVart, "Tétel megnevezés", "Mennyiség", "Nettó érték HUF").OrderBy(Function(x) x))
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_REP_06_AFA_kimutatas()
+        Dim f = Lekerdezes(Of frm_L_AfaKimutatas)("ÁFAKimutatásToolStripMenuItem")
+        Idoszak(f.Usr_DatumTolIg1)
+        Dim aVart = {"Bejövő|WT-B1|2000|-540", "Kimenő|WT-1|6000|1620", "Kimenő|WT-2|500|135", "Kimenő|WT-3|10000|2700", "Kimenő|WT-4|9000|2430"}
+        Dim aSorok = p.UI(Function() f.Usr_datagridview1.DataGridView1.Rows.Cast(Of DataGridViewRow)().Select(Function(r) String.Join("|", {"Számla iránya", "Bizonylat sorszám", "Bizonylat nettó érték KV", "ÁFA kötelezettség KV"}.Select(Function(c) Ertek(r.Cells(c).Value)))).ToList())
+        Assert.Equal(aVart, aSorok.OrderBy(Function(x) x))
+        Assert.Equal(p.UI(Function() pt.PenzKiir(6345, False)), p.UI(Function() f.txt_AfaKotelezettsegHUF.Text))
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_REP_01_Legjobb_ugyfelek_grafikon()
+        p.Menu("LegjobbÜgyfelekToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_x_GrafikonEsTablazat)()
+        p.UI(Sub()
+                 f.dtp_Tol.Value = dTol
+                 f.dtp_Ig.Value = dIg
+                 f.cmd_Frissites.PerformClick()
+             End Sub)
+        Dim dt = p.UI(Function() CType(f.grd_Tablazat.DataSource, DataTable))
+        Assert.Equal({"Béta Webteszt Bt|12700", "Alfa Webteszt Kft|8255"}, dt.Rows.Cast(Of DataRow).Select(Function(r) Ertek(r(0)) & "|" & Ertek(r(1))))
+        Assert.Equal(2, p.UI(Function() CInt(CObj(f.Usr_GrafikonMegjelenito1).GetType().GetProperty("Chart1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(f.Usr_GrafikonMegjelenito1).Series(0).Points.Count)))
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    ' A grafikon ablak (frm_x_GrafikonEsTablazat) a menüpontból; az időszak beállítása és Frissítés után a táblázat sorai.
+    Private Function Grafikon(cMenu As String, Optional nOszlop As Integer = 1) As List(Of String)
+        p.Menu(cMenu)
+        Dim f = p.Ablak(Of frm_x_GrafikonEsTablazat)()
+        p.UI(Sub()
+                 f.dtp_Tol.Value = dTol
+                 f.dtp_Ig.Value = dIg
+                 f.cmd_Frissites.PerformClick()
+             End Sub)
+        Dim a = p.UI(Function() CType(f.grd_Tablazat.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", Enumerable.Range(0, nOszlop + 1).Select(Function(i) If(TypeOf r(i) Is Date, CDate(r(i)).ToString("MM.dd"), Ertek(r(i)))))).ToList())
+        Dim ch As Object = CObj(f.Usr_GrafikonMegjelenito1).GetType().GetProperty("Chart1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(f.Usr_GrafikonMegjelenito1)
+        Assert.Equal(a.Count, p.UI(Function() CInt(ch.Series(0).Points.Count)))
+        p.UI(Sub() f.Close())
+        Return a
+    End Function
+
+    <Fact>
+    Public Sub J_REP_02_Tetel_rangsor_grafikonok()
+        Assert.Equal({"WT munkadíj|19050", "WT csavar|1905"}, Grafikon("LegnagyobbÉrtékbenFogyóTételekToolStripMenuItem"))
+        ' A leggyakrabban vásárolt tételek a tételsorokat számolják (az érvénytelen számláét is).
+        Assert.Equal({"WT csavar|3", "WT munkadíj|2"}, Grafikon("LegtöbbAlkalommalVásároltTételekToolStripMenuItem"))
+        Assert.Equal({"Alfa Webteszt Kft|2", "Béta Webteszt Bt|1"}, Grafikon("LeggyakrabbanVásárlóÜgyfelekToolStripMenuItem"))
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_REP_03_Penzforgalmi_grafikonok()
+        Assert.Equal({"03.05|6000", "03.10|500", "03.12|10000", "03.15|9000"}, Grafikon("BevételekToolStripMenuItem"))
+        Assert.Equal({"03.20|2540"}, Grafikon("KiadásokToolStripMenuItem"))
+        Assert.Equal({"03.05|6000|0|6000", "03.10|500|0|500", "03.12|10000|0|10000", "03.20|0|2000|-2000"}, Grafikon("BevételÉsKiadásEgyüttToolStripMenuItem", 3))
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_REP_04_Penztargep_grafikonok()
+        p.Sql("INSERT INTO pt_pzt_nyugta ([Nyugta kelt],[Mennyiség],[Nettó egységár],[Beszerzési nettó egységár KV],[Nettó érték],[Bruttó érték]) VALUES ('2020-03-02 10:00',3,1000,800,3000,3810),('2020-03-02 11:00',1,500,300,500,635)")
+        Assert.Equal({"03.02|2700|3500|800"}, Grafikon("NapiBevételToolStripMenuItem", 3))
+        Assert.Equal({"03.02|2222.5"}, Grafikon("ÁtlagosKosárértékToolStripMenuItem"))
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_REP_11_Tetelcsoport_forgalom()
+        p.Menu("TételCsoportForgalomBizonylatAlapjánToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_x_datagridview)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
+        Idoszak(f.Usr_DatumTolIg1)
+        Dim aVart = {"|15000|2", "WT csavarok|1500|2"}
+        Assert.Equal(aVart, VarSorok(f.Usr_datagridview1, aVart, "Tétel csoport", "Nettó érték HUF", "Számlák száma").OrderBy(Function(x) x))
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_REP_12_Bevetelek_es_kiadasok_bizonylatonkent()
+        Dim f = Lekerdezes(Of frm_l_BevetelekEsKiadasokBizonylatonkent)("BevételekÉsKiadásokBizonylatonkéntToolStripMenuItem")
+        Idoszak(f.Usr_DatumTolIg1)
+        Dim aVart = {"Alfa Webteszt Kft|8255|0|8255", "Béta Webteszt Bt|12700|0|12700", "Gamma Webteszt Zrt|0|2540|-2540"}
+        Assert.Equal(aVart, VarSorok(f.UsrGrd_Ugyfelenkent, aVart, "Ügyfél neve", "Követel bruttó érték", "Tartozik bruttó érték", "Egyenleg").OrderBy(Function(x) x))
+        ' Az egyenlegközlőhöz pénznem kell (az alapértelmezett, HUF, előre kiválasztva): "Összes" mellett hibajelzés, nyomtatás nélkül.
+        Assert.Equal("HUF", p.UI(Function() f.cmb_Penznem.Text))
+        p.UI(Sub()
+                 f.UsrCmb_Ugyfel.SelectedValue = CInt(p.SqlErtek("SELECT [id] FROM pt_t_ugyfel WHERE [Ügyfélkód]='WT1'"))
+                 f.cmb_Penznem.SelectedIndex = 0
+             End Sub)
+        p.UI(Sub() f.EgyenlegközlőEgyÜgfyélreToolStripMenuItem.PerformClick())
+        Assert.Equal("Pénznem kiválasztása kötelező!", p.UI(Function() f.ErrorProvider1.GetError(f.cmb_Penznem)))
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_REP_13_Lemorzsolodo_ugyfelek()
+        p.Menu("LemorzsolódóTételekÉsÜgyfelekToolStripMenuItem1")
+        Dim f = p.Ablak(Of frm_l_LemorzsolodasLekerdezes)()
+        ' Egy hétnél rövidebb időszakra nincs trend.
+        Idoszak(f.UsrDtp_VizsgaltIdoszak, dTol, dTol.AddDays(3))
+        Assert.Contains("legalább 7 nap", p.UI(Function() f.ErrorProvider1.GetError(f.UsrDtp_VizsgaltIdoszak)))
+        p.UI(Sub()
+                 f.chk_tetelre.Checked = False
+                 f.chk_Ugyfelre.Checked = True
+             End Sub)
+        Idoszak(f.UsrDtp_VizsgaltIdoszak)
+        Dim aVart = {"Alfa Webteszt Kft|2|-217", "Béta Webteszt Bt|2|-633"}
+        Assert.Equal(aVart, VarSorok(f.Usr_datagridview1, aVart, "Számlázási név", "Tranzakciók száma", "Trend mutató").OrderBy(Function(x) x))
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_REP_05_Bizonylatok_osszevonva()
+        Dim f = Lekerdezes(Of frm_M_Bizonylat_OsszevontLekerdezes)("BizonylatokÖsszevonvaToolStripMenuItem")
+        p.UI(Sub()
+                 f.cmb_BizonylatTipusok.SelectedIndex = f.cmb_BizonylatTipusok.FindStringExact("Számla")
+                 f.cmb_Osszevonas.SelectedIndex = f.cmb_Osszevonas.FindStringExact("Ügyfél neve")
+                 f.dtp_Tol.Value = dTol
+                 f.dtp_Ig.Value = dIg
+             End Sub)
+        Dim aVart = {"Alfa Webteszt Kft|16|8255", "Béta Webteszt Bt|102|24130"}
+        Assert.Equal(aVart, VarSorok(f.Usr_datagridview1, aVart, "Ügyfél neve", "Mennyiség", "Tétel bruttó érték KV").OrderBy(Function(x) x))
+        Assert.Equal(p.UI(Function() pt.PenzKiir(32385, True)), p.UI(Function() f.txt_Brutto.Text))
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+End Class
