@@ -234,6 +234,23 @@ Public Class MostProgram
         Assert.True(a.Length = 0, "A program hibát jelzett:" & vbCrLf & String.Join(vbCrLf, a))
     End Sub
 
+    ''' <summary>Megvárja a program várt hibajelzését (frm_x_HibaUz), amelynek szövegében a részlet szerepel: kiveszi a hibák közül, és visszaadja.</summary>
+    Public Function VartHiba(cReszlet As String) As String
+        Dim dVege As Date = Now.AddSeconds(30)
+        Do
+            UI(Sub() HibaAblakok())
+            SyncLock Hibak
+                Dim c As String = Hibak.FirstOrDefault(Function(h) h.Contains(cReszlet))
+                If c IsNot Nothing Then
+                    Hibak.Remove(c)
+                    Return c
+                End If
+            End SyncLock
+            If Now > dVege Then Throw New TimeoutException("A várt hibajelzés nem jelent meg: " & cReszlet & HibakSzovege())
+            Thread.Sleep(100)
+        Loop
+    End Function
+
     Public Sub UI(a As Action)
         UI(Function()
                a()

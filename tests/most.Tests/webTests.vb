@@ -266,4 +266,38 @@ Public Class webTests
         p.UI(Sub() f.Close())
         p.NincsHiba()
     End Sub
+
+    ' EdiTel rendelés XML: vevő EDI kódja, vevői rendelésszám, {termékkód, nettó egységár, mennyiség} tételek.
+    Private Shared Function EdiTelXml(cFajl As String, cVevo As String, cSorszam As String, ParamArray aTetelek()() As Object) As String
+        Dim x As New XElement("megrendeles",
+            New XElement("fejlec",
+                New XElement("vevo", New XElement("edikod", cVevo), New XElement("szallitasicim", New XElement("szalledikod", ""))),
+                New XElement("megrendelesinfo", New XElement("penznem", "HUF"), New XElement("sorszam", cSorszam), New XElement("kialldatum", "2020-03-02"), New XElement("teljdatum", "2020-03-05"))),
+            New XElement("tetelek", aTetelek.Select(Function(t) New XElement("tetel", New XElement("termekkod", t(0)), New XElement("nettoegysegar", t(1)), New XElement("menny", t(2))))))
+        Dim cUt = IO.Path.Combine(IO.Path.GetTempPath(), cFajl)
+        x.Save(cUt)
+        Return cUt
+    End Function
+
+    <Fact>
+    Public Sub J_EDI_02_EDI_rendeles_XML_fajlbol()
+        p.Sql("INSERT INTO pt_t_ugyfel ([Számlázási név],[Ügyfélkód],[EDI kód],[Számlázási település]) VALUES ('Delta EDI Webteszt Kft','WT3','WTEDI-VEVO','Győr')")
+        p.Sql("INSERT INTO pt_t_tetel ([Megnevezés],[EDI kód],[pt_t_afakulcs_id],[pt_t_mennyisegiegyseg_id]) VALUES ('WT EDI termék','WTE-1',(SELECT [id] FROM pt_t_afakulcs WHERE [ÁFA neve]='27%'),1)")
+        p.Sql("INSERT INTO pt_t_bizonylat_tombok ([pt_x_bizonylattipus_id],[Tömb elnevezése],[Pénznem],[Sorszám előtti egyéb karakterek]) VALUES (5,'EDITEL rendelések','HUF','ER');UPDATE pt_t_bizonylat_tombok SET [eid]=[id] WHERE [eid] IS NULL")
+        Dim cJo = EdiTelXml("wt_edi_jo.xml", "WTEDI-VEVO", "R-100", {"WTE-1", 120, 5})
+        p.Menu("EDIRendelésekFájlbólToolStripMenuItem")
+        p.FajlValasztas(cJo)
+        Assert.Contains("összesen 1 rendelés", p.Valasz("Rendelések felolvasása lefutott", DialogResult.OK))
+        Dim dt = p.Sql("SELECT f.[pt_x_bizonylattipus_id],f.[tmp],f.[Bizonylat sorszám],f.[Ügyfél neve],t.[Tétel megnevezés],t.[Mennyiség],t.[Tétel nettó érték],t.[Tétel bruttó érték] FROM pt_m_bizonylat_fej f JOIN pt_m_bizonylat_tetel t ON t.[pt_m_bizonylat_fej_id]=f.[id] WHERE f.[Vevői rendelés sorszáma]='R-100'")
+        Assert.Equal("5|False|ER0000001|Delta EDI Webteszt Kft|WT EDI termék|5|600|762", String.Join("|", dt.Rows.Cast(Of DataRow).Single().ItemArray.Select(Function(v) Ertek(v))))
+        ' Ugyanaz a rendelés másodszor és ismeretlen termékkód: hibajelzés, új rendelés nem keletkezik.
+        p.Menu("EDIRendelésekFájlbólToolStripMenuItem")
+        p.FajlValasztas(cJo)
+        Assert.Contains("Már volt R-100 sorszámú rendelés", p.VartHiba("EDI rendelések felolvasása közben hiba történt"))
+        p.Menu("EDIRendelésekFájlbólToolStripMenuItem")
+        p.FajlValasztas(EdiTelXml("wt_edi_rossz.xml", "WTEDI-VEVO", "R-101", {"NINCS-ILYEN", 100, 1}))
+        Assert.Contains("Tételtörzsben nem található ez az EDI kód: NINCS-ILYEN", p.VartHiba("EDI rendelések felolvasása közben hiba történt"))
+        Assert.Equal(1L, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_m_bizonylat_fej WHERE [Vevői rendelés sorszáma] IN ('R-100','R-101')")))
+        p.NincsHiba()
+    End Sub
 End Class
