@@ -300,4 +300,40 @@ Public Class webTests
         Assert.Equal(1L, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_m_bizonylat_fej WHERE [Vevői rendelés sorszáma] IN ('R-100','R-101')")))
         p.NincsHiba()
     End Sub
+
+    <Fact>
+    Public Sub J_WEB_02_Szamlazas_webaruhazbol_a_webes_valasz_hibas()
+        ' Beállított adatátvételi URL nélkül a program jelez, és nem kérdez tovább.
+        p.Menu("SzámlázásWebáruházbólToolStripMenuItem")
+        p.Valasz("Nincs beállítva a webáruház adatátvételi URL-je", DialogResult.OK)
+        ' A webáruház helyett helyi HTTP szerver: a válaszból hiányzik a [FILE_VEGE] sor.
+        Dim l As New Net.HttpListener, nPort As Integer = New Random().Next(20000, 40000), cKeres As String = Nothing
+        l.Prefixes.Add("http://127.0.0.1:" & nPort & "/")
+        l.Start()
+        Try
+            l.BeginGetContext(Sub(ar)
+                                  Dim c = l.EndGetContext(ar)
+                                  cKeres = c.Request.Url.PathAndQuery
+                                  Dim v = Text.Encoding.UTF8.GetBytes("[FILE_ELEJE]<br>[_VEVONEVE]Web Vevő<br>")
+                                  c.Response.OutputStream.Write(v, 0, v.Length)
+                                  c.Response.Close()
+                              End Sub, Nothing)
+            p.Menu("BeállításokToolStripMenuItem")
+            Dim b = p.Ablak(Of frm_F_Beallitasok)()
+            p.Varj(Function() p.UI(Function() Not b.tmr_Load.Enabled))
+            p.UI(Sub() b.set_sql_txt_WebaruhazEgyediAdatatvetelURL.Text = "http://127.0.0.1:" & nPort & "/rendeles?id=")
+            p.UI(Sub() b.cmd_Rendben.PerformClick())
+            p.Varj(Function() p.UI(Function() b.IsDisposed OrElse Not b.Visible))
+            p.Menu("SzámlázásWebáruházbólToolStripMenuItem")
+            Dim sz = p.Ablak(Of frm_x_SzovegBeker)()
+            p.UI(Sub() sz.TextBox1.Text = " W-77 ")
+            p.Indit(Sub() sz.cmd_Rendben.PerformClick())
+            Assert.Contains("nem tartalmaz [FILE_VEGE] sort", p.VartHiba("Webes válasz"))
+            Assert.Equal("/rendeles?id=W-77", cKeres)
+            Assert.Equal(0L, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_m_bizonylat_fej WHERE [Webes azonosító]='W-77'")))
+        Finally
+            l.Close()
+        End Try
+        p.NincsHiba()
+    End Sub
 End Class
