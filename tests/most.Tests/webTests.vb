@@ -336,4 +336,33 @@ Public Class webTests
         End Try
         p.NincsHiba()
     End Sub
+
+    <Fact>
+    Public Sub J_COUR_01_Csomagfeladas_ceges_telefonszam_nelkul_nem_indul()
+        p.Menu("AdatfeladásFutárszolgálatFeléToolStripMenuItem")
+        Dim g = p.Ablak(Of frm_x_GriddelValaszt)()
+        p.Varj(Function() p.UI(Function() Not g.tmr_Load.Enabled))
+        p.UI(Sub()
+                 Dim r = g.Usr_datagridview1.DataGridView1.Rows.Cast(Of DataGridViewRow)().First(Function(x) CStr(x.Cells("Bizonylat sorszám").Value) = "WT-3")
+                 g.Usr_datagridview1.DataGridView1.CurrentCell = r.Cells("Bizonylat sorszám")
+             End Sub)
+        p.Indit(Sub() g.cmd_Rendben.PerformClick())
+        ' A bemutató cég adataiban nincs telefonszám: a feladás adatlapja nem nyílik meg.
+        p.Valasz("kötelezően ki kell tölteni a Fájl / Cégadatok menüpontban a Telefon", DialogResult.OK)
+        Assert.Empty(p.UI(Function() Application.OpenForms.OfType(Of frm_futar_csomag_adatlap)().ToList()))
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_COUR_02_Futarszolgalat_feladasi_naplo()
+        p.Sql("INSERT INTO pt_futar_naplo ([Futárszolgáltató],[pt_m_bizonylat_fej_id],[Előkészítette pt_t_felhasznalo_id]) SELECT 'MyGLS',[id],1 FROM pt_m_bizonylat_fej WHERE [Bizonylat sorszám]='WT-1'")
+        p.Menu("FutárszolgáladFeladásiNaplóToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_x_datagridview)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
+        Idoszak(f.Usr_DatumTolIg1)
+        Dim aVart = {"WT-1|Alfa Webteszt Kft|MyGLS"}
+        Assert.Equal(aVart, VarSorok(f.Usr_datagridview1, aVart, "Bizonylat sorszám", "Ügyfél neve", "Futárszolgáltató"))
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
 End Class
