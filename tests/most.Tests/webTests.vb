@@ -365,4 +365,12 @@ Public Class webTests
         p.UI(Sub() f.Close())
         p.NincsHiba()
     End Sub
+
+    <Fact>
+    Public Sub J_WEB_01_Rendelesek_letoltese_egyedi_webaruhazbol_nem_elerheto()
+        ' Az alapbeállítás az egyedi (szöveges átadású) webáruház: ennek letöltését a program még nem kínálja.
+        p.Menu("RendelésekLetöltéseWebáruházbólToolStripMenuItem")
+        p.Valasz("Ez a funkció még nem elérhető, fejlesztés alatt.", DialogResult.OK)
+        p.NincsHiba()
+    End Sub
 End Class
