@@ -15,6 +15,8 @@ Public Class frm_L_keszletertekLekerdezes
         ' The first entry is "Összes", so index 0 means all warehouses and the filter is only
         ' added for an index above 0.
         pt.SQL.Sql2ComboBox("SELECT [Raktár elnevezése],[id] FROM pt_t_raktarak WHERE [Aktív]=TRUE AND " & pt.W_RaktarakEngedelyei("id") & " AND [Raktár elnevezése]<>'' ORDER BY [Raktár elnevezése]", cmb_Raktar, "", True, "", "Összes")
+        ' Az lnk_AlapertelmezettRaktar-ral mentett alapértelmezett raktár (a nevével).
+        cmb_Raktar.SelectedIndex = Math.Max(0, cmb_Raktar.FindStringExact(pt.RegRead_AB(Me.Name & "_" & cmb_Raktar.Name & "_alapertelmezett", "", False, 0)))
         lLoaded = True
         FillGrid()
     End Sub

@@ -26,7 +26,7 @@ Public Class webTests
     End Sub
 
 #Region "Adatok és segédek"
-    ' Két ügyfél, egy tételcsoport, négy érvényes, egy érvénytelen és egy félbehagyott (tmp) számla.
+    ' Két ügyfél, egy tételcsoport (a csavar beszerzési ára 60), négy érvényes, egy érvénytelen és egy félbehagyott (tmp) számla.
     ' Alfa: 2 számla, nettó 6000+500, bruttó 7620+635; Béta: 1 számla, nettó 10000, bruttó 12700.
     Private Sub Szamlak()
         Dim nAlfa = Beszur("INSERT INTO pt_t_ugyfel ([Számlázási név],[Ügyfélkód]) VALUES ('Alfa Webteszt Kft','WT1') RETURNING [id]")
@@ -59,8 +59,8 @@ Public Class webTests
         For Each sor In aTetelek
             Dim n = CDec(sor(2))
             p.Sql("INSERT INTO pt_m_bizonylat_tetel ([pt_m_bizonylat_fej_id],[pt_t_tetel_id],[Tétel megnevezés],[Mértékegység],[Mennyiség],[Tétel nettó egységár],[Tétel nettó érték],[Tétel ÁFA érték],[Tétel bruttó érték]," &
-                  "[Tétel nettó érték HUF],[Tétel bruttó érték HUF],[Tétel nettó érték KV],[Tétel ÁFA érték KV],[Tétel bruttó érték KV],[ÁFA kulcs],[ÁFA neve]) " &
-                  "SELECT ?,[id],[Megnevezés],'db',?,?,?,?,?,?,?,?,?,?,27,'27%' FROM pt_t_tetel WHERE [id]=?",
+                  "[Tétel nettó érték HUF],[Tétel bruttó érték HUF],[Tétel nettó érték KV],[Tétel ÁFA érték KV],[Tétel bruttó érték KV],[ÁFA kulcs],[ÁFA neve],[Utolsó beszerzési nettó ár KV],[Átlagos beszerzési nettó ár KV]) " &
+                  "SELECT ?,[id],[Megnevezés],'db',?,?,?,?,?,?,?,?,?,?,27,'27%',[Beszerzési nettó egységár],[Beszerzési nettó egységár] FROM pt_t_tetel WHERE [id]=?",
                   nFej, sor(1), n / CDec(sor(1)), n, n * 0.27D, n * 1.27D, n, n * 1.27D, n, n * 0.27D, n * 1.27D, sor(0))
         Next
     End Sub
@@ -371,6 +371,46 @@ Public Class webTests
         ' Az alapbeállítás az egyedi (szöveges átadású) webáruház: ennek letöltését a program még nem kínálja.
         p.Menu("RendelésekLetöltéseWebáruházbólToolStripMenuItem")
         p.Valasz("Ez a funkció még nem elérhető, fejlesztés alatt.", DialogResult.OK)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_REP_07_Keszletertek_raktarra_es_korabbi_napra()
+        p.Sql("INSERT INTO pt_t_raktarak ([Raktár elnevezése],[Aktív]) VALUES ('WT raktár',TRUE)")
+        p.Sql("UPDATE pt_t_tetel SET [Eladási nettó egységár]=100,[Pénznem]='HUF' WHERE [Megnevezés]='WT csavar'")
+        p.Sql("INSERT INTO pt_raktar_keszlet ([Mennyiség],[pt_t_raktarak_id],[pt_t_tetel_id]) SELECT 40,r.[id],t.[id] FROM pt_t_raktarak r,pt_t_tetel t WHERE r.[Raktár elnevezése]='WT raktár' AND t.[Megnevezés]='WT csavar'")
+        Dim f = Lekerdezes(Of frm_L_keszletertekLekerdezes)("KészletértékLekérdezésToolStripMenuItem")
+        p.UI(Sub() f.cmb_Raktar.SelectedIndex = f.cmb_Raktar.FindStringExact("WT raktár"))
+        Dim aVart = {"WT csavar|40|4000"}
+        Assert.Equal(aVart, VarSorok(f.Usr_datagridview1, aVart, "Megnevezés", "Mennyiség napon", "Tételérték eladási nettó egységár"))
+        ' Korábbi napra a készlet a raktármozgásokból áll össze: mozgás nélkül 0.
+        p.UI(Sub() f.dtDatum.Value = Today.AddDays(-1))
+        aVart = {"WT csavar|0|0"}
+        Assert.Equal(aVart, VarSorok(f.Usr_datagridview1, aVart, "Megnevezés", "Mennyiség napon", "Tételérték eladási nettó egységár"))
+        ' Az alapértelmezett raktár a következő megnyitáskor ki van választva.
+        p.UI(Sub() MostProgram.Kattint(f.lnk_AlapertelmezettRaktar))
+        p.UI(Sub() f.Close())
+        f = Lekerdezes(Of frm_L_keszletertekLekerdezes)("KészletértékLekérdezésToolStripMenuItem")
+        Assert.Equal("WT raktár", p.UI(Function() f.cmb_Raktar.Text))
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_REP_08_Eladott_aruk_beszerzesi_erteke()
+        Dim f = Lekerdezes(Of frm_l_ELAB)("EladottÁrukBeszerzésiÉrtékeToolStripMenuItem")
+        Idoszak(f.Usr_DatumTolIg1)
+        p.UI(Sub() f.TabControl1.SelectedTab = f.tp_TetelreOsszevont)
+        Dim aVart = {"WT csavar|115|10500|3600", "WT munkadíj|3|15000|15000"}
+        Assert.Equal(aVart, VarSorok(f.usrgrd_TetelreOsszevon, aVart, "Tétel megnevezés", "Mennyiség", "Tétel nettó érték KV", "Árrés utolsó beszerzéshez nettó érték KV").OrderBy(Function(x) x))
+        ' Ügyfélre szűrve (a tételes listában): csak az Alfa két számlájának három sora.
+        p.UI(Sub()
+                 f.TabControl1.SelectedTab = f.tp_TetelesLista
+                 f.UsrCmb_Ugyfel.SelectedValue = CInt(p.SqlErtek("SELECT [id] FROM pt_t_ugyfel WHERE [Ügyfélkód]='WT1'"))
+             End Sub)
+        p.Varj(Function() Sorok(f.Usr_datagridview1, "Ügyfél neve").Count = 3 AndAlso Sorok(f.Usr_datagridview1, "Ügyfél neve").All(Function(x) x = "Alfa Webteszt Kft"))
+        Assert.Equal({"WT-1|WT csavar|400", "WT-1|WT munkadíj|5000", "WT-2|WT csavar|200"}, Sorok(f.Usr_datagridview1, "Bizonylat sorszám", "Tétel megnevezés", "Árrés utolsó beszerzéshez nettó érték KV").OrderBy(Function(x) x))
+        p.UI(Sub() f.Close())
         p.NincsHiba()
     End Sub
 End Class
