@@ -1003,6 +1003,8 @@ Partial Public Class frm_Main
         FrmTorzskarbantarto.AddFormInputElem(InputElem)
 
         InputElem.cText = "URL"
+        InputElem.cKontroll = frm_t_Torzskarbantarto.kontroll_AlapErtelmezett ' az AddFormInputElem az elemet kiüríti
+        InputElem.nTextBox_Maxlength = 255
         InputElem.cTooltip = "Az oldal webcíme a webáruházon belül, például: szallitasi-feltetelek."
         InputElem.lKotelezo = False
         InputElem.lNyelvekEngedve = False

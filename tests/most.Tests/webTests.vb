@@ -413,4 +413,76 @@ Public Class webTests
         p.UI(Sub() f.Close())
         p.NincsHiba()
     End Sub
+
+    ' A közös törzskarbantartó (frm_t_Torzskarbantarto): új sor az adatlapon, a mezők felirata szerint kitöltve.
+    Private Sub TorzsFelvitel(f As frm_t_Torzskarbantarto, ParamArray aErtekek() As Object)
+        p.Indit(Sub() f.cmd_Felvitel.PerformClick())
+        Dim a = p.Ablak(Of frm_t_Torzskarbantarto_Adatlap)()
+        p.UI(Sub()
+                 For n As Integer = 0 To aErtekek.Length - 1 Step 2
+                     Dim cText = CStr(aErtekek(n))
+                     Dim aC = a.Controls.Find("input_" & Array.FindIndex(a.k_mind, Function(k) k.cText = cText), True)
+                     Assert.True(aC.Length = 1, "Nincs ilyen mező az adatlapon: " & cText)
+                     Dim c = aC(0)
+                     If TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDownList Then
+                         CType(c, ComboBox).SelectedIndex = CType(c, ComboBox).FindStringExact(CStr(aErtekek(n + 1)))
+                     Else
+                         c.Text = CStr(aErtekek(n + 1))
+                     End If
+                 Next
+                 a.cmd_Rendben.PerformClick()
+             End Sub)
+        p.Varj(Function() p.UI(Function() a.IsDisposed OrElse Not a.Visible))
+        p.Varj(Function() p.UI(Function() Not f.UseWaitCursor))
+    End Sub
+
+    Private Function Torzs(cMenu As String) As frm_t_Torzskarbantarto
+        p.Menu(cMenu)
+        Dim f = p.Ablak(Of frm_t_Torzskarbantarto)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled AndAlso f.cmd_Felvitel.Enabled))
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub J_WEB_05_Weboldal_tartalmai_URL_a_cimbol()
+        Dim f = Torzs("TartalmakToolStripMenuItem")
+        TorzsFelvitel(f, "Tartalom címe", "Szállítási feltételek")
+        TorzsFelvitel(f, "Tartalom címe", "Rólunk", "URL", "bemutatkozas")
+        ' Az üresen hagyott URL a karbantartó bezárásakor a címből készül.
+        p.UI(Sub() f.Close())
+        p.Varj(Function() CStr(p.SqlErtek("SELECT [URL] FROM pt_w_tartalom WHERE [Tartalom címe]='Szállítási feltételek'")) <> "")
+        Assert.Equal("bemutatkozas|szallitasi_feltetelek", String.Join("|", p.Sql("SELECT [URL] FROM pt_w_tartalom ORDER BY 1").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)))))
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_WEB_06_Termekkategoriak_fa()
+        Dim f = Torzs("TételÉsSzolgáltatásStruktúraToolStripMenuItem")
+        TorzsFelvitel(f, "Termékkategória megnevezése", "Szerszámok")
+        p.UI(Sub() f.Close())
+        f = Torzs("TételÉsSzolgáltatásStruktúraToolStripMenuItem")
+        TorzsFelvitel(f, "Termékkategória megnevezése", "Csavarhúzók", "Kategória besorolás", "Szerszámok")
+        p.UI(Sub() f.Close())
+        p.Varj(Function() CStr(p.SqlErtek("SELECT [Kategória besorolás] FROM pt_t_tetel_katagoria WHERE [Termékkategória megnevezése]='Csavarhúzók'")) = "Szerszámok/Csavarhúzók")
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_WEB_09_Bejelentkezesi_naplo()
+        p.Menu("BejelentkezésiNaplóToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_x_datagridview)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
+        ' A teszt két bejelentkezése (az első indítás és az újraindítás) a mai napon.
+        p.Varj(Function() Sorok(f.Usr_datagridview1, "Név").Where(Function(x) x = "Rendszergazda").Count() >= 2)
+        p.UI(Sub() f.Close())
+        ' A be- és kilépések naplója: az első indítás kilépéssel zárult, a mostani még nem.
+        p.Menu("BeÉsKilpésekNaplójaToolStripMenuItem")
+        Dim j = p.Ablak(Of frm_l_FelhasznaloJelenlet)()
+        p.Varj(Function() Sorok(j.Usr_datagridview1, "Név").Where(Function(x) x = "Rendszergazda").Count() >= 2)
+        Dim aKi = Sorok(j.Usr_datagridview1, "Kijelentkezés időpontja")
+        Assert.Equal("", aKi.First())
+        Assert.NotEqual("", aKi(1))
+        p.UI(Sub() j.Close())
+        p.NincsHiba()
+    End Sub
 End Class
