@@ -66,6 +66,8 @@ Partial Public Class frm_F_Webaruhaz_Beallitasok
             For Each r As DataGridViewRow In grd_WebenElerhetoTetelcsoport.Rows
                 If pt.BVal(r.Cells(0).Value) Then cCsoportok &= IIf(cCsoportok = "", "", ",") & r.Cells("id").Value
             Next
+            ' Az üres érték a betöltéskor "mind elérhető": egy sem kijelölt csoport nem létező azonosítóval (0) kerül be.
+            If cCsoportok = "" Then cCsoportok = "0"
             pt.RegWrite_AB("Beállítások_W_WebenElerhetoTetelcsoport", cCsoportok, True, WebaruhazId())
             lChklst_WebenElerhetoTetelcsoport_Valtozott = False
         End If

@@ -485,4 +485,29 @@ Public Class webTests
         p.UI(Sub() j.Close())
         p.NincsHiba()
     End Sub
+
+    <Fact>
+    Public Sub J_WEB_04_Webaruhaz_alapbeallitasok()
+        p.Menu("WebáruházAlapbeállításokToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_F_Webaruhaz_Beallitasok)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
+        p.UI(Sub()
+                 f.set_sql_txt_W_WebaruhazElnevezese.Text = "WT Webbolt"
+                 ' Legalább az egyik ár látszik a weben: a másodikat is kikapcsolva az első visszakapcsol.
+                 f.set_sql_chk_W_NettoEladasiArJelenjenMeg.Checked = True
+                 f.set_sql_chk_W_BruttoEladasiArJelenjenMeg.Checked = True
+                 f.set_sql_chk_W_NettoEladasiArJelenjenMeg.Checked = False
+                 f.set_sql_chk_W_BruttoEladasiArJelenjenMeg.Checked = False
+                 f.grd_WebenElerhetoTetelcsoport.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("Tétel csoport").Value) = "WT csavarok").Cells(0).Value = False
+             End Sub)
+        p.UI(Sub() f.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() f.IsDisposed OrElse Not f.Visible))
+        p.Menu("WebáruházAlapbeállításokToolStripMenuItem")
+        f = p.Ablak(Of frm_F_Webaruhaz_Beallitasok)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
+        Assert.Equal("WT Webbolt|True|False|False", p.UI(Function() String.Join("|", f.set_sql_txt_W_WebaruhazElnevezese.Text, f.set_sql_chk_W_NettoEladasiArJelenjenMeg.Checked, f.set_sql_chk_W_BruttoEladasiArJelenjenMeg.Checked,
+                     f.grd_WebenElerhetoTetelcsoport.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("Tétel csoport").Value) = "WT csavarok").Cells(0).Value)))
+        p.UI(Sub() f.cmd_Megsem.PerformClick())
+        p.NincsHiba()
+    End Sub
 End Class
