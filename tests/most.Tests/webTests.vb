@@ -267,6 +267,16 @@ Public Class webTests
         p.NincsHiba()
     End Sub
 
+    ' Az EDI rendelésekhez: vevő EDI kóddal, tétel EDI kóddal, EDITEL nevű bejövő rendelés tömb (egyszer).
+    Private Shared lEdiAdatok As Boolean = False
+    Private Sub EdiTorzsadatok()
+        If lEdiAdatok Then Return
+        p.Sql("INSERT INTO pt_t_ugyfel ([Számlázási név],[Ügyfélkód],[EDI kód],[Számlázási település]) VALUES ('Delta EDI Webteszt Kft','WT3','WTEDI-VEVO','Győr')")
+        p.Sql("INSERT INTO pt_t_tetel ([Megnevezés],[EDI kód],[pt_t_afakulcs_id],[pt_t_mennyisegiegyseg_id]) VALUES ('WT EDI termék','WTE-1',(SELECT [id] FROM pt_t_afakulcs WHERE [ÁFA neve]='27%'),1)")
+        p.Sql("INSERT INTO pt_t_bizonylat_tombok ([pt_x_bizonylattipus_id],[Tömb elnevezése],[Pénznem],[Sorszám előtti egyéb karakterek]) VALUES (5,'EDITEL rendelések','HUF','ER');UPDATE pt_t_bizonylat_tombok SET [eid]=[id] WHERE [eid] IS NULL")
+        lEdiAdatok = True
+    End Sub
+
     ' EdiTel rendelés XML: vevő EDI kódja, vevői rendelésszám, {termékkód, nettó egységár, mennyiség} tételek.
     Private Shared Function EdiTelXml(cFajl As String, cVevo As String, cSorszam As String, ParamArray aTetelek()() As Object) As String
         Dim x As New XElement("megrendeles",
@@ -281,15 +291,14 @@ Public Class webTests
 
     <Fact>
     Public Sub J_EDI_02_EDI_rendeles_XML_fajlbol()
-        p.Sql("INSERT INTO pt_t_ugyfel ([Számlázási név],[Ügyfélkód],[EDI kód],[Számlázási település]) VALUES ('Delta EDI Webteszt Kft','WT3','WTEDI-VEVO','Győr')")
-        p.Sql("INSERT INTO pt_t_tetel ([Megnevezés],[EDI kód],[pt_t_afakulcs_id],[pt_t_mennyisegiegyseg_id]) VALUES ('WT EDI termék','WTE-1',(SELECT [id] FROM pt_t_afakulcs WHERE [ÁFA neve]='27%'),1)")
-        p.Sql("INSERT INTO pt_t_bizonylat_tombok ([pt_x_bizonylattipus_id],[Tömb elnevezése],[Pénznem],[Sorszám előtti egyéb karakterek]) VALUES (5,'EDITEL rendelések','HUF','ER');UPDATE pt_t_bizonylat_tombok SET [eid]=[id] WHERE [eid] IS NULL")
+        EdiTorzsadatok()
         Dim cJo = EdiTelXml("wt_edi_jo.xml", "WTEDI-VEVO", "R-100", {"WTE-1", 120, 5})
         p.Menu("EDIRendelésekFájlbólToolStripMenuItem")
         p.FajlValasztas(cJo)
         Assert.Contains("összesen 1 rendelés", p.Valasz("Rendelések felolvasása lefutott", DialogResult.OK))
-        Dim dt = p.Sql("SELECT f.[pt_x_bizonylattipus_id],f.[tmp],f.[Bizonylat sorszám],f.[Ügyfél neve],t.[Tétel megnevezés],t.[Mennyiség],t.[Tétel nettó érték],t.[Tétel bruttó érték] FROM pt_m_bizonylat_fej f JOIN pt_m_bizonylat_tetel t ON t.[pt_m_bizonylat_fej_id]=f.[id] WHERE f.[Vevői rendelés sorszáma]='R-100'")
-        Assert.Equal("5|False|ER0000001|Delta EDI Webteszt Kft|WT EDI termék|5|600|762", String.Join("|", dt.Rows.Cast(Of DataRow).Single().ItemArray.Select(Function(v) Ertek(v))))
+        Assert.StartsWith("ER000000", CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [Vevői rendelés sorszáma]='R-100'")))
+        Dim dt = p.Sql("SELECT f.[pt_x_bizonylattipus_id],f.[tmp],f.[Ügyfél neve],t.[Tétel megnevezés],t.[Mennyiség],t.[Tétel nettó érték],t.[Tétel bruttó érték] FROM pt_m_bizonylat_fej f JOIN pt_m_bizonylat_tetel t ON t.[pt_m_bizonylat_fej_id]=f.[id] WHERE f.[Vevői rendelés sorszáma]='R-100'")
+        Assert.Equal("5|False|Delta EDI Webteszt Kft|WT EDI termék|5|600|762", String.Join("|", dt.Rows.Cast(Of DataRow).Single().ItemArray.Select(Function(v) Ertek(v))))
         ' Ugyanaz a rendelés másodszor és ismeretlen termékkód: hibajelzés, új rendelés nem keletkezik.
         p.Menu("EDIRendelésekFájlbólToolStripMenuItem")
         p.FajlValasztas(cJo)
@@ -508,6 +517,34 @@ Public Class webTests
         Assert.Equal("WT Webbolt|True|False|False", p.UI(Function() String.Join("|", f.set_sql_txt_W_WebaruhazElnevezese.Text, f.set_sql_chk_W_NettoEladasiArJelenjenMeg.Checked, f.set_sql_chk_W_BruttoEladasiArJelenjenMeg.Checked,
                      f.grd_WebenElerhetoTetelcsoport.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("Tétel csoport").Value) = "WT csavarok").Cells(0).Value)))
         p.UI(Sub() f.cmd_Megsem.PerformClick())
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_EDI_01_EDI_rendelesek_az_EdiTel_mappabol()
+        EdiTorzsadatok()
+        ' Az alapbeállítás (EDIFACT) kapcsolatban nincs rendelésletöltés: a program jelzi.
+        p.Menu("EDIRendelésekÉlesForrásbólToolStripMenuItem")
+        Assert.Contains("A beállított EDI kapcsolódásban a rendelések letöltése nem lehetséges", p.VartHiba("EDI rendelések beolvasása nem sikerült"))
+        Dim cMappa = IO.Path.Combine(IO.Path.GetTempPath(), "wt_editel_be")
+        If IO.Directory.Exists(cMappa) Then IO.Directory.Delete(cMappa, True)
+        IO.Directory.CreateDirectory(cMappa)
+        p.Menu("BeállításokToolStripMenuItem")
+        Dim b = p.Ablak(Of frm_F_Beallitasok)()
+        p.Varj(Function() p.UI(Function() Not b.tmr_Load.Enabled))
+        p.UI(Sub()
+                 b.set_sql_rdo_Edi_EdiTel_valasztasa.Checked = True
+                 b.set_sql_txt_EditelEditel_BeerkezoRendelesekMappa.Text = cMappa
+                 b.cmd_Rendben.PerformClick()
+             End Sub)
+        p.Varj(Function() p.UI(Function() b.IsDisposed OrElse Not b.Visible))
+        IO.File.Move(EdiTelXml("wt_edi_200.xml", "WTEDI-VEVO", "R-200", {"WTE-1", 50, 4}, {"WTE-1", 0, 1}), IO.Path.Combine(cMappa, "wt_edi_200.xml"))
+        p.Menu("EDIRendelésekÉlesForrásbólToolStripMenuItem")
+        Assert.Contains("összesen 1 rendelés", p.Valasz("Rendelések felolvasása lefutott", DialogResult.OK))
+        ' A beolvasott fájl a FELDOLGOZOTT almappába kerül; a 0 egységár az ügyfél egyedi ára (itt nincs: 0).
+        Assert.True(IO.File.Exists(IO.Path.Combine(cMappa, "FELDOLGOZOTT", "wt_edi_200.xml")))
+        Assert.False(IO.File.Exists(IO.Path.Combine(cMappa, "wt_edi_200.xml")))
+        Assert.Equal("1|4|200;2|1|0", String.Join(";", p.Sql("SELECT t.[Sorrend],t.[Mennyiség],t.[Tétel nettó érték] FROM pt_m_bizonylat_tetel t JOIN pt_m_bizonylat_fej f ON f.[id]=t.[pt_m_bizonylat_fej_id] WHERE f.[Vevői rendelés sorszáma]='R-200' ORDER BY 1").Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray.Select(Function(v) Ertek(v))))))
         p.NincsHiba()
     End Sub
 End Class
