@@ -26,6 +26,12 @@ Partial Public Class usr_datagridview
             Exit Sub
         End If
 
+        ' Módosítható mezők nélkül a szerkesztést a tulajdonos ablak menti (CellEndEdit esemény).
+        If IsNothing(aModosithatoMezokNevei) Then
+            RaiseEvent CellEndEdit(cUjErtek, DataGridView1.Columns(e.ColumnIndex).HeaderText, GetID(cIdMezoNeve), cEredetiErtek)
+            Exit Sub
+        End If
+
         Dim cHibaSzoveg As String = ""
         ' A plain header match writes to the table behind cTablaNeve, keyed by "id". A qualified
         ' entry such as "szamla.[Összeg]" writes to "szamla", keyed by

@@ -547,4 +547,24 @@ Public Class webTests
         Assert.Equal("1|4|200;2|1|0", String.Join(";", p.Sql("SELECT t.[Sorrend],t.[Mennyiség],t.[Tétel nettó érték] FROM pt_m_bizonylat_tetel t JOIN pt_m_bizonylat_fej f ON f.[id]=t.[pt_m_bizonylat_fej_id] WHERE f.[Vevői rendelés sorszáma]='R-200' ORDER BY 1").Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray.Select(Function(v) Ertek(v))))))
         p.NincsHiba()
     End Sub
+
+    <Fact>
+    Public Sub J_WEB_08_Weboldal_forditasa_a_szotarban()
+        p.Sql("INSERT INTO pt_x_szotar ([HUN],[ENG],[GER],[ITA],[SLK],[ROM]) VALUES ('WT kosár','','','','','')")
+        p.Menu("WeoldalFordításaToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_fejl_SzotarKarbantartas)()
+        p.Varj(Function() Sorok(f.Usr_datagridview1, "HUN").Contains("WT kosár"))
+        ' A felhasználó a cellába írja a fordítást (szerkesztés, majd a cella elhagyása).
+        p.UI(Sub()
+                 Dim g = f.Usr_datagridview1.DataGridView1
+                 Dim r = g.Rows.Cast(Of DataGridViewRow)().First(Function(x) CStr(x.Cells("HUN").Value) = "WT kosár")
+                 g.CurrentCell = r.Cells("ENG")
+                 g.BeginEdit(True)
+                 g.EditingControl.Text = "WT basket"
+                 g.EndEdit()
+             End Sub)
+        p.Varj(Function() CStr(p.SqlErtek("SELECT [ENG] FROM pt_x_szotar WHERE [HUN]='WT kosár'")) = "WT basket")
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
 End Class
