@@ -375,6 +375,10 @@ L0:
         If cDokumentumneve <> "" Then PrintDocument1.DocumentName = cDokumentumneve
 
         PrintPreviewDialog1.Document = PrintDocument1
+        For Each tb As ToolBar In PrintPreviewDialog1.Controls.OfType(Of ToolBar)()
+            RemoveHandler tb.ButtonClick, AddressOf PrintPreviewDialog1_Nyomtatas
+            AddHandler tb.ButtonClick, AddressOf PrintPreviewDialog1_Nyomtatas
+        Next
 
         Dim nSzelesseg As Single = Screen.PrimaryScreen.WorkingArea.Width * 1
         Dim nMagassag As Single = Screen.PrimaryScreen.WorkingArea.Height * 1
@@ -426,6 +430,14 @@ L0:
         Return result
     End Function
 #End Region ' NYOMTATÁS
+
+    ' Mono: a nyomtatási kép eszköztárának Nyomtatás gombja (Tag 0) nem nyomtat (csak egy sort ír ki), ezért itt
+    ' nyomtat; a dokumentumon a kép nyomtatásvezérlője maradt, helyette a nyomtatóra küldő kell.
+    Private Sub PrintPreviewDialog1_Nyomtatas(sender As Object, e As ToolBarButtonClickEventArgs)
+        If Not (TypeOf e.Button.Tag Is Integer AndAlso CInt(e.Button.Tag) = 0) Then Exit Sub
+        PrintDocument1.PrintController = New StandardPrintController()
+        PrintDocument1.Print()
+    End Sub
 
     ''''
     ' Konstruktor. Beállítja a papír és font méretét, valamint a margókat.

@@ -567,4 +567,52 @@ Public Class webTests
         p.UI(Sub() f.Close())
         p.NincsHiba()
     End Sub
+
+    ' A nyomtatási kép (PrintPreviewDialog) Nyomtatás gombja a felhasználó módján: a CUPS PDF nyomtatóra megy.
+    ' A cups-pdf a feladó (passwd szerinti) saját könyvtárának PDF mappájába ír; a közben írt, a részletet
+    ' tartalmazó PDF szövege (pdftotext).
+    Private Function NyomtatasPdfbe(cReszlet As String) As String
+        Dim dKezdes = Now
+        Dim d = p.Ablak(Of PrintPreviewDialog)()
+        p.Indit(Sub()
+                    Dim tb = d.Controls.OfType(Of ToolBar)().First()
+                    GetType(ToolBar).GetMethod("OnButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(tb, {New ToolBarButtonClickEventArgs(tb.Buttons(0))})
+                End Sub)
+        ' A program nyomtatóválasztója (PrintDialog): a PDF nyomtató az alapértelmezett, OK.
+        Dim pd As Form = Nothing
+        p.Varj(Function()
+                   pd = p.UI(Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().DeclaringType Is GetType(CommonDialog) AndAlso x.Text = "Print"))
+                   Return pd IsNot Nothing
+               End Function)
+        Threading.Thread.Sleep(300)
+        p.Indit(Sub() pd.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick())
+        Dim cPasswd = IO.File.ReadAllLines("/etc/passwd").Select(Function(x) x.Split(":"c)).FirstOrDefault(Function(x) x(0) = Environment.UserName)
+        Dim aKonyvtar = {Environment.GetEnvironmentVariable("HOME"), If(cPasswd Is Nothing, "", cPasswd(5))}.Select(Function(x) IO.Path.Combine(x, "PDF"))
+        Dim c As String = Nothing
+        p.Varj(Function()
+                   For Each f In aKonyvtar.Where(Function(x) IO.Directory.Exists(x)).SelectMany(Function(x) IO.Directory.GetFiles(x, "*.pdf")).Where(Function(x) IO.File.GetLastWriteTime(x) >= dKezdes.AddSeconds(-1))
+                       Dim pr = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & f & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                       c = pr.StandardOutput.ReadToEnd()
+                       pr.WaitForExit()
+                       If c.Contains(cReszlet) Then Return True
+                   Next
+                   Return False
+               End Function, 60)
+        p.UI(Sub() If d.Visible Then d.Close())
+        Return c
+    End Function
+
+    <Fact>
+    Public Sub J_REP_15_Bizonylatlista_AFA_osszesito_nyomtatasa()
+        p.Menu("SzámlákMegtekintéseToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
+        Idoszak(f.Usr_DatumTolIg1)
+        p.Varj(Function() Sorok(f.UsrGrd_Bizonylatok, "Bizonylat sorszám").Contains("WT-3"))
+        p.Indit(Sub() f.ÁFAÖsszesítőListaToolStripMenuItem.PerformClick())
+        ' Az érvénytelenített számla nem számít: nettó 6000+500+10000, ÁFA 27%.
+        Dim c = NyomtatasPdfbe("2020.03.01-2020.03.31")
+        Assert.Matches("27%\s+16 500\.00\s+4 455\.00\s+20 955\.00", c)
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
 End Class
