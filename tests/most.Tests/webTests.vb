@@ -142,6 +142,10 @@ Public Class webTests
         Dim aSorok = p.UI(Function() f.Usr_datagridview1.DataGridView1.Rows.Cast(Of DataGridViewRow)().Select(Function(r) String.Join("|", {"Számla iránya", "Bizonylat sorszám", "Bizonylat nettó érték KV", "ÁFA kötelezettség KV"}.Select(Function(c) Ertek(r.Cells(c).Value)))).ToList())
         Assert.Equal(aVart, aSorok.OrderBy(Function(x) x))
         Assert.Equal(p.UI(Function() pt.PenzKiir(6345, False)), p.UI(Function() f.txt_AfaKotelezettsegHUF.Text))
+        ' A nyomtatott kimutatás fejlécében a szűrés két határa.
+        p.Indit(Sub() f.cmd_Nyomtat.PerformClick())
+        Dim cPdf = NyomtatasPdfbe("WT-B1")
+        Assert.Matches("Kelt dátumtól:\s+Dátumig:[\s\S]*2020\.03\.01\s+2020\.03\.31", cPdf)
         p.UI(Sub() f.Close())
         p.NincsHiba()
     End Sub
