@@ -619,4 +619,66 @@ Public Class webTests
         p.UI(Sub() f.Close())
         p.NincsHiba()
     End Sub
+
+    ' A Beállítások ablak: a megadott beállítások (a UI szálon), majd Rendben.
+    Private Sub Beallitas(a As Action(Of frm_F_Beallitasok))
+        p.Menu("BeállításokToolStripMenuItem")
+        Dim b = p.Ablak(Of frm_F_Beallitasok)()
+        p.Varj(Function() p.UI(Function() Not b.tmr_Load.Enabled))
+        p.UI(Sub() a(b))
+        p.UI(Sub() b.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() b.IsDisposed OrElse Not b.Visible))
+    End Sub
+
+    <Fact>
+    Public Sub J_WEB_10_zennotor_keszlet_szinkron_helyi_webaruhazzal()
+        ' A webáruház helyett helyi HTTP szerver: a kapcsolat ellenőrzésére "plant_attributes", a tételenkénti
+        ' készlet/ár küldésre {"status":"success"} a válasz.
+        Dim l As New Net.HttpListener, nPort As Integer = New Random().Next(40001, 50000), aKeresek As New List(Of String)
+        l.Prefixes.Add("http://127.0.0.1:" & nPort & "/")
+        l.Start()
+        Dim Kiszolgal As AsyncCallback = Nothing
+        Kiszolgal = Sub(ar)
+                        Try
+                            Dim c = l.EndGetContext(ar)
+                            SyncLock aKeresek
+                                aKeresek.Add(c.Request.Url.Query)
+                            End SyncLock
+                            Dim v = Text.Encoding.UTF8.GetBytes(If(c.Request.Url.Query.Contains("&setstock"), "{""status"":""success""}", "{""plant_attributes"":[]}"))
+                            c.Response.OutputStream.Write(v, 0, v.Length)
+                            c.Response.Close()
+                            l.BeginGetContext(Kiszolgal, Nothing)
+                        Catch
+                        End Try
+                    End Sub
+        l.BeginGetContext(Kiszolgal, Nothing)
+        Try
+            p.Sql("INSERT INTO pt_t_raktarak ([Raktár elnevezése],[Aktív],[Webáruház készletén megjelenik]) VALUES ('WT webraktár',TRUE,TRUE)")
+            p.Sql("INSERT INTO pt_t_tetel ([Megnevezés],[Cikkszám],[Eladási nettó egységár],[Webáruházban megjelenik]) VALUES ('WT webes termék','WT-WEB1',150,TRUE)")
+            p.Sql("INSERT INTO pt_raktar_keszlet ([Mennyiség],[pt_t_raktarak_id],[pt_t_tetel_id]) SELECT 7,r.[id],t.[id] FROM pt_t_raktarak r,pt_t_tetel t WHERE r.[Raktár elnevezése]='WT webraktár' AND t.[Cikkszám]='WT-WEB1'")
+            Beallitas(Sub(b)
+                          b.set_sql_chk_WebaruhazEgyeb.Checked = True
+                          b.set_sql_txt_WebaruhazEgyeb_URL.Text = "http://127.0.0.1:" & nPort
+                          b.set_sql_txt_WebaruhazEgyeb_API.Text = "WTKULCS"
+                      End Sub)
+            ' A menüpont a bejelentkezéskor jelenik meg.
+            p.Ujrainditas()
+            p.Menu("zennotor_WebáruházKészletSzinkronToolStripMenuItem")
+            Dim c = p.Valasz("Kész:", DialogResult.OK)
+            Dim cKeres As String
+            SyncLock aKeresek
+                cKeres = aKeresek.FirstOrDefault(Function(x) x.Contains("model=WT-WEB1"))
+            End SyncLock
+            Assert.Equal("?api=WTKULCS&setstock&model=WT-WEB1&price=150.0000&quantity=7&ver=zaldavik", cKeres)
+            Dim nTetelek = CInt(p.SqlErtek("SELECT COUNT(*) FROM pt_t_tetel WHERE [Webáruházban megjelenik] AND [Aktív] AND COALESCE([Cikkszám],'')<>''"))
+            Assert.Contains("Weben sikeresen frissített tételek: " & nTetelek, c)
+        Finally
+            l.Close()
+            ' Vissza: a webáruház-kapcsolat ki; a valódi újraindulás (új folyamat) a zennotor módot is nullázná.
+            Beallitas(Sub(b) b.set_sql_chk_WebaruhazEgyeb.Checked = False)
+            p.UI(Sub() pt_zennotor.lBekapcsolva = False)
+            p.Ujrainditas()
+        End Try
+        p.NincsHiba()
+    End Sub
 End Class
