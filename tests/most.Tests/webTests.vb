@@ -233,6 +233,11 @@ Public Class webTests
              End Sub)
         p.UI(Sub() f.EgyenlegközlőEgyÜgfyélreToolStripMenuItem.PerformClick())
         Assert.Equal("Pénznem kiválasztása kötelező!", p.UI(Function() f.ErrorProvider1.GetError(f.cmb_Penznem)))
+        ' Forintban az egyenlegközlő nyomtatható: nyitó egyenleg (márciusig) 0, záró 8 255.
+        p.UI(Sub() f.cmb_Penznem.SelectedIndex = f.cmb_Penznem.FindStringExact("HUF"))
+        p.Indit(Sub() f.EgyenlegközlőEgyÜgfyélreToolStripMenuItem.PerformClick())
+        Dim cPdf = NyomtatasPdfbe("Alfa Webteszt Kft")
+        Assert.Matches("WT-1[\s\S]*WT-2[\s\S]*Záró egyenleg: 8 255", cPdf)
         p.UI(Sub() f.Close())
         p.NincsHiba()
     End Sub
