@@ -282,12 +282,14 @@ Public Class cls_futar_gls
     End Function
 
     Private Function PostJson(url As String, req As Newtonsoft.Json.Linq.JObject) As Newtonsoft.Json.Linq.JObject
-        IO.Directory.CreateDirectory("C:\temp")
+        ' Mono: a "C:\temp" meghajtós út nem létezik; ott a rendszer ideiglenes mappájába naplóz.
+        Dim cNaploMappa As String = If(Type.GetType("Mono.Runtime") Is Nothing, "C:\temp", IO.Path.GetTempPath())
+        IO.Directory.CreateDirectory(cNaploMappa)
         ' The password is removed only from the logged copy; the request actually sent keeps it.
         ' Both log files are overwritten on every call.
         Dim naploReq As JObject = CType(req.DeepClone(), JObject)
         naploReq.Remove("Password")
-        IO.File.WriteAllText("C:\temp\gls_request.json", naploReq.ToString(Newtonsoft.Json.Formatting.Indented), System.Text.Encoding.UTF8)
+        IO.File.WriteAllText(IO.Path.Combine(cNaploMappa, "gls_request.json"), naploReq.ToString(Newtonsoft.Json.Formatting.Indented), System.Text.Encoding.UTF8)
 
         Using client As New System.Net.Http.HttpClient
             client.Timeout = TimeSpan.FromSeconds(60)
@@ -301,7 +303,7 @@ Public Class cls_futar_gls
             ' A timeout is thrown as an exception.
             Dim respMsg = client.PostAsync(url, content).Result
             Dim body = respMsg.Content.ReadAsStringAsync().Result
-            IO.File.WriteAllText("C:\temp\gls_response.json", body, System.Text.Encoding.UTF8)
+            IO.File.WriteAllText(IO.Path.Combine(cNaploMappa, "gls_response.json"), body, System.Text.Encoding.UTF8)
 
             ' 401 is checked before the general status test so it gets its own credential message.
             If respMsg.StatusCode = System.Net.HttpStatusCode.Unauthorized Then

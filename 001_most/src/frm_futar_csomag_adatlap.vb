@@ -308,10 +308,10 @@ Public Class frm_futar_csomag_adatlap
         cmb_CimkeFormatum.Items.Clear()
 
         ' Assumes the courier list is in the same order as the eFutarSzolgalat values, with values
-        ' starting at 1. Only Foxpost has label formats; for any other courier the format list
-        ' stays empty, so the format check on OK fails.
+        ' starting at 1. The label formats are the GLS label printer types (TypeOfPrinter) that
+        ' cls_futar_gls sends; for any other courier the list stays empty and OK is refused.
         Select Case cmb_FutarSzolgaltato.SelectedIndex + 1
-            Case pt_futar.eFutarSzolgalat.Foxpost
+            Case pt_futar.eFutarSzolgalat.MyGls
 
                 cmb_CimkeFormatum.Items.Add("A4_2x2")
                 cmb_CimkeFormatum.Items.Add("A4")

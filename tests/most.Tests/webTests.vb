@@ -686,4 +686,80 @@ Public Class webTests
         End Try
         p.NincsHiba()
     End Sub
+
+    ' A cégadatok telefonszáma a Fájl / Cégadatok ablakban.
+    Private Sub CegTelefon(cTelefon As String)
+        p.Menu("FelhasználóAdataiToolStripMenuItem")
+        Dim c = p.Ablak(Of frm_F_Cegadatok)()
+        p.Varj(Function() p.UI(Function() Not c.tmr_Load.Enabled))
+        p.UI(Sub() c.txt_Telefon.Text = cTelefon)
+        Dim cKerdes = p.UI(Function() c.ToolTip1.GetToolTip(c.cmd_Rendben))
+        p.Indit(Sub() c.cmd_Rendben.PerformClick())
+        p.Valasz(Left(cKerdes, 15), DialogResult.Yes)
+        p.Varj(Function() p.UI(Function() c.IsDisposed OrElse Not c.Visible))
+    End Sub
+
+    <Fact>
+    Public Sub J_COUR_01_GLS_csomagfeladas_adatlap_ellenorzesei_es_kuldes()
+        p.Sql("INSERT INTO pt_t_raktarak ([Raktár elnevezése],[Aktív]) VALUES ('WT cím nélküli raktár',TRUE)")
+        p.Sql("INSERT INTO pt_t_raktarak ([Raktár elnevezése],[Aktív],[pt_t_orszag_id],[Raktár helység],[Raktár irányítószám],[Raktár közterület neve],[Raktár házszám]) VALUES ('WT feladó raktár',TRUE,1,'Győr','9021','Baross út','1')")
+        ' A címzett (Béta) postázási adatai, ahogy az ügyféltörzsben rögzítik.
+        p.Sql("UPDATE pt_t_ugyfel SET [Postázási név]='Béta Webteszt Bt',[Postázási cím]='Fő utca 2.',[Postázási település]='Pécs',[Postázási irányítószám]='7621',[Postázási ország]='Magyarország',[Telefon]='+36 30 123 4567',[Email]='beta@example.com',[Kapcsolattartó neve]='Béta Béla' WHERE [Ügyfélkód]='WT2'")
+        Dim cNaplo = IO.Path.Combine(IO.Path.GetTempPath(), "gls_request.json")
+        If IO.File.Exists(cNaplo) Then IO.File.Delete(cNaplo)
+        CegTelefon("+36 1 555 0101")
+        Try
+            p.Menu("AdatfeladásFutárszolgálatFeléToolStripMenuItem")
+            Dim g = p.Ablak(Of frm_x_GriddelValaszt)()
+            p.Varj(Function() p.UI(Function() Not g.tmr_Load.Enabled))
+            p.UI(Sub() g.Usr_datagridview1.DataGridView1.CurrentCell = g.Usr_datagridview1.DataGridView1.Rows.Cast(Of DataGridViewRow)().First(Function(x) CStr(x.Cells("Bizonylat sorszám").Value) = "WT-3").Cells("Bizonylat sorszám"))
+            p.Indit(Sub() g.cmd_Rendben.PerformClick())
+            Dim f = p.Ablak(Of frm_futar_csomag_adatlap)()
+            Dim Hiba = Function(c As Control) p.UI(Function() f.ErrorProvider1.GetError(c))
+            ' A GLS címkeformátumai választhatók; a kifizetetlen számla utánvétes.
+            Assert.Equal("A4_2x2|A4|Thermo|Checked", p.UI(Function() String.Join("|", f.cmb_CimkeFormatum.Items.Cast(Of Object)) & "|" & f.chk_AtvetelkorFizetendo.CheckState.ToString()))
+            ' A raktárnak részletes cím kell, címkeformátum és a csomagfelvétel napja is.
+            p.UI(Sub()
+                     f.cmb_CsomagfelvételiPontRaktar.SelectedIndex = f.cmb_CsomagfelvételiPontRaktar.FindStringExact("WT cím nélküli raktár")
+                     f.cmd_Rendben.PerformClick()
+                 End Sub)
+            Assert.Contains("nincs beállítva részletes címe", Hiba(f.cmb_CsomagfelvételiPontRaktar))
+            p.UI(Sub()
+                     f.cmb_CsomagfelvételiPontRaktar.SelectedIndex = f.cmb_CsomagfelvételiPontRaktar.FindStringExact("WT feladó raktár")
+                     f.cmd_Rendben.PerformClick()
+                 End Sub)
+            Assert.Equal("Kötelező adat hiányzik.", Hiba(f.cmb_CimkeFormatum))
+            p.UI(Sub()
+                     f.cmb_CimkeFormatum.SelectedIndex = f.cmb_CimkeFormatum.FindStringExact("Thermo")
+                     f.cmd_Rendben.PerformClick()
+                 End Sub)
+            Assert.Equal("Csomagfelvétel napja nincs megadva.", Hiba(f.dtp_CsomagFelvetelKertNapja))
+            p.UI(Sub()
+                     f.dtp_CsomagFelvetelKertNapja.Checked = True
+                     f.dgvCsomagok.Rows(0).Cells("Tömeg (kg)").Value = "2,5"
+                 End Sub)
+            Dim cKerdes = p.UI(Function() f.ToolTip1.GetToolTip(f.cmd_Rendben))
+            p.Indit(Sub() f.cmd_Rendben.PerformClick())
+            p.Valasz(Left(cKerdes, 15), DialogResult.Yes)
+            ' A GLS szerver innen nem érhető el: a küldés hibával áll meg, napló sor nem keletkezik. A küldött
+            ' kérés (jelszó nélkül) a naplófájlban: utánvét a számla bruttó értéke, a csomag súlya, a címkeformátum.
+            Assert.Contains("HttpRequestException", p.VartHiba("HttpRequestException"))
+            Dim cKeres = IO.File.ReadAllText(cNaplo)
+            Assert.Matches("""CODAmount"": 12700(\.0)?,", cKeres)
+            Assert.Matches("""Weight"": 2\.5", cKeres)
+            Assert.Contains("""TypeOfPrinter"": ""Thermo""", cKeres)
+            Assert.DoesNotContain("Password", cKeres)
+            Assert.Equal(0L, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_futar_naplo n JOIN pt_m_bizonylat_fej b ON b.[id]=n.[pt_m_bizonylat_fej_id] WHERE b.[Bizonylat sorszám]='WT-3'")))
+        Finally
+            ' Hiba esetén a nyitva maradt adatlap bezárul, hogy a cégadat visszaállítható legyen.
+            p.UI(Sub()
+                     For Each fa In Application.OpenForms.OfType(Of frm_futar_csomag_adatlap)().ToList()
+                         fa.DialogResult = DialogResult.Cancel
+                     Next
+                 End Sub)
+            p.Varj(Function() p.UI(Function() p.Foablak.FájlToolStripMenuItem.Enabled))
+            CegTelefon("")
+        End Try
+        p.NincsHiba()
+    End Sub
 End Class
