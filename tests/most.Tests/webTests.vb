@@ -1,0 +1,765 @@
+Imports most
+
+''' <summary>
+''' Lekérdezések és kimutatások (J-REP-*): a menüpont a lekérdező ablakot nyitja; a kiállított
+''' számlák (2020. március, a többi teszt adataitól elkülönítve) egyszer kerülnek az adatbázisba,
+''' ahogy a számlázás menti őket (fej + tételek). A szűrőket a felhasználó módján állítja be.
+''' </summary>
+<Collection("Most")>
+Public Class webTests
+
+    Private ReadOnly p As MostProgram
+    Private Shared lAdatok As Boolean = False
+    Private Shared ReadOnly dTol As New Date(2020, 3, 1), dIg As New Date(2020, 3, 31)
+
+    Public Sub New(program As MostProgram)
+        p = program
+        p.UI(Sub()
+                 For Each f In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
+                     If f IsNot p.Foablak AndAlso Not TypeOf f Is frm_x_MostAsztal AndAlso Not TypeOf f Is frm_X_Dolgozom AndAlso f.Visible Then f.Close()
+                 Next
+             End Sub)
+        If Not lAdatok Then
+            Szamlak()
+            lAdatok = True
+        End If
+    End Sub
+
+#Region "Adatok és segédek"
+    ' Két ügyfél, egy tételcsoport (a csavar beszerzési ára 60), négy érvényes, egy érvénytelen és egy félbehagyott (tmp) számla.
+    ' Alfa: 2 számla, nettó 6000+500, bruttó 7620+635; Béta: 1 számla, nettó 10000, bruttó 12700.
+    Private Sub Szamlak()
+        Dim nAlfa = Beszur("INSERT INTO pt_t_ugyfel ([Számlázási név],[Ügyfélkód]) VALUES ('Alfa Webteszt Kft','WT1') RETURNING [id]")
+        Dim nBeta = Beszur("INSERT INTO pt_t_ugyfel ([Számlázási név],[Ügyfélkód]) VALUES ('Béta Webteszt Bt','WT2') RETURNING [id]")
+        Dim nCsop = Beszur("INSERT INTO pt_t_tetel_csoport ([Tétel csoport]) VALUES ('WT csavarok') RETURNING [id]")
+        Dim nCsavar = Beszur("INSERT INTO pt_t_tetel ([Megnevezés],[pt_t_tetel_csoport_id],[Beszerzési nettó egységár]) VALUES ('WT csavar',?,60) RETURNING [id]", nCsop)
+        Dim nMunka = Beszur("INSERT INTO pt_t_tetel ([Megnevezés],[Szolgáltatás (nem vezet készletet)]) VALUES ('WT munkadíj',TRUE) RETURNING [id]")
+        Szamla(nAlfa, "Alfa Webteszt Kft", "WT-1", New Date(2020, 3, 5), False, False, {nCsavar, 10, 1000}, {nMunka, 1, 5000})
+        Szamla(nAlfa, "Alfa Webteszt Kft", "WT-2", New Date(2020, 3, 10), False, False, {nCsavar, 5, 500})
+        Szamla(nBeta, "Béta Webteszt Bt", "WT-3", New Date(2020, 3, 12), False, False, {nMunka, 2, 10000})
+        Szamla(nBeta, "Béta Webteszt Bt", "WT-4", New Date(2020, 3, 15), True, False, {nCsavar, 100, 9000})
+        Szamla(nBeta, "Béta Webteszt Bt", "", New Date(2020, 3, 16), False, True, {nCsavar, 100, 9000})
+        ' Bejövő számla: nettó 2000, bruttó 2540, levonható ÁFA 540.
+        Dim nBe = Beszur("INSERT INTO pt_bejovoszamla_fej ([Bizonylat sorszám],[Kelt],[Teljesítés dátuma],[Fizetési határidő],[Ügyfél neve],[Pénznem],[Pénznem KV],[Árfolyam],[Bizonylat nettó érték],[Bizonylat ÁFA érték],[Bizonylat bruttó érték],[Bizonylat levonható ÁFA],[Törölt]) " &
+                         "VALUES ('WT-B1','2020-03-20','2020-03-20','2020-03-28','Gamma Webteszt Zrt','HUF','HUF',1,2000,540,2540,540,FALSE) RETURNING [id]")
+        p.Sql("INSERT INTO pt_bejovoszamla_tetel ([pt_bejovoszamla_fej_id],[ÁFA kulcs],[Nettó érték],[ÁFA érték],[Bruttó érték],[Levonható ÁFA]) VALUES (?,27,2000,540,2540,540)", nBe)
+    End Sub
+
+    Private Function Beszur(cSql As String, ParamArray a() As Object) As Integer
+        Return CInt(p.SqlErtek(cSql, a))
+    End Function
+
+    ' Számla fej és tételei (27%-os ÁFA, forintban): {tétel id, mennyiség, nettó érték} sorok.
+    Private Sub Szamla(nUgyfel As Integer, cUgyfel As String, cSorszam As String, dKelt As Date, lErvenytelen As Boolean, lTmp As Boolean, ParamArray aTetelek()() As Object)
+        Dim nNetto = aTetelek.Sum(Function(x) CDec(x(2)))
+        Dim nFej = Beszur("INSERT INTO pt_m_bizonylat_fej ([tmp],[pt_x_bizonylattipus_id],[Kelt],[Teljesítés dátuma],[Fizetési határidő],[pt_t_ugyfel_id],[Ügyfél neve],[Pénznem],[Pénznem KV],[Bizonylat sorszám],[Érvénytelen]," &
+                          "[Bizonylat nettó érték],[Bizonylat ÁFA érték],[Bizonylat bruttó érték],[Bizonylat nettó érték HUF],[Bizonylat bruttó érték HUF],[Bizonylat nettó érték KV],[Bizonylat ÁFA érték KV],[Bizonylat bruttó érték KV],[Fizetési mód]) " &
+                          "VALUES (?,3,?,?,?,?,?,'HUF','HUF',?,?,?,?,?,?,?,?,?,?,'Átutalás') RETURNING [id]",
+                          lTmp, dKelt, dKelt, dKelt.AddDays(8), nUgyfel, cUgyfel, cSorszam, lErvenytelen, nNetto, nNetto * 0.27D, nNetto * 1.27D, nNetto, nNetto * 1.27D, nNetto, nNetto * 0.27D, nNetto * 1.27D)
+        For Each sor In aTetelek
+            Dim n = CDec(sor(2))
+            p.Sql("INSERT INTO pt_m_bizonylat_tetel ([pt_m_bizonylat_fej_id],[pt_t_tetel_id],[Tétel megnevezés],[Mértékegység],[Mennyiség],[Tétel nettó egységár],[Tétel nettó érték],[Tétel ÁFA érték],[Tétel bruttó érték]," &
+                  "[Tétel nettó érték HUF],[Tétel bruttó érték HUF],[Tétel nettó érték KV],[Tétel ÁFA érték KV],[Tétel bruttó érték KV],[ÁFA kulcs],[ÁFA neve],[Utolsó beszerzési nettó ár KV],[Átlagos beszerzési nettó ár KV]) " &
+                  "SELECT ?,[id],[Megnevezés],'db',?,?,?,?,?,?,?,?,?,?,27,'27%',[Beszerzési nettó egységár],[Beszerzési nettó egységár] FROM pt_t_tetel WHERE [id]=?",
+                  nFej, sor(1), n / CDec(sor(1)), n, n * 0.27D, n * 1.27D, n, n * 1.27D, n, n * 0.27D, n * 1.27D, sor(0))
+        Next
+    End Sub
+
+    ' A menüpont megnyitja a lekérdező ablakot; megvárja, hogy a betöltése (tmr_Load) lefusson.
+    Private Function Lekerdezes(Of T As Form)(cMenu As String) As T
+        p.Menu(cMenu)
+        Dim f = p.Ablak(Of T)()
+        Dim tmr = CType(f.GetType().GetProperty("tmr_Load", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(f), Timer)
+        p.Varj(Function() p.UI(Function() Not tmr.Enabled))
+        Return f
+    End Function
+
+    ' Az időszak beállítása a dátumválasztókon (a felhasználó módján, minden változás frissít).
+    Private Sub Idoszak(d As usr_DatumTolIg, Optional dT As Date = Nothing, Optional dI As Date = Nothing)
+        p.UI(Sub()
+                 d.chk_NeLegyenDatumSzures.Checked = False
+                 d.dtp_UsrTol.Value = If(dT = Nothing, dTol, dT)
+                 d.dtp_UsrIg.Value = If(dI = Nothing, dIg, dI)
+             End Sub)
+    End Sub
+
+    ' A táblázat sorai "oszlop1|oszlop2|…" alakban (a megadott oszlopok értékei, számok kerekítve).
+    Private Function Sorok(g As usr_datagridview, ParamArray aOszlopok() As String) As List(Of String)
+        Return p.UI(Function() g.DataGridView1.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(
+            Function(r) String.Join("|", aOszlopok.Select(Function(c) Ertek(r.Cells(c).Value)))).ToList())
+    End Function
+
+    Private Shared Function Ertek(v As Object) As String
+        If IsDBNull(v) OrElse v Is Nothing Then Return ""
+        If TypeOf v Is Decimal OrElse TypeOf v Is Double OrElse TypeOf v Is Single Then Return CDec(v).ToString("0.##", Globalization.CultureInfo.InvariantCulture)
+        Return CStr(v)
+    End Function
+
+    ' Vár, amíg a táblázat a várt sorokat mutatja (a frissítés a UI szálon fut), és visszaadja őket
+    ' (csak azokat a sorokat, amelyek első oszlopa a vártak között szerepel: a többi teszt adatai kimaradnak).
+    Private Function VarSorok(g As usr_datagridview, aVart As IEnumerable(Of String), ParamArray aOszlopok() As String) As List(Of String)
+        Dim a As List(Of String) = Nothing
+        Try
+            p.Varj(Function()
+                       a = Sorok(g, aOszlopok).Where(Function(s) aVart.Any(Function(v) v.Split("|"c)(0) = s.Split("|"c)(0))).ToList()
+                       Return a.OrderBy(Function(x) x).SequenceEqual(aVart.OrderBy(Function(x) x))
+                   End Function, 15)
+        Catch ex As TimeoutException
+        End Try
+        Return a
+    End Function
+#End Region
+
+    <Fact>
+    Public Sub J_REP_09_Vevo_forgalom_bizonylatok_alapjan()
+        Dim f = Lekerdezes(Of frm_l_VevoForgalomBizonylatokAlapjan)("VevőForgalomBizonylatokAlapjánToolStripMenuItem1")
+        Idoszak(f.Usr_DatumTolIg1)
+        Assert.Equal({"Alfa Webteszt Kft|6500|8255", "Béta Webteszt Bt|10000|12700"},
+                     VarSorok(f.Usr_datagridview1, {"Alfa Webteszt Kft|6500|8255", "Béta Webteszt Bt|10000|12700"}, "Ügyfél neve", "Nettó érték KV", "Bruttó érték KV").OrderBy(Function(x) x))
+        ' Ügyfélre szűrve csak az övé marad.
+        p.UI(Sub() f.Usr_ComboKeresovel1.SelectedValue = CInt(p.SqlErtek("SELECT [id] FROM pt_t_ugyfel WHERE [Ügyfélkód]='WT2'")))
+        Assert.Equal({"Béta Webteszt Bt|10000|12700"}, VarSorok(f.Usr_datagridview1, {"Béta Webteszt Bt|10000|12700"}, "Ügyfél neve", "Nettó érték KV", "Bruttó érték KV"))
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_REP_10_Tetel_forgalom_bizonylatok_alapjan()
+        Dim f = Lekerdezes(Of frm_l_TetelSzolgaltatasForgalomBizonylatokAlapjan)("TételÉsSzolgáltatásForgalomBizonylatokAlapjánToolStripMenuItem")
+        Idoszak(f.Usr_DatumTolIg1)
+        ' A tételforgalom az érvénytelenített számla tételeit is számolja (csak a félbehagyottat nem).
+        Dim aVart = {"WT csavar|115|10500", "WT munkadíj|3|15000"}
+        Assert.Equal(aVart, VarSorok(f.Usrgrd_Tetelre, aVart, "Tétel megnevezés", "Mennyiség", "Nettó érték HUF").OrderBy(Function(x) x))
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_REP_06_AFA_kimutatas()
+        Dim f = Lekerdezes(Of frm_L_AfaKimutatas)("ÁFAKimutatásToolStripMenuItem")
+        Idoszak(f.Usr_DatumTolIg1)
+        Dim aVart = {"Bejövő|WT-B1|2000|-540", "Kimenő|WT-1|6000|1620", "Kimenő|WT-2|500|135", "Kimenő|WT-3|10000|2700", "Kimenő|WT-4|9000|2430"}
+        Dim aSorok = p.UI(Function() f.Usr_datagridview1.DataGridView1.Rows.Cast(Of DataGridViewRow)().Select(Function(r) String.Join("|", {"Számla iránya", "Bizonylat sorszám", "Bizonylat nettó érték KV", "ÁFA kötelezettség KV"}.Select(Function(c) Ertek(r.Cells(c).Value)))).ToList())
+        Assert.Equal(aVart, aSorok.OrderBy(Function(x) x))
+        Assert.Equal(p.UI(Function() pt.PenzKiir(6345, False)), p.UI(Function() f.txt_AfaKotelezettsegHUF.Text))
+        ' A nyomtatott kimutatás fejlécében a szűrés két határa.
+        p.Indit(Sub() f.cmd_Nyomtat.PerformClick())
+        Dim cPdf = NyomtatasPdfbe("WT-B1")
+        Assert.Matches("Kelt dátumtól:\s+Dátumig:[\s\S]*2020\.03\.01\s+2020\.03\.31", cPdf)
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_REP_01_Legjobb_ugyfelek_grafikon()
+        p.Menu("LegjobbÜgyfelekToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_x_GrafikonEsTablazat)()
+        p.UI(Sub()
+                 f.dtp_Tol.Value = dTol
+                 f.dtp_Ig.Value = dIg
+                 f.cmd_Frissites.PerformClick()
+             End Sub)
+        Dim dt = p.UI(Function() CType(f.grd_Tablazat.DataSource, DataTable))
+        Assert.Equal({"Béta Webteszt Bt|12700", "Alfa Webteszt Kft|8255"}, dt.Rows.Cast(Of DataRow).Select(Function(r) Ertek(r(0)) & "|" & Ertek(r(1))))
+        Assert.Equal(2, p.UI(Function() CInt(CObj(f.Usr_GrafikonMegjelenito1).GetType().GetProperty("Chart1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(f.Usr_GrafikonMegjelenito1).Series(0).Points.Count)))
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    ' A grafikon ablak (frm_x_GrafikonEsTablazat) a menüpontból; az időszak beállítása és Frissítés után a táblázat sorai.
+    Private Function Grafikon(cMenu As String, Optional nOszlop As Integer = 1) As List(Of String)
+        p.Menu(cMenu)
+        Dim f = p.Ablak(Of frm_x_GrafikonEsTablazat)()
+        p.UI(Sub()
+                 f.dtp_Tol.Value = dTol
+                 f.dtp_Ig.Value = dIg
+                 f.cmd_Frissites.PerformClick()
+             End Sub)
+        Dim a = p.UI(Function() CType(f.grd_Tablazat.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", Enumerable.Range(0, nOszlop + 1).Select(Function(i) If(TypeOf r(i) Is Date, CDate(r(i)).ToString("MM.dd"), Ertek(r(i)))))).ToList())
+        Dim ch As Object = CObj(f.Usr_GrafikonMegjelenito1).GetType().GetProperty("Chart1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(f.Usr_GrafikonMegjelenito1)
+        Assert.Equal(a.Count, p.UI(Function() CInt(ch.Series(0).Points.Count)))
+        p.UI(Sub() f.Close())
+        Return a
+    End Function
+
+    <Fact>
+    Public Sub J_REP_02_Tetel_rangsor_grafikonok()
+        Assert.Equal({"WT munkadíj|19050", "WT csavar|1905"}, Grafikon("LegnagyobbÉrtékbenFogyóTételekToolStripMenuItem"))
+        ' A leggyakrabban vásárolt tételek a tételsorokat számolják (az érvénytelen számláét is).
+        Assert.Equal({"WT csavar|3", "WT munkadíj|2"}, Grafikon("LegtöbbAlkalommalVásároltTételekToolStripMenuItem"))
+        Assert.Equal({"Alfa Webteszt Kft|2", "Béta Webteszt Bt|1"}, Grafikon("LeggyakrabbanVásárlóÜgyfelekToolStripMenuItem"))
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_REP_03_Penzforgalmi_grafikonok()
+        Assert.Equal({"03.05|6000", "03.10|500", "03.12|10000", "03.15|9000"}, Grafikon("BevételekToolStripMenuItem"))
+        Assert.Equal({"03.20|2540"}, Grafikon("KiadásokToolStripMenuItem"))
+        Assert.Equal({"03.05|6000|0|6000", "03.10|500|0|500", "03.12|10000|0|10000", "03.20|0|2000|-2000"}, Grafikon("BevételÉsKiadásEgyüttToolStripMenuItem", 3))
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_REP_04_Penztargep_grafikonok()
+        p.Sql("INSERT INTO pt_pzt_nyugta ([Nyugta kelt],[Mennyiség],[Nettó egységár],[Beszerzési nettó egységár KV],[Nettó érték],[Bruttó érték]) VALUES ('2020-03-02 10:00',3,1000,800,3000,3810),('2020-03-02 11:00',1,500,300,500,635)")
+        Assert.Equal({"03.02|2700|3500|800"}, Grafikon("NapiBevételToolStripMenuItem", 3))
+        Assert.Equal({"03.02|2222.5"}, Grafikon("ÁtlagosKosárértékToolStripMenuItem"))
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_REP_11_Tetelcsoport_forgalom()
+        p.Menu("TételCsoportForgalomBizonylatAlapjánToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_x_datagridview)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
+        Idoszak(f.Usr_DatumTolIg1)
+        Dim aVart = {"|15000|2", "WT csavarok|1500|2"}
+        Assert.Equal(aVart, VarSorok(f.Usr_datagridview1, aVart, "Tétel csoport", "Nettó érték HUF", "Számlák száma").OrderBy(Function(x) x))
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_REP_12_Bevetelek_es_kiadasok_bizonylatonkent()
+        Dim f = Lekerdezes(Of frm_l_BevetelekEsKiadasokBizonylatonkent)("BevételekÉsKiadásokBizonylatonkéntToolStripMenuItem")
+        Idoszak(f.Usr_DatumTolIg1)
+        Dim aVart = {"Alfa Webteszt Kft|8255|0|8255", "Béta Webteszt Bt|12700|0|12700", "Gamma Webteszt Zrt|0|2540|-2540"}
+        Assert.Equal(aVart, VarSorok(f.UsrGrd_Ugyfelenkent, aVart, "Ügyfél neve", "Követel bruttó érték", "Tartozik bruttó érték", "Egyenleg").OrderBy(Function(x) x))
+        ' Az egyenlegközlőhöz pénznem kell (az alapértelmezett, HUF, előre kiválasztva): "Összes" mellett hibajelzés, nyomtatás nélkül.
+        Assert.Equal("HUF", p.UI(Function() f.cmb_Penznem.Text))
+        p.UI(Sub()
+                 f.UsrCmb_Ugyfel.SelectedValue = CInt(p.SqlErtek("SELECT [id] FROM pt_t_ugyfel WHERE [Ügyfélkód]='WT1'"))
+                 f.cmb_Penznem.SelectedIndex = 0
+             End Sub)
+        p.UI(Sub() f.EgyenlegközlőEgyÜgfyélreToolStripMenuItem.PerformClick())
+        Assert.Equal("Pénznem kiválasztása kötelező!", p.UI(Function() f.ErrorProvider1.GetError(f.cmb_Penznem)))
+        ' Forintban az egyenlegközlő nyomtatható: nyitó egyenleg (márciusig) 0, záró 8 255.
+        p.UI(Sub() f.cmb_Penznem.SelectedIndex = f.cmb_Penznem.FindStringExact("HUF"))
+        p.Indit(Sub() f.EgyenlegközlőEgyÜgfyélreToolStripMenuItem.PerformClick())
+        Dim cPdf = NyomtatasPdfbe("Alfa Webteszt Kft")
+        Assert.Matches("WT-1[\s\S]*WT-2[\s\S]*Záró egyenleg: 8 255", cPdf)
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_REP_13_Lemorzsolodo_ugyfelek()
+        p.Menu("LemorzsolódóTételekÉsÜgyfelekToolStripMenuItem1")
+        Dim f = p.Ablak(Of frm_l_LemorzsolodasLekerdezes)()
+        ' Egy hétnél rövidebb időszakra nincs trend.
+        Idoszak(f.UsrDtp_VizsgaltIdoszak, dTol, dTol.AddDays(3))
+        Assert.Contains("legalább 7 nap", p.UI(Function() f.ErrorProvider1.GetError(f.UsrDtp_VizsgaltIdoszak)))
+        p.UI(Sub()
+                 f.chk_tetelre.Checked = False
+                 f.chk_Ugyfelre.Checked = True
+             End Sub)
+        Idoszak(f.UsrDtp_VizsgaltIdoszak)
+        Dim aVart = {"Alfa Webteszt Kft|2|-217", "Béta Webteszt Bt|2|-633"}
+        Assert.Equal(aVart, VarSorok(f.Usr_datagridview1, aVart, "Számlázási név", "Tranzakciók száma", "Trend mutató").OrderBy(Function(x) x))
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_REP_05_Bizonylatok_osszevonva()
+        Dim f = Lekerdezes(Of frm_M_Bizonylat_OsszevontLekerdezes)("BizonylatokÖsszevonvaToolStripMenuItem")
+        p.UI(Sub()
+                 f.cmb_BizonylatTipusok.SelectedIndex = f.cmb_BizonylatTipusok.FindStringExact("Számla")
+                 f.cmb_Osszevonas.SelectedIndex = f.cmb_Osszevonas.FindStringExact("Ügyfél neve")
+                 f.dtp_Tol.Value = dTol
+                 f.dtp_Ig.Value = dIg
+             End Sub)
+        Dim aVart = {"Alfa Webteszt Kft|16|8255", "Béta Webteszt Bt|102|24130"}
+        Assert.Equal(aVart, VarSorok(f.Usr_datagridview1, aVart, "Ügyfél neve", "Mennyiség", "Tétel bruttó érték KV").OrderBy(Function(x) x))
+        Assert.Equal(p.UI(Function() pt.PenzKiir(32385, True)), p.UI(Function() f.txt_Brutto.Text))
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    ' Az EDI rendelésekhez: vevő EDI kóddal, tétel EDI kóddal, EDITEL nevű bejövő rendelés tömb (egyszer).
+    Private Shared lEdiAdatok As Boolean = False
+    Private Sub EdiTorzsadatok()
+        If lEdiAdatok Then Return
+        p.Sql("INSERT INTO pt_t_ugyfel ([Számlázási név],[Ügyfélkód],[EDI kód],[Számlázási település]) VALUES ('Delta EDI Webteszt Kft','WT3','WTEDI-VEVO','Győr')")
+        p.Sql("INSERT INTO pt_t_tetel ([Megnevezés],[EDI kód],[pt_t_afakulcs_id],[pt_t_mennyisegiegyseg_id]) VALUES ('WT EDI termék','WTE-1',(SELECT [id] FROM pt_t_afakulcs WHERE [ÁFA neve]='27%'),1)")
+        p.Sql("INSERT INTO pt_t_bizonylat_tombok ([pt_x_bizonylattipus_id],[Tömb elnevezése],[Pénznem],[Sorszám előtti egyéb karakterek]) VALUES (5,'EDITEL rendelések','HUF','ER');UPDATE pt_t_bizonylat_tombok SET [eid]=[id] WHERE [eid] IS NULL")
+        lEdiAdatok = True
+    End Sub
+
+    ' EdiTel rendelés XML: vevő EDI kódja, vevői rendelésszám, {termékkód, nettó egységár, mennyiség} tételek.
+    Private Shared Function EdiTelXml(cFajl As String, cVevo As String, cSorszam As String, ParamArray aTetelek()() As Object) As String
+        Dim x As New XElement("megrendeles",
+            New XElement("fejlec",
+                New XElement("vevo", New XElement("edikod", cVevo), New XElement("szallitasicim", New XElement("szalledikod", ""))),
+                New XElement("megrendelesinfo", New XElement("penznem", "HUF"), New XElement("sorszam", cSorszam), New XElement("kialldatum", "2020-03-02"), New XElement("teljdatum", "2020-03-05"))),
+            New XElement("tetelek", aTetelek.Select(Function(t) New XElement("tetel", New XElement("termekkod", t(0)), New XElement("nettoegysegar", t(1)), New XElement("menny", t(2))))))
+        Dim cUt = IO.Path.Combine(IO.Path.GetTempPath(), cFajl)
+        x.Save(cUt)
+        Return cUt
+    End Function
+
+    <Fact>
+    Public Sub J_EDI_02_EDI_rendeles_XML_fajlbol()
+        EdiTorzsadatok()
+        Dim cJo = EdiTelXml("wt_edi_jo.xml", "WTEDI-VEVO", "R-100", {"WTE-1", 120, 5})
+        p.Menu("EDIRendelésekFájlbólToolStripMenuItem")
+        p.FajlValasztas(cJo)
+        Assert.Contains("összesen 1 rendelés", p.Valasz("Rendelések felolvasása lefutott", DialogResult.OK))
+        Assert.StartsWith("ER000000", CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [Vevői rendelés sorszáma]='R-100'")))
+        Dim dt = p.Sql("SELECT f.[pt_x_bizonylattipus_id],f.[tmp],f.[Ügyfél neve],t.[Tétel megnevezés],t.[Mennyiség],t.[Tétel nettó érték],t.[Tétel bruttó érték] FROM pt_m_bizonylat_fej f JOIN pt_m_bizonylat_tetel t ON t.[pt_m_bizonylat_fej_id]=f.[id] WHERE f.[Vevői rendelés sorszáma]='R-100'")
+        Assert.Equal("5|False|Delta EDI Webteszt Kft|WT EDI termék|5|600|762", String.Join("|", dt.Rows.Cast(Of DataRow).Single().ItemArray.Select(Function(v) Ertek(v))))
+        ' Ugyanaz a rendelés másodszor és ismeretlen termékkód: hibajelzés, új rendelés nem keletkezik.
+        p.Menu("EDIRendelésekFájlbólToolStripMenuItem")
+        p.FajlValasztas(cJo)
+        Assert.Contains("Már volt R-100 sorszámú rendelés", p.VartHiba("EDI rendelések felolvasása közben hiba történt"))
+        p.Menu("EDIRendelésekFájlbólToolStripMenuItem")
+        p.FajlValasztas(EdiTelXml("wt_edi_rossz.xml", "WTEDI-VEVO", "R-101", {"NINCS-ILYEN", 100, 1}))
+        Assert.Contains("Tételtörzsben nem található ez az EDI kód: NINCS-ILYEN", p.VartHiba("EDI rendelések felolvasása közben hiba történt"))
+        Assert.Equal(1L, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_m_bizonylat_fej WHERE [Vevői rendelés sorszáma] IN ('R-100','R-101')")))
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_WEB_02_Szamlazas_webaruhazbol_a_webes_valasz_hibas()
+        ' Beállított adatátvételi URL nélkül a program jelez, és nem kérdez tovább.
+        p.Menu("SzámlázásWebáruházbólToolStripMenuItem")
+        p.Valasz("Nincs beállítva a webáruház adatátvételi URL-je", DialogResult.OK)
+        ' A webáruház helyett helyi HTTP szerver: a válaszból hiányzik a [FILE_VEGE] sor.
+        Dim l As New Net.HttpListener, nPort As Integer = New Random().Next(20000, 40000), cKeres As String = Nothing
+        l.Prefixes.Add("http://127.0.0.1:" & nPort & "/")
+        l.Start()
+        Try
+            l.BeginGetContext(Sub(ar)
+                                  Dim c = l.EndGetContext(ar)
+                                  cKeres = c.Request.Url.PathAndQuery
+                                  Dim v = Text.Encoding.UTF8.GetBytes("[FILE_ELEJE]<br>[_VEVONEVE]Web Vevő<br>")
+                                  c.Response.OutputStream.Write(v, 0, v.Length)
+                                  c.Response.Close()
+                              End Sub, Nothing)
+            p.Menu("BeállításokToolStripMenuItem")
+            Dim b = p.Ablak(Of frm_F_Beallitasok)()
+            p.Varj(Function() p.UI(Function() Not b.tmr_Load.Enabled))
+            p.UI(Sub() b.set_sql_txt_WebaruhazEgyediAdatatvetelURL.Text = "http://127.0.0.1:" & nPort & "/rendeles?id=")
+            p.UI(Sub() b.cmd_Rendben.PerformClick())
+            p.Varj(Function() p.UI(Function() b.IsDisposed OrElse Not b.Visible))
+            p.Menu("SzámlázásWebáruházbólToolStripMenuItem")
+            Dim sz = p.Ablak(Of frm_x_SzovegBeker)()
+            p.UI(Sub() sz.TextBox1.Text = " W-77 ")
+            p.Indit(Sub() sz.cmd_Rendben.PerformClick())
+            Assert.Contains("nem tartalmaz [FILE_VEGE] sort", p.VartHiba("Webes válasz"))
+            Assert.Equal("/rendeles?id=W-77", cKeres)
+            Assert.Equal(0L, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_m_bizonylat_fej WHERE [Webes azonosító]='W-77'")))
+        Finally
+            l.Close()
+        End Try
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_COUR_01_Csomagfeladas_ceges_telefonszam_nelkul_nem_indul()
+        p.Menu("AdatfeladásFutárszolgálatFeléToolStripMenuItem")
+        Dim g = p.Ablak(Of frm_x_GriddelValaszt)()
+        p.Varj(Function() p.UI(Function() Not g.tmr_Load.Enabled))
+        p.UI(Sub()
+                 Dim r = g.Usr_datagridview1.DataGridView1.Rows.Cast(Of DataGridViewRow)().First(Function(x) CStr(x.Cells("Bizonylat sorszám").Value) = "WT-3")
+                 g.Usr_datagridview1.DataGridView1.CurrentCell = r.Cells("Bizonylat sorszám")
+             End Sub)
+        p.Indit(Sub() g.cmd_Rendben.PerformClick())
+        ' A bemutató cég adataiban nincs telefonszám: a feladás adatlapja nem nyílik meg.
+        p.Valasz("kötelezően ki kell tölteni a Fájl / Cégadatok menüpontban a Telefon", DialogResult.OK)
+        Assert.Empty(p.UI(Function() Application.OpenForms.OfType(Of frm_futar_csomag_adatlap)().ToList()))
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_COUR_02_Futarszolgalat_feladasi_naplo()
+        p.Sql("INSERT INTO pt_futar_naplo ([Futárszolgáltató],[pt_m_bizonylat_fej_id],[Előkészítette pt_t_felhasznalo_id]) SELECT 'MyGLS',[id],1 FROM pt_m_bizonylat_fej WHERE [Bizonylat sorszám]='WT-1'")
+        p.Menu("FutárszolgáladFeladásiNaplóToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_x_datagridview)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
+        Idoszak(f.Usr_DatumTolIg1)
+        Dim aVart = {"WT-1|Alfa Webteszt Kft|MyGLS"}
+        Assert.Equal(aVart, VarSorok(f.Usr_datagridview1, aVart, "Bizonylat sorszám", "Ügyfél neve", "Futárszolgáltató"))
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_WEB_01_Rendelesek_letoltese_egyedi_webaruhazbol_nem_elerheto()
+        ' Az alapbeállítás az egyedi (szöveges átadású) webáruház: ennek letöltését a program még nem kínálja.
+        p.Menu("RendelésekLetöltéseWebáruházbólToolStripMenuItem")
+        p.Valasz("Ez a funkció még nem elérhető, fejlesztés alatt.", DialogResult.OK)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_REP_07_Keszletertek_raktarra_es_korabbi_napra()
+        p.Sql("INSERT INTO pt_t_raktarak ([Raktár elnevezése],[Aktív]) VALUES ('WT raktár',TRUE)")
+        p.Sql("UPDATE pt_t_tetel SET [Eladási nettó egységár]=100,[Pénznem]='HUF' WHERE [Megnevezés]='WT csavar'")
+        p.Sql("INSERT INTO pt_raktar_keszlet ([Mennyiség],[pt_t_raktarak_id],[pt_t_tetel_id]) SELECT 40,r.[id],t.[id] FROM pt_t_raktarak r,pt_t_tetel t WHERE r.[Raktár elnevezése]='WT raktár' AND t.[Megnevezés]='WT csavar'")
+        Dim f = Lekerdezes(Of frm_L_keszletertekLekerdezes)("KészletértékLekérdezésToolStripMenuItem")
+        p.UI(Sub() f.cmb_Raktar.SelectedIndex = f.cmb_Raktar.FindStringExact("WT raktár"))
+        Dim aVart = {"WT csavar|40|4000"}
+        Assert.Equal(aVart, VarSorok(f.Usr_datagridview1, aVart, "Megnevezés", "Mennyiség napon", "Tételérték eladási nettó egységár"))
+        ' Korábbi napra a készlet a raktármozgásokból áll össze: mozgás nélkül 0.
+        p.UI(Sub() f.dtDatum.Value = Today.AddDays(-1))
+        aVart = {"WT csavar|0|0"}
+        Assert.Equal(aVart, VarSorok(f.Usr_datagridview1, aVart, "Megnevezés", "Mennyiség napon", "Tételérték eladási nettó egységár"))
+        ' Az alapértelmezett raktár a következő megnyitáskor ki van választva.
+        p.UI(Sub() MostProgram.Kattint(f.lnk_AlapertelmezettRaktar))
+        p.UI(Sub() f.Close())
+        f = Lekerdezes(Of frm_L_keszletertekLekerdezes)("KészletértékLekérdezésToolStripMenuItem")
+        Assert.Equal("WT raktár", p.UI(Function() f.cmb_Raktar.Text))
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_REP_08_Eladott_aruk_beszerzesi_erteke()
+        Dim f = Lekerdezes(Of frm_l_ELAB)("EladottÁrukBeszerzésiÉrtékeToolStripMenuItem")
+        Idoszak(f.Usr_DatumTolIg1)
+        p.UI(Sub() f.TabControl1.SelectedTab = f.tp_TetelreOsszevont)
+        Dim aVart = {"WT csavar|115|10500|3600", "WT munkadíj|3|15000|15000"}
+        Assert.Equal(aVart, VarSorok(f.usrgrd_TetelreOsszevon, aVart, "Tétel megnevezés", "Mennyiség", "Tétel nettó érték KV", "Árrés utolsó beszerzéshez nettó érték KV").OrderBy(Function(x) x))
+        ' Ügyfélre szűrve (a tételes listában): csak az Alfa két számlájának három sora.
+        p.UI(Sub()
+                 f.TabControl1.SelectedTab = f.tp_TetelesLista
+                 f.UsrCmb_Ugyfel.SelectedValue = CInt(p.SqlErtek("SELECT [id] FROM pt_t_ugyfel WHERE [Ügyfélkód]='WT1'"))
+             End Sub)
+        p.Varj(Function() Sorok(f.Usr_datagridview1, "Ügyfél neve").Count = 3 AndAlso Sorok(f.Usr_datagridview1, "Ügyfél neve").All(Function(x) x = "Alfa Webteszt Kft"))
+        Assert.Equal({"WT-1|WT csavar|400", "WT-1|WT munkadíj|5000", "WT-2|WT csavar|200"}, Sorok(f.Usr_datagridview1, "Bizonylat sorszám", "Tétel megnevezés", "Árrés utolsó beszerzéshez nettó érték KV").OrderBy(Function(x) x))
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    ' A közös törzskarbantartó (frm_t_Torzskarbantarto): új sor az adatlapon, a mezők felirata szerint kitöltve.
+    Private Sub TorzsFelvitel(f As frm_t_Torzskarbantarto, ParamArray aErtekek() As Object)
+        p.Indit(Sub() f.cmd_Felvitel.PerformClick())
+        Dim a = p.Ablak(Of frm_t_Torzskarbantarto_Adatlap)()
+        p.UI(Sub()
+                 For n As Integer = 0 To aErtekek.Length - 1 Step 2
+                     Dim cText = CStr(aErtekek(n))
+                     Dim aC = a.Controls.Find("input_" & Array.FindIndex(a.k_mind, Function(k) k.cText = cText), True)
+                     Assert.True(aC.Length = 1, "Nincs ilyen mező az adatlapon: " & cText)
+                     Dim c = aC(0)
+                     If TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDownList Then
+                         CType(c, ComboBox).SelectedIndex = CType(c, ComboBox).FindStringExact(CStr(aErtekek(n + 1)))
+                     Else
+                         c.Text = CStr(aErtekek(n + 1))
+                     End If
+                 Next
+                 a.cmd_Rendben.PerformClick()
+             End Sub)
+        p.Varj(Function() p.UI(Function() a.IsDisposed OrElse Not a.Visible))
+        p.Varj(Function() p.UI(Function() Not f.UseWaitCursor))
+    End Sub
+
+    Private Function Torzs(cMenu As String) As frm_t_Torzskarbantarto
+        p.Menu(cMenu)
+        Dim f = p.Ablak(Of frm_t_Torzskarbantarto)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled AndAlso f.cmd_Felvitel.Enabled))
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub J_WEB_05_Weboldal_tartalmai_URL_a_cimbol()
+        Dim f = Torzs("TartalmakToolStripMenuItem")
+        TorzsFelvitel(f, "Tartalom címe", "Szállítási feltételek")
+        TorzsFelvitel(f, "Tartalom címe", "Rólunk", "URL", "bemutatkozas")
+        ' Az üresen hagyott URL a karbantartó bezárásakor a címből készül.
+        p.UI(Sub() f.Close())
+        p.Varj(Function() CStr(p.SqlErtek("SELECT [URL] FROM pt_w_tartalom WHERE [Tartalom címe]='Szállítási feltételek'")) <> "")
+        Assert.Equal("bemutatkozas|szallitasi_feltetelek", String.Join("|", p.Sql("SELECT [URL] FROM pt_w_tartalom ORDER BY 1").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)))))
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_WEB_06_Termekkategoriak_fa()
+        Dim f = Torzs("TételÉsSzolgáltatásStruktúraToolStripMenuItem")
+        TorzsFelvitel(f, "Termékkategória megnevezése", "Szerszámok")
+        p.UI(Sub() f.Close())
+        f = Torzs("TételÉsSzolgáltatásStruktúraToolStripMenuItem")
+        TorzsFelvitel(f, "Termékkategória megnevezése", "Csavarhúzók", "Kategória besorolás", "Szerszámok")
+        p.UI(Sub() f.Close())
+        p.Varj(Function() CStr(p.SqlErtek("SELECT [Kategória besorolás] FROM pt_t_tetel_katagoria WHERE [Termékkategória megnevezése]='Csavarhúzók'")) = "Szerszámok/Csavarhúzók")
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_WEB_09_Bejelentkezesi_naplo()
+        p.Menu("BejelentkezésiNaplóToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_x_datagridview)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
+        ' A teszt két bejelentkezése (az első indítás és az újraindítás) a mai napon.
+        p.Varj(Function() Sorok(f.Usr_datagridview1, "Név").Where(Function(x) x = "Rendszergazda").Count() >= 2)
+        p.UI(Sub() f.Close())
+        ' A be- és kilépések naplója: az első indítás kilépéssel zárult, a mostani még nem.
+        p.Menu("BeÉsKilpésekNaplójaToolStripMenuItem")
+        Dim j = p.Ablak(Of frm_l_FelhasznaloJelenlet)()
+        p.Varj(Function() Sorok(j.Usr_datagridview1, "Név").Where(Function(x) x = "Rendszergazda").Count() >= 2)
+        Dim aKi = Sorok(j.Usr_datagridview1, "Kijelentkezés időpontja")
+        Assert.Equal("", aKi.First())
+        Assert.NotEqual("", aKi(1))
+        p.UI(Sub() j.Close())
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_WEB_04_Webaruhaz_alapbeallitasok()
+        p.Menu("WebáruházAlapbeállításokToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_F_Webaruhaz_Beallitasok)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
+        p.UI(Sub()
+                 f.set_sql_txt_W_WebaruhazElnevezese.Text = "WT Webbolt"
+                 ' Legalább az egyik ár látszik a weben: a másodikat is kikapcsolva az első visszakapcsol.
+                 f.set_sql_chk_W_NettoEladasiArJelenjenMeg.Checked = True
+                 f.set_sql_chk_W_BruttoEladasiArJelenjenMeg.Checked = True
+                 f.set_sql_chk_W_NettoEladasiArJelenjenMeg.Checked = False
+                 f.set_sql_chk_W_BruttoEladasiArJelenjenMeg.Checked = False
+                 f.grd_WebenElerhetoTetelcsoport.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("Tétel csoport").Value) = "WT csavarok").Cells(0).Value = False
+             End Sub)
+        p.UI(Sub() f.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() f.IsDisposed OrElse Not f.Visible))
+        p.Menu("WebáruházAlapbeállításokToolStripMenuItem")
+        f = p.Ablak(Of frm_F_Webaruhaz_Beallitasok)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
+        Assert.Equal("WT Webbolt|True|False|False", p.UI(Function() String.Join("|", f.set_sql_txt_W_WebaruhazElnevezese.Text, f.set_sql_chk_W_NettoEladasiArJelenjenMeg.Checked, f.set_sql_chk_W_BruttoEladasiArJelenjenMeg.Checked,
+                     f.grd_WebenElerhetoTetelcsoport.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("Tétel csoport").Value) = "WT csavarok").Cells(0).Value)))
+        p.UI(Sub() f.cmd_Megsem.PerformClick())
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_EDI_01_EDI_rendelesek_az_EdiTel_mappabol()
+        EdiTorzsadatok()
+        ' Az alapbeállítás (EDIFACT) kapcsolatban nincs rendelésletöltés: a program jelzi.
+        p.Menu("EDIRendelésekÉlesForrásbólToolStripMenuItem")
+        Assert.Contains("A beállított EDI kapcsolódásban a rendelések letöltése nem lehetséges", p.VartHiba("EDI rendelések beolvasása nem sikerült"))
+        Dim cMappa = IO.Path.Combine(IO.Path.GetTempPath(), "wt_editel_be")
+        If IO.Directory.Exists(cMappa) Then IO.Directory.Delete(cMappa, True)
+        IO.Directory.CreateDirectory(cMappa)
+        p.Menu("BeállításokToolStripMenuItem")
+        Dim b = p.Ablak(Of frm_F_Beallitasok)()
+        p.Varj(Function() p.UI(Function() Not b.tmr_Load.Enabled))
+        p.UI(Sub()
+                 b.set_sql_rdo_Edi_EdiTel_valasztasa.Checked = True
+                 b.set_sql_txt_EditelEditel_BeerkezoRendelesekMappa.Text = cMappa
+                 b.cmd_Rendben.PerformClick()
+             End Sub)
+        p.Varj(Function() p.UI(Function() b.IsDisposed OrElse Not b.Visible))
+        IO.File.Move(EdiTelXml("wt_edi_200.xml", "WTEDI-VEVO", "R-200", {"WTE-1", 50, 4}, {"WTE-1", 0, 1}), IO.Path.Combine(cMappa, "wt_edi_200.xml"))
+        p.Menu("EDIRendelésekÉlesForrásbólToolStripMenuItem")
+        Assert.Contains("összesen 1 rendelés", p.Valasz("Rendelések felolvasása lefutott", DialogResult.OK))
+        ' A beolvasott fájl a FELDOLGOZOTT almappába kerül; a 0 egységár az ügyfél egyedi ára (itt nincs: 0).
+        Assert.True(IO.File.Exists(IO.Path.Combine(cMappa, "FELDOLGOZOTT", "wt_edi_200.xml")))
+        Assert.False(IO.File.Exists(IO.Path.Combine(cMappa, "wt_edi_200.xml")))
+        Assert.Equal("1|4|200;2|1|0", String.Join(";", p.Sql("SELECT t.[Sorrend],t.[Mennyiség],t.[Tétel nettó érték] FROM pt_m_bizonylat_tetel t JOIN pt_m_bizonylat_fej f ON f.[id]=t.[pt_m_bizonylat_fej_id] WHERE f.[Vevői rendelés sorszáma]='R-200' ORDER BY 1").Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray.Select(Function(v) Ertek(v))))))
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_WEB_08_Weboldal_forditasa_a_szotarban()
+        p.Sql("INSERT INTO pt_x_szotar ([HUN],[ENG],[GER],[ITA],[SLK],[ROM]) VALUES ('WT kosár','','','','','')")
+        p.Menu("WeoldalFordításaToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_fejl_SzotarKarbantartas)()
+        p.Varj(Function() Sorok(f.Usr_datagridview1, "HUN").Contains("WT kosár"))
+        ' A felhasználó a cellába írja a fordítást (szerkesztés, majd a cella elhagyása).
+        p.UI(Sub()
+                 Dim g = f.Usr_datagridview1.DataGridView1
+                 Dim r = g.Rows.Cast(Of DataGridViewRow)().First(Function(x) CStr(x.Cells("HUN").Value) = "WT kosár")
+                 g.CurrentCell = r.Cells("ENG")
+                 g.BeginEdit(True)
+                 g.EditingControl.Text = "WT basket"
+                 g.EndEdit()
+             End Sub)
+        p.Varj(Function() CStr(p.SqlErtek("SELECT [ENG] FROM pt_x_szotar WHERE [HUN]='WT kosár'")) = "WT basket")
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    ' A nyomtatási kép (PrintPreviewDialog) Nyomtatás gombja a felhasználó módján: a CUPS PDF nyomtatóra megy.
+    ' A cups-pdf a feladó (passwd szerinti) saját könyvtárának PDF mappájába ír; a közben írt, a részletet
+    ' tartalmazó PDF szövege (pdftotext).
+    Private Function NyomtatasPdfbe(cReszlet As String) As String
+        Dim dKezdes = Now
+        Dim d = p.Ablak(Of PrintPreviewDialog)()
+        p.Indit(Sub()
+                    Dim tb = d.Controls.OfType(Of ToolBar)().First()
+                    GetType(ToolBar).GetMethod("OnButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(tb, {New ToolBarButtonClickEventArgs(tb.Buttons(0))})
+                End Sub)
+        ' A program nyomtatóválasztója (PrintDialog): a PDF nyomtató az alapértelmezett, OK.
+        Dim pd As Form = Nothing
+        p.Varj(Function()
+                   pd = p.UI(Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().DeclaringType Is GetType(CommonDialog) AndAlso x.Text = "Print"))
+                   Return pd IsNot Nothing
+               End Function)
+        Threading.Thread.Sleep(300)
+        p.Indit(Sub() pd.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick())
+        Dim cPasswd = IO.File.ReadAllLines("/etc/passwd").Select(Function(x) x.Split(":"c)).FirstOrDefault(Function(x) x(0) = Environment.UserName)
+        Dim aKonyvtar = {Environment.GetEnvironmentVariable("HOME"), If(cPasswd Is Nothing, "", cPasswd(5))}.Select(Function(x) IO.Path.Combine(x, "PDF"))
+        Dim c As String = Nothing
+        p.Varj(Function()
+                   For Each f In aKonyvtar.Where(Function(x) IO.Directory.Exists(x)).SelectMany(Function(x) IO.Directory.GetFiles(x, "*.pdf")).Where(Function(x) IO.File.GetLastWriteTime(x) >= dKezdes.AddSeconds(-1))
+                       Dim pr = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & f & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                       c = pr.StandardOutput.ReadToEnd()
+                       pr.WaitForExit()
+                       If c.Contains(cReszlet) Then Return True
+                   Next
+                   Return False
+               End Function, 60)
+        p.UI(Sub() If d.Visible Then d.Close())
+        Return c
+    End Function
+
+    <Fact>
+    Public Sub J_REP_15_Bizonylatlista_AFA_osszesito_nyomtatasa()
+        p.Menu("SzámlákMegtekintéseToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
+        Idoszak(f.Usr_DatumTolIg1)
+        p.Varj(Function() Sorok(f.UsrGrd_Bizonylatok, "Bizonylat sorszám").Contains("WT-3"))
+        p.Indit(Sub() f.ÁFAÖsszesítőListaToolStripMenuItem.PerformClick())
+        ' Az érvénytelenített számla nem számít: nettó 6000+500+10000, ÁFA 27%.
+        Dim c = NyomtatasPdfbe("2020.03.01-2020.03.31")
+        Assert.Matches("27%\s+16 500\.00\s+4 455\.00\s+20 955\.00", c)
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    ' A Beállítások ablak: a megadott beállítások (a UI szálon), majd Rendben.
+    Private Sub Beallitas(a As Action(Of frm_F_Beallitasok))
+        p.Menu("BeállításokToolStripMenuItem")
+        Dim b = p.Ablak(Of frm_F_Beallitasok)()
+        p.Varj(Function() p.UI(Function() Not b.tmr_Load.Enabled))
+        p.UI(Sub() a(b))
+        p.UI(Sub() b.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() b.IsDisposed OrElse Not b.Visible))
+    End Sub
+
+    <Fact>
+    Public Sub J_WEB_10_zennotor_keszlet_szinkron_helyi_webaruhazzal()
+        ' A webáruház helyett helyi HTTP szerver: a kapcsolat ellenőrzésére "plant_attributes", a tételenkénti
+        ' készlet/ár küldésre {"status":"success"} a válasz.
+        Dim l As New Net.HttpListener, nPort As Integer = New Random().Next(40001, 50000), aKeresek As New List(Of String)
+        l.Prefixes.Add("http://127.0.0.1:" & nPort & "/")
+        l.Start()
+        Dim Kiszolgal As AsyncCallback = Nothing
+        Kiszolgal = Sub(ar)
+                        Try
+                            Dim c = l.EndGetContext(ar)
+                            SyncLock aKeresek
+                                aKeresek.Add(c.Request.Url.Query)
+                            End SyncLock
+                            Dim v = Text.Encoding.UTF8.GetBytes(If(c.Request.Url.Query.Contains("&setstock"), "{""status"":""success""}", "{""plant_attributes"":[]}"))
+                            c.Response.OutputStream.Write(v, 0, v.Length)
+                            c.Response.Close()
+                            l.BeginGetContext(Kiszolgal, Nothing)
+                        Catch
+                        End Try
+                    End Sub
+        l.BeginGetContext(Kiszolgal, Nothing)
+        Try
+            p.Sql("INSERT INTO pt_t_raktarak ([Raktár elnevezése],[Aktív],[Webáruház készletén megjelenik]) VALUES ('WT webraktár',TRUE,TRUE)")
+            p.Sql("INSERT INTO pt_t_tetel ([Megnevezés],[Cikkszám],[Eladási nettó egységár],[Webáruházban megjelenik]) VALUES ('WT webes termék','WT-WEB1',150,TRUE)")
+            p.Sql("INSERT INTO pt_raktar_keszlet ([Mennyiség],[pt_t_raktarak_id],[pt_t_tetel_id]) SELECT 7,r.[id],t.[id] FROM pt_t_raktarak r,pt_t_tetel t WHERE r.[Raktár elnevezése]='WT webraktár' AND t.[Cikkszám]='WT-WEB1'")
+            Beallitas(Sub(b)
+                          b.set_sql_chk_WebaruhazEgyeb.Checked = True
+                          b.set_sql_txt_WebaruhazEgyeb_URL.Text = "http://127.0.0.1:" & nPort
+                          b.set_sql_txt_WebaruhazEgyeb_API.Text = "WTKULCS"
+                      End Sub)
+            ' A menüpont a bejelentkezéskor jelenik meg.
+            p.Ujrainditas()
+            p.Menu("zennotor_WebáruházKészletSzinkronToolStripMenuItem")
+            Dim c = p.Valasz("Kész:", DialogResult.OK)
+            Dim cKeres As String
+            SyncLock aKeresek
+                cKeres = aKeresek.FirstOrDefault(Function(x) x.Contains("model=WT-WEB1"))
+            End SyncLock
+            Assert.Equal("?api=WTKULCS&setstock&model=WT-WEB1&price=150.0000&quantity=7&ver=zaldavik", cKeres)
+            Dim nTetelek = CInt(p.SqlErtek("SELECT COUNT(*) FROM pt_t_tetel WHERE [Webáruházban megjelenik] AND [Aktív] AND COALESCE([Cikkszám],'')<>''"))
+            Assert.Contains("Weben sikeresen frissített tételek: " & nTetelek, c)
+        Finally
+            l.Close()
+            ' Vissza: a webáruház-kapcsolat ki; a valódi újraindulás (új folyamat) a zennotor módot is nullázná.
+            Beallitas(Sub(b) b.set_sql_chk_WebaruhazEgyeb.Checked = False)
+            p.UI(Sub() pt_zennotor.lBekapcsolva = False)
+            p.Ujrainditas()
+        End Try
+        p.NincsHiba()
+    End Sub
+
+    ' A cégadatok telefonszáma a Fájl / Cégadatok ablakban.
+    Private Sub CegTelefon(cTelefon As String)
+        p.Menu("FelhasználóAdataiToolStripMenuItem")
+        Dim c = p.Ablak(Of frm_F_Cegadatok)()
+        p.Varj(Function() p.UI(Function() Not c.tmr_Load.Enabled))
+        p.UI(Sub() c.txt_Telefon.Text = cTelefon)
+        Dim cKerdes = p.UI(Function() c.ToolTip1.GetToolTip(c.cmd_Rendben))
+        p.Indit(Sub() c.cmd_Rendben.PerformClick())
+        p.Valasz(Left(cKerdes, 15), DialogResult.Yes)
+        p.Varj(Function() p.UI(Function() c.IsDisposed OrElse Not c.Visible))
+    End Sub
+
+    <Fact>
+    Public Sub J_COUR_01_GLS_csomagfeladas_adatlap_ellenorzesei_es_kuldes()
+        p.Sql("INSERT INTO pt_t_raktarak ([Raktár elnevezése],[Aktív]) VALUES ('WT cím nélküli raktár',TRUE)")
+        p.Sql("INSERT INTO pt_t_raktarak ([Raktár elnevezése],[Aktív],[pt_t_orszag_id],[Raktár helység],[Raktár irányítószám],[Raktár közterület neve],[Raktár házszám]) VALUES ('WT feladó raktár',TRUE,1,'Győr','9021','Baross út','1')")
+        ' A címzett (Béta) postázási adatai, ahogy az ügyféltörzsben rögzítik.
+        p.Sql("UPDATE pt_t_ugyfel SET [Postázási név]='Béta Webteszt Bt',[Postázási cím]='Fő utca 2.',[Postázási település]='Pécs',[Postázási irányítószám]='7621',[Postázási ország]='Magyarország',[Telefon]='+36 30 123 4567',[Email]='beta@example.com',[Kapcsolattartó neve]='Béta Béla' WHERE [Ügyfélkód]='WT2'")
+        Dim cNaplo = IO.Path.Combine(IO.Path.GetTempPath(), "gls_request.json")
+        If IO.File.Exists(cNaplo) Then IO.File.Delete(cNaplo)
+        CegTelefon("+36 1 555 0101")
+        Try
+            p.Menu("AdatfeladásFutárszolgálatFeléToolStripMenuItem")
+            Dim g = p.Ablak(Of frm_x_GriddelValaszt)()
+            p.Varj(Function() p.UI(Function() Not g.tmr_Load.Enabled))
+            p.UI(Sub() g.Usr_datagridview1.DataGridView1.CurrentCell = g.Usr_datagridview1.DataGridView1.Rows.Cast(Of DataGridViewRow)().First(Function(x) CStr(x.Cells("Bizonylat sorszám").Value) = "WT-3").Cells("Bizonylat sorszám"))
+            p.Indit(Sub() g.cmd_Rendben.PerformClick())
+            Dim f = p.Ablak(Of frm_futar_csomag_adatlap)()
+            Dim Hiba = Function(c As Control) p.UI(Function() f.ErrorProvider1.GetError(c))
+            ' A GLS címkeformátumai választhatók; a kifizetetlen számla utánvétes.
+            Assert.Equal("A4_2x2|A4|Thermo|Checked", p.UI(Function() String.Join("|", f.cmb_CimkeFormatum.Items.Cast(Of Object)) & "|" & f.chk_AtvetelkorFizetendo.CheckState.ToString()))
+            ' A raktárnak részletes cím kell, címkeformátum és a csomagfelvétel napja is.
+            p.UI(Sub()
+                     f.cmb_CsomagfelvételiPontRaktar.SelectedIndex = f.cmb_CsomagfelvételiPontRaktar.FindStringExact("WT cím nélküli raktár")
+                     f.cmd_Rendben.PerformClick()
+                 End Sub)
+            Assert.Contains("nincs beállítva részletes címe", Hiba(f.cmb_CsomagfelvételiPontRaktar))
+            p.UI(Sub()
+                     f.cmb_CsomagfelvételiPontRaktar.SelectedIndex = f.cmb_CsomagfelvételiPontRaktar.FindStringExact("WT feladó raktár")
+                     f.cmd_Rendben.PerformClick()
+                 End Sub)
+            Assert.Equal("Kötelező adat hiányzik.", Hiba(f.cmb_CimkeFormatum))
+            p.UI(Sub()
+                     f.cmb_CimkeFormatum.SelectedIndex = f.cmb_CimkeFormatum.FindStringExact("Thermo")
+                     f.cmd_Rendben.PerformClick()
+                 End Sub)
+            Assert.Equal("Csomagfelvétel napja nincs megadva.", Hiba(f.dtp_CsomagFelvetelKertNapja))
+            p.UI(Sub()
+                     f.dtp_CsomagFelvetelKertNapja.Checked = True
+                     f.dgvCsomagok.Rows(0).Cells("Tömeg (kg)").Value = "2,5"
+                 End Sub)
+            Dim cKerdes = p.UI(Function() f.ToolTip1.GetToolTip(f.cmd_Rendben))
+            p.Indit(Sub() f.cmd_Rendben.PerformClick())
+            p.Valasz(Left(cKerdes, 15), DialogResult.Yes)
+            ' A GLS szerver innen nem érhető el: a küldés hibával áll meg, napló sor nem keletkezik. A küldött
+            ' kérés (jelszó nélkül) a naplófájlban: utánvét a számla bruttó értéke, a csomag súlya, a címkeformátum.
+            Assert.Contains("HttpRequestException", p.VartHiba("HttpRequestException"))
+            Dim cKeres = IO.File.ReadAllText(cNaplo)
+            Assert.Matches("""CODAmount"": 12700(\.0)?,", cKeres)
+            Assert.Matches("""Weight"": 2\.5", cKeres)
+            Assert.Contains("""TypeOfPrinter"": ""Thermo""", cKeres)
+            Assert.DoesNotContain("Password", cKeres)
+            Assert.Equal(0L, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_futar_naplo n JOIN pt_m_bizonylat_fej b ON b.[id]=n.[pt_m_bizonylat_fej_id] WHERE b.[Bizonylat sorszám]='WT-3'")))
+        Finally
+            ' Hiba esetén a nyitva maradt adatlap bezárul, hogy a cégadat visszaállítható legyen.
+            p.UI(Sub()
+                     For Each fa In Application.OpenForms.OfType(Of frm_futar_csomag_adatlap)().ToList()
+                         fa.DialogResult = DialogResult.Cancel
+                     Next
+                 End Sub)
+            p.Varj(Function() p.UI(Function() p.Foablak.FájlToolStripMenuItem.Enabled))
+            CegTelefon("")
+        End Try
+        p.NincsHiba()
+    End Sub
+End Class
