@@ -406,6 +406,23 @@ Public Class MostProgram
     End Sub
 
     ''' <summary>
+    ''' Megvárja a szövegbekérő ablakot (InputBox; Mono: címke, szövegmező, OK/Cancel egy sima
+    ''' Form-on), amelynek kérdésében a részlet szerepel, beírja a szöveget és megnyomja az OK-t.
+    ''' </summary>
+    Public Sub Beiras(cReszlet As String, cSzoveg As String)
+        Dim f As Form = Nothing
+        Varj(Function()
+                 f = UI(Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso x.GetType() Is GetType(Form) AndAlso
+                                                                                               x.Controls.OfType(Of Label)().Any(Function(l) l.Text.Contains(cReszlet))))
+                 Return f IsNot Nothing
+             End Function)
+        Thread.Sleep(200)
+        UI(Sub() f.Controls.OfType(Of TextBox)().First().Text = cSzoveg)
+        Indit(Sub() f.Controls.OfType(Of Button)().First(Function(b) b.DialogResult = DialogResult.OK).PerformClick())
+        Varj(Function() UI(Function() f.IsDisposed OrElse Not f.Visible))
+    End Sub
+
+    ''' <summary>
     ''' A program újraindulása (Application.Restart): a tesztfuttatóban nincs belépési assembly, így a
     ''' Restart NotSupportedException-t dob. Ezt megvárja és törli, majd a program helyett kilép,
     ''' újraindítja és bejelentkezik a felhasználó módján.

@@ -18,6 +18,31 @@ Public Class admTests
         Return Path.Combine(Path.GetTempPath(), "adm_" & Guid.NewGuid().ToString("N") & cKiterjesztes)
     End Function
 
+    ''' <summary>Fájl > Beállítások, a betöltés végéig.</summary>
+    Private Function Beallitasok() As frm_F_Beallitasok
+        p.Menu("BeállításokToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_F_Beallitasok)()
+        p.Varj(Function() p.UI(Function() Not f.pnl_FolyamatbanKeremVarjon.Visible))
+        Return f
+    End Function
+
+    ''' <summary>
+    ''' A beállítások Rendben gombja; az e-számla modul (bemutatóban bekapcsolva) kiszolgálójának
+    ''' adatai kötelezők, ezeket megadja, ha üresek.
+    ''' </summary>
+    Private Sub BeallitasokRendben(f As frm_F_Beallitasok)
+        p.UI(Sub()
+                 If f.set_sql_txt_Eszamla_KiszolgaloCime.Text = "" Then f.set_sql_txt_Eszamla_KiszolgaloCime.Text = "http://127.0.0.1:1/eszamla"
+                 If f.set_sql_txt_Eszamla_KiszolgaloFelhasznalo.Text = "" Then f.set_sql_txt_Eszamla_KiszolgaloFelhasznalo.Text = "teszt"
+             End Sub)
+        p.Indit(Sub() f.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() f.IsDisposed OrElse Not f.Visible))
+    End Sub
+
+    Private Function Hiba(ep As ErrorProvider, c As Control) As String
+        Return p.UI(Function() ep.GetError(c))
+    End Function
+
     <Fact>
     Public Sub J_ADM_14_15_Mentes_es_visszatoltes_a_mentes_adatait_adja_vissza()
         Dim cFajl As String = TempFajl(".mostbak")
@@ -140,4 +165,193 @@ Public Class admTests
         p.NincsHiba()
     End Sub
 
+    <Fact>
+    Public Sub J_ADM_01_Beallitasok_mentese_es_visszaolvasasa_nem_letezo_mentesi_konyvtarat_elutasit()
+        Dim cMappa As String = Path.GetTempPath()
+        Dim f = Beallitasok()
+        Dim cEredetiMappa As String = p.UI(Function() f.set_reg_txt_BiztonsagiMentesKonyvtara.Text)
+        p.UI(Sub()
+                 f.set_reg_txt_BiztonsagiMentesKonyvtara.Text = "/nincs/ilyen/konyvtar"
+                 f.set_sql_chk_LOTkezelese.Checked = True
+                 f.set_sql_nud_EgysegarTizedeseinekSzama.Value = 3
+             End Sub)
+        p.Indit(Sub() f.cmd_Rendben.PerformClick())
+        p.Varj(Function() Hiba(f.ErrorProvider1, f.set_reg_txt_BiztonsagiMentesKonyvtara) <> "")
+        Assert.Equal("A beállított könvytár nem elérhető!", Hiba(f.ErrorProvider1, f.set_reg_txt_BiztonsagiMentesKonyvtara))
+        Assert.True(p.UI(Function() f.Visible))
+        p.UI(Sub() f.set_reg_txt_BiztonsagiMentesKonyvtara.Text = cMappa)
+        BeallitasokRendben(f)
+        Assert.Equal("1", p.SqlErtek("SELECT [Érték] FROM pt_x_reg WHERE [Kulcs]='Beállítások_LOTkezelese' ORDER BY [id] DESC LIMIT 1"))
+        Assert.Equal("3", p.SqlErtek("SELECT [Érték] FROM pt_x_reg WHERE [Kulcs]='Beállítások_EgysegarTizedeseinekSzama' ORDER BY [id] DESC LIMIT 1"))
+        Assert.Equal(cMappa, p.UI(Function() pt.EgyBeallitasVisszaolvasasaVezerloNeveAlapjan("set_reg_txt_BiztonsagiMentesKonyvtara", "")))
+        Assert.Equal(3, CInt(p.UI(Function() pt.nEgységárTizedesekSzáma)))
+
+        ' Újra megnyitva a mentett értékeket mutatja; a teszt végén visszaállítja őket.
+        f = Beallitasok()
+        Assert.True(p.UI(Function() f.set_sql_chk_LOTkezelese.Checked AndAlso f.set_sql_nud_EgysegarTizedeseinekSzama.Value = 3 AndAlso f.set_reg_txt_BiztonsagiMentesKonyvtara.Text = cMappa))
+        p.UI(Sub()
+                 f.set_sql_chk_LOTkezelese.Checked = False
+                 f.set_sql_nud_EgysegarTizedeseinekSzama.Value = 2
+                 f.set_reg_txt_BiztonsagiMentesKonyvtara.Text = cEredetiMappa
+             End Sub)
+        BeallitasokRendben(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_ADM_02_Smtp_teszt_level_a_megadott_szerverre_megy_es_a_naploba_kerul()
+        Using smtp As New SmtpFogado()
+            Dim f = Beallitasok()
+            p.UI(Sub() f.TabControl1.SelectedTab = f.TabPage4)
+            ' Üres SMTP szerverrel a teszt nem indul.
+            p.UI(Sub() f.set_sql_txt_EmailSmtpSzerver.Text = "")
+            p.UI(Sub() MostProgram.Kattint(f.lnk_SmtpEllenorzes))
+            Assert.Equal("Kötelező adat hiányzik.", Hiba(f.ErrorProvider1, f.set_sql_txt_EmailSmtpSzerver))
+            p.UI(Sub()
+                     f.set_sql_txt_EmailSmtpSzerver.Text = "127.0.0.1"
+                     f.set_sql_nud_EmailSmtpPort.Value = smtp.Port
+                     f.set_sql_chk_EmailSmtpSSLTLS.Checked = False
+                     f.set_sql_txt_EmailSmtpEmail.Text = "szamlazas@pelda.example"
+                     f.set_sql_txt_EmailSmtpOlvashatoNev.Text = "Példa Kft."
+                 End Sub)
+            p.Indit(Sub() MostProgram.Kattint(f.lnk_SmtpEllenorzes))
+            p.Beiras("email címet", "vevo@pelda.example")
+            p.Valasz("vevo@pelda.example postafiókot", DialogResult.OK)
+            Assert.Contains("RCPT TO:<vevo@pelda.example>", smtp.Parancsok)
+            Assert.Contains("MAIL FROM:<szamlazas@pelda.example>", smtp.Parancsok)
+            Dim r = p.Sql("SELECT * FROM pt_email_kuldes_naplo ORDER BY [id] DESC LIMIT 1").Rows(0)
+            Assert.True(CBool(r("Sikeres")))
+            Assert.Equal("vevo@pelda.example", r("Címzett email címek"))
+            Assert.Equal("127.0.0.1", r("SMTP szerver neve"))
+
+            ' A napló megtekintése a küldést mutatja.
+            p.Indit(Sub() MostProgram.Kattint(f.lnk_EmailNaploMegtekintese))
+            Dim n = p.Ablak(Of frm_x_datagridview)()
+            p.Varj(Function() p.UI(Function() n.Usr_datagridview1.DataGridView1.Rows.Count > 0))
+            Assert.Equal("vevo@pelda.example", p.UI(Function() n.Usr_datagridview1.DataGridView1.Rows(0).Cells("Címzett email címek").Value))
+            p.UI(Sub() n.Close())
+            p.UI(Sub() f.cmd_Megsem.PerformClick())
+        End Using
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_ADM_06_Webaruhazak_felvitele_modositasa_torlese()
+        Dim f = Beallitasok()
+        p.UI(Sub() f.TabControl1.SelectedTab = f.TabPage9)
+        Dim nElotte As Long = CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_t_webaruhaz"))
+        For Each cNev In {"Első bolt", "Második bolt"}
+            p.Indit(Sub() MostProgram.Kattint(f.lnk_WebaruhazFelvitel))
+            Dim a = p.Ablak(Of frm_F_Beallitasok_WebaruhazAdatlap)()
+            ' Hiányzó adattal nem fogadja el.
+            p.UI(Sub() a.txt_WebaruhazElnevezese.Text = cNev)
+            p.UI(Sub() a.cmd_Rendben.PerformClick())
+            Assert.Equal("Kötelező adat hiányzik.", Hiba(a.ErrorProvider1, a.txt_WebaruhazUnasUsername))
+            p.UI(Sub()
+                     a.txt_WebaruhazUnasUsername.Text = "felh"
+                     a.txt_WebaruhazUnasPasswordCrypt.Text = "jelszo"
+                     a.txt_WebaruhazUnasShopId.Text = "123"
+                     a.txt_WebaruhazUnasAuthCode.Text = "kod"
+                     a.chk_Alapertelmezett.Checked = True
+                 End Sub)
+            p.Indit(Sub() a.cmd_Rendben.PerformClick())
+            p.Varj(Function() p.UI(Function() a.IsDisposed OrElse Not a.Visible))
+        Next
+        p.Varj(Function() p.UI(Function() f.grd_Webaruhazak.Rows.Count) >= nElotte + 2)
+        ' Az alapértelmezett jelölés csak az utoljára felvitten marad.
+        Assert.Equal("Második bolt", p.SqlErtek("SELECT [Webáruház elnevezése] FROM pt_t_webaruhaz WHERE [Alapértelmezett]"))
+        Assert.Equal(nElotte + 2, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_t_webaruhaz")))
+
+        Dim nId As Integer = CInt(p.SqlErtek("SELECT [id] FROM pt_t_webaruhaz WHERE [Webáruház elnevezése]='Első bolt'"))
+        Dim Kivalaszt = Sub() p.UI(Sub() f.grd_Webaruhazak.CurrentCell = f.grd_Webaruhazak.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = "Első bolt").Cells(0))
+        Kivalaszt()
+        p.Indit(Sub() MostProgram.Kattint(f.lnk_WebaruhazModositas))
+        Dim m = p.Ablak(Of frm_F_Beallitasok_WebaruhazAdatlap)()
+        Assert.Equal("felh", p.UI(Function() m.txt_WebaruhazUnasUsername.Text))
+        p.UI(Sub() m.txt_WebaruhazUnasShopId.Text = "456")
+        p.Indit(Sub() m.cmd_Rendben.PerformClick())
+        p.Varj(Function() CStr(p.SqlErtek("SELECT [UNAS ShopId] FROM pt_t_webaruhaz WHERE [id]=?", nId)) = "456")
+
+        Kivalaszt()
+        p.Indit(Sub() MostProgram.Kattint(f.lnk_WebaruhazTorles))
+        p.Valasz("?", DialogResult.Yes)
+        p.Varj(Function() p.SqlErtek("SELECT [id] FROM pt_t_webaruhaz WHERE [id]=?", nId) Is Nothing)
+        p.UI(Sub() f.cmd_Megsem.PerformClick())
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_ADM_09_Ures_cikkszamok_feltoltese_az_azonositoval()
+        Dim nId As Integer = CInt(p.Sql("INSERT INTO pt_t_tetel ([Megnevezés],[Cikkszám]) VALUES ('Cikkszám nélküli','') RETURNING [id]").Rows(0)(0))
+        Dim nMasik As Integer = CInt(p.Sql("INSERT INTO pt_t_tetel ([Megnevezés],[Cikkszám]) VALUES ('Van cikkszáma','CSZ-1') RETURNING [id]").Rows(0)(0))
+        Dim f = Beallitasok()
+        p.Indit(Sub() MostProgram.Kattint(f.lnk_CikkszamGeneralasOsszestetelhez))
+        p.Valasz("?", DialogResult.Yes)
+        p.Valasz("Feltöltött cikkszámok száma", DialogResult.OK)
+        Assert.Equal(CStr(nId), p.SqlErtek("SELECT [Cikkszám] FROM pt_t_tetel WHERE [id]=?", nId))
+        Assert.Equal("CSZ-1", p.SqlErtek("SELECT [Cikkszám] FROM pt_t_tetel WHERE [id]=?", nMasik))
+        p.UI(Sub() f.cmd_Megsem.PerformClick())
+        p.NincsHiba()
+    End Sub
+
+End Class
+
+''' <summary>
+''' Helyi SMTP fogadó a teszthez: egy kapcsolatot szolgál ki (EHLO, MAIL, RCPT, DATA, QUIT), a
+''' kapott parancsokat és az üzenetet megőrzi.
+''' </summary>
+Public Class SmtpFogado
+    Implements IDisposable
+
+    Private ReadOnly l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+    Public ReadOnly Parancsok As New List(Of String)
+    Public Uzenet As String = ""
+
+    Public Sub New()
+        l.Start()
+        Call New Threading.Thread(AddressOf Fogad) With {.IsBackground = True}.Start()
+    End Sub
+
+    Public ReadOnly Property Port As Integer
+        Get
+            Return CType(l.LocalEndpoint, Net.IPEndPoint).Port
+        End Get
+    End Property
+
+    Private Sub Fogad()
+        Try
+            Using c = l.AcceptTcpClient(), s = c.GetStream(), r As New StreamReader(s), w As New StreamWriter(s) With {.AutoFlush = True, .NewLine = vbCrLf}
+                w.WriteLine("220 teszt")
+                Do
+                    Dim sor As String = r.ReadLine()
+                    If sor Is Nothing Then Exit Do
+                    SyncLock Parancsok
+                        Parancsok.Add(sor)
+                    End SyncLock
+                    Select Case sor.Split(" "c)(0).ToUpperInvariant()
+                        Case "EHLO", "HELO" : w.WriteLine("250 teszt")
+                        Case "DATA"
+                            w.WriteLine("354 kezdje")
+                            Dim sb As New Text.StringBuilder
+                            Do
+                                Dim d As String = r.ReadLine()
+                                If d Is Nothing OrElse d = "." Then Exit Do
+                                sb.AppendLine(d)
+                            Loop
+                            Uzenet = sb.ToString()
+                            w.WriteLine("250 rendben")
+                        Case "QUIT"
+                            w.WriteLine("221 viszlat")
+                            Exit Do
+                        Case Else : w.WriteLine("250 rendben")
+                    End Select
+                Loop
+            End Using
+        Catch
+        End Try
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        l.Stop()
+    End Sub
 End Class
