@@ -436,7 +436,7 @@ Err0:
         If cRo = "" Then Exit Sub
         cRo = Pt.SLeft(cRo, 20)
         If cRo = "-" Then cRo = ""
-        Pt.RegWrite_AB("AlapértelmezettTetelFőkönyviSzám", cRo, False, 0)
+        Pt.RegWrite_AB("AlapértelmezettTetelFőkönyviSzám", cRo, True, 0)
     End Sub
 
     ''' <summary>
@@ -455,7 +455,7 @@ Err0:
         If cRo = "" Then Exit Sub
         cRo = Pt.SLeft(cRo, 20)
         If cRo = "-" Then cRo = ""
-        Pt.RegWrite_AB("AlapértelmezettÜgyfélFőkönyviSzám", cRo, False, 0)
+        Pt.RegWrite_AB("AlapértelmezettÜgyfélFőkönyviSzám", cRo, True, 0)
     End Sub
 
 End Class

@@ -294,6 +294,48 @@ Public Class admTests
         p.NincsHiba()
     End Sub
 
+    <Fact>
+    Public Sub J_ADM_28_Konyvelesi_export_a_tomb_vegleges_szamlainak_teteleit_irja_fokonyvi_szamokkal()
+        Dim cMappa As String = TempFajl("")
+        Dim nUgyfel As Integer = CInt(p.SqlErtek("INSERT INTO pt_t_ugyfel ([Számlázási név],[Ügyfélkód],[Számlázási irányítószám],[Számlázási település],[Számlázási cím]) VALUES ('Könyvelt Vevő Kft.','4242','1111','Budapest','Fő u. 2.') RETURNING [id]"))
+        Dim nTetel As Integer = CInt(p.SqlErtek("INSERT INTO pt_t_tetel ([Megnevezés],[Főkönyvi szám belföldre]) VALUES ('Könyvelt áru','9111') RETURNING [id]"))
+        Dim cSorszam As String = "KSZ-" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        ' Végleges számla a HUF tömbben két ÁFA kulccsal; egy ideiglenes és egy másik tömbbeli nem kerül az exportba.
+        For Each a In {({cSorszam, "3", "false"}), ({"tmp" & cSorszam, "3", "true"}), ({"E" & cSorszam, "4", "false"})}
+            Dim nFej As Integer = CInt(p.SqlErtek("INSERT INTO pt_m_bizonylat_fej (pt_x_bizonylattipus_id,pt_t_bizonylat_tombok_id,pt_t_bizonylat_tombok_eid,[tmp],[Kelt],[Teljesítés dátuma],[Fizetési határidő],[Bizonylat sorszám],pt_t_ugyfel_id,[Ügyfél neve],[Ügyfél adószám],[Pénznem],[Fizetési mód]) " &
+                                                  "VALUES (3,?,?,?,CURRENT_DATE,CURRENT_DATE,CURRENT_DATE+8,?,?,'Könyvelt Vevő Kft.','12345678-2-41','HUF','Átutalás') RETURNING [id]", CInt(a(1)), CInt(a(1)), CBool(a(2)), a(0), nUgyfel))
+            p.Sql("INSERT INTO pt_m_bizonylat_tetel (pt_m_bizonylat_fej_id,pt_t_tetel_id,[Tétel megnevezés],[Mennyiség],[Mértékegység],[ÁFA kulcs],[ÁFA neve],[Tétel nettó érték],[Tétel ÁFA érték],[Tétel nettó érték KV],[Tétel bruttó érték KV],[Sorrend]) VALUES " &
+                  "(?,?,'Könyvelt áru',2,'db',27,'27%',1000,270,1000,1270,1),(?,0,'Szállítási díj',1,'db',5,'5%',200,10,200,210,2) RETURNING [id]", nFej, nTetel, nFej)
+        Next
+
+        p.Menu("AdatátadásKettősKönyvitelreToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_F_AdatatadasKonyvelesre)()
+        p.Varj(Function() p.UI(Function() f.cmb_SzamlaTomb.Items.Count > 0 AndAlso Not f.tmr_Load.Enabled))
+        p.UI(Sub() f.cmb_KonyveloSzoftver.SelectedIndex = 7)
+        ' Az alapértelmezett tétel és vevő főkönyvi szám (a tételtörzsben üres főkönyvi számhoz).
+        p.Indit(Sub() MostProgram.Kattint(f.lnk_AlapertelmezettTetelFokonyviSzam))
+        p.Beiras("kötőjel", "9129")
+        p.Indit(Sub() MostProgram.Kattint(f.lnk_AlapertelmezettUgyfelFokonyviSzam))
+        p.Beiras("kötőjel", "311")
+        ' Mappa nélkül nem indul.
+        p.UI(Sub() f.txt_Dir.Text = "")
+        p.UI(Sub() f.cmd_Rendben.PerformClick())
+        Assert.Equal("Kötelező adat hiányzik.", Hiba(f.ErrorProvider1, f.txt_Dir))
+        p.UI(Sub()
+                 f.txt_Dir.Text = cMappa
+                 f.cmb_SzamlaTomb.SelectedValue = 3
+             End Sub)
+        p.Indit(Sub() f.cmd_Rendben.PerformClick())
+        p.Valasz("KulcsSzoft adatexport kész: 1 számla, 2 tételsor.", DialogResult.No)
+        Dim aSorok = File.ReadAllLines(Directory.GetFiles(cMappa, "ptmost2kulcsszoft_*.csv").Single())
+        Assert.Equal(3, aSorok.Length)
+        Dim cKelt As String = p.UI(Function() Format(Today, pt.cDatumFormat))
+        Assert.Equal(cSorszam & ";" & cKelt & ";" & cKelt & ";" & p.UI(Function() Format(Today.AddDays(8), pt.cDatumFormat)) & ";4242;Könyvelt Vevő Kft.;12345678-2-41;311;Könyvelt áru;9111;2;db;27;27%;1000;270;1270;HUF;1", aSorok(1))
+        Assert.EndsWith(";311;Szállítási díj;9129;1;db;5;5%;200;10;210;HUF;1", aSorok(2))
+        Directory.Delete(cMappa, True)
+        p.NincsHiba()
+    End Sub
+
 End Class
 
 ''' <summary>
