@@ -336,6 +336,37 @@ Public Class admTests
         p.NincsHiba()
     End Sub
 
+    <Fact>
+    Public Sub J_ADM_18_Bemutato_modulok_ki_es_bekapcsolasa_a_modulvizsgalatot_valtoztatja()
+        Const cKulcs As String = "SELECT [Érték] FROM pt_x_reg WHERE [Kulcs]='DEMO_MODUL_BEKI_58' ORDER BY [id] DESC LIMIT 1"
+        Dim Megnyit = Function(cElem As String)
+                          p.Menu(cElem)
+                          Return p.Ablak(Of frm_x_DemoModulokBeKiKapcsolasa)()
+                      End Function
+        Dim Telefon = Function(f As frm_x_DemoModulokBeKiKapcsolasa) p.UI(Function() f.chklst_Modulok.Items.IndexOf("Telefon, híváskezelő"))
+        ' A Telefon modul kikapcsolása; a Mégse nem ment.
+        Dim d = Megnyit("SzükségesModulokBeÉsKikapcsolásaToolStripMenuItem")
+        p.UI(Sub() d.chklst_Modulok.SetItemChecked(Telefon(d), False))
+        p.UI(Sub() d.cmd_Megsem.PerformClick())
+        Assert.Equal("1", p.SqlErtek(cKulcs))
+        d = Megnyit("SzükségesModulokBeÉsKikapcsolásaToolStripMenuItem")
+        p.UI(Sub() d.chklst_Modulok.SetItemChecked(Telefon(d), False))
+        p.Indit(Sub() d.cmd_Rendben.PerformClick())
+        p.Valasz("A beállítás mentve.", DialogResult.OK)
+        Assert.Equal("0", p.SqlErtek(cKulcs))
+        Assert.False(p.UI(Function() pt.VanIlyenModul(58)))
+        Assert.True(p.UI(Function() pt.VanIlyenModul(57)))
+        ' Az eszköztár gombjával újra megnyitva kikapcsoltként látszik; a Mind újra bekapcsolja.
+        d = Megnyit("cmd_DemoModulokBeKi")
+        Assert.False(p.UI(Function() d.chklst_Modulok.GetItemChecked(Telefon(d))))
+        p.UI(Sub() MostProgram.Kattint(d.lnk_Mind))
+        p.Indit(Sub() d.cmd_Rendben.PerformClick())
+        p.Valasz("A beállítás mentve.", DialogResult.OK)
+        Assert.Equal("1", p.SqlErtek(cKulcs))
+        Assert.True(p.UI(Function() pt.VanIlyenModul(58)))
+        p.NincsHiba()
+    End Sub
+
 End Class
 
 ''' <summary>
