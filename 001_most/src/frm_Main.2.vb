@@ -19,6 +19,8 @@ Partial Public Class frm_Main
 
     Public Sub New()
         InitializeComponent()
+        ' Monón (Linux) nincs TEMP környezeti változó: a program Environ("TEMP") mappái a rendszer ideiglenes mappájába kerülnek.
+        If Environ("TEMP") = "" Then Environment.SetEnvironmentVariable("TEMP", IO.Path.GetTempPath().TrimEnd("/"c))
     End Sub
 
     ''' <summary>

@@ -234,6 +234,26 @@ Public Class MostProgram
         Assert.True(a.Length = 0, "A program hibát jelzett:" & vbCrLf & String.Join(vbCrLf, a))
     End Sub
 
+    ''' <summary>
+    ''' Megvárja, hogy a program a részletet tartalmazó hibát jelezze (pl. egy elérhetetlen külső
+    ''' kiszolgáló miatt, ahogy a kód jelenti), majd a jelzett hibákat törli és visszaadja a szövegüket.
+    ''' </summary>
+    Public Function VartHiba(cReszlet As String, Optional nMasodperc As Integer = 60) As String
+        Dim dVege As Date = Now.AddSeconds(nMasodperc)
+        Do
+            HibaAblakokFigyelese()
+            SyncLock Hibak
+                If Hibak.Any(Function(x) x.Contains(cReszlet)) Then
+                    Dim c As String = String.Join(vbCrLf, Hibak)
+                    Hibak.Clear()
+                    Return c
+                End If
+            End SyncLock
+            If Now > dVege Then Throw New TimeoutException("A várt hiba nem jelent meg: " & cReszlet & HibakSzovege())
+            Thread.Sleep(100)
+        Loop
+    End Function
+
     Public Sub UI(a As Action)
         UI(Function()
                a()

@@ -367,6 +367,46 @@ Public Class admTests
         p.NincsHiba()
     End Sub
 
+    <Fact>
+    Public Sub J_ADM_17_Felhobe_mentes_beallitasa_es_mentes_most_a_titkositott_mentesig_az_FTP_hibaig()
+        Dim Megnyit = Function()
+                          p.Menu("FelhőbeMentésBeállításaToolStripMenuItem")
+                          Dim a = p.Ablak(Of frm_f_FelhobeMentesBeallitasa)()
+                          p.Varj(Function() p.UI(Function() a.lbl_Meret.Text.Contains("MB") AndAlso Not a.tmr_Load.Enabled))
+                          Return a
+                      End Function
+        Dim f = Megnyit()
+        p.UI(Sub()
+                 f.chk_FelhobeMentesFunkcioBekapcsolasa.Checked = True
+                 f.txt_jelszo1.Text = "felho-titok"
+                 f.txt_jelszo2.Text = "elgepelt"
+             End Sub)
+        p.UI(Sub() f.cmd_Rendben.PerformClick())
+        Assert.Equal("A két jelszónak azonosnak kellene lennie!", Hiba(f.ErrorProvider1, f.Label4))
+        p.UI(Sub() f.txt_jelszo2.Text = "felho-titok")
+        p.UI(Sub() f.cmd_Rendben.PerformClick())
+        Assert.False(p.UI(Function() f.Visible))
+
+        ' Újra megnyitva bekapcsolva, a jelszóval; a mentés helyben titkosítva elkészül, a feltöltés
+        ' a kiszolgáló híján hibát jelez, az utolsó mentés időpontja nem változik.
+        f = Megnyit()
+        Assert.True(p.UI(Function() f.chk_FelhobeMentesFunkcioBekapcsolasa.Checked AndAlso f.txt_jelszo1.Text = "felho-titok"))
+        Dim cFajl As String = Path.Combine(Path.GetTempPath(), "pt_most_11111111_" & Format(Now, "dd") & ".mostbak.enc")
+        File.Delete(cFajl)
+        p.Indit(Sub() f.cmd_MentesMost.PerformClick())
+        p.Valasz("felhőbe most", DialogResult.Yes)
+        Assert.Contains("ftp://ftpbackup.example/11111111/", p.VartHiba("A felhőbe mentés közben hiba történt."))
+        Assert.True(New FileInfo(cFajl).Length > 0)
+        Assert.Equal("Utolsó mentés időpontja: (nem volt)", p.UI(Function() f.lbl_utolsoMentesInfo.Text))
+        p.Varj(Function() p.UI(Function() Not Application.OpenForms.OfType(Of frm_x_FelhobeMentes)().Any(Function(x) x.Visible)))
+        ' Kikapcsolva hagyja (különben kilépéskor is mentene).
+        p.UI(Sub() f.chk_FelhobeMentesFunkcioBekapcsolasa.Checked = False)
+        p.UI(Sub() f.cmd_Rendben.PerformClick())
+        Assert.Equal("0", p.SqlErtek("SELECT [Érték] FROM pt_x_reg WHERE [Kulcs]='CALNETO_BEKAPCOLVA' ORDER BY [id] DESC LIMIT 1"))
+        File.Delete(cFajl)
+        p.NincsHiba()
+    End Sub
+
 End Class
 
 ''' <summary>
