@@ -426,6 +426,25 @@ Public Class MostProgram
     End Sub
 
     ''' <summary>
+    ''' Megvárja a színválasztó ablakot (ColorDialog; Mono: CommonDialog+DialogForm), kiválasztja a
+    ''' színt és megnyomja az OK-t; szin = Nothing esetén a Mégse gombot.
+    ''' </summary>
+    Public Sub SzinValasztas(szin As Drawing.Color?)
+        Dim f As Form = Nothing
+        Varj(Function()
+                 f = UI(Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().DeclaringType Is GetType(CommonDialog) AndAlso
+                                                                                               TypeOf x.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(x) Is ColorDialog))
+                 Return f IsNot Nothing
+             End Function)
+        Thread.Sleep(200)
+        Dim d = CType(f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), ColorDialog)
+        If szin.HasValue Then UI(Sub() d.Color = szin.Value)
+        Dim b = CType(GetType(ColorDialog).GetField(If(szin.HasValue, "okButton", "cancelButton"), BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(d), Button)
+        Indit(Sub() b.PerformClick())
+        Varj(Function() UI(Function() f.IsDisposed OrElse Not f.Visible))
+    End Sub
+
+    ''' <summary>
     ''' Megvárja a szövegbekérő ablakot (InputBox; Mono: címke, szövegmező, OK/Cancel egy sima
     ''' Form-on), amelynek kérdésében a részlet szerepel, beírja a szöveget és megnyomja az OK-t.
     ''' </summary>

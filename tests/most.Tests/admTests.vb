@@ -407,6 +407,33 @@ Public Class admTests
         p.NincsHiba()
     End Sub
 
+    <Fact>
+    Public Sub J_ADM_07_Megjelenes_asztal_hatterszine_es_eszkoztar_szine_a_foablakon()
+        Dim cAsztal As Drawing.Color = Drawing.Color.FromArgb(10, 120, 200), cSav As Drawing.Color = Drawing.Color.FromArgb(200, 180, 20)
+        Dim Kattintas = Sub(c As Control) p.Indit(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty}))
+        Dim f = Beallitasok()
+        p.UI(Sub() f.TabControl1.SelectedTab = f.TabPage7)
+        Dim nSavElotte As Integer = p.UI(Function() f.pct_EszkozSavHattere.BackColor.ToArgb())
+        ' A színválasztás Mégse gombja semmit nem változtat.
+        Kattintas(f.pct_EszkozSavHattere)
+        p.SzinValasztas(Nothing)
+        Assert.Equal(nSavElotte, p.UI(Function() f.pct_EszkozSavHattere.BackColor.ToArgb()))
+        p.Indit(Sub() MostProgram.Kattint(f.LinkLabel7))
+        p.SzinValasztas(cAsztal)
+        Assert.True(p.UI(Function() f.set_sql_rdo_HatterSzin.Checked AndAlso f.pct_Hatterkep.BackColor.ToArgb() = cAsztal.ToArgb()))
+        Kattintas(f.pct_EszkozSavHattere)
+        p.SzinValasztas(cSav)
+        ' Külön ablakos működésnél választható az ablakállapot.
+        p.UI(Sub() f.set_reg_chk_MdiParentOff.Checked = True)
+        Assert.True(p.UI(Function() f.set_reg_cmb_MdiParentWindowState.Enabled))
+        p.UI(Sub() f.set_reg_chk_MdiParentOff.Checked = False)
+        BeallitasokRendben(f)
+        Assert.Equal(p.UI(Function() pt.Color2Integer(cAsztal)), CInt(p.SqlErtek("SELECT [Érték] FROM pt_x_reg WHERE [Kulcs]='AsztalHatterénekSzíne' ORDER BY [id] DESC LIMIT 1")))
+        Assert.Equal(cSav.ToArgb(), p.UI(Function() p.Foablak.ToolStrip1.BackColor.ToArgb()))
+        Assert.Equal(cAsztal.ToArgb(), p.UI(Function() Application.OpenForms.OfType(Of frm_x_MostAsztal)().Single().BackColor.ToArgb()))
+        p.NincsHiba()
+    End Sub
+
 End Class
 
 ''' <summary>
