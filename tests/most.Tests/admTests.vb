@@ -434,6 +434,70 @@ Public Class admTests
         p.NincsHiba()
     End Sub
 
+    <Fact>
+    Public Sub J_ADM_10_Penztargep_jelentes_es_sarga_csekk_pozicio_mentese()
+        Dim f = Beallitasok()
+        ' A napi jelentés e-mail címe csak bekapcsolt jelentésnél adható meg.
+        p.UI(Sub() f.set_sql_chk_AutomatikusPenztargepJelentes_Bekapcsolva.Checked = False)
+        Assert.False(p.UI(Function() f.set_sql_txt_AutomatikusPenztargepJelentes_EmailCime.Enabled))
+        p.UI(Sub() f.set_sql_chk_AutomatikusPenztargepJelentes_Bekapcsolva.Checked = True)
+        Assert.True(p.UI(Function() f.set_sql_txt_AutomatikusPenztargepJelentes_EmailCime.Enabled))
+        p.UI(Sub() f.set_sql_txt_AutomatikusPenztargepJelentes_EmailCime.Text = "konyvelo@pelda.example")
+        For Each n In {({3.5D, -2D}), ({0D, 0D})}
+            p.Indit(Sub() MostProgram.Kattint(f.lnk_SargaCsekkPozicionalasBeallitasa))
+            Dim a = p.Ablak(Of frm_M_UjBizonylatRogzitese_RogzitEsNyomtat_SargaCsekkBeallitAdatlap)()
+            p.UI(Sub()
+                     a.nud_SargaCsekkNyomtatasKorekcioXmm.Value = n(0)
+                     a.nud_SargaCsekkNyomtatasKorekcioYmm.Value = n(1)
+                 End Sub)
+            p.Indit(Sub() a.cmd_Rendben.PerformClick())
+            p.Varj(Function() p.UI(Function() a.IsDisposed OrElse Not a.Visible))
+            If n(0) <> 0 Then
+                ' Újra megnyitva a mentett eltolást mutatja; Mégse után is megmarad.
+                p.Indit(Sub() MostProgram.Kattint(f.lnk_SargaCsekkPozicionalasBeallitasa))
+                a = p.Ablak(Of frm_M_UjBizonylatRogzitese_RogzitEsNyomtat_SargaCsekkBeallitAdatlap)()
+                Assert.Equal({3.5D, -2D}, p.UI(Function() {a.nud_SargaCsekkNyomtatasKorekcioXmm.Value, a.nud_SargaCsekkNyomtatasKorekcioYmm.Value}))
+                p.UI(Sub() a.nud_SargaCsekkNyomtatasKorekcioXmm.Value = 9)
+                p.UI(Sub() a.cmd_Megsem.PerformClick())
+                Assert.Equal(3.5, CDbl(p.UI(Function() pt.Sval(pt.RegRead_AB("nud_SargaCsekkNyomtatasKorekcioXmm_value", 0, False, 0)))))
+                Assert.Equal(-2.0, CDbl(p.UI(Function() pt.Sval(pt.RegRead_AB("nud_SargaCsekkNyomtatasKorekcioYmm_value", 0, False, 0)))))
+            End If
+        Next
+        BeallitasokRendben(f)
+        Assert.True(p.UI(Function() pt.BVal(pt.EgyBeallitasVisszaolvasasaVezerloNeveAlapjan("set_sql_chk_AutomatikusPenztargepJelentes_Bekapcsolva", ""))))
+        Assert.Equal("konyvelo@pelda.example", p.UI(Function() pt.EgyBeallitasVisszaolvasasaVezerloNeveAlapjan("set_sql_txt_AutomatikusPenztargepJelentes_EmailCime", "")))
+        ' Kikapcsolva hagyja (belépéskor jelentést küldene).
+        f = Beallitasok()
+        p.UI(Sub() f.set_sql_chk_AutomatikusPenztargepJelentes_Bekapcsolva.Checked = False)
+        BeallitasokRendben(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_ADM_11_Szerviz_beallitasok_a_fuggo_opciok_a_foopcioval_valtoznak()
+        Dim f = Beallitasok()
+        p.UI(Sub()
+                 f.set_sql_chk_GepjarmuSzerviz.Checked = True
+                 f.set_sql_chk_GepjarmuSzerviz_KilometeroraUtolagosMegadasa.Checked = True
+                 f.set_sql_chk_SzervizNemVisszaAdottMunkalapokVisszavetele.Checked = True
+                 f.set_sql_chk_SzervizNemVisszaAdottDeVisszavettMunkalapokAutKiadasa.Checked = True
+             End Sub)
+        Assert.True(p.UI(Function() f.set_sql_chk_GepjarmuSzerviz_KilometeroraUtolagosMegadasa.Enabled AndAlso f.set_sql_chk_SzervizNemVisszaAdottDeVisszavettMunkalapokAutKiadasa.Enabled))
+        ' A visszavétel kikapcsolása az automatikus kiadást is kikapcsolja és tiltja.
+        p.UI(Sub() f.set_sql_chk_SzervizNemVisszaAdottMunkalapokVisszavetele.Checked = False)
+        Assert.False(p.UI(Function() f.set_sql_chk_SzervizNemVisszaAdottDeVisszavettMunkalapokAutKiadasa.Enabled OrElse f.set_sql_chk_SzervizNemVisszaAdottDeVisszavettMunkalapokAutKiadasa.Checked))
+        p.UI(Sub() f.set_sql_chk_GepjarmuSzerviz.Checked = False)
+        Assert.False(p.UI(Function() f.set_sql_chk_GepjarmuSzerviz_KilometeroraUtolagosMegadasa.Enabled))
+        p.UI(Sub() f.set_sql_chk_GepjarmuSzerviz.Checked = True)
+        BeallitasokRendben(f)
+        Assert.True(p.UI(Function() pt.BVal(pt.EgyBeallitasVisszaolvasasaVezerloNeveAlapjan("set_sql_chk_GepjarmuSzerviz_KilometeroraUtolagosMegadasa", ""))))
+        Assert.False(p.UI(Function() pt.BVal(pt.EgyBeallitasVisszaolvasasaVezerloNeveAlapjan("set_sql_chk_SzervizNemVisszaAdottDeVisszavettMunkalapokAutKiadasa", ""))))
+        f = Beallitasok()
+        Assert.True(p.UI(Function() f.set_sql_chk_GepjarmuSzerviz_KilometeroraUtolagosMegadasa.Checked AndAlso Not f.set_sql_chk_SzervizNemVisszaAdottMunkalapokVisszavetele.Checked))
+        p.UI(Sub() f.cmd_Megsem.PerformClick())
+        p.NincsHiba()
+    End Sub
+
 End Class
 
 ''' <summary>
