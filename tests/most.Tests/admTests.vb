@@ -498,6 +498,72 @@ Public Class admTests
         p.NincsHiba()
     End Sub
 
+    ''' <summary>Az űrlap (application/x-www-form-urlencoded) mezői.</summary>
+    Private Shared Function Urlap(c As String) As Dictionary(Of String, String)
+        Return c.Split("&"c).Select(Function(x) x.Split("="c)).ToDictionary(Function(x) x(0), Function(x) Uri.UnescapeDataString(x(1).Replace("+", " ")))
+    End Function
+
+    <Fact>
+    Public Sub J_ADM_23_Hirlevel_feliratkozas_a_beallitott_cimre_kuldi_az_adatokat()
+        Using web As New HttpFogado("OK")
+            p.UI(Sub() pt.RegWrite("HIRLEVEL_FELIRATKOZAS_URL", web.Url & "hirlevel"))
+            Try
+                p.Menu("HírlevélFeliratkozásToolStripMenuItem")
+                Dim f = p.Ablak(Of frm_x_PtHirlevelFeliratkozas)()
+                Assert.False(p.UI(Function() f.chk_Nem.Visible))
+                p.UI(Sub()
+                         f.txt_Nev.Text = "Teszt Elek"
+                         f.txt_Email.Text = "nem-email-cim"
+                     End Sub)
+                p.UI(Sub() f.cmd_Rendben.PerformClick())
+                Assert.Equal("Az email cím nem megfelelő.", Hiba(f.ErrorProvider1, f.txt_Email))
+                Assert.Null(web.Keres)
+                p.UI(Sub() f.txt_Email.Text = "elek@pelda.example")
+                p.Indit(Sub() f.cmd_Rendben.PerformClick())
+                p.Valasz("feliratkozását rögzítettük", DialogResult.OK)
+                Dim k = Urlap(web.Keres)
+                Assert.Equal("POST /hirlevel", web.Sor)
+                Assert.Equal("elek@pelda.example", k("email"))
+                Assert.Equal("Teszt Elek", k("nev"))
+                Assert.Equal("11111111-1-11", k("adoszam"))
+                Assert.Equal("1", p.SqlErtek("SELECT [Érték] FROM pt_x_reg WHERE [Kulcs]='frm_x_PtHirlevelFeliratkozas_chk_Nem' ORDER BY [id] DESC LIMIT 1"))
+            Finally
+                p.UI(Sub() pt.RegWrite("HIRLEVEL_FELIRATKOZAS_URL", ""))
+            End Try
+        End Using
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_ADM_21_Uj_verzio_ellenorzese_kiszolgalo_nelkul_a_kapcsolat_hibajat_mutatja()
+        p.Menu("ÚjVerzióEllenőrzéseToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_F_UjVerzioEllenorzeseEsFrissites_2017)()
+        p.Varj(Function() p.UI(Function() f.lbl_Statusz.Text.Contains("nem sikerült")), 60)
+        Assert.Equal("Internetes lekérdezés nem sikerült! Van internet kapcsolat?", p.UI(Function() f.lbl_Statusz.Text))
+        ' Letölteni ekkor nem enged.
+        Assert.False(p.UI(Function() f.cmd_Rendben.Enabled))
+        p.UI(Sub() f.cmd_Megsem.PerformClick())
+        p.Varj(Function() p.UI(Function() f.IsDisposed OrElse Not f.Visible))
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_ADM_19_Termek_aktivalas_kod_nelkul_nem_indul_a_licensz_kiszolgalo_hibajat_jelzi()
+        Dim nModulok As Long = CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_x_modulok"))
+        p.Menu("TermékAktiválásToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_x_SzovegBeker)()
+        p.UI(Sub() f.TextBox1.Text = "")
+        p.UI(Sub() f.cmd_Rendben.PerformClick())
+        Assert.Equal("Kötelező adat hiányzik.", Hiba(f.ErrorProvider1, f.TextBox1))
+        p.UI(Sub() f.TextBox1.Text = "AKT-1234-5678")
+        p.Indit(Sub() f.cmd_Rendben.PerformClick())
+        Assert.Contains("Webes lekérés sikertelen", p.VartHiba("Webes lekérés sikertelen"))
+        ' Licensz nem kerül be, a program fut tovább (nincs újraindulás).
+        Assert.Equal(nModulok, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_x_modulok")))
+        p.Varj(Function() p.UI(Function() p.Foablak.Enabled AndAlso Not Application.OpenForms.OfType(Of frm_x_SzovegBeker)().Any(Function(x) x.Visible)))
+        p.NincsHiba()
+    End Sub
+
 End Class
 
 ''' <summary>
@@ -550,6 +616,61 @@ Public Class SmtpFogado
                         Case Else : w.WriteLine("250 rendben")
                     End Select
                 Loop
+            End Using
+        Catch
+        End Try
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        l.Stop()
+    End Sub
+End Class
+
+''' <summary>
+''' Helyi HTTP fogadó a teszthez: egy kérést szolgál ki, megőrzi a kérés sorát (metódus, útvonal) és
+''' törzsét, és a megadott szöveggel válaszol.
+''' </summary>
+Public Class HttpFogado
+    Implements IDisposable
+
+    Private ReadOnly l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+    Public Sor As String
+    Public Keres As String
+
+    Public Sub New(cValasz As String)
+        l.Start()
+        Call New Threading.Thread(Sub() Fogad(cValasz)) With {.IsBackground = True}.Start()
+    End Sub
+
+    Public ReadOnly Property Url As String
+        Get
+            Return "http://127.0.0.1:" & CType(l.LocalEndpoint, Net.IPEndPoint).Port & "/"
+        End Get
+    End Property
+
+    Private Sub Fogad(cValasz As String)
+        Try
+            Using c = l.AcceptTcpClient(), s = c.GetStream(), r As New StreamReader(s, Text.Encoding.UTF8)
+                Dim cSor As String = r.ReadLine()
+                Dim nHossz As Integer = 0
+                Do
+                    Dim h As String = r.ReadLine()
+                    If String.IsNullOrEmpty(h) Then Exit Do
+                    If h.StartsWith("Content-Length:", StringComparison.OrdinalIgnoreCase) Then nHossz = CInt(h.Substring(15).Trim())
+                Loop
+                Dim a(nHossz - 1) As Char
+                Dim n As Integer = 0
+                While n < nHossz
+                    Dim k As Integer = r.Read(a, n, nHossz - n)
+                    If k <= 0 Then Exit While
+                    n += k
+                End While
+                Dim b = Text.Encoding.UTF8.GetBytes(cValasz)
+                Dim f = Text.Encoding.ASCII.GetBytes("HTTP/1.1 200 OK" & vbCrLf & "Content-Length: " & b.Length & vbCrLf & "Connection: close" & vbCrLf & vbCrLf)
+                s.Write(f, 0, f.Length)
+                s.Write(b, 0, b.Length)
+                Sor = String.Join(" ", cSor.Split(" "c).Take(2))
+                Keres = New String(a, 0, n)
             End Using
         Catch
         End Try
