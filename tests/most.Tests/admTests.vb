@@ -564,6 +564,28 @@ Public Class admTests
         p.NincsHiba()
     End Sub
 
+    <Fact>
+    Public Sub J_ADM_03_Sms_teszt_adatok_nelkul_nem_indul_az_atjaro_hibajat_a_hivatkozasnal_jelzi()
+        Dim f = Beallitasok()
+        p.UI(Sub() f.TabControl1.SelectedTab = f.TabPage4)
+        p.UI(Sub()
+                 f.set_sql_txt_SmsEmailFelhasznalonev.Text = ""
+                 f.set_sql_txt_SmsJelszo.Text = "sms-jelszo"
+             End Sub)
+        p.UI(Sub() MostProgram.Kattint(f.lnk_SmsTeszt))
+        Assert.Equal("Kötelező adat hiányzik.", Hiba(f.ErrorProvider1, f.set_sql_txt_SmsEmailFelhasznalonev))
+        p.UI(Sub() f.set_sql_txt_SmsEmailFelhasznalonev.Text = "sms@pelda.example")
+        p.Indit(Sub() MostProgram.Kattint(f.lnk_SmsTeszt))
+        p.Beiras("", "+36 30 123 4567")
+        Assert.Contains("SMS küldése nem sikerült.", p.VartHiba("SMS küldése nem sikerült."))
+        p.Varj(Function() Hiba(f.ErrorProvider1, f.lnk_SmsTeszt) <> "")
+        Assert.Equal("A teszt SMS küldése nem sikerült.", Hiba(f.ErrorProvider1, f.lnk_SmsTeszt))
+        ' A megadott szám a következő tesztnél ajánlott.
+        Assert.Equal("+36 30 123 4567", p.UI(Function() pt.RegRead("frm_F_Beallitasok_lnk_SmsTeszt", "")))
+        p.UI(Sub() f.cmd_Megsem.PerformClick())
+        p.NincsHiba()
+    End Sub
+
 End Class
 
 ''' <summary>
