@@ -91,6 +91,21 @@ Partial Public Class frm_F_Beallitasok
         pt.WebesRendelesInditasa()
     End Sub
 
+    ''' <summary>
+    ''' Az e-számla webes felületének belépési jelszava: a kiszolgáló a jelszó MD5 lenyomatát tárolja
+    ''' a cég adószámához; visszaolvasva jelzi, hogy beállt.
+    ''' </summary>
+    Private Sub lnk_EszamlaWebesJelszoBeallitasa_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnk_EszamlaWebesJelszoBeallitasa.LinkClicked
+        Dim cJelszo As String = ""
+        If pt.SzovegBeker(cJelszo, lnk_EszamlaWebesJelszoBeallitasa.Text, pt_dic.x("Az e-számlák webes felületére való belépés új jelszava."), True) <> DialogResult.OK Then Exit Sub
+        pt.Dolgozom(Me, True)
+        Dim oEszamla As New cls_ZaldaVikEszamla
+        Dim cMd5 As String = pt.Str2MD5(Trim(cJelszo))
+        If oEszamla.lNewOk Then oEszamla.WebesFeluletBelepesiJelszavaMd5 = cMd5
+        pt.Dolgozom(Me, False)
+        If oEszamla.lNewOk AndAlso oEszamla.WebesFeluletBelepesiJelszavaMd5 = cMd5 Then pt_MsgBox.MsgBox(pt_dic.x("A webes felület jelszava beállítva."), MsgBoxStyle.Information, lnk_EszamlaWebesJelszoBeallitasa.Text)
+    End Sub
+
     Private Sub lnk_Eszamla_KiszolgaloJelszo_lathato_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnk_Eszamla_KiszolgaloJelszo_lathato.LinkClicked
         JelszoMutatVagyElrejt(set_sql_txt_Eszamla_KiszolgaloJelszo)
     End Sub

@@ -586,6 +586,54 @@ Public Class admTests
         p.NincsHiba()
     End Sub
 
+    <Fact>
+    Public Sub J_ADM_04_Eszamla_kiszolgalo_teszt_jelszo_es_minden_ugyfel_eszamlas()
+        Dim f = Beallitasok()
+        p.UI(Sub() f.TabControl1.SelectedTab = f.TabPage11)
+        ' Kiszolgáló teszt: cím nélkül nem indul, a helyi kiszolgálót eléri, a zárt portot nem.
+        p.UI(Sub() f.set_sql_txt_Eszamla_KiszolgaloCime.Text = "")
+        p.UI(Sub() MostProgram.Kattint(f.lnk_Eszamla_KiszolgaloTeszt))
+        Assert.Equal("Kötelező adat hiányzik.", Hiba(f.ErrorProvider1, f.set_sql_txt_Eszamla_KiszolgaloCime))
+        Using web As New HttpFogado("<definitions/>")
+            p.UI(Sub() f.set_sql_txt_Eszamla_KiszolgaloCime.Text = web.Url & "eszamla")
+            p.Indit(Sub() MostProgram.Kattint(f.lnk_Eszamla_KiszolgaloTeszt))
+            p.Valasz("A kiszolgáló elérhető.", DialogResult.OK)
+            Assert.Equal("GET /eszamla?WSDL", web.Sor)
+        End Using
+        p.UI(Sub() f.set_sql_txt_Eszamla_KiszolgaloCime.Text = "http://127.0.0.1:1/eszamla")
+        p.UI(Sub() MostProgram.Kattint(f.lnk_Eszamla_KiszolgaloTeszt))
+        Assert.StartsWith("A kiszolgáló nem érhető el.", Hiba(f.ErrorProvider1, f.lnk_Eszamla_KiszolgaloTeszt))
+        ' A jelszó megjeleníthető és újra elrejthető.
+        p.UI(Sub() MostProgram.Kattint(f.lnk_Eszamla_KiszolgaloJelszo_lathato))
+        Dim cJel As Char = p.UI(Function() f.set_sql_txt_Eszamla_KiszolgaloJelszo.PasswordChar)
+        p.UI(Sub() MostProgram.Kattint(f.lnk_Eszamla_KiszolgaloJelszo_lathato))
+        Assert.NotEqual(cJel, p.UI(Function() f.set_sql_txt_Eszamla_KiszolgaloJelszo.PasswordChar))
+
+        ' Minden ügyfél e-számlás lesz; a teszt végén a korábbi állapot visszaáll.
+        p.Sql("INSERT INTO pt_t_ugyfel ([Számlázási név],[Elektronikus számla kiállítása]) VALUES ('E-számla nélküli 1',FALSE),('E-számla nélküli 2',FALSE) RETURNING [id]")
+        Dim aNem = p.Sql("SELECT [id] FROM pt_t_ugyfel WHERE NOT [Elektronikus számla kiállítása]").Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))).ToArray()
+        Try
+            p.Indit(Sub() MostProgram.Kattint(f.lnk_LegyenMindenkiEszamlas))
+            p.Valasz("?", DialogResult.Yes)
+            Assert.EndsWith("Módosított ügyfelek száma: " & aNem.Length, p.Valasz("Módosított ügyfelek száma", DialogResult.OK))
+            Assert.Equal(0L, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_t_ugyfel WHERE NOT [Elektronikus számla kiállítása]")))
+        Finally
+            p.Sql("UPDATE pt_t_ugyfel SET [Elektronikus számla kiállítása]=FALSE WHERE [id] IN (" & String.Join(",", aNem) & ") RETURNING [id]")
+        End Try
+
+        ' Webes felület jelszava: üresen nem fogadja el; az e-számla kiszolgáló híján hibát jelez.
+        p.Indit(Sub() MostProgram.Kattint(f.lnk_EszamlaWebesJelszoBeallitasa))
+        Dim b = p.Ablak(Of frm_x_SzovegBeker)()
+        p.UI(Sub() b.cmd_Rendben.PerformClick())
+        Assert.Equal("Kötelező adat hiányzik.", Hiba(b.ErrorProvider1, b.TextBox1))
+        p.UI(Sub() b.TextBox1.Text = "webes-jelszo")
+        p.Indit(Sub() b.cmd_Rendben.PerformClick())
+        Assert.Contains("Eszámla létrehozásának kezdeméyezése sikertelen!", p.VartHiba("Eszámla létrehozásának"))
+        p.Varj(Function() p.UI(Function() f.Enabled AndAlso Not Application.OpenForms.OfType(Of frm_x_SzovegBeker)().Any(Function(x) x.Visible)))
+        p.UI(Sub() f.cmd_Megsem.PerformClick())
+        p.NincsHiba()
+    End Sub
+
 End Class
 
 ''' <summary>
