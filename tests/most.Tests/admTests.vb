@@ -634,6 +634,51 @@ Public Class admTests
         p.NincsHiba()
     End Sub
 
+    <Fact>
+    Public Sub J_ADM_05_Edi_szolgaltato_valasztas_es_EdiPort_kapcsolat_teszt_FTP_kiszolgalon()
+        Dim f = Beallitasok()
+        p.UI(Sub() f.TabControl1.SelectedTab = f.TabPage14)
+        p.UI(Sub() f.set_sql_chk_Edi_FunkciokBekapcsolasa.Checked = False)
+        Assert.False(p.UI(Function() f.tab_EdiSzolgaltato.Enabled))
+        p.UI(Sub()
+                 f.set_sql_chk_Edi_FunkciokBekapcsolasa.Checked = True
+                 f.set_sql_rdo_Edi_EdiTel_valasztasa.Checked = True
+                 f.set_sql_rdo_Edi_Ediport_valasztasa.Checked = True
+             End Sub)
+        ' A külön füleken lévő szolgáltatók közül egy választható.
+        Assert.False(p.UI(Function() f.set_sql_rdo_Edi_EdiTel_valasztasa.Checked OrElse f.set_sql_rdo_Edi_FACT_valasztasa.Checked))
+        Using ftp As New FtpFogado()
+            p.UI(Sub()
+                     f.set_sql_txt_EdiSzerver.Text = "127.0.0.1:" & ftp.Port
+                     f.set_sql_txt_EdiFelhasznalo.Text = "edifelh"
+                     f.set_sql_txt_EdiJelszo.Text = "edijelszo"
+                     f.set_sql_chk_EdiPortSslEnable.Checked = False
+                 End Sub)
+            p.Indit(Sub() MostProgram.Kattint(f.lnk_EdiKapcsolatTesztelese))
+            p.Valasz("Az EDI kapcsolat működik.", DialogResult.OK)
+            ' Mind a hat mappába feltölt egy tesztfájlt, majd törli.
+            Dim aMappak = {"MESSAGES_IN", "MESSAGES_IN/FAILED", "MESSAGES_IN/PROCESSED", "MESSAGES_OUT", "MESSAGES_OUT/FAILED", "MESSAGES_OUT/PROCESSED"}
+            Assert.Equal(aMappak.Select(Function(m) "STOR " & m & "/zaldavik_edi_teszt.txt"), ftp.Parancsok.Where(Function(c) c.StartsWith("STOR")))
+            Assert.Equal(6, ftp.Parancsok.Where(Function(c) c.StartsWith("DELE")).Count())
+            Assert.Contains("USER edifelh", ftp.Parancsok)
+            Assert.Contains("ZaldaVik MOST programmal készült", ftp.Tartalom)
+        End Using
+        ' Elérhetetlen kiszolgálónál a hivatkozás mellett jelzi.
+        p.Indit(Sub() MostProgram.Kattint(f.lnk_EdiKapcsolatTesztelese))
+        Assert.Contains("FTP fájl feltöltés nem sikerült.", p.VartHiba("FTP fájl feltöltés nem sikerült."))
+        p.Varj(Function() Hiba(f.ErrorProvider1, f.lnk_EdiKapcsolatTesztelese) <> "")
+        Assert.Equal("EDI kapcsolat nem működik.", Hiba(f.ErrorProvider1, f.lnk_EdiKapcsolatTesztelese))
+        ' A jelszó megjeleníthető.
+        Dim cJel As Char = p.UI(Function() f.set_sql_txt_EdiJelszo.PasswordChar)
+        p.UI(Sub() MostProgram.Kattint(f.lnk_EdiportFtpJelszoMutat))
+        Assert.NotEqual(cJel, p.UI(Function() f.set_sql_txt_EdiJelszo.PasswordChar))
+        p.UI(Sub() f.set_sql_chk_Edi_FunkciokBekapcsolasa.Checked = False)
+        BeallitasokRendben(f)
+        Assert.True(p.UI(Function() pt.BVal(pt.EgyBeallitasVisszaolvasasaVezerloNeveAlapjan("set_sql_rdo_Edi_Ediport_valasztasa", ""))))
+        Assert.False(p.UI(Function() pt.BVal(pt.EgyBeallitasVisszaolvasasaVezerloNeveAlapjan("set_sql_rdo_Edi_EdiTel_valasztasa", ""))))
+        p.NincsHiba()
+    End Sub
+
 End Class
 
 ''' <summary>
@@ -741,6 +786,85 @@ Public Class HttpFogado
                 s.Write(b, 0, b.Length)
                 Sor = String.Join(" ", cSor.Split(" "c).Take(2))
                 Keres = New String(a, 0, n)
+            End Using
+        Catch
+        End Try
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        l.Stop()
+    End Sub
+End Class
+
+''' <summary>
+''' Helyi FTP fogadó a teszthez (passzív mód): bejelentkezés, STOR és DELE; a parancsokat és a
+''' feltöltött fájlok szövegét megőrzi. Minden kapcsolatot külön szálon szolgál ki.
+''' </summary>
+Public Class FtpFogado
+    Implements IDisposable
+
+    Private ReadOnly l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+    Public ReadOnly Parancsok As New List(Of String)
+    Public Tartalom As String = ""
+
+    Public Sub New()
+        l.Start()
+        Call New Threading.Thread(Sub()
+                                      Try
+                                          Do
+                                              Dim c = l.AcceptTcpClient()
+                                              Call New Threading.Thread(Sub() Kiszolgal(c)) With {.IsBackground = True}.Start()
+                                          Loop
+                                      Catch
+                                      End Try
+                                  End Sub) With {.IsBackground = True}.Start()
+    End Sub
+
+    Public ReadOnly Property Port As Integer
+        Get
+            Return CType(l.LocalEndpoint, Net.IPEndPoint).Port
+        End Get
+    End Property
+
+    Private Sub Kiszolgal(c As Net.Sockets.TcpClient)
+        Dim adat As Net.Sockets.TcpListener = Nothing
+        Try
+            Using k = c, s = k.GetStream(), r As New StreamReader(s), w As New StreamWriter(s) With {.AutoFlush = True, .NewLine = vbCrLf}
+                w.WriteLine("220 teszt")
+                Do
+                    Dim sor As String = r.ReadLine()
+                    If sor Is Nothing Then Exit Do
+                    SyncLock Parancsok
+                        Parancsok.Add(sor)
+                    End SyncLock
+                    Dim cArg As String = If(sor.Contains(" "), sor.Substring(sor.IndexOf(" "c) + 1), "")
+                    Select Case sor.Split(" "c)(0).ToUpperInvariant()
+                        Case "USER" : w.WriteLine("331 jelszo")
+                        Case "PASS" : w.WriteLine("230 belepve")
+                        Case "PWD" : w.WriteLine("257 ""/""")
+                        Case "CWD", "TYPE", "OPTS" : w.WriteLine("200 rendben")
+                        Case "PASV"
+                            adat = New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+                            adat.Start()
+                            Dim n As Integer = CType(adat.LocalEndpoint, Net.IPEndPoint).Port
+                            w.WriteLine("227 Entering Passive Mode (127,0,0,1," & (n \ 256) & "," & (n Mod 256) & ")")
+                        Case "STOR"
+                            w.WriteLine("150 kuldje")
+                            Using d = adat.AcceptTcpClient(), ds = d.GetStream(), dr As New StreamReader(ds)
+                                Dim cSzoveg As String = dr.ReadToEnd()
+                                SyncLock Parancsok
+                                    Tartalom &= cSzoveg
+                                End SyncLock
+                            End Using
+                            adat.Stop()
+                            w.WriteLine("226 kesz")
+                        Case "DELE" : w.WriteLine("250 torolve")
+                        Case "QUIT"
+                            w.WriteLine("221 viszlat")
+                            Exit Do
+                        Case Else : w.WriteLine("502 nincs")
+                    End Select
+                Loop
             End Using
         Catch
         End Try
