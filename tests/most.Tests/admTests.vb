@@ -679,6 +679,61 @@ Public Class admTests
         p.NincsHiba()
     End Sub
 
+    <Fact>
+    Public Sub J_ADM_26_Import_szamlazo_programbol_allomany_nelkul_nem_indul_Access_meghajto_nelkul_hibat_jelez()
+        Dim cMdb As String = TempFajl(".mdb")
+        File.WriteAllBytes(cMdb, New Byte(255) {})
+        p.Menu("ZaldaVikSzámlázóÉsHázipénztárProgrambólToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_F_Import)()
+        p.UI(Sub() f.txt_Adatallomanyneve.Text = "")
+        p.UI(Sub() f.cmd_Rendben.PerformClick())
+        Assert.Equal("Nincs kiválasztva adatátvételhez állomány vagy nem elérhető!", Hiba(f.ErrorProvider1, f.txt_Adatallomanyneve))
+        p.Indit(Sub() MostProgram.Kattint(f.lnk_Kivalasztas))
+        p.FajlValasztas(cMdb)
+        Assert.Equal(cMdb, p.UI(Function() f.txt_Adatallomanyneve.Text))
+        ' Az Access (.mdb) meghajtó itt nem létezik: az állomány nem olvasható, semmi nem kerül át.
+        p.Indit(Sub() f.cmd_Rendben.PerformClick())
+        Assert.Contains("Adatállomány olvasása nem sikerült.", p.VartHiba("Adatállomány olvasása nem sikerült."))
+        Assert.True(p.UI(Function() f.Visible AndAlso f.cmd_Rendben.Enabled))
+        p.UI(Sub() f.cmd_Megsem.PerformClick())
+        File.Delete(cMdb)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_ADM_27_Import_IRAT_programbol_kotelezo_adatok_es_elerhetetlen_SQL_kiszolgalo()
+        p.Menu("ZaldaVikIRATDokumentumkezelőProgrambólToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_F_ImportIratProgrambol)()
+        p.UI(Sub()
+                 f.txt_Server.Text = "127.0.0.1,1"
+                 f.txt_Database.Text = "irat"
+                 f.txt_SqlUser.Text = "sa"
+                 f.txt_Password.Text = ""
+             End Sub)
+        p.UI(Sub() MostProgram.Kattint(f.lnk_SqlKapcsolodas))
+        Assert.Equal("Kötelező adat hiányzik.", Hiba(f.ErrorProvider1, f.txt_Password))
+        ' Az alapértelmezett SQL jelszó kitölthető; iktatókönyv nélkül az átvétel nem indul.
+        p.UI(Sub() MostProgram.Kattint(f.lnk_AlapertelmezettSqljelszo))
+        Assert.NotEqual("", p.UI(Function() f.txt_Password.Text))
+        p.UI(Sub() f.txt_IratJelszo.Text = "1234")
+        p.UI(Sub() f.cmd_Rendben.PerformClick())
+        Assert.Equal("Ki kell választani legalább egy iktatókönyvet.", Hiba(f.ErrorProvider1, f.chklst_Iktatokonyvek))
+        p.Indit(Sub() MostProgram.Kattint(f.lnk_SqlKapcsolodas))
+        Assert.Contains("Adatátvétel közben hiba történt.", p.VartHiba("Adatátvétel közben hiba történt.", 90))
+        Assert.Equal(0, p.UI(Function() f.chklst_Iktatokonyvek.Items.Count))
+        p.UI(Sub() f.cmd_Megsem.PerformClick())
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_ADM_08_Telefon_modul_a_fejlesztoi_es_kijelolt_cegen_kivul_nem_indithato()
+        Dim f = Beallitasok()
+        Assert.False(p.UI(Function() f.grp_Telefon.Enabled))
+        Assert.Equal("Telefon (fejlesztés alatt, hamarosan elérhető)", p.UI(Function() f.grp_Telefon.Text))
+        p.UI(Sub() f.cmd_Megsem.PerformClick())
+        p.NincsHiba()
+    End Sub
+
 End Class
 
 ''' <summary>
