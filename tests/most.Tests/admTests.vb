@@ -734,6 +734,46 @@ Public Class admTests
         p.NincsHiba()
     End Sub
 
+    <Fact>
+    Public Sub J_ADM_01_Beallitasok_penztargep_felvitele_modositasa_torlese()
+        Dim f = Beallitasok()
+        p.UI(Sub() f.TabControl1.SelectedTab = f.TabPage13)
+        p.Indit(Sub() MostProgram.Kattint(f.lnk_PenztargepUj))
+        Dim a = p.Ablak(Of frm_F_Beallitasok_PenztargepAdatlap)()
+        ' Név nélkül nem fogadja el.
+        p.UI(Sub() a.cmd_Rendben.PerformClick())
+        Assert.Equal("Kötelező adat hiányzik.", Hiba(a.ErrorProvider1, a.txt_PenztargepNeve))
+        p.UI(Sub()
+                 a.txt_PenztargepNeve.Text = "Pult 1 kassza"
+                 a.cmb_Raktar.SelectedIndex = 0
+                 a.chk_CsakIgenyEsetenNyomtasson.Checked = True
+                 a.txt_PosNyomtato_Zaroszoveg.Text = "Köszönjük a vásárlást!"
+             End Sub)
+        Dim nRaktar As Integer = CInt(p.UI(Function() a.cmb_Raktar.SelectedValue))
+        p.Indit(Sub() a.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.SqlErtek("SELECT [id] FROM pt_t_penztargep WHERE [Pénztárgép elnevezése]='Pult 1 kassza'") IsNot Nothing)
+        Dim r = p.Sql("SELECT * FROM pt_t_penztargep WHERE [Pénztárgép elnevezése]='Pult 1 kassza'").Rows(0)
+        Assert.Equal(nRaktar, CInt(r("pt_t_raktarak_id")))
+        Assert.True(CBool(r("Csak igény esetén nyomtasson")))
+        Assert.Equal("Köszönjük a vásárlást!", r("Összesítő zárószövege"))
+        Dim Kivalaszt = Sub() p.UI(Sub() f.grd_Penztargepek.CurrentCell = f.grd_Penztargepek.Rows.Cast(Of DataGridViewRow)().First(Function(x) CStr(x.Cells(0).Value) = "Pult 1 kassza").Cells(0))
+        p.Varj(Function() p.UI(Function() f.grd_Penztargepek.Rows.Cast(Of DataGridViewRow)().Any(Function(x) CStr(x.Cells(0).Value) = "Pult 1 kassza")))
+        ' Módosítás: a mentett adatokkal nyílik.
+        Kivalaszt()
+        p.Indit(Sub() MostProgram.Kattint(f.lnk_PenztargepModositas))
+        a = p.Ablak(Of frm_F_Beallitasok_PenztargepAdatlap)()
+        Assert.True(p.UI(Function() a.chk_CsakIgenyEsetenNyomtasson.Checked AndAlso a.txt_PosNyomtato_Zaroszoveg.Text = "Köszönjük a vásárlást!"))
+        p.UI(Sub() a.chk_CsakIgenyEsetenNyomtasson.Checked = False)
+        p.Indit(Sub() a.cmd_Rendben.PerformClick())
+        p.Varj(Function() Not CBool(p.SqlErtek("SELECT [Csak igény esetén nyomtasson] FROM pt_t_penztargep WHERE [id]=?", r("id"))))
+        Kivalaszt()
+        p.Indit(Sub() MostProgram.Kattint(f.lnk_PenztargepTorles))
+        p.Valasz("?", DialogResult.Yes)
+        p.Varj(Function() p.SqlErtek("SELECT [id] FROM pt_t_penztargep WHERE [id]=?", r("id")) Is Nothing)
+        p.UI(Sub() f.cmd_Megsem.PerformClick())
+        p.NincsHiba()
+    End Sub
+
 End Class
 
 ''' <summary>
