@@ -256,8 +256,10 @@ Public Class admTests
                  End Sub)
             p.Indit(Sub() a.cmd_Rendben.PerformClick())
             p.Varj(Function() p.UI(Function() a.IsDisposed OrElse Not a.Visible))
+            ' A mentés (és a lista frissítése) után jöhet a következő.
+            p.Varj(Function() p.SqlErtek("SELECT [id] FROM pt_t_webaruhaz WHERE [Webáruház elnevezése]=?", cNev) IsNot Nothing AndAlso
+                              p.UI(Function() f.grd_Webaruhazak.Rows.Cast(Of DataGridViewRow)().Any(Function(r) CStr(r.Cells(0).Value) = cNev)))
         Next
-        p.Varj(Function() p.UI(Function() f.grd_Webaruhazak.Rows.Count) >= nElotte + 2)
         ' Az alapértelmezett jelölés csak az utoljára felvitten marad.
         Assert.Equal("Második bolt", p.SqlErtek("SELECT [Webáruház elnevezése] FROM pt_t_webaruhaz WHERE [Alapértelmezett]"))
         Assert.Equal(nElotte + 2, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_t_webaruhaz")))
