@@ -2,7 +2,7 @@ Imports System.Net
 
 ''' <summary>
 ''' Downloads cURL into the temp folder as cLetoltottFajlNeve. lLetoltesKesz and DialogResult OK are
-''' set when the download-completed event fires.
+''' set when the download completes without error; a failed download is reported and closes with Cancel.
 ''' </summary>
 Public Class frm_x_FajlLetoltesFolyamatJelzovel
   Public lLetoltesKesz As Boolean = False
@@ -45,7 +45,14 @@ Public Class frm_x_FajlLetoltesFolyamatJelzovel
     webClient.DownloadFileAsync(New Uri(cURL), cLetoltottFajlNeve)
 
   End Sub
-  Public Sub client_DownloadFileCompleted()
+  Public Sub client_DownloadFileCompleted(sender As Object, e As System.ComponentModel.AsyncCompletedEventArgs)
+    ' A sikertelen letöltés (hiba, megszakítás) nem kész: a hívó nem indíthatja el a fájlt.
+    If Not IsNothing(e.Error) Or e.Cancelled Then
+      HibaUz("A szükséges fájl letöltése nem sikerült: " & cURL, e.Error, False, False, False, "")
+      Me.DialogResult = Windows.Forms.DialogResult.Cancel
+      Me.Close()
+      Exit Sub
+    End If
     lLetoltesKesz = True
     Me.DialogResult = Windows.Forms.DialogResult.OK
     Me.Close()

@@ -776,6 +776,26 @@ Public Class admTests
         p.NincsHiba()
     End Sub
 
+    <Fact>
+    Public Sub J_ADM_22_Tavsegitseg_nem_valaszra_nem_tolt_le_letoltesi_hibanal_nem_indit_semmit()
+        p.Menu("ImgyenesTávsegítToolStripMenuItem")
+        p.Valasz("Képernyő megosztása", DialogResult.No)
+        Assert.False(p.UI(Function() Application.OpenForms.OfType(Of frm_x_FajlLetoltesFolyamatJelzovel)().Any()))
+        ' A gyártó letöltő kiszolgálója itt nem érhető el: a hibát jelzi, a letöltött fájlt nem indítja.
+        p.Menu("ImgyenesTávsegítToolStripMenuItem")
+        p.Valasz("Képernyő megosztása", DialogResult.Yes)
+        Assert.Contains("remote_support.exe", p.VartHiba("A szükséges fájl letöltése nem sikerült"))
+        p.Varj(Function() p.UI(Function() p.Foablak.Enabled AndAlso Not Application.OpenForms.OfType(Of frm_x_FajlLetoltesFolyamatJelzovel)().Any(Function(x) x.Visible)))
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_ADM_29_Fejlesztoi_teszt_gomb_a_fejlesztoi_gepeken_kivul_rejtett()
+        Assert.False(p.UI(Function() pt.Fejlesztes()))
+        Assert.False(p.UI(Function() p.MenuElem("cmd_TesztFejlesztes").Visible))
+        p.NincsHiba()
+    End Sub
+
 End Class
 
 ''' <summary>
