@@ -73,10 +73,6 @@ Public Class MostProgram
                 AddHandler Application.ThreadException, AddressOf SzalHiba
                 Dim h As New Control
                 Dim nAblakleiro = h.Handle    ' a BeginInvoke-hoz ablakleíró kell
-                ' Monón a WindowsFormsSynchronizationContext a Post-okat egy statikus, az első UI szálon
-                ' készült vezérlőn át küldi: újraindításkor az új UI szálé legyen (a program egy folyamatban
-                ' egy UI szálon fut, a teszt több egymás után indítottat futtat).
-                GetType(WindowsFormsSynchronizationContext).GetField("invoke_control", BindingFlags.NonPublic Or BindingFlags.Static)?.SetValue(Nothing, h)
                 Hivo = h
                 Foablak = most.My.MyProject.Forms.frm_Main
                 Application.Run(Foablak)

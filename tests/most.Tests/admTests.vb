@@ -125,8 +125,9 @@ Public Class admTests
                 p.UI(Sub() f.cmd_Megsem.PerformClick())
             End If
         Next
+        ' Az Igen után a mentés az üzenet bezárása után fut le.
+        p.Varj(Function() CInt(p.SqlErtek("SELECT MAX([id]) FROM pt_t_cegadatok")) > nElozo AndAlso p.UI(Function() CStr(pt.drPt_t_cegadatok("Email"))) = "iroda@pelda.example")
         Dim r = p.Sql("SELECT * FROM pt_t_cegadatok ORDER BY [id] DESC LIMIT 1").Rows(0)
-        Assert.True(CInt(r("id")) > nElozo)
         Assert.Equal("iroda@pelda.example", r("Email"))
         Assert.Equal("+36 1 234 5678", r("Telefon"))
         ' A logó a [Fájl mérete (bájt)] hosszon kerül vissza (GetFile2Database).
@@ -782,10 +783,23 @@ Public Class admTests
         p.Valasz("Képernyő megosztása", DialogResult.No)
         Assert.False(p.UI(Function() Application.OpenForms.OfType(Of frm_x_FajlLetoltesFolyamatJelzovel)().Any()))
         ' A gyártó letöltő kiszolgálója itt nem érhető el: a hibát jelzi, a letöltött fájlt nem indítja.
-        p.Menu("ImgyenesTávsegítToolStripMenuItem")
-        p.Valasz("Képernyő megosztása", DialogResult.Yes)
-        Assert.Contains("remote_support.exe", p.VartHiba("A szükséges fájl letöltése nem sikerült"))
-        p.Varj(Function() p.UI(Function() p.Foablak.Enabled AndAlso Not Application.OpenForms.OfType(Of frm_x_FajlLetoltesFolyamatJelzovel)().Any(Function(x) x.Visible)))
+        ' A letöltés végét a WebClient a UI szálra küldi (Post); Monón ez egy statikus, az első UI szálon
+        ' készült vezérlőn át megy, a tesztben újraindított program UI szála ezt nem kapná meg.
+        Dim fPost = GetType(WindowsFormsSynchronizationContext).GetField("invoke_control", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+        Dim oRegi = fPost.GetValue(Nothing)
+        p.UI(Sub()
+                 Dim c As New Control
+                 Dim h = c.Handle
+                 fPost.SetValue(Nothing, c)
+             End Sub)
+        Try
+            p.Menu("ImgyenesTávsegítToolStripMenuItem")
+            p.Valasz("Képernyő megosztása", DialogResult.Yes)
+            Assert.Contains("remote_support.exe", p.VartHiba("A szükséges fájl letöltése nem sikerült"))
+            p.Varj(Function() p.UI(Function() p.Foablak.Enabled AndAlso Not Application.OpenForms.OfType(Of frm_x_FajlLetoltesFolyamatJelzovel)().Any(Function(x) x.Visible)))
+        Finally
+            fPost.SetValue(Nothing, oRegi)
+        End Try
         p.NincsHiba()
     End Sub
 
