@@ -160,7 +160,8 @@ Partial Public Class frm_Main
     End Sub
 
     Private Sub tsl_PtLogo_Click(sender As Object, e As EventArgs) Handles tsl_PtLogo.Click
-        Process.Start("https://zaldavik.example")
+        ' Monón (6.8) a Process.Start webcímmel akkor sem nyit böngészőt, ha van xdg-open: Linuxon az nyitja meg.
+        If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", """" & "https://zaldavik.example" & """") Else Process.Start("https://zaldavik.example")
     End Sub
 
 
@@ -304,7 +305,8 @@ hiba:
         Next
         ' The words are rejoined with single spaces and escaped as one data string. For example,
         ' "áfa kulcs" becomes "%C3%A1fa%20kulcs".
-        Process.Start("https://most.zaldavik.example/docs/?search=" & Uri.EscapeDataString(megj))
+        ' Monón (6.8) a Process.Start webcímmel akkor sem nyit böngészőt, ha van xdg-open: Linuxon az nyitja meg.
+        If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", """" & "https://most.zaldavik.example/docs/?search=" & Uri.EscapeDataString(megj) & """") Else Process.Start("https://most.zaldavik.example/docs/?search=" & Uri.EscapeDataString(megj))
         ' Restores the placeholder after the search, so the next click selects it again.
         txt_fix_KeresesSugoban.Text = "Keresés a súgóban..." : txt_fix_KeresesSugoban.DeselectAll()
     End Sub

@@ -135,7 +135,8 @@ Partial Module pt
         End If
 
 
-        Process.Start(cLink)
+        ' Monón (6.8) a Process.Start webcímmel akkor sem nyit böngészőt, ha van xdg-open: Linuxon az nyitja meg.
+        If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", """" & cLink & """") Else Process.Start(cLink)
 
     End Sub
 

@@ -304,7 +304,7 @@ L0:
     Sub OnlineSugo(ByVal f_hivo As Form, Optional ByRef e As CancelEventArgs = Nothing, Optional ByVal cTitle As String = "")
         If cTitle = "" Then cTitle = f_hivo.Text
         If InStr(cTitle, "[") > 0 And InStr(cTitle, "]") > 0 Then
-            cTitle = Mid(cTitle, InStr(cTitle, "[") + 1, InStr(cTitle, "[") - 1)
+            cTitle = Mid(cTitle, InStr(cTitle, "[") + 1, InStr(cTitle, "]") - InStr(cTitle, "[") - 1)
         End If
         ' Only the trimmed text before the first "-" becomes the search term.
         If InStr(cTitle, "-") > 0 Then
@@ -313,7 +313,8 @@ L0:
         End If
 
         Dim cHelpInfo As String = "https://help.example/docs/?search=" & cTitle
-        System.Diagnostics.Process.Start(cHelpInfo)
+        ' Monón (6.8) a Process.Start webcímmel akkor sem nyit böngészőt, ha van xdg-open: Linuxon az nyitja meg.
+        If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", """" & cHelpInfo & """") Else Process.Start(cHelpInfo)
 
     End Sub
 

@@ -810,6 +810,45 @@ Public Class admTests
         p.NincsHiba()
     End Sub
 
+    ''' <summary>
+    ''' A böngésző helyett egy xdg-open parancs (Linuxon ez nyitja a webcímeket), amely a kapott címet
+    ''' egy fájlba írja; a fájl útvonalával tér vissza (üresen).
+    ''' </summary>
+    Private Shared Function Bongeszo() As String
+        Dim cMappa As String = Path.Combine(Path.GetTempPath(), "adm_bongeszo")
+        Dim cNaplo As String = Path.Combine(cMappa, "url.txt")
+        Directory.CreateDirectory(cMappa)
+        File.WriteAllText(Path.Combine(cMappa, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" >> '" & cNaplo & "'" & vbLf)
+        Process.Start("chmod", "+x " & Path.Combine(cMappa, "xdg-open")).WaitForExit()
+        If Not Environment.GetEnvironmentVariable("PATH").StartsWith(cMappa) Then Environment.SetEnvironmentVariable("PATH", cMappa & ":" & Environment.GetEnvironmentVariable("PATH"))
+        File.WriteAllText(cNaplo, "")
+        Return cNaplo
+    End Function
+
+    <Fact>
+    Public Sub J_ADM_20_25_Sugo_a_kereses_es_a_megrendeles_a_bongeszoben_nyilik()
+        Dim cNaplo As String = Bongeszo()
+        Dim Utolso = Function(n As Integer)
+                         p.Varj(Function() File.ReadAllLines(cNaplo).Length = n)
+                         Return File.ReadAllLines(cNaplo).Last()
+                     End Function
+        ' Súgó a főablakhoz: a keresőszó a cím [] közötti része.
+        p.Menu("SúgóToolStripMenuItem1")
+        Assert.Equal("https://help.example/docs/?search=MOST Asztal", Utolso(1))
+        ' Keresés a súgóban az eszköztárról (Enter).
+        Dim t = CType(p.MenuElem("txt_fix_KeresesSugoban"), ToolStripTextBox)
+        p.UI(Sub()
+                 t.Text = "áfa kulcs"
+                 GetType(ToolStripTextBox).GetMethod("OnKeyUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(t, {New KeyEventArgs(Keys.Enter)})
+             End Sub)
+        Assert.Equal("https://most.zaldavik.example/docs/?search=%C3%A1fa%20kulcs", Utolso(2))
+        Assert.Equal("Keresés a súgóban...", p.UI(Function() t.Text))
+        ' Megrendelés: bemutató üzemmódban aktiválókód nélkül.
+        p.Menu("MegrendelésFeladásaToolStripMenuItem")
+        Assert.Equal("https://vendor.example/?q=megrendeles", Utolso(3))
+        p.NincsHiba()
+    End Sub
+
 End Class
 
 ''' <summary>
