@@ -593,6 +593,11 @@ Public Class admTests
     Public Sub J_ADM_04_Eszamla_kiszolgalo_teszt_jelszo_es_minden_ugyfel_eszamlas()
         Dim f = Beallitasok()
         p.UI(Sub() f.TabControl1.SelectedTab = f.TabPage11)
+        ' A ZaltaVan hitelesítő szolgáltató választásával adható meg a kiszolgáló.
+        p.UI(Sub() f.set_sql_cmb_Eszamla_HitelesitoSzolgaltato.SelectedIndex = 0)
+        Assert.False(p.UI(Function() f.grp_ZaltaVan.Enabled))
+        p.UI(Sub() f.set_sql_cmb_Eszamla_HitelesitoSzolgaltato.SelectedIndex = 1)
+        Assert.True(p.UI(Function() f.grp_ZaltaVan.Enabled))
         ' Kiszolgáló teszt: cím nélkül nem indul, a helyi kiszolgálót eléri, a zárt portot nem.
         p.UI(Sub() f.set_sql_txt_Eszamla_KiszolgaloCime.Text = "")
         p.UI(Sub() MostProgram.Kattint(f.lnk_Eszamla_KiszolgaloTeszt))
@@ -633,6 +638,8 @@ Public Class admTests
         p.Indit(Sub() b.cmd_Rendben.PerformClick())
         Assert.Contains("Eszámla létrehozásának kezdeméyezése sikertelen!", p.VartHiba("Eszámla létrehozásának"))
         p.Varj(Function() p.UI(Function() f.Enabled AndAlso Not Application.OpenForms.OfType(Of frm_x_SzovegBeker)().Any(Function(x) x.Visible)))
+        ' Kiszolgáló felhasználó nélkül a Mégse kiléptetné a programot (kötelező beállítás): vissza a szolgáltató nélküli állapotba.
+        p.UI(Sub() f.set_sql_cmb_Eszamla_HitelesitoSzolgaltato.SelectedIndex = 0)
         p.UI(Sub() f.cmd_Megsem.PerformClick())
         p.NincsHiba()
     End Sub
