@@ -850,9 +850,10 @@ Public Class admTests
              End Sub)
         Assert.Equal("https://most.zaldavik.example/docs/?search=%C3%A1fa%20kulcs", Utolso(2))
         Assert.Equal("Keresés a súgóban...", p.UI(Function() t.Text))
-        ' Megrendelés: bemutató üzemmódban aktiválókód nélkül.
+        ' Megrendelés: bemutató üzemmódban aktiválókód nélkül, egyébként a cég aktiválókódjával.
         p.Menu("MegrendelésFeladásaToolStripMenuItem")
-        Assert.Equal("https://vendor.example/?q=megrendeles", Utolso(3))
+        Dim cUrl As String = Utolso(3)
+        Assert.Equal(p.UI(Function() If(CBool(pt.lDemo), "https://vendor.example/?q=megrendeles", "https://vendor.example/?q=megrendeles&aktivalokod=" & pt.RegRead_AB("Aktiválókód"))), cUrl)
         p.NincsHiba()
     End Sub
 
