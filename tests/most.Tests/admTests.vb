@@ -857,6 +857,52 @@ Public Class admTests
         p.NincsHiba()
     End Sub
 
+    <Fact>
+    Public Sub J_ADM_06_Webaruhaz_kapcsolat_tesztek_ShopRenter_es_egyeb_API()
+        Dim f = Beallitasok()
+        p.UI(Sub() f.TabControl1.SelectedTab = f.TabPage9)
+        ' Egyéb webáruház: bekapcsolva adható meg a cím és az API kulcs.
+        p.UI(Sub() f.set_sql_chk_WebaruhazEgyeb.Checked = True)
+        p.UI(Sub() f.set_sql_chk_WebaruhazEgyeb.Checked = False)
+        Assert.False(p.UI(Function() f.lnk_WebaruhazEgyebTeszt.Enabled OrElse f.set_sql_txt_WebaruhazEgyeb_URL.Enabled))
+        p.UI(Sub() f.set_sql_chk_WebaruhazEgyeb.Checked = True)
+        For Each cValasz In {"{""plant_attributes"":[]}", "nincs ilyen"}
+            Using web As New HttpFogado(cValasz)
+                p.UI(Sub()
+                         f.set_sql_txt_WebaruhazEgyeb_URL.Text = web.Url.TrimEnd("/"c)
+                         f.set_sql_txt_WebaruhazEgyeb_API.Text = "API-KULCS"
+                     End Sub)
+                If cValasz.Contains("plant_attributes") Then
+                    p.Indit(Sub() MostProgram.Kattint(f.lnk_WebaruhazEgyebTeszt))
+                    p.Valasz("A kapcsolat működik.", DialogResult.OK)
+                Else
+                    p.UI(Sub() MostProgram.Kattint(f.lnk_WebaruhazEgyebTeszt))
+                    Assert.Equal("A kapcsolat nem működik.", Hiba(f.ErrorProvider1, f.lnk_WebaruhazEgyebTeszt))
+                End If
+                Assert.Equal("GET /adatkozles/?api=API-KULCS&getattributes&overview&ver=zaldavik", web.Sor)
+            End Using
+        Next
+        p.UI(Sub() f.set_sql_chk_WebaruhazEgyeb.Checked = False)
+        ' ShopRenter: jelszó nélkül nem indul; a kiszolgáló válaszol.
+        p.UI(Sub()
+                 f.set_sql_txt_WebaruhazShopRenter_Felhasznalonev.Text = "srfelh"
+                 f.set_sql_txt_WebaruhazShopRenter_Jelszo.Text = ""
+             End Sub)
+        p.UI(Sub() MostProgram.Kattint(f.lnk_ShopRenterTeszt))
+        Assert.Equal("Kötelező adat hiányzik.", Hiba(f.ErrorProvider1, f.set_sql_txt_WebaruhazShopRenter_Jelszo))
+        Using web As New HttpFogado("{""items"":[]}")
+            p.UI(Sub()
+                     f.set_sql_txt_WebaruhazShopRenter_Jelszo.Text = "srjelszo"
+                     f.set_sql_txt_WebaruhazShopRenter_ApiUrl.Text = web.Url & "api"
+                 End Sub)
+            p.Indit(Sub() MostProgram.Kattint(f.lnk_ShopRenterTeszt))
+            p.Valasz("A ShopRenter bejelentkezési adatok rendben vannak.", DialogResult.OK)
+            Assert.Equal("GET /api/taxRates", web.Sor)
+        End Using
+        p.UI(Sub() f.cmd_Megsem.PerformClick())
+        p.NincsHiba()
+    End Sub
+
 End Class
 
 ''' <summary>
