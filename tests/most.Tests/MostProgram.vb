@@ -235,21 +235,21 @@ Public Class MostProgram
     End Sub
 
     ''' <summary>
-    ''' Megvárja a program várt hibajelzését (frm_x_HibaUz vagy el nem kapott kivétel), amelynek
-    ''' szövegében a részlet szerepel; kiveszi a hibák közül, és visszaadja a szövegét.
+    ''' Megvárja, hogy a program a részletet tartalmazó hibát jelezze (pl. egy elérhetetlen külső
+    ''' kiszolgáló miatt, ahogy a kód jelenti), majd a jelzett hibákat törli és visszaadja a szövegüket.
     ''' </summary>
     Public Function VartHiba(cReszlet As String, Optional nMasodperc As Integer = 60) As String
         Dim dVege As Date = Now.AddSeconds(nMasodperc)
         Do
             HibaAblakokFigyelese()
             SyncLock Hibak
-                Dim c As String = Hibak.FirstOrDefault(Function(x) x.Contains(cReszlet))
-                If c IsNot Nothing Then
-                    Hibak.Remove(c)
+                If Hibak.Any(Function(x) x.Contains(cReszlet)) Then
+                    Dim c As String = String.Join(vbCrLf, Hibak)
+                    Hibak.Clear()
                     Return c
                 End If
             End SyncLock
-            If Now > dVege Then Throw New TimeoutException("A várt hibajelzés nem jelent meg: " & cReszlet & HibakSzovege())
+            If Now > dVege Then Throw New TimeoutException("A várt hiba nem jelent meg: " & cReszlet & HibakSzovege())
             Thread.Sleep(100)
         Loop
     End Function
@@ -429,6 +429,42 @@ Public Class MostProgram
         Dim Mezo = Function(cNev As String) GetType(FileDialog).GetField(cNev, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(d)
         UI(Sub() CType(Mezo("fileNameComboBox"), ComboBox).Text = cUtvonal)
         Indit(Sub() CType(Mezo("openSaveButton"), Button).PerformClick())
+        Varj(Function() UI(Function() f.IsDisposed OrElse Not f.Visible))
+    End Sub
+
+    ''' <summary>
+    ''' Megvárja a színválasztó ablakot (ColorDialog; Mono: CommonDialog+DialogForm), kiválasztja a
+    ''' színt és megnyomja az OK-t; szin = Nothing esetén a Mégse gombot.
+    ''' </summary>
+    Public Sub SzinValasztas(szin As Drawing.Color?)
+        Dim f As Form = Nothing
+        Varj(Function()
+                 f = UI(Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().DeclaringType Is GetType(CommonDialog) AndAlso
+                                                                                               TypeOf x.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(x) Is ColorDialog))
+                 Return f IsNot Nothing
+             End Function)
+        Thread.Sleep(200)
+        Dim d = CType(f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), ColorDialog)
+        If szin.HasValue Then UI(Sub() d.Color = szin.Value)
+        Dim b = CType(GetType(ColorDialog).GetField(If(szin.HasValue, "okButton", "cancelButton"), BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(d), Button)
+        Indit(Sub() b.PerformClick())
+        Varj(Function() UI(Function() f.IsDisposed OrElse Not f.Visible))
+    End Sub
+
+    ''' <summary>
+    ''' Megvárja a szövegbekérő ablakot (InputBox; Mono: címke, szövegmező, OK/Cancel egy sima
+    ''' Form-on), amelynek kérdésében a részlet szerepel, beírja a szöveget és megnyomja az OK-t.
+    ''' </summary>
+    Public Sub Beiras(cReszlet As String, cSzoveg As String)
+        Dim f As Form = Nothing
+        Varj(Function()
+                 f = UI(Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso x.GetType() Is GetType(Form) AndAlso
+                                                                                               x.Controls.OfType(Of Label)().Any(Function(l) l.Text.Contains(cReszlet))))
+                 Return f IsNot Nothing
+             End Function)
+        Thread.Sleep(200)
+        UI(Sub() f.Controls.OfType(Of TextBox)().First().Text = cSzoveg)
+        Indit(Sub() f.Controls.OfType(Of Button)().First(Function(b) b.DialogResult = DialogResult.OK).PerformClick())
         Varj(Function() UI(Function() f.IsDisposed OrElse Not f.Visible))
     End Sub
 
