@@ -293,7 +293,7 @@ Partial Public Class frm_M_UjBizonylatRogzitese
             End If
 
             Dim dtPenznemLekeres As DataTable = SQL.Sql2DataTable("SELECT [id] FROM pt_t_penznemekesbankszamlak WHERE [Aktív]=TRUE AND [Alapértelmezett]=TRUE AND [Pénznem]='" & SqlT(dtPt_t_bizonylat_tombok.Rows(0)("Pénznem"), -1, -1) & "' LIMIT 1", False, Nothing)
-            If dtPenznemLekeres.Rows.Count = 1 Then cmb_Penznem.SelectedValue = Sval(dtPenznemLekeres.Rows(0)("id"))
+            If dtPenznemLekeres.Rows.Count = 1 Then cmb_Penznem.SelectedValue = CInt(Sval(dtPenznemLekeres.Rows(0)("id"))) ' Mono: a SelectedValue csak az oszlop típusával (Integer) egyező értéket talál meg.
             dtPenznemLekeres.Dispose()
 
             ' Called directly so its effects apply whether or not a default account changed the

@@ -138,7 +138,7 @@ errLabel:
       End If
       frm_Tetel.nKlonozott_pt_m_bizonylat_tetel_id = GridId(ugrd_Tetelek.DataGridView1)
     End If
-    Select Case ShowForm(frm_Tetel, frm_Tetel.ToolTip1, Me)
+    Select Case ShowForm(frm_Tetel, frm_Tetel.ToolTip1, Me, Nothing, True, True) ' modális: az OK eredményére vár
       Case Windows.Forms.DialogResult.OK
         'Az uj raktar azonositojat kesobb felhasznaljuk
         nElozoTetelhezHasznalt_pt_t_raktarak_id = frm_Tetel.cmb_Raktar.SelectedValue

@@ -1,0 +1,96 @@
+Imports most
+
+''' <summary>
+''' Bizonylatok (J-DOC-*): új bizonylat, bizonylat műveletek, bejövő számlák, vételi jegy; és a
+''' főprogram emlékeztetői (J-REM-06). A törzsadatokat (ügyfél, tétel) SQL hozza létre.
+''' </summary>
+<Collection("Most")>
+Public Class docTests
+
+    Private ReadOnly p As MostProgram
+
+    Public Sub New(program As MostProgram)
+        p = program
+    End Sub
+
+    ' Ügyfél és tétel a törzsben (ha még nincs): az id-jük.
+    Private Function Ugyfel(cNev As String) As Integer
+        Dim o = p.SqlErtek("SELECT [id] FROM pt_t_ugyfel WHERE [Számlázási név]=?", cNev)
+        If o IsNot Nothing Then Return CInt(o)
+        Return CInt(p.SqlErtek("INSERT INTO pt_t_ugyfel ([Ügyfélkód],[Számlázási név],[Adószám],[Adószám közösségi],[Számlázási település],[Számlázási irányítószám],[Számlázási ország],[Számlázási cím]," &
+            "[Postázási név],[Postázási település],[Postázási irányítószám],[Postázási ország],[Postázási cím],[Kapcsolattartó neve],[Telefon],[Fax],[Email],[Megjegyzés],[Ügyfél bankszámla száma],[Ügyfél bank neve],[Ügyfél bank SWIFT],[Ügyfél bank IBAN]) " &
+            "VALUES ('',?,'','','Budapest','1111','Magyarország','Fő utca 1.','','','','','','','','','','','','','','') RETURNING [id]", cNev))
+    End Function
+
+    Private Function Tetel(cNev As String, nNetto As Decimal) As Integer
+        Dim o = p.SqlErtek("SELECT [id] FROM pt_t_tetel WHERE [Megnevezés]=?", cNev)
+        If o IsNot Nothing Then Return CInt(o)
+        Return CInt(p.SqlErtek("INSERT INTO pt_t_tetel ([Megnevezés],[pt_t_mennyisegiegyseg_id],[ENG],[GER],[SLK],[ROM],[ITA],[Besorolási szám (VTSZ, SZJ, TESZOR)],[Cikkszám],[Eladási nettó egységár],[Eladási bruttó egységár],[pt_t_afakulcs_id],[Pénznem],[Szolgáltatás (nem vezet készletet)],[Szolgáltatás]) " &
+            "VALUES (?,(SELECT MIN([id]) FROM pt_t_mennyisegiegyseg),'','','','','','','',?,?,(SELECT [id] FROM pt_t_afakulcs WHERE [ÁFA kulcs]=27 ORDER BY [id] LIMIT 1),'HUF',TRUE,TRUE) RETURNING [id]", cNev, nNetto, Math.Round(nNetto * 1.27D, 2)))
+    End Function
+
+    ' Az ablak ErrorProvider-jeinek hibajelzései ("vezérlő: szöveg"), a UI szálon gyűjtve (Mono: a
+    ' jelzett vezérlők az ErrorProvider "controls" táblájában vannak).
+    Private Function Hibajelzesek(f As Form) As String
+        Return p.UI(Function()
+                        Dim l As New List(Of String)
+                        For Each fi In f.GetType().GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Where(Function(x) x.FieldType Is GetType(ErrorProvider))
+                            Dim ep = CType(fi.GetValue(f), ErrorProvider)
+                            If ep Is Nothing Then Continue For
+                            Dim h = CType(GetType(ErrorProvider).GetField("controls", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(ep), Collections.Hashtable)
+                            For Each c As Control In h.Keys
+                                If ep.GetError(c) <> "" Then l.Add(c.Name & ": " & ep.GetError(c))
+                            Next
+                        Next
+                        Return String.Join("; ", l)
+                    End Function)
+    End Function
+
+    ' Új bizonylat a főmenüből: tömbválasztó → szerkesztő (ügyfél, fizetési mód) → tétel adatlap
+    ' (tétel, mennyiség, OK) → Rögzítés és nyomtatás → Kész ablak. A rögzített fej azonosítója.
+    Private Function UjBizonylat(cMenu As String, cTomb As String, nUgyfel As Integer, nTetel As Integer, nMennyiseg As Decimal) As Integer
+        p.Menu(cMenu)
+        Dim t = p.Ablak(Of frm_M_UjBizonylatElottiTombvalaszto)()
+        p.Varj(Function() p.UI(Function() t.lst_Tombok.FindStringExact(cTomb) >= 0))
+        p.UI(Sub() t.lst_Tombok.SelectedIndex = t.lst_Tombok.FindStringExact(cTomb))
+        p.Indit(Sub() t.cmd_UjBizonylat.PerformClick())
+        Dim f = p.Ablak(Of frm_M_UjBizonylatRogzitese)()
+        p.UI(Sub() f.cmb_Ugyfel.SelectedValue = nUgyfel)
+        p.UI(Sub() f.cmb_FizetesiMod.SelectedIndex = f.cmb_FizetesiMod.FindStringExact("Utalás"))
+        p.Indit(Sub() f.cmd_Felvitel.PerformClick())
+        Dim ta = p.Ablak(Of frm_M_UjBizonylatRogzitese_TetelAdatlap)()
+        p.Varj(Function() p.UI(Function() Not ta.tmr_Load.Enabled))
+        p.UI(Sub() ta.Usrcmb_Tetel.SelectedValue = nTetel)
+        p.UI(Sub() ta.nud_Mennyiseg.Value = nMennyiseg)
+        p.Indit(Sub() ta.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() f.ugrd_Tetelek.DataGridView1.Rows.Count = 1))
+        Dim nFej As Integer = p.UI(Function() f.nPt_m_bizonylat_fej_id)
+        p.Indit(Sub() f.cmd_BizonylatNyomtatása.PerformClick())
+        Dim rn = p.Ablak(Of frm_M_UjBizonylatRogzitese_RogzitEsNyomtat)()
+        p.Indit(Sub() rn.cmd_Rendben.PerformClick())
+        Dim k = p.Ablak(Of frm_M_UjBizonylatRogzitese_RogzitEsNyomtat_Kesz)(120)
+        p.Indit(Sub() k.cmd_Bezar.PerformClick())
+        p.Varj(Function() p.UI(Function() Not Application.OpenForms.OfType(Of frm_M_UjBizonylatRogzitese)().Any(Function(x) x.Visible)))
+        Return nFej
+    End Function
+
+    <Fact>
+    Public Sub J_DOC_01_Uj_szamla_rogzites_es_nyomtatas()
+        Dim nUgyfel = Ugyfel("Teszt Vevő Kft.")
+        Dim nTetel = Tetel("Teszt szolgáltatás", 1000D)
+        Dim nFej = UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", nUgyfel, nTetel, 3)
+        Dim dt = p.Sql("SELECT [Bizonylat sorszám],[Bizonylat nettó érték],[Bizonylat bruttó érték],COALESCE([tmp],FALSE) AS [tmp],[pt_t_ugyfel_id] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej)
+        Assert.Equal(nUgyfel, CInt(dt.Rows(0)("pt_t_ugyfel_id")))
+        Assert.False(CBool(dt.Rows(0)("tmp")))
+        Assert.NotEqual("", CStr(dt.Rows(0)("Bizonylat sorszám")))
+        Assert.Equal(3000D, CDec(dt.Rows(0)("Bizonylat nettó érték")))
+        Assert.Equal(3810D, CDec(dt.Rows(0)("Bizonylat bruttó érték")))
+        Dim dtT = p.Sql("SELECT [Tétel megnevezés],[Mennyiség],[Tétel nettó egységár],[Mértékegység] FROM pt_m_bizonylat_tetel WHERE [pt_m_bizonylat_fej_id]=?", nFej)
+        Assert.Equal(1, dtT.Rows.Count)
+        Assert.Equal("Teszt szolgáltatás", CStr(dtT.Rows(0)("Tétel megnevezés")))
+        Assert.Equal(3D, CDec(dtT.Rows(0)("Mennyiség")))
+        Assert.Equal(1000D, CDec(dtT.Rows(0)("Tétel nettó egységár")))
+        p.NincsHiba()
+    End Sub
+
+End Class
