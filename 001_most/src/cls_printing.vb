@@ -604,6 +604,12 @@ L0:
     End Sub
 
     Private Sub PrintDocument1_PrintPage(sender As Object, e As PrintPageEventArgs)
+        ' Mono a nyomtatón a szöveget pontokban (1/72"), a vonalakat század hüvelykben helyezi el: egységesen
+        ' pont, 0,72-es nagyítással (század hüvelyk), különben a szövegek elcsúsznak és a lapról lelógnak.
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Not CType(sender, PrintDocument).PrintController.IsPreview Then
+            e.Graphics.PageUnit = GraphicsUnit.Point
+            e.Graphics.ScaleTransform(0.72F, 0.72F)
+        End If
 
         Dim lMargoMutatasa As Boolean = False
 
