@@ -25,8 +25,8 @@ Public Class docTests
     Private Function Tetel(cNev As String, nNetto As Decimal) As Integer
         Dim o = p.SqlErtek("SELECT [id] FROM pt_t_tetel WHERE [Megnevezés]=?", cNev)
         If o IsNot Nothing Then Return CInt(o)
-        Return CInt(p.SqlErtek("INSERT INTO pt_t_tetel ([Megnevezés],[pt_t_mennyisegiegyseg_id],[ENG],[GER],[SLK],[ROM],[ITA],[Besorolási szám (VTSZ, SZJ, TESZOR)],[Cikkszám],[Eladási nettó egységár],[Eladási bruttó egységár],[pt_t_afakulcs_id],[Pénznem],[Szolgáltatás (nem vezet készletet)],[Szolgáltatás]) " &
-            "VALUES (?,(SELECT MIN([id]) FROM pt_t_mennyisegiegyseg),'','','','','','','',?,?,(SELECT [id] FROM pt_t_afakulcs WHERE [ÁFA kulcs]=27 ORDER BY [id] LIMIT 1),'HUF',TRUE,TRUE) RETURNING [id]", cNev, nNetto, Math.Round(nNetto * 1.27D, 2)))
+        Return CInt(p.SqlErtek("INSERT INTO pt_t_tetel ([Megnevezés],[pt_t_mennyisegiegyseg_id],[ENG],[GER],[SLK],[ROM],[ITA],[Besorolási szám (VTSZ, SZJ, TESZOR)],[Cikkszám],[Eladási nettó egységár],[Eladási bruttó egységár],[Beszerzési nettó egységár],[pt_t_afakulcs_id],[Pénznem],[Szolgáltatás (nem vezet készletet)],[Szolgáltatás]) " &
+            "VALUES (?,(SELECT MIN([id]) FROM pt_t_mennyisegiegyseg),'','','','','','','',?,?,?,(SELECT [id] FROM pt_t_afakulcs WHERE [ÁFA kulcs]=27 ORDER BY [id] LIMIT 1),'HUF',TRUE,TRUE) RETURNING [id]", cNev, nNetto, Math.Round(nNetto * 1.27D, 2), Math.Round(nNetto * 0.6D, 2)))
     End Function
 
     ' Az ablak ErrorProvider-jeinek hibajelzései ("vezérlő: szöveg"), a UI szálon gyűjtve (Mono: a
@@ -46,14 +46,16 @@ Public Class docTests
                     End Function)
     End Function
 
-    ' Új bizonylat a főmenüből: tömbválasztó → szerkesztő (ügyfél, fizetési mód) → tétel adatlap
+    ' Új bizonylat a főmenüből (tömbválasztóval, ha cTomb meg van adva): tömbválasztó → szerkesztő (ügyfél, fizetési mód) → tétel adatlap
     ' (tétel, mennyiség, OK) → Rögzítés és nyomtatás → Kész ablak. A rögzített fej azonosítója.
     Private Function UjBizonylat(cMenu As String, cTomb As String, nUgyfel As Integer, nTetel As Integer, nMennyiseg As Decimal) As Integer
         p.Menu(cMenu)
-        Dim t = p.Ablak(Of frm_M_UjBizonylatElottiTombvalaszto)()
-        p.Varj(Function() p.UI(Function() t.lst_Tombok.FindStringExact(cTomb) >= 0))
-        p.UI(Sub() t.lst_Tombok.SelectedIndex = t.lst_Tombok.FindStringExact(cTomb))
-        p.Indit(Sub() t.cmd_UjBizonylat.PerformClick())
+        If cTomb IsNot Nothing Then ' több tömb közül választ; egy tömbnél a program nem kérdez
+            Dim t = p.Ablak(Of frm_M_UjBizonylatElottiTombvalaszto)()
+            p.Varj(Function() p.UI(Function() t.lst_Tombok.FindStringExact(cTomb) >= 0))
+            p.UI(Sub() t.lst_Tombok.SelectedIndex = t.lst_Tombok.FindStringExact(cTomb))
+            p.Indit(Sub() t.cmd_UjBizonylat.PerformClick())
+        End If
         Dim f = p.Ablak(Of frm_M_UjBizonylatRogzitese)()
         p.UI(Sub() f.cmb_Ugyfel.SelectedValue = nUgyfel)
         p.UI(Sub() f.cmb_FizetesiMod.SelectedIndex = f.cmb_FizetesiMod.FindStringExact("Utalás"))
@@ -90,6 +92,25 @@ Public Class docTests
         Assert.Equal("Teszt szolgáltatás", CStr(dtT.Rows(0)("Tétel megnevezés")))
         Assert.Equal(3D, CDec(dtT.Rows(0)("Mennyiség")))
         Assert.Equal(1000D, CDec(dtT.Rows(0)("Tétel nettó egységár")))
+        p.NincsHiba()
+    End Sub
+
+    ' A többi bizonylattípus ugyanazon a szerkesztőn át: a típus tömbje, az ügyfél, a tétel; a kimenő
+    ' rendelés a beszerzési árat veszi (600), a többi az eladásit (1000).
+    <Theory>
+    <InlineData("ÚjDíjbekérőKészítéseToolStripMenuItem", 1, 2540)>
+    <InlineData("ÚjSzállítólevélToolStripMenuItem", 2, 2540)>
+    <InlineData("ÚjÁrajánlatToolStripMenuItem", 4, 2540)>
+    <InlineData("ÚjBejövőRendelésToolStripMenuItem", 5, 2540)>
+    <InlineData("ÚjKimenőRendelésKészítéseToolStripMenuItem", 6, 1524)>
+    Public Sub J_DOC_02_06_Dijbekero_szallito_arajanlat_rendelesek(cMenu As String, nTipus As Integer, nBrutto As Integer)
+        Dim nUgyfel = Ugyfel("Teszt Partner " & nTipus)
+        Dim nTetel = Tetel("Teszt szolgáltatás", 1000D)
+        Dim nFej = UjBizonylat(cMenu, Nothing, nUgyfel, nTetel, 2)
+        Dim dt = p.Sql("SELECT f.[Bizonylat bruttó érték],COALESCE(f.[tmp],FALSE) AS [tmp],t.[pt_x_bizonylattipus_id] FROM pt_m_bizonylat_fej f JOIN pt_t_bizonylat_tombok t ON t.[id]=f.[pt_t_bizonylat_tombok_id] WHERE f.[id]=?", nFej)
+        Assert.Equal(nTipus, CInt(dt.Rows(0)("pt_x_bizonylattipus_id")))
+        Assert.False(CBool(dt.Rows(0)("tmp")))
+        Assert.Equal(CDec(nBrutto), CDec(dt.Rows(0)("Bizonylat bruttó érték")))
         p.NincsHiba()
     End Sub
 
