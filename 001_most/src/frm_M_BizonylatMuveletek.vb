@@ -14,7 +14,7 @@ Partial Public Class frm_M_BizonylatMuveletek
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    Friend WithEvents TételesListaExportálásaObnoVikToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TételesListaExportálásaObnoVikToolStripMenuItem As New System.Windows.Forms.ToolStripMenuItem ' a tervező nem hozza létre, a Shown mégis rejti
     Friend WithEvents EDIMűveletekToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents EDIFeladásMentéseHelyiFájlbaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents EDIFeladásIsmétléseTávoliFTPSzervereToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -114,4 +114,27 @@ Public Class docTests
         p.NincsHiba()
     End Sub
 
+    ' Egy usr_datagridview rácsának adott oszlopában látható értékek (a UI szálon olvasva).
+    Private Function RacsErtekek(g As usr_datagridview, cOszlop As String) As List(Of String)
+        Return p.UI(Function() g.DataGridView1.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow AndAlso g.DataGridView1.Columns.Contains(cOszlop)).Select(Function(r) CStr(If(r.Cells(cOszlop).Value, "").ToString())).ToList())
+    End Function
+
+    ' Számlák megtekintése: a Bizonylat műveletek a számla típusra szűrve nyílik; a rögzített számla
+    ' benne van, az árajánlat nincs.
+    <Fact>
+    Public Sub J_DOC_10_11_Szamlak_megtekintese_tipusra_szurve()
+        Dim nUgyfel = Ugyfel("Teszt Böngésző Kft.")
+        Dim nTetel = Tetel("Teszt szolgáltatás", 1000D)
+        Dim nSzamla = UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", nUgyfel, nTetel, 1)
+        Dim nAjanlat = UjBizonylat("ÚjÁrajánlatToolStripMenuItem", Nothing, nUgyfel, nTetel, 1)
+        Dim cSzamla = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nSzamla))
+        Dim cAjanlat = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nAjanlat))
+        p.Menu("SzámlákMegtekintéseToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
+        p.Varj(Function() RacsErtekek(f.UsrGrd_Bizonylatok, "Bizonylat sorszám").Contains(cSzamla))
+        Assert.DoesNotContain(cAjanlat, RacsErtekek(f.UsrGrd_Bizonylatok, "Bizonylat sorszám"))
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
 End Class
