@@ -137,4 +137,54 @@ Public Class docTests
         p.NincsHiba()
     End Sub
 
+    ' A Bizonylat műveletek rácsában a sorszámú sor kiválasztása (aktuális sor).
+    Private Sub RacsSorValaszt(g As usr_datagridview, cOszlop As String, cErtek As String)
+        p.Varj(Function() RacsErtekek(g, cOszlop).Contains(cErtek))
+        p.UI(Sub()
+                 Dim r = g.DataGridView1.Rows.Cast(Of DataGridViewRow)().First(Function(x) CStr(If(x.Cells(cOszlop).Value, "").ToString()) = cErtek)
+                 g.DataGridView1.ClearSelection()
+                 g.DataGridView1.CurrentCell = r.Cells(g.DataGridView1.Columns(cOszlop).Index)
+                 r.Selected = True
+             End Sub)
+    End Sub
+
+    ' A főprogram a rögzített számla fizetési határidejére emlékeztetőt ír (pt_emlekezteto).
+    <Fact>
+    Public Sub J_REM_06_Szamla_rogzitese_fizetesi_hatarido_emlekeztetot_ir()
+        Dim nFej = UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", Ugyfel("Teszt Emlékeztető Kft."), Tetel("Teszt szolgáltatás", 1000D), 1)
+        Dim dt = p.Sql("SELECT [Bizonylat sorszám],[Fizetési határidő] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej)
+        Dim e = p.Sql("SELECT [Figyelmeztetés időpontja],[Figyelmeztetés szövege],[pt_most_modulok_ID] FROM pt_emlekezteto WHERE [Egyéb hivatkozási szám]=?", dt.Rows(0)("Bizonylat sorszám"))
+        Assert.Equal(1, e.Rows.Count)
+        Assert.Equal(CDate(dt.Rows(0)("Fizetési határidő")).Date, CDate(e.Rows(0)("Figyelmeztetés időpontja")).Date)
+        Assert.Contains("1 270.00 HUF, Teszt Emlékeztető Kft.", CStr(e.Rows(0)("Figyelmeztetés szövege")))
+        p.NincsHiba()
+    End Sub
+
+    ' Számla kifizetése a Bizonylat műveletek Teljesítés gombjával: előbb részlet, majd a hátralék
+    ' (ezt ajánlja fel); a teljes kifizetés után az emlékeztető törlődik.
+    <Fact>
+    Public Sub J_DOC_12_Szamla_kifizetese_reszletben()
+        Dim nFej = UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", Ugyfel("Teszt Fizető Kft."), Tetel("Teszt szolgáltatás", 1000D), 2)
+        Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
+        p.Menu("SzámlákMegtekintéseToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
+        For Each nReszlet In {1000D, 0D}
+            RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszam)
+            p.Indit(Sub() f.cmd_Teljesites.PerformClick())
+            Dim k = p.Ablak(Of frm_M_BizonylatMuveletek_SzamlaKifizetese)()
+            If nReszlet > 0 Then
+                Assert.Equal(2540D, p.UI(Function() k.nud_Osszeg.Value))
+                p.UI(Sub() k.nud_Osszeg.Value = nReszlet)
+            Else
+                Assert.Equal(1540D, p.UI(Function() k.nud_Osszeg.Value))
+            End If
+            p.Indit(Sub() k.cmd_Rendben.PerformClick())
+            p.Varj(Function() p.UI(Function() k.IsDisposed OrElse Not k.Visible))
+        Next
+        Assert.Equal(2540D, CDec(p.SqlErtek("SELECT SUM([Kifizetett összeg]) FROM pt_m_bizonylat_kifizetett_osszegek WHERE [pt_m_bizonylat_fej_id]=?", nFej)))
+        Assert.Null(p.SqlErtek("SELECT [id] FROM pt_emlekezteto WHERE [Egyéb hivatkozási szám]=?", cSorszam))
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
 End Class
