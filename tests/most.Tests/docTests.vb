@@ -187,4 +187,38 @@ Public Class docTests
         p.NincsHiba()
     End Sub
 
+    ' Számla érvénytelenítése: megerősítés, érvénytelenítő (ellentétes előjelű) számla a tömbben,
+    ' mindkettő kifizetett; másodszor a program elutasítja.
+    <Fact>
+    Public Sub J_DOC_12_Szamla_ervenytelenitese()
+        Dim nFej = UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", Ugyfel("Teszt Storno Kft."), Tetel("Teszt szolgáltatás", 1000D), 1)
+        Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
+        p.Menu("SzámlákMegtekintéseToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
+        RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszam)
+        p.Indit(Sub() f.cmd_Ervenytelenit.PerformClick())
+        p.Valasz("SZÁMLA érvénytelenítésére készül", DialogResult.Yes)
+        Dim e = p.Ablak(Of frm_M_BizonylatMuveletek_SzamlaErvenytelenites)()
+        p.UI(Sub()
+                 e.chk_LegyenKifizetettAllapotu.Checked = True
+                 e.chk_NeNyomtasson.Checked = True
+             End Sub)
+        p.Indit(Sub() e.cmd_Rendben.PerformClick())
+        p.Valasz("A bizonylat érvénytelenítése megtörtént!", DialogResult.OK)
+        Dim dt = p.Sql("SELECT [Bizonylat bruttó érték],[Érvénytelen],(SELECT SUM([Kifizetett összeg]) FROM pt_m_bizonylat_kifizetett_osszegek k WHERE k.[pt_m_bizonylat_fej_id]=f.[id]) AS [Kifizetve] FROM pt_m_bizonylat_fej f WHERE [id]=? OR [Érvénytelenített számla pt_m_bizonylat_fej_id]=? ORDER BY [id]", nFej, nFej)
+        Assert.Equal(2, dt.Rows.Count)
+        Assert.True(CBool(dt.Rows(0)("Érvénytelen")))
+        Assert.Equal(1270D, CDec(dt.Rows(0)("Kifizetve")))
+        Assert.Equal(-1270D, CDec(dt.Rows(1)("Bizonylat bruttó érték")))
+        Assert.Equal(-1270D, CDec(dt.Rows(1)("Kifizetve")))
+        ' A lista az érvényteleneket csak kérésre mutatja.
+        p.Varj(Function() Not RacsErtekek(f.UsrGrd_Bizonylatok, "Bizonylat sorszám").Contains(cSorszam))
+        p.UI(Sub() f.chk_ErvenytelenitetteketIsMutassa.Checked = True)
+        RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszam)
+        p.Indit(Sub() f.cmd_Ervenytelenit.PerformClick())
+        p.Valasz("már érvénytelenítve van", DialogResult.OK)
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
 End Class
