@@ -221,4 +221,36 @@ Public Class docTests
         p.NincsHiba()
     End Sub
 
+    ' Bejövő számla rögzítése: szállító, sorszám, fizetési mód, 27%-os bruttó 12 700; a már
+    ' rögzített sorszámot ugyanattól a szállítótól a program elutasítja.
+    <Fact>
+    Public Sub J_DOC_22_Bejovo_szamla_rogzitese()
+        Dim nSzallito = Ugyfel("Teszt Szállító Kft.")
+        For Each lMasodszor In {False, True}
+            p.Menu("ÚjBejövőSzámlaRögzítéseToolStripMenuItem")
+            Dim f = p.Ablak(Of frm_B_BejoSzamlaRogzitese)()
+            p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
+            p.UI(Sub()
+                     f.Usrcmb_Ugyfel.SelectedValue = nSzallito
+                     f.txt_BejovoSzamlaSorszama.Text = "SZ-2026/17"
+                     f.cmb_FizetesiMod.SelectedIndex = f.cmb_FizetesiMod.FindStringExact("Utalás")
+                     f.cmb_AFAkulcs1.SelectedIndex = f.cmb_AFAkulcs1.FindStringExact("27%")
+                     f.nud_Brutto1.Value = 12700
+                 End Sub)
+            p.Indit(Sub() f.cmd_Rendben.PerformClick())
+            If lMasodszor Then
+                p.Varj(Function() Hibajelzesek(f).Contains("Már van ilyen sorszámmal bejövő számla"))
+                p.Indit(Sub() f.cmd_Megsem.PerformClick())
+            End If
+            p.Varj(Function() p.UI(Function() f.IsDisposed OrElse Not f.Visible))
+        Next
+        Dim dt = p.Sql("SELECT [Bizonylat nettó érték],[Bizonylat ÁFA érték],[Bizonylat bruttó érték],[Fizetési mód],[Ügyfél neve] FROM pt_bejovoszamla_fej WHERE [pt_t_ugyfel_id]=?", nSzallito)
+        Assert.Equal(1, dt.Rows.Count)
+        Assert.Equal(10000D, CDec(dt.Rows(0)("Bizonylat nettó érték")))
+        Assert.Equal(2700D, CDec(dt.Rows(0)("Bizonylat ÁFA érték")))
+        Assert.Equal(12700D, CDec(dt.Rows(0)("Bizonylat bruttó érték")))
+        Assert.Equal("Utalás", CStr(dt.Rows(0)("Fizetési mód")))
+        p.NincsHiba()
+    End Sub
+
 End Class
