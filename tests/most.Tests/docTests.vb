@@ -226,30 +226,54 @@ Public Class docTests
     <Fact>
     Public Sub J_DOC_22_Bejovo_szamla_rogzitese()
         Dim nSzallito = Ugyfel("Teszt Szállító Kft.")
-        For Each lMasodszor In {False, True}
-            p.Menu("ÚjBejövőSzámlaRögzítéseToolStripMenuItem")
-            Dim f = p.Ablak(Of frm_B_BejoSzamlaRogzitese)()
-            p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
-            p.UI(Sub()
-                     f.Usrcmb_Ugyfel.SelectedValue = nSzallito
-                     f.txt_BejovoSzamlaSorszama.Text = "SZ-2026/17"
-                     f.cmb_FizetesiMod.SelectedIndex = f.cmb_FizetesiMod.FindStringExact("Utalás")
-                     f.cmb_AFAkulcs1.SelectedIndex = f.cmb_AFAkulcs1.FindStringExact("27%")
-                     f.nud_Brutto1.Value = 12700
-                 End Sub)
-            p.Indit(Sub() f.cmd_Rendben.PerformClick())
-            If lMasodszor Then
-                p.Varj(Function() Hibajelzesek(f).Contains("Már van ilyen sorszámmal bejövő számla"))
-                p.Indit(Sub() f.cmd_Megsem.PerformClick())
-            End If
-            p.Varj(Function() p.UI(Function() f.IsDisposed OrElse Not f.Visible))
-        Next
+        BejovoSzamla(nSzallito, "SZ-2026/17", 12700)
+        BejovoSzamla(nSzallito, "SZ-2026/17", 12700, "Már van ilyen sorszámmal bejövő számla")
         Dim dt = p.Sql("SELECT [Bizonylat nettó érték],[Bizonylat ÁFA érték],[Bizonylat bruttó érték],[Fizetési mód],[Ügyfél neve] FROM pt_bejovoszamla_fej WHERE [pt_t_ugyfel_id]=?", nSzallito)
         Assert.Equal(1, dt.Rows.Count)
         Assert.Equal(10000D, CDec(dt.Rows(0)("Bizonylat nettó érték")))
         Assert.Equal(2700D, CDec(dt.Rows(0)("Bizonylat ÁFA érték")))
         Assert.Equal(12700D, CDec(dt.Rows(0)("Bizonylat bruttó érték")))
         Assert.Equal("Utalás", CStr(dt.Rows(0)("Fizetési mód")))
+        p.NincsHiba()
+    End Sub
+
+    ' Bejövő számla a Bejövő számlák > Új bejövő számla rögzítése ablakkal (27%, bruttó). cHiba: a
+    ' várt hibajelzés, ekkor a Mégsem zárja.
+    Private Sub BejovoSzamla(nSzallito As Integer, cSorszam As String, nBrutto As Decimal, Optional cHiba As String = Nothing)
+        p.Menu("ÚjBejövőSzámlaRögzítéseToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_B_BejoSzamlaRogzitese)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
+        p.UI(Sub()
+                 f.Usrcmb_Ugyfel.SelectedValue = nSzallito
+                 f.txt_BejovoSzamlaSorszama.Text = cSorszam
+                 f.cmb_FizetesiMod.SelectedIndex = f.cmb_FizetesiMod.FindStringExact("Utalás")
+                 f.cmb_AFAkulcs1.SelectedIndex = f.cmb_AFAkulcs1.FindStringExact("27%")
+                 f.nud_Brutto1.Value = nBrutto
+             End Sub)
+        p.Indit(Sub() f.cmd_Rendben.PerformClick())
+        If cHiba IsNot Nothing Then
+            p.Varj(Function() Hibajelzesek(f).Contains(cHiba))
+            p.Indit(Sub() f.cmd_Megsem.PerformClick())
+        End If
+        p.Varj(Function() p.UI(Function() f.IsDisposed OrElse Not f.Visible))
+    End Sub
+
+    ' Bejövő számlák kezelése: a rögzített számla a listában, Teljesítés → a hátralék kifizetése.
+    <Fact>
+    Public Sub J_DOC_25_Bejovo_szamlak_kezelese_kifizetes()
+        Dim nSzallito = Ugyfel("Teszt Beszállító Bt.")
+        BejovoSzamla(nSzallito, "B-77", 5080)
+        Dim nFej = CInt(p.SqlErtek("SELECT [id] FROM pt_bejovoszamla_fej WHERE [pt_t_ugyfel_id]=?", nSzallito))
+        p.Menu("BejövőSzámlákKezeléseToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_B_BejoSzamlaKezelese)()
+        RacsSorValaszt(f.Usr_datagridview1, "Bizonylat sorszám", "B-77")
+        p.Indit(Sub() f.cmd_Teljesites.PerformClick())
+        Dim k = p.Ablak(Of frm_M_BizonylatMuveletek_SzamlaKifizetese)()
+        Assert.Equal(5080D, p.UI(Function() k.nud_Osszeg.Value))
+        p.Indit(Sub() k.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() k.IsDisposed OrElse Not k.Visible))
+        Assert.Equal(5080D, CDec(p.SqlErtek("SELECT SUM([Kifizetett összeg]) FROM pt_bejovoszamla_kifizetett_osszegek WHERE [pt_bejovoszamla_fej_id]=?", nFej)))
+        p.UI(Sub() f.Close())
         p.NincsHiba()
     End Sub
 
