@@ -190,6 +190,7 @@ Partial Public Class cls_sql
         MezokHozzaadasa("pt_t_jarmu", "[Aktív] BOOLEAN DEFAULT TRUE")
         MezokHozzaadasa("pt_t_ugyfel_kapcsolattarto", "[Kapcsolattartó fax] VARCHAR(255) DEFAULT '',[Kapcsolattartó megjegyzés] TEXT DEFAULT ''")
         MezokHozzaadasa("pt_t_bizonylat_tombok", "[Tételtörzsben beállított megjegyzés átvétele bizonylatra] BOOLEAN DEFAULT FALSE")
+        Sql2Execute("ALTER TABLE pt_vetelijegy_fej ALTER COLUMN [Bizonylat sorszáma] SET DEFAULT 'TMP'") ' a rögzítés előtti vételi jegy sorszáma TMP (a felvitel nem adja meg)
 
         'Javított mezőtípusok: pt_x_reg.[Érték] hosszú értékeket is tárol (email szövegek, Base64 képek), a munkabeosztás időpontjai óra:perc szövegek
         Dim lNezetekKellenek As Boolean = MezoTipusModositasa("pt_x_reg", "Érték", "TEXT", "text")

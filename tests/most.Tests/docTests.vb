@@ -277,4 +277,49 @@ Public Class docTests
         p.NincsHiba()
     End Sub
 
+    ' Vételi jegy magánszemélytől: tömb (SQL), az eladó igazolványszám nélkül hibát kap, utána két
+    ' tétel a beszerzési áron (60), 5% levonással; a rögzítés sorszámot ad, a házipénztárból fizet és
+    ' raktárra vételez.
+    <Fact>
+    Public Sub J_DOC_28_Uj_veteli_jegy()
+        If p.SqlErtek("SELECT [id] FROM pt_t_vetelijegy_tomb") Is Nothing Then
+            p.Sql("INSERT INTO pt_t_vetelijegy_tomb ([Aktív],[Első bizonylat sorszáma],[Sorszám előtag],[Sorszám utótag],[Tömb elnevezése],[1-levonás jogcíme],[1-levonás százaléka],[Alapértelmezett pt_t_fizetesimod_id],[Pénznem],[Bizonylatzáró szöveg]) " &
+                  "VALUES (TRUE,1,'VJ','','Felvásárlás','Költség',5,(SELECT [id] FROM pt_t_fizetesimod WHERE [Fizetési mód]='Készpénz'),'HUF','')")
+        End If
+        ' A házipénztár használatát a pénztár engedélyei adják (a pénztár törzsében állítható).
+        p.Sql("INSERT INTO pt_t_hazipenztar_alapadatok_engedelyek ([pt_t_hazipenztar_alapadatok_id],[pt_t_felhasznalo_id]) SELECT h.[id],u.[id] FROM pt_t_hazipenztar_alapadatok h,pt_t_felhasznalo u WHERE h.[Pénznem]='HUF' AND u.[Bejelentkező név]=? AND NOT EXISTS (SELECT 1 FROM pt_t_hazipenztar_alapadatok_engedelyek)", MostProgram.Felhasznalo)
+        Dim nElado = Ugyfel("Teszt Magánszemély")
+        p.Sql("UPDATE pt_t_ugyfel SET [Személyi igazolvány száma]='' WHERE [id]=?", nElado)
+        Dim nTetel = CInt(p.SqlErtek("UPDATE pt_t_tetel SET [Szolgáltatás]=FALSE,[Szolgáltatás (nem vezet készletet)]=FALSE WHERE [id]=? RETURNING [id]", Tetel("Teszt fémhulladék", 100D)))
+        p.Menu("ÚjVételiJegyRögzítéseToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_VJ_UjVeteliJegyRogzitese)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
+        p.UI(Sub() f.UsrCmb_Ugyfel.SelectedValue = nElado)
+        p.Indit(Sub() f.cmd_Felvitel.PerformClick())
+        p.Varj(Function() Hibajelzesek(f).Contains("személyi igazolvány számának"))
+        p.Sql("UPDATE pt_t_ugyfel SET [Személyi igazolvány száma]='123456AB' WHERE [id]=?", nElado)
+        For Each nMennyiseg In {10D, 30D}
+            p.Indit(Sub() f.cmd_Felvitel.PerformClick())
+            Dim t = p.Ablak(Of frm_VJ_UjVeteliJegyRogzitese_TetelAdatlap)()
+            p.UI(Sub()
+                     t.usrcmb_Tetel.SelectedValue = nTetel
+                     t.nud_Mennyiseg.Value = nMennyiseg
+                 End Sub)
+            p.Indit(Sub() t.cmd_Rendben.PerformClick())
+            p.Varj(Function() p.UI(Function() t.IsDisposed OrElse Not t.Visible))
+        Next
+        p.Varj(Function() p.UI(Function() f.Usr_datagridview1.DataGridView1.Rows.Count = 3))
+        p.Indit(Sub() f.cmd_Rogzit.PerformClick())
+        Dim r = p.Ablak(Of frm_VJ_UjVeteliJegyRogzitese_Rogzit)()
+        Assert.True(p.UI(Function() r.chk_KifizetesPenztarbol.Checked AndAlso r.chk_BevetelezesRaktarra.Checked))
+        p.Indit(Sub() r.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() f.IsDisposed OrElse Not f.Visible), 60)
+        Dim dt = p.Sql("SELECT [Bizonylat sorszáma],(SELECT SUM([Mennyiség]*[Nettó egységár]) FROM pt_vetelijegy_tetel t WHERE t.[pt_vetelijegy_fej_id]=f.[id]) AS [Érték] FROM pt_vetelijegy_fej f WHERE [pt_t_ugyfel_id]=?", nElado)
+        Assert.Equal("VJ00000001", CStr(dt.Rows(0)("Bizonylat sorszáma")))
+        Assert.Equal(2280D, CDec(dt.Rows(0)("Érték")))
+        Assert.Equal(40D, CDec(p.SqlErtek("SELECT SUM([Mennyiség]) FROM pt_raktar_keszlet WHERE [pt_t_tetel_id]=?", nTetel)))
+        Assert.Equal(-2280D, CDec(p.SqlErtek("SELECT SUM(t.[Összeg]*f.[Irány]) FROM pt_penztarbizonylat_tetel t JOIN pt_penztarbizonylat_fejlec f ON f.[id]=t.[pt_penztarbizonylat_fejlec_id] WHERE f.[Be/Ki fizető neve]=?", "Teszt Magánszemély")))
+        p.NincsHiba()
+    End Sub
+
 End Class
