@@ -281,7 +281,7 @@ Public Class docTests
     ' tétel a beszerzési áron (60), 5% levonással; a rögzítés sorszámot ad, a házipénztárból fizet és
     ' raktárra vételez.
     <Fact>
-    Public Sub J_DOC_28_Uj_veteli_jegy()
+    Public Sub J_DOC_28_29_Uj_veteli_jegy_es_megtekintese()
         If p.SqlErtek("SELECT [id] FROM pt_t_vetelijegy_tomb") Is Nothing Then
             p.Sql("INSERT INTO pt_t_vetelijegy_tomb ([Aktív],[Első bizonylat sorszáma],[Sorszám előtag],[Sorszám utótag],[Tömb elnevezése],[1-levonás jogcíme],[1-levonás százaléka],[Alapértelmezett pt_t_fizetesimod_id],[Pénznem],[Bizonylatzáró szöveg]) " &
                   "VALUES (TRUE,1,'VJ','','Felvásárlás','Költség',5,(SELECT [id] FROM pt_t_fizetesimod WHERE [Fizetési mód]='Készpénz'),'HUF','')")
@@ -319,6 +319,11 @@ Public Class docTests
         Assert.Equal(2280D, CDec(dt.Rows(0)("Érték")))
         Assert.Equal(40D, CDec(p.SqlErtek("SELECT SUM([Mennyiség]) FROM pt_raktar_keszlet WHERE [pt_t_tetel_id]=?", nTetel)))
         Assert.Equal(-2280D, CDec(p.SqlErtek("SELECT SUM(t.[Összeg]*f.[Irány]) FROM pt_penztarbizonylat_tetel t JOIN pt_penztarbizonylat_fejlec f ON f.[id]=t.[pt_penztarbizonylat_fejlec_id] WHERE f.[Be/Ki fizető neve]=?", "Teszt Magánszemély")))
+        ' J-DOC-29: a rögzített vételi jegy a böngészőben.
+        p.Menu("VételiJegyekMegtekintéseToolStripMenuItem")
+        Dim b = p.Ablak(Of frm_VJ_VeteliJegyBongeszese)()
+        p.Varj(Function() RacsErtekek(b.UsrGrd_VeteliJegyek, "Bizonylat sorszáma").Contains("VJ00000001"))
+        p.UI(Sub() b.Close())
         p.NincsHiba()
     End Sub
 
