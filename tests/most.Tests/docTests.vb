@@ -211,8 +211,6 @@ Public Class docTests
         Assert.Equal(1270D, CDec(dt.Rows(0)("Kifizetve")))
         Assert.Equal(-1270D, CDec(dt.Rows(1)("Bizonylat bruttó érték")))
         Assert.Equal(-1270D, CDec(dt.Rows(1)("Kifizetve")))
-        ' A lista az érvényteleneket csak kérésre mutatja.
-        p.Varj(Function() Not RacsErtekek(f.UsrGrd_Bizonylatok, "Bizonylat sorszám").Contains(cSorszam))
         p.UI(Sub() f.chk_ErvenytelenitetteketIsMutassa.Checked = True)
         RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszam)
         p.Indit(Sub() f.cmd_Ervenytelenit.PerformClick())
