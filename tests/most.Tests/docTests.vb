@@ -325,4 +325,33 @@ Public Class docTests
         p.NincsHiba()
     End Sub
 
+    ' A VB InputBox ablaka (Mono: egyszerű Form): a szöveg beírása és OK.
+    Private Sub InputBoxValasz(cSzoveg As String)
+        Dim f As Form = Nothing
+        p.Varj(Function()
+                   f = p.UI(Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso x.GetType() Is GetType(Form)))
+                   Return f IsNot Nothing
+               End Function)
+        Dim Vezerlok As Func(Of Control, IEnumerable(Of Control)) = Function(c) c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(Vezerlok(x)))
+        p.UI(Sub() Vezerlok(f).OfType(Of TextBox)().First().Text = cSzoveg)
+        p.Indit(Sub() Vezerlok(f).OfType(Of Button)().First(Function(b) b.DialogResult = DialogResult.OK OrElse b Is f.AcceptButton).PerformClick())
+        p.Varj(Function() p.UI(Function() f.IsDisposed OrElse Not f.Visible))
+    End Sub
+
+    ' Gyors bizonylatkereső: a sorszám vége egyértelmű → nyomtatási kép; ismeretlen → üzenet.
+    <Fact>
+    Public Sub J_DOC_19_Gyors_bizonylatkereso()
+        Dim nFej = UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", Ugyfel("Teszt Kereső Kft."), Tetel("Teszt szolgáltatás", 1000D), 1)
+        Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
+        p.Menu("GyorsBizonylatKeresőToolStripMenuItem")
+        InputBoxValasz(cSorszam)
+        Dim n = p.Ablak(Of PrintPreviewDialog)(60)
+        Assert.Contains(cSorszam, p.UI(Function() n.Text & "|" & n.PrintPreviewControl.Document.DocumentName))
+        p.UI(Sub() n.Close())
+        p.Menu("GyorsBizonylatKeresőToolStripMenuItem")
+        InputBoxValasz("NINCS-ILYEN-99")
+        p.Valasz("Nem található bizonylat a megadott sorszámmal", DialogResult.OK)
+        p.NincsHiba()
+    End Sub
+
 End Class
