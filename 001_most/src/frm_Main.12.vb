@@ -270,7 +270,8 @@ Partial Public Class frm_Main
     ''' műveletek "Lejárt kifizetetlenek" linkje).
     ''' </summary>
     Private Sub BefizetetlenKimenőSzámlákToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BefizetetlenKimenőSzámlákToolStripMenuItem.Click
-        BizonylatMuveletekTipussal(sender, pt.Biztip.Szamla, Sub(f)
+        ' A jogosultságot a főmenü Számlák megtekintése pontja adja (az értesítés nincs a főmenüben).
+        BizonylatMuveletekTipussal(SzámlákMegtekintéseToolStripMenuItem, pt.Biztip.Szamla, Sub(f)
                                                                  f.lLoaded = False
                                                                  f.Usr_DatumTolIg1.dtp_UsrTol.Value = DateAdd(DateInterval.Month, -6, Now)
                                                                  f.Usr_DatumTolIg1.dtp_UsrIg.Value = DateAdd(DateInterval.Day, -1, Now)
@@ -385,7 +386,7 @@ Partial Public Class frm_Main
                                 f.lLoaded = True
                                 f.FillGrid()
                             End Sub
-        pt.ShowForm(f, f.ToolTip1, Me, sender, False, True)
+        pt.ShowForm(f, f.ToolTip1, Me, BejövőSzámlákKezeléseToolStripMenuItem, False, True) ' a jogosultságot a főmenü pontja adja
     End Sub
 
     Private Sub ÚjVételiJegyRögzítéseToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ÚjVételiJegyRögzítéseToolStripMenuItem.Click

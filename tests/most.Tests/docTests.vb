@@ -354,4 +354,32 @@ Public Class docTests
         p.NincsHiba()
     End Sub
 
+    ' Értesítések: a lejárt, ki nem fizetett kimenő és bejövő számla darabszáma a listában; a
+    ' menüpontjuk a lejártakra szűrt Bizonylat műveleteket / Bejövő számlák kezelését nyitja.
+    <Fact>
+    Public Sub J_DOC_26_27_Ertesitesek_lejart_kifizetetlen_szamlakrol()
+        Dim nUgyfel = Ugyfel("Teszt Késlekedő Kft.")
+        Dim nFej = UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", nUgyfel, Tetel("Teszt szolgáltatás", 1000D), 1)
+        BejovoSzamla(nUgyfel, "LEJART-1", 1270)
+        ' Eltelt az idő: mindkét számla fizetési határideje lejárt.
+        Dim cSorszam = CStr(p.SqlErtek("UPDATE pt_m_bizonylat_fej SET [Fizetési határidő]=CURRENT_DATE-10 WHERE [id]=? RETURNING [Bizonylat sorszám]", nFej))
+        p.Sql("UPDATE pt_bejovoszamla_fej SET [Fizetési határidő]=CURRENT_DATE-10 WHERE [pt_t_ugyfel_id]=? RETURNING [id]", nUgyfel)
+        Dim nKimeno = CInt(p.SqlErtek("SELECT COUNT(DISTINCT [pt_m_bizonylat_fej_id]) FROM pt_v_m_bizonylat_tetel WHERE [pt_x_bizonylattipus_id]=3 AND [tmp]=FALSE AND [Érvénytelen]=FALSE AND ABS([Hátralék])>=1 AND [Fizetési határidő]<CURRENT_DATE"))
+        p.UI(Sub() p.Foablak.cmd_Ertesitesek.PerformButtonClick())
+        Assert.EndsWith("(" & nKimeno & ")", p.UI(Function() p.Foablak.BefizetetlenKimenőSzámlákToolStripMenuItem.Text))
+        p.Menu("BefizetetlenKimenőSzámlákToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
+        p.Varj(Function() RacsErtekek(f.UsrGrd_Bizonylatok, "Bizonylat sorszám").Contains(cSorszam))
+        p.UI(Sub() f.Close())
+        p.UI(Sub() p.Foablak.cmd_Ertesitesek.PerformButtonClick())
+        p.Menu("KifizetetlenBejövőSzámlákToolStripMenuItem")
+        Dim b = p.Ablak(Of frm_B_BejoSzamlaKezelese)()
+        p.Varj(Function() RacsErtekek(b.Usr_datagridview1, "Bizonylat sorszám").Contains("LEJART-1"))
+        p.UI(Sub()
+                 b.Close()
+                 p.Foablak.cmd_Ertesitesek.HideDropDown()
+             End Sub)
+        p.NincsHiba()
+    End Sub
+
 End Class
