@@ -200,7 +200,10 @@ Partial Module pt
 
     Public Sub FajltTartalmazoMappaNyitasa(cFileName As String)
         If IO.File.Exists(cFileName) Then
-            Process.Start("explorer.exe", "/select," & cFileName)
+            Try ' Windows Intéző nélkül (Mono) a mappa nem nyílik meg; a fájl már elkészült.
+                Process.Start("explorer.exe", "/select," & cFileName)
+            Catch ex As Exception
+            End Try
         Else
             Call HibaUz(pt_dic.x("A fájl nem létezik:") & vbCrLf & cFileName, Nothing, False, False, False, "")
         End If

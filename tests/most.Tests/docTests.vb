@@ -382,4 +382,26 @@ Public Class docTests
         p.NincsHiba()
     End Sub
 
+    ' Bizonylat mentése XML fájlba (alap NAV számla formátum) a Bizonylat műveletekből.
+    <Fact>
+    Public Sub J_DOC_15_Szamla_XML_fajlba()
+        Dim nFej = UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", Ugyfel("Teszt XML Kft."), Tetel("Teszt szolgáltatás", 1000D), 4)
+        Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
+        Dim cFajl = IO.Path.Combine(IO.Path.GetTempPath(), "doc_szamla_" & nFej & ".xml")
+        IO.File.Delete(cFajl)
+        p.Menu("SzámlákMegtekintéseToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
+        RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszam)
+        p.Indit(Sub() f.AlapértelmezettNAVSzámlaToolStripMenuItem.PerformClick())
+        p.FajlValasztas(cFajl)
+        p.Varj(Function() IO.File.Exists(cFajl))
+        Dim x = XDocument.Load(cFajl).ToString()
+        Assert.Contains(cSorszam, x)
+        Assert.Contains("Teszt XML Kft.", x)
+        Assert.Contains("<bruttoarossz>5080.00</bruttoarossz>", x)
+        IO.File.Delete(cFajl)
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
 End Class
