@@ -384,7 +384,10 @@ Public Class MostProgram
 
     ' Az üzenetablak gombja (OK, Yes, No, Cancel…) a UI szálon.
     Private Shared Sub GombNyomas(f As Form, gomb As DialogResult)
-        f.Controls.OfType(Of Button)().First(Function(b) b.DialogResult = gomb OrElse b.Text.Replace("&", "") = gomb.ToString()).PerformClick()
+        ' A felirat dönt előbb: Monón a YesNoCancel üzenet "No" gombjának DialogResult-ja is Cancel.
+        Dim g = f.Controls.OfType(Of Button)()
+        Dim gb = If(g.FirstOrDefault(Function(b) b.Text.Replace("&", "") = gomb.ToString()), g.First(Function(b) b.DialogResult = gomb))
+        gb.PerformClick()
     End Sub
 
     ''' <summary>

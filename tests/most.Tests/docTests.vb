@@ -404,4 +404,45 @@ Public Class docTests
         p.NincsHiba()
     End Sub
 
+    ' Rögzítetlen bizonylat bezárása: Mégse → nyitva marad; Nem → megkezdettként megmarad és a
+    ' tömbválasztóból folytatható; Igen → eldobja.
+    <Fact>
+    Public Sub J_DOC_08_Megkezdett_bizonylat_bezarasa()
+        Dim nUgyfel = Ugyfel("Teszt Félbehagyott Kft.")
+        Dim nTetel = Tetel("Teszt szolgáltatás", 1000D)
+        p.Menu("ÚjDíjbekérőKészítéseToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_M_UjBizonylatRogzitese)()
+        p.UI(Sub() f.cmb_Ugyfel.SelectedValue = nUgyfel)
+        p.UI(Sub() f.cmb_FizetesiMod.SelectedIndex = f.cmb_FizetesiMod.FindStringExact("Utalás"))
+        p.Indit(Sub() f.cmd_Felvitel.PerformClick())
+        Dim ta = p.Ablak(Of frm_M_UjBizonylatRogzitese_TetelAdatlap)()
+        p.Varj(Function() p.UI(Function() Not ta.tmr_Load.Enabled))
+        p.UI(Sub() ta.Usrcmb_Tetel.SelectedValue = nTetel)
+        p.Indit(Sub() ta.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() f.ugrd_Tetelek.DataGridView1.Rows.Count = 1))
+        Dim nFej As Integer = p.UI(Function() f.nPt_m_bizonylat_fej_id)
+        p.Indit(Sub() f.Close())
+        p.Valasz("Eldobja a megkezdett bizonylatot?", DialogResult.Cancel)
+        Assert.True(p.UI(Function() f.Visible))
+        p.Indit(Sub() f.Close())
+        p.Valasz("Eldobja a megkezdett bizonylatot?", DialogResult.No)
+        p.Varj(Function() p.UI(Function() f.IsDisposed OrElse Not f.Visible))
+        Assert.True(CBool(p.SqlErtek("SELECT [tmp] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej)))
+        ' Folytatás a tömbválasztóból, majd eldobás.
+        p.Menu("ÚjDíjbekérőKészítéseToolStripMenuItem")
+        Dim t = p.Ablak(Of frm_M_UjBizonylatElottiTombvalaszto)()
+        p.Varj(Function() p.UI(Function() Not t.tmr_Load.Enabled AndAlso t.lst_Tombok.Items.Count = 1))
+        p.UI(Sub() t.lst_Tombok.SelectedIndex = 0)
+        p.Varj(Function() p.UI(Function() t.Usr_datagridview1.DataGridView1.Rows.Count = 1))
+        p.Indit(Sub() t.cmd_Folytatas.PerformClick())
+        Dim f2 = p.Ablak(Of frm_M_UjBizonylatRogzitese)()
+        Assert.Equal(nFej, p.UI(Function() f2.nPt_m_bizonylat_fej_id))
+        p.Varj(Function() p.UI(Function() f2.ugrd_Tetelek.DataGridView1.Rows.Count = 1))
+        p.Indit(Sub() f2.Close())
+        p.Valasz("Eldobja a megkezdett bizonylatot?", DialogResult.Yes)
+        p.Varj(Function() p.UI(Function() f2.IsDisposed OrElse Not f2.Visible))
+        Assert.Null(p.SqlErtek("SELECT [id] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
+        p.NincsHiba()
+    End Sub
+
 End Class
