@@ -445,4 +445,32 @@ Public Class docTests
         p.NincsHiba()
     End Sub
 
+    ' Árajánlat módosítása a Bizonylat műveletekből: új tétel a meglévő árajánlaton, az értéke nő.
+    <Fact>
+    Public Sub J_DOC_13_Arajanlat_modositasa()
+        Dim nTetel = Tetel("Teszt szolgáltatás", 1000D)
+        Dim nFej = UjBizonylat("ÚjÁrajánlatToolStripMenuItem", Nothing, Ugyfel("Teszt Módosító Kft."), nTetel, 2)
+        Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
+        p.Menu("ÁrajánlatokMegtekintéseToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
+        RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszam)
+        p.Indit(Sub() f.BizonylatMódosításaToolStripMenuItem.PerformClick())
+        Dim m = p.Ablak(Of frm_M_UjBizonylatRogzitese)()
+        Assert.Equal(nFej, p.UI(Function() m.nPt_m_bizonylat_fej_id))
+        p.Varj(Function() p.UI(Function() m.ugrd_Tetelek.DataGridView1.Rows.Count = 1))
+        p.Indit(Sub() m.cmd_Felvitel.PerformClick())
+        Dim ta = p.Ablak(Of frm_M_UjBizonylatRogzitese_TetelAdatlap)()
+        p.Varj(Function() p.UI(Function() Not ta.tmr_Load.Enabled))
+        p.UI(Sub() ta.Usrcmb_Tetel.SelectedValue = nTetel)
+        p.Indit(Sub() ta.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() m.ugrd_Tetelek.DataGridView1.Rows.Count = 2))
+        p.Indit(Sub() m.cmd_Megsem.PerformClick())
+        p.Varj(Function() p.UI(Function() m.IsDisposed OrElse Not m.Visible))
+        Assert.Equal(2L, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_m_bizonylat_tetel WHERE [pt_m_bizonylat_fej_id]=?", nFej)))
+        Assert.Equal(3810D, CDec(p.SqlErtek("SELECT [Bizonylat bruttó érték] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej)))
+        Assert.Equal(cSorszam, CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej)))
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
 End Class
