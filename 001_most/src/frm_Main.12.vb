@@ -304,7 +304,8 @@ Partial Public Class frm_Main
     End Sub
 
     Private Sub ÁrfolyamLekérdezésToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ÁrfolyamLekérdezésToolStripMenuItem.Click
-        pt.ArfolyamLekerdezese("EUR", Today, True)
+        Dim dDatum As Date = Today ' ByRef paraméter: a Today-be visszaírva a rendszerdátumot állítaná
+        pt.ArfolyamLekerdezese("EUR", dDatum, True)
     End Sub
 
     ''' <summary>

@@ -473,4 +473,38 @@ Public Class docTests
         p.NincsHiba()
     End Sub
 
+    ' A program várt hibajelzése (frm_x_HibaUz, a fixture bezárja): megvárja és kiveszi a hibák közül.
+    Private Function ElvartHiba(cReszlet As String) As String
+        Try
+            p.Varj(Function() False, 120)
+        Catch ex As InvalidOperationException When ex.Message.Contains(cReszlet)
+            SyncLock p.Hibak
+                p.Hibak.RemoveAll(Function(c) c.Contains(cReszlet))
+            End SyncLock
+            Return ex.Message
+        End Try
+        Return Nothing
+    End Function
+
+    ' Árfolyam lekérdezés: a bank (MNB) itt nem érhető el, a program ezt jelzi; a kézzel megadott
+    ' árfolyamot (előbb nullát, amit elutasít) rögzíti a mai napra.
+    <Fact>
+    Public Sub J_DOC_33_Arfolyam_kezi_rogzitese_ha_a_bank_nem_erheto_el()
+        p.Menu("ÁrfolyamLekérdezésToolStripMenuItem")
+        Assert.Contains("Árfolyam lekérdezés nem sikerült", ElvartHiba("Árfolyam lekérdezés nem sikerült"))
+        Dim f = p.Ablak(Of frm_X_ArfolyamLekerdezo)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled AndAlso Not f.lbl_Dolgozom.Visible))
+        p.UI(Sub()
+                 f.cmb_Penznem.SelectedIndex = f.cmb_Penznem.FindStringExact("EUR")
+                 f.nud_Arfolyam.Value = 0
+             End Sub)
+        p.Indit(Sub() f.cmd_Rendben.PerformClick())
+        p.Varj(Function() Hibajelzesek(f).Contains("Nulla értékkel nem lehet árfolyamot megadni!"))
+        p.UI(Sub() f.nud_Arfolyam.Value = 401.5D)
+        p.Indit(Sub() f.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() f.IsDisposed OrElse Not f.Visible))
+        Assert.Equal(401.5D, CDec(p.SqlErtek("SELECT [Árfolyam] FROM pt_arfolyam WHERE [Pénznem]='EUR' AND [Bázis pénznem]='HUF' AND CAST([Dátum] AS DATE)=CURRENT_DATE")))
+        p.NincsHiba()
+    End Sub
+
 End Class
