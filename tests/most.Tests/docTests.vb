@@ -284,8 +284,7 @@ Public Class docTests
             p.Sql("INSERT INTO pt_t_vetelijegy_tomb ([Aktív],[Első bizonylat sorszáma],[Sorszám előtag],[Sorszám utótag],[Tömb elnevezése],[1-levonás jogcíme],[1-levonás százaléka],[Alapértelmezett pt_t_fizetesimod_id],[Pénznem],[Bizonylatzáró szöveg]) " &
                   "VALUES (TRUE,1,'VJ','','Felvásárlás','Költség',5,(SELECT [id] FROM pt_t_fizetesimod WHERE [Fizetési mód]='Készpénz'),'HUF','')")
         End If
-        ' A házipénztár használatát a pénztár engedélyei adják (a pénztár törzsében állítható).
-        p.Sql("INSERT INTO pt_t_hazipenztar_alapadatok_engedelyek ([pt_t_hazipenztar_alapadatok_id],[pt_t_felhasznalo_id]) SELECT h.[id],u.[id] FROM pt_t_hazipenztar_alapadatok h,pt_t_felhasznalo u WHERE h.[Pénznem]='HUF' AND u.[Bejelentkező név]=? AND NOT EXISTS (SELECT 1 FROM pt_t_hazipenztar_alapadatok_engedelyek)", MostProgram.Felhasznalo)
+        PenztarEngedely()
         Dim nElado = Ugyfel("Teszt Magánszemély")
         p.Sql("UPDATE pt_t_ugyfel SET [Személyi igazolvány száma]='' WHERE [id]=?", nElado)
         Dim nTetel = CInt(p.SqlErtek("UPDATE pt_t_tetel SET [Szolgáltatás]=FALSE,[Szolgáltatás (nem vezet készletet)]=FALSE WHERE [id]=? RETURNING [id]", Tetel("Teszt fémhulladék", 100D)))
@@ -504,6 +503,36 @@ Public Class docTests
         p.Indit(Sub() f.cmd_Rendben.PerformClick())
         p.Varj(Function() p.UI(Function() f.IsDisposed OrElse Not f.Visible))
         Assert.Equal(401.5D, CDec(p.SqlErtek("SELECT [Árfolyam] FROM pt_arfolyam WHERE [Pénznem]='EUR' AND [Bázis pénznem]='HUF' AND CAST([Dátum] AS DATE)=CURRENT_DATE")))
+        p.NincsHiba()
+    End Sub
+
+    ' A házipénztár használatát a pénztár engedélyei adják (a pénztár törzsében állítható).
+    Private Sub PenztarEngedely()
+        p.Sql("INSERT INTO pt_t_hazipenztar_alapadatok_engedelyek ([pt_t_hazipenztar_alapadatok_id],[pt_t_felhasznalo_id]) SELECT h.[id],u.[id] FROM pt_t_hazipenztar_alapadatok h,pt_t_felhasznalo u WHERE h.[Pénznem]='HUF' AND u.[Bejelentkező név]=? AND NOT EXISTS (SELECT 1 FROM pt_t_hazipenztar_alapadatok_engedelyek)", MostProgram.Felhasznalo)
+    End Sub
+
+    ' Készpénzes bejövő számla: a fizetési mód választása a pénztárból kifizetést kéri, a rögzítés
+    ' kiadási pénztárbizonylatot készít a számla bruttó értékéről.
+    <Fact>
+    Public Sub J_DOC_23_Bejovo_szamla_kifizetese_penztarbol()
+        PenztarEngedely()
+        Dim nSzallito = Ugyfel("Teszt Készpénzes Bt.")
+        p.Menu("ÚjBejövőSzámlaRögzítéseToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_B_BejoSzamlaRogzitese)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
+        p.UI(Sub()
+                 f.Usrcmb_Ugyfel.SelectedValue = nSzallito
+                 f.txt_BejovoSzamlaSorszama.Text = "KP-5"
+                 f.cmb_FizetesiMod.SelectedIndex = f.cmb_FizetesiMod.FindStringExact("Készpénz")
+                 GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f.cmb_FizetesiMod, {EventArgs.Empty})
+                 f.cmb_AFAkulcs1.SelectedIndex = f.cmb_AFAkulcs1.FindStringExact("27%")
+                 f.nud_Brutto1.Value = 2540
+             End Sub)
+        Assert.True(p.UI(Function() f.chk_PennztarbolKifizesse.Checked))
+        p.UI(Sub() f.cmb_Penztar.SelectedIndex = f.cmb_Penztar.FindStringExact(CStr(p.SqlErtek("SELECT [Pénztár neve] FROM pt_t_hazipenztar_alapadatok WHERE [Pénznem]='HUF' ORDER BY [id] LIMIT 1"))))
+        p.Indit(Sub() f.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() f.IsDisposed OrElse Not f.Visible), 60)
+        Assert.Equal(-2540D, CDec(p.SqlErtek("SELECT SUM(t.[Összeg]*f.[Irány]) FROM pt_penztarbizonylat_tetel t JOIN pt_penztarbizonylat_fejlec f ON f.[id]=t.[pt_penztarbizonylat_fejlec_id] WHERE f.[Be/Ki fizető neve]=?", "Teszt Készpénzes Bt.")))
         p.NincsHiba()
     End Sub
 
