@@ -536,4 +536,36 @@ Public Class docTests
         p.NincsHiba()
     End Sub
 
+    ' Árajánlat teljesítése számlával: a Teljesítés menüje, céltömb a HUF számlák; az új számla a
+    ' szerkesztőben az árajánlat tételével nyílik, rögzítés után tételei az árajánlatéra hivatkoznak.
+    <Fact>
+    Public Sub J_DOC_12_Arajanlat_teljesitese_szamlaval()
+        Dim nAjanlat = UjBizonylat("ÚjÁrajánlatToolStripMenuItem", Nothing, Ugyfel("Teszt Teljesítő Kft."), Tetel("Teszt szolgáltatás", 1000D), 3)
+        Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nAjanlat))
+        p.Menu("ÁrajánlatokMegtekintéseToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
+        RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszam)
+        p.Indit(Sub() f.BizonylatTeljesítéseToolStripMenuItem.PerformClick())
+        Dim t = p.Ablak(Of frm_M_BizonylatMuveletek_ArajanlatTeljesites)()
+        p.UI(Sub() t.cmb_CelTomb.SelectedIndex = t.cmb_CelTomb.FindString("HUF számlák"))
+        p.Indit(Sub() t.cmd_Rendben.PerformClick())
+        Dim e = p.Ablak(Of frm_M_UjBizonylatRogzitese)()
+        p.Varj(Function() p.UI(Function() e.ugrd_Tetelek.DataGridView1.Rows.Count = 1))
+        Dim nSzamla As Integer = p.UI(Function() e.nPt_m_bizonylat_fej_id)
+        p.UI(Sub() e.cmb_FizetesiMod.SelectedIndex = e.cmb_FizetesiMod.FindStringExact("Utalás"))
+        p.Indit(Sub() e.cmd_BizonylatNyomtatása.PerformClick())
+        Dim rn = p.Ablak(Of frm_M_UjBizonylatRogzitese_RogzitEsNyomtat)()
+        p.Indit(Sub() rn.cmd_Rendben.PerformClick())
+        Dim k = p.Ablak(Of frm_M_UjBizonylatRogzitese_RogzitEsNyomtat_Kesz)(120)
+        p.Indit(Sub() k.cmd_Bezar.PerformClick())
+        p.Varj(Function() p.UI(Function() e.IsDisposed OrElse Not e.Visible))
+        Dim dt = p.Sql("SELECT f.[Bizonylat bruttó érték],COALESCE(f.[tmp],FALSE) AS [tmp],b.[pt_x_bizonylattipus_id],(SELECT COUNT(*) FROM pt_m_bizonylat_tetel t JOIN pt_m_bizonylat_tetel ft ON ft.[id]=t.[Forrás pt_m_bizonylat_tetel_id] WHERE t.[pt_m_bizonylat_fej_id]=f.[id] AND ft.[pt_m_bizonylat_fej_id]=?) AS [Hivatkozó] FROM pt_m_bizonylat_fej f JOIN pt_t_bizonylat_tombok b ON b.[id]=f.[pt_t_bizonylat_tombok_id] WHERE f.[id]=?", nAjanlat, nSzamla)
+        Assert.Equal(3, CInt(dt.Rows(0)("pt_x_bizonylattipus_id")))
+        Assert.False(CBool(dt.Rows(0)("tmp")))
+        Assert.Equal(3810D, CDec(dt.Rows(0)("Bizonylat bruttó érték")))
+        Assert.Equal(1L, CLng(dt.Rows(0)("Hivatkozó")))
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
 End Class
