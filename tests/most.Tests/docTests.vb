@@ -568,4 +568,39 @@ Public Class docTests
         p.NincsHiba()
     End Sub
 
+    ' Csoportos számlázás változó tételei: csoport nélkül a felvitelt elutasítja; a csoport tagjának
+    ' tétele (mennyiség, ár, ÁFA) a csoport listájába kerül.
+    <Fact>
+    Public Sub J_DOC_30_Csoportos_szamlazas_valtozo_tetel()
+        Dim nUgyfel = Ugyfel("Teszt Csoporttag Kft.")
+        Dim nTetel = Tetel("Teszt havidíj", 5000D)
+        Dim nCsoport = CInt(p.SqlErtek("INSERT INTO pt_cssz_ugyfelcsoport ([Ügyfél csoport elnevezése]) VALUES ('Teszt havidíjasok') RETURNING [id]"))
+        p.Sql("INSERT INTO pt_cssz_ugyfelcsoport_ugyfel ([pt_cssz_ugyfelcsoport_id],[pt_t_ugyfel_id]) VALUES (?,?) RETURNING [id]", nCsoport, nUgyfel)
+        p.Menu("VáltozóTételekToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_cssz_Valtozotetelek)()
+        p.UI(Sub() f.cmb_UgyfelCsoport.SelectedIndex = 0)
+        p.Indit(Sub() f.cmd_Felvitel.PerformClick())
+        p.Varj(Function() Hibajelzesek(f).Contains("Ki kell választani egy csoportot."))
+        p.UI(Sub() f.cmb_UgyfelCsoport.SelectedValue = nCsoport)
+        p.Indit(Sub() f.cmd_Felvitel.PerformClick())
+        Dim a = p.Ablak(Of frm_cssz_Valtozotetelek_Adatlap)()
+        p.UI(Sub()
+                 a.UsrCmb_Ugyfel.SelectedValue = nUgyfel
+                 a.UsrCmb_Tetel.SelectedValue = nTetel
+                 a.nud_Mennyiseg.Value = 2
+                 a.nud_nettoEgysegar.Value = 5000
+                 a.cmb_AfaKulcs.SelectedIndex = a.cmb_AfaKulcs.FindStringExact("27%")
+             End Sub)
+        p.Indit(Sub() a.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() a.IsDisposed OrElse Not a.Visible))
+        Dim dt = p.Sql("SELECT [pt_t_tetel_id],[Mennyiség],[Nettó egységár] FROM pt_cssz_valtozotetelek WHERE [pt_cssz_ugyfelcsoport_id]=? AND [pt_t_ugyfel_id]=?", nCsoport, nUgyfel)
+        Assert.Equal(1, dt.Rows.Count)
+        Assert.Equal(nTetel, CInt(dt.Rows(0)("pt_t_tetel_id")))
+        Assert.Equal(2D, CDec(dt.Rows(0)("Mennyiség")))
+        Assert.Equal(5000D, CDec(dt.Rows(0)("Nettó egységár")))
+        p.Varj(Function() p.UI(Function() f.Usr_datagridview1.DataGridView1.Rows.Count = 1))
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
 End Class
