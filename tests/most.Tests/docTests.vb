@@ -1,0 +1,606 @@
+Imports most
+
+''' <summary>
+''' Bizonylatok (J-DOC-*): új bizonylat, bizonylat műveletek, bejövő számlák, vételi jegy; és a
+''' főprogram emlékeztetői (J-REM-06). A törzsadatokat (ügyfél, tétel) SQL hozza létre.
+''' </summary>
+<Collection("Most")>
+Public Class docTests
+
+    Private ReadOnly p As MostProgram
+
+    Public Sub New(program As MostProgram)
+        p = program
+    End Sub
+
+    ' Ügyfél és tétel a törzsben (ha még nincs): az id-jük.
+    Private Function Ugyfel(cNev As String) As Integer
+        Dim o = p.SqlErtek("SELECT [id] FROM pt_t_ugyfel WHERE [Számlázási név]=?", cNev)
+        If o IsNot Nothing Then Return CInt(o)
+        Return CInt(p.SqlErtek("INSERT INTO pt_t_ugyfel ([Ügyfélkód],[Számlázási név],[Adószám],[Adószám közösségi],[Számlázási település],[Számlázási irányítószám],[Számlázási ország],[Számlázási cím]," &
+            "[Postázási név],[Postázási település],[Postázási irányítószám],[Postázási ország],[Postázási cím],[Kapcsolattartó neve],[Telefon],[Fax],[Email],[Megjegyzés],[Ügyfél bankszámla száma],[Ügyfél bank neve],[Ügyfél bank SWIFT],[Ügyfél bank IBAN]) " &
+            "VALUES ('',?,'','','Budapest','1111','Magyarország','Fő utca 1.','','','','','','','','','','','','','','') RETURNING [id]", cNev))
+    End Function
+
+    Private Function Tetel(cNev As String, nNetto As Decimal) As Integer
+        Dim o = p.SqlErtek("SELECT [id] FROM pt_t_tetel WHERE [Megnevezés]=?", cNev)
+        If o IsNot Nothing Then Return CInt(o)
+        Return CInt(p.SqlErtek("INSERT INTO pt_t_tetel ([Megnevezés],[pt_t_mennyisegiegyseg_id],[ENG],[GER],[SLK],[ROM],[ITA],[Besorolási szám (VTSZ, SZJ, TESZOR)],[Cikkszám],[Eladási nettó egységár],[Eladási bruttó egységár],[Beszerzési nettó egységár],[pt_t_afakulcs_id],[Pénznem],[Szolgáltatás (nem vezet készletet)],[Szolgáltatás]) " &
+            "VALUES (?,(SELECT MIN([id]) FROM pt_t_mennyisegiegyseg),'','','','','','','',?,?,?,(SELECT [id] FROM pt_t_afakulcs WHERE [ÁFA kulcs]=27 ORDER BY [id] LIMIT 1),'HUF',TRUE,TRUE) RETURNING [id]", cNev, nNetto, Math.Round(nNetto * 1.27D, 2), Math.Round(nNetto * 0.6D, 2)))
+    End Function
+
+    ' Az ablak ErrorProvider-jeinek hibajelzései ("vezérlő: szöveg"), a UI szálon gyűjtve (Mono: a
+    ' jelzett vezérlők az ErrorProvider "controls" táblájában vannak).
+    Private Function Hibajelzesek(f As Form) As String
+        Return p.UI(Function()
+                        Dim l As New List(Of String)
+                        For Each fi In f.GetType().GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Where(Function(x) x.FieldType Is GetType(ErrorProvider))
+                            Dim ep = CType(fi.GetValue(f), ErrorProvider)
+                            If ep Is Nothing Then Continue For
+                            Dim h = CType(GetType(ErrorProvider).GetField("controls", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(ep), Collections.Hashtable)
+                            For Each c As Control In h.Keys
+                                If ep.GetError(c) <> "" Then l.Add(c.Name & ": " & ep.GetError(c))
+                            Next
+                        Next
+                        Return String.Join("; ", l)
+                    End Function)
+    End Function
+
+    ' Új bizonylat a főmenüből (tömbválasztóval, ha cTomb meg van adva): tömbválasztó → szerkesztő (ügyfél, fizetési mód) → tétel adatlap
+    ' (tétel, mennyiség, OK) → Rögzítés és nyomtatás → Kész ablak. A rögzített fej azonosítója.
+    Private Function UjBizonylat(cMenu As String, cTomb As String, nUgyfel As Integer, nTetel As Integer, nMennyiseg As Decimal) As Integer
+        p.Menu(cMenu)
+        If cTomb IsNot Nothing Then ' több tömb közül választ; egy tömbnél a program nem kérdez
+            Dim t = p.Ablak(Of frm_M_UjBizonylatElottiTombvalaszto)()
+            p.Varj(Function() p.UI(Function() t.lst_Tombok.FindStringExact(cTomb) >= 0))
+            p.UI(Sub() t.lst_Tombok.SelectedIndex = t.lst_Tombok.FindStringExact(cTomb))
+            p.Indit(Sub() t.cmd_UjBizonylat.PerformClick())
+        End If
+        Dim f = p.Ablak(Of frm_M_UjBizonylatRogzitese)()
+        p.UI(Sub() f.cmb_Ugyfel.SelectedValue = nUgyfel)
+        p.UI(Sub() f.cmb_FizetesiMod.SelectedIndex = f.cmb_FizetesiMod.FindStringExact("Utalás"))
+        p.Indit(Sub() f.cmd_Felvitel.PerformClick())
+        Dim ta = p.Ablak(Of frm_M_UjBizonylatRogzitese_TetelAdatlap)()
+        p.Varj(Function() p.UI(Function() Not ta.tmr_Load.Enabled))
+        p.UI(Sub() ta.Usrcmb_Tetel.SelectedValue = nTetel)
+        p.UI(Sub() ta.nud_Mennyiseg.Value = nMennyiseg)
+        p.Indit(Sub() ta.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() f.ugrd_Tetelek.DataGridView1.Rows.Count = 1))
+        Dim nFej As Integer = p.UI(Function() f.nPt_m_bizonylat_fej_id)
+        p.Indit(Sub() f.cmd_BizonylatNyomtatása.PerformClick())
+        Dim rn = p.Ablak(Of frm_M_UjBizonylatRogzitese_RogzitEsNyomtat)()
+        p.Indit(Sub() rn.cmd_Rendben.PerformClick())
+        Dim k = p.Ablak(Of frm_M_UjBizonylatRogzitese_RogzitEsNyomtat_Kesz)(120)
+        p.Indit(Sub() k.cmd_Bezar.PerformClick())
+        p.Varj(Function() p.UI(Function() Not Application.OpenForms.OfType(Of frm_M_UjBizonylatRogzitese)().Any(Function(x) x.Visible)))
+        Return nFej
+    End Function
+
+    <Fact>
+    Public Sub J_DOC_01_Uj_szamla_rogzites_es_nyomtatas()
+        Dim nUgyfel = Ugyfel("Teszt Vevő Kft.")
+        Dim nTetel = Tetel("Teszt szolgáltatás", 1000D)
+        Dim nFej = UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", nUgyfel, nTetel, 3)
+        Dim dt = p.Sql("SELECT [Bizonylat sorszám],[Bizonylat nettó érték],[Bizonylat bruttó érték],COALESCE([tmp],FALSE) AS [tmp],[pt_t_ugyfel_id] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej)
+        Assert.Equal(nUgyfel, CInt(dt.Rows(0)("pt_t_ugyfel_id")))
+        Assert.False(CBool(dt.Rows(0)("tmp")))
+        Assert.NotEqual("", CStr(dt.Rows(0)("Bizonylat sorszám")))
+        Assert.Equal(3000D, CDec(dt.Rows(0)("Bizonylat nettó érték")))
+        Assert.Equal(3810D, CDec(dt.Rows(0)("Bizonylat bruttó érték")))
+        Dim dtT = p.Sql("SELECT [Tétel megnevezés],[Mennyiség],[Tétel nettó egységár],[Mértékegység] FROM pt_m_bizonylat_tetel WHERE [pt_m_bizonylat_fej_id]=?", nFej)
+        Assert.Equal(1, dtT.Rows.Count)
+        Assert.Equal("Teszt szolgáltatás", CStr(dtT.Rows(0)("Tétel megnevezés")))
+        Assert.Equal(3D, CDec(dtT.Rows(0)("Mennyiség")))
+        Assert.Equal(1000D, CDec(dtT.Rows(0)("Tétel nettó egységár")))
+        p.NincsHiba()
+    End Sub
+
+    ' A többi bizonylattípus ugyanazon a szerkesztőn át: a típus tömbje, az ügyfél, a tétel; a kimenő
+    ' rendelés a beszerzési árat veszi (600), a többi az eladásit (1000).
+    <Theory>
+    <InlineData("ÚjDíjbekérőKészítéseToolStripMenuItem", 1, 2540)>
+    <InlineData("ÚjSzállítólevélToolStripMenuItem", 2, 2540)>
+    <InlineData("ÚjÁrajánlatToolStripMenuItem", 4, 2540)>
+    <InlineData("ÚjBejövőRendelésToolStripMenuItem", 5, 2540)>
+    <InlineData("ÚjKimenőRendelésKészítéseToolStripMenuItem", 6, 1524)>
+    Public Sub J_DOC_02_06_Dijbekero_szallito_arajanlat_rendelesek(cMenu As String, nTipus As Integer, nBrutto As Integer)
+        Dim nUgyfel = Ugyfel("Teszt Partner " & nTipus)
+        Dim nTetel = Tetel("Teszt szolgáltatás", 1000D)
+        Dim nFej = UjBizonylat(cMenu, Nothing, nUgyfel, nTetel, 2)
+        Dim dt = p.Sql("SELECT f.[Bizonylat bruttó érték],COALESCE(f.[tmp],FALSE) AS [tmp],t.[pt_x_bizonylattipus_id] FROM pt_m_bizonylat_fej f JOIN pt_t_bizonylat_tombok t ON t.[id]=f.[pt_t_bizonylat_tombok_id] WHERE f.[id]=?", nFej)
+        Assert.Equal(nTipus, CInt(dt.Rows(0)("pt_x_bizonylattipus_id")))
+        Assert.False(CBool(dt.Rows(0)("tmp")))
+        Assert.Equal(CDec(nBrutto), CDec(dt.Rows(0)("Bizonylat bruttó érték")))
+        p.NincsHiba()
+    End Sub
+
+    ' Egy usr_datagridview rácsának adott oszlopában látható értékek (a UI szálon olvasva).
+    Private Function RacsErtekek(g As usr_datagridview, cOszlop As String) As List(Of String)
+        Return p.UI(Function() g.DataGridView1.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow AndAlso g.DataGridView1.Columns.Contains(cOszlop)).Select(Function(r) CStr(If(r.Cells(cOszlop).Value, "").ToString())).ToList())
+    End Function
+
+    ' Számlák megtekintése: a Bizonylat műveletek a számla típusra szűrve nyílik; a rögzített számla
+    ' benne van, az árajánlat nincs.
+    <Fact>
+    Public Sub J_DOC_10_11_Szamlak_megtekintese_tipusra_szurve()
+        Dim nUgyfel = Ugyfel("Teszt Böngésző Kft.")
+        Dim nTetel = Tetel("Teszt szolgáltatás", 1000D)
+        Dim nSzamla = UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", nUgyfel, nTetel, 1)
+        Dim nAjanlat = UjBizonylat("ÚjÁrajánlatToolStripMenuItem", Nothing, nUgyfel, nTetel, 1)
+        Dim cSzamla = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nSzamla))
+        Dim cAjanlat = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nAjanlat))
+        p.Menu("SzámlákMegtekintéseToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
+        p.Varj(Function() RacsErtekek(f.UsrGrd_Bizonylatok, "Bizonylat sorszám").Contains(cSzamla))
+        Assert.DoesNotContain(cAjanlat, RacsErtekek(f.UsrGrd_Bizonylatok, "Bizonylat sorszám"))
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    ' A Bizonylat műveletek rácsában a sorszámú sor kiválasztása (aktuális sor).
+    Private Sub RacsSorValaszt(g As usr_datagridview, cOszlop As String, cErtek As String)
+        p.Varj(Function() RacsErtekek(g, cOszlop).Contains(cErtek))
+        p.UI(Sub()
+                 Dim r = g.DataGridView1.Rows.Cast(Of DataGridViewRow)().First(Function(x) CStr(If(x.Cells(cOszlop).Value, "").ToString()) = cErtek)
+                 g.DataGridView1.ClearSelection()
+                 g.DataGridView1.CurrentCell = r.Cells(g.DataGridView1.Columns(cOszlop).Index)
+                 r.Selected = True
+             End Sub)
+    End Sub
+
+    ' A főprogram a rögzített számla fizetési határidejére emlékeztetőt ír (pt_emlekezteto).
+    <Fact>
+    Public Sub J_REM_06_Szamla_rogzitese_fizetesi_hatarido_emlekeztetot_ir()
+        Dim nFej = UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", Ugyfel("Teszt Emlékeztető Kft."), Tetel("Teszt szolgáltatás", 1000D), 1)
+        Dim dt = p.Sql("SELECT [Bizonylat sorszám],[Fizetési határidő] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej)
+        Dim e = p.Sql("SELECT [Figyelmeztetés időpontja],[Figyelmeztetés szövege],[pt_most_modulok_ID] FROM pt_emlekezteto WHERE [Egyéb hivatkozási szám]=?", dt.Rows(0)("Bizonylat sorszám"))
+        Assert.Equal(1, e.Rows.Count)
+        Assert.Equal(CDate(dt.Rows(0)("Fizetési határidő")).Date, CDate(e.Rows(0)("Figyelmeztetés időpontja")).Date)
+        Assert.Contains("1 270.00 HUF, Teszt Emlékeztető Kft.", CStr(e.Rows(0)("Figyelmeztetés szövege")))
+        p.NincsHiba()
+    End Sub
+
+    ' Számla kifizetése a Bizonylat műveletek Teljesítés gombjával: előbb részlet, majd a hátralék
+    ' (ezt ajánlja fel); a teljes kifizetés után az emlékeztető törlődik.
+    <Fact>
+    Public Sub J_DOC_12_Szamla_kifizetese_reszletben()
+        Dim nFej = UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", Ugyfel("Teszt Fizető Kft."), Tetel("Teszt szolgáltatás", 1000D), 2)
+        Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
+        p.Menu("SzámlákMegtekintéseToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
+        For Each nReszlet In {1000D, 0D}
+            RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszam)
+            p.Indit(Sub() f.cmd_Teljesites.PerformClick())
+            Dim k = p.Ablak(Of frm_M_BizonylatMuveletek_SzamlaKifizetese)()
+            If nReszlet > 0 Then
+                Assert.Equal(2540D, p.UI(Function() k.nud_Osszeg.Value))
+                p.UI(Sub() k.nud_Osszeg.Value = nReszlet)
+            Else
+                Assert.Equal(1540D, p.UI(Function() k.nud_Osszeg.Value))
+            End If
+            p.Indit(Sub() k.cmd_Rendben.PerformClick())
+            p.Varj(Function() p.UI(Function() k.IsDisposed OrElse Not k.Visible))
+        Next
+        Assert.Equal(2540D, CDec(p.SqlErtek("SELECT SUM([Kifizetett összeg]) FROM pt_m_bizonylat_kifizetett_osszegek WHERE [pt_m_bizonylat_fej_id]=?", nFej)))
+        Assert.Null(p.SqlErtek("SELECT [id] FROM pt_emlekezteto WHERE [Egyéb hivatkozási szám]=?", cSorszam))
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    ' Számla érvénytelenítése: megerősítés, érvénytelenítő (ellentétes előjelű) számla a tömbben,
+    ' mindkettő kifizetett; másodszor a program elutasítja.
+    <Fact>
+    Public Sub J_DOC_12_Szamla_ervenytelenitese()
+        Dim nFej = UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", Ugyfel("Teszt Storno Kft."), Tetel("Teszt szolgáltatás", 1000D), 1)
+        Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
+        p.Menu("SzámlákMegtekintéseToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
+        RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszam)
+        p.Indit(Sub() f.cmd_Ervenytelenit.PerformClick())
+        p.Valasz("SZÁMLA érvénytelenítésére készül", DialogResult.Yes)
+        Dim e = p.Ablak(Of frm_M_BizonylatMuveletek_SzamlaErvenytelenites)()
+        p.UI(Sub()
+                 e.chk_LegyenKifizetettAllapotu.Checked = True
+                 e.chk_NeNyomtasson.Checked = True
+             End Sub)
+        p.Indit(Sub() e.cmd_Rendben.PerformClick())
+        p.Valasz("A bizonylat érvénytelenítése megtörtént!", DialogResult.OK)
+        Dim dt = p.Sql("SELECT [Bizonylat bruttó érték],[Érvénytelen],(SELECT SUM([Kifizetett összeg]) FROM pt_m_bizonylat_kifizetett_osszegek k WHERE k.[pt_m_bizonylat_fej_id]=f.[id]) AS [Kifizetve] FROM pt_m_bizonylat_fej f WHERE [id]=? OR [Érvénytelenített számla pt_m_bizonylat_fej_id]=? ORDER BY [id]", nFej, nFej)
+        Assert.Equal(2, dt.Rows.Count)
+        Assert.True(CBool(dt.Rows(0)("Érvénytelen")))
+        Assert.Equal(1270D, CDec(dt.Rows(0)("Kifizetve")))
+        Assert.Equal(-1270D, CDec(dt.Rows(1)("Bizonylat bruttó érték")))
+        Assert.Equal(-1270D, CDec(dt.Rows(1)("Kifizetve")))
+        p.UI(Sub() f.chk_ErvenytelenitetteketIsMutassa.Checked = True)
+        RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszam)
+        p.Indit(Sub() f.cmd_Ervenytelenit.PerformClick())
+        p.Valasz("már érvénytelenítve van", DialogResult.OK)
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    ' Bejövő számla rögzítése: szállító, sorszám, fizetési mód, 27%-os bruttó 12 700; a már
+    ' rögzített sorszámot ugyanattól a szállítótól a program elutasítja.
+    <Fact>
+    Public Sub J_DOC_22_Bejovo_szamla_rogzitese()
+        Dim nSzallito = Ugyfel("Teszt Szállító Kft.")
+        BejovoSzamla(nSzallito, "SZ-2026/17", 12700)
+        BejovoSzamla(nSzallito, "SZ-2026/17", 12700, "Már van ilyen sorszámmal bejövő számla")
+        Dim dt = p.Sql("SELECT [Bizonylat nettó érték],[Bizonylat ÁFA érték],[Bizonylat bruttó érték],[Fizetési mód],[Ügyfél neve] FROM pt_bejovoszamla_fej WHERE [pt_t_ugyfel_id]=?", nSzallito)
+        Assert.Equal(1, dt.Rows.Count)
+        Assert.Equal(10000D, CDec(dt.Rows(0)("Bizonylat nettó érték")))
+        Assert.Equal(2700D, CDec(dt.Rows(0)("Bizonylat ÁFA érték")))
+        Assert.Equal(12700D, CDec(dt.Rows(0)("Bizonylat bruttó érték")))
+        Assert.Equal("Utalás", CStr(dt.Rows(0)("Fizetési mód")))
+        p.NincsHiba()
+    End Sub
+
+    ' Bejövő számla a Bejövő számlák > Új bejövő számla rögzítése ablakkal (27%, bruttó). cHiba: a
+    ' várt hibajelzés, ekkor a Mégsem zárja.
+    Private Sub BejovoSzamla(nSzallito As Integer, cSorszam As String, nBrutto As Decimal, Optional cHiba As String = Nothing)
+        p.Menu("ÚjBejövőSzámlaRögzítéseToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_B_BejoSzamlaRogzitese)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
+        p.UI(Sub()
+                 f.Usrcmb_Ugyfel.SelectedValue = nSzallito
+                 f.txt_BejovoSzamlaSorszama.Text = cSorszam
+                 f.cmb_FizetesiMod.SelectedIndex = f.cmb_FizetesiMod.FindStringExact("Utalás")
+                 f.cmb_AFAkulcs1.SelectedIndex = f.cmb_AFAkulcs1.FindStringExact("27%")
+                 f.nud_Brutto1.Value = nBrutto
+             End Sub)
+        p.Indit(Sub() f.cmd_Rendben.PerformClick())
+        If cHiba IsNot Nothing Then
+            p.Varj(Function() Hibajelzesek(f).Contains(cHiba))
+            p.Indit(Sub() f.cmd_Megsem.PerformClick())
+        End If
+        p.Varj(Function() p.UI(Function() f.IsDisposed OrElse Not f.Visible))
+    End Sub
+
+    ' Bejövő számlák kezelése: a rögzített számla a listában, Teljesítés → a hátralék kifizetése.
+    <Fact>
+    Public Sub J_DOC_25_Bejovo_szamlak_kezelese_kifizetes()
+        Dim nSzallito = Ugyfel("Teszt Beszállító Bt.")
+        BejovoSzamla(nSzallito, "B-77", 5080)
+        Dim nFej = CInt(p.SqlErtek("SELECT [id] FROM pt_bejovoszamla_fej WHERE [pt_t_ugyfel_id]=?", nSzallito))
+        p.Menu("BejövőSzámlákKezeléseToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_B_BejoSzamlaKezelese)()
+        RacsSorValaszt(f.Usr_datagridview1, "Bizonylat sorszám", "B-77")
+        p.Indit(Sub() f.cmd_Teljesites.PerformClick())
+        Dim k = p.Ablak(Of frm_M_BizonylatMuveletek_SzamlaKifizetese)()
+        Assert.Equal(5080D, p.UI(Function() k.nud_Osszeg.Value))
+        p.Indit(Sub() k.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() k.IsDisposed OrElse Not k.Visible))
+        Assert.Equal(5080D, CDec(p.SqlErtek("SELECT SUM([Kifizetett összeg]) FROM pt_bejovoszamla_kifizetett_osszegek WHERE [pt_bejovoszamla_fej_id]=?", nFej)))
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    ' Vételi jegy magánszemélytől: tömb (SQL), az eladó igazolványszám nélkül hibát kap, utána két
+    ' tétel a beszerzési áron (60), 5% levonással; a rögzítés sorszámot ad, a házipénztárból fizet és
+    ' raktárra vételez.
+    <Fact>
+    Public Sub J_DOC_28_29_Uj_veteli_jegy_es_megtekintese()
+        If p.SqlErtek("SELECT [id] FROM pt_t_vetelijegy_tomb") Is Nothing Then
+            p.Sql("INSERT INTO pt_t_vetelijegy_tomb ([Aktív],[Első bizonylat sorszáma],[Sorszám előtag],[Sorszám utótag],[Tömb elnevezése],[1-levonás jogcíme],[1-levonás százaléka],[Alapértelmezett pt_t_fizetesimod_id],[Pénznem],[Bizonylatzáró szöveg]) " &
+                  "VALUES (TRUE,1,'VJ','','Felvásárlás','Költség',5,(SELECT [id] FROM pt_t_fizetesimod WHERE [Fizetési mód]='Készpénz'),'HUF','')")
+        End If
+        PenztarEngedely()
+        Dim nElado = Ugyfel("Teszt Magánszemély")
+        p.Sql("UPDATE pt_t_ugyfel SET [Személyi igazolvány száma]='' WHERE [id]=?", nElado)
+        Dim nTetel = CInt(p.SqlErtek("UPDATE pt_t_tetel SET [Szolgáltatás]=FALSE,[Szolgáltatás (nem vezet készletet)]=FALSE WHERE [id]=? RETURNING [id]", Tetel("Teszt fémhulladék", 100D)))
+        p.Menu("ÚjVételiJegyRögzítéseToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_VJ_UjVeteliJegyRogzitese)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
+        p.UI(Sub() f.UsrCmb_Ugyfel.SelectedValue = nElado)
+        p.Indit(Sub() f.cmd_Felvitel.PerformClick())
+        p.Varj(Function() Hibajelzesek(f).Contains("személyi igazolvány számának"))
+        p.Sql("UPDATE pt_t_ugyfel SET [Személyi igazolvány száma]='123456AB' WHERE [id]=?", nElado)
+        For Each nMennyiseg In {10D, 30D}
+            p.Indit(Sub() f.cmd_Felvitel.PerformClick())
+            Dim t = p.Ablak(Of frm_VJ_UjVeteliJegyRogzitese_TetelAdatlap)()
+            p.UI(Sub()
+                     t.usrcmb_Tetel.SelectedValue = nTetel
+                     t.nud_Mennyiseg.Value = nMennyiseg
+                 End Sub)
+            p.Indit(Sub() t.cmd_Rendben.PerformClick())
+            p.Varj(Function() p.UI(Function() t.IsDisposed OrElse Not t.Visible))
+        Next
+        p.Varj(Function() p.UI(Function() f.Usr_datagridview1.DataGridView1.Rows.Count = 3))
+        p.Indit(Sub() f.cmd_Rogzit.PerformClick())
+        Dim r = p.Ablak(Of frm_VJ_UjVeteliJegyRogzitese_Rogzit)()
+        Assert.True(p.UI(Function() r.chk_KifizetesPenztarbol.Checked AndAlso r.chk_BevetelezesRaktarra.Checked))
+        p.Indit(Sub() r.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() f.IsDisposed OrElse Not f.Visible), 60)
+        Dim dt = p.Sql("SELECT [Bizonylat sorszáma],(SELECT SUM([Mennyiség]*[Nettó egységár]) FROM pt_vetelijegy_tetel t WHERE t.[pt_vetelijegy_fej_id]=f.[id]) AS [Érték] FROM pt_vetelijegy_fej f WHERE [pt_t_ugyfel_id]=?", nElado)
+        Assert.Equal("VJ00000001", CStr(dt.Rows(0)("Bizonylat sorszáma")))
+        Assert.Equal(2280D, CDec(dt.Rows(0)("Érték")))
+        Assert.Equal(40D, CDec(p.SqlErtek("SELECT SUM([Mennyiség]) FROM pt_raktar_keszlet WHERE [pt_t_tetel_id]=?", nTetel)))
+        Assert.Equal(-2280D, CDec(p.SqlErtek("SELECT SUM(t.[Összeg]*f.[Irány]) FROM pt_penztarbizonylat_tetel t JOIN pt_penztarbizonylat_fejlec f ON f.[id]=t.[pt_penztarbizonylat_fejlec_id] WHERE f.[Be/Ki fizető neve]=?", "Teszt Magánszemély")))
+        ' J-DOC-29: a rögzített vételi jegy a böngészőben.
+        p.Menu("VételiJegyekMegtekintéseToolStripMenuItem")
+        Dim b = p.Ablak(Of frm_VJ_VeteliJegyBongeszese)()
+        p.Varj(Function() RacsErtekek(b.UsrGrd_VeteliJegyek, "Bizonylat sorszáma").Contains("VJ00000001"))
+        p.UI(Sub() b.Close())
+        p.NincsHiba()
+    End Sub
+
+    ' A VB InputBox ablaka (Mono: egyszerű Form): a szöveg beírása és OK.
+    Private Sub InputBoxValasz(cSzoveg As String)
+        Dim f As Form = Nothing
+        p.Varj(Function()
+                   f = p.UI(Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso x.GetType() Is GetType(Form)))
+                   Return f IsNot Nothing
+               End Function)
+        Dim Vezerlok As Func(Of Control, IEnumerable(Of Control)) = Function(c) c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(Vezerlok(x)))
+        p.UI(Sub() Vezerlok(f).OfType(Of TextBox)().First().Text = cSzoveg)
+        p.Indit(Sub() Vezerlok(f).OfType(Of Button)().First(Function(b) b.DialogResult = DialogResult.OK OrElse b Is f.AcceptButton).PerformClick())
+        p.Varj(Function() p.UI(Function() f.IsDisposed OrElse Not f.Visible))
+    End Sub
+
+    ' Gyors bizonylatkereső: a sorszám vége egyértelmű → nyomtatási kép; ismeretlen → üzenet.
+    <Fact>
+    Public Sub J_DOC_19_Gyors_bizonylatkereso()
+        Dim nFej = UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", Ugyfel("Teszt Kereső Kft."), Tetel("Teszt szolgáltatás", 1000D), 1)
+        Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
+        p.Menu("GyorsBizonylatKeresőToolStripMenuItem")
+        InputBoxValasz(cSorszam)
+        Dim n = p.Ablak(Of PrintPreviewDialog)(60)
+        Assert.Contains(cSorszam, p.UI(Function() n.Text & "|" & n.PrintPreviewControl.Document.DocumentName))
+        p.UI(Sub() n.Close())
+        p.Menu("GyorsBizonylatKeresőToolStripMenuItem")
+        InputBoxValasz("NINCS-ILYEN-99")
+        p.Valasz("Nem található bizonylat a megadott sorszámmal", DialogResult.OK)
+        p.NincsHiba()
+    End Sub
+
+    ' Értesítések: a lejárt, ki nem fizetett kimenő és bejövő számla darabszáma a listában; a
+    ' menüpontjuk a lejártakra szűrt Bizonylat műveleteket / Bejövő számlák kezelését nyitja.
+    <Fact>
+    Public Sub J_DOC_26_27_Ertesitesek_lejart_kifizetetlen_szamlakrol()
+        Dim nUgyfel = Ugyfel("Teszt Késlekedő Kft.")
+        Dim nFej = UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", nUgyfel, Tetel("Teszt szolgáltatás", 1000D), 1)
+        BejovoSzamla(nUgyfel, "LEJART-1", 1270)
+        ' Eltelt az idő: mindkét számla fizetési határideje lejárt.
+        Dim cSorszam = CStr(p.SqlErtek("UPDATE pt_m_bizonylat_fej SET [Fizetési határidő]=CURRENT_DATE-10 WHERE [id]=? RETURNING [Bizonylat sorszám]", nFej))
+        p.Sql("UPDATE pt_bejovoszamla_fej SET [Fizetési határidő]=CURRENT_DATE-10 WHERE [pt_t_ugyfel_id]=? RETURNING [id]", nUgyfel)
+        Dim nKimeno = CInt(p.SqlErtek("SELECT COUNT(DISTINCT [pt_m_bizonylat_fej_id]) FROM pt_v_m_bizonylat_tetel WHERE [pt_x_bizonylattipus_id]=3 AND [tmp]=FALSE AND [Érvénytelen]=FALSE AND ABS([Hátralék])>=1 AND [Fizetési határidő]<CURRENT_DATE"))
+        p.UI(Sub() p.Foablak.cmd_Ertesitesek.PerformButtonClick())
+        Assert.EndsWith("(" & nKimeno & ")", p.UI(Function() p.Foablak.BefizetetlenKimenőSzámlákToolStripMenuItem.Text))
+        p.Menu("BefizetetlenKimenőSzámlákToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
+        p.Varj(Function() RacsErtekek(f.UsrGrd_Bizonylatok, "Bizonylat sorszám").Contains(cSorszam))
+        p.UI(Sub() f.Close())
+        p.UI(Sub() p.Foablak.cmd_Ertesitesek.PerformButtonClick())
+        p.Menu("KifizetetlenBejövőSzámlákToolStripMenuItem")
+        Dim b = p.Ablak(Of frm_B_BejoSzamlaKezelese)()
+        p.Varj(Function() RacsErtekek(b.Usr_datagridview1, "Bizonylat sorszám").Contains("LEJART-1"))
+        p.UI(Sub()
+                 b.Close()
+                 p.Foablak.cmd_Ertesitesek.HideDropDown()
+             End Sub)
+        p.NincsHiba()
+    End Sub
+
+    ' Bizonylat mentése XML fájlba (alap NAV számla formátum) a Bizonylat műveletekből.
+    <Fact>
+    Public Sub J_DOC_15_Szamla_XML_fajlba()
+        Dim nFej = UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", Ugyfel("Teszt XML Kft."), Tetel("Teszt szolgáltatás", 1000D), 4)
+        Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
+        Dim cFajl = IO.Path.Combine(IO.Path.GetTempPath(), "doc_szamla_" & nFej & ".xml")
+        IO.File.Delete(cFajl)
+        p.Menu("SzámlákMegtekintéseToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
+        RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszam)
+        p.Indit(Sub() f.AlapértelmezettNAVSzámlaToolStripMenuItem.PerformClick())
+        p.FajlValasztas(cFajl)
+        p.Varj(Function() IO.File.Exists(cFajl))
+        Dim x = XDocument.Load(cFajl).ToString()
+        Assert.Contains(cSorszam, x)
+        Assert.Contains("Teszt XML Kft.", x)
+        Assert.Contains("<bruttoarossz>5080.00</bruttoarossz>", x)
+        IO.File.Delete(cFajl)
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    ' Rögzítetlen bizonylat bezárása: Mégse → nyitva marad; Nem → megkezdettként megmarad és a
+    ' tömbválasztóból folytatható; Igen → eldobja.
+    <Fact>
+    Public Sub J_DOC_08_Megkezdett_bizonylat_bezarasa()
+        Dim nUgyfel = Ugyfel("Teszt Félbehagyott Kft.")
+        Dim nTetel = Tetel("Teszt szolgáltatás", 1000D)
+        p.Menu("ÚjDíjbekérőKészítéseToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_M_UjBizonylatRogzitese)()
+        p.UI(Sub() f.cmb_Ugyfel.SelectedValue = nUgyfel)
+        p.UI(Sub() f.cmb_FizetesiMod.SelectedIndex = f.cmb_FizetesiMod.FindStringExact("Utalás"))
+        p.Indit(Sub() f.cmd_Felvitel.PerformClick())
+        Dim ta = p.Ablak(Of frm_M_UjBizonylatRogzitese_TetelAdatlap)()
+        p.Varj(Function() p.UI(Function() Not ta.tmr_Load.Enabled))
+        p.UI(Sub() ta.Usrcmb_Tetel.SelectedValue = nTetel)
+        p.Indit(Sub() ta.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() f.ugrd_Tetelek.DataGridView1.Rows.Count = 1))
+        Dim nFej As Integer = p.UI(Function() f.nPt_m_bizonylat_fej_id)
+        p.Indit(Sub() f.Close())
+        p.Valasz("Eldobja a megkezdett bizonylatot?", DialogResult.Cancel)
+        Assert.True(p.UI(Function() f.Visible))
+        p.Indit(Sub() f.Close())
+        p.Valasz("Eldobja a megkezdett bizonylatot?", DialogResult.No)
+        p.Varj(Function() p.UI(Function() f.IsDisposed OrElse Not f.Visible))
+        Assert.True(CBool(p.SqlErtek("SELECT [tmp] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej)))
+        ' Folytatás a tömbválasztóból, majd eldobás.
+        p.Menu("ÚjDíjbekérőKészítéseToolStripMenuItem")
+        Dim t = p.Ablak(Of frm_M_UjBizonylatElottiTombvalaszto)()
+        p.Varj(Function() p.UI(Function() Not t.tmr_Load.Enabled AndAlso t.lst_Tombok.Items.Count = 1))
+        p.UI(Sub() t.lst_Tombok.SelectedIndex = 0)
+        p.Varj(Function() p.UI(Function() t.Usr_datagridview1.DataGridView1.Rows.Count = 1))
+        p.Indit(Sub() t.cmd_Folytatas.PerformClick())
+        Dim f2 = p.Ablak(Of frm_M_UjBizonylatRogzitese)()
+        Assert.Equal(nFej, p.UI(Function() f2.nPt_m_bizonylat_fej_id))
+        p.Varj(Function() p.UI(Function() f2.ugrd_Tetelek.DataGridView1.Rows.Count = 1))
+        p.Indit(Sub() f2.Close())
+        p.Valasz("Eldobja a megkezdett bizonylatot?", DialogResult.Yes)
+        p.Varj(Function() p.UI(Function() f2.IsDisposed OrElse Not f2.Visible))
+        Assert.Null(p.SqlErtek("SELECT [id] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
+        p.NincsHiba()
+    End Sub
+
+    ' Árajánlat módosítása a Bizonylat műveletekből: új tétel a meglévő árajánlaton, az értéke nő.
+    <Fact>
+    Public Sub J_DOC_13_Arajanlat_modositasa()
+        Dim nTetel = Tetel("Teszt szolgáltatás", 1000D)
+        Dim nFej = UjBizonylat("ÚjÁrajánlatToolStripMenuItem", Nothing, Ugyfel("Teszt Módosító Kft."), nTetel, 2)
+        Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
+        p.Menu("ÁrajánlatokMegtekintéseToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
+        RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszam)
+        p.Indit(Sub() f.BizonylatMódosításaToolStripMenuItem.PerformClick())
+        Dim m = p.Ablak(Of frm_M_UjBizonylatRogzitese)()
+        Assert.Equal(nFej, p.UI(Function() m.nPt_m_bizonylat_fej_id))
+        p.Varj(Function() p.UI(Function() m.ugrd_Tetelek.DataGridView1.Rows.Count = 1))
+        p.Indit(Sub() m.cmd_Felvitel.PerformClick())
+        Dim ta = p.Ablak(Of frm_M_UjBizonylatRogzitese_TetelAdatlap)()
+        p.Varj(Function() p.UI(Function() Not ta.tmr_Load.Enabled))
+        p.UI(Sub() ta.Usrcmb_Tetel.SelectedValue = nTetel)
+        p.Indit(Sub() ta.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() m.ugrd_Tetelek.DataGridView1.Rows.Count = 2))
+        p.Indit(Sub() m.cmd_Megsem.PerformClick())
+        p.Varj(Function() p.UI(Function() m.IsDisposed OrElse Not m.Visible))
+        Assert.Equal(2L, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_m_bizonylat_tetel WHERE [pt_m_bizonylat_fej_id]=?", nFej)))
+        Assert.Equal(3810D, CDec(p.SqlErtek("SELECT [Bizonylat bruttó érték] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej)))
+        Assert.Equal(cSorszam, CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej)))
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    ' A program várt hibajelzése (frm_x_HibaUz, a fixture bezárja): megvárja és kiveszi a hibák közül.
+    Private Function ElvartHiba(cReszlet As String) As String
+        Try
+            p.Varj(Function() False, 120)
+        Catch ex As InvalidOperationException When ex.Message.Contains(cReszlet)
+            SyncLock p.Hibak
+                p.Hibak.RemoveAll(Function(c) c.Contains(cReszlet))
+            End SyncLock
+            Return ex.Message
+        End Try
+        Return Nothing
+    End Function
+
+    ' Árfolyam lekérdezés: a bank (MNB) itt nem érhető el, a program ezt jelzi; a kézzel megadott
+    ' árfolyamot (előbb nullát, amit elutasít) rögzíti a mai napra.
+    <Fact>
+    Public Sub J_DOC_33_Arfolyam_kezi_rogzitese_ha_a_bank_nem_erheto_el()
+        p.Menu("ÁrfolyamLekérdezésToolStripMenuItem")
+        Assert.Contains("Árfolyam lekérdezés nem sikerült", ElvartHiba("Árfolyam lekérdezés nem sikerült"))
+        Dim f = p.Ablak(Of frm_X_ArfolyamLekerdezo)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled AndAlso Not f.lbl_Dolgozom.Visible))
+        p.UI(Sub()
+                 f.cmb_Penznem.SelectedIndex = f.cmb_Penznem.FindStringExact("EUR")
+                 f.nud_Arfolyam.Value = 0
+             End Sub)
+        p.Indit(Sub() f.cmd_Rendben.PerformClick())
+        p.Varj(Function() Hibajelzesek(f).Contains("Nulla értékkel nem lehet árfolyamot megadni!"))
+        p.UI(Sub() f.nud_Arfolyam.Value = 401.5D)
+        p.Indit(Sub() f.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() f.IsDisposed OrElse Not f.Visible))
+        Assert.Equal(401.5D, CDec(p.SqlErtek("SELECT [Árfolyam] FROM pt_arfolyam WHERE [Pénznem]='EUR' AND [Bázis pénznem]='HUF' AND CAST([Dátum] AS DATE)=CURRENT_DATE")))
+        p.NincsHiba()
+    End Sub
+
+    ' A házipénztár használatát a pénztár engedélyei adják (a pénztár törzsében állítható).
+    Private Sub PenztarEngedely()
+        p.Sql("INSERT INTO pt_t_hazipenztar_alapadatok_engedelyek ([pt_t_hazipenztar_alapadatok_id],[pt_t_felhasznalo_id]) SELECT h.[id],u.[id] FROM pt_t_hazipenztar_alapadatok h,pt_t_felhasznalo u WHERE h.[Pénznem]='HUF' AND u.[Bejelentkező név]=? AND NOT EXISTS (SELECT 1 FROM pt_t_hazipenztar_alapadatok_engedelyek)", MostProgram.Felhasznalo)
+    End Sub
+
+    ' Készpénzes bejövő számla: a fizetési mód választása a pénztárból kifizetést kéri, a rögzítés
+    ' kiadási pénztárbizonylatot készít a számla bruttó értékéről.
+    <Fact>
+    Public Sub J_DOC_23_Bejovo_szamla_kifizetese_penztarbol()
+        PenztarEngedely()
+        Dim nSzallito = Ugyfel("Teszt Készpénzes Bt.")
+        p.Menu("ÚjBejövőSzámlaRögzítéseToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_B_BejoSzamlaRogzitese)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
+        p.UI(Sub()
+                 f.Usrcmb_Ugyfel.SelectedValue = nSzallito
+                 f.txt_BejovoSzamlaSorszama.Text = "KP-5"
+                 f.cmb_FizetesiMod.SelectedIndex = f.cmb_FizetesiMod.FindStringExact("Készpénz")
+                 GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f.cmb_FizetesiMod, {EventArgs.Empty})
+                 f.cmb_AFAkulcs1.SelectedIndex = f.cmb_AFAkulcs1.FindStringExact("27%")
+                 f.nud_Brutto1.Value = 2540
+             End Sub)
+        Assert.True(p.UI(Function() f.chk_PennztarbolKifizesse.Checked))
+        p.UI(Sub() f.cmb_Penztar.SelectedIndex = f.cmb_Penztar.FindStringExact(CStr(p.SqlErtek("SELECT [Pénztár neve] FROM pt_t_hazipenztar_alapadatok WHERE [Pénznem]='HUF' ORDER BY [id] LIMIT 1"))))
+        p.Indit(Sub() f.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() f.IsDisposed OrElse Not f.Visible), 60)
+        Assert.Equal(-2540D, CDec(p.SqlErtek("SELECT SUM(t.[Összeg]*f.[Irány]) FROM pt_penztarbizonylat_tetel t JOIN pt_penztarbizonylat_fejlec f ON f.[id]=t.[pt_penztarbizonylat_fejlec_id] WHERE f.[Be/Ki fizető neve]=?", "Teszt Készpénzes Bt.")))
+        p.NincsHiba()
+    End Sub
+
+    ' Árajánlat teljesítése számlával: a Teljesítés menüje, céltömb a HUF számlák; az új számla a
+    ' szerkesztőben az árajánlat tételével nyílik, rögzítés után tételei az árajánlatéra hivatkoznak.
+    <Fact>
+    Public Sub J_DOC_12_Arajanlat_teljesitese_szamlaval()
+        Dim nAjanlat = UjBizonylat("ÚjÁrajánlatToolStripMenuItem", Nothing, Ugyfel("Teszt Teljesítő Kft."), Tetel("Teszt szolgáltatás", 1000D), 3)
+        Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nAjanlat))
+        p.Menu("ÁrajánlatokMegtekintéseToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
+        RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszam)
+        p.Indit(Sub() f.BizonylatTeljesítéseToolStripMenuItem.PerformClick())
+        Dim t = p.Ablak(Of frm_M_BizonylatMuveletek_ArajanlatTeljesites)()
+        p.UI(Sub() t.cmb_CelTomb.SelectedIndex = t.cmb_CelTomb.FindString("HUF számlák"))
+        p.Indit(Sub() t.cmd_Rendben.PerformClick())
+        Dim e = p.Ablak(Of frm_M_UjBizonylatRogzitese)()
+        p.Varj(Function() p.UI(Function() e.ugrd_Tetelek.DataGridView1.Rows.Count = 1))
+        Dim nSzamla As Integer = p.UI(Function() e.nPt_m_bizonylat_fej_id)
+        p.UI(Sub() e.cmb_FizetesiMod.SelectedIndex = e.cmb_FizetesiMod.FindStringExact("Utalás"))
+        p.Indit(Sub() e.cmd_BizonylatNyomtatása.PerformClick())
+        Dim rn = p.Ablak(Of frm_M_UjBizonylatRogzitese_RogzitEsNyomtat)()
+        p.Indit(Sub() rn.cmd_Rendben.PerformClick())
+        Dim k = p.Ablak(Of frm_M_UjBizonylatRogzitese_RogzitEsNyomtat_Kesz)(120)
+        p.Indit(Sub() k.cmd_Bezar.PerformClick())
+        p.Varj(Function() p.UI(Function() e.IsDisposed OrElse Not e.Visible))
+        Dim dt = p.Sql("SELECT f.[Bizonylat bruttó érték],COALESCE(f.[tmp],FALSE) AS [tmp],b.[pt_x_bizonylattipus_id],(SELECT COUNT(*) FROM pt_m_bizonylat_tetel t JOIN pt_m_bizonylat_tetel ft ON ft.[id]=t.[Forrás pt_m_bizonylat_tetel_id] WHERE t.[pt_m_bizonylat_fej_id]=f.[id] AND ft.[pt_m_bizonylat_fej_id]=?) AS [Hivatkozó] FROM pt_m_bizonylat_fej f JOIN pt_t_bizonylat_tombok b ON b.[id]=f.[pt_t_bizonylat_tombok_id] WHERE f.[id]=?", nAjanlat, nSzamla)
+        Assert.Equal(3, CInt(dt.Rows(0)("pt_x_bizonylattipus_id")))
+        Assert.False(CBool(dt.Rows(0)("tmp")))
+        Assert.Equal(3810D, CDec(dt.Rows(0)("Bizonylat bruttó érték")))
+        Assert.Equal(1L, CLng(dt.Rows(0)("Hivatkozó")))
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    ' Csoportos számlázás változó tételei: csoport nélkül a felvitelt elutasítja; a csoport tagjának
+    ' tétele (mennyiség, ár, ÁFA) a csoport listájába kerül.
+    <Fact>
+    Public Sub J_DOC_30_Csoportos_szamlazas_valtozo_tetel()
+        Dim nUgyfel = Ugyfel("Teszt Csoporttag Kft.")
+        Dim nTetel = Tetel("Teszt havidíj", 5000D)
+        Dim nCsoport = CInt(p.SqlErtek("INSERT INTO pt_cssz_ugyfelcsoport ([Ügyfél csoport elnevezése]) VALUES ('Teszt havidíjasok') RETURNING [id]"))
+        p.Sql("INSERT INTO pt_cssz_ugyfelcsoport_ugyfel ([pt_cssz_ugyfelcsoport_id],[pt_t_ugyfel_id]) VALUES (?,?) RETURNING [id]", nCsoport, nUgyfel)
+        p.Menu("VáltozóTételekToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_cssz_Valtozotetelek)()
+        p.UI(Sub() f.cmb_UgyfelCsoport.SelectedIndex = 0)
+        p.Indit(Sub() f.cmd_Felvitel.PerformClick())
+        p.Varj(Function() Hibajelzesek(f).Contains("Ki kell választani egy csoportot."))
+        p.UI(Sub() f.cmb_UgyfelCsoport.SelectedValue = nCsoport)
+        p.Indit(Sub() f.cmd_Felvitel.PerformClick())
+        Dim a = p.Ablak(Of frm_cssz_Valtozotetelek_Adatlap)()
+        p.UI(Sub()
+                 a.UsrCmb_Ugyfel.SelectedValue = nUgyfel
+                 a.UsrCmb_Tetel.SelectedValue = nTetel
+                 a.nud_Mennyiseg.Value = 2
+                 a.nud_nettoEgysegar.Value = 5000
+                 a.cmb_AfaKulcs.SelectedIndex = a.cmb_AfaKulcs.FindStringExact("27%")
+             End Sub)
+        p.Indit(Sub() a.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() a.IsDisposed OrElse Not a.Visible))
+        Dim dt = p.Sql("SELECT [pt_t_tetel_id],[Mennyiség],[Nettó egységár] FROM pt_cssz_valtozotetelek WHERE [pt_cssz_ugyfelcsoport_id]=? AND [pt_t_ugyfel_id]=?", nCsoport, nUgyfel)
+        Assert.Equal(1, dt.Rows.Count)
+        Assert.Equal(nTetel, CInt(dt.Rows(0)("pt_t_tetel_id")))
+        Assert.Equal(2D, CDec(dt.Rows(0)("Mennyiség")))
+        Assert.Equal(5000D, CDec(dt.Rows(0)("Nettó egységár")))
+        p.Varj(Function() p.UI(Function() f.Usr_datagridview1.DataGridView1.Rows.Count = 1))
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+End Class
