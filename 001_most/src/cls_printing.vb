@@ -606,6 +606,8 @@ L0:
     Private Sub PrintDocument1_PrintPage(sender As Object, e As PrintPageEventArgs)
 
         Dim lMargoMutatasa As Boolean = False
+        ' Monón a nyomtató felülete pontban (1/72 hüvelyk) rajzol, a program század hüvelykben számol.
+        If Not IsNothing(Type.GetType("Mono.Runtime")) AndAlso Not PrintDocument1.PrintController.IsPreview Then e.Graphics.ScaleTransform(0.72F, 0.72F)
 
         nOldalSzam += 1
 

@@ -430,7 +430,7 @@ Partial Public Class frm_Main
         For i As Integer = 0 To UBound(aMezok)
             f.AddFormInputElem(aMezok(i))
         Next
-        f.AddFormInputElem(TorzsMezo("id"))
+        f.AddFormInputElem(New frm_t_Torzskarbantarto.FormInputElem With {.cText = "id"})   ' az id mezőnek nincs beviteli vezérlője
         f.cSqlTableName = cTabla
         pt.ShowForm(f, f.ToolTip1, Me, oMenu, False, True)
     End Sub
@@ -563,6 +563,7 @@ Partial Public Class frm_Main
                    TorzsMezo("Gépkocsivezető", frm_t_Torzskarbantarto.kontroll_CheckBox),
                    TorzsMezo("Szállítás esetében illetékes", frm_t_Torzskarbantarto.kontroll_CheckBox),
                    TorzsMezo("Szervizes munkatárs", frm_t_Torzskarbantarto.kontroll_CheckBox),
+                   TorzsMezo("Szerviz megnevezés", frm_t_Torzskarbantarto.kontroll_Combobox, "A felhasználó ebben a szervizben rögzít hibajegyet.", False, False, 0, "SELECT [Szerviz megnevezés],[id] FROM pt_t_sz_szerviz WHERE [Aktív]=TRUE ORDER BY 1", "pt_t_sz_szerviz_id"),
                    TorzsMezo("Aktív", frm_t_Torzskarbantarto.kontroll_CheckBox, "Csak aktív felhasználó léphet be."))
     End Sub
 

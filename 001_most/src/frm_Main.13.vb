@@ -157,6 +157,7 @@ Partial Public Class frm_Main
     End Sub
 
     ' ******************************************* Ügyfelek / Ügyfélhívó *******************************************
+    ' Az AddFormInputElem alapértékre állítaná az átadott mezőleírást; a ((InputElem)) másolatot ad át, így a beállítások a következő mezőre is érvényesek maradnak (az id mezőleírása új, alapértékű).
 
     Private Sub ÜgyfélCsoportokToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ÜgyfélCsoportokToolStripMenuItem.Click
         Dim FrmTorzskarbantarto As New frm_t_Torzskarbantarto
@@ -170,10 +171,10 @@ Partial Public Class frm_Main
         InputElem.cTooltip = "Például: viszonteladók, törzsvásárlók, stb."
         InputElem.lKotelezo = True
         InputElem.lEgyediErtek = True
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
-        InputElem.cText = "id"
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        InputElem = New frm_t_Torzskarbantarto.FormInputElem With {.cText = "id"}
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         FrmTorzskarbantarto.cSqlTableName = "pt_t_ugyfel_csoport"
         pt.ShowForm(FrmTorzskarbantarto, FrmTorzskarbantarto.ToolTip1, Me, ÜgyfélCsoportokToolStripMenuItem, False, True)
@@ -191,22 +192,22 @@ Partial Public Class frm_Main
         InputElem.cTooltip = "Például: 1. pult, pénztár, stb."
         InputElem.lKotelezo = True
         InputElem.lEgyediErtek = True
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         InputElem.cText = "Ügyfélablak azonosító"
         InputElem.nTextBox_Maxlength = 3
         InputElem.cTooltip = "Legfeljebb három karakteres azonosító, a kijelzőn a behívott sorszám mellett jelenik meg."
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         InputElem.cText = "Aktív"
         InputElem.cKontroll = frm_t_Torzskarbantarto.kontroll_CheckBox
         InputElem.cTooltip = "Csak aktív ügyfélablakba lehet ügyfelet behívni."
         InputElem.lKotelezo = False
         InputElem.lEgyediErtek = False
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
-        InputElem.cText = "id"
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        InputElem = New frm_t_Torzskarbantarto.FormInputElem With {.cText = "id"}
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         FrmTorzskarbantarto.cSqlTableName = "pt_uh_ugyfelablak"
         pt.ShowForm(FrmTorzskarbantarto, FrmTorzskarbantarto.ToolTip1, Me, ÜgyfélablakTörzsToolStripMenuItem, False, True)
@@ -224,18 +225,18 @@ Partial Public Class frm_Main
         InputElem.cTooltip = "A kategória neve, a sorszámkiadón ez jelenik meg."
         InputElem.lKotelezo = True
         InputElem.lEgyediErtek = True
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         InputElem.cText = "Szolgáltatás kategória leírás"
         InputElem.nTextBox_Maxlength = 250
         InputElem.cTooltip = "A kategória rövid leírása."
         InputElem.lKotelezo = False
         InputElem.lEgyediErtek = False
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         InputElem.cText = "Szolgáltatás kategória megjegyzés"
         InputElem.cTooltip = "Belső megjegyzés, nem jelenik meg az ügyfeleknek."
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         InputElem.cText = "Súly"
         InputElem.cKontroll = frm_t_Torzskarbantarto.kontroll_nUpDown
@@ -243,15 +244,15 @@ Partial Public Class frm_Main
         InputElem.nNumericUpDown_Max = 9999
         InputElem.nNumericUpDown_DecimalPlaces = 0
         InputElem.cTooltip = "A kategóriák ennek sorrendjében jelennek meg."
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         InputElem.cText = "Aktív"
         InputElem.cKontroll = frm_t_Torzskarbantarto.kontroll_CheckBox
         InputElem.cTooltip = "Csak az aktív kategória szolgáltatásaira lehet sorszámot kérni."
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
-        InputElem.cText = "id"
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        InputElem = New frm_t_Torzskarbantarto.FormInputElem With {.cText = "id"}
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         FrmTorzskarbantarto.cSqlTableName = "pt_uh_szolgaltatas_kategoria"
         pt.ShowForm(FrmTorzskarbantarto, FrmTorzskarbantarto.ToolTip1, Me, SzolgáltatásKategóriákToolStripMenuItem, False, True)
@@ -269,7 +270,7 @@ Partial Public Class frm_Main
         InputElem.cTooltip = "Például: ügyfélszolgálat, pénztár, csomagfelvétel, stb."
         InputElem.lKotelezo = True
         InputElem.lEgyediErtek = True
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         InputElem.cText = "Útvonal"
         InputElem.cKontroll = frm_t_Torzskarbantarto.kontroll_Combobox
@@ -278,18 +279,18 @@ Partial Public Class frm_Main
         InputElem.cComboBox_SqlIdCel = "pt_uh_szolgaltatas_kategoria_id"
         InputElem.cTooltip = "A szolgáltatás ebbe a kategóriába tartozik."
         InputElem.lEgyediErtek = False
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         InputElem.cText = "Szolgáltatás leírás"
         InputElem.cKontroll = frm_t_Torzskarbantarto.kontroll_AlapErtelmezett
         InputElem.nTextBox_Maxlength = 250
         InputElem.cTooltip = "A szolgáltatás rövid leírása."
         InputElem.lKotelezo = False
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         InputElem.cText = "Szolgáltatás megjegyzés"
         InputElem.cTooltip = "Megjegyzés, a behívásnál a sorszám mellett látszik."
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         InputElem.cText = "Súly"
         InputElem.cKontroll = frm_t_Torzskarbantarto.kontroll_nUpDown
@@ -297,15 +298,15 @@ Partial Public Class frm_Main
         InputElem.nNumericUpDown_Max = 9999
         InputElem.nNumericUpDown_DecimalPlaces = 0
         InputElem.cTooltip = "A szolgáltatások ennek sorrendjében jelennek meg."
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         InputElem.cText = "Aktív"
         InputElem.cKontroll = frm_t_Torzskarbantarto.kontroll_CheckBox
         InputElem.cTooltip = "Csak aktív szolgáltatásra lehet sorszámot kérni."
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
-        InputElem.cText = "id"
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        InputElem = New frm_t_Torzskarbantarto.FormInputElem With {.cText = "id"}
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         FrmTorzskarbantarto.cSqlTableName = "pt_v_uh_szolgaltatas"
         pt.ShowForm(FrmTorzskarbantarto, FrmTorzskarbantarto.ToolTip1, Me, SzolgáltatásokToolStripMenuItem, False, True)
@@ -324,22 +325,22 @@ Partial Public Class frm_Main
         InputElem.cComboBox_SqlIdCel = "pt_uh_ugyfelablak_id"
         InputElem.cTooltip = "Az ügyfélablak (pult)."
         InputElem.lKotelezo = True
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         InputElem.cText = "Szolgáltatás megnevezés"
         InputElem.cComboBox_SqlCommand = "SELECT [Szolgáltatás megnevezés],[id] FROM pt_uh_szolgaltatas WHERE [Aktív]=TRUE ORDER BY [Súly],[Szolgáltatás megnevezés]"
         InputElem.cComboBox_SqlIdCel = "pt_uh_szolgaltatas_id"
         InputElem.cTooltip = "Az ügyfélablakban nyújtott szolgáltatás."
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         InputElem.cText = "Aktív"
         InputElem.cKontroll = frm_t_Torzskarbantarto.kontroll_CheckBox
         InputElem.cTooltip = "Csak aktív összekapcsolás alapján lehet behívni."
         InputElem.lKotelezo = False
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
-        InputElem.cText = "id"
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        InputElem = New frm_t_Torzskarbantarto.FormInputElem With {.cText = "id"}
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         FrmTorzskarbantarto.cSqlTableName = "pt_v_uh_ugyfelablak_es_szolgaltatas"
         pt.ShowForm(FrmTorzskarbantarto, FrmTorzskarbantarto.ToolTip1, Me, ÜgyfélablakésszolgáltatásösszekapcsolásToolStripMenuItem, False, True)
@@ -358,22 +359,22 @@ Partial Public Class frm_Main
         InputElem.cComboBox_SqlIdCel = "pt_t_felhasznalo_id"
         InputElem.cTooltip = "A felhasználó."
         InputElem.lKotelezo = True
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         InputElem.cText = "Szolgáltatás megnevezés"
         InputElem.cComboBox_SqlCommand = "SELECT [Szolgáltatás megnevezés],[id] FROM pt_uh_szolgaltatas WHERE [Aktív]=TRUE ORDER BY [Súly],[Szolgáltatás megnevezés]"
         InputElem.cComboBox_SqlIdCel = "pt_uh_szolgaltatas_id"
         InputElem.cTooltip = "A felhasználó által nyújtott szolgáltatás."
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         InputElem.cText = "Aktív"
         InputElem.cKontroll = frm_t_Torzskarbantarto.kontroll_CheckBox
         InputElem.cTooltip = "Csak aktív összekapcsolás alapján lehet behívni."
         InputElem.lKotelezo = False
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
-        InputElem.cText = "id"
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        InputElem = New frm_t_Torzskarbantarto.FormInputElem With {.cText = "id"}
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         FrmTorzskarbantarto.cSqlTableName = "pt_v_uh_felhasznalo_es_szolgaltatas"
         pt.ShowForm(FrmTorzskarbantarto, FrmTorzskarbantarto.ToolTip1, Me, SzolgáltatásÉsFelhasználóÖsszekapcsolásToolStripMenuItem, False, True)
@@ -422,11 +423,13 @@ Partial Public Class frm_Main
         If pt.SzovegBeker(cHiba, cCim, "Feljegyzés, hiba leírása.", True) <> DialogResult.OK Then Exit Sub
 
         Dim nSorszam As Integer = pt.Sval(pt.SQL.Sql2DataTableP("SELECT MAX([Sorszám]) FROM pt_sz_bejelentetthiba WHERE [pt_t_sz_szerviz_id]=?", {nSzervizId}).Rows(0)(0)) + 1
+        ' Az új hibajegy az első státuszba kerül (a hibajegyek böngészője státusz szerint szűr).
+        Dim dtStatusz As DataTable = pt.SQL.Sql2DataTable("SELECT [id] FROM pt_t_sz_statusz ORDER BY [Sorrend],[id] LIMIT 1", False, Nothing)
         Dim nId As Integer = 0
         pt.SQL.BeginTransaction(cCim)
         pt.SQL.Add2TransactionP("INSERT INTO pt_sz_bejelentetthiba SET [Kelt]=?,[Bejelentés időpontja]=NOW(),[pt_t_ugyfel_id]=?,[pt_t_sz_szerviz_id]=?,[Sorszám]=?," &
-                               "[Hibajegy sorszáma]=?,[Bejelentő neve]=?,[Feljegyzés, hiba leírása]=?,[Pénznem]='HUF'",
-                               {pt.Snow.Date, nUgyfelId, nSzervizId, nSorszam, Year(pt.Snow) & "/H" & nSorszam, pt.Strim(cUgyfel), pt.Strim(cHiba)}, nId)
+                               "[Hibajegy sorszáma]=?,[Bejelentő neve]=?,[Feljegyzés, hiba leírása]=?,[Pénznem]='HUF',[pt_t_sz_statusz_id]=?",
+                               {pt.Snow.Date, nUgyfelId, nSzervizId, nSorszam, Year(pt.Snow) & "/H" & nSorszam, pt.Strim(cUgyfel), pt.Strim(cHiba), CInt(If(dtStatusz.Rows.Count = 0, 0, dtStatusz.Rows(0)(0)))}, nId)
         pt_szerviz.MunkalapSorszamanakLetrehozasa(nId)
         If Not pt.SQL.EndTransaction() Then Exit Sub
         pt_szerviz.MunkalapKotelezoTeteleinekFelvetele(nId)
@@ -521,7 +524,7 @@ Partial Public Class frm_Main
         InputElem.cTooltip = cTooltip
         InputElem.lKotelezo = True
         InputElem.lEgyediErtek = True
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         If lAktiv Then
             InputElem.cText = "Aktív"
@@ -529,11 +532,11 @@ Partial Public Class frm_Main
             InputElem.cTooltip = "Csak aktív elem választható."
             InputElem.lKotelezo = False
             InputElem.lEgyediErtek = False
-            FrmTorzskarbantarto.AddFormInputElem(InputElem)
+            FrmTorzskarbantarto.AddFormInputElem((InputElem))
         End If
 
-        InputElem.cText = "id"
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        InputElem = New frm_t_Torzskarbantarto.FormInputElem With {.cText = "id"}
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         FrmTorzskarbantarto.cSqlTableName = cTabla
         pt.ShowForm(FrmTorzskarbantarto, FrmTorzskarbantarto.ToolTip1, Me, mnu, False, True)
@@ -563,7 +566,7 @@ Partial Public Class frm_Main
         InputElem.cTooltip = "Például: bejelentve, javítás alatt, kész, átadva."
         InputElem.lKotelezo = True
         InputElem.lEgyediErtek = True
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         InputElem.cText = "Sorrend"
         InputElem.cKontroll = frm_t_Torzskarbantarto.kontroll_nUpDown
@@ -572,10 +575,10 @@ Partial Public Class frm_Main
         InputElem.nNumericUpDown_DecimalPlaces = 0
         InputElem.cTooltip = "A státuszok ebben a sorrendben követik egymást."
         InputElem.lEgyediErtek = False
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
-        InputElem.cText = "id"
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        InputElem = New frm_t_Torzskarbantarto.FormInputElem With {.cText = "id"}
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         FrmTorzskarbantarto.cSqlTableName = "pt_t_sz_statusz"
         pt.ShowForm(FrmTorzskarbantarto, FrmTorzskarbantarto.ToolTip1, Me, SzervizStátuszokToolStripMenuItem, False, True)
@@ -594,25 +597,25 @@ Partial Public Class frm_Main
         InputElem.cComboBox_SqlIdCel = "pt_t_tetel_id"
         InputElem.cTooltip = "A munkalapra kötelezően felkerülő tétel vagy szolgáltatás."
         InputElem.lKotelezo = True
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         InputElem.cText = "Szerviz megnevezés"
         InputElem.cComboBox_SqlCommand = "SELECT '' AS [Szerviz megnevezés],0 AS [id] UNION ALL (SELECT [Szerviz megnevezés],[id] FROM pt_t_sz_szerviz ORDER BY 1)"
         InputElem.cComboBox_SqlIdCel = "pt_t_sz_szerviz_id"
         InputElem.cTooltip = "Csak ennek a szerviznek a munkalapjaira (üres: mindegyikre)."
         InputElem.lKotelezo = False
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         InputElem.cText = "Hibajegycsoport megnevezés"
         InputElem.cComboBox_SqlCommand = "SELECT '' AS [Hibajegycsoport megnevezés],0 AS [id] UNION ALL (SELECT [Hibajegycsoport megnevezés],[id] FROM pt_sz_hibajegycsoport ORDER BY 1)"
         InputElem.cComboBox_SqlIdCel = "pt_sz_hibajegycsoport_id"
         InputElem.cTooltip = "Csak ennek a hibajegycsoportnak a munkalapjaira (üres: mindegyikre)."
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         InputElem.cText = "Aktuális vevőre érvényes ár"
         InputElem.cKontroll = frm_t_Torzskarbantarto.kontroll_CheckBox
         InputElem.cTooltip = "A tétel ára a vevőre érvényes ár. Ha nincs bejelölve, a munkalap értékének százaléka."
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         InputElem.cText = "Árképzés százaléka"
         InputElem.cKontroll = frm_t_Torzskarbantarto.kontroll_nUpDown
@@ -620,23 +623,23 @@ Partial Public Class frm_Main
         InputElem.nNumericUpDown_Max = 1000
         InputElem.nNumericUpDown_DecimalPlaces = 2
         InputElem.cTooltip = "A munkalap alább kiválasztott tételeinek nettó értékéből ennyi százalék lesz a tétel ára."
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         InputElem.cText = "Munkalap összes tételre százalékban"
         InputElem.cKontroll = frm_t_Torzskarbantarto.kontroll_CheckBox
         InputElem.cTooltip = "A százalék a munkalap összes tételének nettó értékére vonatkozik."
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         InputElem.cText = "Munkalap összes alkatrész tételre százalékban"
         InputElem.cTooltip = "A százalék a munkalap alkatrész tételeinek nettó értékére vonatkozik."
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         InputElem.cText = "Munkalap összes szolgáltatás tételre százalékban"
         InputElem.cTooltip = "A százalék a munkalap szolgáltatás tételeinek nettó értékére vonatkozik."
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
-        InputElem.cText = "id"
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        InputElem = New frm_t_Torzskarbantarto.FormInputElem With {.cText = "id"}
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         FrmTorzskarbantarto.cSqlTableName = "pt_v_t_sz_munkalaprakotelezotetel"
         pt.ShowForm(FrmTorzskarbantarto, FrmTorzskarbantarto.ToolTip1, Me, MunkalapraKötelezőTételekToolStripMenuItem, False, True)
@@ -659,29 +662,29 @@ Partial Public Class frm_Main
         InputElem.cComboBox_SqlIdCel = "pt_sz_munkalap_tortenet_id"
         InputElem.cTooltip = "A kiadott munkalap és átvevője."
         InputElem.lKotelezo = True
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         InputElem.cText = "Név"
         InputElem.cComboBox_SqlCommand = "SELECT [Név],[id] FROM pt_t_felhasznalo WHERE [Aktív]=TRUE ORDER BY [Név]"
         InputElem.cComboBox_SqlIdCel = "pt_t_felhasznalo_id"
         InputElem.cTooltip = "A segítő felhasználó."
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         InputElem.cText = "Kezdés időpontja"
         InputElem.cKontroll = frm_t_Torzskarbantarto.kontroll_DateTimePicker
         InputElem.cDateTimePicker_CustomFormat = "yyyy.MM.dd HH:mm"
         InputElem.cTooltip = "A segítő munkájának kezdete."
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         InputElem.cText = "Befejezés időpontja"
         InputElem.lElrejteniAdatlapon = True
         InputElem.lKotelezo = False
         InputElem.cTooltip = "A munkalap visszavételekor kerül kitöltésre."
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
-        InputElem.cText = "id"
+        InputElem = New frm_t_Torzskarbantarto.FormInputElem With {.cText = "id"}
         InputElem.lElrejteniAdatlapon = False
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         FrmTorzskarbantarto.cSqlTableName = "pt_v_sz_munkalap_tortenet_segitok"
         pt.ShowForm(FrmTorzskarbantarto, FrmTorzskarbantarto.ToolTip1, Me, SegítőkMunkalaphozToolStripMenuItem, False, True)
@@ -699,7 +702,7 @@ Partial Public Class frm_Main
         InputElem.cTooltip = "A szerviz neve, a nyomtatványokon is megjelenik."
         InputElem.lKotelezo = True
         InputElem.lEgyediErtek = True
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         InputElem.cText = "Első munkalap sorszáma"
         InputElem.cKontroll = frm_t_Torzskarbantarto.kontroll_nUpDown
@@ -709,27 +712,27 @@ Partial Public Class frm_Main
         InputElem.cTooltip = "A szerviz első munkalapja ezt a sorszámot kapja, a továbbiak ettől folytatódnak."
         InputElem.lKotelezo = False
         InputElem.lEgyediErtek = False
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         InputElem.cText = "Hibafelvételilap sablonszövege"
         InputElem.cKontroll = frm_t_Torzskarbantarto.kontroll_AlapErtelmezett
         InputElem.nTextBox_Maxlength = 0
         InputElem.lTextBox_MultiLine = True
         InputElem.cTooltip = "A hibafelvételi lap végére nyomtatott szöveg."
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         InputElem.cText = "Munkalap sablonszövege"
         InputElem.cTooltip = "A munkalap végére nyomtatott szöveg."
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         InputElem.cText = "Aktív"
         InputElem.cKontroll = frm_t_Torzskarbantarto.kontroll_CheckBox
         InputElem.lTextBox_MultiLine = False
         InputElem.cTooltip = "Csak aktív szervizhez lehet hibajegyet rögzíteni."
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
-        InputElem.cText = "id"
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        InputElem = New frm_t_Torzskarbantarto.FormInputElem With {.cText = "id"}
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         FrmTorzskarbantarto.cSqlTableName = "pt_t_sz_szerviz"
         pt.ShowForm(FrmTorzskarbantarto, FrmTorzskarbantarto.ToolTip1, Me, TöbbSzervizKezeléseToolStripMenuItem, False, True)
@@ -748,7 +751,7 @@ Partial Public Class frm_Main
         InputElem.cTooltip = "A jármű rendszáma."
         InputElem.lKotelezo = True
         InputElem.lEgyediErtek = True
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         InputElem.cText = "Gyártmány"
         InputElem.cKontroll = frm_t_Torzskarbantarto.kontroll_Combobox
@@ -758,13 +761,13 @@ Partial Public Class frm_Main
         InputElem.cTooltip = "A jármű gyártmánya (gépjármű kategória)."
         InputElem.lKotelezo = False
         InputElem.lEgyediErtek = False
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         InputElem.cText = "Számlázási név"
         InputElem.cComboBox_SqlCommand = "SELECT [Számlázási név],[id] FROM pt_t_ugyfel ORDER BY [Számlázási név]"
         InputElem.cComboBox_SqlIdCel = "Üzembentartó pt_t_ugyfel_id"
         InputElem.cTooltip = "A jármű üzembentartója."
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         InputElem.cKontroll = frm_t_Torzskarbantarto.kontroll_AlapErtelmezett
         InputElem.nTextBox_Maxlength = 50
@@ -772,27 +775,27 @@ Partial Public Class frm_Main
         For Each cMezo As String In {"Típus", "Alvázszám", "Motorszám", "Forgalmi engedély száma", "Évjárat"}
             InputElem.cText = cMezo
             InputElem.cTooltip = "A jármű " & LCase(cMezo) & "."
-            FrmTorzskarbantarto.AddFormInputElem(InputElem)
+            FrmTorzskarbantarto.AddFormInputElem((InputElem))
         Next
 
         InputElem.cKontroll = frm_t_Torzskarbantarto.kontroll_DateTimePicker
         InputElem.cText = "Forgalomba helyezés dátuma"
         InputElem.cTooltip = "A jármű első forgalomba helyezésének dátuma."
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         InputElem.cText = "Műszaki érvényességi dátuma"
         InputElem.cTooltip = "A műszaki vizsga érvényességének utolsó napja."
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         InputElem.cText = "Jármű megjegyzés"
         InputElem.cKontroll = frm_t_Torzskarbantarto.kontroll_AlapErtelmezett
         InputElem.nTextBox_Maxlength = 0
         InputElem.lTextBox_MultiLine = True
         InputElem.cTooltip = "Egyéb megjegyzés a járműhöz."
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
-        InputElem.cText = "id"
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        InputElem = New frm_t_Torzskarbantarto.FormInputElem With {.cText = "id"}
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         FrmTorzskarbantarto.cSqlTableName = "pt_v_t_jarmu"
         pt.ShowForm(FrmTorzskarbantarto, FrmTorzskarbantarto.ToolTip1, Me, GépjárműTörzsToolStripMenuItem, False, True)
@@ -1278,6 +1281,7 @@ hiba:
     End Sub
 
     ' ******************************************* Dokumentum kezelés *******************************************
+    ' Az AddFormInputElem alapértékre állítaná az átadott mezőleírást; a ((InputElem)) másolatot ad át, így a beállítások a következő mezőre is érvényesek maradnak (az id mezőleírása új, alapértékű).
 
     Private Sub IktatásToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles IktatásToolStripMenuItem.Click
         Dim f As New frm_D_Iktatas
@@ -1301,15 +1305,15 @@ hiba:
         InputElem.cTooltip = "Például: bejövő levelek, szerződések, számlák."
         InputElem.lKotelezo = True
         InputElem.lEgyediErtek = True
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         InputElem.cText = "Iktatókönyv jele"
         InputElem.nTextBox_Maxlength = 20
         InputElem.cTooltip = "Rövid jel, az iktatószám része."
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
-        InputElem.cText = "id"
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        InputElem = New frm_t_Torzskarbantarto.FormInputElem With {.cText = "id"}
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         FrmTorzskarbantarto.cSqlTableName = "pt_v_t_doku_iktatokonyv"
         pt.ShowForm(FrmTorzskarbantarto, FrmTorzskarbantarto.ToolTip1, Me, IktatókönyvekToolStripMenuItem, False, True)
@@ -1328,16 +1332,16 @@ hiba:
         InputElem.cComboBox_SqlIdCel = "pt_t_doku_iktatokonyv_id"
         InputElem.cTooltip = "Az iktatókönyv, amelyhez a tárgy tartozik."
         InputElem.lKotelezo = True
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         InputElem.cText = "Tárgy"
         InputElem.cKontroll = frm_t_Torzskarbantarto.kontroll_AlapErtelmezett
         InputElem.nTextBox_Maxlength = 255
         InputElem.cTooltip = "Az iktatott dokumentum tárgya."
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
-        InputElem.cText = "id"
-        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+        InputElem = New frm_t_Torzskarbantarto.FormInputElem With {.cText = "id"}
+        FrmTorzskarbantarto.AddFormInputElem((InputElem))
 
         FrmTorzskarbantarto.cSqlTableName = "pt_v_t_doku_iktatokonyv_targy"
         pt.ShowForm(FrmTorzskarbantarto, FrmTorzskarbantarto.ToolTip1, Me, IktatókönyvTárgyakToolStripMenuItem, False, True)

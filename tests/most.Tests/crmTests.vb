@@ -1,0 +1,256 @@
+Imports most
+
+''' <summary>
+''' Ügyfelek, CRM, ügyfélhívó (J-CRM-*), szerviz (J-SRV-*) és dokumentumkezelés (J-DMS-*): a menüből,
+''' a képernyők vezérlőin át, ahogy a felhasználó; az eredmény az adatbázisban vagy a nyomtatott PDF-ben.
+''' </summary>
+<Collection("Most")>
+Public Class crmTests
+
+    Private ReadOnly p As MostProgram
+
+    Public Sub New(program As MostProgram)
+        p = program
+        p.UI(Sub()
+                 For Each f In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
+                     If f IsNot p.Foablak AndAlso Not TypeOf f Is frm_x_MostAsztal AndAlso Not TypeOf f Is frm_X_Dolgozom AndAlso f.Visible Then f.Close()
+                 Next
+             End Sub)
+    End Sub
+
+#Region "Segédek"
+    Private Function Torzs(cMenu As String) As frm_t_Torzskarbantarto
+        p.Menu(cMenu)
+        Dim f = p.Ablak(Of frm_t_Torzskarbantarto)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled AndAlso f.cmd_Felvitel.Enabled))
+        Return f
+    End Function
+
+    Private Function Adatlap(f As frm_t_Torzskarbantarto, Optional lModositas As Boolean = False) As frm_t_Torzskarbantarto_Adatlap
+        p.Indit(Sub() If lModositas Then f.cmd_Modositas.PerformClick() Else f.cmd_Felvitel.PerformClick())
+        Return p.Ablak(Of frm_t_Torzskarbantarto_Adatlap)()
+    End Function
+
+    Private Function Mezo(a As frm_t_Torzskarbantarto_Adatlap, cText As String) As Control
+        Dim i As Integer = Array.FindIndex(a.k_mind, Function(k) k.cText = cText)
+        Assert.True(i >= 0, "Nincs ilyen mező: " & cText)
+        Return a.Controls.Find("input_" & i, True).Single()
+    End Function
+
+    ' {felirat, érték} párok a felhasználó módján.
+    Private Sub Kitolt(a As frm_t_Torzskarbantarto_Adatlap, ParamArray aErtekek() As Object)
+        p.UI(Sub()
+                 For n As Integer = 0 To aErtekek.Length - 1 Step 2
+                     Dim c = Mezo(a, CStr(aErtekek(n))), v = aErtekek(n + 1)
+                     If TypeOf c Is CheckBox Then
+                         CType(c, CheckBox).Checked = CBool(v)
+                     ElseIf TypeOf c Is NumericUpDown Then
+                         CType(c, NumericUpDown).Value = CDec(v)
+                     ElseIf TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDownList Then
+                         Dim cmb = CType(c, ComboBox), k = cmb.FindStringExact(CStr(v))
+                         Assert.True(k >= 0, "Nincs ilyen választás: " & CStr(v) & " (" & CStr(aErtekek(n)) & ")")
+                         cmb.SelectedIndex = k
+                     Else
+                         c.Text = CStr(v)
+                     End If
+                 Next
+             End Sub)
+    End Sub
+
+    ' Rendben: sikeres mentésnél "", különben a hibajelzések szövege.
+    Private Function Rendben(a As frm_t_Torzskarbantarto_Adatlap) As String
+        p.UI(Sub() a.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() a.IsDisposed OrElse Not a.Visible OrElse HibaSzoveg(a) <> ""))
+        Return p.UI(Function() If(a.IsDisposed OrElse Not a.Visible, "", HibaSzoveg(a)))
+    End Function
+
+    Private Function HibaSzoveg(a As frm_t_Torzskarbantarto_Adatlap) As String
+        Return String.Join("; ", a.k_mind.Select(Function(k, i) a.Controls.Find("input_" & i, True).FirstOrDefault()).Where(Function(c) c IsNot Nothing).Select(Function(c) a.ErrorProvider1.GetError(c)).Where(Function(c) c <> ""))
+    End Function
+
+    Private Sub Felvisz(f As frm_t_Torzskarbantarto, ParamArray aErtekek() As Object)
+        Dim a = Adatlap(f)
+        Kitolt(a, aErtekek)
+        Assert.Equal("", Rendben(a))
+        p.Varj(Function() p.UI(Function() Not f.UseWaitCursor AndAlso Application.OpenForms.OfType(Of frm_t_Torzskarbantarto_Adatlap)().Count() = 0))
+    End Sub
+
+    Private Sub Kijelol(g As DataGridView, cOszlop As String, cErtek As String)
+        p.UI(Sub()
+                 Dim r = g.Rows.Cast(Of DataGridViewRow)().FirstOrDefault(Function(x) CStr(x.Cells(cOszlop).Value) = cErtek)
+                 Assert.True(r IsNot Nothing, "Nincs ilyen sor: " & cErtek)
+                 g.ClearSelection()
+                 g.CurrentCell = r.Cells(cOszlop)
+                 r.Selected = True
+             End Sub)
+    End Sub
+
+    Private Sub Bezar(f As Form)
+        p.UI(Sub() f.Close())
+    End Sub
+
+    ' Sorok "a|b;c|d" alakban.
+    Private Function Sorok(cSql As String, ParamArray aErtekek() As Object) As String
+        Return String.Join(";", p.Sql(cSql, aErtekek).Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)))
+    End Function
+
+    ' Ügyfél felvitele az ügyféltörzsben (Felvitel, név, irányítószám, Rendben); a lista nyitva marad.
+    Private Function UjUgyfel(cNev As String, Optional cIrszam As String = "8900") As frm_t_Ugyfel
+        p.Menu("ÜgyfelekToolStripMenuItem")
+        Dim l = p.Ablak(Of frm_t_Ugyfel)()
+        Dim a = UgyfelAdatlap(Sub() l.cmd_Felvitel.PerformClick())
+        p.UI(Sub()
+                 a.txt_Ugyfelneve.Text = cNev
+                 a.cmb_Irszam.Text = cIrszam
+                 a.txt_Cim.Focus()
+                 a.txt_Cim.Text = "Kossuth u. 1."
+                 a.txt_Telefon.Text = "+36301234567"
+             End Sub)
+        p.Indit(Sub() a.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() a.IsDisposed OrElse Not a.Visible))
+        Return l
+    End Function
+
+    Private Function UgyfelAdatlap(aGomb As Action) As frm_t_Ugyfel_Adatlap
+        p.Indit(aGomb)
+        Dim a = p.Ablak(Of frm_t_Ugyfel_Adatlap)()
+        p.Varj(Function() p.UI(Function() Not a.tmr_Load.Enabled AndAlso Not a.lbl_BetoltesFolymatban.Visible))
+        Return a
+    End Function
+
+    ' A cups-pdf által a futás közben írt PDF-ek szövege (a kezdés óta újak).
+    Private Shared Function UjPdfSzoveg(dKezdes As Date, Optional nDb As Integer = 1) As String
+        Dim cKonyvtar = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        Dim aFajlok As String() = {}
+        Dim dVege = Now.AddSeconds(60)
+        Do
+            If IO.Directory.Exists(cKonyvtar) Then aFajlok = IO.Directory.GetFiles(cKonyvtar, "*.pdf").Where(Function(f) IO.File.GetLastWriteTime(f) >= dKezdes.AddSeconds(-1)).OrderBy(Function(f) IO.File.GetLastWriteTime(f)).ToArray()
+            If aFajlok.Length >= nDb OrElse Now > dVege Then Exit Do
+            Threading.Thread.Sleep(300)
+        Loop
+        Assert.True(aFajlok.Length >= nDb, "Nem készült nyomat (PDF) a " & cKonyvtar & " könyvtárban.")
+        Threading.Thread.Sleep(1000)
+        Return String.Join(vbLf, aFajlok.Select(Function(f)
+                                                     Dim pr = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & f & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                                                     Dim c = pr.StandardOutput.ReadToEnd()
+                                                     pr.WaitForExit()
+                                                     Return c
+                                                 End Function))
+    End Function
+#End Region
+
+    <Fact>
+    Public Sub J_CRM_01_04_Ugyfel_felvitele_adoszam_ellenorzes_modositas_torles()
+        p.Menu("ÜgyfelekToolStripMenuItem")
+        Dim l = p.Ablak(Of frm_t_Ugyfel)()
+        Dim a = UgyfelAdatlap(Sub() l.cmd_Felvitel.PerformClick())
+        p.UI(Sub()
+                 a.txt_Ugyfelneve.Text = "Próba Kft."
+                 a.cmb_Irszam.Focus()
+                 a.cmb_Irszam.Text = "8900"
+                 a.txt_Cim.Focus()
+                 a.txt_Cim.Text = "Kossuth u. 1."
+                 a.txt_Adoszam.Text = "1234"
+                 a.txt_Email.Text = "proba@example.com"
+             End Sub)
+        ' J-CRM-03: az irányítószámhoz a település a településtörzsből.
+        Assert.Equal("Zalaegerszeg", p.UI(Function() a.cmb_Telepules.Text))
+        ' J-CRM-04: hibás adószám formátum: nem ment.
+        p.UI(Sub() a.cmd_Rendben.PerformClick())
+        Assert.Contains("Hibás adószám", p.UI(Function() a.ErrorProvider1.GetError(a.txt_Adoszam)))
+        p.UI(Sub() a.txt_Adoszam.Text = "12345678-2-20")
+        p.Indit(Sub() a.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() a.IsDisposed OrElse Not a.Visible))
+        Assert.Equal("Próba Kft.|Magyarország|8900|Zalaegerszeg|Kossuth u. 1.|12345678-2-20|Próba Kft.|Kossuth u. 1.",
+                     Sorok("SELECT [Számlázási név],[Számlázási ország],[Számlázási irányítószám],[Számlázási település],[Számlázási cím],[Adószám],[Postázási név],[Postázási cím] FROM pt_t_ugyfel"))
+        p.Varj(Function() p.UI(Function() l.Usr_datagridview1.DataGridView1.Rows.Count) = 1)
+        ' Módosítás: a név változik.
+        a = UgyfelAdatlap(Sub() l.cmd_Modositas.PerformClick())
+        Assert.Equal("12345678-2-20", p.UI(Function() a.txt_Adoszam.Text))
+        p.UI(Sub() a.txt_Ugyfelneve.Text = "Próba és Társa Kft.")
+        p.Indit(Sub() a.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() a.IsDisposed OrElse Not a.Visible))
+        Assert.Equal("Próba és Társa Kft.", CStr(p.SqlErtek("SELECT [Számlázási név] FROM pt_t_ugyfel")))
+        ' Törlés megerősítéssel.
+        p.Indit(Sub() l.cmd_Torles.PerformClick())
+        Assert.Contains("Sorok száma: 1", p.Valasz("Sorok száma", DialogResult.Yes))
+        Assert.Equal(0L, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_t_ugyfel")))
+        Bezar(l)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_CRM_10_Ugyfel_csoportok_egyedi_nevvel()
+        Dim f = Torzs("ÜgyfélCsoportokToolStripMenuItem")
+        Felvisz(f, "Ügyfél csoport elnevezése", "Viszonteladók")
+        Felvisz(f, "Ügyfél csoport elnevezése", "Törzsvásárlók")
+        Dim a = Adatlap(f)
+        Kitolt(a, "Ügyfél csoport elnevezése", "Viszonteladók")
+        Assert.Contains("Egyedi értéket vár", Rendben(a))
+        p.UI(Sub() a.cmd_Megsem.PerformClick())
+        Assert.Equal("Törzsvásárlók;Viszonteladók", Sorok("SELECT [Ügyfél csoport elnevezése] FROM pt_t_ugyfel_csoport ORDER BY 1"))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_DMS_04_Iktatasi_torzsek()
+        For Each m As Object() In {New Object() {"IktatókönyvekToolStripMenuItem", "Iktatókönyv neve", "Bejövő levelek", "Iktatókönyv jele", "BL"}, New Object() {"IktatókönyvTárgyakToolStripMenuItem", "Iktatókönyv neve", "Bejövő levelek", "Tárgy", "Számla"},
+                                   New Object() {"DokumentumFormátumokToolStripMenuItem", "Formátum megnevezés", "Papír"}, New Object() {"DokumentumElhelyezéselToolStripMenuItem", "Elhelyezés megnevezés", "Irattár 1. polc"}}
+            Dim f = Torzs(CStr(m(0)))
+            Felvisz(f, m.Skip(1).ToArray())
+            Bezar(f)
+        Next
+        Assert.Equal("Bejövő levelek:Számla|Papír|Irattár 1. polc", Sorok("SELECT (SELECT string_agg([Iktatókönyv neve] || ':' || [Tárgy],',') FROM pt_v_t_doku_iktatokonyv_targy),(SELECT string_agg([Formátum megnevezés],',') FROM pt_t_doku_formatum),(SELECT string_agg([Elhelyezés megnevezés],',') FROM pt_t_doku_elhelyezes)"))
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_SRV_06_01_Szerviz_torzsek_es_uj_ugyfeligeny_nyomtatassal()
+        Dim f = Torzs("SzervizStátuszokToolStripMenuItem")
+        Felvisz(f, "Szerviz státusz", "Javítás alatt", "Sorrend", 2)
+        Felvisz(f, "Szerviz státusz", "Bejelentve", "Sorrend", 1)
+        Bezar(f)
+        f = Torzs("TöbbSzervizKezeléseToolStripMenuItem")
+        Felvisz(f, "Szerviz megnevezés", "Központi szerviz", "Első munkalap sorszáma", 100, "Munkalap sablonszövege", "A gépet átvettem.", "Aktív", True)
+        Bezar(f)
+        ' A felhasználó szervize a felhasználók törzsében.
+        f = Torzs("FelhasználókToolStripMenuItem")
+        Dim a = Adatlap(f, True)
+        Kitolt(a, "Szerviz megnevezés", "Központi szerviz", "Szervizes munkatárs", True)
+        Assert.Equal("", Rendben(a))
+        Bezar(f)
+        UgyfelFelvitelUtanBezar("Szervizes Kft.")
+        p.Menu("ÚjÜgyféligényRögzítéseToolStripMenuItem")
+        Dim v = p.Ablak(Of frm_x_ComboFormValaszt)()
+        p.UI(Sub() v.ComboBox1.SelectedIndex = v.ComboBox1.FindStringExact("Szervizes Kft."))
+        p.Indit(Sub() v.cmd_Rendben.PerformClick())
+        Dim sz = p.Ablak(Of frm_x_SzovegBeker)()
+        p.UI(Sub() sz.TextBox1.Text = "Nem kapcsol be a gép.")
+        p.Indit(Sub() sz.cmd_Rendben.PerformClick())
+        Dim r = p.Ablak(Of frm_sz_Szerviz_HibaBejelentes_Adatlap_RogzitveNyomtatas)()
+        Assert.Equal("Szervizes Kft.|Központi szerviz|Bejelentve|1|" & Year(Now) & "/H1|" & Year(Now) & "/M100|Nem kapcsol be a gép.",
+                     Sorok("SELECT [Számlázási név],[Szerviz megnevezés],[Szerviz státusz],[Sorszám],[Hibajegy sorszáma],[Munkalap sorszáma],[Feljegyzés, hiba leírása] FROM pt_v_sz_bejelentetthiba"))
+        ' Nincs kiválasztva nyomtatvány: hibajelzés; a munkalap nyomtatása a PDF nyomtatóra.
+        p.UI(Sub()
+                 r.chk_HibafelveteliLap.Checked = False
+                 r.chk_Munkalap.Checked = False
+                 r.cmd_Rendben.PerformClick()
+             End Sub)
+        Assert.Equal("Nincs kiválasztva.", p.UI(Function() r.ErrorProvider1.GetError(r.chk_HibafelveteliLap)))
+        Dim dKezdes = Now
+        p.UI(Sub() r.chk_Munkalap.Checked = True)
+        p.Indit(Sub() r.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() r.IsDisposed OrElse Not r.Visible), 60)
+        Dim c = UjPdfSzoveg(dKezdes)
+        Assert.Contains("Szervizes Kft.", c)
+        Assert.Contains("Nem kapcsol be a gép.", c)
+        Assert.Contains("A gépet átvettem.", c)
+        p.NincsHiba()
+    End Sub
+
+    Private Sub UgyfelFelvitelUtanBezar(cNev As String)
+        Bezar(UjUgyfel(cNev))
+    End Sub
+
+End Class
