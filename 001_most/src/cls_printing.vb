@@ -606,8 +606,8 @@ L0:
     Private Sub PrintDocument1_PrintPage(sender As Object, e As PrintPageEventArgs)
 
         Dim lMargoMutatasa As Boolean = False
-        ' Monón a nyomtató felülete pontban (1/72 hüvelyk) rajzol, a program század hüvelykben számol.
-        If Not IsNothing(Type.GetType("Mono.Runtime")) AndAlso Not PrintDocument1.PrintController.IsPreview Then e.Graphics.ScaleTransform(0.72F, 0.72F)
+        ' Monón a nyomtató felületén (üres látható terület) a szöveg pontban, az ábra század hüvelykben rajzolódik: pontra váltva és 0,72-re kicsinyítve mindkettő a század hüvelykes méreteket követi.
+        If Not IsNothing(Type.GetType("Mono.Runtime")) AndAlso e.Graphics.VisibleClipBounds.IsEmpty Then e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.ResetTransform() : e.Graphics.ScaleTransform(0.72F, 0.72F)
 
         nOldalSzam += 1
 
@@ -1270,6 +1270,8 @@ L0:
         Dim szoveg As SizeF
 
         Dim sf As New StringFormat
+        ' Monón a nyomtató felülete 0 méretűnek látszik: téglalapba vágva semmi sem jelenne meg; a téglalap a mért szöveghez illik.
+        sf.FormatFlags = StringFormatFlags.NoClip
 
         If IsNothing(ecset) Then ecset = New SolidBrush(Color.Black)
 

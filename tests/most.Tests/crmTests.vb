@@ -118,24 +118,22 @@ Public Class crmTests
         Return a
     End Function
 
-    ' A cups-pdf által a futás közben írt PDF-ek szövege (a kezdés óta újak).
-    Private Shared Function UjPdfSzoveg(dKezdes As Date, Optional nDb As Integer = 1) As String
-        Dim cKonyvtar = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
-        Dim aFajlok As String() = {}
+    ' A cups-pdf által a kezdés óta írt, a részletet tartalmazó PDF szövege. A cups-pdf a feladó felhasználó
+    ' (passwd szerinti) saját könyvtárának PDF mappájába ír; a HOME ettől eltérhet.
+    Private Shared Function UjPdfSzoveg(dKezdes As Date, cReszlet As String) As String
+        Dim cPasswd = IO.File.ReadAllLines("/etc/passwd").Select(Function(x) x.Split(":"c)).FirstOrDefault(Function(x) x(0) = Environment.UserName)
+        Dim aKonyvtar = {Environment.GetEnvironmentVariable("HOME"), If(cPasswd Is Nothing, "", cPasswd(5))}.Select(Function(x) IO.Path.Combine(x, "PDF")).Where(Function(x) IO.Directory.Exists(x))
         Dim dVege = Now.AddSeconds(60)
         Do
-            If IO.Directory.Exists(cKonyvtar) Then aFajlok = IO.Directory.GetFiles(cKonyvtar, "*.pdf").Where(Function(f) IO.File.GetLastWriteTime(f) >= dKezdes.AddSeconds(-1)).OrderBy(Function(f) IO.File.GetLastWriteTime(f)).ToArray()
-            If aFajlok.Length >= nDb OrElse Now > dVege Then Exit Do
-            Threading.Thread.Sleep(300)
+            For Each f In aKonyvtar.SelectMany(Function(x) IO.Directory.GetFiles(x, "*.pdf")).Where(Function(x) IO.File.GetLastWriteTime(x) >= dKezdes.AddSeconds(-1))
+                Dim pr = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & f & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                Dim c = pr.StandardOutput.ReadToEnd()
+                pr.WaitForExit()
+                If c.Contains(cReszlet) Then Return c
+            Next
+            Assert.True(Now < dVege, "Nem készült nyomat (PDF) ezzel a szöveggel: " & cReszlet)
+            Threading.Thread.Sleep(500)
         Loop
-        Assert.True(aFajlok.Length >= nDb, "Nem készült nyomat (PDF) a " & cKonyvtar & " könyvtárban.")
-        Threading.Thread.Sleep(1000)
-        Return String.Join(vbLf, aFajlok.Select(Function(f)
-                                                     Dim pr = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & f & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-                                                     Dim c = pr.StandardOutput.ReadToEnd()
-                                                     pr.WaitForExit()
-                                                     Return c
-                                                 End Function))
     End Function
 #End Region
 
@@ -199,8 +197,11 @@ Public Class crmTests
                                    New Object() {"DokumentumFormátumokToolStripMenuItem", "Formátum megnevezés", "Papír"}, New Object() {"DokumentumElhelyezéselToolStripMenuItem", "Elhelyezés megnevezés", "Irattár 1. polc"}}
             Dim f = Torzs(CStr(m(0)))
             Felvisz(f, m.Skip(1).ToArray())
+            ' Az új iktatókönyvet még senki sem használhatja: minden felhasználó engedélyt kaphat.
+            If CStr(m(0)) = "IktatókönyvekToolStripMenuItem" Then p.Valasz("Szeretne minden felhasználónak engedélyt adni", DialogResult.Yes)
             Bezar(f)
         Next
+        Assert.Equal(1L, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_t_doku_iktatokonyv_iktathatnak")))
         Assert.Equal("Bejövő levelek:Számla|Papír|Irattár 1. polc", Sorok("SELECT (SELECT string_agg([Iktatókönyv neve] || ':' || [Tárgy],',') FROM pt_v_t_doku_iktatokonyv_targy),(SELECT string_agg([Formátum megnevezés],',') FROM pt_t_doku_formatum),(SELECT string_agg([Elhelyezés megnevezés],',') FROM pt_t_doku_elhelyezes)"))
         p.NincsHiba()
     End Sub
@@ -242,8 +243,7 @@ Public Class crmTests
         p.UI(Sub() r.chk_Munkalap.Checked = True)
         p.Indit(Sub() r.cmd_Rendben.PerformClick())
         p.Varj(Function() p.UI(Function() r.IsDisposed OrElse Not r.Visible), 60)
-        Dim c = UjPdfSzoveg(dKezdes)
-        Assert.Contains("Szervizes Kft.", c)
+        Dim c = UjPdfSzoveg(dKezdes, "Szervizes Kft.")
         Assert.Contains("Nem kapcsol be a gép.", c)
         Assert.Contains("A gépet átvettem.", c)
         p.NincsHiba()
