@@ -1130,6 +1130,15 @@ L0:
         If Not PrintPreviewDialog1.IsDisposed And lOldalakMegszamolva And nPrintDocument_BeginPrint_Hivas > 2 And lPreView Then
             If Not NyomtatoValasztasaDialogussal() Then e.Cancel = True
             lPreView = False
+            ' Monón az előnézet a dokumentumon hagyja a saját (előnézeti) nyomtatásvezérlőjét: a nyomtatóra új nyomtatás megy.
+            If Not e.Cancel And Not IsNothing(Type.GetType("Mono.Runtime")) Then
+                e.Cancel = True
+                Dim pcElonezet As PrintController = PrintDocument1.PrintController
+                PrintDocument1.PrintController = New StandardPrintController
+                PrintDocument1.Print()
+                PrintDocument1.PrintController = pcElonezet
+                Exit Sub
+            End If
         End If
 
         ' Itt nullázom az oldalváltozókat

@@ -160,19 +160,20 @@ Public Class crmTests
         p.Indit(Sub() a.cmd_Rendben.PerformClick())
         p.Varj(Function() p.UI(Function() a.IsDisposed OrElse Not a.Visible))
         Assert.Equal("Próba Kft.|Magyarország|8900|Zalaegerszeg|Kossuth u. 1.|12345678-2-20|Próba Kft.|Kossuth u. 1.",
-                     Sorok("SELECT [Számlázási név],[Számlázási ország],[Számlázási irányítószám],[Számlázási település],[Számlázási cím],[Adószám],[Postázási név],[Postázási cím] FROM pt_t_ugyfel"))
-        p.Varj(Function() p.UI(Function() l.Usr_datagridview1.DataGridView1.Rows.Count) = 1)
+                     Sorok("SELECT [Számlázási név],[Számlázási ország],[Számlázási irányítószám],[Számlázási település],[Számlázási cím],[Adószám],[Postázási név],[Postázási cím] FROM pt_t_ugyfel WHERE [Számlázási név]='Próba Kft.'"))
+        Kijelol(l.Usr_datagridview1.DataGridView1, "Számlázási név", "Próba Kft.")
         ' Módosítás: a név változik.
         a = UgyfelAdatlap(Sub() l.cmd_Modositas.PerformClick())
         Assert.Equal("12345678-2-20", p.UI(Function() a.txt_Adoszam.Text))
         p.UI(Sub() a.txt_Ugyfelneve.Text = "Próba és Társa Kft.")
         p.Indit(Sub() a.cmd_Rendben.PerformClick())
         p.Varj(Function() p.UI(Function() a.IsDisposed OrElse Not a.Visible))
-        Assert.Equal("Próba és Társa Kft.", CStr(p.SqlErtek("SELECT [Számlázási név] FROM pt_t_ugyfel")))
+        Assert.Equal(1L, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_t_ugyfel WHERE [Számlázási név]='Próba és Társa Kft.'")))
+        Kijelol(l.Usr_datagridview1.DataGridView1, "Számlázási név", "Próba és Társa Kft.")
         ' Törlés megerősítéssel.
         p.Indit(Sub() l.cmd_Torles.PerformClick())
         Assert.Contains("Sorok száma: 1", p.Valasz("Sorok száma", DialogResult.Yes))
-        Assert.Equal(0L, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_t_ugyfel")))
+        Assert.Equal(0L, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_t_ugyfel WHERE [Számlázási név] LIKE 'Próba%'")))
         Bezar(l)
         p.NincsHiba()
     End Sub
@@ -231,7 +232,7 @@ Public Class crmTests
         p.Indit(Sub() sz.cmd_Rendben.PerformClick())
         Dim r = p.Ablak(Of frm_sz_Szerviz_HibaBejelentes_Adatlap_RogzitveNyomtatas)()
         Assert.Equal("Szervizes Kft.|Központi szerviz|Bejelentve|1|" & Year(Now) & "/H1|" & Year(Now) & "/M100|Nem kapcsol be a gép.",
-                     Sorok("SELECT [Számlázási név],[Szerviz megnevezés],[Szerviz státusz],[Sorszám],[Hibajegy sorszáma],[Munkalap sorszáma],[Feljegyzés, hiba leírása] FROM pt_v_sz_bejelentetthiba"))
+                     Sorok("SELECT [Számlázási név],[Szerviz megnevezés],[Szerviz státusz],[Sorszám],[Hibajegy sorszáma],[Munkalap sorszáma],[Feljegyzés, hiba leírása] FROM pt_v_sz_bejelentetthiba WHERE [Szerviz megnevezés]='Központi szerviz'"))
         ' Nincs kiválasztva nyomtatvány: hibajelzés; a munkalap nyomtatása a PDF nyomtatóra.
         p.UI(Sub()
                  r.chk_HibafelveteliLap.Checked = False
@@ -246,6 +247,69 @@ Public Class crmTests
         Dim c = UjPdfSzoveg(dKezdes, "Szervizes Kft.")
         Assert.Contains("Nem kapcsol be a gép.", c)
         Assert.Contains("A gépet átvettem.", c)
+        p.NincsHiba()
+    End Sub
+
+    ' Hibajegy munkalap sorszámmal a "Műhely" szervizben (SQL-lel felvitt előfeltétel); az id-vel tér vissza.
+    Private Function Hibajegy(cMunkalap As String) As Integer
+        p.Sql("INSERT INTO pt_t_sz_szerviz ([Szerviz megnevezés],[Aktív]) SELECT 'Műhely',TRUE WHERE NOT EXISTS (SELECT 1 FROM pt_t_sz_szerviz WHERE [Szerviz megnevezés]='Műhely')")
+        p.Sql("INSERT INTO pt_t_sz_statusz ([Szerviz státusz],[Sorrend]) SELECT 'Műhelyben',9 WHERE NOT EXISTS (SELECT 1 FROM pt_t_sz_statusz WHERE [Szerviz státusz]='Műhelyben')")
+        p.Sql("INSERT INTO pt_t_ugyfel ([Számlázási név],[Aktív]) VALUES ('Műhely ügyfele',TRUE)")
+        Return CInt(p.SqlErtek("INSERT INTO pt_sz_bejelentetthiba ([Kelt],[pt_t_ugyfel_id],[pt_t_sz_szerviz_id],[pt_t_sz_statusz_id],[Hibajegy sorszáma],[Munkalap sorszáma],[Feljegyzés, hiba leírása]) " &
+                               "SELECT CURRENT_DATE,(SELECT MAX([id]) FROM pt_t_ugyfel),(SELECT [id] FROM pt_t_sz_szerviz WHERE [Szerviz megnevezés]='Műhely'),(SELECT [id] FROM pt_t_sz_statusz WHERE [Szerviz státusz]='Műhelyben'),@p0,@p1,'Zörög.' RETURNING [id]", "H-" & cMunkalap, cMunkalap))
+    End Function
+
+    ' A menüpont szövegbekérőjébe írt szöveg, Rendben.
+    Private Sub MenuSzoveggel(cMenu As String, cSzoveg As String)
+        p.Menu(cMenu)
+        Dim sz = p.Ablak(Of frm_x_SzovegBeker)()
+        p.UI(Sub() sz.TextBox1.Text = cSzoveg)
+        p.Indit(Sub() sz.cmd_Rendben.PerformClick())
+    End Sub
+
+    <Fact>
+    Public Sub J_SRV_03_Munkalap_kiadasa_es_visszavetele()
+        Dim nId = Hibajegy("M-77")
+        MenuSzoveggel("MunkalapKiadásaÉsVisszavételeToolStripMenuItem", "M-99")
+        p.Valasz("Nincs ilyen sorszámú munkalap: M-99", DialogResult.OK)
+        MenuSzoveggel("MunkalapKiadásaÉsVisszavételeToolStripMenuItem", "M-77")
+        Dim v = p.Ablak(Of frm_x_ComboFormValaszt)()
+        p.UI(Sub() v.ComboBox1.SelectedIndex = v.ComboBox1.FindStringExact("Rendszergazda"))
+        p.Indit(Sub() v.cmd_Rendben.PerformClick())
+        p.Valasz("A munkalap kiadva.", DialogResult.OK)
+        Assert.Equal("Rendszergazda|True", Sorok("SELECT f.[Név],t.[Visszavét időpontja] IS NULL FROM pt_sz_munkalap_tortenet t JOIN pt_t_felhasznalo f ON f.[id]=t.[Átvevő pt_t_felhasznalo_id] WHERE t.[pt_sz_bejelentetthiba_id]=@p0", nId))
+        ' Újra beolvasva: ki van adva, visszavétel.
+        MenuSzoveggel("MunkalapKiadásaÉsVisszavételeToolStripMenuItem", "M-77")
+        Assert.Contains("Ez a munkalap már kiadva: Rendszergazda.", p.Valasz("Visszaveszi a munkalapot?", DialogResult.Yes))
+        p.Valasz("A munkalap visszavéve.", DialogResult.OK)
+        Assert.Equal("False", Sorok("SELECT [Visszavét időpontja] IS NULL FROM pt_sz_munkalap_tortenet WHERE [pt_sz_bejelentetthiba_id]=@p0", nId))
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_SRV_02_Bejelentett_hibak_bongeszese_hibafelveteli_lap()
+        Dim nId = Hibajegy("M-88")
+        p.Menu("BejelentettHibákToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_sz_AdatokBongeszese)()
+        Dim g = f.usrgrd_pt_v_sz_bejelentetthiba.DataGridView1
+        p.Varj(Function() p.UI(Function() g.Rows.Cast(Of DataGridViewRow).Any(Function(r) CStr(r.Cells("Munkalap sorszáma").Value) = "M-88")))
+        Kijelol(g, "Munkalap sorszáma", "M-88")
+        Dim dKezdes = Now
+        p.Indit(Sub() f.mnu_HibafelveteliLapNyomtatasa.PerformClick())
+        Dim d = p.Ablak(Of PrintPreviewDialog)()
+        ' Az előnézet Nyomtatás gombja: a nyomtató választása (Print), Rendben.
+        p.Indit(Sub() d.Document.Print())
+        Dim pd As Form = Nothing
+        p.Varj(Function()
+                   pd = p.UI(Function() Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().DeclaringType Is GetType(CommonDialog) AndAlso x.Text = "Print"))
+                   Return pd IsNot Nothing
+               End Function)
+        p.Indit(Sub() pd.Controls.OfType(Of Button).First(Function(x) x.Text = "OK").PerformClick())
+        Dim c = UjPdfSzoveg(dKezdes, "H-M-88")
+        p.UI(Sub() d.Close())
+        Assert.Contains("Hibafelvételi lap", c)
+        Assert.Contains("Műhely ügyfele", c)
+        Bezar(f)
         p.NincsHiba()
     End Sub
 
