@@ -313,6 +313,38 @@ Public Class crmTests
         p.NincsHiba()
     End Sub
 
+    ' Iktatókönyv, amelybe a Rendszergazda iktathat (SQL-lel felvitt előfeltétel).
+    Private Sub Iktatokonyv(cNev As String)
+        p.Sql("INSERT INTO pt_t_doku_iktatokonyv ([Iktatókönyv neve],[Iktatókönyv jele]) VALUES (@p0,@p1)", cNev, cNev.Substring(0, 3))
+        p.Sql("INSERT INTO pt_t_doku_iktatokonyv_iktathatnak ([pt_t_doku_iktatokonyv_id],[pt_t_felhasznalo_id]) SELECT (SELECT MAX([id]) FROM pt_t_doku_iktatokonyv),[id] FROM pt_t_felhasznalo WHERE [Név]='Rendszergazda'")
+    End Sub
+
+    <Fact>
+    Public Sub J_DMS_01_Iktatas_csatolt_fajllal_targy_kotelezo()
+        Iktatokonyv("Kimenő levelek")
+        Dim cFajl = IO.Path.Combine(IO.Path.GetTempPath(), "crm_ajanlat.txt")
+        IO.File.WriteAllText(cFajl, "Árajánlat szövege")
+        p.Menu("IktatásToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_D_Iktatas)()
+        p.UI(Sub() f.cmb_Iktatokonyv.SelectedIndex = f.cmb_Iktatokonyv.FindStringExact("Kimenő levelek"))
+        p.UI(Sub() f.cmd_Rendben.PerformClick())
+        Assert.NotEqual("", p.UI(Function() f.ErrorProvider1.GetError(f.cmb_Targy)))
+        p.UI(Sub()
+                 f.cmb_Targy.Text = "Árajánlat"
+                 f.cmb_Kulcsszo1.Text = "ajánlat"
+             End Sub)
+        p.Indit(Sub() f.Usr_FileSzkennelVagyCsatol1.cmd_Csatolas.PerformClick())
+        p.FajlValasztas(cFajl)
+        Assert.Equal(1, p.UI(Function() f.Usr_FileSzkennelVagyCsatol1.lst_Fileok.Items.Count))
+        p.Indit(Sub() f.cmd_Rendben.PerformClick())
+        Assert.Contains("Kimenő levelek, sorszám: 1", p.Valasz("Az iktatás megtörtént.", DialogResult.OK))
+        Assert.Equal("1|Árajánlat|ajánlat|1|crm_ajanlat.txt|Árajánlat szövege",
+                     Sorok("SELECT i.[Sorszám],i.[Tárgy],i.[Kulcsszó 1],i.[Csatolt dokumentumok száma],f.[Fájl neve],convert_from(substring(f.[Fájl tartalma] from 1 for f.[Fájl mérete (bájt)]),'UTF8') FROM pt_doku_iktatas i JOIN pt_t_doku_iktatokonyv k ON k.[id]=i.[pt_t_doku_iktatokonyv_id] " &
+                           "JOIN pt_fajltarolo f ON f.[Megnevezés]='D_' || LPAD(i.[id]::text,8,'0') || '_001' WHERE k.[Iktatókönyv neve]='Kimenő levelek'"))
+        Assert.Equal(1L, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_doku_iktatas_kulcsszo WHERE [Kulcsszó]='ajánlat'")))
+        p.NincsHiba()
+    End Sub
+
     Private Sub UgyfelFelvitelUtanBezar(cNev As String)
         Bezar(UjUgyfel(cNev))
     End Sub
