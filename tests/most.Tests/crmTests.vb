@@ -345,6 +345,29 @@ Public Class crmTests
         p.NincsHiba()
     End Sub
 
+    <Fact>
+    Public Sub J_DMS_02_Kereses_targy_szerint_csatolt_fajlok()
+        Iktatokonyv("Szerződések")
+        Dim nId = CInt(p.SqlErtek("INSERT INTO pt_doku_iktatas ([pt_t_doku_iktatokonyv_id],[Sorszám],[Tárgy],[Kelt],[Érkezés-küldés dátuma],[Iktatás dátuma],[pt_t_felhasznalo_id],[Címzett pt_t_felhasznalo_id],[Csatolt dokumentumok száma]) " &
+                                  "SELECT (SELECT MAX([id]) FROM pt_t_doku_iktatokonyv),1,'Bérleti szerződés',CURRENT_DATE,CURRENT_DATE,CURRENT_DATE,[id],[id],1 FROM pt_t_felhasznalo WHERE [Név]='Rendszergazda' RETURNING [id]"))
+        p.Sql("INSERT INTO pt_doku_iktatas_kaptak ([pt_doku_iktatas_id],[pt_t_felhasznalo_id],[Címzett]) SELECT @p0,[id],TRUE FROM pt_t_felhasznalo WHERE [Név]='Rendszergazda'", nId)
+        p.Sql("INSERT INTO pt_fajltarolo ([Fájl neve],[Fájl mérete (bájt)],[Fájl tartalma],[Megnevezés]) VALUES ('berlet.txt',5,'abcde'::bytea,@p0)", "D_" & nId.ToString("00000000") & "_001")
+        p.Menu("KeresésToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_D_Kereses)()
+        Dim g = f.Usr_datagridview2.DataGridView1
+        p.UI(Sub() f.cmb_Targy.SelectedIndex = f.cmb_Targy.FindStringExact("Bérleti szerződés"))
+        p.Varj(Function() p.UI(Function() g.Rows.Count = 1 AndAlso CStr(g.Rows(0).Cells("Tárgy").Value) = "Bérleti szerződés"))
+        Assert.Equal("Szerződések", p.UI(Function() CStr(g.Rows(0).Cells("Iktatókönyv neve").Value)))
+        Kijelol(g, "Tárgy", "Bérleti szerződés")
+        p.Indit(Sub() f.cmd_CsatoltFileok.PerformClick())
+        Dim c = p.Ablak(Of frm_D_Kereses_CsatoltFileok)()
+        p.Varj(Function() p.UI(Function() c.ListView1.Items.Count = 1))
+        Assert.Contains("berlet.txt", p.UI(Function() c.ListView1.Items(0).Text))
+        Bezar(c)
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
     Private Sub UgyfelFelvitelUtanBezar(cNev As String)
         Bezar(UjUgyfel(cNev))
     End Sub
