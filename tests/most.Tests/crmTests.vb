@@ -368,6 +368,34 @@ Public Class crmTests
         p.NincsHiba()
     End Sub
 
+    <Fact>
+    Public Sub J_CRM_06_08_Szallitasi_cim_es_boritek_nyomtatasa()
+        Dim l = UjUgyfel("Boríték Bt.")
+        ' Új, még nem mentett ügyfélhez nem vehető fel szállítási cím.
+        Dim a = UgyfelAdatlap(Sub() l.cmd_Felvitel.PerformClick())
+        p.UI(Sub() MostProgram.Kattint(a.lnk_SzallCimUj))
+        Assert.Contains("Előbb az ügyfél adatait", p.UI(Function() a.ErrorProvider1.GetError(a.lnk_SzallCimUj)))
+        p.UI(Sub() a.cmd_Megsem.PerformClick())
+        p.Varj(Function() p.UI(Function() l.Usr_datagridview1.DataGridView1.Rows.Cast(Of DataGridViewRow).Any(Function(r) CStr(r.Cells("Számlázási név").Value) = "Boríték Bt.")))
+        Kijelol(l.Usr_datagridview1.DataGridView1, "Számlázási név", "Boríték Bt.")
+        a = UgyfelAdatlap(Sub() l.cmd_Modositas.PerformClick())
+        p.UI(Sub() MostProgram.Kattint(a.lnk_SzallCimUj))
+        Assert.Equal("Zalaegerszeg Kossuth u. 1.|Boríték Bt.|8900|Zalaegerszeg", Sorok("SELECT s.[Szállítási cím megnevezése],s.[Név],s.[Irányítószám],s.[Helység] FROM pt_t_ugyfel_szallitasicim s JOIN pt_t_ugyfel u ON u.[id]=s.[pt_t_ugyfel_id] WHERE u.[Számlázási név]='Boríték Bt.'"))
+        p.Varj(Function() p.UI(Function() a.usrgrd_SzallitasiCimek.DataGridView1.Rows.Count = 1))
+        ' Boríték a PDF nyomtatóra.
+        Dim dKezdes = Now
+        p.Indit(Sub() a.cmd_Boritek.PerformClick())
+        Dim b = p.Ablak(Of frm_X_BoritekNyomtatasa)()
+        Assert.Contains("Boríték Bt.", p.UI(Function() b.txt_Cim.Text))
+        p.Indit(Sub() b.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() b.IsDisposed OrElse Not b.Visible), 60)
+        Dim c = UjPdfSzoveg(dKezdes, "Boríték Bt.")
+        Assert.Contains("8900", c)
+        p.UI(Sub() a.cmd_Megsem.PerformClick())
+        Bezar(l)
+        p.NincsHiba()
+    End Sub
+
     Private Sub UgyfelFelvitelUtanBezar(cNev As String)
         Bezar(UjUgyfel(cNev))
     End Sub
