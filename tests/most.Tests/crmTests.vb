@@ -396,6 +396,39 @@ Public Class crmTests
         p.NincsHiba()
     End Sub
 
+    <Fact>
+    Public Sub J_SRV_07_Gepjarmu_torzs_kategoriaval_egyedi_rendszam()
+        p.Sql("INSERT INTO pt_t_ugyfel ([Számlázási név],[Aktív]) VALUES ('Fuvaros Kft.',TRUE)")
+        Dim f = Torzs("mnu_GepjarmuKategoriak")
+        Felvisz(f, "Gyártmány", "Volvo")
+        Bezar(f)
+        f = Torzs("GépjárműTörzsToolStripMenuItem")
+        Felvisz(f, "Rendszám", "ABC-123", "Gyártmány", "Volvo", "Számlázási név", "Fuvaros Kft.", "Típus", "FH16")
+        Dim a = Adatlap(f)
+        Kitolt(a, "Rendszám", "ABC-123")
+        Assert.Contains("Egyedi értéket vár", Rendben(a))
+        p.UI(Sub() a.cmd_Megsem.PerformClick())
+        Assert.Equal("ABC-123|Volvo|FH16|Fuvaros Kft.", Sorok("SELECT j.[Rendszám],g.[Gyártmány],j.[Típus],u.[Számlázási név] FROM pt_t_jarmu j JOIN pt_t_tetel_gyartmany g ON g.[id]=j.[pt_t_tetel_gyartmany_id] JOIN pt_t_ugyfel u ON u.[id]=j.[Üzembentartó pt_t_ugyfel_id]"))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_SRV_08_Sablon_szovegek()
+        p.Sql("INSERT INTO pt_t_sz_szerviz ([Szerviz megnevezés],[Aktív]) VALUES ('Kerékpár szerviz',TRUE)")
+        p.Menu("HIbafelvételilapZárószövegeToolStripMenuItem")
+        Dim v = p.Ablak(Of frm_x_ComboFormValaszt)()
+        p.UI(Sub() v.ComboBox1.SelectedIndex = v.ComboBox1.FindStringExact("Kerékpár szerviz"))
+        p.Indit(Sub() v.cmd_Rendben.PerformClick())
+        Dim sz = p.Ablak(Of frm_x_SzovegBeker)()
+        p.UI(Sub() sz.TextBox1.Text = "A kerékpárt átvettem: ......")
+        p.Indit(Sub() sz.cmd_Rendben.PerformClick())
+        p.Varj(Function() CStr(p.SqlErtek("SELECT [Hibafelvételilap sablonszövege] FROM pt_t_sz_szerviz WHERE [Szerviz megnevezés]='Kerékpár szerviz'")) = "A kerékpárt átvettem: ......")
+        MenuSzoveggel("ElkészültJavításEmailÉrtesítőjeToolStripMenuItem", "Kedves Ügyfelünk! A javítás elkészült.")
+        p.Varj(Function() CStr(p.SqlErtek("SELECT [Elkészült javítás email értesítője] FROM pt_t_sz_sablonszoveg")) = "Kedves Ügyfelünk! A javítás elkészült.")
+        p.NincsHiba()
+    End Sub
+
     Private Sub UgyfelFelvitelUtanBezar(cNev As String)
         Bezar(UjUgyfel(cNev))
     End Sub
