@@ -429,6 +429,29 @@ Public Class crmTests
         p.NincsHiba()
     End Sub
 
+    <Fact>
+    Public Sub J_SRV_05_Regi_szerviz_adatok_torlese()
+        Dim nRegi = Hibajegy("M-REGI"), nUj = Hibajegy("M-UJ")
+        p.Sql("UPDATE pt_sz_bejelentetthiba SET [Kelt]=CURRENT_DATE-730 WHERE [id]=@p0", nRegi)
+        p.Sql("INSERT INTO pt_sz_bejelentetthiba_raforditas ([pt_sz_bejelentetthiba_id]) VALUES (@p0)", nRegi)
+        p.Sql("INSERT INTO pt_sz_munkalap_tortenet ([pt_sz_bejelentetthiba_id]) VALUES (@p0)", nRegi)
+        For Each lVan As Boolean In {True, False}
+            p.Menu("SzervizAdatokTörléseToolStripMenuItem")
+            Dim d = p.Ablak(Of frm_x_DatumBekerese)()
+            Assert.Equal(Today.AddYears(-1), p.UI(Function() d.dtp_Datum.Value.Date))
+            p.Indit(Sub() d.cmd_Rendben.PerformClick())
+            If lVan Then
+                Assert.Contains("1 hibajegy", p.Valasz("Biztosan törli?", DialogResult.Yes))
+                p.Valasz("Törölve: 1 hibajegy.", DialogResult.OK)
+            Else
+                p.Valasz("Nincs törölhető hibajegy.", DialogResult.OK)
+            End If
+        Next
+        Assert.Equal("0|0|0|1", Sorok("SELECT (SELECT COUNT(*) FROM pt_sz_bejelentetthiba WHERE [id]=@p0),(SELECT COUNT(*) FROM pt_sz_bejelentetthiba_raforditas WHERE [pt_sz_bejelentetthiba_id]=@p0)," &
+                                      "(SELECT COUNT(*) FROM pt_sz_munkalap_tortenet WHERE [pt_sz_bejelentetthiba_id]=@p0),(SELECT COUNT(*) FROM pt_sz_bejelentetthiba WHERE [id]=@p1)", nRegi, nUj))
+        p.NincsHiba()
+    End Sub
+
     Private Sub UgyfelFelvitelUtanBezar(cNev As String)
         Bezar(UjUgyfel(cNev))
     End Sub
