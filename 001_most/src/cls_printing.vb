@@ -604,10 +604,14 @@ L0:
     End Sub
 
     Private Sub PrintDocument1_PrintPage(sender As Object, e As PrintPageEventArgs)
+        ' Mono a nyomtatón a szöveget pontokban (1/72"), a vonalakat század hüvelykben helyezi el: egységesen
+        ' pont, 0,72-es nagyítással (század hüvelyk), különben a szövegek elcsúsznak és a lapról lelógnak.
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Not CType(sender, PrintDocument).PrintController.IsPreview Then
+            e.Graphics.PageUnit = GraphicsUnit.Point
+            e.Graphics.ScaleTransform(0.72F, 0.72F)
+        End If
 
         Dim lMargoMutatasa As Boolean = False
-        ' Monón a nyomtató felületén (üres látható terület) a szöveg pontban, az ábra század hüvelykben rajzolódik: pontra váltva és 0,72-re kicsinyítve mindkettő a század hüvelykes méreteket követi.
-        If Not IsNothing(Type.GetType("Mono.Runtime")) AndAlso e.Graphics.VisibleClipBounds.IsEmpty Then e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.ResetTransform() : e.Graphics.ScaleTransform(0.72F, 0.72F)
 
         nOldalSzam += 1
 
@@ -1279,8 +1283,6 @@ L0:
         Dim szoveg As SizeF
 
         Dim sf As New StringFormat
-        ' Monón a nyomtató felülete 0 méretűnek látszik: téglalapba vágva semmi sem jelenne meg; a téglalap a mért szöveghez illik.
-        sf.FormatFlags = StringFormatFlags.NoClip
 
         If IsNothing(ecset) Then ecset = New SolidBrush(Color.Black)
 

@@ -452,6 +452,43 @@ Public Class crmTests
         p.NincsHiba()
     End Sub
 
+    <Fact>
+    Public Sub J_SRV_04_Szerviz_szamlazas_a_munkalap_tetelei()
+        Dim nId = Hibajegy("M-SZ")
+        ' A számlához a napi EUR árfolyam kell (a bank szerverét a teszt nem éri el).
+        p.Sql("UPDATE pt_t_ugyfel SET [Alapértelmezett fizetési mód id]=(SELECT [id] FROM pt_t_fizetesimod WHERE [Fizetési mód]='Készpénz' LIMIT 1) WHERE [id]=(SELECT [pt_t_ugyfel_id] FROM pt_sz_bejelentetthiba WHERE [id]=@p0)", nId)
+        ' A mennyiségi egységek NAV megfeleltetése (Törzsadatok / Mennyiségi egységek) megvan.
+        p.Sql("UPDATE pt_t_mennyisegiegyseg SET [pt_x_nav_mennyisegi_egyseg_id]=(SELECT MIN([id]) FROM pt_x_nav_mennyisegi_egyseg) WHERE COALESCE([pt_x_nav_mennyisegi_egyseg_id],0)=0")
+        p.Sql("INSERT INTO pt_arfolyam ([Dátum],[Pénznem],[Bázis pénznem],[Árfolyam]) SELECT CURRENT_DATE,'EUR','HUF',400 WHERE NOT EXISTS (SELECT 1 FROM pt_arfolyam WHERE [Dátum]=CURRENT_DATE AND [Pénznem]='EUR')")
+        p.Sql("INSERT INTO pt_t_tetel ([Megnevezés],[Cikkszám],[Szolgáltatás],[pt_t_afakulcs_id],[pt_t_mennyisegiegyseg_id],[Aktív]) " &
+              "SELECT 'Javítási munkadíj','SZ-MD',TRUE,(SELECT [id] FROM pt_t_afakulcs WHERE [ÁFA kulcs]=27 ORDER BY [id] LIMIT 1),(SELECT [id] FROM pt_t_mennyisegiegyseg ORDER BY [id] LIMIT 1),TRUE")
+        p.Sql("INSERT INTO pt_sz_bejelentetthiba_raforditas ([pt_sz_bejelentetthiba_id],[pt_t_tetel_id],[Mennyiség],[Tétel nettó egységár],[tmp]) SELECT @p0,MAX([id]),2,5000,FALSE FROM pt_t_tetel WHERE [Cikkszám]='SZ-MD'", nId)
+        p.Menu("SzervizSzámlázásToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_sz_Szamlazas)()
+        Dim g = f.Usr_datagridview1.DataGridView1
+        p.Varj(Function() p.UI(Function() g.Rows.Cast(Of DataGridViewRow).Any(Function(r) CStr(r.Cells("Munkalap sorszáma").Value) = "M-SZ")))
+        Kijelol(g, "Munkalap sorszáma", "M-SZ")
+        p.Varj(Function() p.UI(Function() f.grd_Tetelek.Rows.Count = 1))
+        p.Indit(Sub() f.cmd_Szamlazas.PerformClick())
+        ' Több számlatömb közül a forintos.
+        Dim t = p.Ablak(Of frm_M_UjBizonylatElottiTombvalaszto)()
+        p.Varj(Function() p.UI(Function() t.lst_Tombok.FindStringExact("HUF számlák") >= 0))
+        p.UI(Sub() t.lst_Tombok.SelectedIndex = t.lst_Tombok.FindStringExact("HUF számlák"))
+        p.Indit(Sub() t.cmd_UjBizonylat.PerformClick())
+        Dim b = p.Ablak(Of frm_M_UjBizonylatRogzitese)()
+        p.Varj(Function() p.UI(Function() b.ugrd_Tetelek.DataGridView1.Rows.Count = 1))
+        ' A számla tételei a munkalap ráfordításai; a rögzítés és nyomtatás a számlázó képernyő dolga.
+        Assert.Equal("Javítási munkadíj|2|5000|Műhely ügyfele", Sorok("SELECT t.[Tétel megnevezés],ROUND(t.[Mennyiség]),ROUND(t.[Tétel nettó egységár]),f.[Ügyfél neve] FROM pt_m_bizonylat_tetel t JOIN pt_m_bizonylat_fej f ON f.[id]=t.[pt_m_bizonylat_fej_id] WHERE f.[id]=@p0", p.UI(Function() b.nPt_m_bizonylat_fej_id)))
+        ' Eldobva a munkalap számlázatlan marad.
+        p.Indit(Sub() b.Close())
+        p.Valasz("Eldobja a megkezdett bizonylatot?", DialogResult.Yes)
+        p.Varj(Function() p.UI(Function() b.IsDisposed OrElse Not b.Visible))
+        p.UI(Sub() f.cmd_Frissites.PerformClick())
+        Assert.True(p.UI(Function() g.Rows.Cast(Of DataGridViewRow).Any(Function(r) CStr(r.Cells("Munkalap sorszáma").Value) = "M-SZ")))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
     Private Sub UgyfelFelvitelUtanBezar(cNev As String)
         Bezar(UjUgyfel(cNev))
     End Sub
