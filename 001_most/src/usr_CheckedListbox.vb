@@ -80,7 +80,7 @@ Public Class usr_CheckedListbox
     End Function
 
     Private Sub AllapotKiirasa()
-        Dim nBejelolt As Integer = IIf(IsNothing(aBejeloltSorokId), 0, UBound(aBejeloltSorokId) + 1)
+        Dim nBejelolt As Integer = If(IsNothing(aBejeloltSorokId), 0, UBound(aBejeloltSorokId) + 1)
         If nSorokSzama > 0 And nBejelolt >= nSorokSzama Then
             lnk_Kivalasztas.Text = pt_dic.x("Összes") & " (" & nSorokSzama & ")"
         Else

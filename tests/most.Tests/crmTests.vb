@@ -489,6 +489,46 @@ Public Class crmTests
         p.NincsHiba()
     End Sub
 
+    <Fact>
+    Public Sub J_DMS_05_Iktatokonyv_engedelyei()
+        Iktatokonyv("Pénzügy")
+        For Each m In {"MegtekinthetikToolStripMenuItem", "IktathatnakToolStripMenuItem"}
+            p.Menu(m)
+            Dim v = p.Ablak(Of frm_x_ComboFormValaszt)()
+            p.UI(Sub() v.ComboBox1.SelectedIndex = v.ComboBox1.FindStringExact("Pénzügy"))
+            p.Indit(Sub() v.cmd_Rendben.PerformClick())
+            Dim c = p.Ablak(Of frm_x_CheckedListbox)()
+            p.Varj(Function() p.UI(Function() c.CheckedListBox1.Items.Count > 0))
+            ' Megtekintés: a Rendszergazda bejelölve; iktatás: a meglévő engedélye kivéve.
+            p.UI(Sub() c.CheckedListBox1.SetItemChecked(c.CheckedListBox1.FindStringExact("Rendszergazda"), m = "MegtekinthetikToolStripMenuItem"))
+            p.Indit(Sub() c.cmd_Rendben.PerformClick())
+            p.Varj(Function() p.UI(Function() c.IsDisposed OrElse Not c.Visible))
+        Next
+        p.Varj(Function() "1|0" = Sorok("SELECT (SELECT COUNT(*) FROM pt_t_doku_iktatokonyv_megtekinthetik m JOIN pt_t_doku_iktatokonyv k ON k.[id]=m.[pt_t_doku_iktatokonyv_id] WHERE k.[Iktatókönyv neve]='Pénzügy')," &
+                                  "(SELECT COUNT(*) FROM pt_t_doku_iktatokonyv_iktathatnak m JOIN pt_t_doku_iktatokonyv k ON k.[id]=m.[pt_t_doku_iktatokonyv_id] WHERE k.[Iktatókönyv neve]='Pénzügy')"), 10)
+        Assert.True(p.UI(Function() p.Foablak.Enabled AndAlso Not p.Foablak.UseWaitCursor))
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_DMS_03_Fajlok_tomeges_csatolasa()
+        Iktatokonyv("Beérkező számlák")
+        Dim nId = CInt(p.SqlErtek("INSERT INTO pt_doku_iktatas ([pt_t_doku_iktatokonyv_id],[Sorszám],[Tárgy],[Kelt]) SELECT MAX([id]),1,'Szállítói számla',CURRENT_DATE FROM pt_t_doku_iktatokonyv RETURNING [id]"))
+        p.Sql("INSERT INTO pt_fajltarolo ([Fájl neve],[Fájl mérete (bájt)],[Fájl tartalma],[Megnevezés]) VALUES ('elso.txt',1,'a'::bytea,@p0)", "D_" & nId.ToString("00000000") & "_001")
+        Dim cFajl = IO.Path.Combine(IO.Path.GetTempPath(), "crm_melleklet.txt")
+        IO.File.WriteAllText(cFajl, "melléklet")
+        p.Menu("FájlokTömegesCsatolásaToolStripMenuItem")
+        Dim v = p.Ablak(Of frm_x_GriddelValaszt)()
+        Dim g = v.Usr_datagridview1.DataGridView1
+        p.Varj(Function() p.UI(Function() g.Rows.Cast(Of DataGridViewRow).Any(Function(r) CStr(r.Cells("Tárgy").Value) = "Szállítói számla")))
+        Kijelol(g, "Tárgy", "Szállítói számla")
+        p.Indit(Sub() v.cmd_Rendben.PerformClick())
+        p.FajlValasztas(cFajl)
+        p.Valasz("Csatolt fájlok száma: 1", DialogResult.OK)
+        Assert.Equal("elso.txt;crm_melleklet.txt", Sorok("SELECT [Fájl neve] FROM pt_fajltarolo WHERE [Megnevezés] LIKE @p0 ORDER BY [Megnevezés]", "D_" & nId.ToString("00000000") & "_%"))
+        p.NincsHiba()
+    End Sub
+
     Private Sub UgyfelFelvitelUtanBezar(cNev As String)
         Bezar(UjUgyfel(cNev))
     End Sub
