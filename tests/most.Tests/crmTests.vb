@@ -42,7 +42,9 @@ Public Class crmTests
         p.UI(Sub()
                  For n As Integer = 0 To aErtekek.Length - 1 Step 2
                      Dim c = Mezo(a, CStr(aErtekek(n))), v = aErtekek(n + 1)
-                     If TypeOf c Is CheckBox Then
+                     If TypeOf c Is usr_ComboKeresovel Then
+                         CType(c, usr_ComboKeresovel).SelectedValue = CInt(v)
+                     ElseIf TypeOf c Is CheckBox Then
                          CType(c, CheckBox).Checked = CBool(v)
                      ElseIf TypeOf c Is NumericUpDown Then
                          CType(c, NumericUpDown).Value = CDec(v)
@@ -50,6 +52,8 @@ Public Class crmTests
                          Dim cmb = CType(c, ComboBox), k = cmb.FindStringExact(CStr(v))
                          Assert.True(k >= 0, "Nincs ilyen választás: " & CStr(v) & " (" & CStr(aErtekek(n)) & ")")
                          cmb.SelectedIndex = k
+                     ElseIf TypeOf c Is DateTimePicker Then
+                         CType(c, DateTimePicker).Value = CDate(v)
                      Else
                          c.Text = CStr(v)
                      End If
@@ -526,6 +530,29 @@ Public Class crmTests
         p.FajlValasztas(cFajl)
         p.Valasz("Csatolt fájlok száma: 1", DialogResult.OK)
         Assert.Equal("elso.txt;crm_melleklet.txt", Sorok("SELECT [Fájl neve] FROM pt_fajltarolo WHERE [Megnevezés] LIKE @p0 ORDER BY [Megnevezés]", "D_" & nId.ToString("00000000") & "_%"))
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_CRM_11_Ugyfel_szerzodesek_egyedi_szerzodesszam()
+        Dim nUgyfel = CInt(p.SqlErtek("INSERT INTO pt_t_ugyfel ([Számlázási név],[Aktív]) VALUES ('Őrzött Kft.',TRUE) RETURNING [id]"))
+        Dim nSzolg = CInt(p.SqlErtek("INSERT INTO pt_t_tetel ([Megnevezés],[Cikkszám],[Szolgáltatás],[Aktív]) VALUES ('Vagyonőrzés','SZ-OR',TRUE,TRUE) RETURNING [id]"))
+        Dim f = Torzs("ÜgyfélSzerződésekToolStripMenuItem")
+        Dim a = Adatlap(f)
+        Kitolt(a, "Számlázási név", nUgyfel, "Szerződés száma", "SZ-2026/1", "Szolgáltatás", nSzolg, "Számlázási időszak első napja", New Date(2026, 1, 1))
+        p.UI(Sub()
+                 Dim h = CType(Mezo(a, "Szolgáltatás helye"), usr_CimAdat)
+                 h.txt_Telepules.Text = "Zalaegerszeg"
+                 h.txt_Cim.Text = "Fő út 3."
+             End Sub)
+        Assert.Equal("", Rendben(a))
+        a = Adatlap(f)
+        Kitolt(a, "Számlázási név", nUgyfel, "Szerződés száma", "SZ-2026/1")
+        Assert.Contains("Egyedi értéket vár", Rendben(a))
+        p.UI(Sub() a.cmd_Megsem.PerformClick())
+        Assert.Equal("Őrzött Kft.|SZ-2026/1|Vagyonőrzés|2026-01-01|Zalaegerszeg|Fő út 3.", Sorok("SELECT u.[Számlázási név],s.[Szerződés száma],t.[Megnevezés],to_char(s.[Számlázási időszak első napja],'YYYY-MM-DD'),s.[Szolgáltatás helye település],s.[Szolgáltatás helye cím] FROM pt_t_ugyfel_szerzodes s " &
+                                                                                             "JOIN pt_t_ugyfel u ON u.[id]=s.[pt_t_ugyfel_id] JOIN pt_t_tetel t ON t.[id]=s.[pt_t_tetel_id Szolgáltatás]"))
+        Bezar(f)
         p.NincsHiba()
     End Sub
 
