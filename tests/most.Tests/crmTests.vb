@@ -556,6 +556,43 @@ Public Class crmTests
         p.NincsHiba()
     End Sub
 
+    <Fact>
+    Public Sub J_CRM_02_05_Ugyfel_megjegyzes_fizetesi_mod_szamlazas_modja()
+        Dim l = UjUgyfel("Megjegyzett Zrt.")
+        p.Varj(Function() p.UI(Function() l.Usr_datagridview1.DataGridView1.Rows.Cast(Of DataGridViewRow).Any(Function(r) CStr(r.Cells("Számlázási név").Value) = "Megjegyzett Zrt.")))
+        Kijelol(l.Usr_datagridview1.DataGridView1, "Számlázási név", "Megjegyzett Zrt.")
+        Dim a = UgyfelAdatlap(Sub() l.cmd_Modositas.PerformClick())
+        p.UI(Sub()
+                 a.txt_Megjegyzes.Text = "Csak előre utalással."
+                 a.chk_MegjegyzesJelenjenmeg.Checked = True
+                 a.txt_BeszallitoiAdatok.Text = "Szállítói kódunk: 77"
+                 ' A felhasználó választása: a fizetési mód határideje is átjön.
+                 a.cmb_AlapertelmezettFizetesiMod.SelectedIndex = a.cmb_AlapertelmezettFizetesiMod.FindStringExact("Utalás")
+                 GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(a.cmb_AlapertelmezettFizetesiMod, {EventArgs.Empty})
+                 a.rdo_SzamlaModjaEDI.Checked = True
+             End Sub)
+        Assert.True(p.UI(Function() a.pnl_EDIparameterek.Enabled))
+        p.UI(Sub()
+                 a.txt_UgyfelEdiKodja.Text = "5990000000001"
+                 a.rdo_SzamlaModjaEszamla.Checked = True
+             End Sub)
+        Assert.Equal("False|True", p.UI(Function() a.pnl_EDIparameterek.Enabled & "|" & a.txt_SzamlaTovabbitasEmail.Enabled))
+        p.UI(Sub() a.txt_SzamlaTovabbitasEmail.Text = "szamla@example.com")
+        p.Indit(Sub() a.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() a.IsDisposed OrElse Not a.Visible))
+        Assert.Equal("Csak előre utalással.|True|Szállítói kódunk: 77|Utalás|True|True|szamla@example.com|5990000000001",
+                     Sorok("SELECT u.[Megjegyzés],u.[Megjegyzés megjelenítése bizonylat készítésekor],u.[Beszállítói adataink],f.[Fizetési mód],u.[Alapértelmezett fizetési határidő napokban]=f.[Alapértelmezett fizetési határidő napokban]," &
+                           "u.[Elektronikus számla kiállítása],u.[Számlatovábbítás email],u.[EDI kód] FROM pt_t_ugyfel u JOIN pt_t_fizetesimod f ON f.[id]=u.[Alapértelmezett fizetési mód id] WHERE u.[Számlázási név]='Megjegyzett Zrt.'"))
+        ' Mégsem: a módosítás nem kerül mentésre.
+        a = UgyfelAdatlap(Sub() l.cmd_Modositas.PerformClick())
+        Assert.True(p.UI(Function() a.rdo_SzamlaModjaEszamla.Checked))
+        p.UI(Sub() a.txt_Megjegyzes.Text = "eldobott")
+        p.UI(Sub() a.cmd_Megsem.PerformClick())
+        Assert.Equal("Csak előre utalással.", CStr(p.SqlErtek("SELECT [Megjegyzés] FROM pt_t_ugyfel WHERE [Számlázási név]='Megjegyzett Zrt.'")))
+        Bezar(l)
+        p.NincsHiba()
+    End Sub
+
     Private Sub UgyfelFelvitelUtanBezar(cNev As String)
         Bezar(UjUgyfel(cNev))
     End Sub
