@@ -593,6 +593,32 @@ Public Class crmTests
         p.NincsHiba()
     End Sub
 
+    <Fact>
+    Public Sub J_CRM_07_Email_az_ugyfelnek_SMTP_beallitas_nelkul()
+        Dim l = UjUgyfel("Levelező Kft.")
+        p.Varj(Function() p.UI(Function() l.Usr_datagridview1.DataGridView1.Rows.Cast(Of DataGridViewRow).Any(Function(r) CStr(r.Cells("Számlázási név").Value) = "Levelező Kft.")))
+        Kijelol(l.Usr_datagridview1.DataGridView1, "Számlázási név", "Levelező Kft.")
+        Dim a = UgyfelAdatlap(Sub() l.cmd_Modositas.PerformClick())
+        ' Email cím nélkül nincs kinek küldeni.
+        p.UI(Sub() MostProgram.Kattint(a.lnk_EmailKuldes))
+        Assert.NotEqual("", p.UI(Function() a.ErrorProvider1.GetError(a.txt_Email)))
+        p.UI(Sub() a.txt_Email.Text = "levelezo@pelda.example")
+        p.Indit(Sub() MostProgram.Kattint(a.lnk_EmailKuldes))
+        If p.UI(Function() CStr(pt.EgyBeallitasVisszaolvasasaVezerloNeveAlapjan("set_sql_txt_EmailSmtpSzerver", ""))) = "" Then
+            ' A levelezőszerver (Fájl / Beállítások / Email) nincs megadva: a program felajánlja a beállítását.
+            p.Valasz("email küldéshez kötelezően szükséges adatok nincsenek megadva", DialogResult.No)
+            Assert.Empty(p.UI(Function() Application.OpenForms.OfType(Of frm_X_EmailKuldese)().Where(Function(x) x.Visible).ToList()))
+        Else
+            ' Beállított szerverrel a levél ablaka az ügyfél címével nyílik.
+            Dim m = p.Ablak(Of frm_X_EmailKuldese)()
+            Assert.Equal("levelezo@pelda.example", p.UI(Function() CStr(m.lst_EmailCimlista.Items(0))))
+            p.UI(Sub() m.cmd_Megsem.PerformClick())
+        End If
+        p.UI(Sub() a.cmd_Megsem.PerformClick())
+        Bezar(l)
+        p.NincsHiba()
+    End Sub
+
     Private Sub UgyfelFelvitelUtanBezar(cNev As String)
         Bezar(UjUgyfel(cNev))
     End Sub
