@@ -189,6 +189,7 @@ Partial Public Class cls_sql
         MezokHozzaadasa("pt_t_doku_iktatokonyv_targy", "[Tárgy] VARCHAR(255) DEFAULT ''")
         MezokHozzaadasa("pt_t_jarmu", "[Aktív] BOOLEAN DEFAULT TRUE")
         MezokHozzaadasa("pt_t_ugyfel_kapcsolattarto", "[Kapcsolattartó fax] VARCHAR(255) DEFAULT '',[Kapcsolattartó megjegyzés] TEXT DEFAULT ''")
+        MezokHozzaadasa("pt_t_ugyfel", "[Webes jelszó] VARCHAR(255) DEFAULT '',[Webes jelszó MD5] VARCHAR(255) DEFAULT ''")
         MezokHozzaadasa("pt_t_ugyfel_szerzodes", "[Szolgáltatás helye ország] VARCHAR(255) DEFAULT '',[Szolgáltatás helye irányítószám] VARCHAR(255) DEFAULT '',[Szolgáltatás helye település] VARCHAR(255) DEFAULT '',[Szolgáltatás helye cím] VARCHAR(255) DEFAULT ''")   ' a címmező (11) négy oszlopa
 
         'Javított mezőtípusok: pt_x_reg.[Érték] hosszú értékeket is tárol (email szövegek, Base64 képek), a munkabeosztás időpontjai óra:perc szövegek

@@ -418,6 +418,47 @@ Partial Public Class frm_t_Ugyfel_Adatlap
 
 #End Region
 
+#Region "Webáruház"
+
+    ''' <summary>
+    ''' Az ügyfél webáruházas jelszava: kétszer beírva, a felhasználók jelszavához hasonlóan titkosítva
+    ''' (a belépési adatok levelébe visszafejthetően) és MD5 kivonattal tárolódik.
+    ''' </summary>
+    Private Sub lnk_WebesJelszoMegvaltoztatasa_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnk_WebesJelszoMegvaltoztatasa.LinkClicked
+        ErrorProvider1.Clear()
+        If nID <= 0 Then
+            pt.SetError(sender, ErrorProvider1, pt_dic.x("Előbb az ügyfél adatait rögzíteni kell."))
+            Exit Sub
+        End If
+        Dim f As New frm_t_Ugyfel_Adatlap_WebesJelszoMegvaltoztatasa
+        f.Text = lnk_WebesJelszoMegvaltoztatasa.Text
+        If pt.ShowForm(f, Nothing, Me, Nothing, True, True) <> DialogResult.OK Then Exit Sub
+        If f.txt_Jelszo1.Text = "" Or f.txt_Jelszo1.Text <> f.txt_Jelszo2.Text Then
+            pt_MsgBox.MsgBox(pt_dic.x("A jelszó üres, vagy a két beírt jelszó nem egyezik. A jelszó nem változott."), MsgBoxStyle.Exclamation, Me.Text)
+            Exit Sub
+        End If
+        pt.SQL.Sql2ExecuteP("UPDATE pt_t_ugyfel SET [Webes jelszó]=?,[Webes jelszó MD5]=? WHERE [id]=?", {pt.EncryptData(f.txt_Jelszo1.Text), pt.Str2MD5(f.txt_Jelszo1.Text), nID})
+    End Sub
+
+    ''' <summary>
+    ''' Levél az ügyfélnek a webáruházas belépés adataival (az email címe és a jelszava).
+    ''' </summary>
+    Private Sub LinkLabel3_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel3.LinkClicked
+        ErrorProvider1.Clear()
+        If pt.TextBoxUres(txt_Email, ErrorProvider1, Nothing) Then Exit Sub
+        Dim cJelszo As String = pt.DecryptData(pt.SQL.Sql2DataTableP("SELECT [Webes jelszó] FROM pt_t_ugyfel WHERE [id]=?", {nID}, False).Rows.Cast(Of DataRow).Select(Function(r) r(0)).FirstOrDefault())
+        If cJelszo = "" Then
+            pt.SetError(sender, ErrorProvider1, pt_dic.x("Az ügyfélnek nincs webes jelszava (Webes jelszó megváltoztatása)."))
+            Exit Sub
+        End If
+        Dim dt As New DataTable
+        dt.Columns.Add("Email")
+        dt.Rows.Add(txt_Email.Text)
+        pt.EmailKuldesSok(dt, pt_dic.x("Belépési adatok"), pt_dic.x("Felhasználónév") & ": " & pt.Strim(txt_Email.Text) & vbCrLf & pt_dic.x("Jelszó") & ": " & cJelszo, "")
+    End Sub
+
+#End Region
+
 #Region "Kapcsolat az ügyféllel"
 
     Private Function ElsoTelefonszam() As String

@@ -619,6 +619,41 @@ Public Class crmTests
         p.NincsHiba()
     End Sub
 
+    <Fact>
+    Public Sub J_CRM_09_Webes_jelszo_es_belepesi_adatok_levele()
+        Dim l = UjUgyfel("Webvásárló Bt.")
+        p.Varj(Function() p.UI(Function() l.Usr_datagridview1.DataGridView1.Rows.Cast(Of DataGridViewRow).Any(Function(r) CStr(r.Cells("Számlázási név").Value) = "Webvásárló Bt.")))
+        Kijelol(l.Usr_datagridview1.DataGridView1, "Számlázási név", "Webvásárló Bt.")
+        Dim a = UgyfelAdatlap(Sub() l.cmd_Modositas.PerformClick())
+        ' Jelszó nélkül nincs mit elküldeni.
+        p.UI(Sub() a.txt_Email.Text = "vasarlo@pelda.example")
+        p.UI(Sub() MostProgram.Kattint(a.LinkLabel3))
+        Assert.Contains("nincs webes jelszava", p.UI(Function() a.ErrorProvider1.GetError(a.LinkLabel3)))
+        For Each c In {"Masik123", "Titok123"}
+            p.Indit(Sub() MostProgram.Kattint(a.lnk_WebesJelszoMegvaltoztatasa))
+            Dim j = p.Ablak(Of frm_t_Ugyfel_Adatlap_WebesJelszoMegvaltoztatasa)()
+            p.UI(Sub()
+                     j.txt_Jelszo1.Text = "Titok123"
+                     j.txt_Jelszo2.Text = c
+                 End Sub)
+            p.Indit(Sub() j.cmd_Rendben.PerformClick())
+            If c = "Masik123" Then p.Valasz("a két beírt jelszó nem egyezik", DialogResult.OK)
+            p.Varj(Function() p.UI(Function() j.IsDisposed OrElse Not j.Visible))
+        Next
+        p.Varj(Function() CStr(p.SqlErtek("SELECT [Webes jelszó MD5]=md5('Titok123') FROM pt_t_ugyfel WHERE [Számlázási név]='Webvásárló Bt.'")) = "True")
+        p.Indit(Sub() MostProgram.Kattint(a.LinkLabel3))
+        If p.UI(Function() CStr(pt.EgyBeallitasVisszaolvasasaVezerloNeveAlapjan("set_sql_txt_EmailSmtpSzerver", ""))) = "" Then
+            p.Valasz("email küldéshez kötelezően szükséges adatok nincsenek megadva", DialogResult.No)
+        Else
+            Dim m = p.Ablak(Of frm_X_EmailKuldese)()
+            Assert.Contains("Titok123", p.UI(Function() m.UsrRichText_Szoveg.RichTextBox1.Text))
+            p.UI(Sub() m.cmd_Megsem.PerformClick())
+        End If
+        p.UI(Sub() a.cmd_Megsem.PerformClick())
+        Bezar(l)
+        p.NincsHiba()
+    End Sub
+
     Private Sub UgyfelFelvitelUtanBezar(cNev As String)
         Bezar(UjUgyfel(cNev))
     End Sub
