@@ -594,7 +594,7 @@ Public Class crmTests
     End Sub
 
     <Fact>
-    Public Sub J_CRM_07_Email_az_ugyfelnek_SMTP_beallitas_nelkul()
+    Public Sub J_CRM_07_Email_es_SMS_az_ugyfelnek()
         Dim l = UjUgyfel("Levelező Kft.")
         p.Varj(Function() p.UI(Function() l.Usr_datagridview1.DataGridView1.Rows.Cast(Of DataGridViewRow).Any(Function(r) CStr(r.Cells("Számlázási név").Value) = "Levelező Kft.")))
         Kijelol(l.Usr_datagridview1.DataGridView1, "Számlázási név", "Levelező Kft.")
@@ -613,6 +613,15 @@ Public Class crmTests
             Dim m = p.Ablak(Of frm_X_EmailKuldese)()
             Assert.Equal("levelezo@pelda.example", p.UI(Function() CStr(m.lst_EmailCimlista.Items(0))))
             p.UI(Sub() m.cmd_Megsem.PerformClick())
+        End If
+        ' SMS: a szöveg bekérése az ügyfél (első) telefonszámával; a küldés a szolgáltatóé.
+        p.Indit(Sub() MostProgram.Kattint(a.LinkLabel5))
+        If p.UI(Function() pt.SmsKuldesBeallitva(True)) Then
+            Dim sms = p.Ablak(Of frm_x_SmsSzovegBekeresEsKuldes)()
+            Assert.Contains("301234567", p.UI(Function() sms.cmb_Telefonszam.Text))
+            p.UI(Sub() sms.cmd_Megsem.PerformClick())
+        Else
+            p.Valasz("SMS küldés nincs beállítva", DialogResult.OK)
         End If
         p.UI(Sub() a.cmd_Megsem.PerformClick())
         Bezar(l)
