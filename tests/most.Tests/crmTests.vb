@@ -139,6 +139,19 @@ Public Class crmTests
             Threading.Thread.Sleep(500)
         Loop
     End Function
+    ' A nyomtatási kép Nyomtatás gombja, a nyomtató választása (Print) Rendben, majd a kép bezárása.
+    Private Sub ElonezetNyomtatasa()
+        Dim d = p.Ablak(Of PrintPreviewDialog)()
+        p.Indit(Sub() d.Document.Print())
+        Dim pd As Form = Nothing
+        p.Varj(Function()
+                   pd = p.UI(Function() Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().DeclaringType Is GetType(CommonDialog) AndAlso x.Text = "Print"))
+                   Return pd IsNot Nothing
+               End Function)
+        p.Indit(Sub() pd.Controls.OfType(Of Button).First(Function(x) x.Text = "OK").PerformClick())
+        p.Varj(Function() p.UI(Function() pd.IsDisposed OrElse Not pd.Visible))
+        p.UI(Sub() d.Close())
+    End Sub
 #End Region
 
     <Fact>
@@ -174,10 +187,15 @@ Public Class crmTests
         p.Varj(Function() p.UI(Function() a.IsDisposed OrElse Not a.Visible))
         Assert.Equal(1L, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_t_ugyfel WHERE [Számlázási név]='Próba és Társa Kft.'")))
         Kijelol(l.Usr_datagridview1.DataGridView1, "Számlázási név", "Próba és Társa Kft.")
+        ' Az ügyfél lista nyomtatása (nyomtatási képből a PDF nyomtatóra).
+        Dim dKezdes = Now
+        p.Indit(Sub() l.cmd_Nyomtatas.PerformClick())
+        ElonezetNyomtatasa()
+        Assert.Contains("12345678-2-20", UjPdfSzoveg(dKezdes, "Próba és Társa Kft."))
         ' Törlés megerősítéssel.
         p.Indit(Sub() l.cmd_Torles.PerformClick())
         Assert.Contains("Sorok száma: 1", p.Valasz("Sorok száma", DialogResult.Yes))
-        Assert.Equal(0L, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_t_ugyfel WHERE [Számlázási név] LIKE 'Próba%'")))
+        p.Varj(Function() CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_t_ugyfel WHERE [Számlázási név] LIKE 'Próba%'")) = 0, 10)
         Bezar(l)
         p.NincsHiba()
     End Sub
@@ -300,17 +318,8 @@ Public Class crmTests
         Kijelol(g, "Munkalap sorszáma", "M-88")
         Dim dKezdes = Now
         p.Indit(Sub() f.mnu_HibafelveteliLapNyomtatasa.PerformClick())
-        Dim d = p.Ablak(Of PrintPreviewDialog)()
-        ' Az előnézet Nyomtatás gombja: a nyomtató választása (Print), Rendben.
-        p.Indit(Sub() d.Document.Print())
-        Dim pd As Form = Nothing
-        p.Varj(Function()
-                   pd = p.UI(Function() Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().DeclaringType Is GetType(CommonDialog) AndAlso x.Text = "Print"))
-                   Return pd IsNot Nothing
-               End Function)
-        p.Indit(Sub() pd.Controls.OfType(Of Button).First(Function(x) x.Text = "OK").PerformClick())
+        ElonezetNyomtatasa()
         Dim c = UjPdfSzoveg(dKezdes, "H-M-88")
-        p.UI(Sub() d.Close())
         Assert.Contains("Hibafelvételi lap", c)
         Assert.Contains("Műhely ügyfele", c)
         Bezar(f)
