@@ -139,6 +139,11 @@ Public Class crmTests
             Threading.Thread.Sleep(500)
         Loop
     End Function
+    ' Saját kis mappa a csatolandó fájloknak: a fájlválasztó ablak a mappát listázza, a zsúfolt /tmp lassú.
+    Private Shared Function TesztMappa() As String
+        Return IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "most_crm_teszt")).FullName
+    End Function
+
     ' A nyomtatási kép Nyomtatás gombja, a nyomtató választása (Print) Rendben, majd a kép bezárása.
     Private Sub ElonezetNyomtatasa()
         Dim d = p.Ablak(Of PrintPreviewDialog)()
@@ -335,7 +340,7 @@ Public Class crmTests
     <Fact>
     Public Sub J_DMS_01_Iktatas_csatolt_fajllal_targy_kotelezo()
         Iktatokonyv("Kimenő levelek")
-        Dim cFajl = IO.Path.Combine(IO.Path.GetTempPath(), "crm_ajanlat.txt")
+        Dim cFajl = IO.Path.Combine(TesztMappa(), "crm_ajanlat.txt")
         IO.File.WriteAllText(cFajl, "Árajánlat szövege")
         p.Menu("IktatásToolStripMenuItem")
         Dim f = p.Ablak(Of frm_D_Iktatas)()
@@ -528,7 +533,7 @@ Public Class crmTests
         Iktatokonyv("Beérkező számlák")
         Dim nId = CInt(p.SqlErtek("INSERT INTO pt_doku_iktatas ([pt_t_doku_iktatokonyv_id],[Sorszám],[Tárgy],[Kelt]) SELECT MAX([id]),1,'Szállítói számla',CURRENT_DATE FROM pt_t_doku_iktatokonyv RETURNING [id]"))
         p.Sql("INSERT INTO pt_fajltarolo ([Fájl neve],[Fájl mérete (bájt)],[Fájl tartalma],[Megnevezés]) VALUES ('elso.txt',1,'a'::bytea,@p0)", "D_" & nId.ToString("00000000") & "_001")
-        Dim cFajl = IO.Path.Combine(IO.Path.GetTempPath(), "crm_melleklet.txt")
+        Dim cFajl = IO.Path.Combine(TesztMappa(), "crm_melleklet.txt")
         IO.File.WriteAllText(cFajl, "melléklet")
         p.Menu("FájlokTömegesCsatolásaToolStripMenuItem")
         Dim v = p.Ablak(Of frm_x_GriddelValaszt)()
