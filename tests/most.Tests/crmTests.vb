@@ -80,6 +80,7 @@ Public Class crmTests
     End Sub
 
     Private Sub Kijelol(g As DataGridView, cOszlop As String, cErtek As String)
+        p.Varj(Function() p.UI(Function() g.Rows.Cast(Of DataGridViewRow)().Any(Function(x) CStr(x.Cells(cOszlop).Value) = cErtek)))
         p.UI(Sub()
                  Dim r = g.Rows.Cast(Of DataGridViewRow)().FirstOrDefault(Function(x) CStr(x.Cells(cOszlop).Value) = cErtek)
                  Assert.True(r IsNot Nothing, "Nincs ilyen sor: " & cErtek)
@@ -197,6 +198,7 @@ Public Class crmTests
         p.Indit(Sub() l.cmd_Nyomtatas.PerformClick())
         ElonezetNyomtatasa()
         Assert.Contains("12345678-2-20", UjPdfSzoveg(dKezdes, "Próba és Társa Kft."))
+        Kijelol(l.Usr_datagridview1.DataGridView1, "Számlázási név", "Próba és Társa Kft.")
         ' Törlés megerősítéssel.
         p.Indit(Sub() l.cmd_Torles.PerformClick())
         Assert.Contains("Sorok száma: 1", p.Valasz("Sorok száma", DialogResult.Yes))
