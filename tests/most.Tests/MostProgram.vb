@@ -31,6 +31,7 @@ Public Class MostProgram
     Public ReadOnly PgJelszo As String
 
     Private UISzal As Thread
+    Private lNemValaszol As Boolean                      ' a UI szál egyszer már nem válaszolt: a többi hívás ne várjon rá újra
     Private Hivo As Control                              ' a UI szálon létrehozott vezérlő: ezen át fut a UI() és az Indit()
     Private ReadOnly Latott As New HashSet(Of Form)      ' a már megválaszolt ablakok (csak a UI szálon)
     Private nFigyeles As Integer                         ' 1, amíg a hiba-ablakok vizsgálata a UI szálon vár
@@ -65,6 +66,7 @@ Public Class MostProgram
         Foablak = Nothing
         Hivo = Nothing
         nFigyeles = 0
+        lNemValaszol = False
         UISzal = New Thread(
             Sub()
                 Application.EnableVisualStyles()
@@ -267,6 +269,7 @@ Public Class MostProgram
         Dim hiba As Exception = Nothing
         Dim nHibak As Integer = Hibak.Count
         If cLeallt IsNot Nothing Then Throw New InvalidOperationException("A program leállt: " & cLeallt)
+        If lNemValaszol Then Throw New TimeoutException("A program UI szála korábban sem válaszolt.")
         If Not Hivo.InvokeRequired Then Return f()
         Dim ar = Hivo.BeginInvoke(New Action(Sub()
                                                  Try
@@ -279,7 +282,10 @@ Public Class MostProgram
         While Not ar.AsyncWaitHandle.WaitOne(200)
             HibaAblakokFigyelese()
             If Hibak.Count > nHibak Then Throw New InvalidOperationException("A program hibát jelzett:" & vbCrLf & String.Join(vbCrLf, Hibak.Skip(nHibak)))
-            If Now > dVege OrElse Not UISzal.IsAlive Then Throw New TimeoutException("A program UI szála nem válaszol." & HibakSzovege())
+            If Now > dVege OrElse Not UISzal.IsAlive Then
+                lNemValaszol = True
+                Throw New TimeoutException("A program UI szála nem válaszol." & HibakSzovege())
+            End If
         End While
         If hiba IsNot Nothing Then ExceptionDispatchInfo.Capture(hiba).Throw()
         Return eredmeny
