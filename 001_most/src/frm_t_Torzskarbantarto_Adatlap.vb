@@ -164,9 +164,14 @@ Public Class frm_t_Torzskarbantarto_Adatlap
                 If d.ShowCheckBox Then d.Checked = True
             End If
         ElseIf TypeOf c Is TextBoxBase Then
-            c.Text = pt.Strim(r(cMezo))
+            c.Text = If(TitkosMezo(i), pt.DecryptData(r(cMezo)), pt.Strim(r(cMezo)))
         End If
     End Sub
+
+    ''' <summary>Az adatlapon megadható jelszó EncryptData formában tárolódik, ahogy olvasója (pl. frm_Telefon) visszafejti.</summary>
+    Private Function TitkosMezo(i As Integer) As Boolean
+        Return InStr(UCase(k_mind(i).cText), "JELSZÓ") > 0 And Not k_mind(i).lElrejteniAdatlapon
+    End Function
 
     ''' <summary>Új rekordnál a választók alapértéke: a forrástábla Alapértelmezett sora, vagy a cAlapertelmezett szöveg.</summary>
     Private Sub AlapertekBeallitasa(i As Integer)
@@ -289,7 +294,7 @@ Public Class frm_t_Torzskarbantarto_Adatlap
                 l.Add({cMezo, IIf(d.Format = DateTimePickerFormat.Custom AndAlso InStr(d.CustomFormat, "H") > 0, d.Value, d.Value.Date)})
             End If
         ElseIf TypeOf c Is TextBoxBase Then
-            l.Add({cMezo, pt.Strim(c.Text)})
+            l.Add({cMezo, If(TitkosMezo(i), pt.EncryptData(pt.Strim(c.Text)), pt.Strim(c.Text))})
         End If
         Return l
     End Function

@@ -300,6 +300,10 @@ Public Class startShellTests
         Assert.Equal("5060", dt.Rows(0)(1))
         Assert.Equal("sip.pelda.example", dt.Rows(0)(2))
         Assert.Equal(CInt(p.SqlErtek("SELECT [id] FROM pt_t_felhasznalo WHERE [Bejelentkező név]=?", MostProgram.Felhasznalo)), CInt(dt.Rows(0)(3)))
+        ' A jelszó titkosítva tárolódik: a híváskezelő (frm_Telefon) DecryptData-val olvassa.
+        Dim cJelszo = CStr(p.SqlErtek("SELECT [Jelszó] FROM pt_telefon_voip_kapcsolat WHERE [Felhasználó]='101'"))
+        Assert.NotEqual("titok", cJelszo)
+        Assert.Equal("titok", p.UI(Function() pt.DecryptData(cJelszo)))
         p.Varj(Function() RacsErtekek(f.Usr_datagridview1.DataGridView1, "Kijelzett név").Contains("Iroda 1"))
         p.UI(Sub() f.Close())
         p.NincsHiba()
