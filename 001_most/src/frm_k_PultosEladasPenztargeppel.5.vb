@@ -193,7 +193,7 @@ Partial Public Class frm_k_PultosEladasPenztargeppel
         ' Closes every open line of this register, whichever user entered it.
         SQL.Add2Transaction("UPDATE pt_pzt_nyugta SET [pt_t_fizetesimod_id]=" & nFizetésiMód_id & "," _
                             & "[Nyugta sorszám]='" & cNyugtaSorszama & "'," _
-                            & "[Nyugta kelt]='" & SQL.SqlDatum(Snow()) & "',[tmp]=FALSE WHERE [pt_t_penztargep_id]=" & nPt_t_penztargep_id & " AND [tmp]=TRUE ")
+                            & "[Nyugta kelt]='" & SQL.SqlDatum(Snow(), False, True) & "',[tmp]=FALSE WHERE [pt_t_penztargep_id]=" & nPt_t_penztargep_id & " AND [tmp]=TRUE ")
 
         Dim cMegvasarlottTetelekListja As String = ""
         ' Builds a comma list of source item ids, with no comma after the last one, for the IN

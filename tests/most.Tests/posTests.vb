@@ -244,6 +244,10 @@ Public Class posTests
         Dim cPdf = UjPdfSzoveg(dKezdes, cSorszam)
         Assert.Contains("1 778", cPdf)
         Assert.Contains("Köszönjük a vásárlást!", cPdf)
+        ' A nyugta kelte időponttal együtt tárolódik és nyomtatódik (nem 00:00).
+        Dim dKelt = CDate(p.SqlErtek("SELECT MAX([Nyugta kelt]) FROM pt_pzt_nyugta WHERE [Nyugta sorszám]=?", cSorszam))
+        Assert.InRange(dKelt, dKezdes.AddMinutes(-2), Now)
+        Assert.Contains(dKelt.ToString("yyyy.MM.dd HH:mm") & " / ", cPdf)
         p.UI(Sub() f.Close())
         p.NincsHiba()
     End Sub
