@@ -224,7 +224,6 @@ Partial Class frm_bank_BankiSzamlatortenetFelolvasasa_adatlap
         'cmd_Rendben
         '
         Me.cmd_Rendben.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.cmd_Rendben.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.cmd_Rendben.Location = New System.Drawing.Point(510, 408)
         Me.cmd_Rendben.Name = "cmd_Rendben"
         Me.cmd_Rendben.Size = New System.Drawing.Size(129, 48)

@@ -443,6 +443,10 @@ Public Class posTests
         p.Menu("BankiBefizetésekBeolvasásaFájlbólToolStripMenuItem")
         Dim b = p.Ablak(Of frm_bank_BankiSzamlatortenetFelolvasasa_adatlap)()
         Assert.Equal("Tiszántúli Takarékszövetkezet", p.UI(Function() b.cmb_Bank.Text))
+        ' Nem létező fájlra a Beolvas hibát jelez, és az ablak nyitva marad.
+        p.UI(Sub() b.txt_FajlNeve.Text = "/nincs/ilyen_szamlatortenet.txt")
+        p.UI(Sub() b.cmd_Rendben.PerformClick())
+        Assert.True(p.UI(Function() b.DialogResult = DialogResult.None AndAlso b.Visible AndAlso b.ErrorProvider1.GetError(b.cmd_FajlKivalasztasa) <> ""))
         p.UI(Sub() b.cmd_Megsem.PerformClick())
         p.NincsHiba()
     End Sub
