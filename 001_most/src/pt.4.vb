@@ -371,6 +371,9 @@ Partial Module pt
                     nud.Increment = 0 'Ez azért jó, ha readonly és le van véve az autoincrement
                 End If
                 nud.TextAlign = HorizontalAlignment.Right
+                ' Monón a belső szövegmező a léptetőgombok alá is benyúlik, így a jobbra igazított szám vége
+                ' takarásba kerül: előre hozva a dokkolás a gombok mellé teszi.
+                nud.Controls.OfType(Of TextBox)().First().BringToFront()
                 nud.ThousandsSeparator = True
 
             Case "ComboBox"

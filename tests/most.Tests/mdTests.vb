@@ -156,6 +156,9 @@ Public Class mdTests
         ' Módosítás: a bruttó árból a nettó számolódik.
         Kijelol(f, "Megnevezés", "Csavar M6")
         a = Adatlap(f, True)
+        ' A jobbra igazított ár szövegmezője nem nyúlik a léptetőgombok alá (ott a szám vége nem látszana).
+        Dim nud = CType(Mezo(a, "Eladási nettó egységár"), NumericUpDown)
+        Assert.True(p.UI(Function() nud.Controls.OfType(Of TextBox)().Single().Right <= nud.Controls.Cast(Of Control)().Single(Function(c) Not TypeOf c Is TextBox).Left))
         Kitolt(a, "Eladási bruttó egységár", 254)
         Assert.Equal("", Rendben(a))
         Assert.Equal("Csavar M6|HUF|200.0000|254.0000|False;Szerelési díj|HUF|5000.0000|6350.0000|True",
