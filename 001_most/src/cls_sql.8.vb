@@ -623,7 +623,23 @@ v:
         Return Replace(cNezetVagyTablaneve, "pt_v_", "pt_")
     End Function
 
+    ''' <summary>
+    ''' A főablak hálózati hiba panelje, amíg a kapcsolatot újrapróbálja: hányadik próba az összesből és a hiba
+    ''' szövege. Háttérszálról a főablak szálán fut; a panel szövegére kattintva azonnal újrakapcsolódik.
+    ''' </summary>
     Private Sub HalozatiHibaPanel(ByVal lMutat As Boolean, ByVal nOsszesProbaSzama As Integer, ByVal nAktProbaSorszama As Integer, Optional ByVal cHibaSzovege As String = "")
+        Dim f As frm_Main = pt.frm_Main_ref
+        If IsNothing(f) OrElse f.IsDisposed Then Exit Sub
+        If f.InvokeRequired Then
+            f.BeginInvoke(New Action(Of Boolean, Integer, Integer, String)(AddressOf HalozatiHibaPanel), lMutat, nOsszesProbaSzama, nAktProbaSorszama, cHibaSzovege)
+            Exit Sub
+        End If
+        If lMutat Then
+            f.Label1.Text = pt_dic.x("Hálózati hiba: megszakadt a kapcsolat az adatbázis szerverrel.") & " " & pt_dic.x("Újrapróbálkozás") & ": " & nAktProbaSorszama & "/" & nOsszesProbaSzama & vbCrLf & cHibaSzovege
+            f.pnl_HalozatiHiba.BringToFront()
+        End If
+        f.pnl_HalozatiHiba.Visible = lMutat
+        f.pnl_HalozatiHiba.Refresh()
     End Sub
 
     Public Function VanIlyenMezo(ByRef dt As DataTable, ByVal cMezoNeve As String) As Boolean
