@@ -244,6 +244,10 @@ Public Class posTests
         Dim cPdf = UjPdfSzoveg(dKezdes, cSorszam)
         Assert.Contains("1 778", cPdf)
         Assert.Contains("Köszönjük a vásárlást!", cPdf)
+        ' A nyugta kelte időponttal együtt tárolódik és nyomtatódik (nem 00:00).
+        Dim dKelt = CDate(p.SqlErtek("SELECT MAX([Nyugta kelt]) FROM pt_pzt_nyugta WHERE [Nyugta sorszám]=?", cSorszam))
+        Assert.InRange(dKelt, dKezdes.AddMinutes(-2), Now)
+        Assert.Contains(dKelt.ToString("yyyy.MM.dd HH:mm") & " / ", cPdf)
         p.UI(Sub() f.Close())
         p.NincsHiba()
     End Sub
@@ -439,6 +443,10 @@ Public Class posTests
         p.Menu("BankiBefizetésekBeolvasásaFájlbólToolStripMenuItem")
         Dim b = p.Ablak(Of frm_bank_BankiSzamlatortenetFelolvasasa_adatlap)()
         Assert.Equal("Tiszántúli Takarékszövetkezet", p.UI(Function() b.cmb_Bank.Text))
+        ' Nem létező fájlra a Beolvas hibát jelez, és az ablak nyitva marad.
+        p.UI(Sub() b.txt_FajlNeve.Text = "/nincs/ilyen_szamlatortenet.txt")
+        p.UI(Sub() b.cmd_Rendben.PerformClick())
+        Assert.True(p.UI(Function() b.DialogResult = DialogResult.None AndAlso b.Visible AndAlso b.ErrorProvider1.GetError(b.cmd_FajlKivalasztasa) <> ""))
         p.UI(Sub() b.cmd_Megsem.PerformClick())
         p.NincsHiba()
     End Sub
