@@ -165,8 +165,23 @@ Public Class MostProgram
 
     ''' <summary>Kilépés a Fájl > Kilépés menüponttal; megvárja, hogy a program UI szála véget érjen.</summary>
     Public Sub Kilepes()
+        Dim f As Form = Foablak
         Menu("KilépésToolStripMenuItem")
-        Varj(Function() Not UISzal.IsAlive, 60)
+        ' Monón a bezárt főablak után az Application.Run néha ablak nélkül fut tovább: a program ekkor
+        ' már véget ért, a szál üzenetkezelését a fixture zárja le.
+        Dim dBezarva As Date = Date.MaxValue
+        Varj(Function()
+                 If Not UISzal.IsAlive Then Return True
+                 If f.IsDisposed AndAlso dBezarva = Date.MaxValue Then dBezarva = Now
+                 If dBezarva <> Date.MaxValue AndAlso Now > dBezarva.AddSeconds(5) Then
+                     dBezarva = Now
+                     Try
+                         Hivo.BeginInvoke(New Action(Sub() Application.ExitThread()))
+                     Catch ex As InvalidOperationException
+                     End Try
+                 End If
+                 Return False
+             End Function, 60)
     End Sub
 
     ''' <summary>Kilépés, új indítás (új frm_Main, új UI szál) és bejelentkezés, ahogy a felhasználó teszi.</summary>
