@@ -172,7 +172,7 @@ Public Class MostProgram
         Dim dBezarva As Date = Date.MaxValue
         Varj(Function()
                  If Not UISzal.IsAlive Then Return True
-                 If f.IsDisposed AndAlso dBezarva = Date.MaxValue Then dBezarva = Now
+                 If (f.IsDisposed OrElse Not f.Visible) AndAlso dBezarva = Date.MaxValue Then dBezarva = Now
                  If dBezarva <> Date.MaxValue AndAlso Now > dBezarva.AddSeconds(5) Then
                      dBezarva = Now
                      Try
