@@ -215,6 +215,8 @@ Public Class docTests
         RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszam)
         p.Indit(Sub() f.cmd_Ervenytelenit.PerformClick())
         p.Valasz("már érvénytelenítve van", DialogResult.OK)
+        ' A beállítás megmarad: a többi lista a szokásos (érvénytelenítettek nélküli) nézettel fut tovább.
+        p.UI(Sub() f.chk_ErvenytelenitetteketIsMutassa.Checked = False)
         p.UI(Sub() f.Close())
         p.NincsHiba()
     End Sub

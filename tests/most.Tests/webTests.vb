@@ -615,6 +615,7 @@ Public Class webTests
     Public Sub J_REP_15_Bizonylatlista_AFA_osszesito_nyomtatasa()
         p.Menu("SzámlákMegtekintéseToolStripMenuItem")
         Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
+        p.UI(Sub() f.chk_ErvenytelenitetteketIsMutassa.Checked = False)
         Idoszak(f.Usr_DatumTolIg1)
         p.Varj(Function() Sorok(f.UsrGrd_Bizonylatok, "Bizonylat sorszám").Contains("WT-3"))
         p.Indit(Sub() f.ÁFAÖsszesítőListaToolStripMenuItem.PerformClick())
