@@ -927,6 +927,14 @@ Public Class SmtpFogado
         End Get
     End Property
 
+    ''' <summary>A levél szövege (MIME dekódolva).</summary>
+    Public ReadOnly Property Szoveg As String
+        Get
+            Dim m = MimeKit.MimeMessage.Load(New IO.MemoryStream(Text.Encoding.UTF8.GetBytes(Uzenet)))
+            Return If(m.TextBody, m.HtmlBody)
+        End Get
+    End Property
+
     Private Sub Fogad()
         Try
             Using c = l.AcceptTcpClient(), s = c.GetStream(), r As New StreamReader(s), w As New StreamWriter(s) With {.AutoFlush = True, .NewLine = vbCrLf}
