@@ -889,7 +889,14 @@ Partial Public Class frm_Main
 
     Private Sub MunkanapokFelviteleToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles MunkanapokFelviteleToolStripMenuItem1.Click
         Dim f As New frm_i_MunkanapokFelvitele_adatlap
-        pt.ShowForm(f, f.ToolTip1, Me, MunkanapokFelviteleToolStripMenuItem1, True, True)
+        If pt.ShowForm(f, f.ToolTip1, Me, MunkanapokFelviteleToolStripMenuItem1, True, True) <> DialogResult.OK Then Exit Sub
+        ' A kijelölt napok munkanapok (ezekre lehet időpontot foglalni) a megadott műszakkal; a napon meglévő műszak helyébe lép.
+        pt.SQL.BeginTransaction(pt.R(MunkanapokFelviteleToolStripMenuItem1.Text), IsolationLevel.ReadCommitted, Nothing)
+        For Each d As Date In f.Usr_Naptar1.KivalasztottNapok()
+            pt.SQL.Add2TransactionP("DELETE FROM pt_i_munkanap WHERE [Dátum]=?", {d})
+            pt.SQL.Add2TransactionP("INSERT INTO pt_i_munkanap SET [Dátum]=?,[Kezdés időpont]=?,[Befejezés időpont]=?,[Műszak elnevezése]=?", {d, f.msk_Tol.Text, f.msk_Ig.Text, pt.Strim(f.txt_MuszakElnevezese.Text)})
+        Next
+        pt.SQL.EndTransaction()
     End Sub
 
     Private Sub MunkabeosztásFelviteleToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles MunkabeosztásFelviteleToolStripMenuItem1.Click
@@ -905,6 +912,20 @@ Partial Public Class frm_Main
             Next
         Next
         pt.SQL.EndTransaction()
+    End Sub
+
+    ''' <summary>
+    ''' Foglalás a törzskarbantartóban; az adatlap ellenőrzi a munkanapot, a munkabeosztást és az ütközést. A lemondott foglalás a naplóban marad.
+    ''' </summary>
+    Private Sub IdőpontFoglalásÉsLemondásToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles IdőpontFoglalásÉsLemondásToolStripMenuItem.Click
+        TorzsMutat("Időpontfoglalás: munkanapra, a szolgáltatást nyújtó felhasználó munkabeosztásán belül, más foglalásával nem ütközve. Lemondás: a foglalás módosítása, Lemondva bejelölve.", "pt_v_i_foglalas", sender,
+                   TorzsMezo("Dátum", frm_t_Torzskarbantarto.kontroll_DateTimePicker, "", True),
+                   TorzsMezo("Kezdés időpont", , "óó:pp, például 09:30.", True, False, 5),
+                   TorzsMezo("Befejezés időpont", , "óó:pp, például 10:00.", True, False, 5),
+                   TorzsMezo("Szolgáltatás", frm_t_Torzskarbantarto.kontroll_Combobox, "", True, False, 0, "SELECT [Megnevezés],[id] FROM pt_t_tetel WHERE [id] IN (SELECT [pt_t_tetel_id] FROM pt_i_foglalhato_szolgaltatas) ORDER BY 1", "pt_t_tetel_id"),
+                   TorzsMezo("Felhasználó", frm_t_Torzskarbantarto.kontroll_Combobox, "A szolgáltatást nyújtó felhasználó.", True, False, 0, "SELECT [Név],[id] FROM pt_t_felhasznalo WHERE [id] IN (SELECT [pt_t_felhasznalo_id] FROM pt_t_felhasznalo_szolgaltatas) ORDER BY 1", "pt_t_felhasznalo_id"),
+                   TorzsMezo("Ügyfél", frm_t_Torzskarbantarto.kontroll_Combobox, "", True, False, 0, "SELECT [Számlázási név],[id] FROM pt_t_ugyfel ORDER BY 1", "pt_t_ugyfel_id"),
+                   TorzsMezo("Lemondva", frm_t_Torzskarbantarto.kontroll_CheckBox))
     End Sub
 
     Private Sub FoglalásNaplóMegtekintéseToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FoglalásNaplóMegtekintéseToolStripMenuItem.Click

@@ -352,6 +352,28 @@ Public Class frm_t_Torzskarbantarto_Adatlap
         Return False
     End Function
 
+    ''' <summary>
+    ''' Időpontfoglalás (pt_i_foglalas), ha nincs lemondva: óó:pp idők, a felhasználó nyújtja a szolgáltatást, a nap munkanap
+    ''' (pt_i_munkanap), az idő a felhasználó aznapi munkabeosztásán belül van és más, le nem mondott foglalásával nem ütközik.
+    ''' </summary>
+    Private Function FoglalasHibas() As Boolean
+        Dim c = Function(cMezo As String) InputElem(MezoIndex(cMezo))
+        Dim Ertek = Function(cMezo As String) MezoErtekei(MezoIndex(cMezo), c(cMezo))(0)(1)
+        If Ertek("Lemondva") Then Return False
+        Dim d As Date = Ertek("Dátum"), cKezd As String = Ertek("Kezdés időpont"), cVeg As String = Ertek("Befejezés időpont"), nFelh As Integer = Ertek("Felhasználó")
+        If Not (cKezd Like "##:##" AndAlso IsDate(cKezd)) Then Return Hiba(c("Kezdés időpont"), "Érvénytelen adat!")
+        If Not (cVeg Like "##:##" AndAlso IsDate(cVeg)) OrElse cVeg <= cKezd Then Return Hiba(c("Befejezés időpont"), "Érvénytelen adat!")
+        If pt.SQL.Sql2DataTableP("SELECT [id] FROM pt_t_felhasznalo_szolgaltatas WHERE [pt_t_felhasznalo_id]=? AND [pt_t_tetel_id]=? LIMIT 1", {nFelh, Ertek("Szolgáltatás")}).Rows.Count = 0 Then Return Hiba(c("Felhasználó"), "A felhasználó nem nyújtja ezt a szolgáltatást.")
+        If pt.SQL.Sql2DataTableP("SELECT [id] FROM pt_i_munkanap WHERE [Dátum]=? LIMIT 1", {d}).Rows.Count = 0 Then Return Hiba(c("Dátum"), "Ez a nap nem munkanap.")
+        If pt.SQL.Sql2DataTableP("SELECT [id] FROM pt_i_munkabeosztas WHERE [Dátum]=? AND [pt_t_felhasznalo_id]=? AND [Kezdés időpont]<=? AND [Befejezés időpont]>=? LIMIT 1", {d, nFelh, cKezd, cVeg}).Rows.Count = 0 Then
+            Return Hiba(c("Kezdés időpont"), "Az időpont kívül esik a felhasználó munkabeosztásán.")
+        End If
+        If pt.SQL.Sql2DataTableP("SELECT [id] FROM pt_i_foglalas WHERE [Dátum]=? AND [pt_t_felhasznalo_id]=? AND [Lemondva]=FALSE AND [id]<>? AND [Kezdés időpont]<? AND [Befejezés időpont]>? LIMIT 1", {d, nFelh, nID, cVeg, cKezd}).Rows.Count > 0 Then
+            Return Hiba(c("Kezdés időpont"), "Az időpont ütközik a felhasználó egy másik foglalásával.")
+        End If
+        Return False
+    End Function
+
     Private Function CsoportosIdk() As Integer()
         Dim fo As frm_t_Torzskarbantarto = TryCast(Me.Owner, frm_t_Torzskarbantarto)
         If Not IsNothing(fo) AndAlso fo.Usr_datagridview1.DataGridView1.SelectedRows.Count > 0 Then Return fo.Usr_datagridview1.GetIDFromAllSelectedRows("id")
@@ -373,6 +395,7 @@ Public Class frm_t_Torzskarbantarto_Adatlap
             Hiba(cmb_KeszletAdatok_Raktar, "Nincs kiválasztva raktár a nyitó készlethez.")
             Exit Sub
         End If
+        If cTabla = "pt_i_foglalas" AndAlso Not lCsoportosModositas AndAlso FoglalasHibas() Then Exit Sub
 
         ' SET lista: csak a tábla saját oszlopai (a nézet csatolt mezői nem), az egyedi mezők külön táblába mennek.
         Dim aSet As New List(Of String)

@@ -488,9 +488,9 @@ Public Class stockTests
         p.NincsHiba()
     End Sub
 
-    ''' <summary>J-APPT-03 és J-APPT-05: munkabeosztás két napra (nap nélkül hibát jelez); a foglalás napló mutatja.</summary>
+    ''' <summary>J-APPT-03: munkabeosztás két napra (nap nélkül hibát jelez).</summary>
     <Fact>
-    Public Sub Idopont_MunkabeosztasEsNaplo()
+    Public Sub Idopont_Munkabeosztas()
         Dim nFelh = CInt(p.SqlErtek("SELECT [id] FROM pt_t_felhasznalo WHERE [Név]=?", MostProgram.Felhasznalo))
         If CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_t_felhasznalo_szolgaltatas WHERE [pt_t_felhasznalo_id]=?", nFelh)) = 0 Then
             Uj("INSERT INTO pt_t_felhasznalo_szolgaltatas ([pt_t_felhasznalo_id],[pt_t_tetel_id]) VALUES (?,?)", nFelh, Uj("INSERT INTO pt_t_tetel ([Megnevezés],[Szolgáltatás],[Aktív]) VALUES (?,TRUE,TRUE)", "Masszázs " & cJel))
@@ -522,12 +522,105 @@ Public Class stockTests
                    Return dt.Rows.Count = 2
                End Function)
         Assert.All(dt.Rows.Cast(Of DataRow), Sub(x) Assert.Equal("08:00-16:30", x(1) & "-" & x(2)))
+        p.NincsHiba()
+    End Sub
 
+    ''' <summary>J-APPT-02: munkanapok műszakkal két napra (nap nélkül hibát jelez).</summary>
+    <Fact>
+    Public Sub Idopont_Munkanapok()
+        Dim aNapok = {Today, If(Today.Day = 1, Today.AddDays(1), Today.AddDays(-1))}
+        p.Menu("MunkanapokFelviteleToolStripMenuItem1")
+        Dim f = p.Ablak(Of frm_i_MunkanapokFelvitele_adatlap)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
+        p.UI(Sub()
+                 f.msk_Tol.Text = "07:00"
+                 f.msk_Ig.Text = "19:00"
+                 f.txt_MuszakElnevezese.Text = "Nappali " & cJel
+                 f.cmd_Rendben.PerformClick()
+             End Sub)
+        Assert.Equal("Nincs kiválasztva egyetlen nap sem!", p.UI(Function() f.ErrorProvider1.GetError(f.lbl_Naptar)))
+        p.UI(Sub()
+                 For Each d In aNapok
+                     Dim l = f.Usr_Naptar1.pnl_Napok.Controls.OfType(Of Label)().First(Function(x) d.Equals(x.Tag))
+                     GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l, {EventArgs.Empty})
+                 Next
+             End Sub)
+        p.Indit(Sub() f.cmd_Rendben.PerformClick())
+        p.Varj(Function() CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_i_munkanap WHERE [Dátum] IN (?,?) AND [Műszak elnevezése]=? AND [Kezdés időpont]='07:00' AND [Befejezés időpont]='19:00'", aNapok(0), aNapok(1), "Nappali " & cJel)) = 2)
+        p.NincsHiba()
+    End Sub
+
+    ' Időpontfoglalás és lemondás: a Felvitel / Módosítás gomb adatlapja.
+    Private Function IdopontAdatlap(f As frm_t_Torzskarbantarto, lModositas As Boolean) As frm_t_Torzskarbantarto_Adatlap
+        p.Indit(Sub() If lModositas Then f.cmd_Modositas.PerformClick() Else f.cmd_Felvitel.PerformClick())
+        Return p.Ablak(Of frm_t_Torzskarbantarto_Adatlap)()
+    End Function
+
+    ' Az adatlap mezői {felirat, érték} párokkal, Rendben: "" ha mentve (bezárult), különben a hibajelzés.
+    Private Function IdopontRendben(a As frm_t_Torzskarbantarto_Adatlap, ParamArray aErtekek() As Object) As String
+        Dim Mezo = Function(c As String) a.Controls.Find("input_" & Array.FindIndex(a.k_mind, Function(k) k.cText = c), True).Single()
+        Return p.UI(Function()
+                        For n As Integer = 0 To aErtekek.Length - 1 Step 2
+                            Dim c = Mezo(CStr(aErtekek(n))), v = aErtekek(n + 1)
+                            If TypeOf c Is CheckBox Then
+                                CType(c, CheckBox).Checked = CBool(v)
+                            ElseIf TypeOf c Is DateTimePicker Then
+                                CType(c, DateTimePicker).Value = CDate(v)
+                            ElseIf TypeOf c Is ComboBox Then
+                                CType(c, ComboBox).SelectedIndex = CType(c, ComboBox).FindStringExact(CStr(v))
+                            Else
+                                c.Text = CStr(v)
+                            End If
+                        Next
+                        a.cmd_Rendben.PerformClick()
+                        Return If(a.IsDisposed OrElse Not a.Visible, "", String.Join("; ", a.k_mind.Select(Function(k, i) a.Controls.Find("input_" & i, True).FirstOrDefault()).Where(Function(c) c IsNot Nothing).Select(Function(c) a.ErrorProvider1.GetError(c)).Where(Function(x) x <> "")))
+                    End Function)
+    End Function
+
+    ''' <summary>J-APPT-04: két foglalás, egy ütköző és egy munkabeosztáson kívüli elutasítva, majd az első lemondása.</summary>
+    <Fact>
+    Public Sub Idopont_FoglalasEsLemondas()
+        Dim nSzolg = Uj("INSERT INTO pt_t_tetel ([Megnevezés],[Szolgáltatás],[Aktív]) VALUES (?,TRUE,TRUE)", "Festés " & cJel)
+        Uj("INSERT INTO pt_i_foglalhato_szolgaltatas ([pt_t_tetel_id]) VALUES (?)", nSzolg)
+        Dim nFelh = Uj("INSERT INTO pt_t_felhasznalo ([Név]) VALUES (?)", "Fodrász " & cJel)
+        Uj("INSERT INTO pt_t_felhasznalo_szolgaltatas ([pt_t_felhasznalo_id],[pt_t_tetel_id]) VALUES (?,?)", nFelh, nSzolg)
+        Ugyfel("Vendég")
+        p.Sql("INSERT INTO pt_i_munkanap ([Dátum]) SELECT CURRENT_DATE WHERE NOT EXISTS (SELECT 1 FROM pt_i_munkanap WHERE [Dátum]=CURRENT_DATE)")
+        Uj("INSERT INTO pt_i_munkabeosztas ([Dátum],[pt_t_felhasznalo_id],[Kezdés időpont],[Befejezés időpont]) VALUES (CURRENT_DATE,?,'09:00','12:00')", nFelh)
+        p.Menu("IdőpontFoglalásÉsLemondásToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_t_Torzskarbantarto)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled AndAlso f.cmd_Felvitel.Enabled))
+        Dim aAdat() As Object = {"Dátum", Today, "Szolgáltatás", "Festés " & cJel, "Felhasználó", "Fodrász " & cJel, "Ügyfél", "Vendég " & cJel, "Kezdés időpont", "09:00", "Befejezés időpont", "10:00"}
+        Assert.Equal("", IdopontRendben(IdopontAdatlap(f, False), aAdat))
+        Dim a = IdopontAdatlap(f, False)
+        Assert.Equal("Az időpont ütközik a felhasználó egy másik foglalásával.", IdopontRendben(a, aAdat.Concat({"Kezdés időpont", "09:30", "Befejezés időpont", "10:30"}).ToArray))
+        Assert.Equal("Az időpont kívül esik a felhasználó munkabeosztásán.", IdopontRendben(a, "Kezdés időpont", "11:30", "Befejezés időpont", "12:30"))
+        Assert.Equal("", IdopontRendben(a, "Kezdés időpont", "10:00", "Befejezés időpont", "11:00"))
+        Dim dt = p.Sql("SELECT [id],[Kezdés időpont] || '-' || [Befejezés időpont] AS [Idő] FROM pt_i_foglalas WHERE [pt_t_felhasznalo_id]=? AND [Lemondva]=FALSE AND [Dátum]=CURRENT_DATE ORDER BY 2", nFelh)
+        Assert.Equal({"09:00-10:00", "10:00-11:00"}, dt.Rows.Cast(Of DataRow).Select(Function(x) CStr(x("Idő"))))
+
+        Sor(f.Usr_datagridview1, "id", dt.Rows(0)("id"))
+        Assert.Equal("", IdopontRendben(IdopontAdatlap(f, True), "Lemondva", True))
+        Assert.True(CBool(p.SqlErtek("SELECT [Lemondva] FROM pt_i_foglalas WHERE [id]=?", dt.Rows(0)("id"))))
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    ''' <summary>J-APPT-05: a foglalás napló a foglalásokat mutatja a lemondással.</summary>
+    <Fact>
+    Public Sub Idopont_FoglalasNaplo()
+        Dim nSzolg = Uj("INSERT INTO pt_t_tetel ([Megnevezés],[Szolgáltatás],[Aktív]) VALUES (?,TRUE,TRUE)", "Manikűr " & cJel)
+        Dim nFelh = Uj("INSERT INTO pt_t_felhasznalo ([Név]) VALUES (?)", "Kozmetikus " & cJel)
+        Dim aFoglalasok = {({"Anna", "13:00", False}), ({"Béla", "14:00", True})}
+        For Each b In aFoglalasok
+            Uj("INSERT INTO pt_i_foglalas ([Dátum],[Kezdés időpont],[Befejezés időpont],[pt_t_tetel_id],[pt_t_felhasznalo_id],[pt_t_ugyfel_id],[Lemondva]) VALUES (CURRENT_DATE,?,'15:00',?,?,?,?)", b(1), nSzolg, nFelh, Ugyfel(CStr(b(0))), b(2))
+        Next
         p.Menu("FoglalásNaplóMegtekintéseToolStripMenuItem")
         Dim n = p.Ablak(Of frm_i_Idopontfoglalas_NaploMegtekintes)()
-        Dim r = Sor(n.Usr_datagridview1, "pt_t_felhasznalo_id", nFelh)
-        Assert.Equal(MostProgram.Felhasznalo, CStr(r("Név")))
-        Assert.Equal("08:00", CStr(r("Kezdés időpont")))
+        For Each b In aFoglalasok
+            Dim r = Sor(n.Usr_datagridview1, "Ügyfél", b(0) & " " & cJel)
+            Assert.Equal({"Manikűr " & cJel, "Kozmetikus " & cJel, CStr(b(1)), CStr(b(2))}, {CStr(r("Szolgáltatás")), CStr(r("Felhasználó")), CStr(r("Kezdés időpont")), CStr(CBool(r("Lemondva")))})
+        Next
         p.UI(Sub() n.Close())
         p.NincsHiba()
     End Sub
