@@ -104,6 +104,10 @@ Partial Public Class frm_B_BejoSzamlaRogzitese
         Afaszamolas(cmb_AFAkulcs4, nud_Brutto4, txt_BruttoKonyvvezetesiPenznem4, txt_AFAErtekeKonyvvezetesiPenznem4)
     End Sub
 
+    Private Sub Usr_ArfolyamBeviteliMezo1_Load(sender As Object, e As EventArgs) Handles Usr_ArfolyamBeviteliMezo1.Load
+        AddHandler Usr_ArfolyamBeviteliMezo1.nud_Arfolyam.ValueChanged, AddressOf nud_Arfolyam_ValueChanged
+    End Sub
+
     Private Sub cmb_AFAkulcs2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmb_AFAkulcs2.SelectedIndexChanged
         Afaszamolas(cmb_AFAkulcs2, nud_Brutto2, txt_BruttoKonyvvezetesiPenznem2, txt_AFAErtekeKonyvvezetesiPenznem2)
     End Sub

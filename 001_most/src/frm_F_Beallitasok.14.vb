@@ -249,6 +249,20 @@ Partial Public Class frm_F_Beallitasok
         End If
     End Sub
 
+    ''' <summary>
+    ''' A beállított ShopRenter bolt admin felülete, ahol az API felhasználónév és jelszó beszerezhető. A bolt
+    ''' neve az API URL első tagja (http://boltnev.api.myshoprenter.hu).
+    ''' </summary>
+    Private Sub LinkLabel11_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel11.LinkClicked
+        ErrorProvider1.Clear()
+        If pt.TextBoxUres(set_sql_txt_WebaruhazShopRenter_ApiUrl, ErrorProvider1, Nothing) Then Exit Sub
+        Dim cLink As String = "https://" & Split(Split(Replace(Replace(pt.Strim(set_sql_txt_WebaruhazShopRenter_ApiUrl.Text), "https://", ""), "http://", ""), "/")(0), ".")(0) & ".myshoprenter.hu/admin/"
+        pt.Dolgozom(Me, True)
+        ' Monón (6.8) a Process.Start webcímmel akkor sem nyit böngészőt, ha van xdg-open: Linuxon az nyitja meg.
+        If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", """" & cLink & """") Else Process.Start(cLink)
+        pt.Dolgozom(Me, False)
+    End Sub
+
     Private Sub lnk_SrjelszoMutat_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnk_SrjelszoMutat.LinkClicked
         JelszoMutatVagyElrejt(set_sql_txt_WebaruhazShopRenter_Jelszo)
     End Sub

@@ -114,6 +114,38 @@ Partial Public Class frm_F_Webaruhaz_Beallitasok
     End Sub
 
     ''' <summary>
+    ''' A készleten nem lévő termékek postázási határideje napban, tételcsoportonként (pt_w_keszlethiany_hatarido).
+    ''' </summary>
+    Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
+        Dim FrmTorzskarbantarto As New frm_t_Torzskarbantarto
+        Dim InputElem As New frm_t_Torzskarbantarto.FormInputElem
+
+        FrmTorzskarbantarto.Usr_lbl_leiras.Szoveg = "A készleten nem lévő termékek postázási határideje napban, tételcsoportonként."
+
+        InputElem.cText = "Tétel csoport"
+        InputElem.cKontroll = frm_t_Torzskarbantarto.kontroll_Combobox
+        InputElem.cComboBox_ComboBoxStyle = ComboBoxStyle.DropDownList
+        InputElem.cComboBox_SqlCommand = "SELECT [Tétel csoport],[id] FROM pt_t_tetel_csoport WHERE [Aktív]=TRUE ORDER BY 1"
+        InputElem.cComboBox_SqlIdCel = "pt_t_tetel_csoport_id"
+        InputElem.cTooltip = "A tételcsoport, amelynek készleten nem lévő termékeire a határidő vonatkozik."
+        InputElem.lKotelezo = True
+        InputElem.lEgyediErtek = True
+        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+
+        InputElem.cText = "Postázás határideje napban"
+        InputElem.cKontroll = frm_t_Torzskarbantarto.kontroll_NumericUpDown
+        InputElem.nNumericUpDown_Max = 365
+        InputElem.cTooltip = "A rendeléstől a postázásig ennyi nap telik el, ha a termék nincs készleten."
+        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+
+        InputElem.cText = "id"
+        FrmTorzskarbantarto.AddFormInputElem(InputElem)
+
+        FrmTorzskarbantarto.cSqlTableName = "pt_v_w_keszlethiany_hatarido"
+        pt.ShowForm(FrmTorzskarbantarto, FrmTorzskarbantarto.ToolTip1, Me, LinkLabel1, True, True)
+    End Sub
+
+    ''' <summary>
     ''' Legalább az egyik (nettó vagy bruttó) ár megjelenik a weben.
     ''' </summary>
     Private Sub set_sql_chk_W_BruttoEladasiArJelenjenMeg_CheckedChanged(sender As Object, e As EventArgs) Handles set_sql_chk_W_BruttoEladasiArJelenjenMeg.CheckedChanged

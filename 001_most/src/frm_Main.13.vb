@@ -1068,6 +1068,46 @@ Partial Public Class frm_Main
     End Sub
 
     ''' <summary>
+    ''' A weboldal tartalmainak típusai; a weboldal felépítésében választhatók.
+    ''' </summary>
+    Private Sub TartalomtípusokToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TartalomtípusokToolStripMenuItem.Click
+        TorzsMutat("A weboldal tartalmainak típusai (például: szöveges oldal, terméklista, kapcsolat).", "pt_w_tartalomtipus", sender,
+                   TorzsMezo("Tartalomtípus", , "A tartalomtípus neve.", True, True, 255),
+                   TorzsMezo("Leírás", , "Mit jelenít meg a weboldal ennél a típusnál."))
+    End Sub
+
+    Private Sub MenüpontokToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MenüpontokToolStripMenuItem.Click
+        TorzsMutat("A weboldal menüpontjai; a weboldal felépítése rendeli hozzájuk a tartalmakat.", "pt_w_menupont", sender,
+                   TorzsMezo("Menüpont", , "A menüpont felirata a weboldalon.", True, True, 255),
+                   TorzsMezo("Sorrend", frm_t_Torzskarbantarto.kontroll_NumericUpDown, "A menüpontok ilyen sorrendben követik egymást."))
+    End Sub
+
+    ''' <summary>
+    ''' A weboldal felépítése: melyik menüpont alatt, milyen típusú tartalmak, milyen sorrendben jelennek meg.
+    ''' A választók a menüpont, a tartalomtípus és a tartalom nevét mentik.
+    ''' </summary>
+    Private Sub WeboldalFelepitesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles WeboldalFelepitesToolStripMenuItem.Click
+        Dim aMezok() As frm_t_Torzskarbantarto.FormInputElem = {
+            TorzsMezo("Menüpont", frm_t_Torzskarbantarto.kontroll_Combobox, "Melyik menüpont alatt jelenjen meg.", True),
+            TorzsMezo("Tartalomtípus", frm_t_Torzskarbantarto.kontroll_Combobox, "A megjelenő tartalom típusa."),
+            TorzsMezo("Tartalom címe", frm_t_Torzskarbantarto.kontroll_Combobox, "A megjelenő tartalom (a Tartalmak közül).", True),
+            TorzsMezo("Sorrend", frm_t_Torzskarbantarto.kontroll_NumericUpDown, "A menüpont tartalmai ilyen sorrendben követik egymást.")}
+        aMezok(0).cComboBox_SqlCommand = "SELECT [Menüpont],[id] FROM pt_w_menupont ORDER BY [Sorrend],[Menüpont]"
+        aMezok(1).cComboBox_SqlCommand = "SELECT '' AS [Tartalomtípus],0 AS [id] UNION ALL (SELECT [Tartalomtípus],[id] FROM pt_w_tartalomtipus ORDER BY 1)"
+        aMezok(2).cComboBox_SqlCommand = "SELECT [Tartalom címe],[id] FROM pt_w_tartalom ORDER BY 1"
+        For i As Integer = 0 To 2
+            aMezok(i).cComboBox_ComboBoxStyle = ComboBoxStyle.DropDownList
+        Next
+        TorzsMutat("A weboldal felépítése: a menüpontok alatt megjelenő tartalmak és sorrendjük.", "pt_w_weboldal_felepites", sender, aMezok)
+    End Sub
+
+    Private Sub KiemeltTermékekToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles KiemeltTermékekToolStripMenuItem.Click
+        TorzsMutat("A webáruház kiemelt termékei, a megadott sorrendben.", "pt_v_w_kiemelt_termek", sender,
+                   TorzsMezo("Megnevezés", frm_t_Torzskarbantarto.kontroll_ComboboxKereso, "A kiemelt termék a tételtörzsből.", True, True, 0, "", "pt_t_tetel_id"),
+                   TorzsMezo("Sorrend", frm_t_Torzskarbantarto.kontroll_NumericUpDown, "A kiemelt termékek ilyen sorrendben jelennek meg."))
+    End Sub
+
+    ''' <summary>
     ''' A weboldal fordítása a szótárban (pt_x_szotar) történik.
     ''' </summary>
     Private Sub WeoldalFordításaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles WeoldalFordításaToolStripMenuItem.Click
@@ -1088,6 +1128,14 @@ Partial Public Class frm_Main
     Private Sub BejelentkezésiNaplóToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BejelentkezésiNaplóToolStripMenuItem.Click
         pt.SqlMutat("SELECT [Bejelentkezés időpontja],[Név],[Felhasználó csoport elnevezése],[COMPUTERNAME] AS [Számítógép],[IP],[Verzió],[Kiadás],[Kijelentkezés időpontja],[id] FROM pt_v_x_login_naplo " &
                     "ORDER BY [Bejelentkezés időpontja] DESC", pt.R(BejelentkezésiNaplóToolStripMenuItem.Text), True, True, "", "Bejelentkezés időpontja")
+    End Sub
+
+    ''' <summary>
+    ''' A webáruházban keresett kifejezések (a webáruház írja a pt_w_kereses táblába): hányszor keresték, hányszor nem volt találat.
+    ''' </summary>
+    Private Sub KereséselkÉsEredményekToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles KereséselkÉsEredményekToolStripMenuItem.Click
+        pt.SqlMutat("SELECT [Keresett kifejezés],COUNT(*) AS [Keresések száma],SUM(CASE WHEN [Találatok száma]=0 THEN 1 ELSE 0 END) AS [Találat nélkül],MAX([Találatok száma]) AS [Legtöbb találat]," &
+                    "MAX([Kelt]) AS [Utolsó keresés] FROM pt_w_kereses GROUP BY [Keresett kifejezés] ORDER BY 2 DESC,1", pt.R(KereséselkÉsEredményekToolStripMenuItem.Text), True, False, "", "Kelt")
     End Sub
 
     ''' <summary>
@@ -1426,6 +1474,16 @@ hiba:
         pt.SqlMutat("SELECT COALESCE([Tétel csoport],'') AS [Tétel csoport],SUM([Tétel nettó érték HUF]) AS [Nettó érték HUF],SUM([Tétel bruttó érték HUF]) AS [Bruttó érték HUF]," &
                     "COUNT(DISTINCT [pt_m_bizonylat_fej_id]) AS [Számlák száma] FROM pt_v_m_bizonylat_tetel WHERE [pt_x_bizonylattipus_id]=" & pt.Biztip.Szamla &
                     " AND [tmp]=FALSE AND [Érvénytelen]=FALSE GROUP BY COALESCE([Tétel csoport],'') ORDER BY 2 DESC", pt.R(TételCsoportForgalomBizonylatAlapjánToolStripMenuItem.Text), True, False, "", "Kelt")
+    End Sub
+
+    ''' <summary>
+    ''' CSI (ügyfél-elégedettségi) riport: az időszakban számlázott ügyfelek elérhetősége, számláik száma,
+    ''' értéke és az utolsó számla kelte, az elégedettségi megkereséshez.
+    ''' </summary>
+    Private Sub CSIRiportToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CSIRiportToolStripMenuItem.Click
+        pt.SqlMutat("SELECT u.[Számlázási név] AS [Ügyfél neve],u.[Kapcsolattartó neve],u.[Telefon],u.[Email],COUNT(*) AS [Számlák száma],SUM(f.[Bizonylat bruttó érték HUF]) AS [Bruttó érték HUF]," &
+                    "MAX(f.[Kelt]) AS [Utolsó számla kelte],u.[id] FROM pt_m_bizonylat_fej f JOIN pt_t_ugyfel u ON u.[id]=f.[pt_t_ugyfel_id] WHERE f.[pt_x_bizonylattipus_id]=" & pt.Biztip.Szamla &
+                    " AND f.[tmp]=FALSE AND f.[Érvénytelen]=FALSE GROUP BY u.[id],u.[Számlázási név],u.[Kapcsolattartó neve],u.[Telefon],u.[Email] ORDER BY 1", pt.R(CSIRiportToolStripMenuItem.Text), True, False, "", "Kelt")
     End Sub
 
     Private Sub BevételekÉsKiadásokBizonylatonkéntToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BevételekÉsKiadásokBizonylatonkéntToolStripMenuItem.Click

@@ -821,7 +821,7 @@ Public Class admTests
     ''' A böngésző helyett egy xdg-open parancs (Linuxon ez nyitja a webcímeket), amely a kapott címet
     ''' egy fájlba írja; a fájl útvonalával tér vissza (üresen).
     ''' </summary>
-    Private Shared Function Bongeszo() As String
+    Friend Shared Function Bongeszo() As String
         Dim cMappa As String = Path.Combine(Path.GetTempPath(), "adm_bongeszo")
         Dim cNaplo As String = Path.Combine(cMappa, "url.txt")
         Directory.CreateDirectory(cMappa)

@@ -237,6 +237,32 @@ Public Class docTests
         p.NincsHiba()
     End Sub
 
+    ' Devizás bejövő számla: az árfolyam átírására a könyvvezetési pénznemű (forintos) bruttó és ÁFA mezők újraszámolódnak.
+    <Fact>
+    Public Sub J_DOC_22_Bejovo_szamla_arfolyam_modositasa()
+        ' A számla keltének napi árfolyama (390) a pénznem választásakor töltődik be.
+        p.Sql("INSERT INTO pt_arfolyam ([Dátum],[Pénznem],[Bázis pénznem],[Árfolyam]) SELECT '2020-03-10','EUR','HUF',390 WHERE NOT EXISTS (SELECT 1 FROM pt_arfolyam WHERE [Dátum]='2020-03-10' AND [Pénznem]='EUR')")
+        p.Menu("ÚjBejövőSzámlaRögzítéseToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_B_BejoSzamlaRogzitese)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
+        Dim Mezok = Function() p.UI(Function() String.Join("|", f.txt_BruttoKonyvvezetesiPenznem1.Text, f.txt_AFAErtekeKonyvvezetesiPenznem1.Text, f.txt_BruttoKonyvvezetesiPenznem_osszes.Text))
+        Dim Vart = Function(nArfolyam As Decimal) p.UI(Function() String.Join("|", pt.PenzKiir(100 * nArfolyam, True), pt.PenzKiir(100 * nArfolyam / 127 * 27, True), pt.PenzKiir(100 * nArfolyam, False)))
+        p.UI(Sub()
+                 f.dtp_Kelt.Value = New Date(2020, 3, 10)
+                 f.cmb_Penznem.SelectedIndex = f.cmb_Penznem.FindStringExact("EUR")
+                 f.cmb_AFAkulcs1.SelectedIndex = f.cmb_AFAkulcs1.FindStringExact("27%")
+                 f.nud_Brutto1.Value = 100
+             End Sub)
+        Assert.Equal(Vart(390), Mezok())
+        p.UI(Sub() f.Usr_ArfolyamBeviteliMezo1.nud_Arfolyam.Value = 400)
+        Assert.Equal(Vart(400), Mezok())
+        p.UI(Sub() f.Usr_ArfolyamBeviteliMezo1.nud_Arfolyam.Value = 395.5D)
+        Assert.Equal(Vart(395.5D), Mezok())
+        p.Indit(Sub() f.cmd_Megsem.PerformClick())
+        p.Varj(Function() p.UI(Function() f.IsDisposed OrElse Not f.Visible))
+        p.NincsHiba()
+    End Sub
+
     ' Bejövő számla a Bejövő számlák > Új bejövő számla rögzítése ablakkal (27%, bruttó). cHiba: a
     ' várt hibajelzés, ekkor a Mégsem zárja.
     Private Sub BejovoSzamla(nSzallito As Integer, cSorszam As String, nBrutto As Decimal, Optional cHiba As String = Nothing)

@@ -442,7 +442,11 @@ Public Class webTests
                      Dim aC = a.Controls.Find("input_" & Array.FindIndex(a.k_mind, Function(k) k.cText = cText), True)
                      Assert.True(aC.Length = 1, "Nincs ilyen mező az adatlapon: " & cText)
                      Dim c = aC(0)
-                     If TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDownList Then
+                     If TypeOf c Is usr_ComboKeresovel Then
+                         CType(c, usr_ComboKeresovel).SelectedValue = CInt(aErtekek(n + 1))
+                     ElseIf TypeOf c Is NumericUpDown Then
+                         CType(c, NumericUpDown).Value = CDec(aErtekek(n + 1))
+                     ElseIf TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDownList Then
                          CType(c, ComboBox).SelectedIndex = CType(c, ComboBox).FindStringExact(CStr(aErtekek(n + 1)))
                      Else
                          c.Text = CStr(aErtekek(n + 1))
@@ -470,6 +474,144 @@ Public Class webTests
         p.UI(Sub() f.Close())
         p.Varj(Function() CStr(p.SqlErtek("SELECT [URL] FROM pt_w_tartalom WHERE [Tartalom címe]='Szállítási feltételek'")) <> "")
         Assert.Equal("bemutatkozas|szallitasi_feltetelek", String.Join("|", p.Sql("SELECT [URL] FROM pt_w_tartalom ORDER BY 1").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)))))
+        p.NincsHiba()
+    End Sub
+
+    ' A törzskarbantartó rácsának sorai (a megadott oszlopok) a menüpontból megnyitva, majd bezárja.
+    Private Function TorzsRacs(cMenu As String, ParamArray aOszlopok() As String) As List(Of String)
+        Dim f = Torzs(cMenu)
+        Dim a = Sorok(f.Usr_datagridview1, aOszlopok)
+        p.UI(Sub() f.Close())
+        Return a
+    End Function
+
+    <Fact>
+    Public Sub J_WEB_05_Tartalomtipusok()
+        Dim f = Torzs("TartalomtípusokToolStripMenuItem")
+        TorzsFelvitel(f, "Tartalomtípus", "WT szöveges oldal", "Leírás", "Cím és szöveg")
+        TorzsFelvitel(f, "Tartalomtípus", "WT terméklista")
+        p.UI(Sub() f.Close())
+        Assert.Equal({"WT szöveges oldal|Cím és szöveg", "WT terméklista|"}, TorzsRacs("TartalomtípusokToolStripMenuItem", "Tartalomtípus", "Leírás").Where(Function(x) x.StartsWith("WT ")).OrderBy(Function(x) x))
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_WEB_05_Menupontok()
+        Dim f = Torzs("MenüpontokToolStripMenuItem")
+        TorzsFelvitel(f, "Menüpont", "WT Kezdőlap", "Sorrend", 1)
+        TorzsFelvitel(f, "Menüpont", "WT Kapcsolat", "Sorrend", 2)
+        p.UI(Sub() f.Close())
+        Assert.Equal({"WT Kapcsolat|2", "WT Kezdőlap|1"}, TorzsRacs("MenüpontokToolStripMenuItem", "Menüpont", "Sorrend").Where(Function(x) x.StartsWith("WT ")).OrderBy(Function(x) x))
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_WEB_05_Weboldal_felepites()
+        ' A tartalmak (oldalak) a teszt végén törlődnek: a Tartalmak tesztje az összes oldal URL-jét vizsgálja.
+        p.Sql("INSERT INTO pt_w_menupont ([Menüpont]) VALUES ('WTF Rólunk');INSERT INTO pt_w_tartalomtipus ([Tartalomtípus]) VALUES ('WTF oldal');INSERT INTO pt_w_tartalom ([Tartalom címe]) VALUES ('WTF Cégünk'),('WTF Csapatunk')")
+        Try
+            Dim f = Torzs("WeboldalFelepitesToolStripMenuItem")
+            TorzsFelvitel(f, "Menüpont", "WTF Rólunk", "Tartalomtípus", "WTF oldal", "Tartalom címe", "WTF Cégünk", "Sorrend", 1)
+            TorzsFelvitel(f, "Menüpont", "WTF Rólunk", "Tartalom címe", "WTF Csapatunk", "Sorrend", 2)
+            p.UI(Sub() f.Close())
+            Assert.Equal({"WTF Rólunk|WTF oldal|WTF Cégünk|1", "WTF Rólunk||WTF Csapatunk|2"}, TorzsRacs("WeboldalFelepitesToolStripMenuItem", "Menüpont", "Tartalomtípus", "Tartalom címe", "Sorrend").OrderBy(Function(x) x.Last()))
+        Finally
+            p.Sql("DELETE FROM pt_w_tartalom WHERE [Tartalom címe] LIKE 'WTF %'")
+        End Try
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_WEB_07_Kiemelt_termekek()
+        Dim aId = {"WT csavar", "WT munkadíj"}.Select(Function(c) CInt(p.SqlErtek("SELECT [id] FROM pt_t_tetel WHERE [Megnevezés]=?", c))).ToArray()
+        Dim f = Torzs("KiemeltTermékekToolStripMenuItem")
+        TorzsFelvitel(f, "Megnevezés", aId(1), "Sorrend", 1)
+        TorzsFelvitel(f, "Megnevezés", aId(0), "Sorrend", 2)
+        p.UI(Sub() f.Close())
+        Assert.Equal({"WT csavar|2", "WT munkadíj|1"}, TorzsRacs("KiemeltTermékekToolStripMenuItem", "Megnevezés", "Sorrend").OrderBy(Function(x) x))
+        Assert.Equal(aId(1) & "," & aId(0), String.Join(",", p.Sql("SELECT [pt_t_tetel_id] FROM pt_w_kiemelt_termek ORDER BY [Sorrend]").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)))))
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_WEB_04_Keszleten_nem_levo_termekek_hatarideje()
+        p.Sql("INSERT INTO pt_t_tetel_csoport ([Tétel csoport]) VALUES ('WT anyák')")
+        p.Menu("WebáruházAlapbeállításokToolStripMenuItem")
+        Dim w = p.Ablak(Of frm_F_Webaruhaz_Beallitasok)()
+        p.Varj(Function() p.UI(Function() Not w.tmr_Load.Enabled))
+        p.Indit(Sub() MostProgram.Kattint(w.LinkLabel1))
+        Dim f = p.Ablak(Of frm_t_Torzskarbantarto)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled AndAlso f.cmd_Felvitel.Enabled))
+        TorzsFelvitel(f, "Tétel csoport", "WT csavarok", "Postázás határideje napban", 5)
+        TorzsFelvitel(f, "Tétel csoport", "WT anyák", "Postázás határideje napban", 12)
+        p.UI(Sub() f.Close())
+        p.Varj(Function() p.UI(Function() f.IsDisposed OrElse Not f.Visible))
+        p.UI(Sub() w.cmd_Megsem.PerformClick())
+        p.Menu("WebáruházAlapbeállításokToolStripMenuItem")
+        w = p.Ablak(Of frm_F_Webaruhaz_Beallitasok)()
+        p.Varj(Function() p.UI(Function() Not w.tmr_Load.Enabled))
+        p.Indit(Sub() MostProgram.Kattint(w.LinkLabel1))
+        f = p.Ablak(Of frm_t_Torzskarbantarto)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
+        Assert.Equal({"WT anyák|12", "WT csavarok|5"}, Sorok(f.Usr_datagridview1, "Tétel csoport", "Postázás határideje napban").OrderBy(Function(x) x))
+        p.UI(Sub() f.Close())
+        p.Varj(Function() p.UI(Function() f.IsDisposed OrElse Not f.Visible))
+        p.UI(Sub() w.cmd_Megsem.PerformClick())
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_WEB_09_Keresesek_es_eredmenyek()
+        ' A webáruház a keresést és a találatok számát a pt_w_kereses táblába írja.
+        p.Sql("INSERT INTO pt_w_kereses ([Kelt],[Keresett kifejezés],[Találatok száma]) VALUES ('2020-03-02 10:00','wt csavar',4),('2020-03-09 11:00','wt csavar',3),('2020-03-10 12:00','wt fúró',0),('2020-04-02 09:00','wt fúró',0)")
+        p.Menu("KereséselkÉsEredményekToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_x_datagridview)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
+        Idoszak(f.Usr_DatumTolIg1)
+        Dim aVart = {"wt csavar|2|0|4", "wt fúró|1|1|0"}
+        Assert.Equal(aVart, VarSorok(f.Usr_datagridview1, aVart, "Keresett kifejezés", "Keresések száma", "Találat nélkül", "Legtöbb találat").OrderBy(Function(x) x))
+        Idoszak(f.Usr_DatumTolIg1, New Date(2020, 2, 1), New Date(2020, 2, 29))
+        p.Varj(Function() Sorok(f.Usr_datagridview1, "Keresett kifejezés").Count = 0)
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_REP_14_CSI_riport()
+        p.Sql("UPDATE pt_t_ugyfel SET [Kapcsolattartó neve]='Alfa Anna',[Telefon]='+36 1 234 5678' WHERE [Ügyfélkód]='WT1'")
+        p.Menu("CSIRiportToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_x_datagridview)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
+        Idoszak(f.Usr_DatumTolIg1)
+        ' Az érvénytelenített és a félbehagyott számla nem számít.
+        Dim aVart = {"Alfa Webteszt Kft|2|8255", "Béta Webteszt Bt|1|12700"}
+        Assert.Equal(aVart, VarSorok(f.Usr_datagridview1, aVart, "Ügyfél neve", "Számlák száma", "Bruttó érték HUF").OrderBy(Function(x) x))
+        Assert.Contains("Alfa Webteszt Kft|Alfa Anna|+36 1 234 5678", Sorok(f.Usr_datagridview1, "Ügyfél neve", "Kapcsolattartó neve", "Telefon"))
+        Idoszak(f.Usr_DatumTolIg1, New Date(2019, 3, 1), New Date(2019, 3, 31))
+        p.Varj(Function() Sorok(f.Usr_datagridview1, "Ügyfél neve").Count = 0)
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
+    Public Sub J_WEB_03_ShopRenter_feluleten_szukseges_beallitasok()
+        Dim cNaplo As String = admTests.Bongeszo()
+        p.Menu("BeállításokToolStripMenuItem")
+        Dim b = p.Ablak(Of frm_F_Beallitasok)()
+        p.Varj(Function() p.UI(Function() Not b.tmr_Load.Enabled))
+        ' API URL nélkül a bolt nem ismert: hibajelzés.
+        p.UI(Sub()
+                 b.set_sql_txt_WebaruhazShopRenter_ApiUrl.Text = ""
+                 MostProgram.Kattint(b.LinkLabel11)
+             End Sub)
+        Assert.NotEqual("", p.UI(Function() b.ErrorProvider1.GetError(b.set_sql_txt_WebaruhazShopRenter_ApiUrl)))
+        p.UI(Sub()
+                 b.set_sql_txt_WebaruhazShopRenter_ApiUrl.Text = "http://wtbolt.api.myshoprenter.hu"
+                 MostProgram.Kattint(b.LinkLabel11)
+             End Sub)
+        p.Varj(Function() IO.File.ReadAllText(cNaplo).Trim() <> "")
+        Assert.Equal("https://wtbolt.myshoprenter.hu/admin/", IO.File.ReadAllText(cNaplo).Trim())
+        p.UI(Sub() b.cmd_Megsem.PerformClick())
         p.NincsHiba()
     End Sub
 
