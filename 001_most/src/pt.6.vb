@@ -23,7 +23,7 @@ Partial Module pt
             If IO.File.Exists(cFileName) = False Then Return -1
             fs = New FileStream(cFileName, FileMode.Open, FileAccess.Read)
             nInputFileSize = fs.Length
-            ReDim bInputFile(nInputFileSize)
+            ReDim bInputFile(nInputFileSize - 1)
             fs.Read(bInputFile, 0, nInputFileSize)
             fs.Close()
         Else

@@ -239,7 +239,7 @@ Public Class docTests
 
     ' Bejövő számla a Bejövő számlák > Új bejövő számla rögzítése ablakkal (27%, bruttó). cHiba: a
     ' várt hibajelzés, ekkor a Mégsem zárja.
-    Private Sub BejovoSzamla(nSzallito As Integer, cSorszam As String, nBrutto As Decimal, Optional cHiba As String = Nothing)
+    Private Sub BejovoSzamla(nSzallito As Integer, cSorszam As String, nBrutto As Decimal, Optional cHiba As String = Nothing, Optional cCsatolmany As String = Nothing)
         p.Menu("ÚjBejövőSzámlaRögzítéseToolStripMenuItem")
         Dim f = p.Ablak(Of frm_B_BejoSzamlaRogzitese)()
         p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
@@ -250,12 +250,39 @@ Public Class docTests
                  f.cmb_AFAkulcs1.SelectedIndex = f.cmb_AFAkulcs1.FindStringExact("27%")
                  f.nud_Brutto1.Value = nBrutto
              End Sub)
+        If cCsatolmany IsNot Nothing Then ' csatolt fájl: az első iktatókönyvbe iktatja
+            p.UI(Sub()
+                     f.TabControl1.SelectedTab = f.TabPage2
+                     f.cmb_IktatoKonyv.SelectedIndex = 0
+                 End Sub)
+            p.Indit(Sub() f.Usr_FileSzkennelVagyCsatol1.cmd_Csatolas.PerformClick())
+            p.FajlValasztas(cCsatolmany)
+        End If
         p.Indit(Sub() f.cmd_Rendben.PerformClick())
         If cHiba IsNot Nothing Then
             p.Varj(Function() Hibajelzesek(f).Contains(cHiba))
             p.Indit(Sub() f.cmd_Megsem.PerformClick())
         End If
         p.Varj(Function() p.UI(Function() f.IsDisposed OrElse Not f.Visible))
+    End Sub
+
+    ' Bejövő számla csatolt fájllal: a fájl bájtra azonosan kerül a fájltárolóba.
+    <Fact>
+    Public Sub J_DOC_22_Bejovo_szamla_csatolt_fajllal()
+        If p.SqlErtek("SELECT [id] FROM pt_t_doku_iktatokonyv_iktathatnak") Is Nothing Then
+            p.Sql("INSERT INTO pt_t_doku_iktatokonyv ([Iktatókönyv neve],[Iktatókönyv jele]) VALUES ('Bejövő számlák','BSZ') RETURNING [id]")
+            p.Sql("INSERT INTO pt_t_doku_iktatokonyv_iktathatnak ([pt_t_doku_iktatokonyv_id],[pt_t_felhasznalo_id]) SELECT (SELECT MAX([id]) FROM pt_t_doku_iktatokonyv),[id] FROM pt_t_felhasznalo WHERE [Bejelentkező név]=? RETURNING [id]", MostProgram.Felhasznalo)
+        End If
+        Dim aTartalom = Text.Encoding.UTF8.GetBytes("Szállítói számla képe")
+        Dim cFajl = IO.Path.Combine(IO.Path.GetTempPath(), "doc_bejovo_" & Now.Ticks & ".txt")
+        IO.File.WriteAllBytes(cFajl, aTartalom)
+        Dim nSzallito = Ugyfel("Teszt Csatoló Kft.")
+        BejovoSzamla(nSzallito, "CS-1", 1270, Nothing, cFajl)
+        Dim dt = p.Sql("SELECT f.[Fájl tartalma],f.[Fájl mérete (bájt)] FROM pt_fajltarolo f JOIN pt_bejovoszamla_fej b ON f.[Megnevezés]='D_' || LPAD(b.[pt_doku_iktatas_id]::text,8,'0') || '_001' WHERE b.[pt_t_ugyfel_id]=?", nSzallito)
+        Assert.Equal(aTartalom, CType(dt.Rows(0)(0), Byte()))
+        Assert.Equal(CDec(aTartalom.Length), CDec(dt.Rows(0)(1)))
+        IO.File.Delete(cFajl)
+        p.NincsHiba()
     End Sub
 
     ' Bejövő számlák kezelése: a rögzített számla a listában, Teljesítés → a hátralék kifizetése.
