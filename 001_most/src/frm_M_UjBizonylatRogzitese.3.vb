@@ -30,6 +30,7 @@ Partial Public Class frm_M_UjBizonylatRogzitese
         ' From here on, every rejection must go through hiba, which clears the busy state and
         ' re-enables the button.
         pt.Dolgozom(Me, True)
+        If cmb_Ugyfel.NincsKivalasztva Then GoTo hiba
         If Not pt.MagyarOrszag(dtPt_t_ugyfel.Rows(0)("Számlázási ország")) Then
             'EU-s vagy külföldi partnerre készül a bizonylat, ellenőrizni kell hogy nem szerepel-e rajta ugyanakkor FAD áfa kód, amelyet csak belföldi parner részére lehet használni.
             Dim dtm_AdoszamNelkuliEmirAdataldanozes As DataTable = pt.SQL.Sql2DataTable("SELECT COUNT(*) FROM pt_v_m_bizonylat_tetel WHERE pt_v_m_bizonylat_tetel.[pt_m_bizonylat_fej_id]=" & nPt_m_bizonylat_fej_id & " AND [NAV OSZ30 ÁFA mentesség oka érték]='FAD' ")

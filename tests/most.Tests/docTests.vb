@@ -46,9 +46,8 @@ Public Class docTests
                     End Function)
     End Function
 
-    ' Új bizonylat a főmenüből (tömbválasztóval, ha cTomb meg van adva): tömbválasztó → szerkesztő (ügyfél, fizetési mód) → tétel adatlap
-    ' (tétel, mennyiség, OK) → Rögzítés és nyomtatás → Kész ablak. A rögzített fej azonosítója.
-    Private Function UjBizonylat(cMenu As String, cTomb As String, nUgyfel As Integer, nTetel As Integer, nMennyiseg As Decimal) As Integer
+    ' Új bizonylat szerkesztője a főmenüből (tömbválasztóval, ha cTomb meg van adva).
+    Private Function Szerkeszto(cMenu As String, cTomb As String) As frm_M_UjBizonylatRogzitese
         p.Menu(cMenu)
         If cTomb IsNot Nothing Then ' több tömb közül választ; egy tömbnél a program nem kérdez
             Dim t = p.Ablak(Of frm_M_UjBizonylatElottiTombvalaszto)()
@@ -56,7 +55,23 @@ Public Class docTests
             p.UI(Sub() t.lst_Tombok.SelectedIndex = t.lst_Tombok.FindStringExact(cTomb))
             p.Indit(Sub() t.cmd_UjBizonylat.PerformClick())
         End If
-        Dim f = p.Ablak(Of frm_M_UjBizonylatRogzitese)()
+        Return p.Ablak(Of frm_M_UjBizonylatRogzitese)()
+    End Function
+
+    ' A szerkesztő Rögzítés és nyomtatás gombja → Kész ablak → a szerkesztő bezárul.
+    Private Sub Rogzites(f As frm_M_UjBizonylatRogzitese)
+        p.Indit(Sub() f.cmd_BizonylatNyomtatása.PerformClick())
+        Dim rn = p.Ablak(Of frm_M_UjBizonylatRogzitese_RogzitEsNyomtat)()
+        p.Indit(Sub() rn.cmd_Rendben.PerformClick())
+        Dim k = p.Ablak(Of frm_M_UjBizonylatRogzitese_RogzitEsNyomtat_Kesz)(120)
+        p.Indit(Sub() k.cmd_Bezar.PerformClick())
+        p.Varj(Function() p.UI(Function() Not Application.OpenForms.OfType(Of frm_M_UjBizonylatRogzitese)().Any(Function(x) x.Visible)))
+    End Sub
+
+    ' Új bizonylat: szerkesztő (ügyfél, fizetési mód) → tétel adatlap (tétel, mennyiség, OK) → Rögzítés.
+    ' A rögzített fej azonosítója.
+    Private Function UjBizonylat(cMenu As String, cTomb As String, nUgyfel As Integer, nTetel As Integer, nMennyiseg As Decimal) As Integer
+        Dim f = Szerkeszto(cMenu, cTomb)
         p.UI(Sub() f.cmb_Ugyfel.SelectedValue = nUgyfel)
         p.UI(Sub() f.cmb_FizetesiMod.SelectedIndex = f.cmb_FizetesiMod.FindStringExact("Utalás"))
         p.Indit(Sub() f.cmd_Felvitel.PerformClick())
@@ -67,12 +82,7 @@ Public Class docTests
         p.Indit(Sub() ta.cmd_Rendben.PerformClick())
         p.Varj(Function() p.UI(Function() f.ugrd_Tetelek.DataGridView1.Rows.Count = 1))
         Dim nFej As Integer = p.UI(Function() f.nPt_m_bizonylat_fej_id)
-        p.Indit(Sub() f.cmd_BizonylatNyomtatása.PerformClick())
-        Dim rn = p.Ablak(Of frm_M_UjBizonylatRogzitese_RogzitEsNyomtat)()
-        p.Indit(Sub() rn.cmd_Rendben.PerformClick())
-        Dim k = p.Ablak(Of frm_M_UjBizonylatRogzitese_RogzitEsNyomtat_Kesz)(120)
-        p.Indit(Sub() k.cmd_Bezar.PerformClick())
-        p.Varj(Function() p.UI(Function() Not Application.OpenForms.OfType(Of frm_M_UjBizonylatRogzitese)().Any(Function(x) x.Visible)))
+        Rogzites(f)
         Return nFej
     End Function
 
@@ -92,6 +102,17 @@ Public Class docTests
         Assert.Equal("Teszt szolgáltatás", CStr(dtT.Rows(0)("Tétel megnevezés")))
         Assert.Equal(3D, CDec(dtT.Rows(0)("Mennyiség")))
         Assert.Equal(1000D, CDec(dtT.Rows(0)("Tétel nettó egységár")))
+        p.NincsHiba()
+    End Sub
+
+    ' Rögzítés ügyfél nélkül: a program a kötelező mezőt jelzi, a szerkesztő nyitva marad.
+    <Fact>
+    Public Sub J_DOC_01_Rogzites_ugyfel_nelkul()
+        Dim f = Szerkeszto("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák")
+        p.UI(Sub() f.cmd_BizonylatNyomtatása.PerformClick())
+        Assert.Contains("Nincs kiválasztva", p.UI(Function() f.cmb_Ugyfel.ErrorProvider1.GetError(f.cmb_Ugyfel.lbl_Kivalaszt)))
+        Assert.True(p.UI(Function() f.Visible AndAlso f.cmd_BizonylatNyomtatása.Enabled))
+        p.UI(Sub() f.Close())
         p.NincsHiba()
     End Sub
 
