@@ -277,7 +277,9 @@ Partial Public Class frm_M_UjBizonylatRogzitese
             SQL.Sql2ComboBox("SELECT [Pénznem]||CHR(32)||[Bankszámlaszám], ID FROM pt_t_penznemekesbankszamlak WHERE [Aktív]=TRUE AND [Pénznem]='" & SqlT(dtPt_t_bizonylat_tombok.Rows(0)("Pénznem"), -1, -1) & "' ORDER BY [Pénznem],[Bankszámlaszám]", cmb_Penznem, "", False, "", "Összes")
 
             ' The EUR rate of a HUF invoice is shown only when CegCalvaVo holds and the series is
-            ' in HUF. It takes the packaging panel's place when that panel is hidden.
+            ' in HUF. It takes the packaging panel's place when that panel is hidden. Otherwise no
+            ' rate is set, so none is stored or printed.
+            Usr_ArfolyamForintosSzamlaEurArfolyama.KonyvvezetesiArfolyamOda = 0
             If CegCalvaVo() Then
                 If dtPt_t_bizonylat_tombok.Rows(0)("Pénznem") = "HUF" Then
                     Usr_ArfolyamForintosSzamlaEurArfolyama.Visible = True

@@ -91,8 +91,9 @@ Public Class docTests
         Dim nUgyfel = Ugyfel("Teszt Vevő Kft.")
         Dim nTetel = Tetel("Teszt szolgáltatás", 1000D)
         Dim nFej = UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", nUgyfel, nTetel, 3)
-        Dim dt = p.Sql("SELECT [Bizonylat sorszám],[Bizonylat nettó érték],[Bizonylat bruttó érték],COALESCE([tmp],FALSE) AS [tmp],[pt_t_ugyfel_id] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej)
+        Dim dt = p.Sql("SELECT [Bizonylat sorszám],[Bizonylat nettó érték],[Bizonylat bruttó érték],COALESCE([tmp],FALSE) AS [tmp],[pt_t_ugyfel_id],[Forintos számla EUR árfolyama] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej)
         Assert.Equal(nUgyfel, CInt(dt.Rows(0)("pt_t_ugyfel_id")))
+        Assert.Equal(0D, CDec(dt.Rows(0)("Forintos számla EUR árfolyama")))   ' nincs megadott EUR árfolyam: a számlára nem kerül
         Assert.False(CBool(dt.Rows(0)("tmp")))
         Assert.NotEqual("", CStr(dt.Rows(0)("Bizonylat sorszám")))
         Assert.Equal(3000D, CDec(dt.Rows(0)("Bizonylat nettó érték")))
