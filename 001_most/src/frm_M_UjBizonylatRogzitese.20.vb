@@ -34,16 +34,14 @@ Partial Public Class frm_M_UjBizonylatRogzitese
     End Sub
 
     ''' <summary>
-    ''' Kézzel választott határidőnél a napok száma követi a dátumot (a kelttől, vagy bejelölve a
-    ''' teljesítéstől számolva); minden változás a fejlécbe kerül.
+    ''' A napok száma követi a dátumot (a kelttől, vagy bejelölve a teljesítéstől számolva), akkor
+    ''' is, ha a dátumot a program adja (fájlból, visszatöltéskor); minden változás a fejlécbe kerül.
     ''' </summary>
     Private Sub dtp_FizetesiHatarido_ValueChanged(sender As Object, e As EventArgs) Handles dtp_FizetesiHatarido.ValueChanged
+        Dim dAlap As Date = If(chk_FizetesiHataridoTeljesitesDatumatol.Checked, dtp_TeljesitesDatuma.Value, dtp_Kelt.Value)
+        Dim nNap As Decimal = (dtp_FizetesiHatarido.Value.Date - dAlap.Date).Days
+        nud_FizetesiHatarido.Value = Math.Min(Math.Max(nNap, nud_FizetesiHatarido.Minimum), nud_FizetesiHatarido.Maximum)
         If Not lLoaded Then Exit Sub
-        If dtp_FizetesiHatarido.Focused Then
-            Dim dAlap As Date = If(chk_FizetesiHataridoTeljesitesDatumatol.Checked, dtp_TeljesitesDatuma.Value, dtp_Kelt.Value)
-            Dim nNap As Decimal = (dtp_FizetesiHatarido.Value.Date - dAlap.Date).Days
-            nud_FizetesiHatarido.Value = Math.Min(Math.Max(nNap, nud_FizetesiHatarido.Minimum), nud_FizetesiHatarido.Maximum)
-        End If
         FejlecLetrehozasaVagyModositasa()
     End Sub
 

@@ -307,6 +307,34 @@ Public Class docTests
         p.NincsHiba()
     End Sub
 
+    ' Számla a parancssorban megadott fájlból (a program a fájl nevével indul, ahogy a parancssor
+    ' adja): a fájl fizetési határideje marad a rögzített számlán, nem a kelt + a fizetési mód napjai.
+    <Fact>
+    Public Sub J_START_04_Szamla_fajlbol_a_fajl_fizetesi_hataridejevel()
+        Ugyfel("Teszt Fájlos Kft.")
+        Tetel("Teszt szolgáltatás", 1000D)
+        Dim dHatarido = Today.AddDays(40)
+        Dim cFajl = IO.Path.Combine(IO.Path.GetTempPath(), "doc_szamla_" & Now.Ticks & ".txt")
+        IO.File.WriteAllText(cFajl, String.Join(vbCrLf, {"[FILE_ELEJE]", "[BIZONYLAT_TIPUSA]SZÁMLA", "[_PENZNEM]HUF", "[_VEVONEVE]Teszt Fájlos Kft.", "[_VEVOIRSZAM]1111",
+            "[_VEVOTELEPULES]Budapest", "[_VEVOCIM]Fő utca 1.", "[VEVOORSZAG]Magyarország", "[_FIZETESIMODNEVE]Utalás", "[_FIZETESIHATARIDO]" & dHatarido.ToString("yyyy.MM.dd"),
+            "[NYOMTATAS_UTAN_KILEP]NEM", "[TERMEK]", "[_MEGNEVEZES]Teszt szolgáltatás", "[_AFAKULCS]27%",
+            "[_MERTEKEGYSEG]" & CStr(p.SqlErtek("SELECT [Mértékegység] FROM pt_t_mennyisegiegyseg ORDER BY [id] LIMIT 1")), "[_MENNYISEG]2", "[_EGYSEGARNETTO]1000", "[FILE_VEGE]"}))
+        pt.cSzamlaFileNeveInditaskor = cFajl
+        Try
+            p.Ujrainditas()
+            Dim f = p.Ablak(Of frm_M_UjBizonylatRogzitese)(60)
+            p.Varj(Function() p.UI(Function() f.ugrd_Tetelek.DataGridView1.Rows.Count = 1), 60)
+            Assert.Equal(dHatarido, p.UI(Function() f.dtp_FizetesiHatarido.Value.Date))
+            Dim nFej As Integer = p.UI(Function() f.nPt_m_bizonylat_fej_id)
+            Rogzites(f)
+            Assert.Equal(dHatarido, CDate(p.SqlErtek("SELECT [Fizetési határidő] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej)).Date)
+        Finally
+            pt.cSzamlaFileNeveInditaskor = ""
+            IO.File.Delete(cFajl)
+        End Try
+        p.NincsHiba()
+    End Sub
+
     ' Bejövő számlák kezelése: a rögzített számla a listában, Teljesítés → a hátralék kifizetése.
     <Fact>
     Public Sub J_DOC_25_Bejovo_szamlak_kezelese_kifizetes()
@@ -471,6 +499,8 @@ Public Class docTests
         p.Indit(Sub() ta.cmd_Rendben.PerformClick())
         p.Varj(Function() p.UI(Function() f.ugrd_Tetelek.DataGridView1.Rows.Count = 1))
         Dim nFej As Integer = p.UI(Function() f.nPt_m_bizonylat_fej_id)
+        p.UI(Sub() f.nud_FizetesiHatarido.Value = 30)
+        Dim dHatarido As Date = p.UI(Function() f.dtp_FizetesiHatarido.Value.Date)
         p.Indit(Sub() f.Close())
         p.Valasz("Eldobja a megkezdett bizonylatot?", DialogResult.Cancel)
         Assert.True(p.UI(Function() f.Visible))
@@ -488,6 +518,7 @@ Public Class docTests
         Dim f2 = p.Ablak(Of frm_M_UjBizonylatRogzitese)()
         Assert.Equal(nFej, p.UI(Function() f2.nPt_m_bizonylat_fej_id))
         p.Varj(Function() p.UI(Function() f2.ugrd_Tetelek.DataGridView1.Rows.Count = 1))
+        Assert.Equal(dHatarido, p.UI(Function() f2.dtp_FizetesiHatarido.Value.Date))   ' a folytatott bizonylat határideje megmarad
         p.Indit(Sub() f2.Close())
         p.Valasz("Eldobja a megkezdett bizonylatot?", DialogResult.Yes)
         p.Varj(Function() p.UI(Function() f2.IsDisposed OrElse Not f2.Visible))
