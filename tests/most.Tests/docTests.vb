@@ -117,6 +117,25 @@ Public Class docTests
         p.NincsHiba()
     End Sub
 
+    ' Két főkönyvi számú tétel: a tétel adatlap a kettőt külön választásként kínálja.
+    <Fact>
+    Public Sub J_DOC_01_Tetel_ket_fokonyvi_szammal()
+        Dim nUgyfel = Ugyfel("Teszt Könyvelő Kft.")
+        Dim nTetel = Tetel("Teszt könyvelt tétel", 1000D)
+        p.Sql("UPDATE pt_t_tetel SET [Főkönyvi szám belföldre]='9131',[Főkönyvi szám külföldre]='9132' WHERE [id]=? RETURNING [id]", nTetel)
+        Dim f = Szerkeszto("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák")
+        p.UI(Sub() f.cmb_Ugyfel.SelectedValue = nUgyfel)
+        p.UI(Sub() f.cmb_FizetesiMod.SelectedIndex = f.cmb_FizetesiMod.FindStringExact("Utalás"))
+        p.Indit(Sub() f.cmd_Felvitel.PerformClick())
+        Dim ta = p.Ablak(Of frm_M_UjBizonylatRogzitese_TetelAdatlap)()
+        p.Varj(Function() p.UI(Function() Not ta.tmr_Load.Enabled))
+        p.UI(Sub() ta.Usrcmb_Tetel.SelectedValue = nTetel)
+        Assert.Equal({"9131", "9132"}, p.UI(Function() ta.cmb_FokonyviSzam.Items.Cast(Of Object)().Select(Function(x) CStr(x)).ToArray()))
+        p.UI(Sub() ta.Close())
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
     ' A többi bizonylattípus ugyanazon a szerkesztőn át: a típus tömbje, az ügyfél, a tétel; a kimenő
     ' rendelés a beszerzési árat veszi (600), a többi az eladásit (1000).
     <Theory>
