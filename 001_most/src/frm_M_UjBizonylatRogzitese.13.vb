@@ -110,53 +110,54 @@ Partial Public Class frm_M_UjBizonylatRogzitese
                     s &= "[ahk]='" & SqlT(txt_NAV_ahk.Text) & "',"
                 End If
 
-                If nud_NAV_csomagk_jovedeki_ado.Value > 0 Then
-                    s &= "[csomagk_jovedeki_ado]=" & SqlSzam(nud_NAV_csomagk_jovedeki_ado.Value) & ","
-                End If
             End If
+        End If
 
-            s &= "[jovedeki_vamtarifa]=" & CheckState2SqlBool(chk_NAV_jovedeki_vamtarifa.CheckState) & ","
+        If nud_NAV_csomagk_jovedeki_ado.Value > 0 Then
+            s &= "[csomagk_jovedeki_ado]=" & SqlSzam(nud_NAV_csomagk_jovedeki_ado.Value) & ","
+        End If
 
-            If nud_NAV_eng_import_ado.Value > 0 Then
-                s &= "[eng_import_ado]=" & SqlSzam(nud_NAV_eng_import_ado.Value) & ","
-            End If
+        s &= "[jovedeki_vamtarifa]=" & CheckState2SqlBool(chk_NAV_jovedeki_vamtarifa.CheckState) & ","
 
-            If chk_NAV_gazolaj_beszerz.CheckState = CheckState.Checked Then
-                s &= "[gazolaj_beszerz_rendszam]='" & SqlT(txt_NAV_gazolaj_beszerz_rendszam.Text) & "',"
-                s &= "[gazolaj_beszerz_km_ora_allas]=" & SqlSzam(nud_NAV_gazolaj_beszerz_km_ora_allas.Value) & ","
-            End If
+        If nud_NAV_eng_import_ado.Value > 0 Then
+            s &= "[eng_import_ado]=" & SqlSzam(nud_NAV_eng_import_ado.Value) & ","
+        End If
 
-            s &= "[jov_eng_ker]=" & CheckState2SqlBool(chk_NAV_jov_eng_ker.CheckState) & ","
+        If chk_NAV_gazolaj_beszerz.CheckState = CheckState.Checked Then
+            s &= "[gazolaj_beszerz_rendszam]='" & SqlT(txt_NAV_gazolaj_beszerz_rendszam.Text) & "',"
+            s &= "[gazolaj_beszerz_km_ora_allas]=" & SqlSzam(nud_NAV_gazolaj_beszerz_km_ora_allas.Value) & ","
+        End If
 
-            If chk_NAV_jov_eng_ker.CheckState = CheckState.Checked Then
-                s &= "[jov_eng_keresk_jov_ert_eng_szam]='" & SqlT(txt_NAV_eng_szam.Text) & "',"
-                s &= "[jov_eng_keresk_jov_ert_vevo_szam]='" & SqlT(txt_NAV_vevo_szam.Text) & "',"
-            End If
+        s &= "[jov_eng_ker]=" & CheckState2SqlBool(chk_NAV_jov_eng_ker.CheckState) & ","
 
-            ' These two flags are always written as opposites.
-            If chk_NAV_jov_eng_keresk_szla.CheckState = CheckState.Checked Then
-                s &= "[jov_eng_keresk_szla]=TRUE,"
-                s &= "[nem_jov_eng_keresk_szla]=FALSE,"
-            Else
-                s &= "[jov_eng_keresk_szla]=FALSE,"
-                s &= "[nem_jov_eng_keresk_szla]=TRUE,"
-            End If
+        If chk_NAV_jov_eng_ker.CheckState = CheckState.Checked Then
+            s &= "[jov_eng_keresk_jov_ert_eng_szam]='" & SqlT(txt_NAV_eng_szam.Text) & "',"
+            s &= "[jov_eng_keresk_jov_ert_vevo_szam]='" & SqlT(txt_NAV_vevo_szam.Text) & "',"
+        End If
 
-            s &= "[import_vamtarifa]=" & CheckState2SqlBool(nud_NAV_import_vamtarifa.CheckState) & ","
+        ' These two flags are always written as opposites.
+        If chk_NAV_jov_eng_keresk_szla.CheckState = CheckState.Checked Then
+            s &= "[jov_eng_keresk_szla]=TRUE,"
+            s &= "[nem_jov_eng_keresk_szla]=FALSE,"
+        Else
+            s &= "[jov_eng_keresk_szla]=FALSE,"
+            s &= "[nem_jov_eng_keresk_szla]=TRUE,"
+        End If
 
-            If nud_NAV_betet_dij.Value > 0 Then
-                s &= "[betet_dij]=" & SqlSzam(nud_NAV_betet_dij.Value) & ","
-            End If
+        s &= "[import_vamtarifa]=" & CheckState2SqlBool(nud_NAV_import_vamtarifa.CheckState) & ","
 
-            If nud_NAV_rezsicsokkentes.Value > 0 Then
-                s &= "[rezsicsokkentes]=" & SqlSzam(nud_NAV_rezsicsokkentes.Value) & ","
-            End If
+        If nud_NAV_betet_dij.Value > 0 Then
+            s &= "[betet_dij]=" & SqlSzam(nud_NAV_betet_dij.Value) & ","
+        End If
 
-            If chk_NAV_beszallokartya.CheckState = CheckState.Checked Then
-                s &= "[beszallokartya_jaratszam]='" & SqlT(txt_NAV_jaratszam.Text) & "',"
-                s &= "[beszallokartya_kedv_neve]='" & SqlT(txt_NAV_kedv_neve.Text) & "',"
-                s &= "[beszallokartya_uticel]='" & SqlT(txt_NAV_uticel.Text) & "',"
-            End If
+        If nud_NAV_rezsicsokkentes.Value > 0 Then
+            s &= "[rezsicsokkentes]=" & SqlSzam(nud_NAV_rezsicsokkentes.Value) & ","
+        End If
+
+        If chk_NAV_beszallokartya.CheckState = CheckState.Checked Then
+            s &= "[beszallokartya_jaratszam]='" & SqlT(txt_NAV_jaratszam.Text) & "',"
+            s &= "[beszallokartya_kedv_neve]='" & SqlT(txt_NAV_kedv_neve.Text) & "',"
+            s &= "[beszallokartya_uticel]='" & SqlT(txt_NAV_uticel.Text) & "',"
         End If
 
         ' Trim first, so the last character is the trailing comma. For example,

@@ -565,6 +565,47 @@ Public Class posTests
         p.NincsHiba()
     End Sub
 
+    <Fact>
+    Public Sub J_NAV_03_Beszallokartya_zaradek_a_termekdij_nelkul()
+        Dim nUgyfel = CInt(p.SqlErtek("INSERT INTO pt_t_ugyfel ([Számlázási név],[Adószám],[Számlázási irányítószám],[Számlázási település],[Számlázási cím],[Számlázási ország]) VALUES ('Utas Kft.','12345676-2-41','1111','Budapest','Fő utca 2.','Magyarország') RETURNING [id]"))
+        Dim nTetel = CInt(p.SqlErtek("INSERT INTO pt_t_tetel ([Megnevezés],[Eladási nettó egységár],[Eladási bruttó egységár],[pt_t_afakulcs_id],[pt_t_mennyisegiegyseg_id],[Pénznem],[Beszerzési nettó egységár],[Szolgáltatás],[Szolgáltatás (nem vezet készletet)]) " &
+                                     "SELECT 'Repülőjegy',10000,12700,[id],1,'HUF',0,TRUE,TRUE FROM pt_t_afakulcs WHERE [ÁFA kulcs]=27 LIMIT 1 RETURNING [id]"))
+        ' Új számla a HUF számlák tömbjébe: vevő, fizetési mód, egy tétel.
+        p.Menu("ÚjSzámlaKészítéseToolStripMenuItem")
+        Dim t = p.Ablak(Of frm_M_UjBizonylatElottiTombvalaszto)()
+        p.Varj(Function() p.UI(Function() t.lst_Tombok.FindStringExact("HUF számlák") >= 0))
+        p.UI(Sub() t.lst_Tombok.SelectedIndex = t.lst_Tombok.FindStringExact("HUF számlák"))
+        p.Indit(Sub() t.cmd_UjBizonylat.PerformClick())
+        Dim f = p.Ablak(Of frm_M_UjBizonylatRogzitese)()
+        p.UI(Sub()
+                 f.cmb_Ugyfel.SelectedValue = nUgyfel
+                 f.cmb_FizetesiMod.SelectedIndex = f.cmb_FizetesiMod.FindStringExact("Utalás")
+             End Sub)
+        p.Indit(Sub() f.cmd_Felvitel.PerformClick())
+        Dim ta = p.Ablak(Of frm_M_UjBizonylatRogzitese_TetelAdatlap)()
+        p.Varj(Function() p.UI(Function() Not ta.tmr_Load.Enabled))
+        p.UI(Sub() ta.Usrcmb_Tetel.SelectedValue = nTetel)
+        p.Indit(Sub() ta.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() f.ugrd_Tetelek.DataGridView1.Rows.Count = 1))
+        ' NAV záradék fül: csak a beszállókártya (a termékdíj átvállalás nincs bejelölve).
+        p.UI(Sub()
+                 f.TabControl1.SelectedTab = f.tp_NavZaradek
+                 f.chk_NAV_beszallokartya.Checked = True
+                 f.txt_NAV_jaratszam.Text = "W6 2301"
+                 f.txt_NAV_kedv_neve.Text = "Kiss Anna"
+                 f.txt_NAV_uticel.Text = "London"
+             End Sub)
+        Dim nFej As Integer = p.UI(Function() f.nPt_m_bizonylat_fej_id)
+        p.Indit(Sub() f.cmd_BizonylatNyomtatása.PerformClick())
+        Dim rn = p.Ablak(Of frm_M_UjBizonylatRogzitese_RogzitEsNyomtat)()
+        p.Indit(Sub() rn.cmd_Rendben.PerformClick())
+        Dim k = p.Ablak(Of frm_M_UjBizonylatRogzitese_RogzitEsNyomtat_Kesz)(120)
+        p.Indit(Sub() k.cmd_Bezar.PerformClick())
+        Dim r = p.Sql("SELECT [beszallokartya_jaratszam],[beszallokartya_kedv_neve],[beszallokartya_uticel] FROM pt_m_bizonylat_fej_nav_zaradek WHERE [pt_m_bizonylat_fej_id]=?", nFej).Rows(0)
+        Assert.Equal("W6 2301|Kiss Anna|London", String.Join("|", r.ItemArray))
+        p.NincsHiba()
+    End Sub
+
     Private Shared Function Gombok(c As Control) As IEnumerable(Of Button)
         Return c.Controls.OfType(Of Button)().Concat(c.Controls.Cast(Of Control)().SelectMany(Function(x) Gombok(x)))
     End Function
