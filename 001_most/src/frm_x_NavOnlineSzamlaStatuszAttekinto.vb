@@ -40,20 +40,21 @@ Public Class frm_x_NavOnlineSzamlaStatuszAttekinto
             txt_UtoljaraFrissitve.Text = dtFej.Rows(0)("NAV Online Számla invoiceStatus utoljára frissítve")
         End If
 
-        ' The stored XML columns hold Base64 text. Convert.FromBase64String throws on malformed
+        ' The stored XML columns hold the UTF-8 bytes as Base64 text. Base642Txt reports malformed
         ' input.
-        Dim sTmpValasz = pt.ByteArray2String(Convert.FromBase64String(dtFej.Rows(0)("NAV Online Számla XML válasz beküldésre")))
+        Dim sTmpValasz = pt.Base642Txt(dtFej.Rows(0)("NAV Online Számla XML válasz beküldésre"), True)
         usr_BekuldeskorKapottValasz.Ini(sTmpValasz, "nav_valasz_" & txt_SzamlaSorszama.Text, "xml")
         ' Shown before the live status query because that call blocks the UI thread. The Refresh
         ' and DoEvents below let it paint first.
         lbl_AdatokLekereseNavSzerverrol.Visible = True
-        usr_BekuldottSzamlaAdat.Ini(pt.ByteArray2String(Convert.FromBase64String(dtFej.Rows(0)("NAV Online Számla beküldött XML"))), txt_SzamlaSorszama.Text, "xml")
+        usr_BekuldottSzamlaAdat.Ini(pt.Base642Txt(dtFej.Rows(0)("NAV Online Számla beküldött XML"), True), txt_SzamlaSorszama.Text, "xml")
 
         Me.Refresh()
         Application.DoEvents()
 
         Dim objNAV As New cls_NAV_2018_onlineszamla("", "", "", "", False, "Nincs", "", "", "", False, "")
-        DataGridView1.DataSource = objNAV.queryInvoiceStatus2Object(dtFej.Rows(0)("NAV Online Számla TransactionID"))
+        ' Without a NAV connection (no token, e.g. in demo mode) the query gives False: the grid stays empty.
+        DataGridView1.DataSource = TryCast(objNAV.queryInvoiceStatus2Object(dtFej.Rows(0)("NAV Online Számla TransactionID")), Array)
         AutoMeretez(DataGridView1)
 
         lbl_AdatokLekereseNavSzerverrol.Visible = False

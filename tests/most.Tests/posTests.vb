@@ -606,6 +606,34 @@ Public Class posTests
         p.NincsHiba()
     End Sub
 
+    <Fact>
+    Public Sub J_NAV_02_Statusz_attekinto_a_bekuldott_XML_ekezetes_betuivel()
+        Dim f = PosAblak()
+        Beolvas(f, cTej)
+        Rogzit(f)
+        p.UI(Sub() f.Close())
+        Dim nSzamla = SzamlaNyugtabol("Utalás")
+        ' A beküldés (bemutató üzemmódban nincs NAV kapcsolat) így tárolja a beküldött XML-t és a
+        ' választ: UTF-8 bájtjaik Base64 szövegként.
+        Dim Tarolt = Function(c As String) Convert.ToBase64String(Text.Encoding.UTF8.GetBytes(c))
+        Dim cSorszam = CStr(p.SqlErtek("UPDATE pt_m_bizonylat_fej SET [NAV Online Számla TransactionID]='T1',[NAV Online Számla beküldött XML]=?,[NAV Online Számla XML válasz beküldésre]=? WHERE [id]=? RETURNING [Bizonylat sorszám]",
+                                       Tarolt("<customerName>Példa Kft.</customerName>"), Tarolt("<message>Árvíztűrő tükörfúrógép</message>"), nSzamla))
+        p.Menu("SzámlákMegtekintéseToolStripMenuItem")
+        Dim b = p.Ablak(Of frm_M_BizonylatMuveletek)()
+        Dim g = b.UsrGrd_Bizonylatok.DataGridView1
+        Dim Sor = Function() g.Rows.Cast(Of DataGridViewRow)().FirstOrDefault(Function(x) CStr(If(x.Cells("Bizonylat sorszám").Value, "").ToString()) = cSorszam)
+        p.Varj(Function() p.UI(Function() Sor() IsNot Nothing))
+        p.UI(Sub() g.CurrentCell = Sor().Cells("Bizonylat sorszám"))
+        p.Indit(Sub() b.AktuálisSzámlaStátuszaToolStripMenuItem.PerformClick())
+        Dim s = p.Ablak(Of frm_x_NavOnlineSzamlaStatuszAttekinto)()
+        p.Varj(Function() p.UI(Function() Not s.tmr_Load.Enabled AndAlso Not s.lbl_AdatokLekereseNavSzerverrol.Visible))
+        Assert.Contains("<customerName>Példa Kft.</customerName>", p.UI(Function() s.usr_BekuldottSzamlaAdat.TextBox1.Text))
+        Assert.Contains("Árvíztűrő tükörfúrógép", p.UI(Function() s.usr_BekuldeskorKapottValasz.TextBox1.Text))
+        p.UI(Sub() s.Close())
+        p.UI(Sub() b.Close())
+        p.NincsHiba()
+    End Sub
+
     Private Shared Function Gombok(c As Control) As IEnumerable(Of Button)
         Return c.Controls.OfType(Of Button)().Concat(c.Controls.Cast(Of Control)().SelectMany(Function(x) Gombok(x)))
     End Function
