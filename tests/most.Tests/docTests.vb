@@ -46,9 +46,8 @@ Public Class docTests
                     End Function)
     End Function
 
-    ' Új bizonylat a főmenüből (tömbválasztóval, ha cTomb meg van adva): tömbválasztó → szerkesztő (ügyfél, fizetési mód) → tétel adatlap
-    ' (tétel, mennyiség, OK) → Rögzítés és nyomtatás → Kész ablak. A rögzített fej azonosítója.
-    Private Function UjBizonylat(cMenu As String, cTomb As String, nUgyfel As Integer, nTetel As Integer, nMennyiseg As Decimal) As Integer
+    ' Új bizonylat szerkesztője a főmenüből (tömbválasztóval, ha cTomb meg van adva).
+    Private Function Szerkeszto(cMenu As String, cTomb As String) As frm_M_UjBizonylatRogzitese
         p.Menu(cMenu)
         If cTomb IsNot Nothing Then ' több tömb közül választ; egy tömbnél a program nem kérdez
             Dim t = p.Ablak(Of frm_M_UjBizonylatElottiTombvalaszto)()
@@ -56,7 +55,23 @@ Public Class docTests
             p.UI(Sub() t.lst_Tombok.SelectedIndex = t.lst_Tombok.FindStringExact(cTomb))
             p.Indit(Sub() t.cmd_UjBizonylat.PerformClick())
         End If
-        Dim f = p.Ablak(Of frm_M_UjBizonylatRogzitese)()
+        Return p.Ablak(Of frm_M_UjBizonylatRogzitese)()
+    End Function
+
+    ' A szerkesztő Rögzítés és nyomtatás gombja → Kész ablak → a szerkesztő bezárul.
+    Private Sub Rogzites(f As frm_M_UjBizonylatRogzitese)
+        p.Indit(Sub() f.cmd_BizonylatNyomtatása.PerformClick())
+        Dim rn = p.Ablak(Of frm_M_UjBizonylatRogzitese_RogzitEsNyomtat)()
+        p.Indit(Sub() rn.cmd_Rendben.PerformClick())
+        Dim k = p.Ablak(Of frm_M_UjBizonylatRogzitese_RogzitEsNyomtat_Kesz)(120)
+        p.Indit(Sub() k.cmd_Bezar.PerformClick())
+        p.Varj(Function() p.UI(Function() Not Application.OpenForms.OfType(Of frm_M_UjBizonylatRogzitese)().Any(Function(x) x.Visible)))
+    End Sub
+
+    ' Új bizonylat: szerkesztő (ügyfél, fizetési mód) → tétel adatlap (tétel, mennyiség, OK) → Rögzítés.
+    ' A rögzített fej azonosítója.
+    Private Function UjBizonylat(cMenu As String, cTomb As String, nUgyfel As Integer, nTetel As Integer, nMennyiseg As Decimal) As Integer
+        Dim f = Szerkeszto(cMenu, cTomb)
         p.UI(Sub() f.cmb_Ugyfel.SelectedValue = nUgyfel)
         p.UI(Sub() f.cmb_FizetesiMod.SelectedIndex = f.cmb_FizetesiMod.FindStringExact("Utalás"))
         p.Indit(Sub() f.cmd_Felvitel.PerformClick())
@@ -67,12 +82,7 @@ Public Class docTests
         p.Indit(Sub() ta.cmd_Rendben.PerformClick())
         p.Varj(Function() p.UI(Function() f.ugrd_Tetelek.DataGridView1.Rows.Count = 1))
         Dim nFej As Integer = p.UI(Function() f.nPt_m_bizonylat_fej_id)
-        p.Indit(Sub() f.cmd_BizonylatNyomtatása.PerformClick())
-        Dim rn = p.Ablak(Of frm_M_UjBizonylatRogzitese_RogzitEsNyomtat)()
-        p.Indit(Sub() rn.cmd_Rendben.PerformClick())
-        Dim k = p.Ablak(Of frm_M_UjBizonylatRogzitese_RogzitEsNyomtat_Kesz)(120)
-        p.Indit(Sub() k.cmd_Bezar.PerformClick())
-        p.Varj(Function() p.UI(Function() Not Application.OpenForms.OfType(Of frm_M_UjBizonylatRogzitese)().Any(Function(x) x.Visible)))
+        Rogzites(f)
         Return nFej
     End Function
 
@@ -81,8 +91,9 @@ Public Class docTests
         Dim nUgyfel = Ugyfel("Teszt Vevő Kft.")
         Dim nTetel = Tetel("Teszt szolgáltatás", 1000D)
         Dim nFej = UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", nUgyfel, nTetel, 3)
-        Dim dt = p.Sql("SELECT [Bizonylat sorszám],[Bizonylat nettó érték],[Bizonylat bruttó érték],COALESCE([tmp],FALSE) AS [tmp],[pt_t_ugyfel_id] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej)
+        Dim dt = p.Sql("SELECT [Bizonylat sorszám],[Bizonylat nettó érték],[Bizonylat bruttó érték],COALESCE([tmp],FALSE) AS [tmp],[pt_t_ugyfel_id],[Forintos számla EUR árfolyama] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej)
         Assert.Equal(nUgyfel, CInt(dt.Rows(0)("pt_t_ugyfel_id")))
+        Assert.Equal(0D, CDec(dt.Rows(0)("Forintos számla EUR árfolyama")))   ' nincs megadott EUR árfolyam: a számlára nem kerül
         Assert.False(CBool(dt.Rows(0)("tmp")))
         Assert.NotEqual("", CStr(dt.Rows(0)("Bizonylat sorszám")))
         Assert.Equal(3000D, CDec(dt.Rows(0)("Bizonylat nettó érték")))
@@ -92,6 +103,36 @@ Public Class docTests
         Assert.Equal("Teszt szolgáltatás", CStr(dtT.Rows(0)("Tétel megnevezés")))
         Assert.Equal(3D, CDec(dtT.Rows(0)("Mennyiség")))
         Assert.Equal(1000D, CDec(dtT.Rows(0)("Tétel nettó egységár")))
+        p.NincsHiba()
+    End Sub
+
+    ' Rögzítés ügyfél nélkül: a program a kötelező mezőt jelzi, a szerkesztő nyitva marad.
+    <Fact>
+    Public Sub J_DOC_01_Rogzites_ugyfel_nelkul()
+        Dim f = Szerkeszto("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák")
+        p.UI(Sub() f.cmd_BizonylatNyomtatása.PerformClick())
+        Assert.Contains("Nincs kiválasztva", p.UI(Function() f.cmb_Ugyfel.ErrorProvider1.GetError(f.cmb_Ugyfel.lbl_Kivalaszt)))
+        Assert.True(p.UI(Function() f.Visible AndAlso f.cmd_BizonylatNyomtatása.Enabled))
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    ' Két főkönyvi számú tétel: a tétel adatlap a kettőt külön választásként kínálja.
+    <Fact>
+    Public Sub J_DOC_01_Tetel_ket_fokonyvi_szammal()
+        Dim nUgyfel = Ugyfel("Teszt Könyvelő Kft.")
+        Dim nTetel = Tetel("Teszt könyvelt tétel", 1000D)
+        p.Sql("UPDATE pt_t_tetel SET [Főkönyvi szám belföldre]='9131',[Főkönyvi szám külföldre]='9132' WHERE [id]=? RETURNING [id]", nTetel)
+        Dim f = Szerkeszto("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák")
+        p.UI(Sub() f.cmb_Ugyfel.SelectedValue = nUgyfel)
+        p.UI(Sub() f.cmb_FizetesiMod.SelectedIndex = f.cmb_FizetesiMod.FindStringExact("Utalás"))
+        p.Indit(Sub() f.cmd_Felvitel.PerformClick())
+        Dim ta = p.Ablak(Of frm_M_UjBizonylatRogzitese_TetelAdatlap)()
+        p.Varj(Function() p.UI(Function() Not ta.tmr_Load.Enabled))
+        p.UI(Sub() ta.Usrcmb_Tetel.SelectedValue = nTetel)
+        Assert.Equal({"9131", "9132"}, p.UI(Function() ta.cmb_FokonyviSzam.Items.Cast(Of Object)().Select(Function(x) CStr(x)).ToArray()))
+        p.UI(Sub() ta.Close())
+        p.UI(Sub() f.Close())
         p.NincsHiba()
     End Sub
 
@@ -265,7 +306,7 @@ Public Class docTests
 
     ' Bejövő számla a Bejövő számlák > Új bejövő számla rögzítése ablakkal (27%, bruttó). cHiba: a
     ' várt hibajelzés, ekkor a Mégsem zárja.
-    Private Sub BejovoSzamla(nSzallito As Integer, cSorszam As String, nBrutto As Decimal, Optional cHiba As String = Nothing)
+    Private Sub BejovoSzamla(nSzallito As Integer, cSorszam As String, nBrutto As Decimal, Optional cHiba As String = Nothing, Optional cCsatolmany As String = Nothing)
         p.Menu("ÚjBejövőSzámlaRögzítéseToolStripMenuItem")
         Dim f = p.Ablak(Of frm_B_BejoSzamlaRogzitese)()
         p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
@@ -276,12 +317,67 @@ Public Class docTests
                  f.cmb_AFAkulcs1.SelectedIndex = f.cmb_AFAkulcs1.FindStringExact("27%")
                  f.nud_Brutto1.Value = nBrutto
              End Sub)
+        If cCsatolmany IsNot Nothing Then ' csatolt fájl: az első iktatókönyvbe iktatja
+            p.UI(Sub()
+                     f.TabControl1.SelectedTab = f.TabPage2
+                     f.cmb_IktatoKonyv.SelectedIndex = 0
+                 End Sub)
+            p.Indit(Sub() f.Usr_FileSzkennelVagyCsatol1.cmd_Csatolas.PerformClick())
+            p.FajlValasztas(cCsatolmany)
+        End If
         p.Indit(Sub() f.cmd_Rendben.PerformClick())
         If cHiba IsNot Nothing Then
             p.Varj(Function() Hibajelzesek(f).Contains(cHiba))
             p.Indit(Sub() f.cmd_Megsem.PerformClick())
         End If
         p.Varj(Function() p.UI(Function() f.IsDisposed OrElse Not f.Visible))
+    End Sub
+
+    ' Bejövő számla csatolt fájllal: a fájl bájtra azonosan kerül a fájltárolóba.
+    <Fact>
+    Public Sub J_DOC_22_Bejovo_szamla_csatolt_fajllal()
+        If p.SqlErtek("SELECT [id] FROM pt_t_doku_iktatokonyv_iktathatnak") Is Nothing Then
+            p.Sql("INSERT INTO pt_t_doku_iktatokonyv ([Iktatókönyv neve],[Iktatókönyv jele]) VALUES ('Bejövő számlák','BSZ') RETURNING [id]")
+            p.Sql("INSERT INTO pt_t_doku_iktatokonyv_iktathatnak ([pt_t_doku_iktatokonyv_id],[pt_t_felhasznalo_id]) SELECT (SELECT MAX([id]) FROM pt_t_doku_iktatokonyv),[id] FROM pt_t_felhasznalo WHERE [Bejelentkező név]=? RETURNING [id]", MostProgram.Felhasznalo)
+        End If
+        Dim aTartalom = Text.Encoding.UTF8.GetBytes("Szállítói számla képe")
+        Dim cFajl = IO.Path.Combine(IO.Path.GetTempPath(), "doc_bejovo_" & Now.Ticks & ".txt")
+        IO.File.WriteAllBytes(cFajl, aTartalom)
+        Dim nSzallito = Ugyfel("Teszt Csatoló Kft.")
+        BejovoSzamla(nSzallito, "CS-1", 1270, Nothing, cFajl)
+        Dim dt = p.Sql("SELECT f.[Fájl tartalma],f.[Fájl mérete (bájt)] FROM pt_fajltarolo f JOIN pt_bejovoszamla_fej b ON f.[Megnevezés]='D_' || LPAD(b.[pt_doku_iktatas_id]::text,8,'0') || '_001' WHERE b.[pt_t_ugyfel_id]=?", nSzallito)
+        Assert.Equal(aTartalom, CType(dt.Rows(0)(0), Byte()))
+        Assert.Equal(CDec(aTartalom.Length), CDec(dt.Rows(0)(1)))
+        IO.File.Delete(cFajl)
+        p.NincsHiba()
+    End Sub
+
+    ' Számla a parancssorban megadott fájlból (a program a fájl nevével indul, ahogy a parancssor
+    ' adja): a fájl fizetési határideje marad a rögzített számlán, nem a kelt + a fizetési mód napjai.
+    <Fact>
+    Public Sub J_START_04_Szamla_fajlbol_a_fajl_fizetesi_hataridejevel()
+        Ugyfel("Teszt Fájlos Kft.")
+        Tetel("Teszt szolgáltatás", 1000D)
+        Dim dHatarido = Today.AddDays(40)
+        Dim cFajl = IO.Path.Combine(IO.Path.GetTempPath(), "doc_szamla_" & Now.Ticks & ".txt")
+        IO.File.WriteAllText(cFajl, String.Join(vbCrLf, {"[FILE_ELEJE]", "[BIZONYLAT_TIPUSA]SZÁMLA", "[_PENZNEM]HUF", "[_VEVONEVE]Teszt Fájlos Kft.", "[_VEVOIRSZAM]1111",
+            "[_VEVOTELEPULES]Budapest", "[_VEVOCIM]Fő utca 1.", "[VEVOORSZAG]Magyarország", "[_FIZETESIMODNEVE]Utalás", "[_FIZETESIHATARIDO]" & dHatarido.ToString("yyyy.MM.dd"),
+            "[NYOMTATAS_UTAN_KILEP]NEM", "[TERMEK]", "[_MEGNEVEZES]Teszt szolgáltatás", "[_AFAKULCS]27%",
+            "[_MERTEKEGYSEG]" & CStr(p.SqlErtek("SELECT [Mértékegység] FROM pt_t_mennyisegiegyseg ORDER BY [id] LIMIT 1")), "[_MENNYISEG]2", "[_EGYSEGARNETTO]1000", "[FILE_VEGE]"}))
+        pt.cSzamlaFileNeveInditaskor = cFajl
+        Try
+            p.Ujrainditas()
+            Dim f = p.Ablak(Of frm_M_UjBizonylatRogzitese)(60)
+            p.Varj(Function() p.UI(Function() f.ugrd_Tetelek.DataGridView1.Rows.Count = 1), 60)
+            Assert.Equal(dHatarido, p.UI(Function() f.dtp_FizetesiHatarido.Value.Date))
+            Dim nFej As Integer = p.UI(Function() f.nPt_m_bizonylat_fej_id)
+            Rogzites(f)
+            Assert.Equal(dHatarido, CDate(p.SqlErtek("SELECT [Fizetési határidő] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej)).Date)
+        Finally
+            pt.cSzamlaFileNeveInditaskor = ""
+            IO.File.Delete(cFajl)
+        End Try
+        p.NincsHiba()
     End Sub
 
     ' Bejövő számlák kezelése: a rögzített számla a listában, Teljesítés → a hátralék kifizetése.
@@ -448,6 +544,8 @@ Public Class docTests
         p.Indit(Sub() ta.cmd_Rendben.PerformClick())
         p.Varj(Function() p.UI(Function() f.ugrd_Tetelek.DataGridView1.Rows.Count = 1))
         Dim nFej As Integer = p.UI(Function() f.nPt_m_bizonylat_fej_id)
+        p.UI(Sub() f.nud_FizetesiHatarido.Value = 30)
+        Dim dHatarido As Date = p.UI(Function() f.dtp_FizetesiHatarido.Value.Date)
         p.Indit(Sub() f.Close())
         p.Valasz("Eldobja a megkezdett bizonylatot?", DialogResult.Cancel)
         Assert.True(p.UI(Function() f.Visible))
@@ -465,6 +563,7 @@ Public Class docTests
         Dim f2 = p.Ablak(Of frm_M_UjBizonylatRogzitese)()
         Assert.Equal(nFej, p.UI(Function() f2.nPt_m_bizonylat_fej_id))
         p.Varj(Function() p.UI(Function() f2.ugrd_Tetelek.DataGridView1.Rows.Count = 1))
+        Assert.Equal(dHatarido, p.UI(Function() f2.dtp_FizetesiHatarido.Value.Date))   ' a folytatott bizonylat határideje megmarad
         p.Indit(Sub() f2.Close())
         p.Valasz("Eldobja a megkezdett bizonylatot?", DialogResult.Yes)
         p.Varj(Function() p.UI(Function() f2.IsDisposed OrElse Not f2.Visible))
