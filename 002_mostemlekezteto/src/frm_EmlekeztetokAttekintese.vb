@@ -219,10 +219,12 @@ Public Class frm_EmlekeztetokAttekintese
 
         Public Overrides Sub InitializeEditingControl(ByVal rowIndex As Integer, ByVal initialFormattedValue As _
         Object, ByVal dataGridViewCellStyle As DataGridViewCellStyle)
-            ' Set the value of the editing control to the current cell value.
-            MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
+            ' Set the value of the editing control to the current cell value. The text box cell's own
+            ' InitializeEditingControl is left out: under Mono it swaps in a TextBox for this control.
             ' EditType returns CalendarEditingControl, which is what makes this DirectCast hold.
             Dim ctl As CalendarEditingControl = DirectCast(DataGridView.EditingControl, CalendarEditingControl)
+            ' Mono hands the grid to the control only after this call, and OnValueChanged needs it.
+            ctl.EditingControlDataGridView = DataGridView
 
             ' An empty cell opens the picker at the current time.
             If Me.Value Is Nothing Then

@@ -50,6 +50,8 @@ Public Class frm_LoadEmlekezteto
     End Sub
     Private Sub KilépésToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KilépésToolStripMenuItem.Click
         If MsgBox("Ha kilép a " & Application.ProductName & " programból, akkor nem kap figyelmeztetéseket az esetleges határidőkről, tennivalókról." & vbCrLf & vbCrLf & "Biztosan kilép?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, Application.ProductName) = vbYes Then
+            ' Mono keeps the tray icon out of the form's components: left to its finalizer, it blocks the exit.
+            NotifyIcon1.Dispose()
             Application.Exit()
         End If
     End Sub

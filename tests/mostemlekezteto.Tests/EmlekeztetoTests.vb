@@ -165,6 +165,73 @@ Public Class EmlekeztetoTests
         Assert.Empty(p.Hibak)
     End Sub
 
+    <Fact>
+    Public Sub Hiba_Masodik_inditas_nem_indit_masodik_peldanyt()
+        ' most starts the reminder at each login (at the first one twice): the running copy stays the only one.
+        Dim cExe As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "most_emlekezteto.exe")
+        Dim elso = Diagnostics.Process.Start(cExe)
+        Dim masodik As Diagnostics.Process = Nothing
+        Try
+            Threading.Thread.Sleep(5000)
+            masodik = Diagnostics.Process.Start(cExe)
+            Assert.True(masodik.WaitForExit(30000), "A második indítás is fut.")
+            Assert.False(elso.HasExited)
+        Finally
+            For Each pr In {elso, masodik}.Where(Function(x) x IsNot Nothing AndAlso Not x.HasExited)
+                pr.Kill()
+                pr.WaitForExit()
+            Next
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Hiba_Kilepes_utan_a_program_veget_er_es_a_talcaikon_eltunik()
+        ' The program starts as its exe does (My.Application), in a domain of its own, so its exit ends only that copy.
+        Dim d = AppDomain.CreateDomain("most_emlekezteto", Nothing, AppDomain.CurrentDomain.SetupInformation)
+        Dim fut As New Threading.Thread(Sub() d.ExecuteAssembly(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "most_emlekezteto.exe")))
+        fut.Start()
+        d.DoCallBack(AddressOf KilepesIgen)
+        Assert.True(fut.Join(30000), "A program nem ért véget.")
+        Assert.True(CBool(d.GetData("TalcaIkonEltunt")))
+        AppDomain.Unload(d)
+    End Sub
+
+    ' In the program's domain: once it has loaded and hidden itself, Kilépés in the tray menu, then Yes.
+    Private Shared Sub KilepesIgen()
+        Dim f As frm_LoadEmlekezteto = Nothing
+        Dim k As Form = Nothing
+        Assert.True(Threading.SpinWait.SpinUntil(Function()
+                                                     f = Application.OpenForms.OfType(Of frm_LoadEmlekezteto)().FirstOrDefault()
+                                                     Return f IsNot Nothing AndAlso f.tmr_WaitPercenkent.Interval = 60000 AndAlso Not f.Visible
+                                                 End Function, 30000))
+        AddHandler f.NotifyIcon1.Disposed, Sub() AppDomain.CurrentDomain.SetData("TalcaIkonEltunt", True)
+        f.BeginInvoke(New Action(Sub() f.KilépésToolStripMenuItem.PerformClick()))
+        Assert.True(Threading.SpinWait.SpinUntil(Function()
+                                                     k = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().DeclaringType Is GetType(MessageBox))
+                                                     Return k IsNot Nothing
+                                                 End Function, 30000))
+        k.Invoke(New Action(Sub() k.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Yes").PerformClick()))
+    End Sub
+
+    <Fact>
+    Public Sub Hiba_Attekintesben_a_Mikor_cella_datuma_szerkesztheto()
+        p.Indit(Sub() p.Foablak.ÖsszesMegtekintéseToolStripMenuItem.PerformClick())
+        Dim f = p.Ablak(Of frm_EmlekeztetokAttekintese)()
+        Dim dUj As Date = Now.Date.AddDays(3).AddHours(9)
+        p.UI(Sub()
+                 f.cmb_Ceg.SelectedIndex = f.cmb_Ceg.Items.IndexOf("Alfa Kft")
+                 ' A click on the current date cell starts its editing, as F2 does.
+                 f.DataGridView1.CurrentCell = f.DataGridView1.Rows(0).Cells(0)
+                 f.DataGridView1.BeginEdit(True)
+                 DirectCast(f.DataGridView1.EditingControl, DateTimePicker).Value = dUj
+                 f.DataGridView1.EndEdit()
+             End Sub)
+        Assert.Equal(dUj, CDate(Sor(EmlekeztetoProgram.Alfa, "Alfa: számla lejárt")("Figyelmeztetés időpontja")))
+        Assert.True(p.UI(Function() f.Visible))
+        p.UI(Sub() f.cmd_Rogzit.PerformClick())
+        Assert.Empty(p.Hibak)
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         ' A failed test must not leave a dialog open for the next one.
         p.UI(Sub()
