@@ -258,8 +258,7 @@ legvege:
 
     Sub AdatbazisVisszatoltese_csinald_sajat(ByRef fDolgozo As frm_X_Dolgozom)
 
-        ' Any runtime error, including the Err.Raise for a bad format, jumps to hiba. There the
-        ' result is set to Cancel on frmDolg, not on fDolgozo.
+        ' Any runtime error, including the Err.Raise for a bad format, jumps to hiba.
         On Error GoTo hiba
 
         Dim cTitkositatlan As String = System.IO.Path.GetTempFileName
@@ -350,7 +349,7 @@ legvege:
         Exit Sub
 hiba:
         HibaUz("Adatbázis visszatöltése sikertelen!", Err.GetException, False, False, False, "")
-        frmDolg.DialogResult = DialogResult.Cancel
+        fDolgozo.DialogResult = DialogResult.Cancel
 
     End Sub
 
@@ -452,7 +451,7 @@ hiba:
         Exit Sub
 hiba:
         HibaUz("Adatbázis visszatöltése sikertelen!", Err.GetException, True, True, False, "")
-        frmDolg.DialogResult = DialogResult.Cancel
+        fDolgozo.DialogResult = DialogResult.Cancel
         fDolgozo.Close()
 
     End Sub

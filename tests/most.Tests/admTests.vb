@@ -74,6 +74,20 @@ Public Class admTests
     End Sub
 
     <Fact>
+    Public Sub J_ADM_15_Visszatoltes_hibas_formatumu_fajlbol_hibat_jelez_es_a_varakozo_ablak_bezarul()
+        Dim cFajl As String = TempFajl(".mostbak")
+        File.WriteAllText(cFajl, "Ez nem adatbázis mentés." & vbLf)
+        p.Menu("AdatbázisVisszatöltéseToolStripMenuItem")
+        p.FajlValasztas(cFajl)
+        p.Valasz("Biztosan visszatölti?", DialogResult.Yes)
+        Assert.Contains("a formátuma hibás", p.VartHiba("formátuma hibás"))
+        p.Varj(Function() p.UI(Function() Not Application.OpenForms.OfType(Of frm_X_Dolgozom)().Any(Function(x) x.Visible AndAlso x.Label1.Text.StartsWith("Adatbázis visszatöltése"))))
+        Assert.True(CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_t_cegadatok")) > 0)
+        File.Delete(cFajl)
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
     Public Sub J_ADM_13_Sajat_jelszo_csere_ellenorzi_a_regit_es_a_megerositest()
         Dim nId As Integer = CInt(p.SqlErtek("SELECT [id] FROM pt_t_felhasznalo WHERE [Bejelentkező név]=?", MostProgram.Felhasznalo))
         For Each a In {({"rossz", "uj-jelszo", "uj-jelszo", "Hibás jelszó!"}), ({MostProgram.Jelszo, "uj-jelszo", "masik", "A jelszó megerősítése hibás."}),
