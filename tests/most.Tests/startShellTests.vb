@@ -567,6 +567,46 @@ Public Class startShellTests
     End Sub
 
     <Fact>
+    Public Sub J_START_05_Tura_uzemmod_belepes_az_uj_adatbazis_Rendszergazda_jelszavaval()
+        p.UI(Sub()
+                 pt.RegWrite("TURA_UZEMMOD", 1)
+                 pt.RegWrite("KOZPONTI_SZERVER", "127.0.0.1")
+                 pt.RegWrite("KOZPONTI_ADATBAZIS", MostProgram.Adatbazis)
+             End Sub)
+        p.Kilepes()
+        p.Inditas(False)
+        Dim l = p.Ablak(Of frm_tura_login)()
+        Dim t = p.Ablak(Of frm_tura_main)()
+        Try
+            ' Hibás jelszóval nem lép be, a belépő ablak nyitva marad.
+            p.UI(Sub()
+                     l.txt_Nev.Text = MostProgram.Felhasznalo
+                     l.txt_Jelszo.Text = "rossz"
+                     l.cmd_Rendben.PerformClick()
+                 End Sub)
+            Assert.Equal("A megadott név és/vagy jelszó nem megfelelő.", p.UI(Function() l.ErrorProvider1.GetError(l.Label1)))
+            p.UI(Sub() l.txt_Jelszo.Text = MostProgram.Jelszo)
+            p.Indit(Sub() l.cmd_Rendben.PerformClick())
+            p.Varj(Function() p.UI(Function() t.tsl_Adatbazis.Text.StartsWith(MostProgram.Adatbazis)))
+            Assert.Equal(CStr(p.SqlErtek("SELECT [Név] FROM pt_t_felhasznalo WHERE [Bejelentkező név]=?", MostProgram.Felhasznalo)), p.UI(Function() t.tsl_Felhasznalo.Text))
+        Finally
+            ' A túra ablak és a belépő Mégse gombja a programból is kilépne (Environment.Exit): a belépőt
+            ' lezárja, a túra ablakot eldobja, majd a rejtett főablakot zárja.
+            p.UI(Sub() pt.RegWrite("TURA_UZEMMOD", 0))
+            If p.UI(Function() l.Visible) Then p.UI(Sub() l.DialogResult = DialogResult.OK)
+            Threading.Thread.Sleep(1000)
+            p.UI(Sub()
+                     t.Dispose()
+                     p.Foablak.Close()
+                 End Sub)
+        End Try
+        Threading.Thread.Sleep(2000)
+        p.Bejelentkezes(p.Inditas())
+        p.InditasBefejezese()
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
     Public Sub J_START_08_Kapcsolat_eletben_tartasa_idozitovel()
         Assert.Equal(300000, p.UI(Function() p.Foablak.tmr_KeepAlive.Interval))
         Assert.True(p.UI(Function() p.Foablak.tmr_KeepAlive.Enabled))
