@@ -55,6 +55,10 @@ Public Class frm_P_BizonylatokMegtekintese
         ' Always limited to the desks selectable for this currency, even when one desk is picked
         ' below.
         Dim PenztarId As Integer() = ValaszthatoPenztarak2Id(cmb_Penznem.Text)
+        If PenztarId.Length = 0 Then
+            SetError(lbl_PenztarKivalasztasa, ErrorProvider1, x("A pénztárak használata a Törzsadatok / Házipénztár alapadatok Engedélyek gombjával engedélyezhető."))
+            Exit Sub
+        End If
         cT += "AND [pt_t_hazipenztar_alapadatok_id] IN " & SQL.Array2WhereInhez(PenztarId) & " "
 
         If Sval(cmb_Penztar.SelectedValue) > 0 Then cT &= "AND [pt_t_hazipenztar_alapadatok_id]=" & cmb_Penztar.SelectedValue & " "

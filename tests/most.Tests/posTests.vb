@@ -312,6 +312,19 @@ Public Class posTests
     End Sub
 
     <Fact>
+    Public Sub J_POS_11_Penztarbizonylatok_megtekintese_engedelyezett_penztar_nelkul()
+        ' Az új adatbázis EUR pénztárára a felhasználónak nincs engedélye.
+        p.Menu("BizonylatokMegtekintéseToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_P_BizonylatokMegtekintese)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
+        p.UI(Sub() f.cmb_Penznem.SelectedIndex = f.cmb_Penznem.FindStringExact("EUR"))
+        p.Varj(Function() p.UI(Function() f.ErrorProvider1.GetError(f.lbl_PenztarKivalasztasa)) <> "")
+        Assert.Contains("Engedélyek gombjával", p.UI(Function() f.ErrorProvider1.GetError(f.lbl_PenztarKivalasztasa)))
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    <Fact>
     Public Sub J_POS_06_Penztargep_forgalom_lekerdezese()
         Dim f = PosAblak()
         Beolvas(f, cKenyer, 2)
