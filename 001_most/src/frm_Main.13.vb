@@ -275,7 +275,7 @@ Partial Public Class frm_Main
         InputElem.cText = "Útvonal"
         InputElem.cKontroll = frm_t_Torzskarbantarto.kontroll_Combobox
         InputElem.cComboBox_ComboBoxStyle = ComboBoxStyle.DropDownList
-        InputElem.cComboBox_SqlCommand = "SELECT [Szolgáltatás kategória megnevezés],[id] FROM pt_uh_szolgaltatas_kategoria WHERE [Aktív]=TRUE ORDER BY [Súly],[Szolgáltatás kategória megnevezés]"
+        InputElem.cComboBox_SqlCommand = "SELECT [Útvonal],[id] FROM pt_uh_szolgaltatas_kategoria WHERE [Aktív]=TRUE ORDER BY [Súly],[Útvonal]"
         InputElem.cComboBox_SqlIdCel = "pt_uh_szolgaltatas_kategoria_id"
         InputElem.cTooltip = "A szolgáltatás ebbe a kategóriába tartozik."
         InputElem.lEgyediErtek = False

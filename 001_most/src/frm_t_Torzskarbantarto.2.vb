@@ -38,6 +38,12 @@ hiba:
 
 
     Private Sub cmd_Felvitel_Click(sender As Object, e As EventArgs) Handles cmd_Felvitel.Click
+        ' Az ügyfélhívó szolgáltatás kategóriái fát alkotnak: az új kategória a kijelölt alá kerül.
+        If cSqlTableName = "pt_uh_szolgaltatas_kategoria" Then
+            Dim fKategoria As New frm_uh_szolgaltatas_struktura_adatlap With {.nPt_uh_szolgaltatas_id_szulo = Usr_datagridview1.GetID("id")}
+            If pt.ShowForm(fKategoria, ToolTip1, Me, sender, True, True) = DialogResult.OK Then Fillgrid()
+            Exit Sub
+        End If
         Dim hK_t_term_raktar_adatlap As New frm_t_Torzskarbantarto_Adatlap
         ' -1 marks a new record.
         nID = -1 ' Felvitel! -------------------------

@@ -5,6 +5,11 @@ Partial Public Class frm_t_Torzskarbantarto
 
     Private Sub cmd_Modositas_Click(sender As Object, e As EventArgs) Handles cmd_Modositas.Click
         If Usr_datagridview1.GetID("id") <= 0 Then Exit Sub
+        If cSqlTableName = "pt_uh_szolgaltatas_kategoria" Then
+            Dim fKategoria As New frm_uh_szolgaltatas_struktura_adatlap With {.nPt_uh_szolgaltatas_id = Usr_datagridview1.GetID("id")}
+            If pt.ShowForm(fKategoria, ToolTip1, Me, sender, True, True) = DialogResult.OK Then Usr_datagridview1.AdatFrissites(False)
+            Exit Sub
+        End If
 
         Dim f = New frm_t_Torzskarbantarto_Adatlap
         Dim row As Integer

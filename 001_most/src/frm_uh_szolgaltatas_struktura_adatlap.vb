@@ -48,6 +48,10 @@ Public Class frm_uh_szolgaltatas_struktura_adatlap
         End If
 
         pt.SQL.Sql2Execute(sSql, False, Me.nPt_uh_szolgaltatas_id_inserted, True, 60, -1, "", "id")
+        ' Minden kategória útvonala a gyökértől, pl. "Ügyintézés / Lakossági" (a névváltozás az alkategóriákra is hat).
+        pt.SQL.Sql2Execute("WITH RECURSIVE u AS (SELECT [id],CAST([Szolgáltatás kategória megnevezés] AS TEXT) AS [Útvonal] FROM pt_uh_szolgaltatas_kategoria WHERE [Szülő pt_uh_szolgaltatas_kategoria_id]=0 " &
+                           "UNION ALL SELECT k.[id],u.[Útvonal] || ' / ' || k.[Szolgáltatás kategória megnevezés] FROM pt_uh_szolgaltatas_kategoria k JOIN u ON k.[Szülő pt_uh_szolgaltatas_kategoria_id]=u.[id]) " &
+                           "UPDATE pt_uh_szolgaltatas_kategoria SET [Útvonal]=u.[Útvonal] FROM u WHERE pt_uh_szolgaltatas_kategoria.[id]=u.[id]", False, -1, True, 60, -1, "", "id")
 
         DialogResult = DialogResult.OK
 

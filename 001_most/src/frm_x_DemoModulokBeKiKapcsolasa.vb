@@ -67,6 +67,8 @@ Public Class frm_x_DemoModulokBeKiKapcsolasa
 
         For i As Integer = 0 To aModulok.GetUpperBound(0)
             RegWrite_AB("DEMO_MODUL_BEKI_" & aModulok(i, 0), IIf(chklst_Modulok.GetItemChecked(i), "1", "0"), True, 0)
+            ' Az Ügyfélhívó menüt a 65-ös és az adatbázis tárhely (1000) modul együtt engedi.
+            If aModulok(i, 0) = nModul_Ugyfelhivo Then RegWrite_AB("DEMO_MODUL_BEKI_" & nModul_Adatbazistarhely, IIf(chklst_Modulok.GetItemChecked(i), "1", "0"), True, 0)
         Next
         pt_MsgBox.MsgBox("A beállítás mentve. A menük a program következő indításakor igazodnak a kiválasztott modulokhoz.", MsgBoxStyle.Information, Me.Text)
         Me.DialogResult = DialogResult.OK

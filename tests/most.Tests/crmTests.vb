@@ -679,6 +679,58 @@ Public Class crmTests
         p.NincsHiba()
     End Sub
 
+    <Fact>
+    Public Sub J_CRM_16_Bemutato_Ugyfelhivo_modul_az_Ugyfelhivo_menut_engedi()
+        For Each lBe In {False, True}
+            p.Menu("SzükségesModulokBeÉsKikapcsolásaToolStripMenuItem")
+            Dim d = p.Ablak(Of frm_x_DemoModulokBeKiKapcsolasa)()
+            p.UI(Sub() d.chklst_Modulok.SetItemChecked(d.chklst_Modulok.Items.IndexOf("Ügyfélhívó"), lBe))
+            p.Indit(Sub() d.cmd_Rendben.PerformClick())
+            p.Valasz("A beállítás mentve.", DialogResult.OK)
+            Assert.Equal(lBe, p.UI(Function() pt.VanIlyenModul(65) And pt.VanIlyenModul(1000)))
+        Next
+        p.Ujrainditas()
+        Assert.True(p.UI(Function() p.Foablak.ÜgyfélhívóToolStripMenuItem.Enabled))
+        p.NincsHiba()
+    End Sub
+
+    ' A szolgáltatás kategóriák Felvitel / Módosítás gombja: a struktúra adatlap, a név, Rendben.
+    Private Sub Kategoria(f As frm_t_Torzskarbantarto, cGomb As String, cNev As String, Optional lGyoker As Boolean = False)
+        p.Indit(Sub() If cGomb = "Felvitel" Then f.cmd_Felvitel.PerformClick() Else f.cmd_Modositas.PerformClick())
+        Dim s = p.Ablak(Of frm_uh_szolgaltatas_struktura_adatlap)()
+        p.UI(Sub()
+                 If lGyoker Then s.chk_UjGyokerElem.Checked = True
+                 s.txt_SzolgaltatasKategoria.Text = cNev
+                 s.cmd_Rendben.PerformClick()
+             End Sub)
+        If cNev = "" Then
+            Assert.Equal("Kötelező adat hiányzik.", p.UI(Function() s.ErrorProvider1.GetError(s.lbl_SzolgaltatasKategoria)))
+            p.UI(Sub() s.cmd_Megsem.PerformClick())
+        End If
+        p.Varj(Function() p.UI(Function() s.IsDisposed OrElse Not s.Visible))
+    End Sub
+
+    <Fact>
+    Public Sub J_CRM_16_Szolgaltatas_kategoriak_fa_utvonala_a_szolgaltatasoknal()
+        Dim f = Torzs("SzolgáltatásKategóriákToolStripMenuItem")
+        Dim g = f.Usr_datagridview1.DataGridView1
+        Kategoria(f, "Felvitel", "", True)
+        Kategoria(f, "Felvitel", "Ügyintézés", True)
+        Kijelol(g, "Szolgáltatás kategória megnevezés", "Ügyintézés")
+        Kategoria(f, "Felvitel", "Lakossági")
+        Assert.Equal("Ügyintézés / Lakossági", p.SqlErtek("SELECT [Útvonal] FROM pt_uh_szolgaltatas_kategoria WHERE [Szolgáltatás kategória megnevezés]='Lakossági'"))
+        ' A szülő átnevezése az alkategória útvonalát is változtatja.
+        Kijelol(g, "Szolgáltatás kategória megnevezés", "Ügyintézés")
+        Kategoria(f, "Módosítás", "Ügyfélszolgálat")
+        Assert.Equal("Ügyfélszolgálat / Lakossági", p.SqlErtek("SELECT [Útvonal] FROM pt_uh_szolgaltatas_kategoria WHERE [Szolgáltatás kategória megnevezés]='Lakossági'"))
+        Bezar(f)
+        f = Torzs("SzolgáltatásokToolStripMenuItem")
+        Felvisz(f, "Szolgáltatás megnevezés", "Csomagfelvétel", "Útvonal", "Ügyfélszolgálat / Lakossági")
+        Assert.Equal("Ügyfélszolgálat / Lakossági / Csomagfelvétel", p.SqlErtek("SELECT [Szolgáltatás útvonal és megnevezés] FROM pt_v_uh_szolgaltatas WHERE [Szolgáltatás megnevezés]='Csomagfelvétel'"))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
     Private Sub UgyfelFelvitelUtanBezar(cNev As String)
         Bezar(UjUgyfel(cNev))
     End Sub
