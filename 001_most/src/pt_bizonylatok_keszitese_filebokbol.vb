@@ -38,12 +38,12 @@ Module pt_bizonylatok_keszitese_filebokbol
             fDlg.InitialDirectory = RegRead("BIZONYLAT_IMPORT_MAPPA")
             ' Cancelling the dialog leaves the stored import folder unchanged.
             If fDlg.ShowDialog <> Windows.Forms.DialogResult.OK Then Exit Sub
-            cTxtFileokKonyvtara = fDlg.InitialDirectory
+            cTxtFileokKonyvtara = IO.Path.GetDirectoryName(fDlg.FileName)
             aFileNames = fDlg.FileNames
             ' UBound is the last index, so the count is UBound + 1. For example, three selected
             ' files give UBound 2.
             If MsgBox(K(cMenuText) & vbCrLf & pt_dic.x("Fájlok száma") & ": " & UBound(aFileNames) + 1, vbQuestion + vbYesNo) <> vbYes Then Exit Sub
-            RegWrite("BIZONYLAT_IMPORT_MAPPA", fDlg.InitialDirectory)
+            RegWrite("BIZONYLAT_IMPORT_MAPPA", cTxtFileokKonyvtara)
         Else
             aFileNames = System.IO.Directory.GetFiles(cTxtFileokKonyvtara)
         End If

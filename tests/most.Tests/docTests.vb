@@ -605,4 +605,35 @@ Public Class docTests
         p.NincsHiba()
     End Sub
 
+    ' Bizonylat szöveges fájlban ([FILE_ELEJE] … [FILE_VEGE]): új vevő, Utalás, HUF, egy 27%-os tétel (2 × 1000).
+    Private Shared Function BizonylatFajl(cWebesAzonosito As String) As String
+        Return String.Join(vbCrLf, {"[FILE_ELEJE]", "[BIZONYLAT_TIPUSA]SZÁMLA", "[_VEVONEVE]Teszt Fájlvevő Kft.", "[_VEVOIRSZAM]1111", "[_VEVOTELEPULES]Budapest",
+            "[_VEVOCIM]Fő utca 2.", "[_FIZETESIMODNEVE]Utalás", "[_PENZNEM]HUF", "[_FIZETESIHATARIDO]" & Today.AddDays(8).ToString("yyyy-MM-dd"), "[WEBES_AZONOSITO]" & cWebesAzonosito,
+            "[TERMEKEK_ELEJE]", "[TERMEK]", "[_MEGNEVEZES]Teszt fájltétel", "[_AFAKULCS]27%", "[_MERTEKEGYSEG]db", "[_MENNYISEG]2", "[_EGYSEGARNETTO]1000", "[TERMEKEK_VEGE]", "[FILE_VEGE]"})
+    End Function
+
+    ' A fájlból készült számla: nettó, bruttó, félbehagyott-e ("2000|2540|False").
+    Private Function FajlbolSzamla(cWebesAzonosito As String) As String
+        Return String.Join(";", p.Sql("SELECT [Bizonylat nettó érték],[Bizonylat bruttó érték],COALESCE([tmp],FALSE) FROM pt_m_bizonylat_fej WHERE [Webes azonosító]=?", cWebesAzonosito).Rows.Cast(Of DataRow)().
+                           Select(Function(r) CDec(r(0)).ToString("0") & "|" & CDec(r(1)).ToString("0") & "|" & CStr(r(2))))
+    End Function
+
+    ' Bizonylatok készítése fájlból > Fájl: a kiválasztott fájlból számla készül, a fájl a SIKERES
+    ' mappába kerül, és a program a választott mappát jegyzi meg (a menü súgója mutatja).
+    <Fact>
+    Public Sub J_DOC_20_Bizonylat_fajlbol_a_valasztott_mappat_jegyzi_meg()
+        Dim cMappa = IO.Path.Combine(IO.Path.GetTempPath(), "dt_fajlbol_" & Now.Ticks)
+        IO.Directory.CreateDirectory(cMappa)
+        IO.File.WriteAllText(IO.Path.Combine(cMappa, "szamla1.txt"), BizonylatFajl("DTF-1"))
+        p.Menu("FájlToolStripMenuItem1")
+        p.FajlValasztas(IO.Path.Combine(cMappa, "szamla1.txt"))
+        p.Valasz("Fájlok száma: 1", DialogResult.Yes)
+        Assert.Contains("Kiállított bizonylatok száma: 1", p.Valasz("Hibák száma: 0", DialogResult.OK))
+        Assert.Equal("2000|2540|False", FajlbolSzamla("DTF-1"))
+        Assert.True(IO.File.Exists(IO.Path.Combine(cMappa, "SIKERES", "szamla1.txt")))
+        p.Menu("BizonylatokKészítéseFájlbólToolStripMenuItem")
+        Assert.EndsWith(": " & cMappa, p.UI(Function() p.Foablak.FájlToolStripMenuItem1.ToolTipText))
+        p.NincsHiba()
+    End Sub
+
 End Class
