@@ -25,7 +25,12 @@ Public Class frm_Robot
 
     Private Sub PreventSleep()
 
-        Dim es As EXECUTION_STATE = SetThreadExecutionState(EXECUTION_STATE.ES_SYSTEM_REQUIRED Or EXECUTION_STATE.ES_CONTINUOUS)
+        Dim es As EXECUTION_STATE
+        Try
+            es = SetThreadExecutionState(EXECUTION_STATE.ES_SYSTEM_REQUIRED Or EXECUTION_STATE.ES_CONTINUOUS)
+        Catch ex As TypeLoadException
+            Exit Sub ' Windows (kernel32) nélkül (Monón DllNotFound/EntryPointNotFound) nincs mit kérni az operációs rendszertől.
+        End Try
         If es = 0 Then
             Dim error_code As Integer = Marshal.GetLastWin32Error()
             MessageBox.Show("Hiba történt! Hibakód: " + error_code.ToString())
@@ -35,7 +40,10 @@ Public Class frm_Robot
     End Sub
 
     Private Sub AllowSleep()
-        SetThreadExecutionState(EXECUTION_STATE.ES_CONTINUOUS)
+        Try
+            SetThreadExecutionState(EXECUTION_STATE.ES_CONTINUOUS)
+        Catch ex As TypeLoadException
+        End Try
     End Sub
 
     Private Sub tx_Leallit_Click(sender As Object, e As EventArgs) Handles cmd_Leallit.Click

@@ -636,4 +636,127 @@ Public Class docTests
         p.NincsHiba()
     End Sub
 
+    ' Bizonylatok készítése fájlból > Email: a robot ablak megnyílik, első indításkor a beállításait
+    ' kéri; a postafiók (helyi POP3 SSL-lel) levelének bizonylat szövegéből számla készül.
+    <Fact>
+    Public Sub J_DOC_20_Bizonylat_emailbol_a_robot_ablakkal()
+        Dim m As New MimeKit.MimeMessage()
+        m.From.Add(New MimeKit.MailboxAddress("Webshop", "webshop@pelda.example"))
+        m.To.Add(New MimeKit.MailboxAddress("Robot", "robot@pelda.example"))
+        m.Subject = "Rendelés DTE-1"
+        m.Body = New MimeKit.TextPart("plain") With {.Text = "Új rendelés:" & vbCrLf & BizonylatFajl("DTE-1"), .ContentTransferEncoding = MimeKit.ContentEncoding.QuotedPrintable}
+        Using pop As New Pop3Fogado(m.ToString())
+            p.Menu("EmailToolStripMenuItem")
+            Dim b = p.Ablak(Of frm_Robot_Beallitas)()
+            p.UI(Sub()
+                     b.txt_EmailSzerverNeve.Text = "localhost"
+                     b.nud_EmailSzerverPort.Value = pop.Port
+                     b.txt_EmailSzerverUser.Text = "robot"
+                     b.txt_EmailSzerverPassword.Text = "titok"
+                     b.txt_ErtesitesiEmailCim.Text = "iroda@pelda.example"
+                 End Sub)
+            p.Indit(Sub() b.cmd_Rendben.PerformClick())
+            Dim r = p.Ablak(Of frm_Robot)()
+            p.Varj(Function() p.UI(Function() r.txt_Log.Text.Contains("Ütemezés elindítva")))
+            p.Indit(Sub() r.EmailFeladadatFuttatásaToolStripMenuItem.PerformClick())
+            p.Varj(Function() p.UI(Function() r.txt_Log.Text.Contains("Bizonylatok elkészítése txt fájlokból.") AndAlso r.cmd_MostCsinald.Enabled), 120)
+            Assert.Contains("Letöltött és szerverről törölt emailek száma: 1", p.UI(Function() r.txt_Log.Text))
+            Assert.Equal("2000|2540|False", FajlbolSzamla("DTE-1"))
+            Assert.Empty(pop.Levelek)
+            p.Indit(Sub() r.cmd_Leallit.PerformClick())
+            p.Varj(Function() p.UI(Function() r.IsDisposed OrElse Not r.Visible))
+        End Using
+        p.NincsHiba()
+    End Sub
+
+End Class
+
+''' <summary>
+''' Helyi POP3 postafiók a teszthez, SSL-lel (a program így kapcsolódik): önaláírt "localhost"
+''' tanúsítvány (openssl), amelyet a gép megbízhatónak ismer (a felhasználó Mono tanúsítványtárában,
+''' a végén törölve). A megadott leveleket adja (STAT, RETR); a DELE-vel jelöltek a QUIT-kor törlődnek.
+''' Minden kapcsolatot külön szálon szolgál ki.
+''' </summary>
+Public Class Pop3Fogado
+    Implements IDisposable
+
+    Private ReadOnly l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+    Private ReadOnly cMappa As String = IO.Path.Combine(IO.Path.GetTempPath(), "pop3_" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly cMegbizhato As String
+    Private ReadOnly Tanusitvany As Security.Cryptography.X509Certificates.X509Certificate2
+    Public ReadOnly Levelek As New List(Of String)
+
+    Public Sub New(ParamArray aLevelek() As String)
+        Levelek.AddRange(aLevelek)
+        IO.Directory.CreateDirectory(cMappa)
+        Openssl("req -x509 -newkey rsa:2048 -nodes -keyout k.pem -out c.pem -days 2 -subj /CN=localhost -addext subjectAltName=DNS:localhost")
+        Openssl("pkcs12 -export -out c.pfx -inkey k.pem -in c.pem -passout pass:x -keypbe PBE-SHA1-3DES -certpbe PBE-SHA1-3DES -macalg sha1")
+        Tanusitvany = New Security.Cryptography.X509Certificates.X509Certificate2(IO.Path.Combine(cMappa, "c.pfx"), "x")
+        Dim cTar = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), ".mono", "new-certs", "Trust")
+        IO.Directory.CreateDirectory(cTar)
+        cMegbizhato = IO.Path.Combine(cTar, Openssl("x509 -hash -noout -in c.pem").Trim() & ".0")
+        IO.File.Copy(IO.Path.Combine(cMappa, "c.pem"), cMegbizhato, True)
+        l.Start()
+        Call New Threading.Thread(Sub()
+                                      Try
+                                          Do
+                                              Dim c = l.AcceptTcpClient()
+                                              Call New Threading.Thread(Sub() Kiszolgal(c)) With {.IsBackground = True}.Start()
+                                          Loop
+                                      Catch
+                                      End Try
+                                  End Sub) With {.IsBackground = True}.Start()
+    End Sub
+
+    Public ReadOnly Property Port As Integer
+        Get
+            Return CType(l.LocalEndpoint, Net.IPEndPoint).Port
+        End Get
+    End Property
+
+    Private Function Openssl(cParameterek As String) As String
+        Using pr = Process.Start(New ProcessStartInfo("openssl", cParameterek) With {.UseShellExecute = False, .WorkingDirectory = cMappa, .RedirectStandardOutput = True, .RedirectStandardError = True})
+            Dim c = pr.StandardOutput.ReadToEnd()
+            pr.StandardError.ReadToEnd()
+            pr.WaitForExit()
+            Return c
+        End Using
+    End Function
+
+    Private Sub Kiszolgal(c As Net.Sockets.TcpClient)
+        Try
+            Using k = c, s As New Net.Security.SslStream(k.GetStream())
+                s.AuthenticateAsServer(Tanusitvany, False, Security.Authentication.SslProtocols.Tls12, False)
+                Dim r As New IO.StreamReader(s), w As New IO.StreamWriter(s) With {.AutoFlush = True, .NewLine = vbCrLf}
+                w.WriteLine("+OK teszt")
+                Dim aTorlendo As New List(Of String)
+                Do
+                    Dim a = If(r.ReadLine(), "QUIT").Split(" "c)
+                    SyncLock Levelek
+                        Select Case a(0).ToUpperInvariant()
+                            Case "CAPA" : w.WriteLine("+OK" & vbCrLf & "USER" & vbCrLf & ".")
+                            Case "STAT" : w.WriteLine("+OK " & Levelek.Count & " " & Levelek.Sum(Function(x) x.Length))
+                            Case "RETR" : w.WriteLine("+OK" & vbCrLf & Levelek(CInt(a(1)) - 1).Replace(vbCrLf & ".", vbCrLf & "..").TrimEnd() & vbCrLf & ".")
+                            Case "DELE"
+                                aTorlendo.Add(Levelek(CInt(a(1)) - 1))
+                                w.WriteLine("+OK")
+                            Case "QUIT"
+                                aTorlendo.ForEach(Sub(x) Levelek.Remove(x))
+                                w.WriteLine("+OK")
+                                Exit Do
+                            Case "UIDL" : w.WriteLine("-ERR nincs")
+                            Case Else : w.WriteLine("+OK")
+                        End Select
+                    End SyncLock
+                Loop
+            End Using
+        Catch
+        End Try
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        l.Stop()
+        IO.File.Delete(cMegbizhato)
+        IO.Directory.Delete(cMappa, True)
+    End Sub
 End Class
