@@ -510,6 +510,8 @@ Module pt_bizonylatok_keszitese_filebokbol
 HIBA:
         nHibakSzama += 1
         HibaLogFajlba("A szövegfájl feldolgozása közben hiba: " & Err.GetException.Message)
+        SQL.CancelTransaction()
+        fD?.Close()
     End Sub
     ''' <summary>
     ''' Appends one tab-separated line, file name then message, to _hibas.txt in HIBAS, then moves

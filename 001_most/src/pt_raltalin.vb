@@ -66,7 +66,7 @@ Module pt_raltalin
 
                     cFajlNev = cTargetDir & "\internal_amesnumber_invoice_" & dtCAP.Rows(nSor)(M(dtCAP, "FCCNUM")) & ".txt"
 
-                    sw = New IO.StreamWriter(cFajlNev, False)
+                    sw = New IO.StreamWriter(cFajlNev, False) With {.NewLine = vbCrLf}
 
                     sw.WriteLine("[FILE_ELEJE]")
                     sw.WriteLine("[BIZONYLAT_TIPUSA]SZÁMLA")
@@ -102,7 +102,7 @@ Module pt_raltalin
 
                     sw.WriteLine("[TERMEKEK_ELEJE]")
 
-                    ' This is reset for each invoice. If any item gets the ÁKK rate, the exemption
+                    ' This is reset for each invoice. If any item gets the TAM rate, the exemption
                     ' text is put in front of the closing text.
                     Dim cTerkommentDN As String = ""
 
@@ -128,13 +128,13 @@ Module pt_raltalin
                             Dim cAfaKulcs As String
 
                             ' The VAT rate comes from the header, so all items of an invoice share
-                            ' it. A numeric 0 becomes "ÁKK", another number is written as is, and
-                            ' non-numeric text passes through trimmed.
+                            ' it. A number is written as the ÁFA neve of pt_t_afakulcs: 0 becomes
+                            ' "TAM", 27 becomes "27%"; non-numeric text passes through trimmed.
                             If pt.EzSzam(dtCAP.Rows(nSor)(M(dtCAP, "FCCIVA")), 10) = True Then
                                 If pt.Sval(dtCAP.Rows(nSor)(M(dtCAP, "FCCIVA"))) = 0 Then
-                                    cAfaKulcs = "ÁKK"
+                                    cAfaKulcs = "TAM"
                                 Else
-                                    cAfaKulcs = pt.Sval(dtCAP.Rows(nSor)(M(dtCAP, "FCCIVA")))
+                                    cAfaKulcs = pt.Sval(dtCAP.Rows(nSor)(M(dtCAP, "FCCIVA"))) & "%"
                                 End If
                             Else
                                 cAfaKulcs = pt.Strim(dtCAP.Rows(nSor)(M(dtCAP, "FCCIVA")), "")
@@ -142,7 +142,7 @@ Module pt_raltalin
 
                             sw.WriteLine("[_AFAKULCS]" & cAfaKulcs)
 
-                            If cAfaKulcs = "ÁKK" Then
+                            If cAfaKulcs = "TAM" Then
                                 cTerkommentDN = "Termék értékesítése, szolgáltatás nyújtása mentes az adó alól." & vbCrLf & vbCrLf
                             End If
 

@@ -319,6 +319,57 @@ Public Class webTests
         p.NincsHiba()
     End Sub
 
+    ' A mappaválasztó (FolderBrowserDialog; Mono: CommonDialog+DialogForm): a mappa kiválasztása és OK.
+    Private Sub MappaValasztas(cMappa As String)
+        Const bf = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance
+        Dim f As Form = Nothing
+        p.Varj(Function()
+                   f = p.UI(Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().DeclaringType Is GetType(CommonDialog) AndAlso
+                                                                                               TypeOf x.GetType().GetField("owner", bf).GetValue(x) Is FolderBrowserDialog))
+                   Return f IsNot Nothing
+               End Function)
+        Threading.Thread.Sleep(200)
+        Dim d = CType(f.GetType().GetField("owner", bf).GetValue(f), FolderBrowserDialog)
+        p.UI(Sub() d.SelectedPath = cMappa)
+        p.Indit(Sub() CType(GetType(FolderBrowserDialog).GetField("okButton", bf).GetValue(d), Button).PerformClick())
+        p.Varj(Function() p.UI(Function() f.IsDisposed OrElse Not f.Visible))
+    End Sub
+
+    ' Rendelés beolvasása Rekord nyílászáró (J-EDI-07): a mappa faccap.txt / faclin.txt fájljaiból
+    ' fejenként egy import fájl és abból számla lesz; a fej 27-es ÁFA-ja a "27%", a 0 a "TAM" kulcs.
+    ' Az ismeretlen kulcsú harmadik számlánál a futás a hibák számával zárul (nem akad meg).
+    <Fact>
+    Public Sub J_EDI_07_Rekord_nyilaszaro_rendelesek_faccap_faclin()
+        Dim cMappa = IO.Path.Combine(IO.Path.GetTempPath(), "wt_raltalin_" & Now.Ticks)
+        IO.Directory.CreateDirectory(cMappa)
+        ' Tabulátorral tagolt sorok (az első a fejléc).
+        IO.File.WriteAllText(IO.Path.Combine(cMappa, "faccap.txt"), String.Join(vbLf, {
+            "FCCNUM|FCCNOMF|FCCPAISF|FCCPOSF|FCCPOBF|FCCADEF|FCCNIF|FCCVMT|FCCDAT|FCCDIV|FCCIVA|COMFIX",
+            "RN-1|Rekord Belföldi Kft|HU|9021|Győr|Fő tér 1.|11111111-2-08|2026-12-31|2026-12-01|HUF|27|",
+            "RN-2|Rekord Mentes Kft|HU|9022|Győr|Fő tér 2.|22222222-2-08|2026-12-31|2026-12-01|HUF|0|",
+            "RN-3|Rekord Hibás Kft|HU|9023|Győr|Fő tér 3.|33333333-2-08|2026-12-31|2026-12-01|HUF|XYZ|"}).Replace("|", vbTab))
+        IO.File.WriteAllText(IO.Path.Combine(cMappa, "faclin.txt"), String.Join(vbLf, {
+            "FCCNUM|MATRIU|FCLDEN|FCLALB|FCLREF|FCLDIV|FCLQ|FCLPRE",
+            "RN-1|ABL|Ablak 120x150||AB-120|db|2|1000",
+            "RN-2|AJT|Ajtó 90x210||AJ-90|db|1|500",
+            "RN-3|ABL|Ablak 60x60||AB-60|db|1|300"}).Replace("|", vbTab))
+        p.Menu("RendelésBeolvasásaRekordNyílásZáróToolStripMenuItem")
+        MappaValasztas(cMappa)
+        ' A két elkészült számla PDF másolatához a program Windowsos Ghostscriptet (gswin32c.exe) keres: jelzi, hogy nincs.
+        For i = 1 To 2
+            p.Valasz("PDF fájl létreozása nem lehetséges", DialogResult.OK)
+            p.VartHiba("PDF állomány nem jött létre")
+        Next
+        Dim c = p.Valasz("Hibák száma", DialogResult.OK)
+        Assert.Contains("Kiállított bizonylatok száma: 2", c)
+        Assert.Contains("Hibák száma: 1", c)
+        Dim dt = p.Sql("SELECT f.[Webes azonosító],f.[Bizonylat bruttó érték],t.[ÁFA neve],f.[Bizonylatzáró szöveg szöveg] FROM pt_m_bizonylat_fej f JOIN pt_m_bizonylat_tetel t ON t.[pt_m_bizonylat_fej_id]=f.[id] WHERE f.[Webes azonosító] LIKE 'RN-%' AND NOT f.[tmp] ORDER BY 1")
+        Assert.Equal("RN-1|2540|27%;RN-2|500|TAM", String.Join(";", dt.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", {r(0), Ertek(r(1)), r(2)}))))
+        Assert.Contains("mentes az adó alól", CStr(dt.Rows(1)(3)))
+        Assert.Contains("Ismeretlen ÁFA kulcs: XYZ", IO.File.ReadAllText(IO.Directory.GetFiles(cMappa, "_hibas.txt", IO.SearchOption.AllDirectories).Single()))
+        p.NincsHiba()
+    End Sub
+
     <Fact>
     Public Sub J_WEB_02_Szamlazas_webaruhazbol_a_webes_valasz_hibas()
         ' Beállított adatátvételi URL nélkül a program jelez, és nem kérdez tovább.
