@@ -669,6 +669,58 @@ Public Class docTests
         p.NincsHiba()
     End Sub
 
+    ' Csoportos számlák nyomtatása: a csoportos számlákra szűrt listában két kijelölt számla a
+    ' választott (PDF) nyomtatóra mind kinyomtatódik.
+    <Fact>
+    Public Sub J_DOC_31_Csoportos_szamlak_nyomtatasa_a_kijeloltek()
+        Dim nTetel = Tetel("Teszt havidíj", 5000D)
+        Dim aSorszam As New List(Of String)
+        For i = 1 To 2
+            Dim nFej = UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", Ugyfel("Teszt Csoporttag " & i & " Kft."), nTetel, i)
+            p.Sql("UPDATE pt_m_bizonylat_fej SET [Csoportos számla]=TRUE WHERE [id]=?", nFej)
+            aSorszam.Add(CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej)))
+        Next
+        p.Menu("CsoportosSzámlákNyomtatásaToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
+        p.Varj(Function() aSorszam.All(Function(c) RacsErtekek(f.UsrGrd_Bizonylatok, "Bizonylat sorszám").Contains(c)))
+        p.UI(Sub()
+                 Dim g = f.UsrGrd_Bizonylatok.DataGridView1
+                 Dim aSor = g.Rows.Cast(Of DataGridViewRow)().Where(Function(x) aSorszam.Contains(CStr(x.Cells("Bizonylat sorszám").Value))).ToList()
+                 g.CurrentCell = aSor(0).Cells("Bizonylat sorszám")
+                 g.ClearSelection()
+                 aSor.ForEach(Sub(x) x.Selected = True)
+             End Sub)
+        Assert.Equal(2, p.UI(Function() f.UsrGrd_Bizonylatok.DataGridView1.SelectedRows.Count))
+        Dim dKezdes = Now
+        p.Indit(Sub() f.AktuálisBizonylatNyomtatásaToolStripMenuItem.PerformClick())
+        Dim v = p.Ablak(Of frm_x_NyomtatoValaszto)()
+        Assert.Contains("Összesen kijelölve: 2", p.UI(Function() v.Usr_Info_label1.Szoveg))
+        p.UI(Sub() v.cmb_Nyomtato.SelectedIndex = v.cmb_Nyomtato.FindStringExact("PDF"))
+        p.Indit(Sub() v.cmd_Rendben.PerformClick())
+        For Each c In aSorszam
+            Assert.Contains(c, UjPdf(dKezdes, c))
+        Next
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    ' A cups-pdf által a kezdés óta írt PDF-ek közül annak a szövege (pdftotext), amelyben a részlet szerepel.
+    Private Function UjPdf(dKezdes As Date, cReszlet As String) As String
+        Dim cPasswd = IO.File.ReadAllLines("/etc/passwd").Select(Function(x) x.Split(":"c)).FirstOrDefault(Function(x) x(0) = Environment.UserName)
+        Dim aKonyvtar = {Environment.GetEnvironmentVariable("HOME"), If(cPasswd Is Nothing, "", cPasswd(5))}.Select(Function(x) IO.Path.Combine(x, "PDF"))
+        Dim c As String = Nothing
+        p.Varj(Function()
+                   For Each cFajl In aKonyvtar.Where(Function(x) IO.Directory.Exists(x)).SelectMany(Function(x) IO.Directory.GetFiles(x, "*.pdf")).Where(Function(x) IO.File.GetLastWriteTime(x) >= dKezdes.AddSeconds(-1))
+                       Dim pr = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & cFajl & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                       c = pr.StandardOutput.ReadToEnd()
+                       pr.WaitForExit()
+                       If c.Contains(cReszlet) Then Return True
+                   Next
+                   Return False
+               End Function, 60)
+        Return c
+    End Function
+
 End Class
 
 ''' <summary>
