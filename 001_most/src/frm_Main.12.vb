@@ -746,7 +746,11 @@ Partial Public Class frm_Main
         If Not lBelepve OrElse pt.SQL.lTransactionActive Then Exit Sub
         tmr_Penztargep.Enabled = False
         Try
-            If pt.VanIlyenModul(40, False) Then pt.RaktarBizonylatNyugtaAlapjan("%")
+            If pt.VanIlyenModul(40, False) Then
+                pt.SQL.BeginTransaction("Pénztárgépes nyugták készletre vezetése")
+                pt.RaktarBizonylatNyugtaAlapjan("%")
+                pt.SQL.EndTransaction()
+            End If
         Catch ex As Exception
             pt.HibaUz("A pénztárgépes nyugták készletre vezetése nem sikerült.", ex, False, False, False, "")
         End Try

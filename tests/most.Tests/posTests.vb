@@ -569,4 +569,24 @@ Public Class posTests
         Return c.Controls.OfType(Of Button)().Concat(c.Controls.Cast(Of Control)().SelectMany(Function(x) Gombok(x)))
     End Function
 
+    ' Időzített pénztárgép adat olvasás (J-POS-07): a gépen beállított gyakorisággal (1 perc) a program a
+    ' pénztárgép még készletre nem vezetett nyugtáját raktári kiadásra veszi, és olvasottnak jelöli.
+    <Fact>
+    Public Sub J_POS_07_Penztargepes_nyugta_idozitett_keszletre_vezetese()
+        Penztargep()
+        p.Sql("INSERT INTO pt_pzt_nyugta ([Nyugta sorszám],[Nyugta kelt],[pt_t_penztargep_id],[pt_t_raktarak_id],[pt_t_tetel_id],[Tétel megnevezés],[Mértékegység],[Mennyiség],[Bruttó érték],[ÁFA kulcs],[tmp],[Beolvasva készletre]) " &
+              "SELECT 'PG-IDO-1',NOW(),(SELECT MIN([id]) FROM pt_t_penztargep),(SELECT MIN([id]) FROM pt_t_raktarak),[id],[Megnevezés],'db',2,1016,27,FALSE,FALSE FROM pt_t_tetel WHERE [Vonalkód]=?", cKenyer)
+        SaveSetting("most", "Beállítások", "PenztargepOlvasasiGyakorisag", "1")
+        Try
+            p.Ujrainditas()
+            p.Varj(Function() CBool(p.SqlErtek("SELECT [Beolvasva készletre] FROM pt_pzt_nyugta WHERE [Nyugta sorszám]='PG-IDO-1'")), 150)
+            Dim r = p.Sql("SELECT [Irány],[Bizonylat bruttó érték],COALESCE([tmp],FALSE) FROM pt_raktar_mozgas_fej WHERE [Bizonylat megjegyzés]='Pénztárgépes nyugta sorszáma: PG-IDO-1'").Rows.Cast(Of DataRow)().Single()
+            Assert.Equal("-1|1016|False", r(0) & "|" & CDec(r(1)).ToString("0") & "|" & r(2))
+            p.NincsHiba()
+        Finally
+            SaveSetting("most", "Beállítások", "PenztargepOlvasasiGyakorisag", "0")
+            p.Ujrainditas()
+        End Try
+    End Sub
+
 End Class
