@@ -609,7 +609,7 @@ Public Class docTests
     Private Shared Function BizonylatFajl(cWebesAzonosito As String) As String
         Return String.Join(vbCrLf, {"[FILE_ELEJE]", "[BIZONYLAT_TIPUSA]SZÁMLA", "[_VEVONEVE]Teszt Fájlvevő Kft.", "[_VEVOIRSZAM]1111", "[_VEVOTELEPULES]Budapest",
             "[_VEVOCIM]Fő utca 2.", "[_FIZETESIMODNEVE]Utalás", "[_PENZNEM]HUF", "[_FIZETESIHATARIDO]" & Today.AddDays(8).ToString("yyyy-MM-dd"), "[WEBES_AZONOSITO]" & cWebesAzonosito,
-            "[TERMEKEK_ELEJE]", "[TERMEK]", "[_MEGNEVEZES]Teszt fájltétel", "[_AFAKULCS]27%", "[_MERTEKEGYSEG]db", "[_MENNYISEG]2", "[_EGYSEGARNETTO]1000", "[TERMEKEK_VEGE]", "[FILE_VEGE]"})
+            "[TERMEKEK_ELEJE]", "[TERMEK]", "[_MEGNEVEZES]Teszt fájltétel", "[_AFAKULCS]27%", "[_MERTEKEGYSEG]Darab", "[_MENNYISEG]2", "[_EGYSEGARNETTO]1000", "[TERMEKEK_VEGE]", "[FILE_VEGE]"})
     End Function
 
     ' A fájlból készült számla: nettó, bruttó, félbehagyott-e ("2000|2540|False").

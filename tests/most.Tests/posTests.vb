@@ -584,6 +584,8 @@ Public Class posTests
             Assert.Equal("-1|1016|False", r(0) & "|" & CDec(r(1)).ToString("0") & "|" & r(2))
             p.NincsHiba()
         Finally
+            ' A többi teszt a legutóbbi nyugtát keresi: a próba nyugta sora törlődik, az időzítés kikapcsol.
+            p.Sql("DELETE FROM pt_pzt_nyugta WHERE [Nyugta sorszám]='PG-IDO-1'")
             SaveSetting("most", "Beállítások", "PenztargepOlvasasiGyakorisag", "0")
             p.Ujrainditas()
         End Try

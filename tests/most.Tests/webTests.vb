@@ -350,9 +350,9 @@ Public Class webTests
             "RN-3|Rekord Hibás Kft|HU|9023|Győr|Fő tér 3.|33333333-2-08|2026-12-31|2026-12-01|HUF|XYZ|"}).Replace("|", vbTab))
         IO.File.WriteAllText(IO.Path.Combine(cMappa, "faclin.txt"), String.Join(vbLf, {
             "FCCNUM|MATRIU|FCLDEN|FCLALB|FCLREF|FCLDIV|FCLQ|FCLPRE",
-            "RN-1|ABL|Ablak 120x150||AB-120|db|2|1000",
-            "RN-2|AJT|Ajtó 90x210||AJ-90|db|1|500",
-            "RN-3|ABL|Ablak 60x60||AB-60|db|1|300"}).Replace("|", vbTab))
+            "RN-1|ABL|Ablak 120x150||AB-120|Darab|2|1000",
+            "RN-2|AJT|Ajtó 90x210||AJ-90|Darab|1|500",
+            "RN-3|ABL|Ablak 60x60||AB-60|Darab|1|300"}).Replace("|", vbTab))
         p.Menu("RendelésBeolvasásaRekordNyílásZáróToolStripMenuItem")
         MappaValasztas(cMappa)
         ' A két elkészült számla PDF másolatához a program Windowsos Ghostscriptet (gswin32c.exe) keres: jelzi, hogy nincs.
