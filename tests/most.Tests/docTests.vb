@@ -730,4 +730,210 @@ Public Class docTests
         p.NincsHiba()
     End Sub
 
+    ' Bizonylat szöveges fájlban ([FILE_ELEJE] … [FILE_VEGE]): új vevő, Utalás, HUF, egy 27%-os tétel (2 × 1000).
+    Private Shared Function BizonylatFajl(cWebesAzonosito As String) As String
+        Return String.Join(vbCrLf, {"[FILE_ELEJE]", "[BIZONYLAT_TIPUSA]SZÁMLA", "[_VEVONEVE]Teszt Fájlvevő Kft.", "[_VEVOIRSZAM]1111", "[_VEVOTELEPULES]Budapest",
+            "[_VEVOCIM]Fő utca 2.", "[_FIZETESIMODNEVE]Utalás", "[_PENZNEM]HUF", "[_FIZETESIHATARIDO]" & Today.AddDays(8).ToString("yyyy-MM-dd"), "[WEBES_AZONOSITO]" & cWebesAzonosito,
+            "[TERMEKEK_ELEJE]", "[TERMEK]", "[_MEGNEVEZES]Teszt fájltétel", "[_AFAKULCS]27%", "[_MERTEKEGYSEG]Darab", "[_MENNYISEG]2", "[_EGYSEGARNETTO]1000", "[TERMEKEK_VEGE]", "[FILE_VEGE]"})
+    End Function
+
+    ' A fájlból készült számla: nettó, bruttó, félbehagyott-e ("2000|2540|False").
+    Private Function FajlbolSzamla(cWebesAzonosito As String) As String
+        Return String.Join(";", p.Sql("SELECT [Bizonylat nettó érték],[Bizonylat bruttó érték],COALESCE([tmp],FALSE) FROM pt_m_bizonylat_fej WHERE [Webes azonosító]=?", cWebesAzonosito).Rows.Cast(Of DataRow)().
+                           Select(Function(r) CDec(r(0)).ToString("0") & "|" & CDec(r(1)).ToString("0") & "|" & CStr(r(2))))
+    End Function
+
+    ' Bizonylatok készítése fájlból > Fájl: a kiválasztott fájlból számla készül, a fájl a SIKERES
+    ' mappába kerül, és a program a választott mappát jegyzi meg (a menü súgója mutatja).
+    <Fact>
+    Public Sub J_DOC_20_Bizonylat_fajlbol_a_valasztott_mappat_jegyzi_meg()
+        Dim cMappa = IO.Path.Combine(IO.Path.GetTempPath(), "dt_fajlbol_" & Now.Ticks)
+        IO.Directory.CreateDirectory(cMappa)
+        IO.File.WriteAllText(IO.Path.Combine(cMappa, "szamla1.txt"), BizonylatFajl("DTF-1"))
+        p.Menu("FájlToolStripMenuItem1")
+        p.FajlValasztas(IO.Path.Combine(cMappa, "szamla1.txt"))
+        p.Valasz("Fájlok száma: 1", DialogResult.Yes)
+        Assert.Contains("Kiállított bizonylatok száma: 1", p.Valasz("Hibák száma: 0", DialogResult.OK))
+        Assert.Equal("2000|2540|False", FajlbolSzamla("DTF-1"))
+        Assert.True(IO.File.Exists(IO.Path.Combine(cMappa, "SIKERES", "szamla1.txt")))
+        p.Menu("BizonylatokKészítéseFájlbólToolStripMenuItem")
+        Assert.EndsWith(": " & cMappa, p.UI(Function() p.Foablak.FájlToolStripMenuItem1.ToolTipText))
+        p.NincsHiba()
+    End Sub
+
+    ' Bizonylatok készítése fájlból > Email: a robot ablak megnyílik, első indításkor a beállításait
+    ' kéri; a postafiók (helyi POP3 SSL-lel) levelének bizonylat szövegéből számla készül.
+    <Fact>
+    Public Sub J_DOC_20_Bizonylat_emailbol_a_robot_ablakkal()
+        Dim m As New MimeKit.MimeMessage()
+        m.From.Add(New MimeKit.MailboxAddress("Webshop", "webshop@pelda.example"))
+        m.To.Add(New MimeKit.MailboxAddress("Robot", "robot@pelda.example"))
+        m.Subject = "Rendelés DTE-1"
+        m.Body = New MimeKit.TextPart("plain") With {.Text = "Új rendelés:" & vbCrLf & BizonylatFajl("DTE-1"), .ContentTransferEncoding = MimeKit.ContentEncoding.QuotedPrintable}
+        Using pop As New Pop3Fogado(m.ToString())
+            p.Menu("EmailToolStripMenuItem")
+            Dim b = p.Ablak(Of frm_Robot_Beallitas)()
+            p.UI(Sub()
+                     b.txt_EmailSzerverNeve.Text = "localhost"
+                     b.nud_EmailSzerverPort.Value = pop.Port
+                     b.txt_EmailSzerverUser.Text = "robot"
+                     b.txt_EmailSzerverPassword.Text = "titok"
+                     b.txt_ErtesitesiEmailCim.Text = "iroda@pelda.example"
+                 End Sub)
+            p.Indit(Sub() b.cmd_Rendben.PerformClick())
+            Dim r = p.Ablak(Of frm_Robot)()
+            p.Varj(Function() p.UI(Function() r.txt_Log.Text.Contains("Ütemezés elindítva")))
+            p.Indit(Sub() r.EmailFeladadatFuttatásaToolStripMenuItem.PerformClick())
+            p.Varj(Function() p.UI(Function() r.txt_Log.Text.Contains("Bizonylatok elkészítése txt fájlokból.") AndAlso r.cmd_MostCsinald.Enabled), 120)
+            Assert.Contains("Letöltött és szerverről törölt emailek száma: 1", p.UI(Function() r.txt_Log.Text))
+            Assert.Equal("2000|2540|False", FajlbolSzamla("DTE-1"))
+            Assert.Empty(pop.Levelek)
+            p.Indit(Sub() r.cmd_Leallit.PerformClick())
+            p.Varj(Function() p.UI(Function() r.IsDisposed OrElse Not r.Visible))
+        End Using
+        p.NincsHiba()
+    End Sub
+
+    ' Csoportos számlák nyomtatása: a csoportos számlákra szűrt listában két kijelölt számla a
+    ' választott (PDF) nyomtatóra mind kinyomtatódik.
+    <Fact>
+    Public Sub J_DOC_31_Csoportos_szamlak_nyomtatasa_a_kijeloltek()
+        Dim nTetel = Tetel("Teszt havidíj", 5000D)
+        Dim aSorszam As New List(Of String)
+        For i = 1 To 2
+            Dim nFej = UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", Ugyfel("Teszt Csoporttag " & i & " Kft."), nTetel, i)
+            p.Sql("UPDATE pt_m_bizonylat_fej SET [Csoportos számla]=TRUE WHERE [id]=?", nFej)
+            aSorszam.Add(CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej)))
+        Next
+        p.Menu("CsoportosSzámlákNyomtatásaToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
+        p.Varj(Function() aSorszam.All(Function(c) RacsErtekek(f.UsrGrd_Bizonylatok, "Bizonylat sorszám").Contains(c)))
+        p.UI(Sub()
+                 Dim g = f.UsrGrd_Bizonylatok.DataGridView1
+                 Dim aSor = g.Rows.Cast(Of DataGridViewRow)().Where(Function(x) aSorszam.Contains(CStr(x.Cells("Bizonylat sorszám").Value))).ToList()
+                 g.CurrentCell = aSor(0).Cells("Bizonylat sorszám")
+                 g.ClearSelection()
+                 aSor.ForEach(Sub(x) x.Selected = True)
+             End Sub)
+        Assert.Equal(2, p.UI(Function() f.UsrGrd_Bizonylatok.DataGridView1.SelectedRows.Count))
+        Dim dKezdes = Now
+        p.Indit(Sub() f.AktuálisBizonylatNyomtatásaToolStripMenuItem.PerformClick())
+        Dim v = p.Ablak(Of frm_x_NyomtatoValaszto)()
+        Assert.Contains("Összesen kijelölve: 2", p.UI(Function() v.Usr_Info_label1.Szoveg))
+        p.UI(Sub() v.cmb_Nyomtato.SelectedIndex = v.cmb_Nyomtato.FindStringExact("PDF"))
+        p.Indit(Sub() v.cmd_Rendben.PerformClick())
+        For Each c In aSorszam
+            Assert.Contains(c, UjPdf(dKezdes, c))
+        Next
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    ' A cups-pdf által a kezdés óta írt PDF-ek közül annak a szövege (pdftotext), amelyben a részlet szerepel.
+    Private Function UjPdf(dKezdes As Date, cReszlet As String) As String
+        Dim cPasswd = IO.File.ReadAllLines("/etc/passwd").Select(Function(x) x.Split(":"c)).FirstOrDefault(Function(x) x(0) = Environment.UserName)
+        Dim aKonyvtar = {Environment.GetEnvironmentVariable("HOME"), If(cPasswd Is Nothing, "", cPasswd(5))}.Select(Function(x) IO.Path.Combine(x, "PDF"))
+        Dim c As String = Nothing
+        p.Varj(Function()
+                   For Each cFajl In aKonyvtar.Where(Function(x) IO.Directory.Exists(x)).SelectMany(Function(x) IO.Directory.GetFiles(x, "*.pdf")).Where(Function(x) IO.File.GetLastWriteTime(x) >= dKezdes.AddSeconds(-1))
+                       Dim pr = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & cFajl & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                       c = pr.StandardOutput.ReadToEnd()
+                       pr.WaitForExit()
+                       If c.Contains(cReszlet) Then Return True
+                   Next
+                   Return False
+               End Function, 60)
+        Return c
+    End Function
+
+End Class
+
+''' <summary>
+''' Helyi POP3 postafiók a teszthez, SSL-lel (a program így kapcsolódik): önaláírt "localhost"
+''' tanúsítvány (openssl), amelyet a gép megbízhatónak ismer (a felhasználó Mono tanúsítványtárában,
+''' a végén törölve). A megadott leveleket adja (STAT, RETR); a DELE-vel jelöltek a QUIT-kor törlődnek.
+''' Minden kapcsolatot külön szálon szolgál ki.
+''' </summary>
+Public Class Pop3Fogado
+    Implements IDisposable
+
+    Private ReadOnly l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+    Private ReadOnly cMappa As String = IO.Path.Combine(IO.Path.GetTempPath(), "pop3_" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly cMegbizhato As String
+    Private ReadOnly Tanusitvany As Security.Cryptography.X509Certificates.X509Certificate2
+    Public ReadOnly Levelek As New List(Of String)
+
+    Public Sub New(ParamArray aLevelek() As String)
+        Levelek.AddRange(aLevelek)
+        IO.Directory.CreateDirectory(cMappa)
+        Openssl("req -x509 -newkey rsa:2048 -nodes -keyout k.pem -out c.pem -days 2 -subj /CN=localhost -addext subjectAltName=DNS:localhost")
+        Openssl("pkcs12 -export -out c.pfx -inkey k.pem -in c.pem -passout pass:x -keypbe PBE-SHA1-3DES -certpbe PBE-SHA1-3DES -macalg sha1")
+        Tanusitvany = New Security.Cryptography.X509Certificates.X509Certificate2(IO.Path.Combine(cMappa, "c.pfx"), "x")
+        Dim cTar = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), ".mono", "new-certs", "Trust")
+        IO.Directory.CreateDirectory(cTar)
+        cMegbizhato = IO.Path.Combine(cTar, Openssl("x509 -hash -noout -in c.pem").Trim() & ".0")
+        IO.File.Copy(IO.Path.Combine(cMappa, "c.pem"), cMegbizhato, True)
+        l.Start()
+        Call New Threading.Thread(Sub()
+                                      Try
+                                          Do
+                                              Dim c = l.AcceptTcpClient()
+                                              Call New Threading.Thread(Sub() Kiszolgal(c)) With {.IsBackground = True}.Start()
+                                          Loop
+                                      Catch
+                                      End Try
+                                  End Sub) With {.IsBackground = True}.Start()
+    End Sub
+
+    Public ReadOnly Property Port As Integer
+        Get
+            Return CType(l.LocalEndpoint, Net.IPEndPoint).Port
+        End Get
+    End Property
+
+    Private Function Openssl(cParameterek As String) As String
+        Using pr = Process.Start(New ProcessStartInfo("openssl", cParameterek) With {.UseShellExecute = False, .WorkingDirectory = cMappa, .RedirectStandardOutput = True, .RedirectStandardError = True})
+            Dim c = pr.StandardOutput.ReadToEnd()
+            pr.StandardError.ReadToEnd()
+            pr.WaitForExit()
+            Return c
+        End Using
+    End Function
+
+    Private Sub Kiszolgal(c As Net.Sockets.TcpClient)
+        Try
+            Using k = c, s As New Net.Security.SslStream(k.GetStream())
+                s.AuthenticateAsServer(Tanusitvany, False, Security.Authentication.SslProtocols.Tls12, False)
+                Dim r As New IO.StreamReader(s), w As New IO.StreamWriter(s) With {.AutoFlush = True, .NewLine = vbCrLf}
+                w.WriteLine("+OK teszt")
+                Dim aTorlendo As New List(Of String)
+                Do
+                    Dim a = If(r.ReadLine(), "QUIT").Split(" "c)
+                    SyncLock Levelek
+                        Select Case a(0).ToUpperInvariant()
+                            Case "CAPA" : w.WriteLine("+OK" & vbCrLf & "USER" & vbCrLf & ".")
+                            Case "STAT" : w.WriteLine("+OK " & Levelek.Count & " " & Levelek.Sum(Function(x) x.Length))
+                            Case "RETR" : w.WriteLine("+OK" & vbCrLf & Levelek(CInt(a(1)) - 1).Replace(vbCrLf & ".", vbCrLf & "..").TrimEnd() & vbCrLf & ".")
+                            Case "DELE"
+                                aTorlendo.Add(Levelek(CInt(a(1)) - 1))
+                                w.WriteLine("+OK")
+                            Case "QUIT"
+                                aTorlendo.ForEach(Sub(x) Levelek.Remove(x))
+                                w.WriteLine("+OK")
+                                Exit Do
+                            Case "UIDL" : w.WriteLine("-ERR nincs")
+                            Case Else : w.WriteLine("+OK")
+                        End Select
+                    End SyncLock
+                Loop
+            End Using
+        Catch
+        End Try
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        l.Stop()
+        IO.File.Delete(cMegbizhato)
+        IO.Directory.Delete(cMappa, True)
+    End Sub
 End Class
