@@ -553,6 +553,31 @@ Public Class MostProgram
         Return dt.Rows(0)(0)
     End Function
 
+    ''' <summary>
+    ''' A cups-pdf által a kezdés óta írt PDF (a nyomtatás felhasználójának, passwd szerinti PDF könyvtárából;
+    ''' a HOME ettől eltérhet), amelynek szövegében a várt részlet szerepel (a sorban más nyomtatások is
+    ''' lehetnek); a PDF szövege (pdftotext).
+    ''' </summary>
+    Public Shared Function UjPdfSzoveg(dKezdes As Date, cVart As String) As String
+        Dim cHome = IO.File.ReadAllLines("/etc/passwd").Select(Function(s) s.Split(":"c)).Where(Function(a) a(0) = Environment.UserName).Select(Function(a) a(5)).FirstOrDefault()
+        Dim aKonyvtar = {IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF"), IO.Path.Combine(If(cHome, "/root"), "PDF")}.Distinct().ToArray()
+        Dim dVege = Now.AddSeconds(60)
+        Dim Latott As New Dictionary(Of String, String)
+        Do
+            For Each cFajl In aKonyvtar.Where(Function(k) IO.Directory.Exists(k)).SelectMany(Function(k) IO.Directory.GetFiles(k, "*.pdf")).Where(Function(f) IO.File.GetLastWriteTime(f) >= dKezdes.AddSeconds(-1) AndAlso Not Latott.ContainsKey(f))
+                Threading.Thread.Sleep(500)   ' a cups-pdf még írhatja
+                Dim ps = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & cFajl & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                Dim c = ps.StandardOutput.ReadToEnd()
+                ps.WaitForExit()
+                If c.Contains(cVart) Then Return c
+                Latott(cFajl) = c
+            Next
+            Threading.Thread.Sleep(300)
+        Loop Until Now > dVege
+        Assert.True(False, "Nem készült nyomat (PDF) ezzel a szöveggel: " & cVart)
+        Return Nothing
+    End Function
+
     ''' <summary>A program bezárása (Fájl > Kilépés, ha nem megy: a UI szál leállítása), a tesztadatbázis törlése.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
         Try

@@ -123,23 +123,6 @@ Public Class crmTests
         Return a
     End Function
 
-    ' A cups-pdf által a kezdés óta írt, a részletet tartalmazó PDF szövege. A cups-pdf a feladó felhasználó
-    ' (passwd szerinti) saját könyvtárának PDF mappájába ír; a HOME ettől eltérhet.
-    Private Shared Function UjPdfSzoveg(dKezdes As Date, cReszlet As String) As String
-        Dim cPasswd = IO.File.ReadAllLines("/etc/passwd").Select(Function(x) x.Split(":"c)).FirstOrDefault(Function(x) x(0) = Environment.UserName)
-        Dim aKonyvtar = {Environment.GetEnvironmentVariable("HOME"), If(cPasswd Is Nothing, "", cPasswd(5))}.Select(Function(x) IO.Path.Combine(x, "PDF")).Where(Function(x) IO.Directory.Exists(x))
-        Dim dVege = Now.AddSeconds(60)
-        Do
-            For Each f In aKonyvtar.SelectMany(Function(x) IO.Directory.GetFiles(x, "*.pdf")).Where(Function(x) IO.File.GetLastWriteTime(x) >= dKezdes.AddSeconds(-1))
-                Dim pr = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & f & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-                Dim c = pr.StandardOutput.ReadToEnd()
-                pr.WaitForExit()
-                If c.Contains(cReszlet) Then Return c
-            Next
-            Assert.True(Now < dVege, "Nem készült nyomat (PDF) ezzel a szöveggel: " & cReszlet)
-            Threading.Thread.Sleep(500)
-        Loop
-    End Function
     ' Saját kis mappa a csatolandó fájloknak: a fájlválasztó ablak a mappát listázza, a zsúfolt /tmp lassú.
     Private Shared Function TesztMappa() As String
         Return IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "most_crm_teszt")).FullName
@@ -197,7 +180,7 @@ Public Class crmTests
         Dim dKezdes = Now
         p.Indit(Sub() l.cmd_Nyomtatas.PerformClick())
         ElonezetNyomtatasa()
-        Assert.Contains("12345678-2-20", UjPdfSzoveg(dKezdes, "Próba és Társa Kft."))
+        Assert.Contains("12345678-2-20", MostProgram.UjPdfSzoveg(dKezdes, "Próba és Társa Kft."))
         Kijelol(l.Usr_datagridview1.DataGridView1, "Számlázási név", "Próba és Társa Kft.")
         ' Törlés megerősítéssel.
         p.Indit(Sub() l.cmd_Torles.PerformClick())
@@ -273,7 +256,7 @@ Public Class crmTests
         p.UI(Sub() r.chk_Munkalap.Checked = True)
         p.Indit(Sub() r.cmd_Rendben.PerformClick())
         p.Varj(Function() p.UI(Function() r.IsDisposed OrElse Not r.Visible), 60)
-        Dim c = UjPdfSzoveg(dKezdes, "Szervizes Kft.")
+        Dim c = MostProgram.UjPdfSzoveg(dKezdes, "Szervizes Kft.")
         Assert.Contains("Nem kapcsol be a gép.", c)
         Assert.Contains("A gépet átvettem.", c)
         p.NincsHiba()
@@ -326,7 +309,7 @@ Public Class crmTests
         Dim dKezdes = Now
         p.Indit(Sub() f.mnu_HibafelveteliLapNyomtatasa.PerformClick())
         ElonezetNyomtatasa()
-        Dim c = UjPdfSzoveg(dKezdes, "H-M-88")
+        Dim c = MostProgram.UjPdfSzoveg(dKezdes, "H-M-88")
         Assert.Contains("Hibafelvételi lap", c)
         Assert.Contains("Műhely ügyfele", c)
         Bezar(f)
@@ -409,7 +392,7 @@ Public Class crmTests
         Assert.Contains("Boríték Bt.", p.UI(Function() b.txt_Cim.Text))
         p.Indit(Sub() b.cmd_Rendben.PerformClick())
         p.Varj(Function() p.UI(Function() b.IsDisposed OrElse Not b.Visible), 60)
-        Dim c = UjPdfSzoveg(dKezdes, "Boríték Bt.")
+        Dim c = MostProgram.UjPdfSzoveg(dKezdes, "Boríték Bt.")
         Assert.Contains("8900", c)
         p.UI(Sub() a.cmd_Megsem.PerformClick())
         Bezar(l)

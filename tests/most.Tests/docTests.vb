@@ -823,28 +823,12 @@ Public Class docTests
         p.UI(Sub() v.cmb_Nyomtato.SelectedIndex = v.cmb_Nyomtato.FindStringExact("PDF"))
         p.Indit(Sub() v.cmd_Rendben.PerformClick())
         For Each c In aSorszam
-            Assert.Contains(c, UjPdf(dKezdes, c))
+            Assert.Contains(c, MostProgram.UjPdfSzoveg(dKezdes, c))
         Next
         p.UI(Sub() f.Close())
         p.NincsHiba()
     End Sub
 
-    ' A cups-pdf által a kezdés óta írt PDF-ek közül annak a szövege (pdftotext), amelyben a részlet szerepel.
-    Private Function UjPdf(dKezdes As Date, cReszlet As String) As String
-        Dim cPasswd = IO.File.ReadAllLines("/etc/passwd").Select(Function(x) x.Split(":"c)).FirstOrDefault(Function(x) x(0) = Environment.UserName)
-        Dim aKonyvtar = {Environment.GetEnvironmentVariable("HOME"), If(cPasswd Is Nothing, "", cPasswd(5))}.Select(Function(x) IO.Path.Combine(x, "PDF"))
-        Dim c As String = Nothing
-        p.Varj(Function()
-                   For Each cFajl In aKonyvtar.Where(Function(x) IO.Directory.Exists(x)).SelectMany(Function(x) IO.Directory.GetFiles(x, "*.pdf")).Where(Function(x) IO.File.GetLastWriteTime(x) >= dKezdes.AddSeconds(-1))
-                       Dim pr = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & cFajl & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-                       c = pr.StandardOutput.ReadToEnd()
-                       pr.WaitForExit()
-                       If c.Contains(cReszlet) Then Return True
-                   Next
-                   Return False
-               End Function, 60)
-        Return c
-    End Function
 
 End Class
 

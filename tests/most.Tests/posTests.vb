@@ -93,28 +93,6 @@ Public Class posTests
         Return p.Sql("SELECT [Tétel megnevezés],[Mennyiség] FROM pt_pzt_nyugta WHERE [tmp]=TRUE").Rows.Cast(Of DataRow)().ToDictionary(Function(r) CStr(r(0)), Function(r) CDec(r(1)))
     End Function
 
-    ' A cups-pdf által a kezdés óta írt PDF (a nyomtatás felhasználójának PDF könyvtárából), amelynek
-    ' szövegében a várt részlet szerepel (a sorban más nyomtatások is lehetnek); a PDF szövege.
-    Private Shared Function UjPdfSzoveg(dKezdes As Date, cVart As String) As String
-        Dim cHome = IO.File.ReadAllLines("/etc/passwd").Select(Function(s) s.Split(":"c)).Where(Function(a) a(0) = Environment.UserName).Select(Function(a) a(5)).FirstOrDefault()
-        Dim aKonyvtar = {IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF"), IO.Path.Combine(If(cHome, "/root"), "PDF")}.Distinct().ToArray()
-        Dim dVege = Now.AddSeconds(60)
-        Dim Latott As New Dictionary(Of String, String)
-        Do
-            For Each cFajl In aKonyvtar.Where(Function(k) IO.Directory.Exists(k)).SelectMany(Function(k) IO.Directory.GetFiles(k, "*.pdf")).Where(Function(f) IO.File.GetLastWriteTime(f) >= dKezdes.AddSeconds(-1) AndAlso Not Latott.ContainsKey(f))
-                Threading.Thread.Sleep(500)   ' a cups-pdf még írhatja
-                Dim ps = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & cFajl & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-                Dim c = ps.StandardOutput.ReadToEnd()
-                ps.WaitForExit()
-                If c.Contains(cVart) Then Return c
-                Latott(cFajl) = c
-            Next
-            Threading.Thread.Sleep(300)
-        Loop Until Now > dVege
-        Assert.True(False, "Nem készült nyomat (PDF) ezzel a szöveggel: " & cVart)
-        Return Nothing
-    End Function
-
     ' Megvárja a nyomtatási képet (PrintPreviewDialog), bezárja; a nyomtatandó dokumentum nevével tér vissza.
     Private Function NyomtatasiKep() As String
         Dim d As PrintPreviewDialog = Nothing
@@ -241,7 +219,7 @@ Public Class posTests
         Assert.Equal(0L, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_pzt_nyugta WHERE [tmp]=TRUE")))
         Assert.Equal(0D, Fizetendo(f))
         Assert.Equal(nKiadva + 1778D, CDec(p.SqlErtek("SELECT SUM([Bizonylat bruttó érték]) FROM pt_raktar_mozgas_fej WHERE [Irány]=-1")))
-        Dim cPdf = UjPdfSzoveg(dKezdes, cSorszam)
+        Dim cPdf = MostProgram.UjPdfSzoveg(dKezdes, cSorszam)
         Assert.Contains("1 778", cPdf)
         Assert.Contains("Köszönjük a vásárlást!", cPdf)
         ' A nyugta kelte időponttal együtt tárolódik és nyomtatódik (nem 00:00).
@@ -251,7 +229,6 @@ Public Class posTests
         p.UI(Sub() f.Close())
         p.NincsHiba()
     End Sub
-
 
     <Fact>
     Public Sub J_POS_09_10_11_Penztarbizonylatok_es_penztarjelentes()
@@ -273,7 +250,6 @@ Public Class posTests
         p.UI(Sub() f.Close())
         p.NincsHiba()
     End Sub
-
 
     <Fact>
     Public Sub J_POS_03_Armodositas_tetel_torlese_es_kedvezmeny()
@@ -343,7 +319,6 @@ Public Class posTests
         p.NincsHiba()
     End Sub
 
-
     <Fact>
     Public Sub J_POS_05_Szamla_penztargepes_nyugta_alapjan()
         ' A HUF számlák tömbje A4-es, lábléc kép nélkül, a PDF nyomtatóra (a számlatömb beállítása).
@@ -374,11 +349,10 @@ Public Class posTests
         Assert.Equal(762D, CDec(r(1)))
         Assert.Equal("Vevő Bt.", CStr(r(2)))
         Assert.Equal("Készpénz", CStr(r(3)))
-        UjPdfSzoveg(dKezdes, "SZÁMLA")
+        MostProgram.UjPdfSzoveg(dKezdes, "SZÁMLA")
         p.UI(Sub() f.Close())
         p.NincsHiba()
     End Sub
-
 
     <Fact>
     Public Sub J_NAV_12_13_VIES_ellenorzes_a_szolgaltatas_nelkul_naploz_es_a_naploban_latszik()
@@ -406,7 +380,6 @@ Public Class posTests
         p.UI(Sub() l.Close())
         p.NincsHiba()
     End Sub
-
 
     <Fact>
     Public Sub J_POS_12_13_Banki_befizetesek_beolvasasa_fajlbol_es_naplo()
@@ -444,7 +417,6 @@ Public Class posTests
         p.NincsHiba()
     End Sub
 
-
     <Fact>
     Public Sub J_POS_14_Banki_befizetesek_beallitasa_alapertelmezett_bank()
         p.Menu("BeállításokToolStripMenuItem1")
@@ -478,7 +450,6 @@ Public Class posTests
         p.NincsHiba()
     End Sub
 
-
     <Fact>
     Public Sub J_NAV_05_Online_szamla_technikai_felhasznalo_adatai()
         p.Menu("OnlineSzámlarendszerBejelentkezésiAdataiToolStripMenuItem")
@@ -504,7 +475,6 @@ Public Class posTests
         Assert.NotEqual("Titok123", Ertek("OnlineNav2018_Jelszo"))
         p.NincsHiba()
     End Sub
-
 
     <Fact>
     Public Sub J_POS_08_Napi_penztargepes_fogyas_emailben_a_nap_elso_inditasakor()

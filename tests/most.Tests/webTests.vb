@@ -770,9 +770,8 @@ Public Class webTests
         p.NincsHiba()
     End Sub
 
-    ' A nyomtatási kép (PrintPreviewDialog) Nyomtatás gombja a felhasználó módján: a CUPS PDF nyomtatóra megy.
-    ' A cups-pdf a feladó (passwd szerinti) saját könyvtárának PDF mappájába ír; a közben írt, a részletet
-    ' tartalmazó PDF szövege (pdftotext).
+    ' A nyomtatási kép (PrintPreviewDialog) Nyomtatás gombja a felhasználó módján: a CUPS PDF nyomtatóra megy;
+    ' a közben írt, a részletet tartalmazó PDF szövege.
     Private Function NyomtatasPdfbe(cReszlet As String) As String
         Dim dKezdes = Now
         Dim d = p.Ablak(Of PrintPreviewDialog)()
@@ -788,18 +787,7 @@ Public Class webTests
                End Function)
         Threading.Thread.Sleep(300)
         p.Indit(Sub() pd.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick())
-        Dim cPasswd = IO.File.ReadAllLines("/etc/passwd").Select(Function(x) x.Split(":"c)).FirstOrDefault(Function(x) x(0) = Environment.UserName)
-        Dim aKonyvtar = {Environment.GetEnvironmentVariable("HOME"), If(cPasswd Is Nothing, "", cPasswd(5))}.Select(Function(x) IO.Path.Combine(x, "PDF"))
-        Dim c As String = Nothing
-        p.Varj(Function()
-                   For Each f In aKonyvtar.Where(Function(x) IO.Directory.Exists(x)).SelectMany(Function(x) IO.Directory.GetFiles(x, "*.pdf")).Where(Function(x) IO.File.GetLastWriteTime(x) >= dKezdes.AddSeconds(-1))
-                       Dim pr = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & f & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-                       c = pr.StandardOutput.ReadToEnd()
-                       pr.WaitForExit()
-                       If c.Contains(cReszlet) Then Return True
-                   Next
-                   Return False
-               End Function, 60)
+        Dim c = MostProgram.UjPdfSzoveg(dKezdes, cReszlet)
         p.UI(Sub() If d.Visible Then d.Close())
         Return c
     End Function
