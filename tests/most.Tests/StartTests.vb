@@ -26,12 +26,12 @@ Public Class StartTests
         Assert.Equal(cCeg, p.UI(Function() p.Foablak.tsl_CegNeve.Text))
         Assert.Equal(MostProgram.Adatbazis, p.UI(Function() p.Foablak.tsl_Adatbazis.Text))
         ' A bemutatóban bekapcsolt modulok az újraindítás óta élnek: hálózati (20) → a felhasználó neve
-        ' látszik; számlázó (10), raktár (40). Az ügyfélhívóhoz a tárhely modul (1000) is kell: az nincs.
+        ' látszik; számlázó (10), raktár (40), ügyfélhívó (65, a bemutatóban a hozzá kellő 1000-essel együtt).
         Assert.Equal(cNev, p.UI(Function() p.Foablak.tsl_FelhasznaloNeve.Text))
         Assert.True(Engedelyezett("ÚjSzámlaKészítéseToolStripMenuItem"))
         Assert.True(Engedelyezett("cmd_ÚjSzámlaKészítéseToolStripMenuItem"))
         Assert.True(Engedelyezett("RaktárToolStripMenuItem"))
-        Assert.False(Engedelyezett("ÜgyfélhívóToolStripMenuItem"))
+        Assert.True(Engedelyezett("ÜgyfélhívóToolStripMenuItem"))
         Assert.Equal(1L, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_x_login_naplo WHERE [Kijelentkezés időpontja] IS NULL")))
 
         ' Új indításkor a rossz jelszót a bejelentkező ablak elutasítja: nincs belépés.
