@@ -788,6 +788,14 @@ Public Class docTests
             Assert.Contains("Letöltött és szerverről törölt emailek száma: 1", p.UI(Function() r.txt_Log.Text))
             Assert.Equal("2000|2540|False", FajlbolSzamla("DTE-1"))
             Assert.Empty(pop.Levelek)
+            ' A robot a tálcán jelenti az eredményt; a buborék (Monón magától nem tűnik el) bezárul.
+            Dim bub As Form = Nothing
+            p.Varj(Function()
+                       bub = p.UI(Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().Name = "BalloonWindow"))
+                       Return bub IsNot Nothing
+                   End Function)
+            Assert.Equal("Elkészítettem 1 számlát.", p.UI(Function() bub.Text))
+            p.UI(Sub() bub.Close())
             p.Indit(Sub() r.cmd_Leallit.PerformClick())
             p.Varj(Function() p.UI(Function() r.IsDisposed OrElse Not r.Visible))
         End Using
