@@ -804,8 +804,8 @@ Public Class mdTests
         Dim b = p.Ablak(Of frm_x_SzovegBeker)()
         p.UI(Sub() b.TextBox1.Text = "Szállítás az ADR 1.1.3.6 szerint")
         p.UI(Sub() b.cmd_Rendben.PerformClick())
-        p.Varj(Function() p.UI(Function() b.IsDisposed OrElse Not b.Visible))
-        Assert.Equal("Szállítás az ADR 1.1.3.6 szerint", p.UI(Function() CStr(pt.RegRead_AB("ADR_fuvarokmany_szovege", "", True, 0))))
+        ' A menü kezelője a párbeszéd bezárulása után írja az értéket: megvárjuk.
+        p.Varj(Function() p.UI(Function() CStr(pt.RegRead_AB("ADR_fuvarokmany_szovege", "", True, 0))) = "Szállítás az ADR 1.1.3.6 szerint")
         p.NincsHiba()
     End Sub
 
