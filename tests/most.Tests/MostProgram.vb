@@ -554,6 +554,21 @@ Public Class MostProgram
     End Function
 
     ''' <summary>
+    ''' Az új bizonylat szerkesztőjében az ügyfél és az "Utalás" fizetési mód, majd a Felvitel gomb: a
+    ''' betöltött tétel adatlap.
+    ''' </summary>
+    Public Function TetelAdatlap(f As frm_M_UjBizonylatRogzitese, nUgyfel As Integer) As frm_M_UjBizonylatRogzitese_TetelAdatlap
+        UI(Sub()
+               f.cmb_Ugyfel.SelectedValue = nUgyfel
+               f.cmb_FizetesiMod.SelectedIndex = f.cmb_FizetesiMod.FindStringExact("Utalás")
+           End Sub)
+        Indit(Sub() f.cmd_Felvitel.PerformClick())
+        Dim ta = Ablak(Of frm_M_UjBizonylatRogzitese_TetelAdatlap)()
+        Varj(Function() UI(Function() Not ta.tmr_Load.Enabled))
+        Return ta
+    End Function
+
+    ''' <summary>
     ''' A cups-pdf által a kezdés óta írt PDF (a nyomtatás felhasználójának, passwd szerinti PDF könyvtárából;
     ''' a HOME ettől eltérhet), amelynek szövegében a várt részlet szerepel (a sorban más nyomtatások is
     ''' lehetnek); a PDF szövege (pdftotext).

@@ -1043,17 +1043,15 @@ Public Class HttpFogado
 End Class
 
 ''' <summary>
-''' Helyi FTP fogadó a teszthez (passzív mód): bejelentkezés, STOR és DELE; a parancsokat és a
-''' feltöltött fájlok szövegét megőrzi. Minden kapcsolatot külön szálon szolgál ki.
+''' Helyi TCP fogadó a tesztekhez: a loopback egy szabad portján figyel, minden kapcsolatot külön szálon
+''' a leszármazott Kiszolgal eljárása szolgál ki.
 ''' </summary>
-Public Class FtpFogado
+Public MustInherit Class TcpFogado
     Implements IDisposable
 
     Private ReadOnly l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-    Public ReadOnly Parancsok As New List(Of String)
-    Public Tartalom As String = ""
 
-    Public Sub New()
+    Protected Sub New()
         l.Start()
         Call New Threading.Thread(Sub()
                                       Try
@@ -1072,7 +1070,24 @@ Public Class FtpFogado
         End Get
     End Property
 
-    Private Sub Kiszolgal(c As Net.Sockets.TcpClient)
+    Protected MustOverride Sub Kiszolgal(c As Net.Sockets.TcpClient)
+
+    Public Overridable Sub Dispose() Implements IDisposable.Dispose
+        l.Stop()
+    End Sub
+End Class
+
+''' <summary>
+''' Helyi FTP fogadó a teszthez (passzív mód): bejelentkezés, STOR és DELE; a parancsokat és a
+''' feltöltött fájlok szövegét megőrzi. Minden kapcsolatot külön szálon szolgál ki.
+''' </summary>
+Public Class FtpFogado
+    Inherits TcpFogado
+
+    Public ReadOnly Parancsok As New List(Of String)
+    Public Tartalom As String = ""
+
+    Protected Overrides Sub Kiszolgal(c As Net.Sockets.TcpClient)
         Dim adat As Net.Sockets.TcpListener = Nothing
         Try
             Using k = c, s = k.GetStream(), r As New StreamReader(s), w As New StreamWriter(s) With {.AutoFlush = True, .NewLine = vbCrLf}
@@ -1116,7 +1131,4 @@ Public Class FtpFogado
         End Try
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
-        l.Stop()
-    End Sub
 End Class

@@ -72,11 +72,7 @@ Public Class docTests
     ' A rögzített fej azonosítója.
     Private Function UjBizonylat(cMenu As String, cTomb As String, nUgyfel As Integer, nTetel As Integer, nMennyiseg As Decimal) As Integer
         Dim f = Szerkeszto(cMenu, cTomb)
-        p.UI(Sub() f.cmb_Ugyfel.SelectedValue = nUgyfel)
-        p.UI(Sub() f.cmb_FizetesiMod.SelectedIndex = f.cmb_FizetesiMod.FindStringExact("Utalás"))
-        p.Indit(Sub() f.cmd_Felvitel.PerformClick())
-        Dim ta = p.Ablak(Of frm_M_UjBizonylatRogzitese_TetelAdatlap)()
-        p.Varj(Function() p.UI(Function() Not ta.tmr_Load.Enabled))
+        Dim ta = p.TetelAdatlap(f, nUgyfel)
         p.UI(Sub() ta.Usrcmb_Tetel.SelectedValue = nTetel)
         p.UI(Sub() ta.nud_Mennyiseg.Value = nMennyiseg)
         p.Indit(Sub() ta.cmd_Rendben.PerformClick())
@@ -124,11 +120,7 @@ Public Class docTests
         Dim nTetel = Tetel("Teszt könyvelt tétel", 1000D)
         p.Sql("UPDATE pt_t_tetel SET [Főkönyvi szám belföldre]='9131',[Főkönyvi szám külföldre]='9132' WHERE [id]=? RETURNING [id]", nTetel)
         Dim f = Szerkeszto("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák")
-        p.UI(Sub() f.cmb_Ugyfel.SelectedValue = nUgyfel)
-        p.UI(Sub() f.cmb_FizetesiMod.SelectedIndex = f.cmb_FizetesiMod.FindStringExact("Utalás"))
-        p.Indit(Sub() f.cmd_Felvitel.PerformClick())
-        Dim ta = p.Ablak(Of frm_M_UjBizonylatRogzitese_TetelAdatlap)()
-        p.Varj(Function() p.UI(Function() Not ta.tmr_Load.Enabled))
+        Dim ta = p.TetelAdatlap(f, nUgyfel)
         p.UI(Sub() ta.Usrcmb_Tetel.SelectedValue = nTetel)
         Assert.Equal({"9131", "9132"}, p.UI(Function() ta.cmb_FokonyviSzam.Items.Cast(Of Object)().Select(Function(x) CStr(x)).ToArray()))
         p.UI(Sub() ta.Close())
@@ -535,11 +527,7 @@ Public Class docTests
         Dim nTetel = Tetel("Teszt szolgáltatás", 1000D)
         p.Menu("ÚjDíjbekérőKészítéseToolStripMenuItem")
         Dim f = p.Ablak(Of frm_M_UjBizonylatRogzitese)()
-        p.UI(Sub() f.cmb_Ugyfel.SelectedValue = nUgyfel)
-        p.UI(Sub() f.cmb_FizetesiMod.SelectedIndex = f.cmb_FizetesiMod.FindStringExact("Utalás"))
-        p.Indit(Sub() f.cmd_Felvitel.PerformClick())
-        Dim ta = p.Ablak(Of frm_M_UjBizonylatRogzitese_TetelAdatlap)()
-        p.Varj(Function() p.UI(Function() Not ta.tmr_Load.Enabled))
+        Dim ta = p.TetelAdatlap(f, nUgyfel)
         p.UI(Sub() ta.Usrcmb_Tetel.SelectedValue = nTetel)
         p.Indit(Sub() ta.cmd_Rendben.PerformClick())
         p.Varj(Function() p.UI(Function() f.ugrd_Tetelek.DataGridView1.Rows.Count = 1))
@@ -847,9 +835,8 @@ End Class
 ''' Minden kapcsolatot külön szálon szolgál ki.
 ''' </summary>
 Public Class Pop3Fogado
-    Implements IDisposable
+    Inherits TcpFogado
 
-    Private ReadOnly l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
     Private ReadOnly cMappa As String = IO.Path.Combine(IO.Path.GetTempPath(), "pop3_" & Guid.NewGuid().ToString("N"))
     Private ReadOnly cMegbizhato As String
     Private ReadOnly Tanusitvany As Security.Cryptography.X509Certificates.X509Certificate2
@@ -865,23 +852,7 @@ Public Class Pop3Fogado
         IO.Directory.CreateDirectory(cTar)
         cMegbizhato = IO.Path.Combine(cTar, Openssl("x509 -hash -noout -in c.pem").Trim() & ".0")
         IO.File.Copy(IO.Path.Combine(cMappa, "c.pem"), cMegbizhato, True)
-        l.Start()
-        Call New Threading.Thread(Sub()
-                                      Try
-                                          Do
-                                              Dim c = l.AcceptTcpClient()
-                                              Call New Threading.Thread(Sub() Kiszolgal(c)) With {.IsBackground = True}.Start()
-                                          Loop
-                                      Catch
-                                      End Try
-                                  End Sub) With {.IsBackground = True}.Start()
     End Sub
-
-    Public ReadOnly Property Port As Integer
-        Get
-            Return CType(l.LocalEndpoint, Net.IPEndPoint).Port
-        End Get
-    End Property
 
     Private Function Openssl(cParameterek As String) As String
         Using pr = Process.Start(New ProcessStartInfo("openssl", cParameterek) With {.UseShellExecute = False, .WorkingDirectory = cMappa, .RedirectStandardOutput = True, .RedirectStandardError = True})
@@ -892,7 +863,7 @@ Public Class Pop3Fogado
         End Using
     End Function
 
-    Private Sub Kiszolgal(c As Net.Sockets.TcpClient)
+    Protected Overrides Sub Kiszolgal(c As Net.Sockets.TcpClient)
         Try
             Using k = c, s As New Net.Security.SslStream(k.GetStream())
                 s.AuthenticateAsServer(Tanusitvany, False, Security.Authentication.SslProtocols.Tls12, False)
@@ -923,8 +894,8 @@ Public Class Pop3Fogado
         End Try
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
-        l.Stop()
+    Public Overrides Sub Dispose()
+        MyBase.Dispose()
         IO.File.Delete(cMegbizhato)
         IO.Directory.Delete(cMappa, True)
     End Sub
