@@ -173,18 +173,20 @@ HibaKezelo:
         End If
 
         ' These statics keep the last shown reminder between ticks. Its text is read again only
-        ' when the next id changes. Until then the same balloon repeats every minute while it is
-        ' due.
+        ' when the next id or its company changes (ids are per company database). Until then the
+        ' same balloon repeats every minute while it is due.
         Static LastEventShowedInTooltip As Integer = 0
+        Static LastEventCegNeve As String = ""
         Static EventTextShowed As String = ""
         Static EventTitleShowed As String = ""
         Static EventEventTime As DateTime = DateTime.MinValue
 
         If pt_emlekezteto.nKovetkezoFeladat_pt_emlekezteto_id <> 0 Then
             If pt_emlekezteto.dKovetkezofeladat_Idopont <= Now Then
-                If LastEventShowedInTooltip <> pt_emlekezteto.nKovetkezoFeladat_pt_emlekezteto_id Or pt_emlekezteto.nKovetkezoFeladat_pt_emlekezteto_id = 0 Then
+                If LastEventShowedInTooltip <> pt_emlekezteto.nKovetkezoFeladat_pt_emlekezteto_id Or LastEventCegNeve <> pt_emlekezteto.cKovetkezoFeladat_CegNeve Or pt_emlekezteto.nKovetkezoFeladat_pt_emlekezteto_id = 0 Then
                     'Új esemény beállítása a soron következő kiírásra
                     LastEventShowedInTooltip = pt_emlekezteto.nKovetkezoFeladat_pt_emlekezteto_id
+                    LastEventCegNeve = pt_emlekezteto.cKovetkezoFeladat_CegNeve
                     ' The query goes to the database whose company name was stored with the next
                     ' reminder.
                     Dim dt As DataTable = pt_emlekezteto.Sql2DataTable("SELECT * FROM pt_emlekezteto WHERE id=" & pt_emlekezteto.nKovetkezoFeladat_pt_emlekezteto_id, pt_emlekezteto.aAdatbazisok(pt_emlekezteto.Ceg2Index(pt_emlekezteto.cKovetkezoFeladat_CegNeve)).PGcon)

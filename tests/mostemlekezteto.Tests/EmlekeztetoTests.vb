@@ -166,6 +166,25 @@ Public Class EmlekeztetoTests
     End Sub
 
     <Fact>
+    Public Sub Hiba_A_buborek_a_masik_ceg_azonos_azonositoju_emlekeztetojet_mutatja()
+        ' The tray balloon is a window of its own under X11: its title and text.
+        Dim Buborek = Function() Application.OpenForms.Cast(Of Form)().Last(Function(x) x.Visible AndAlso x.GetType().DeclaringType Is GetType(NotifyIcon))
+        Dim Felirat = Function() p.UI(Function() Buborek().GetType().GetProperty("Title").GetValue(Buborek()).ToString() & " | " & Buborek().Text)
+        p.PercenkentiEllenorzes()
+        Assert.Equal("MOST Emlékeztető - Béta Bt | Béta: bevallás határidő", Felirat())
+        ' A click on the balloon opens Béta's id 1; it is done. Alfa's id 1 is next: the balloon is Alfa's.
+        p.Indit(Sub() GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Buborek(), {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)}))
+        Dim f = p.Ablak(Of frm_EgyFeladatElintezese)()
+        Assert.Equal("Béta: bevallás határidő", p.UI(Function() f.txt_Szoveg.Text))
+        p.UI(Sub() EmlekeztetoProgram.Kattint(f.lnk_Torles))
+        p.Varj(Function() p.UI(Function() Not f.Visible AndAlso pt_emlekezteto.cKovetkezoFeladat_CegNeve = "Alfa Kft"))
+        Assert.Equal(1, pt_emlekezteto.nKovetkezoFeladat_pt_emlekezteto_id)
+        p.PercenkentiEllenorzes()
+        Assert.Equal("MOST Emlékeztető - Alfa Kft | Alfa: számla lejárt", Felirat())
+        Assert.Empty(p.Hibak)
+    End Sub
+
+    <Fact>
     Public Sub Hiba_Masodik_inditas_nem_indit_masodik_peldanyt()
         ' most starts the reminder at each login (at the first one twice): the running copy stays the only one.
         Dim cExe As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "most_emlekezteto.exe")
