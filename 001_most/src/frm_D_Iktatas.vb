@@ -54,6 +54,16 @@ Public Class frm_D_Iktatas
                 SetError(cmb_Iktatokonyv, ErrorProvider1, "Nincs olyan iktatókönyv, amelybe Ön iktathat (Törzsadatok / Dokumentum kezelés / Iktatókönyvek engedélyei).")
                 cmd_Rendben.Enabled = False
             End If
+            ' A rögzített bizonylat csatolt fájljainak iktatása (pt.sIktatasAutomatizalas): a tárgy, az
+            ' ügyfél, az 1. kulcsszó és a fájlok innen, ahogy a felhasználó adná meg.
+            If Not IsNothing(sIktatasAutomatizalas.cCsatoltFileokNevei) Then
+                cmb_Targy.Text = sIktatasAutomatizalas.cTargy
+                usrcmb_Ugyfel.SelectedValue = sIktatasAutomatizalas.nPt_t_ugyfel_id
+                cmb_Kulcsszo1.Text = sIktatasAutomatizalas.cKulcs1
+                For Each cFajl As String In sIktatasAutomatizalas.cCsatoltFileokNevei
+                    Usr_FileSzkennelVagyCsatol1.FajlHozzaadasa(cFajl)
+                Next
+            End If
         End If
     End Sub
 
@@ -224,6 +234,7 @@ Public Class frm_D_Iktatas
         Dolgozom(Me, False)
 
         If nSorszam > 0 Then
+            sIktatasAutomatizalas = Nothing
             RegWrite_AB(Me.Name & "_" & cmb_Iktatokonyv.Name, Sval(cmb_Iktatokonyv.SelectedValue), False, 0)
             RegWrite_AB(Me.Name & "_" & cmb_Cimzett.Name, nCimzett, False, 0)
             Ertesitesek()

@@ -340,6 +340,8 @@ Partial Public Class frm_M_UjBizonylatRogzitese_TetelAdatlap
             nud_EarBrutto.Value = dt_Bizonylat_Tetel.Rows(0).Item("Tétel bruttó egységár")
             nud_Mennyiseg.Value = dt_Bizonylat_Tetel.Rows(0).Item("Mennyiség")
             txt_Megjegyzes.Text = Strim(dt_Bizonylat_Tetel.Rows(0).Item("Megjegyzés"), "", False)
+            ' The item's ledger choices are filled above; the stored ledger number is kept.
+            cmb_FokonyviSzam.Text = Strim(dt_Bizonylat_Tetel.Rows(0).Item("Főkönyvi szám"), "", False)
         End If
 
 

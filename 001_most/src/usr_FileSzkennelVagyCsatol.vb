@@ -27,7 +27,7 @@ Public Class usr_FileSzkennelVagyCsatol
         Next
     End Sub
 
-    Private Sub FajlHozzaadasa(cFajl As String)
+    Friend Sub FajlHozzaadasa(cFajl As String)
         ' Ugyanaz a fájl csak egyszer kerül a listába.
         If Not lst_Fileok.Items.Contains(cFajl) Then lst_Fileok.Items.Add(cFajl)
     End Sub

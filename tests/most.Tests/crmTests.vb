@@ -348,6 +348,72 @@ Public Class crmTests
         p.NincsHiba()
     End Sub
 
+    ' Számla két csatolt fájllal és "Csatolt dokumentumok iktatása dokumentumkezelőbe": a Kész ablak
+    ' félig iktatott képe az iktató adatlapot a tömb nevével (tárgy), az ügyféllel és a két fájllal
+    ' nyitja; a Rendben iktatja őket, és az előkészített adatok ezzel elfogynak.
+    <Fact>
+    Public Sub J_DMS_01_Szamla_csatolt_fajljainak_iktatasa()
+        Iktatokonyv("Kimenő számlák")
+        Dim nUgyfel = CInt(p.SqlErtek("INSERT INTO pt_t_ugyfel ([Ügyfélkód],[Számlázási név],[Adószám],[Adószám közösségi],[Számlázási település],[Számlázási irányítószám],[Számlázási ország],[Számlázási cím]," &
+            "[Postázási név],[Postázási település],[Postázási irányítószám],[Postázási ország],[Postázási cím],[Kapcsolattartó neve],[Telefon],[Fax],[Email],[Megjegyzés],[Ügyfél bankszámla száma],[Ügyfél bank neve],[Ügyfél bank SWIFT],[Ügyfél bank IBAN]) " &
+            "VALUES ('','Iktatott Vevő Kft.','','','Budapest','1111','Magyarország','Fő utca 1.','','','','','','','','','','','','','','') RETURNING [id]"))
+        Dim nTetel = CInt(p.SqlErtek("INSERT INTO pt_t_tetel ([Megnevezés],[pt_t_mennyisegiegyseg_id],[ENG],[GER],[SLK],[ROM],[ITA],[Besorolási szám (VTSZ, SZJ, TESZOR)],[Cikkszám],[Eladási nettó egységár],[Eladási bruttó egységár],[Beszerzési nettó egységár],[pt_t_afakulcs_id],[Pénznem],[Szolgáltatás (nem vezet készletet)],[Szolgáltatás]) " &
+            "VALUES ('Iktatott szolgáltatás',(SELECT MIN([id]) FROM pt_t_mennyisegiegyseg),'','','','','','','',1000,1270,600,(SELECT [id] FROM pt_t_afakulcs WHERE [ÁFA kulcs]=27 ORDER BY [id] LIMIT 1),'HUF',TRUE,TRUE) RETURNING [id]"))
+        Dim aFajl = {"crm_teljesitesi_igazolas.pdf", "crm_szerzodes.pdf"}.Select(Function(c) IO.Path.Combine(TesztMappa(), c)).ToArray()
+        For Each c In aFajl
+            IO.File.WriteAllText(c, "%PDF " & IO.Path.GetFileName(c))
+        Next
+        p.Menu("ÚjSzámlaKészítéseToolStripMenuItem")
+        Dim t = p.Ablak(Of frm_M_UjBizonylatElottiTombvalaszto)()
+        p.Varj(Function() p.UI(Function() t.lst_Tombok.FindStringExact("HUF számlák") >= 0))
+        p.UI(Sub() t.lst_Tombok.SelectedIndex = t.lst_Tombok.FindStringExact("HUF számlák"))
+        p.Indit(Sub() t.cmd_UjBizonylat.PerformClick())
+        Dim f = p.Ablak(Of frm_M_UjBizonylatRogzitese)()
+        Dim ta = p.TetelAdatlap(f, nUgyfel)
+        p.UI(Sub() ta.Usrcmb_Tetel.SelectedValue = nTetel)
+        p.Indit(Sub() ta.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() f.ugrd_Tetelek.DataGridView1.Rows.Count = 1))
+        Dim nFej As Integer = p.UI(Function() f.nPt_m_bizonylat_fej_id)
+        For Each c In aFajl
+            p.Indit(Sub() MostProgram.Kattint(f.lnk_Csatol))
+            p.FajlValasztas(c)
+        Next
+        Assert.Equal(2, p.UI(Function() f.lst_CsatoltFajlok.Items.Count))
+        p.UI(Sub()
+                 f.chk_CsatoltDokumentumokKuldeseEszamlaba.Checked = False
+                 f.chk_DokumentumokIktatsaDokumentumkezelobe.Checked = True
+             End Sub)
+        p.Indit(Sub() f.cmd_BizonylatNyomtatása.PerformClick())
+        Dim rn = p.Ablak(Of frm_M_UjBizonylatRogzitese_RogzitEsNyomtat)()
+        p.Indit(Sub() rn.cmd_Rendben.PerformClick())
+        Dim k = p.Ablak(Of frm_M_UjBizonylatRogzitese_RogzitEsNyomtat_Kesz)(120)
+        Assert.True(p.UI(Function() k.pct_DokumentumFeligIktatva.Visible))
+        p.Indit(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(k.pct_DokumentumFeligIktatva, {EventArgs.Empty}))
+        Dim d = p.Ablak(Of frm_D_Iktatas)()
+        Assert.Equal("HUF számlák", p.UI(Function() d.cmb_Targy.Text))
+        Assert.Equal(nUgyfel, p.UI(Function() CInt(d.usrcmb_Ugyfel.SelectedValue)))
+        Assert.Equal(aFajl, p.UI(Function() d.Usr_FileSzkennelVagyCsatol1.lst_Fileok.Items.Cast(Of String)().ToArray()))
+        Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
+        Assert.Equal(cSorszam, p.UI(Function() d.cmb_Kulcsszo1.Text))
+        p.UI(Sub() d.cmb_Iktatokonyv.SelectedIndex = d.cmb_Iktatokonyv.FindStringExact("Kimenő számlák"))
+        p.Indit(Sub() d.cmd_Rendben.PerformClick())
+        p.Valasz("Az iktatás megtörtént.", DialogResult.OK)
+        p.Varj(Function() p.UI(Function() Not k.pct_DokumentumFeligIktatva.Visible))
+        p.Indit(Sub() k.cmd_Bezar.PerformClick())
+        p.Varj(Function() p.UI(Function() Not Application.OpenForms.OfType(Of frm_M_UjBizonylatRogzitese)().Any(Function(x) x.Visible)))
+        Assert.Equal($"HUF számlák|Iktatott Vevő Kft.|{cSorszam}|2|crm_teljesitesi_igazolas.pdf|%PDF crm_teljesitesi_igazolas.pdf;HUF számlák|Iktatott Vevő Kft.|{cSorszam}|2|crm_szerzodes.pdf|%PDF crm_szerzodes.pdf",
+                     Sorok("SELECT i.[Tárgy],u.[Számlázási név],i.[Kulcsszó 1],i.[Csatolt dokumentumok száma],f.[Fájl neve],convert_from(substring(f.[Fájl tartalma] from 1 for f.[Fájl mérete (bájt)]),'UTF8') FROM pt_doku_iktatas i JOIN pt_t_doku_iktatokonyv k ON k.[id]=i.[pt_t_doku_iktatokonyv_id] " &
+                           "JOIN pt_t_ugyfel u ON u.[id]=i.[pt_t_ugyfel_id] JOIN pt_fajltarolo f ON f.[Megnevezés] LIKE 'D_' || LPAD(i.[id]::text,8,'0') || '_%' WHERE k.[Iktatókönyv neve]='Kimenő számlák' ORDER BY f.[Megnevezés]"))
+        ' Az előkészített adatok elfogytak: a menüből nyitott iktatás üres.
+        p.Menu("IktatásToolStripMenuItem")
+        d = p.Ablak(Of frm_D_Iktatas)()
+        Assert.Equal("", p.UI(Function() d.cmb_Targy.Text))
+        Assert.Equal(0, p.UI(Function() d.Usr_FileSzkennelVagyCsatol1.lst_Fileok.Items.Count))
+        p.Indit(Sub() d.cmd_Megsem.PerformClick())
+        p.Varj(Function() p.UI(Function() d.IsDisposed OrElse Not d.Visible))
+        p.NincsHiba()
+    End Sub
+
     <Fact>
     Public Sub J_DMS_02_Kereses_targy_szerint_csatolt_fajlok()
         Iktatokonyv("Szerződések")

@@ -113,7 +113,8 @@ Public Class docTests
         p.NincsHiba()
     End Sub
 
-    ' Két főkönyvi számú tétel: a tétel adatlap a kettőt külön választásként kínálja.
+    ' Két főkönyvi számú tétel: a tétel adatlap a kettőt külön választásként kínálja, a választott
+    ' (9132) a sorba kerül, és a sor módosítása (csak a mennyiség) megtartja.
     <Fact>
     Public Sub J_DOC_01_Tetel_ket_fokonyvi_szammal()
         Dim nUgyfel = Ugyfel("Teszt Könyvelő Kft.")
@@ -123,8 +124,29 @@ Public Class docTests
         Dim ta = p.TetelAdatlap(f, nUgyfel)
         p.UI(Sub() ta.Usrcmb_Tetel.SelectedValue = nTetel)
         Assert.Equal({"9131", "9132"}, p.UI(Function() ta.cmb_FokonyviSzam.Items.Cast(Of Object)().Select(Function(x) CStr(x)).ToArray()))
-        p.UI(Sub() ta.Close())
-        p.UI(Sub() f.Close())
+        p.UI(Sub() ta.cmb_FokonyviSzam.SelectedIndex = 1)
+        p.Indit(Sub() ta.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() f.ugrd_Tetelek.DataGridView1.Rows.Count = 1))
+        Dim nFej As Integer = p.UI(Function() f.nPt_m_bizonylat_fej_id)
+        Dim Sor = Function() p.Sql("SELECT [Mennyiség],[Főkönyvi szám] FROM pt_m_bizonylat_tetel WHERE [pt_m_bizonylat_fej_id]=?", nFej)
+        Assert.Equal("9132", CStr(Sor().Rows(0)("Főkönyvi szám")))
+        ' Tétel módosítása (a gomb menüjéből): az adatlap a tárolt főkönyvi számmal nyílik.
+        p.UI(Sub() f.cmd_Modositas.PerformClick())
+        p.Indit(Sub()
+                    f.cmnu_TetelModosit.Close()   ' a kattintás bezárja a menüt
+                    f.TételMódosításaToolStripMenuItem.PerformClick()
+                End Sub)
+        Dim tm = p.Ablak(Of frm_M_UjBizonylatRogzitese_TetelAdatlap)()
+        p.Varj(Function() p.UI(Function() Not tm.tmr_Load.Enabled))
+        Assert.Equal("9132", p.UI(Function() tm.cmb_FokonyviSzam.Text))
+        p.UI(Sub() tm.nud_Mennyiseg.Value = 5)
+        p.Indit(Sub() tm.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() tm.IsDisposed OrElse Not tm.Visible))
+        p.Varj(Function() CDec(Sor().Rows(0)("Mennyiség")) = 5D)
+        Assert.Equal("9132", CStr(Sor().Rows(0)("Főkönyvi szám")))
+        p.Indit(Sub() f.Close())
+        p.Valasz("Eldobja a megkezdett bizonylatot?", DialogResult.Yes)
+        p.Varj(Function() p.UI(Function() f.IsDisposed OrElse Not f.Visible))
         p.NincsHiba()
     End Sub
 
