@@ -53,15 +53,13 @@ Public Class frm_M_BizonylatMuveletek_SzamlaErvenytelenites
         ' Ellentétes előjelű tételek, az eredeti forrásraktárával.
         Dim nUj As Integer = pt.Bizonylatmasolasa(nPt_m_bizonylat_fej_id, nTombId, False, "", 0, -1)
         If nUj <= 0 Then GoTo vege
-        pt.SQL.Sql2ExecuteP("UPDATE pt_m_bizonylat_tetel SET [Tétel nettó érték KV]=-[Tétel nettó érték KV],[Tétel ÁFA érték KV]=-[Tétel ÁFA érték KV],[Tétel bruttó érték KV]=-[Tétel bruttó érték KV] WHERE [pt_m_bizonylat_fej_id]=?", {nUj})
 
         pt.SQL.BeginTransaction(pt.R(Me.Text))
         pt.BizonylatNettoAfaBruttoErteke(nUj, 0, 0, 0, True)
-        pt.SQL.Add2TransactionP("UPDATE pt_m_bizonylat_fej SET [Érvénytelenített számla pt_m_bizonylat_fej_id]=?," &
-                               "[Bizonylat nettó érték HUF]=-[Bizonylat nettó érték HUF],[Bizonylat bruttó érték HUF]=-[Bizonylat bruttó érték HUF]," &
-                               "[Bizonylat nettó érték KV]=-[Bizonylat nettó érték KV],[Bizonylat ÁFA érték KV]=-[Bizonylat ÁFA érték KV],[Bizonylat bruttó érték KV]=-[Bizonylat bruttó érték KV]," &
+        ' Az eredeti árfolyamaival (a másolat a mai árfolyamot kapná): KV és HUF értékei (érték × árfolyam) az eredetiéit ellentételezik.
+        pt.SQL.Add2TransactionP("UPDATE pt_m_bizonylat_fej SET [Érvénytelenített számla pt_m_bizonylat_fej_id]=?,[Árfolyam]=?,[Árfolyam HUF]=?," &
                                "[Teljesítés dátuma]=? WHERE [id]=?",
-                               {nPt_m_bizonylat_fej_id, CDate(IIf(dtp_ErvSzamlaTeljDatuma.Checked, dtp_ErvSzamlaTeljDatuma.Value, dtFej.Rows(0)("Teljesítés dátuma"))).Date, nUj})
+                               {nPt_m_bizonylat_fej_id, dtFej.Rows(0)("Árfolyam"), dtFej.Rows(0)("Árfolyam HUF"), CDate(IIf(dtp_ErvSzamlaTeljDatuma.Checked, dtp_ErvSzamlaTeljDatuma.Value, dtFej.Rows(0)("Teljesítés dátuma"))).Date, nUj})
         Dim cSorszam As String = pt.KovetkezoBizonylatSorszamKiirasa(nTombId, nUj, Now)
         pt.SQL.Add2TransactionP("UPDATE pt_m_bizonylat_fej SET [Érvénytelen]=TRUE,[Érvénytelenítés dátuma]=NOW(),[Érvénytelenítette pt_t_felhasznalo_id]=? WHERE [id]=?", {pt.dtPt_v_t_felhasznalo.Rows(0)("id"), nPt_m_bizonylat_fej_id})
         If chk_LegyenKifizetettAllapotu.Enabled And chk_LegyenKifizetettAllapotu.CheckState = CheckState.Checked Then

@@ -26,19 +26,37 @@ Public Class webTests
     End Sub
 
 #Region "Adatok és segédek"
-    ' Két ügyfél, egy tételcsoport (a csavar beszerzési ára 60), négy érvényes, egy érvénytelen és egy félbehagyott (tmp) számla.
-    ' Alfa: 2 számla, nettó 6000+500, bruttó 7620+635; Béta: 1 számla, nettó 10000, bruttó 12700.
+    ' Három ügyfél, egy tételcsoport (a csavar beszerzési ára 60, készlete 200). A számlák a Számlázás > Új számla készítése
+    ' szerkesztőjével készülnek: négy forintos (a negyediket a Bizonylat műveletek érvényteleníti), egy euróé
+    ' (100 EUR, a felhasználó adta 392,50-es árfolyamon), és egy félbehagyott (tmp), csak a szerkesztő írta mezőkkel.
+    ' Alfa: 2 számla, nettó 6000+500, bruttó 7620+635; Béta: 1 érvényes számla, nettó 10000, bruttó 12700;
+    ' Euró: nettó 39250, ÁFA 10597,5, bruttó 49847,5 (KV és HUF).
+    Private Shared ReadOnly Sorszam As New Dictionary(Of String, String)   ' a számla neve a tesztben (WT-1…) → a program adta sorszáma
     Private Sub Szamlak()
-        Dim nAlfa = Beszur("INSERT INTO pt_t_ugyfel ([Számlázási név],[Ügyfélkód]) VALUES ('Alfa Webteszt Kft','WT1') RETURNING [id]")
-        Dim nBeta = Beszur("INSERT INTO pt_t_ugyfel ([Számlázási név],[Ügyfélkód]) VALUES ('Béta Webteszt Bt','WT2') RETURNING [id]")
+        Dim cUgyfel = "INSERT INTO pt_t_ugyfel ([Számlázási név],[Ügyfélkód],[Adószám],[Adószám közösségi],[Számlázási település],[Számlázási irányítószám],[Számlázási ország],[Számlázási cím]) VALUES (?,?,'','','Budapest','1111','Magyarország','Fő utca 1.') RETURNING [id]"
+        Dim nAlfa = Beszur(cUgyfel, "Alfa Webteszt Kft", "WT1")
+        Dim nBeta = Beszur(cUgyfel, "Béta Webteszt Bt", "WT2")
+        Dim nEuro = Beszur(cUgyfel, "Euró Webteszt Kft", "WT4")
         Dim nCsop = Beszur("INSERT INTO pt_t_tetel_csoport ([Tétel csoport]) VALUES ('WT csavarok') RETURNING [id]")
-        Dim nCsavar = Beszur("INSERT INTO pt_t_tetel ([Megnevezés],[pt_t_tetel_csoport_id],[Beszerzési nettó egységár]) VALUES ('WT csavar',?,60) RETURNING [id]", nCsop)
-        Dim nMunka = Beszur("INSERT INTO pt_t_tetel ([Megnevezés],[Szolgáltatás (nem vezet készletet)]) VALUES ('WT munkadíj',TRUE) RETURNING [id]")
-        Szamla(nAlfa, "Alfa Webteszt Kft", "WT-1", New Date(2020, 3, 5), False, False, {nCsavar, 10, 1000}, {nMunka, 1, 5000})
-        Szamla(nAlfa, "Alfa Webteszt Kft", "WT-2", New Date(2020, 3, 10), False, False, {nCsavar, 5, 500})
-        Szamla(nBeta, "Béta Webteszt Bt", "WT-3", New Date(2020, 3, 12), False, False, {nMunka, 2, 10000})
-        Szamla(nBeta, "Béta Webteszt Bt", "WT-4", New Date(2020, 3, 15), True, False, {nCsavar, 100, 9000})
-        Szamla(nBeta, "Béta Webteszt Bt", "", New Date(2020, 3, 16), False, True, {nCsavar, 100, 9000})
+        Dim cTetel = "INSERT INTO pt_t_tetel ([Megnevezés],[pt_t_tetel_csoport_id],[Beszerzési nettó egységár],[Szolgáltatás (nem vezet készletet)],[Szolgáltatás],[pt_t_mennyisegiegyseg_id],[pt_t_afakulcs_id],[Pénznem]) " &
+                     "VALUES (?,?,?,?,?,(SELECT MIN([id]) FROM pt_t_mennyisegiegyseg),(SELECT [id] FROM pt_t_afakulcs WHERE [ÁFA kulcs]=27 ORDER BY [id] LIMIT 1),'HUF') RETURNING [id]"
+        Dim nCsavar = Beszur(cTetel, "WT csavar", nCsop, 60, False, False)
+        Dim nMunka = Beszur(cTetel, "WT munkadíj", 0, 0, True, True)
+        Dim nTanacs = Beszur(cTetel, "WT tanácsadás", 0, 0, True, True)
+        ' A csavar készlete a raktár(ak)ban; a napi EUR árfolyam (a szerkesztő ezt ajánlja; a bank szerverét a teszt nem éri el).
+        p.Sql("INSERT INTO pt_raktar_keszlet ([Mennyiség],[pt_t_raktarak_id],[pt_t_tetel_id]) SELECT 200,[id],? FROM pt_t_raktarak", nCsavar)
+        p.Sql("INSERT INTO pt_arfolyam ([Dátum],[Pénznem],[Bázis pénznem],[Árfolyam]) SELECT CURRENT_DATE,'EUR','HUF',400 WHERE NOT EXISTS (SELECT 1 FROM pt_arfolyam WHERE [Dátum]=CURRENT_DATE AND [Pénznem]='EUR')")
+        Szamla("WT-1", "HUF számlák", nAlfa, New Date(2020, 3, 5), 1, {nCsavar, 10, 100}, {nMunka, 1, 5000})
+        Szamla("WT-2", "HUF számlák", nAlfa, New Date(2020, 3, 10), 1, {nCsavar, 5, 100})
+        Szamla("WT-3", "HUF számlák", nBeta, New Date(2020, 3, 12), 1, {nMunka, 2, 5000})
+        Szamla("WT-4", "HUF számlák", nBeta, New Date(2020, 3, 15), 1, {nCsavar, 100, 90})
+        Szamla("WT-E1", "EUR számlák", nEuro, New Date(2020, 3, 18), 392.5D, {nTanacs, 1, 100})
+        Ervenytelenites("WT-4", dTol, dIg)
+        ' Félbehagyott (tmp) számla, ahogy rögzítés előtt áll: csak a szerkesztő írta mezőkkel.
+        Dim nFej = Beszur("INSERT INTO pt_m_bizonylat_fej ([tmp],[pt_x_bizonylattipus_id],[Kelt],[Teljesítés dátuma],[Fizetési határidő],[pt_t_ugyfel_id],[Ügyfél neve],[Pénznem],[Pénznem KV],[Árfolyam],[Árfolyam HUF]," &
+                          "[Bizonylat nettó érték],[Bizonylat ÁFA érték],[Bizonylat bruttó érték],[Fizetési mód]) VALUES (TRUE,3,'2020-03-16','2020-03-16','2020-03-24',?,'Béta Webteszt Bt','HUF','HUF',1,1,9000,2430,11430,'Utalás') RETURNING [id]", nBeta)
+        p.Sql("INSERT INTO pt_m_bizonylat_tetel ([pt_m_bizonylat_fej_id],[pt_t_tetel_id],[Tétel megnevezés],[Mértékegység],[Mennyiség],[Tétel nettó egységár],[Tétel nettó érték],[Tétel ÁFA érték],[Tétel bruttó érték],[ÁFA kulcs],[ÁFA neve]) " &
+              "VALUES (?,?,'WT csavar','db',100,90,9000,2430,11430,27,'27%')", nFej, nCsavar)
         ' Bejövő számla: nettó 2000, bruttó 2540, levonható ÁFA 540.
         Dim nBe = Beszur("INSERT INTO pt_bejovoszamla_fej ([Bizonylat sorszám],[Kelt],[Teljesítés dátuma],[Fizetési határidő],[Ügyfél neve],[Pénznem],[Pénznem KV],[Árfolyam],[Bizonylat nettó érték],[Bizonylat ÁFA érték],[Bizonylat bruttó érték],[Bizonylat levonható ÁFA],[Törölt]) " &
                          "VALUES ('WT-B1','2020-03-20','2020-03-20','2020-03-28','Gamma Webteszt Zrt','HUF','HUF',1,2000,540,2540,540,FALSE) RETURNING [id]")
@@ -49,20 +67,63 @@ Public Class webTests
         Return CInt(p.SqlErtek(cSql, a))
     End Function
 
-    ' Számla fej és tételei (27%-os ÁFA, forintban): {tétel id, mennyiség, nettó érték} sorok.
-    Private Sub Szamla(nUgyfel As Integer, cUgyfel As String, cSorszam As String, dKelt As Date, lErvenytelen As Boolean, lTmp As Boolean, ParamArray aTetelek()() As Object)
-        Dim nNetto = aTetelek.Sum(Function(x) CDec(x(2)))
-        Dim nFej = Beszur("INSERT INTO pt_m_bizonylat_fej ([tmp],[pt_x_bizonylattipus_id],[Kelt],[Teljesítés dátuma],[Fizetési határidő],[pt_t_ugyfel_id],[Ügyfél neve],[Pénznem],[Pénznem KV],[Bizonylat sorszám],[Érvénytelen]," &
-                          "[Bizonylat nettó érték],[Bizonylat ÁFA érték],[Bizonylat bruttó érték],[Bizonylat nettó érték HUF],[Bizonylat bruttó érték HUF],[Bizonylat nettó érték KV],[Bizonylat ÁFA érték KV],[Bizonylat bruttó érték KV],[Fizetési mód]) " &
-                          "VALUES (?,3,?,?,?,?,?,'HUF','HUF',?,?,?,?,?,?,?,?,?,?,'Átutalás') RETURNING [id]",
-                          lTmp, dKelt, dKelt, dKelt.AddDays(8), nUgyfel, cUgyfel, cSorszam, lErvenytelen, nNetto, nNetto * 0.27D, nNetto * 1.27D, nNetto, nNetto * 1.27D, nNetto, nNetto * 0.27D, nNetto * 1.27D)
+    ' Számla a Számlázás > Új számla készítése szerkesztőjével: tömb, ügyfél, Utalás; tételenként a tétel adatlapon
+    ' {tétel id, mennyiség, nettó egységár}; devizás tömbben a felhasználó megadja az árfolyamot; Rögzítés és nyomtatás.
+    ' A kelt a rögzítés napja: dKelt megadásakor a teszt csak a dátumait teszi át (a márciusi időszak elkülönül a többi
+    ' teszt mai számláitól). A sorszám a Sorszam(cNev)-be kerül.
+    Private Sub Szamla(cNev As String, cTomb As String, nUgyfel As Integer, dKelt As Date, nArfolyam As Decimal, ParamArray aTetelek()() As Object)
+        p.Menu("ÚjSzámlaKészítéseToolStripMenuItem")
+        Dim t = p.Ablak(Of frm_M_UjBizonylatElottiTombvalaszto)()
+        p.Varj(Function() p.UI(Function() t.lst_Tombok.FindStringExact(cTomb) >= 0))
+        p.UI(Sub() t.lst_Tombok.SelectedIndex = t.lst_Tombok.FindStringExact(cTomb))
+        p.Indit(Sub() t.cmd_UjBizonylat.PerformClick())
+        Dim f = p.Ablak(Of frm_M_UjBizonylatRogzitese)()
         For Each sor In aTetelek
-            Dim n = CDec(sor(2))
-            p.Sql("INSERT INTO pt_m_bizonylat_tetel ([pt_m_bizonylat_fej_id],[pt_t_tetel_id],[Tétel megnevezés],[Mértékegység],[Mennyiség],[Tétel nettó egységár],[Tétel nettó érték],[Tétel ÁFA érték],[Tétel bruttó érték]," &
-                  "[Tétel nettó érték HUF],[Tétel bruttó érték HUF],[Tétel nettó érték KV],[Tétel ÁFA érték KV],[Tétel bruttó érték KV],[ÁFA kulcs],[ÁFA neve],[Utolsó beszerzési nettó ár KV],[Átlagos beszerzési nettó ár KV]) " &
-                  "SELECT ?,[id],[Megnevezés],'db',?,?,?,?,?,?,?,?,?,?,27,'27%',[Beszerzési nettó egységár],[Beszerzési nettó egységár] FROM pt_t_tetel WHERE [id]=?",
-                  nFej, sor(1), n / CDec(sor(1)), n, n * 0.27D, n * 1.27D, n, n * 1.27D, n, n * 0.27D, n * 1.27D, sor(0))
+            Dim ta = p.TetelAdatlap(f, nUgyfel)
+            p.UI(Sub()
+                     ta.Usrcmb_Tetel.SelectedValue = sor(0)
+                     ta.nud_Mennyiseg.Value = CDec(sor(1))
+                     ta.nud_EarNetto.Value = CDec(sor(2))
+                 End Sub)
+            p.Indit(Sub() ta.cmd_Rendben.PerformClick())
+            p.Varj(Function() p.UI(Function() ta.IsDisposed OrElse Not ta.Visible))
         Next
+        p.Varj(Function() p.UI(Function() f.ugrd_Tetelek.DataGridView1.Rows.Count = aTetelek.Length))
+        If nArfolyam <> 1 Then p.UI(Sub() f.Usr_ArfolyamBeviteliMezo_HUF.nud_Arfolyam.Value = nArfolyam)
+        Dim nFej As Integer = p.UI(Function() f.nPt_m_bizonylat_fej_id)
+        p.Indit(Sub() f.cmd_BizonylatNyomtatása.PerformClick())
+        Dim rn = p.Ablak(Of frm_M_UjBizonylatRogzitese_RogzitEsNyomtat)()
+        p.Indit(Sub() rn.cmd_Rendben.PerformClick())
+        Dim k = p.Ablak(Of frm_M_UjBizonylatRogzitese_RogzitEsNyomtat_Kesz)(120)
+        p.Indit(Sub() k.cmd_Bezar.PerformClick())
+        p.Varj(Function() p.UI(Function() Not Application.OpenForms.OfType(Of frm_M_UjBizonylatRogzitese)().Any(Function(x) x.Visible)))
+        If dKelt <> Nothing Then p.Sql("UPDATE pt_m_bizonylat_fej SET [Kelt]=?,[Teljesítés dátuma]=?,[Fizetési határidő]=? WHERE [id]=?", dKelt, dKelt, dKelt.AddDays(8), nFej)
+        Sorszam(cNev) = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
+    End Sub
+
+    ' Érvénytelenítés a Számlák megtekintése ablakban (az időszak a számla keltjére szűrve), nyomtatás nélkül: az
+    ' érvénytelenítő számla kelte a mai nap, teljesítése és árfolyama az eredetié.
+    Private Sub Ervenytelenites(cNev As String, dT As Date, dI As Date)
+        p.Menu("SzámlákMegtekintéseToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
+        p.UI(Sub() f.cmb_Penznem.SelectedIndex = 0)   ' minden pénznem (az alapértelmezett a forint)
+        Idoszak(f.Usr_DatumTolIg1, dT, dI)
+        p.Varj(Function() Sorok(f.UsrGrd_Bizonylatok, "Bizonylat sorszám").Contains(Sorszam(cNev)))
+        p.UI(Sub()
+                 Dim g = f.UsrGrd_Bizonylatok.DataGridView1
+                 Dim r = g.Rows.Cast(Of DataGridViewRow)().First(Function(x) Ertek(x.Cells("Bizonylat sorszám").Value) = Sorszam(cNev))
+                 g.ClearSelection()
+                 g.CurrentCell = r.Cells("Bizonylat sorszám")
+                 r.Selected = True
+             End Sub)
+        p.Indit(Sub() f.cmd_Ervenytelenit.PerformClick())
+        p.Valasz("SZÁMLA érvénytelenítésére készül", DialogResult.Yes)
+        Dim e = p.Ablak(Of frm_M_BizonylatMuveletek_SzamlaErvenytelenites)()
+        p.UI(Sub() e.chk_NeNyomtasson.Checked = True)
+        p.Indit(Sub() e.cmd_Rendben.PerformClick())
+        p.Valasz("A bizonylat érvénytelenítése megtörtént!", DialogResult.OK)
+        p.UI(Sub() f.Close())
+        Sorszam(cNev & " érvénytelenítő") = CStr(p.SqlErtek("SELECT e.[Bizonylat sorszám] FROM pt_m_bizonylat_fej e JOIN pt_m_bizonylat_fej f ON f.[id]=e.[Érvénytelenített számla pt_m_bizonylat_fej_id] WHERE f.[Bizonylat sorszám]=?", Sorszam(cNev)))
     End Sub
 
     ' A menüpont megnyitja a lekérdező ablakot; megvárja, hogy a betöltése (tmr_Load) lefusson.
@@ -114,11 +175,26 @@ Public Class webTests
     Public Sub J_REP_09_Vevo_forgalom_bizonylatok_alapjan()
         Dim f = Lekerdezes(Of frm_l_VevoForgalomBizonylatokAlapjan)("VevőForgalomBizonylatokAlapjánToolStripMenuItem1")
         Idoszak(f.Usr_DatumTolIg1)
-        Assert.Equal({"Alfa Webteszt Kft|6500|8255", "Béta Webteszt Bt|10000|12700"},
-                     VarSorok(f.Usr_datagridview1, {"Alfa Webteszt Kft|6500|8255", "Béta Webteszt Bt|10000|12700"}, "Ügyfél neve", "Nettó érték KV", "Bruttó érték KV").OrderBy(Function(x) x))
+        ' Az euró számla forintban (KV), a rögzített 392,50-es árfolyamán.
+        Dim aVart = {"Alfa Webteszt Kft|6500|8255", "Béta Webteszt Bt|10000|12700", "Euró Webteszt Kft|39250|49847.5"}
+        Assert.Equal(aVart, VarSorok(f.Usr_datagridview1, aVart, "Ügyfél neve", "Nettó érték KV", "Bruttó érték KV").OrderBy(Function(x) x))
         ' Ügyfélre szűrve csak az övé marad.
         p.UI(Sub() f.Usr_ComboKeresovel1.SelectedValue = CInt(p.SqlErtek("SELECT [id] FROM pt_t_ugyfel WHERE [Ügyfélkód]='WT2'")))
         Assert.Equal({"Béta Webteszt Bt|10000|12700"}, VarSorok(f.Usr_datagridview1, {"Béta Webteszt Bt|10000|12700"}, "Ügyfél neve", "Nettó érték KV", "Bruttó érték KV"))
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    ' Korábbi változat adatbázisa: a számlafej nézete még a tábla tárolt (ki nem töltött) KV oszlopait mutatja; a
+    ' bejelentkezés újraépíti a nézeteket, és a Vevő forgalom az euró számlát is forintban adja.
+    <Fact>
+    Public Sub J_REP_09_Vevo_forgalom_korabbi_valtozat_adatbazisan()
+        p.Sql("DROP VIEW pt_v_m_bizonylat_fej; CREATE VIEW pt_v_m_bizonylat_fej AS SELECT * FROM pt_m_bizonylat_fej")
+        p.Ujrainditas()
+        Dim f = Lekerdezes(Of frm_l_VevoForgalomBizonylatokAlapjan)("VevőForgalomBizonylatokAlapjánToolStripMenuItem1")
+        Idoszak(f.Usr_DatumTolIg1)
+        Dim aVart = {"Euró Webteszt Kft|39250|49847.5"}
+        Assert.Equal(aVart, VarSorok(f.Usr_datagridview1, aVart, "Ügyfél neve", "Nettó érték KV", "Bruttó érték KV"))
         p.UI(Sub() f.Close())
         p.NincsHiba()
     End Sub
@@ -138,14 +214,30 @@ Public Class webTests
     Public Sub J_REP_06_AFA_kimutatas()
         Dim f = Lekerdezes(Of frm_L_AfaKimutatas)("ÁFAKimutatásToolStripMenuItem")
         Idoszak(f.Usr_DatumTolIg1)
-        Dim aVart = {"Bejövő|WT-B1|2000|-540", "Kimenő|WT-1|6000|1620", "Kimenő|WT-2|500|135", "Kimenő|WT-3|10000|2700", "Kimenő|WT-4|9000|2430"}
+        ' Kelt szerint: az érvénytelenített WT-4 is (érvénytelenítője a mai napon kelt); az euró számla forintban.
+        Dim aVart = {"Bejövő|WT-B1|2000|-540", "Kimenő|" & Sorszam("WT-1") & "|6000|1620", "Kimenő|" & Sorszam("WT-2") & "|500|135", "Kimenő|" & Sorszam("WT-3") & "|10000|2700",
+                     "Kimenő|" & Sorszam("WT-4") & "|9000|2430", "Kimenő|" & Sorszam("WT-E1") & "|39250|10597.5"}
         Dim aSorok = p.UI(Function() f.Usr_datagridview1.DataGridView1.Rows.Cast(Of DataGridViewRow)().Select(Function(r) String.Join("|", {"Számla iránya", "Bizonylat sorszám", "Bizonylat nettó érték KV", "ÁFA kötelezettség KV"}.Select(Function(c) Ertek(r.Cells(c).Value)))).ToList())
-        Assert.Equal(aVart, aSorok.OrderBy(Function(x) x))
-        Assert.Equal(p.UI(Function() pt.PenzKiir(6345, False)), p.UI(Function() f.txt_AfaKotelezettsegHUF.Text))
+        Assert.Equal(aVart.OrderBy(Function(x) x), aSorok.OrderBy(Function(x) x))
+        Assert.Equal(p.UI(Function() pt.PenzKiir(16942.5, False)), p.UI(Function() f.txt_AfaKotelezettsegHUF.Text))
         ' A nyomtatott kimutatás fejlécében a szűrés két határa.
         p.Indit(Sub() f.cmd_Nyomtat.PerformClick())
         Dim cPdf = NyomtatasPdfbe("WT-B1")
         Assert.Matches("Kelt dátumtól:\s+Dátumig:[\s\S]*2020\.03\.01\s+2020\.03\.31", cPdf)
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    ' Devizás számla érvénytelenítése a mai napon (a napi árfolyam 400, a számláé 392,50): az érvénytelenítő
+    ' számla az eredeti árfolyamán ellentételezi az eredetit az ÁFA kimutatásban.
+    <Fact>
+    Public Sub J_REP_06_AFA_kimutatas_ervenytelenitett_devizas_szamla()
+        Szamla("WT-E2", "EUR számlák", CInt(p.SqlErtek("SELECT [id] FROM pt_t_ugyfel WHERE [Ügyfélkód]='WT4'")), Nothing, 392.5D, {CInt(p.SqlErtek("SELECT [id] FROM pt_t_tetel WHERE [Megnevezés]='WT tanácsadás'")), 2, 50})
+        Ervenytelenites("WT-E2", Today, Today)
+        Dim f = Lekerdezes(Of frm_L_AfaKimutatas)("ÁFAKimutatásToolStripMenuItem")
+        Idoszak(f.Usr_DatumTolIg1, Today, Today)
+        Dim aVart = {Sorszam("WT-E2") & "|39250|10597.5", Sorszam("WT-E2 érvénytelenítő") & "|-39250|-10597.5"}
+        Assert.Equal(aVart.OrderBy(Function(x) x), VarSorok(f.Usr_datagridview1, aVart, "Bizonylat sorszám", "Bizonylat nettó érték KV", "ÁFA kötelezettség KV").OrderBy(Function(x) x))
         p.UI(Sub() f.Close())
         p.NincsHiba()
     End Sub
@@ -160,8 +252,8 @@ Public Class webTests
                  f.cmd_Frissites.PerformClick()
              End Sub)
         Dim dt = p.UI(Function() CType(f.grd_Tablazat.DataSource, DataTable))
-        Assert.Equal({"Béta Webteszt Bt|12700", "Alfa Webteszt Kft|8255"}, dt.Rows.Cast(Of DataRow).Select(Function(r) Ertek(r(0)) & "|" & Ertek(r(1))))
-        Assert.Equal(2, p.UI(Function() CInt(CObj(f.Usr_GrafikonMegjelenito1).GetType().GetProperty("Chart1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(f.Usr_GrafikonMegjelenito1).Series(0).Points.Count)))
+        Assert.Equal({"Euró Webteszt Kft|49847.5", "Béta Webteszt Bt|12700", "Alfa Webteszt Kft|8255"}, dt.Rows.Cast(Of DataRow).Select(Function(r) Ertek(r(0)) & "|" & Ertek(r(1))))
+        Assert.Equal(3, p.UI(Function() CInt(CObj(f.Usr_GrafikonMegjelenito1).GetType().GetProperty("Chart1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(f.Usr_GrafikonMegjelenito1).Series(0).Points.Count)))
         p.UI(Sub() f.Close())
         p.NincsHiba()
     End Sub
@@ -184,18 +276,18 @@ Public Class webTests
 
     <Fact>
     Public Sub J_REP_02_Tetel_rangsor_grafikonok()
-        Assert.Equal({"WT munkadíj|19050", "WT csavar|1905"}, Grafikon("LegnagyobbÉrtékbenFogyóTételekToolStripMenuItem"))
+        Assert.Equal({"WT tanácsadás|49847.5", "WT munkadíj|19050", "WT csavar|1905"}, Grafikon("LegnagyobbÉrtékbenFogyóTételekToolStripMenuItem"))
         ' A leggyakrabban vásárolt tételek a tételsorokat számolják (az érvénytelen számláét is).
-        Assert.Equal({"WT csavar|3", "WT munkadíj|2"}, Grafikon("LegtöbbAlkalommalVásároltTételekToolStripMenuItem"))
-        Assert.Equal({"Alfa Webteszt Kft|2", "Béta Webteszt Bt|1"}, Grafikon("LeggyakrabbanVásárlóÜgyfelekToolStripMenuItem"))
+        Assert.Equal({"WT csavar|3", "WT munkadíj|2", "WT tanácsadás|1"}, Grafikon("LegtöbbAlkalommalVásároltTételekToolStripMenuItem"))
+        Assert.Equal({"Alfa Webteszt Kft|2", "Béta Webteszt Bt|1", "Euró Webteszt Kft|1"}, Grafikon("LeggyakrabbanVásárlóÜgyfelekToolStripMenuItem"))
         p.NincsHiba()
     End Sub
 
     <Fact>
     Public Sub J_REP_03_Penzforgalmi_grafikonok()
-        Assert.Equal({"03.05|6000", "03.10|500", "03.12|10000", "03.15|9000"}, Grafikon("BevételekToolStripMenuItem"))
+        Assert.Equal({"03.05|6000", "03.10|500", "03.12|10000", "03.15|9000", "03.18|39250"}, Grafikon("BevételekToolStripMenuItem"))
         Assert.Equal({"03.20|2540"}, Grafikon("KiadásokToolStripMenuItem"))
-        Assert.Equal({"03.05|6000|0|6000", "03.10|500|0|500", "03.12|10000|0|10000", "03.20|0|2000|-2000"}, Grafikon("BevételÉsKiadásEgyüttToolStripMenuItem", 3))
+        Assert.Equal({"03.05|6000|0|6000", "03.10|500|0|500", "03.12|10000|0|10000", "03.18|39250|0|39250", "03.20|0|2000|-2000"}, Grafikon("BevételÉsKiadásEgyüttToolStripMenuItem", 3))
         p.NincsHiba()
     End Sub
 
@@ -213,7 +305,7 @@ Public Class webTests
         Dim f = p.Ablak(Of frm_x_datagridview)()
         p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
         Idoszak(f.Usr_DatumTolIg1)
-        Dim aVart = {"|15000|2", "WT csavarok|1500|2"}
+        Dim aVart = {"|54250|3", "WT csavarok|1500|2"}
         Assert.Equal(aVart, VarSorok(f.Usr_datagridview1, aVart, "Tétel csoport", "Nettó érték HUF", "Számlák száma").OrderBy(Function(x) x))
         p.UI(Sub() f.Close())
         p.NincsHiba()
@@ -237,7 +329,7 @@ Public Class webTests
         p.UI(Sub() f.cmb_Penznem.SelectedIndex = f.cmb_Penznem.FindStringExact("HUF"))
         p.Indit(Sub() f.EgyenlegközlőEgyÜgfyélreToolStripMenuItem.PerformClick())
         Dim cPdf = NyomtatasPdfbe("Alfa Webteszt Kft")
-        Assert.Matches("WT-1[\s\S]*WT-2[\s\S]*Záró egyenleg: 8 255", cPdf)
+        Assert.Matches(Text.RegularExpressions.Regex.Escape(Sorszam("WT-1")) & "[\s\S]*" & Text.RegularExpressions.Regex.Escape(Sorszam("WT-2")) & "[\s\S]*Záró egyenleg: 8 255", cPdf)
         p.UI(Sub() f.Close())
         p.NincsHiba()
     End Sub
@@ -271,7 +363,7 @@ Public Class webTests
              End Sub)
         Dim aVart = {"Alfa Webteszt Kft|16|8255", "Béta Webteszt Bt|102|24130"}
         Assert.Equal(aVart, VarSorok(f.Usr_datagridview1, aVart, "Ügyfél neve", "Mennyiség", "Tétel bruttó érték KV").OrderBy(Function(x) x))
-        Assert.Equal(p.UI(Function() pt.PenzKiir(32385, True)), p.UI(Function() f.txt_Brutto.Text))
+        Assert.Equal(p.UI(Function() pt.PenzKiir(82232.5, True)), p.UI(Function() f.txt_Brutto.Text))
         p.UI(Sub() f.Close())
         p.NincsHiba()
     End Sub
@@ -412,7 +504,7 @@ Public Class webTests
         Dim g = p.Ablak(Of frm_x_GriddelValaszt)()
         p.Varj(Function() p.UI(Function() Not g.tmr_Load.Enabled))
         p.UI(Sub()
-                 Dim r = g.Usr_datagridview1.DataGridView1.Rows.Cast(Of DataGridViewRow)().First(Function(x) CStr(x.Cells("Bizonylat sorszám").Value) = "WT-3")
+                 Dim r = g.Usr_datagridview1.DataGridView1.Rows.Cast(Of DataGridViewRow)().First(Function(x) CStr(x.Cells("Bizonylat sorszám").Value) = Sorszam("WT-3"))
                  g.Usr_datagridview1.DataGridView1.CurrentCell = r.Cells("Bizonylat sorszám")
              End Sub)
         p.Indit(Sub() g.cmd_Rendben.PerformClick())
@@ -424,12 +516,12 @@ Public Class webTests
 
     <Fact>
     Public Sub J_COUR_02_Futarszolgalat_feladasi_naplo()
-        p.Sql("INSERT INTO pt_futar_naplo ([Futárszolgáltató],[pt_m_bizonylat_fej_id],[Előkészítette pt_t_felhasznalo_id]) SELECT 'MyGLS',[id],1 FROM pt_m_bizonylat_fej WHERE [Bizonylat sorszám]='WT-1'")
+        p.Sql("INSERT INTO pt_futar_naplo ([Futárszolgáltató],[pt_m_bizonylat_fej_id],[Előkészítette pt_t_felhasznalo_id]) SELECT 'MyGLS',[id],1 FROM pt_m_bizonylat_fej WHERE [Bizonylat sorszám]=?", Sorszam("WT-1"))
         p.Menu("FutárszolgáladFeladásiNaplóToolStripMenuItem")
         Dim f = p.Ablak(Of frm_x_datagridview)()
         p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
         Idoszak(f.Usr_DatumTolIg1)
-        Dim aVart = {"WT-1|Alfa Webteszt Kft|MyGLS"}
+        Dim aVart = {Sorszam("WT-1") & "|Alfa Webteszt Kft|MyGLS"}
         Assert.Equal(aVart, VarSorok(f.Usr_datagridview1, aVart, "Bizonylat sorszám", "Ügyfél neve", "Futárszolgáltató"))
         p.UI(Sub() f.Close())
         p.NincsHiba()
@@ -470,15 +562,16 @@ Public Class webTests
         Dim f = Lekerdezes(Of frm_l_ELAB)("EladottÁrukBeszerzésiÉrtékeToolStripMenuItem")
         Idoszak(f.Usr_DatumTolIg1)
         p.UI(Sub() f.TabControl1.SelectedTab = f.tp_TetelreOsszevont)
+        ' Raktári bevételezés nélkül nincs utolsó beszerzési ár: az átlagos a tételé (a csavaré 60).
         Dim aVart = {"WT csavar|115|10500|3600", "WT munkadíj|3|15000|15000"}
-        Assert.Equal(aVart, VarSorok(f.usrgrd_TetelreOsszevon, aVart, "Tétel megnevezés", "Mennyiség", "Tétel nettó érték KV", "Árrés utolsó beszerzéshez nettó érték KV").OrderBy(Function(x) x))
+        Assert.Equal(aVart, VarSorok(f.usrgrd_TetelreOsszevon, aVart, "Tétel megnevezés", "Mennyiség", "Tétel nettó érték KV", "Árrés beszerzési átlaghoz nettó KV").OrderBy(Function(x) x))
         ' Ügyfélre szűrve (a tételes listában): csak az Alfa két számlájának három sora.
         p.UI(Sub()
                  f.TabControl1.SelectedTab = f.tp_TetelesLista
                  f.UsrCmb_Ugyfel.SelectedValue = CInt(p.SqlErtek("SELECT [id] FROM pt_t_ugyfel WHERE [Ügyfélkód]='WT1'"))
              End Sub)
         p.Varj(Function() Sorok(f.Usr_datagridview1, "Ügyfél neve").Count = 3 AndAlso Sorok(f.Usr_datagridview1, "Ügyfél neve").All(Function(x) x = "Alfa Webteszt Kft"))
-        Assert.Equal({"WT-1|WT csavar|400", "WT-1|WT munkadíj|5000", "WT-2|WT csavar|200"}, Sorok(f.Usr_datagridview1, "Bizonylat sorszám", "Tétel megnevezés", "Árrés utolsó beszerzéshez nettó érték KV").OrderBy(Function(x) x))
+        Assert.Equal({Sorszam("WT-1") & "|WT csavar|400", Sorszam("WT-1") & "|WT munkadíj|5000", Sorszam("WT-2") & "|WT csavar|200"}.OrderBy(Function(x) x), Sorok(f.Usr_datagridview1, "Bizonylat sorszám", "Tétel megnevezés", "Árrés beszerzési átlaghoz nettó KV").OrderBy(Function(x) x))
         p.UI(Sub() f.Close())
         p.NincsHiba()
     End Sub
@@ -635,9 +728,13 @@ Public Class webTests
         p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
         Idoszak(f.Usr_DatumTolIg1)
         ' Az érvénytelenített és a félbehagyott számla nem számít.
-        Dim aVart = {"Alfa Webteszt Kft|2|8255", "Béta Webteszt Bt|1|12700"}
+        Dim aVart = {"Alfa Webteszt Kft|2|8255", "Béta Webteszt Bt|1|12700", "Euró Webteszt Kft|1|49847.5"}
         Assert.Equal(aVart, VarSorok(f.Usr_datagridview1, aVart, "Ügyfél neve", "Számlák száma", "Bruttó érték HUF").OrderBy(Function(x) x))
         Assert.Contains("Alfa Webteszt Kft|Alfa Anna|+36 1 234 5678", Sorok(f.Usr_datagridview1, "Ügyfél neve", "Kapcsolattartó neve", "Telefon"))
+        ' Ma csak a WT-4 érvénytelenítő számlája kelt: az sem számít (nem vonja le a Béta forgalmából az érvénytelenítettet).
+        Idoszak(f.Usr_DatumTolIg1, Today, Today)
+        p.Varj(Function() Not Sorok(f.Usr_datagridview1, "Ügyfél neve").Contains("Alfa Webteszt Kft"))
+        Assert.DoesNotContain("Béta Webteszt Bt", Sorok(f.Usr_datagridview1, "Ügyfél neve"))
         Idoszak(f.Usr_DatumTolIg1, New Date(2019, 3, 1), New Date(2019, 3, 31))
         p.Varj(Function() Sorok(f.Usr_datagridview1, "Ügyfél neve").Count = 0)
         p.UI(Sub() f.Close())
@@ -798,7 +895,7 @@ Public Class webTests
         Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
         p.UI(Sub() f.chk_ErvenytelenitetteketIsMutassa.Checked = False)
         Idoszak(f.Usr_DatumTolIg1)
-        p.Varj(Function() Sorok(f.UsrGrd_Bizonylatok, "Bizonylat sorszám").Contains("WT-3"))
+        p.Varj(Function() Sorok(f.UsrGrd_Bizonylatok, "Bizonylat sorszám").Contains(Sorszam("WT-3")))
         p.Indit(Sub() f.ÁFAÖsszesítőListaToolStripMenuItem.PerformClick())
         ' Az érvénytelenített számla nem számít: nettó 6000+500+10000, ÁFA 27%.
         Dim c = NyomtatasPdfbe("2020.03.01-2020.03.31")
@@ -894,7 +991,7 @@ Public Class webTests
             p.Menu("AdatfeladásFutárszolgálatFeléToolStripMenuItem")
             Dim g = p.Ablak(Of frm_x_GriddelValaszt)()
             p.Varj(Function() p.UI(Function() Not g.tmr_Load.Enabled))
-            p.UI(Sub() g.Usr_datagridview1.DataGridView1.CurrentCell = g.Usr_datagridview1.DataGridView1.Rows.Cast(Of DataGridViewRow)().First(Function(x) CStr(x.Cells("Bizonylat sorszám").Value) = "WT-3").Cells("Bizonylat sorszám"))
+            p.UI(Sub() g.Usr_datagridview1.DataGridView1.CurrentCell = g.Usr_datagridview1.DataGridView1.Rows.Cast(Of DataGridViewRow)().First(Function(x) CStr(x.Cells("Bizonylat sorszám").Value) = Sorszam("WT-3")).Cells("Bizonylat sorszám"))
             p.Indit(Sub() g.cmd_Rendben.PerformClick())
             Dim f = p.Ablak(Of frm_futar_csomag_adatlap)()
             Dim Hiba = Function(c As Control) p.UI(Function() f.ErrorProvider1.GetError(c))
@@ -931,7 +1028,7 @@ Public Class webTests
             Assert.Matches("""Weight"": 2\.5", cKeres)
             Assert.Contains("""TypeOfPrinter"": ""Thermo""", cKeres)
             Assert.DoesNotContain("Password", cKeres)
-            Assert.Equal(0L, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_futar_naplo n JOIN pt_m_bizonylat_fej b ON b.[id]=n.[pt_m_bizonylat_fej_id] WHERE b.[Bizonylat sorszám]='WT-3'")))
+            Assert.Equal(0L, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_futar_naplo n JOIN pt_m_bizonylat_fej b ON b.[id]=n.[pt_m_bizonylat_fej_id] WHERE b.[Bizonylat sorszám]=?", Sorszam("WT-3"))))
         Finally
             ' Hiba esetén a nyitva maradt adatlap bezárul, hogy a cégadat visszaállítható legyen.
             p.UI(Sub()
