@@ -19,8 +19,9 @@ Partial Public Class frm_Main
 
     Public Sub New()
         InitializeComponent()
-        ' Monón (Linux) nincs TEMP környezeti változó: a program Environ("TEMP") mappái a rendszer ideiglenes mappájába kerülnek.
+        ' Monón (Linux) nincs TEMP és TMP környezeti változó: a program Environ("TEMP") és Environ("TMP") mappái a rendszer ideiglenes mappájába kerülnek.
         If Environ("TEMP") = "" Then Environment.SetEnvironmentVariable("TEMP", IO.Path.GetTempPath().TrimEnd("/"c))
+        If Environ("TMP") = "" Then Environment.SetEnvironmentVariable("TMP", IO.Path.GetTempPath().TrimEnd("/"c))
     End Sub
 
     ''' <summary>

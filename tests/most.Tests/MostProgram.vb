@@ -52,6 +52,9 @@ Public Class MostProgram
         ' A program az emlékeztetőt a saját exe-je mellett keresi: itt ez a tesztfuttató, amelyet a
         ' bejelentkezés elindítana. A felhasználó beállítása: az emlékeztető ne induljon.
         SaveSetting("most", "Beállítások", "MostEmlekeztetoInditasa", "0")
+        ' A Ghostscript helyettesítője (gswin32c.exe) is a futtató exe mellé kell, ahogy a build a most.exe mellé teszi.
+        Dim cGs = Path.Combine(Application.StartupPath, "gswin32c.exe"), cGsForras = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "gswin32c.exe")
+        If Not File.Exists(cGs) OrElse Not File.ReadAllBytes(cGs).SequenceEqual(File.ReadAllBytes(cGsForras)) Then File.Copy(cGsForras, cGs, True)
         Bejelentkezes(Inditas())
         InditasBefejezese()
         Ujrainditas()
@@ -456,6 +459,22 @@ Public Class MostProgram
         Varj(Function() UI(Function() f.IsDisposed OrElse Not f.Visible))
     End Sub
 
+    ''' <summary>A mappaválasztó (FolderBrowserDialog; Mono: CommonDialog+DialogForm): a mappa kiválasztása és OK.</summary>
+    Public Sub MappaValasztas(cMappa As String)
+        Const bf = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
+        Dim f As Form = Nothing
+        Varj(Function()
+                 f = UI(Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().DeclaringType Is GetType(CommonDialog) AndAlso
+                                                                                               TypeOf x.GetType().GetField("owner", bf).GetValue(x) Is FolderBrowserDialog))
+                 Return f IsNot Nothing
+             End Function)
+        Thread.Sleep(200)
+        Dim d = CType(f.GetType().GetField("owner", bf).GetValue(f), FolderBrowserDialog)
+        UI(Sub() d.SelectedPath = cMappa)
+        Indit(Sub() CType(GetType(FolderBrowserDialog).GetField("okButton", bf).GetValue(d), Button).PerformClick())
+        Varj(Function() UI(Function() f.IsDisposed OrElse Not f.Visible))
+    End Sub
+
     ''' <summary>
     ''' Megvárja a színválasztó ablakot (ColorDialog; Mono: CommonDialog+DialogForm), kiválasztja a
     ''' színt és megnyomja az OK-t; szin = Nothing esetén a Mégse gombot.
@@ -581,9 +600,7 @@ Public Class MostProgram
         Do
             For Each cFajl In aKonyvtar.Where(Function(k) IO.Directory.Exists(k)).SelectMany(Function(k) IO.Directory.GetFiles(k, "*.pdf")).Where(Function(f) IO.File.GetLastWriteTime(f) >= dKezdes.AddSeconds(-1) AndAlso Not Latott.ContainsKey(f))
                 Threading.Thread.Sleep(500)   ' a cups-pdf még írhatja
-                Dim ps = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & cFajl & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-                Dim c = ps.StandardOutput.ReadToEnd()
-                ps.WaitForExit()
+                Dim c = PdfSzoveg(cFajl)
                 If c.Contains(cVart) Then Return c
                 Latott(cFajl) = c
             Next
@@ -591,6 +608,15 @@ Public Class MostProgram
         Loop Until Now > dVege
         Assert.True(False, "Nem készült nyomat (PDF) ezzel a szöveggel: " & cVart)
         Return Nothing
+    End Function
+
+    ''' <summary>Egy PDF fájl szövege (pdftotext).</summary>
+    Public Shared Function PdfSzoveg(cFajl As String) As String
+        Using ps = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & cFajl & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim c = ps.StandardOutput.ReadToEnd()
+            ps.WaitForExit()
+            Return c
+        End Using
     End Function
 
     ''' <summary>A program bezárása (Fájl > Kilépés, ha nem megy: a UI szál leállítása), a tesztadatbázis törlése.</summary>

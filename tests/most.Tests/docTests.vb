@@ -519,6 +519,110 @@ Public Class docTests
         p.NincsHiba()
     End Sub
 
+    ' Bizonylat műveletek > Aktuális bizonylat PDF-be: a kijelölt számla PDF fájlja (a nyomat PostScriptjéből,
+    ' Ghostscripttel) a választott mappába kerül; a szövegében a sorszám, a vevő és a bruttó végösszeg.
+    <Fact>
+    Public Sub J_DOC_15_Szamla_PDF_fajlba()
+        Dim nFej = UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", Ugyfel("Teszt PDF Kft."), Tetel("Teszt szolgáltatás", 1000D), 3)
+        Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
+        Dim cMappa = IO.Path.Combine(IO.Path.GetTempPath(), "doc_pdf_" & Now.Ticks)
+        IO.Directory.CreateDirectory(cMappa)
+        p.Menu("SzámlákMegtekintéseToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
+        RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszam)
+        p.Indit(Sub() f.AktuálisBizonylatPDFbeToolStripMenuItem.PerformClick())
+        p.MappaValasztas(cMappa)
+        p.Varj(Function() IO.Directory.GetFiles(cMappa).Length > 0 AndAlso Not p.UI(Function() Application.OpenForms.OfType(Of frm_X_Dolgozom)().Any(Function(x) x.Visible)), 120)
+        Dim c = MostProgram.PdfSzoveg(IO.Directory.GetFiles(cMappa).Single())
+        Assert.Contains(cSorszam, c)
+        Assert.Contains("Teszt PDF Kft.", c)
+        Assert.Contains("3 810.00", c)
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    ' E-mail küldés a helyi SMTP fogadón át (Fájl / Beállítások / Email).
+    Private Sub SmtpBeallitas(nPort As Integer)
+        p.Menu("BeállításokToolStripMenuItem")
+        Dim b = p.Ablak(Of frm_F_Beallitasok)()
+        p.UI(Sub()
+                 b.set_sql_txt_EmailSmtpSzerver.Text = "127.0.0.1"
+                 b.set_sql_nud_EmailSmtpPort.Value = nPort
+                 b.set_sql_chk_EmailSmtpSSLTLS.Checked = False
+                 b.set_sql_txt_EmailSmtpEmail.Text = "szamlazas@pelda.example"
+             End Sub)
+        p.Indit(Sub() b.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() b.IsDisposed OrElse Not b.Visible))
+    End Sub
+
+    ' A megérkezett levél egyetlen PDF mellékletének szövege.
+    Private Function PdfMelleklet(smtp As SmtpFogado) As String
+        p.Varj(Function() smtp.Uzenet <> "", 60)
+        Dim m = MimeKit.MimeMessage.Load(New IO.MemoryStream(Text.Encoding.UTF8.GetBytes(smtp.Uzenet)))
+        Dim a = m.Attachments.OfType(Of MimeKit.MimePart)().Single()
+        Assert.EndsWith(".pdf", a.FileName)
+        Dim cFajl = IO.Path.Combine(IO.Path.GetTempPath(), "melleklet_" & Now.Ticks & ".pdf")
+        Using s = IO.File.Create(cFajl)
+            a.Content.DecodeTo(s)
+        End Using
+        Return MostProgram.PdfSzoveg(cFajl)
+    End Function
+
+    ' Bizonylat műveletek > Bizonylat küldése emailben: a kijelölt számla a levél ablakában a vevő
+    ' címével és PDF mellékletével nyílik; küldés után a levél (helyi SMTP fogadó) a PDF-fel érkezik.
+    <Fact>
+    Public Sub J_DOC_12_Szamla_kuldese_emailben_PDF_melleklettel()
+        Using smtp As New SmtpFogado()
+            SmtpBeallitas(smtp.Port)
+            Dim nUgyfel = Ugyfel("Teszt Levélvevő Kft.")
+            p.SqlErtek("UPDATE pt_t_ugyfel SET [Email]='vevo@pelda.example' WHERE [id]=? RETURNING [id]", nUgyfel)
+            Dim nFej = UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", nUgyfel, Tetel("Teszt szolgáltatás", 1000D), 1)
+            Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
+            p.Menu("SzámlákMegtekintéseToolStripMenuItem")
+            Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
+            RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszam)
+            p.Indit(Sub() f.BizonylatKüléseEmailMellékletbenToolStripMenuItem.PerformClick())
+            Dim m = p.Ablak(Of frm_X_EmailKuldese)(120)
+            Assert.Equal("vevo@pelda.example", p.UI(Function() CStr(m.lst_EmailCimlista.Items(0))))
+            Assert.EndsWith(".pdf", p.UI(Function() CStr(m.lstbox_csatoltFileneve.Items(0))))
+            p.UI(Sub() m.UsrRichText_Szoveg.RichTextBox1.Text = "Csatolva küldjük a számlát.")
+            p.Indit(Sub() m.cmd_Rendben.PerformClick())
+            Dim c = PdfMelleklet(smtp)
+            Assert.Contains("RCPT TO:<vevo@pelda.example>", smtp.Parancsok)
+            Assert.Contains(cSorszam, c)
+            Assert.Contains("Teszt Levélvevő Kft.", c)
+            p.Varj(Function() p.UI(Function() m.IsDisposed OrElse Not m.Visible))
+            p.UI(Sub() f.Close())
+        End Using
+        p.NincsHiba()
+    End Sub
+
+    ' Bizonylat műveletek > Fizetési emlékeztető küldése: a kifizetetlen számla PDF-je (a program ideiglenes
+    ' mappájában) a levél melléklete; küldés után a levél (helyi SMTP fogadó) a PDF-fel érkezik.
+    <Fact>
+    Public Sub J_DOC_12_Fizetesi_emlekezteto_PDF_melleklettel()
+        Using smtp As New SmtpFogado()
+            SmtpBeallitas(smtp.Port)
+            Dim nUgyfel = Ugyfel("Teszt Emlékeztetett Kft.")
+            p.SqlErtek("UPDATE pt_t_ugyfel SET [Email]='kesik@pelda.example' WHERE [id]=? RETURNING [id]", nUgyfel)
+            Dim nFej = UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", nUgyfel, Tetel("Teszt szolgáltatás", 1000D), 1)
+            Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
+            p.Menu("SzámlákMegtekintéseToolStripMenuItem")
+            Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
+            RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszam)
+            p.Indit(Sub() f.FizetésiEmlékeztetőKüldéseToolStripMenuItem.PerformClick())
+            Dim m = p.Ablak(Of frm_X_EmailKuldese)(120)
+            Assert.StartsWith(IO.Path.GetTempPath(), p.UI(Function() CStr(m.lstbox_csatoltFileneve.Items(0))).Replace("\", "/"))
+            p.Indit(Sub() m.cmd_Rendben.PerformClick())
+            Dim c = PdfMelleklet(smtp)
+            Assert.Contains("RCPT TO:<kesik@pelda.example>", smtp.Parancsok)
+            Assert.Contains(cSorszam, c)
+            p.Varj(Function() p.UI(Function() m.IsDisposed OrElse Not m.Visible))
+            p.UI(Sub() f.Close())
+        End Using
+        p.NincsHiba()
+    End Sub
+
     ' Rögzítetlen bizonylat bezárása: Mégse → nyitva marad; Nem → megkezdettként megmarad és a
     ' tömbválasztóból folytatható; Igen → eldobja.
     <Fact>
@@ -719,8 +823,8 @@ Public Class docTests
     End Sub
 
     ' Bizonylat szöveges fájlban ([FILE_ELEJE] … [FILE_VEGE]): új vevő, Utalás, HUF, egy 27%-os tétel (2 × 1000).
-    Private Shared Function BizonylatFajl(cWebesAzonosito As String) As String
-        Return String.Join(vbCrLf, {"[FILE_ELEJE]", "[BIZONYLAT_TIPUSA]SZÁMLA", "[_VEVONEVE]Teszt Fájlvevő Kft.", "[_VEVOIRSZAM]1111", "[_VEVOTELEPULES]Budapest",
+    Private Shared Function BizonylatFajl(cWebesAzonosito As String, Optional cVevoEmail As String = "") As String
+        Return String.Join(vbCrLf, {"[FILE_ELEJE]", "[BIZONYLAT_TIPUSA]SZÁMLA", "[_VEVONEVE]Teszt Fájlvevő Kft." & If(cVevoEmail <> "", vbCrLf & "[VEVOEMAIL]" & cVevoEmail, ""), "[_VEVOIRSZAM]1111", "[_VEVOTELEPULES]Budapest",
             "[_VEVOCIM]Fő utca 2.", "[_FIZETESIMODNEVE]Utalás", "[_PENZNEM]HUF", "[_FIZETESIHATARIDO]" & Today.AddDays(8).ToString("yyyy-MM-dd"), "[WEBES_AZONOSITO]" & cWebesAzonosito,
             "[TERMEKEK_ELEJE]", "[TERMEK]", "[_MEGNEVEZES]Teszt fájltétel", "[_AFAKULCS]27%", "[_MERTEKEGYSEG]Darab", "[_MENNYISEG]2", "[_EGYSEGARNETTO]1000", "[TERMEKEK_VEGE]", "[FILE_VEGE]"})
     End Function
@@ -750,15 +854,17 @@ Public Class docTests
     End Sub
 
     ' Bizonylatok készítése fájlból > Email: a robot ablak megnyílik, első indításkor a beállításait
-    ' kéri; a postafiók (helyi POP3 SSL-lel) levelének bizonylat szövegéből számla készül.
+    ' kéri; a postafiók (helyi POP3 SSL-lel) levelének bizonylat szövegéből számla készül, amelyet a
+    ' robot PDF mellékletként elküld a vevő e-mail címére (helyi SMTP fogadó).
     <Fact>
     Public Sub J_DOC_20_Bizonylat_emailbol_a_robot_ablakkal()
         Dim m As New MimeKit.MimeMessage()
         m.From.Add(New MimeKit.MailboxAddress("Webshop", "webshop@pelda.example"))
         m.To.Add(New MimeKit.MailboxAddress("Robot", "robot@pelda.example"))
         m.Subject = "Rendelés DTE-1"
-        m.Body = New MimeKit.TextPart("plain") With {.Text = "Új rendelés:" & vbCrLf & BizonylatFajl("DTE-1"), .ContentTransferEncoding = MimeKit.ContentEncoding.QuotedPrintable}
-        Using pop As New Pop3Fogado(m.ToString())
+        m.Body = New MimeKit.TextPart("plain") With {.Text = "Új rendelés:" & vbCrLf & BizonylatFajl("DTE-1", "vevo.robot@pelda.example"), .ContentTransferEncoding = MimeKit.ContentEncoding.QuotedPrintable}
+        Using pop As New Pop3Fogado(m.ToString()), smtp As New SmtpFogado()
+            SmtpBeallitas(smtp.Port)
             p.Menu("EmailToolStripMenuItem")
             Dim b = p.Ablak(Of frm_Robot_Beallitas)()
             p.UI(Sub()
@@ -776,6 +882,9 @@ Public Class docTests
             Assert.Contains("Letöltött és szerverről törölt emailek száma: 1", p.UI(Function() r.txt_Log.Text))
             Assert.Equal("2000|2540|False", FajlbolSzamla("DTE-1"))
             Assert.Empty(pop.Levelek)
+            Dim c = PdfMelleklet(smtp)
+            Assert.Contains("RCPT TO:<vevo.robot@pelda.example>", smtp.Parancsok)
+            Assert.Contains(CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [Webes azonosító]='DTE-1'")), c)
             ' A robot a tálcán jelenti az eredményt; a buborék (Monón magától nem tűnik el) bezárul.
             Dim bub As Form = Nothing
             p.Varj(Function()

@@ -319,22 +319,6 @@ Public Class webTests
         p.NincsHiba()
     End Sub
 
-    ' A mappaválasztó (FolderBrowserDialog; Mono: CommonDialog+DialogForm): a mappa kiválasztása és OK.
-    Private Sub MappaValasztas(cMappa As String)
-        Const bf = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance
-        Dim f As Form = Nothing
-        p.Varj(Function()
-                   f = p.UI(Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().DeclaringType Is GetType(CommonDialog) AndAlso
-                                                                                               TypeOf x.GetType().GetField("owner", bf).GetValue(x) Is FolderBrowserDialog))
-                   Return f IsNot Nothing
-               End Function)
-        Threading.Thread.Sleep(200)
-        Dim d = CType(f.GetType().GetField("owner", bf).GetValue(f), FolderBrowserDialog)
-        p.UI(Sub() d.SelectedPath = cMappa)
-        p.Indit(Sub() CType(GetType(FolderBrowserDialog).GetField("okButton", bf).GetValue(d), Button).PerformClick())
-        p.Varj(Function() p.UI(Function() f.IsDisposed OrElse Not f.Visible))
-    End Sub
-
     ' Rendelés beolvasása Rekord nyílászáró (J-EDI-07): a mappa faccap.txt / faclin.txt fájljaiból
     ' fejenként egy import fájl és abból számla lesz; a fej 27-es ÁFA-ja a "27%", a 0 a "TAM" kulcs.
     ' Az ismeretlen kulcsú harmadik számlánál a futás a hibák számával zárul (nem akad meg).
@@ -354,12 +338,7 @@ Public Class webTests
             "RN-2|AJT|Ajtó 90x210||AJ-90|Darab|1|500",
             "RN-3|ABL|Ablak 60x60||AB-60|Darab|1|300"}).Replace("|", vbTab))
         p.Menu("RendelésBeolvasásaRekordNyílásZáróToolStripMenuItem")
-        MappaValasztas(cMappa)
-        ' A két elkészült számla PDF másolatához a program Windowsos Ghostscriptet (gswin32c.exe) keres: jelzi, hogy nincs.
-        For i = 1 To 2
-            p.Valasz("PDF fájl létreozása nem lehetséges", DialogResult.OK)
-            p.VartHiba("PDF állomány nem jött létre")
-        Next
+        p.MappaValasztas(cMappa)
         Dim c = p.Valasz("Hibák száma", DialogResult.OK)
         Assert.Contains("Kiállított bizonylatok száma: 2", c)
         Assert.Contains("Hibák száma: 1", c)
@@ -367,6 +346,13 @@ Public Class webTests
         Assert.Equal("RN-1|2540|27%;RN-2|500|TAM", String.Join(";", dt.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", {r(0), Ertek(r(1)), r(2)}))))
         Assert.Contains("mentes az adó alól", CStr(dt.Rows(1)(3)))
         Assert.Contains("Ismeretlen ÁFA kulcs: XYZ", IO.File.ReadAllText(IO.Directory.GetFiles(cMappa, "_hibas.txt", IO.SearchOption.AllDirectories).Single()))
+        ' A két elkészült számla PDF másolata (Ghostscripttel, gswin32c.exe) az import SIKERES mappájában: a sorszámával és a vevővel.
+        Dim aPdf = IO.Directory.GetFiles(cMappa, "*.pdf", IO.SearchOption.AllDirectories)
+        Assert.Equal({"SIKERES", "SIKERES"}, aPdf.Select(Function(x) IO.Path.GetFileName(IO.Path.GetDirectoryName(x))))
+        Dim aSzoveg = aPdf.Select(AddressOf MostProgram.PdfSzoveg).ToList()
+        For Each r As DataRow In p.Sql("SELECT [Bizonylat sorszám],[Ügyfél neve] FROM pt_m_bizonylat_fej WHERE [Webes azonosító] IN ('RN-1','RN-2') AND NOT [tmp]").Rows
+            Assert.Contains(aSzoveg, Function(x) x.Contains(CStr(r(0))) AndAlso x.Contains(CStr(r(1))))
+        Next
         p.NincsHiba()
     End Sub
 
