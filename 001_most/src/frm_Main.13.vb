@@ -1502,7 +1502,7 @@ hiba:
     ''' értéke és az utolsó számla kelte, az elégedettségi megkereséshez (az érvénytelenített számla és érvénytelenítője nélkül).
     ''' </summary>
     Private Sub CSIRiportToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CSIRiportToolStripMenuItem.Click
-        pt.SqlMutat("SELECT u.[Számlázási név] AS [Ügyfél neve],u.[Kapcsolattartó neve],u.[Telefon],u.[Email],COUNT(*) AS [Számlák száma],SUM(f.[Bizonylat bruttó érték HUF]) AS [Bruttó érték HUF]," &
+        pt.SqlMutat("SELECT u.[Számlázási név] AS [Ügyfél neve],u.[Kapcsolattartó neve],u.[Telefon],u.[Email],COUNT(*) AS [Számlák száma],SUM(f.[Bizonylat bruttó érték KV]) AS [Bruttó érték KV]," &
                     "MAX(f.[Kelt]) AS [Utolsó számla kelte],u.[id] FROM pt_v_m_bizonylat_fej f JOIN pt_t_ugyfel u ON u.[id]=f.[pt_t_ugyfel_id] WHERE f.[pt_x_bizonylattipus_id]=" & pt.Biztip.Szamla &
                     " AND f.[tmp]=FALSE AND f.[Érvénytelen]=FALSE AND f.[Érvénytelenített számla pt_m_bizonylat_fej_id]=0 GROUP BY u.[id],u.[Számlázási név],u.[Kapcsolattartó neve],u.[Telefon],u.[Email] ORDER BY 1", pt.R(CSIRiportToolStripMenuItem.Text), True, False, "", "Kelt")
     End Sub

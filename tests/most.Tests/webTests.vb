@@ -715,7 +715,7 @@ Public Class webTests
         Idoszak(f.Usr_DatumTolIg1)
         ' Az érvénytelenített és a félbehagyott számla nem számít.
         Dim aVart = {"Alfa Webteszt Kft|2|8255", "Béta Webteszt Bt|1|12700", "Euró Webteszt Kft|1|49847.5"}
-        Assert.Equal(aVart, VarSorok(f.Usr_datagridview1, aVart, "Ügyfél neve", "Számlák száma", "Bruttó érték HUF").OrderBy(Function(x) x))
+        Assert.Equal(aVart, VarSorok(f.Usr_datagridview1, aVart, "Ügyfél neve", "Számlák száma", "Bruttó érték KV").OrderBy(Function(x) x))
         Assert.Contains("Alfa Webteszt Kft|Alfa Anna|+36 1 234 5678", Sorok(f.Usr_datagridview1, "Ügyfél neve", "Kapcsolattartó neve", "Telefon"))
         ' Ma csak a WT-4 érvénytelenítő számlája kelt: az sem számít (nem vonja le a Béta forgalmából az érvénytelenítettet).
         Idoszak(f.Usr_DatumTolIg1, Today, Today)
