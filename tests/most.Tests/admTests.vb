@@ -321,8 +321,8 @@ Public Class admTests
         For Each a In {({cSorszam, "3", "false"}), ({"tmp" & cSorszam, "3", "true"}), ({"E" & cSorszam, "4", "false"})}
             Dim nFej As Integer = CInt(p.SqlErtek("INSERT INTO pt_m_bizonylat_fej (pt_x_bizonylattipus_id,pt_t_bizonylat_tombok_id,pt_t_bizonylat_tombok_eid,[tmp],[Kelt],[Teljesítés dátuma],[Fizetési határidő],[Bizonylat sorszám],pt_t_ugyfel_id,[Ügyfél neve],[Ügyfél adószám],[Pénznem],[Fizetési mód]) " &
                                                   "VALUES (3,?,?,?,CURRENT_DATE,CURRENT_DATE,CURRENT_DATE+8,?,?,'Könyvelt Vevő Kft.','12345678-2-41','HUF','Átutalás') RETURNING [id]", CInt(a(1)), CInt(a(1)), CBool(a(2)), a(0), nUgyfel))
-            p.Sql("INSERT INTO pt_m_bizonylat_tetel (pt_m_bizonylat_fej_id,pt_t_tetel_id,[Tétel megnevezés],[Mennyiség],[Mértékegység],[ÁFA kulcs],[ÁFA neve],[Tétel nettó érték],[Tétel ÁFA érték],[Tétel nettó érték KV],[Tétel bruttó érték KV],[Sorrend]) VALUES " &
-                  "(?,?,'Könyvelt áru',2,'db',27,'27%',1000,270,1000,1270,1),(?,0,'Szállítási díj',1,'db',5,'5%',200,10,200,210,2) RETURNING [id]", nFej, nTetel, nFej)
+            p.Sql("INSERT INTO pt_m_bizonylat_tetel (pt_m_bizonylat_fej_id,pt_t_tetel_id,[Tétel megnevezés],[Mennyiség],[Mértékegység],[ÁFA kulcs],[ÁFA neve],[Tétel nettó érték],[Tétel ÁFA érték],[Tétel bruttó érték],[Sorrend]) VALUES " &
+                  "(?,?,'Könyvelt áru',2,'db',27,'27%',1000,270,1270,1),(?,0,'Szállítási díj',1,'db',5,'5%',200,10,210,2) RETURNING [id]", nFej, nTetel, nFej)
         Next
 
         p.Menu("AdatátadásKettősKönyvitelreToolStripMenuItem")
