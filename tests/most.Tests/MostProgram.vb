@@ -572,6 +572,42 @@ Public Class MostProgram
         Return dt.Rows(0)(0)
     End Function
 
+    ' Új bizonylat szerkesztője a főmenüből (tömbválasztóval, ha cTomb meg van adva).
+    Public Function Szerkeszto(cMenu As String, cTomb As String) As frm_M_UjBizonylatRogzitese
+        Menu(cMenu)
+        If cTomb IsNot Nothing Then ' több tömb közül választ; egy tömbnél a program nem kérdez
+            Dim t = Ablak(Of frm_M_UjBizonylatElottiTombvalaszto)()
+            Varj(Function() UI(Function() t.lst_Tombok.FindStringExact(cTomb) >= 0))
+            UI(Sub() t.lst_Tombok.SelectedIndex = t.lst_Tombok.FindStringExact(cTomb))
+            Indit(Sub() t.cmd_UjBizonylat.PerformClick())
+        End If
+        Return Ablak(Of frm_M_UjBizonylatRogzitese)()
+    End Function
+
+    ' A szerkesztő Rögzítés és nyomtatás gombja → Kész ablak → a szerkesztő bezárul.
+    Public Sub Rogzites(f As frm_M_UjBizonylatRogzitese)
+        Indit(Sub() f.cmd_BizonylatNyomtatása.PerformClick())
+        Dim rn = Ablak(Of frm_M_UjBizonylatRogzitese_RogzitEsNyomtat)()
+        Indit(Sub() rn.cmd_Rendben.PerformClick())
+        Dim k = Ablak(Of frm_M_UjBizonylatRogzitese_RogzitEsNyomtat_Kesz)(120)
+        Indit(Sub() k.cmd_Bezar.PerformClick())
+        Varj(Function() UI(Function() Not Application.OpenForms.OfType(Of frm_M_UjBizonylatRogzitese)().Any(Function(x) x.Visible)))
+    End Sub
+
+    ' Új bizonylat: szerkesztő (ügyfél, fizetési mód) → tétel adatlap (tétel, mennyiség, OK) → Rögzítés.
+    ' A rögzített fej azonosítója.
+    Public Function UjBizonylat(cMenu As String, cTomb As String, nUgyfel As Integer, nTetel As Integer, nMennyiseg As Decimal) As Integer
+        Dim f = Szerkeszto(cMenu, cTomb)
+        Dim ta = TetelAdatlap(f, nUgyfel)
+        UI(Sub() ta.Usrcmb_Tetel.SelectedValue = nTetel)
+        UI(Sub() ta.nud_Mennyiseg.Value = nMennyiseg)
+        Indit(Sub() ta.cmd_Rendben.PerformClick())
+        Varj(Function() UI(Function() f.ugrd_Tetelek.DataGridView1.Rows.Count = 1))
+        Dim nFej As Integer = UI(Function() f.nPt_m_bizonylat_fej_id)
+        Rogzites(f)
+        Return nFej
+    End Function
+
     ''' <summary>
     ''' Az új bizonylat szerkesztőjében az ügyfél és az "Utalás" fizetési mód, majd a Felvitel gomb: a
     ''' betöltött tétel adatlap.

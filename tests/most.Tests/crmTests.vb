@@ -363,12 +363,7 @@ Public Class crmTests
         For Each c In aFajl
             IO.File.WriteAllText(c, "%PDF " & IO.Path.GetFileName(c))
         Next
-        p.Menu("ÚjSzámlaKészítéseToolStripMenuItem")
-        Dim t = p.Ablak(Of frm_M_UjBizonylatElottiTombvalaszto)()
-        p.Varj(Function() p.UI(Function() t.lst_Tombok.FindStringExact("HUF számlák") >= 0))
-        p.UI(Sub() t.lst_Tombok.SelectedIndex = t.lst_Tombok.FindStringExact("HUF számlák"))
-        p.Indit(Sub() t.cmd_UjBizonylat.PerformClick())
-        Dim f = p.Ablak(Of frm_M_UjBizonylatRogzitese)()
+        Dim f = p.Szerkeszto("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák")
         Dim ta = p.TetelAdatlap(f, nUgyfel)
         p.UI(Sub() ta.Usrcmb_Tetel.SelectedValue = nTetel)
         p.Indit(Sub() ta.cmd_Rendben.PerformClick())

@@ -46,47 +46,11 @@ Public Class docTests
                     End Function)
     End Function
 
-    ' Új bizonylat szerkesztője a főmenüből (tömbválasztóval, ha cTomb meg van adva).
-    Private Function Szerkeszto(cMenu As String, cTomb As String) As frm_M_UjBizonylatRogzitese
-        p.Menu(cMenu)
-        If cTomb IsNot Nothing Then ' több tömb közül választ; egy tömbnél a program nem kérdez
-            Dim t = p.Ablak(Of frm_M_UjBizonylatElottiTombvalaszto)()
-            p.Varj(Function() p.UI(Function() t.lst_Tombok.FindStringExact(cTomb) >= 0))
-            p.UI(Sub() t.lst_Tombok.SelectedIndex = t.lst_Tombok.FindStringExact(cTomb))
-            p.Indit(Sub() t.cmd_UjBizonylat.PerformClick())
-        End If
-        Return p.Ablak(Of frm_M_UjBizonylatRogzitese)()
-    End Function
-
-    ' A szerkesztő Rögzítés és nyomtatás gombja → Kész ablak → a szerkesztő bezárul.
-    Private Sub Rogzites(f As frm_M_UjBizonylatRogzitese)
-        p.Indit(Sub() f.cmd_BizonylatNyomtatása.PerformClick())
-        Dim rn = p.Ablak(Of frm_M_UjBizonylatRogzitese_RogzitEsNyomtat)()
-        p.Indit(Sub() rn.cmd_Rendben.PerformClick())
-        Dim k = p.Ablak(Of frm_M_UjBizonylatRogzitese_RogzitEsNyomtat_Kesz)(120)
-        p.Indit(Sub() k.cmd_Bezar.PerformClick())
-        p.Varj(Function() p.UI(Function() Not Application.OpenForms.OfType(Of frm_M_UjBizonylatRogzitese)().Any(Function(x) x.Visible)))
-    End Sub
-
-    ' Új bizonylat: szerkesztő (ügyfél, fizetési mód) → tétel adatlap (tétel, mennyiség, OK) → Rögzítés.
-    ' A rögzített fej azonosítója.
-    Private Function UjBizonylat(cMenu As String, cTomb As String, nUgyfel As Integer, nTetel As Integer, nMennyiseg As Decimal) As Integer
-        Dim f = Szerkeszto(cMenu, cTomb)
-        Dim ta = p.TetelAdatlap(f, nUgyfel)
-        p.UI(Sub() ta.Usrcmb_Tetel.SelectedValue = nTetel)
-        p.UI(Sub() ta.nud_Mennyiseg.Value = nMennyiseg)
-        p.Indit(Sub() ta.cmd_Rendben.PerformClick())
-        p.Varj(Function() p.UI(Function() f.ugrd_Tetelek.DataGridView1.Rows.Count = 1))
-        Dim nFej As Integer = p.UI(Function() f.nPt_m_bizonylat_fej_id)
-        Rogzites(f)
-        Return nFej
-    End Function
-
     <Fact>
     Public Sub J_DOC_01_Uj_szamla_rogzites_es_nyomtatas()
         Dim nUgyfel = Ugyfel("Teszt Vevő Kft.")
         Dim nTetel = Tetel("Teszt szolgáltatás", 1000D)
-        Dim nFej = UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", nUgyfel, nTetel, 3)
+        Dim nFej = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", nUgyfel, nTetel, 3)
         Dim dt = p.Sql("SELECT [Bizonylat sorszám],[Bizonylat nettó érték],[Bizonylat bruttó érték],COALESCE([tmp],FALSE) AS [tmp],[pt_t_ugyfel_id],[Forintos számla EUR árfolyama] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej)
         Assert.Equal(nUgyfel, CInt(dt.Rows(0)("pt_t_ugyfel_id")))
         Assert.Equal(0D, CDec(dt.Rows(0)("Forintos számla EUR árfolyama")))   ' nincs megadott EUR árfolyam: a számlára nem kerül
@@ -105,7 +69,7 @@ Public Class docTests
     ' Rögzítés ügyfél nélkül: a program a kötelező mezőt jelzi, a szerkesztő nyitva marad.
     <Fact>
     Public Sub J_DOC_01_Rogzites_ugyfel_nelkul()
-        Dim f = Szerkeszto("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák")
+        Dim f = p.Szerkeszto("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák")
         p.UI(Sub() f.cmd_BizonylatNyomtatása.PerformClick())
         Assert.Contains("Nincs kiválasztva", p.UI(Function() f.cmb_Ugyfel.ErrorProvider1.GetError(f.cmb_Ugyfel.lbl_Kivalaszt)))
         Assert.True(p.UI(Function() f.Visible AndAlso f.cmd_BizonylatNyomtatása.Enabled))
@@ -120,7 +84,7 @@ Public Class docTests
         Dim nUgyfel = Ugyfel("Teszt Könyvelő Kft.")
         Dim nTetel = Tetel("Teszt könyvelt tétel", 1000D)
         p.Sql("UPDATE pt_t_tetel SET [Főkönyvi szám belföldre]='9131',[Főkönyvi szám külföldre]='9132' WHERE [id]=? RETURNING [id]", nTetel)
-        Dim f = Szerkeszto("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák")
+        Dim f = p.Szerkeszto("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák")
         Dim ta = p.TetelAdatlap(f, nUgyfel)
         p.UI(Sub() ta.Usrcmb_Tetel.SelectedValue = nTetel)
         Assert.Equal({"9131", "9132"}, p.UI(Function() ta.cmb_FokonyviSzam.Items.Cast(Of Object)().Select(Function(x) CStr(x)).ToArray()))
@@ -161,7 +125,7 @@ Public Class docTests
     Public Sub J_DOC_02_06_Dijbekero_szallito_arajanlat_rendelesek(cMenu As String, nTipus As Integer, nBrutto As Integer)
         Dim nUgyfel = Ugyfel("Teszt Partner " & nTipus)
         Dim nTetel = Tetel("Teszt szolgáltatás", 1000D)
-        Dim nFej = UjBizonylat(cMenu, Nothing, nUgyfel, nTetel, 2)
+        Dim nFej = p.UjBizonylat(cMenu, Nothing, nUgyfel, nTetel, 2)
         Dim dt = p.Sql("SELECT f.[Bizonylat bruttó érték],COALESCE(f.[tmp],FALSE) AS [tmp],t.[pt_x_bizonylattipus_id] FROM pt_m_bizonylat_fej f JOIN pt_t_bizonylat_tombok t ON t.[id]=f.[pt_t_bizonylat_tombok_id] WHERE f.[id]=?", nFej)
         Assert.Equal(nTipus, CInt(dt.Rows(0)("pt_x_bizonylattipus_id")))
         Assert.False(CBool(dt.Rows(0)("tmp")))
@@ -180,8 +144,8 @@ Public Class docTests
     Public Sub J_DOC_10_11_Szamlak_megtekintese_tipusra_szurve()
         Dim nUgyfel = Ugyfel("Teszt Böngésző Kft.")
         Dim nTetel = Tetel("Teszt szolgáltatás", 1000D)
-        Dim nSzamla = UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", nUgyfel, nTetel, 1)
-        Dim nAjanlat = UjBizonylat("ÚjÁrajánlatToolStripMenuItem", Nothing, nUgyfel, nTetel, 1)
+        Dim nSzamla = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", nUgyfel, nTetel, 1)
+        Dim nAjanlat = p.UjBizonylat("ÚjÁrajánlatToolStripMenuItem", Nothing, nUgyfel, nTetel, 1)
         Dim cSzamla = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nSzamla))
         Dim cAjanlat = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nAjanlat))
         p.Menu("SzámlákMegtekintéseToolStripMenuItem")
@@ -206,7 +170,7 @@ Public Class docTests
     ' A főprogram a rögzített számla fizetési határidejére emlékeztetőt ír (pt_emlekezteto).
     <Fact>
     Public Sub J_REM_06_Szamla_rogzitese_fizetesi_hatarido_emlekeztetot_ir()
-        Dim nFej = UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", Ugyfel("Teszt Emlékeztető Kft."), Tetel("Teszt szolgáltatás", 1000D), 1)
+        Dim nFej = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", Ugyfel("Teszt Emlékeztető Kft."), Tetel("Teszt szolgáltatás", 1000D), 1)
         Dim dt = p.Sql("SELECT [Bizonylat sorszám],[Fizetési határidő] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej)
         Dim e = p.Sql("SELECT [Figyelmeztetés időpontja],[Figyelmeztetés szövege],[pt_most_modulok_ID] FROM pt_emlekezteto WHERE [Egyéb hivatkozási szám]=?", dt.Rows(0)("Bizonylat sorszám"))
         Assert.Equal(1, e.Rows.Count)
@@ -219,7 +183,7 @@ Public Class docTests
     ' (ezt ajánlja fel); a teljes kifizetés után az emlékeztető törlődik.
     <Fact>
     Public Sub J_DOC_12_Szamla_kifizetese_reszletben()
-        Dim nFej = UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", Ugyfel("Teszt Fizető Kft."), Tetel("Teszt szolgáltatás", 1000D), 2)
+        Dim nFej = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", Ugyfel("Teszt Fizető Kft."), Tetel("Teszt szolgáltatás", 1000D), 2)
         Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
         p.Menu("SzámlákMegtekintéseToolStripMenuItem")
         Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
@@ -246,7 +210,7 @@ Public Class docTests
     ' mindkettő kifizetett; másodszor a program elutasítja.
     <Fact>
     Public Sub J_DOC_12_Szamla_ervenytelenitese()
-        Dim nFej = UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", Ugyfel("Teszt Storno Kft."), Tetel("Teszt szolgáltatás", 1000D), 1)
+        Dim nFej = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", Ugyfel("Teszt Storno Kft."), Tetel("Teszt szolgáltatás", 1000D), 1)
         Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
         p.Menu("SzámlákMegtekintéseToolStripMenuItem")
         Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
@@ -385,7 +349,7 @@ Public Class docTests
             p.Varj(Function() p.UI(Function() f.ugrd_Tetelek.DataGridView1.Rows.Count = 1), 60)
             Assert.Equal(dHatarido, p.UI(Function() f.dtp_FizetesiHatarido.Value.Date))
             Dim nFej As Integer = p.UI(Function() f.nPt_m_bizonylat_fej_id)
-            Rogzites(f)
+            p.Rogzites(f)
             Assert.Equal(dHatarido, CDate(p.SqlErtek("SELECT [Fizetési határidő] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej)).Date)
         Finally
             pt.cSzamlaFileNeveInditaskor = ""
@@ -478,7 +442,7 @@ Public Class docTests
     ' Gyors bizonylatkereső: a sorszám vége egyértelmű → nyomtatási kép; ismeretlen → üzenet.
     <Fact>
     Public Sub J_DOC_19_Gyors_bizonylatkereso()
-        Dim nFej = UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", Ugyfel("Teszt Kereső Kft."), Tetel("Teszt szolgáltatás", 1000D), 1)
+        Dim nFej = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", Ugyfel("Teszt Kereső Kft."), Tetel("Teszt szolgáltatás", 1000D), 1)
         Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
         p.Menu("GyorsBizonylatKeresőToolStripMenuItem")
         InputBoxValasz(cSorszam)
@@ -496,7 +460,7 @@ Public Class docTests
     <Fact>
     Public Sub J_DOC_26_27_Ertesitesek_lejart_kifizetetlen_szamlakrol()
         Dim nUgyfel = Ugyfel("Teszt Késlekedő Kft.")
-        Dim nFej = UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", nUgyfel, Tetel("Teszt szolgáltatás", 1000D), 1)
+        Dim nFej = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", nUgyfel, Tetel("Teszt szolgáltatás", 1000D), 1)
         BejovoSzamla(nUgyfel, "LEJART-1", 1270)
         ' Eltelt az idő: mindkét számla fizetési határideje lejárt.
         Dim cSorszam = CStr(p.SqlErtek("UPDATE pt_m_bizonylat_fej SET [Fizetési határidő]=CURRENT_DATE-10 WHERE [id]=? RETURNING [Bizonylat sorszám]", nFej))
@@ -522,7 +486,7 @@ Public Class docTests
     ' Bizonylat mentése XML fájlba (alap NAV számla formátum) a Bizonylat műveletekből.
     <Fact>
     Public Sub J_DOC_15_Szamla_XML_fajlba()
-        Dim nFej = UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", Ugyfel("Teszt XML Kft."), Tetel("Teszt szolgáltatás", 1000D), 4)
+        Dim nFej = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", Ugyfel("Teszt XML Kft."), Tetel("Teszt szolgáltatás", 1000D), 4)
         Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
         Dim cFajl = IO.Path.Combine(IO.Path.GetTempPath(), "doc_szamla_" & nFej & ".xml")
         IO.File.Delete(cFajl)
@@ -545,7 +509,7 @@ Public Class docTests
     ' Ghostscripttel) a választott mappába kerül; a szövegében a sorszám, a vevő és a bruttó végösszeg.
     <Fact>
     Public Sub J_DOC_15_Szamla_PDF_fajlba()
-        Dim nFej = UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", Ugyfel("Teszt PDF Kft."), Tetel("Teszt szolgáltatás", 1000D), 3)
+        Dim nFej = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", Ugyfel("Teszt PDF Kft."), Tetel("Teszt szolgáltatás", 1000D), 3)
         Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
         Dim cMappa = IO.Path.Combine(IO.Path.GetTempPath(), "doc_pdf_" & Now.Ticks)
         IO.Directory.CreateDirectory(cMappa)
@@ -598,7 +562,7 @@ Public Class docTests
             SmtpBeallitas(smtp.Port)
             Dim nUgyfel = Ugyfel("Teszt Levélvevő Kft.")
             p.SqlErtek("UPDATE pt_t_ugyfel SET [Email]='vevo@pelda.example' WHERE [id]=? RETURNING [id]", nUgyfel)
-            Dim nFej = UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", nUgyfel, Tetel("Teszt szolgáltatás", 1000D), 1)
+            Dim nFej = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", nUgyfel, Tetel("Teszt szolgáltatás", 1000D), 1)
             Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
             p.Menu("SzámlákMegtekintéseToolStripMenuItem")
             Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
@@ -627,7 +591,7 @@ Public Class docTests
             SmtpBeallitas(smtp.Port)
             Dim nUgyfel = Ugyfel("Teszt Emlékeztetett Kft.")
             p.SqlErtek("UPDATE pt_t_ugyfel SET [Email]='kesik@pelda.example' WHERE [id]=? RETURNING [id]", nUgyfel)
-            Dim nFej = UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", nUgyfel, Tetel("Teszt szolgáltatás", 1000D), 1)
+            Dim nFej = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", nUgyfel, Tetel("Teszt szolgáltatás", 1000D), 1)
             Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
             p.Menu("SzámlákMegtekintéseToolStripMenuItem")
             Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
@@ -689,7 +653,7 @@ Public Class docTests
     <Fact>
     Public Sub J_DOC_13_Arajanlat_modositasa()
         Dim nTetel = Tetel("Teszt szolgáltatás", 1000D)
-        Dim nFej = UjBizonylat("ÚjÁrajánlatToolStripMenuItem", Nothing, Ugyfel("Teszt Módosító Kft."), nTetel, 2)
+        Dim nFej = p.UjBizonylat("ÚjÁrajánlatToolStripMenuItem", Nothing, Ugyfel("Teszt Módosító Kft."), nTetel, 2)
         Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
         p.Menu("ÁrajánlatokMegtekintéseToolStripMenuItem")
         Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
@@ -781,7 +745,7 @@ Public Class docTests
     ' szerkesztőben az árajánlat tételével nyílik, rögzítés után tételei az árajánlatéra hivatkoznak.
     <Fact>
     Public Sub J_DOC_12_Arajanlat_teljesitese_szamlaval()
-        Dim nAjanlat = UjBizonylat("ÚjÁrajánlatToolStripMenuItem", Nothing, Ugyfel("Teszt Teljesítő Kft."), Tetel("Teszt szolgáltatás", 1000D), 3)
+        Dim nAjanlat = p.UjBizonylat("ÚjÁrajánlatToolStripMenuItem", Nothing, Ugyfel("Teszt Teljesítő Kft."), Tetel("Teszt szolgáltatás", 1000D), 3)
         Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nAjanlat))
         p.Menu("ÁrajánlatokMegtekintéseToolStripMenuItem")
         Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
@@ -928,7 +892,7 @@ Public Class docTests
         Dim nTetel = Tetel("Teszt havidíj", 5000D)
         Dim aSorszam As New List(Of String)
         For i = 1 To 2
-            Dim nFej = UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", Ugyfel("Teszt Csoporttag " & i & " Kft."), nTetel, i)
+            Dim nFej = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", Ugyfel("Teszt Csoporttag " & i & " Kft."), nTetel, i)
             p.Sql("UPDATE pt_m_bizonylat_fej SET [Csoportos számla]=TRUE WHERE [id]=?", nFej)
             aSorszam.Add(CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej)))
         Next

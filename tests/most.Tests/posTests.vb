@@ -554,12 +554,7 @@ Public Class posTests
         Dim nTetel = CInt(p.SqlErtek("INSERT INTO pt_t_tetel ([Megnevezés],[Eladási nettó egységár],[Eladási bruttó egységár],[pt_t_afakulcs_id],[pt_t_mennyisegiegyseg_id],[Pénznem],[Beszerzési nettó egységár],[Szolgáltatás],[Szolgáltatás (nem vezet készletet)]) " &
                                      "SELECT 'Repülőjegy',10000,12700,[id],1,'HUF',0,TRUE,TRUE FROM pt_t_afakulcs WHERE [ÁFA kulcs]=27 LIMIT 1 RETURNING [id]"))
         ' Új számla a HUF számlák tömbjébe: vevő, fizetési mód, egy tétel.
-        p.Menu("ÚjSzámlaKészítéseToolStripMenuItem")
-        Dim t = p.Ablak(Of frm_M_UjBizonylatElottiTombvalaszto)()
-        p.Varj(Function() p.UI(Function() t.lst_Tombok.FindStringExact("HUF számlák") >= 0))
-        p.UI(Sub() t.lst_Tombok.SelectedIndex = t.lst_Tombok.FindStringExact("HUF számlák"))
-        p.Indit(Sub() t.cmd_UjBizonylat.PerformClick())
-        Dim f = p.Ablak(Of frm_M_UjBizonylatRogzitese)()
+        Dim f = p.Szerkeszto("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák")
         Dim ta = p.TetelAdatlap(f, nUgyfel)
         p.UI(Sub() ta.Usrcmb_Tetel.SelectedValue = nTetel)
         p.Indit(Sub() ta.cmd_Rendben.PerformClick())
@@ -573,11 +568,7 @@ Public Class posTests
                  f.txt_NAV_uticel.Text = "London"
              End Sub)
         Dim nFej As Integer = p.UI(Function() f.nPt_m_bizonylat_fej_id)
-        p.Indit(Sub() f.cmd_BizonylatNyomtatása.PerformClick())
-        Dim rn = p.Ablak(Of frm_M_UjBizonylatRogzitese_RogzitEsNyomtat)()
-        p.Indit(Sub() rn.cmd_Rendben.PerformClick())
-        Dim k = p.Ablak(Of frm_M_UjBizonylatRogzitese_RogzitEsNyomtat_Kesz)(120)
-        p.Indit(Sub() k.cmd_Bezar.PerformClick())
+        p.Rogzites(f)
         Dim r = p.Sql("SELECT [beszallokartya_jaratszam],[beszallokartya_kedv_neve],[beszallokartya_uticel] FROM pt_m_bizonylat_fej_nav_zaradek WHERE [pt_m_bizonylat_fej_id]=?", nFej).Rows(0)
         Assert.Equal("W6 2301|Kiss Anna|London", String.Join("|", r.ItemArray))
         p.NincsHiba()

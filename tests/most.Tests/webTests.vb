@@ -72,12 +72,7 @@ Public Class webTests
     ' A kelt a rögzítés napja: dKelt megadásakor a teszt csak a dátumait teszi át (a márciusi időszak elkülönül a többi
     ' teszt mai számláitól). A sorszám a Sorszam(cNev)-be kerül.
     Private Sub Szamla(cNev As String, cTomb As String, nUgyfel As Integer, dKelt As Date, nArfolyam As Decimal, ParamArray aTetelek()() As Object)
-        p.Menu("ÚjSzámlaKészítéseToolStripMenuItem")
-        Dim t = p.Ablak(Of frm_M_UjBizonylatElottiTombvalaszto)()
-        p.Varj(Function() p.UI(Function() t.lst_Tombok.FindStringExact(cTomb) >= 0))
-        p.UI(Sub() t.lst_Tombok.SelectedIndex = t.lst_Tombok.FindStringExact(cTomb))
-        p.Indit(Sub() t.cmd_UjBizonylat.PerformClick())
-        Dim f = p.Ablak(Of frm_M_UjBizonylatRogzitese)()
+        Dim f = p.Szerkeszto("ÚjSzámlaKészítéseToolStripMenuItem", cTomb)
         For Each sor In aTetelek
             Dim ta = p.TetelAdatlap(f, nUgyfel)
             p.UI(Sub()
@@ -91,12 +86,7 @@ Public Class webTests
         p.Varj(Function() p.UI(Function() f.ugrd_Tetelek.DataGridView1.Rows.Count = aTetelek.Length))
         If nArfolyam <> 1 Then p.UI(Sub() f.Usr_ArfolyamBeviteliMezo_HUF.nud_Arfolyam.Value = nArfolyam)
         Dim nFej As Integer = p.UI(Function() f.nPt_m_bizonylat_fej_id)
-        p.Indit(Sub() f.cmd_BizonylatNyomtatása.PerformClick())
-        Dim rn = p.Ablak(Of frm_M_UjBizonylatRogzitese_RogzitEsNyomtat)()
-        p.Indit(Sub() rn.cmd_Rendben.PerformClick())
-        Dim k = p.Ablak(Of frm_M_UjBizonylatRogzitese_RogzitEsNyomtat_Kesz)(120)
-        p.Indit(Sub() k.cmd_Bezar.PerformClick())
-        p.Varj(Function() p.UI(Function() Not Application.OpenForms.OfType(Of frm_M_UjBizonylatRogzitese)().Any(Function(x) x.Visible)))
+        p.Rogzites(f)
         If dKelt <> Nothing Then p.Sql("UPDATE pt_m_bizonylat_fej SET [Kelt]=?,[Teljesítés dátuma]=?,[Fizetési határidő]=? WHERE [id]=?", dKelt, dKelt, dKelt.AddDays(8), nFej)
         Sorszam(cNev) = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
     End Sub
