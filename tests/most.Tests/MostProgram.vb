@@ -572,6 +572,22 @@ Public Class MostProgram
         Return dt.Rows(0)(0)
     End Function
 
+    ' Egy usr_datagridview rácsának adott oszlopában látható értékek (a UI szálon olvasva).
+    Public Function RacsErtekek(g As usr_datagridview, cOszlop As String) As List(Of String)
+        Return UI(Function() g.DataGridView1.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow AndAlso g.DataGridView1.Columns.Contains(cOszlop)).Select(Function(r) CStr(If(r.Cells(cOszlop).Value, "").ToString())).ToList())
+    End Function
+
+    ' A rácsban az oszlop adott értékű sorának kiválasztása (aktuális sor), ha már látszik.
+    Public Sub RacsSorValaszt(g As usr_datagridview, cOszlop As String, cErtek As String)
+        Varj(Function() RacsErtekek(g, cOszlop).Contains(cErtek))
+        UI(Sub()
+               Dim r = g.DataGridView1.Rows.Cast(Of DataGridViewRow)().First(Function(x) CStr(If(x.Cells(cOszlop).Value, "").ToString()) = cErtek)
+               g.DataGridView1.ClearSelection()
+               g.DataGridView1.CurrentCell = r.Cells(g.DataGridView1.Columns(cOszlop).Index)
+               r.Selected = True
+           End Sub)
+    End Sub
+
     ' Új bizonylat szerkesztője a főmenüből (tömbválasztóval, ha cTomb meg van adva).
     Public Function Szerkeszto(cMenu As String, cTomb As String) As frm_M_UjBizonylatRogzitese
         Menu(cMenu)

@@ -133,11 +133,6 @@ Public Class docTests
         p.NincsHiba()
     End Sub
 
-    ' Egy usr_datagridview rácsának adott oszlopában látható értékek (a UI szálon olvasva).
-    Private Function RacsErtekek(g As usr_datagridview, cOszlop As String) As List(Of String)
-        Return p.UI(Function() g.DataGridView1.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow AndAlso g.DataGridView1.Columns.Contains(cOszlop)).Select(Function(r) CStr(If(r.Cells(cOszlop).Value, "").ToString())).ToList())
-    End Function
-
     ' Számlák megtekintése: a Bizonylat műveletek a számla típusra szűrve nyílik; a rögzített számla
     ' benne van, az árajánlat nincs.
     <Fact>
@@ -150,21 +145,10 @@ Public Class docTests
         Dim cAjanlat = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nAjanlat))
         p.Menu("SzámlákMegtekintéseToolStripMenuItem")
         Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
-        p.Varj(Function() RacsErtekek(f.UsrGrd_Bizonylatok, "Bizonylat sorszám").Contains(cSzamla))
-        Assert.DoesNotContain(cAjanlat, RacsErtekek(f.UsrGrd_Bizonylatok, "Bizonylat sorszám"))
+        p.Varj(Function() p.RacsErtekek(f.UsrGrd_Bizonylatok, "Bizonylat sorszám").Contains(cSzamla))
+        Assert.DoesNotContain(cAjanlat, p.RacsErtekek(f.UsrGrd_Bizonylatok, "Bizonylat sorszám"))
         p.UI(Sub() f.Close())
         p.NincsHiba()
-    End Sub
-
-    ' A Bizonylat műveletek rácsában a sorszámú sor kiválasztása (aktuális sor).
-    Private Sub RacsSorValaszt(g As usr_datagridview, cOszlop As String, cErtek As String)
-        p.Varj(Function() RacsErtekek(g, cOszlop).Contains(cErtek))
-        p.UI(Sub()
-                 Dim r = g.DataGridView1.Rows.Cast(Of DataGridViewRow)().First(Function(x) CStr(If(x.Cells(cOszlop).Value, "").ToString()) = cErtek)
-                 g.DataGridView1.ClearSelection()
-                 g.DataGridView1.CurrentCell = r.Cells(g.DataGridView1.Columns(cOszlop).Index)
-                 r.Selected = True
-             End Sub)
     End Sub
 
     ' A főprogram a rögzített számla fizetési határidejére emlékeztetőt ír (pt_emlekezteto).
@@ -188,7 +172,7 @@ Public Class docTests
         p.Menu("SzámlákMegtekintéseToolStripMenuItem")
         Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
         For Each nReszlet In {1000D, 0D}
-            RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszam)
+            p.RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszam)
             p.Indit(Sub() f.cmd_Teljesites.PerformClick())
             Dim k = p.Ablak(Of frm_M_BizonylatMuveletek_SzamlaKifizetese)()
             If nReszlet > 0 Then
@@ -214,7 +198,7 @@ Public Class docTests
         Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
         p.Menu("SzámlákMegtekintéseToolStripMenuItem")
         Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
-        RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszam)
+        p.RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszam)
         p.Indit(Sub() f.cmd_Ervenytelenit.PerformClick())
         p.Valasz("SZÁMLA érvénytelenítésére készül", DialogResult.Yes)
         Dim e = p.Ablak(Of frm_M_BizonylatMuveletek_SzamlaErvenytelenites)()
@@ -231,7 +215,7 @@ Public Class docTests
         Assert.Equal(-1270D, CDec(dt.Rows(1)("Bizonylat bruttó érték")))
         Assert.Equal(-1270D, CDec(dt.Rows(1)("Kifizetve")))
         p.UI(Sub() f.chk_ErvenytelenitetteketIsMutassa.Checked = True)
-        RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszam)
+        p.RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszam)
         p.Indit(Sub() f.cmd_Ervenytelenit.PerformClick())
         p.Valasz("már érvénytelenítve van", DialogResult.OK)
         ' A beállítás megmarad: a többi lista a szokásos (érvénytelenítettek nélküli) nézettel fut tovább.
@@ -366,7 +350,7 @@ Public Class docTests
         Dim nFej = CInt(p.SqlErtek("SELECT [id] FROM pt_bejovoszamla_fej WHERE [pt_t_ugyfel_id]=?", nSzallito))
         p.Menu("BejövőSzámlákKezeléseToolStripMenuItem")
         Dim f = p.Ablak(Of frm_B_BejoSzamlaKezelese)()
-        RacsSorValaszt(f.Usr_datagridview1, "Bizonylat sorszám", "B-77")
+        p.RacsSorValaszt(f.Usr_datagridview1, "Bizonylat sorszám", "B-77")
         p.Indit(Sub() f.cmd_Teljesites.PerformClick())
         Dim k = p.Ablak(Of frm_M_BizonylatMuveletek_SzamlaKifizetese)()
         Assert.Equal(5080D, p.UI(Function() k.nud_Osszeg.Value))
@@ -421,7 +405,7 @@ Public Class docTests
         ' J-DOC-29: a rögzített vételi jegy a böngészőben.
         p.Menu("VételiJegyekMegtekintéseToolStripMenuItem")
         Dim b = p.Ablak(Of frm_VJ_VeteliJegyBongeszese)()
-        p.Varj(Function() RacsErtekek(b.UsrGrd_VeteliJegyek, "Bizonylat sorszáma").Contains("VJ00000001"))
+        p.Varj(Function() p.RacsErtekek(b.UsrGrd_VeteliJegyek, "Bizonylat sorszáma").Contains("VJ00000001"))
         p.UI(Sub() b.Close())
         p.NincsHiba()
     End Sub
@@ -470,12 +454,12 @@ Public Class docTests
         Assert.EndsWith("(" & nKimeno & ")", p.UI(Function() p.Foablak.BefizetetlenKimenőSzámlákToolStripMenuItem.Text))
         p.Menu("BefizetetlenKimenőSzámlákToolStripMenuItem")
         Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
-        p.Varj(Function() RacsErtekek(f.UsrGrd_Bizonylatok, "Bizonylat sorszám").Contains(cSorszam))
+        p.Varj(Function() p.RacsErtekek(f.UsrGrd_Bizonylatok, "Bizonylat sorszám").Contains(cSorszam))
         p.UI(Sub() f.Close())
         p.UI(Sub() p.Foablak.cmd_Ertesitesek.PerformButtonClick())
         p.Menu("KifizetetlenBejövőSzámlákToolStripMenuItem")
         Dim b = p.Ablak(Of frm_B_BejoSzamlaKezelese)()
-        p.Varj(Function() RacsErtekek(b.Usr_datagridview1, "Bizonylat sorszám").Contains("LEJART-1"))
+        p.Varj(Function() p.RacsErtekek(b.Usr_datagridview1, "Bizonylat sorszám").Contains("LEJART-1"))
         p.UI(Sub()
                  b.Close()
                  p.Foablak.cmd_Ertesitesek.HideDropDown()
@@ -492,7 +476,7 @@ Public Class docTests
         IO.File.Delete(cFajl)
         p.Menu("SzámlákMegtekintéseToolStripMenuItem")
         Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
-        RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszam)
+        p.RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszam)
         p.Indit(Sub() f.AlapértelmezettNAVSzámlaToolStripMenuItem.PerformClick())
         p.FajlValasztas(cFajl)
         p.Varj(Function() IO.File.Exists(cFajl))
@@ -515,7 +499,7 @@ Public Class docTests
         IO.Directory.CreateDirectory(cMappa)
         p.Menu("SzámlákMegtekintéseToolStripMenuItem")
         Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
-        RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszam)
+        p.RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszam)
         p.Indit(Sub() f.AktuálisBizonylatPDFbeToolStripMenuItem.PerformClick())
         p.MappaValasztas(cMappa)
         p.Varj(Function() IO.Directory.GetFiles(cMappa).Length > 0 AndAlso Not p.UI(Function() Application.OpenForms.OfType(Of frm_X_Dolgozom)().Any(Function(x) x.Visible)), 120)
@@ -541,6 +525,19 @@ Public Class docTests
         p.Varj(Function() p.UI(Function() b.IsDisposed OrElse Not b.Visible))
     End Sub
 
+    ' Helyi SMTP fogadóval: az e-mail címes vevő új számlája kijelölve a Bizonylat műveletekben.
+    Private Function LevelezettSzamla(nPort As Integer, cUgyfel As String, cEmail As String, ByRef cSorszam As String) As frm_M_BizonylatMuveletek
+        SmtpBeallitas(nPort)
+        Dim nUgyfel = Ugyfel(cUgyfel)
+        p.SqlErtek("UPDATE pt_t_ugyfel SET [Email]=? WHERE [id]=? RETURNING [id]", cEmail, nUgyfel)
+        Dim nFej = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", nUgyfel, Tetel("Teszt szolgáltatás", 1000D), 1)
+        cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
+        p.Menu("SzámlákMegtekintéseToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
+        p.RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszam)
+        Return f
+    End Function
+
     ' A megérkezett levél egyetlen PDF mellékletének szövege.
     Private Function PdfMelleklet(smtp As SmtpFogado) As String
         p.Varj(Function() smtp.Uzenet <> "", 60)
@@ -559,14 +556,8 @@ Public Class docTests
     <Fact>
     Public Sub J_DOC_12_Szamla_kuldese_emailben_PDF_melleklettel()
         Using smtp As New SmtpFogado()
-            SmtpBeallitas(smtp.Port)
-            Dim nUgyfel = Ugyfel("Teszt Levélvevő Kft.")
-            p.SqlErtek("UPDATE pt_t_ugyfel SET [Email]='vevo@pelda.example' WHERE [id]=? RETURNING [id]", nUgyfel)
-            Dim nFej = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", nUgyfel, Tetel("Teszt szolgáltatás", 1000D), 1)
-            Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
-            p.Menu("SzámlákMegtekintéseToolStripMenuItem")
-            Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
-            RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszam)
+            Dim cSorszam As String = Nothing
+            Dim f = LevelezettSzamla(smtp.Port, "Teszt Levélvevő Kft.", "vevo@pelda.example", cSorszam)
             p.Indit(Sub() f.BizonylatKüléseEmailMellékletbenToolStripMenuItem.PerformClick())
             Dim m = p.Ablak(Of frm_X_EmailKuldese)(120)
             Assert.Equal("vevo@pelda.example", p.UI(Function() CStr(m.lst_EmailCimlista.Items(0))))
@@ -588,14 +579,8 @@ Public Class docTests
     <Fact>
     Public Sub J_DOC_12_Fizetesi_emlekezteto_PDF_melleklettel()
         Using smtp As New SmtpFogado()
-            SmtpBeallitas(smtp.Port)
-            Dim nUgyfel = Ugyfel("Teszt Emlékeztetett Kft.")
-            p.SqlErtek("UPDATE pt_t_ugyfel SET [Email]='kesik@pelda.example' WHERE [id]=? RETURNING [id]", nUgyfel)
-            Dim nFej = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", nUgyfel, Tetel("Teszt szolgáltatás", 1000D), 1)
-            Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
-            p.Menu("SzámlákMegtekintéseToolStripMenuItem")
-            Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
-            RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszam)
+            Dim cSorszam As String = Nothing
+            Dim f = LevelezettSzamla(smtp.Port, "Teszt Emlékeztetett Kft.", "kesik@pelda.example", cSorszam)
             p.Indit(Sub() f.FizetésiEmlékeztetőKüldéseToolStripMenuItem.PerformClick())
             Dim m = p.Ablak(Of frm_X_EmailKuldese)(120)
             Assert.StartsWith(IO.Path.GetTempPath(), p.UI(Function() CStr(m.lstbox_csatoltFileneve.Items(0))).Replace("\", "/"))
@@ -657,7 +642,7 @@ Public Class docTests
         Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
         p.Menu("ÁrajánlatokMegtekintéseToolStripMenuItem")
         Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
-        RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszam)
+        p.RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszam)
         p.Indit(Sub() f.BizonylatMódosításaToolStripMenuItem.PerformClick())
         Dim m = p.Ablak(Of frm_M_UjBizonylatRogzitese)()
         Assert.Equal(nFej, p.UI(Function() m.nPt_m_bizonylat_fej_id))
@@ -749,7 +734,7 @@ Public Class docTests
         Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nAjanlat))
         p.Menu("ÁrajánlatokMegtekintéseToolStripMenuItem")
         Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
-        RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszam)
+        p.RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszam)
         p.Indit(Sub() f.BizonylatTeljesítéseToolStripMenuItem.PerformClick())
         Dim t = p.Ablak(Of frm_M_BizonylatMuveletek_ArajanlatTeljesites)()
         p.UI(Sub() t.cmb_CelTomb.SelectedIndex = t.cmb_CelTomb.FindString("HUF számlák"))
@@ -898,7 +883,7 @@ Public Class docTests
         Next
         p.Menu("CsoportosSzámlákNyomtatásaToolStripMenuItem")
         Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
-        p.Varj(Function() aSorszam.All(Function(c) RacsErtekek(f.UsrGrd_Bizonylatok, "Bizonylat sorszám").Contains(c)))
+        p.Varj(Function() aSorszam.All(Function(c) p.RacsErtekek(f.UsrGrd_Bizonylatok, "Bizonylat sorszám").Contains(c)))
         p.UI(Sub()
                  Dim g = f.UsrGrd_Bizonylatok.DataGridView1
                  Dim aSor = g.Rows.Cast(Of DataGridViewRow)().Where(Function(x) aSorszam.Contains(CStr(x.Cells("Bizonylat sorszám").Value))).ToList()

@@ -98,14 +98,7 @@ Public Class webTests
         Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
         p.UI(Sub() f.cmb_Penznem.SelectedIndex = 0)   ' minden pénznem (az alapértelmezett a forint)
         Idoszak(f.Usr_DatumTolIg1, dT, dI)
-        p.Varj(Function() Sorok(f.UsrGrd_Bizonylatok, "Bizonylat sorszám").Contains(Sorszam(cNev)))
-        p.UI(Sub()
-                 Dim g = f.UsrGrd_Bizonylatok.DataGridView1
-                 Dim r = g.Rows.Cast(Of DataGridViewRow)().First(Function(x) Ertek(x.Cells("Bizonylat sorszám").Value) = Sorszam(cNev))
-                 g.ClearSelection()
-                 g.CurrentCell = r.Cells("Bizonylat sorszám")
-                 r.Selected = True
-             End Sub)
+        p.RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", Sorszam(cNev))
         p.Indit(Sub() f.cmd_Ervenytelenit.PerformClick())
         p.Valasz("SZÁMLA érvénytelenítésére készül", DialogResult.Yes)
         Dim e = p.Ablak(Of frm_M_BizonylatMuveletek_SzamlaErvenytelenites)()
