@@ -588,6 +588,22 @@ Public Class MostProgram
            End Sub)
     End Sub
 
+    ' Ügyfél és tétel a törzsben (ha még nincs): az id-jük.
+    Public Function Ugyfel(cNev As String) As Integer
+        Dim o = SqlErtek("SELECT [id] FROM pt_t_ugyfel WHERE [Számlázási név]=?", cNev)
+        If o IsNot Nothing Then Return CInt(o)
+        Return CInt(SqlErtek("INSERT INTO pt_t_ugyfel ([Ügyfélkód],[Számlázási név],[Adószám],[Adószám közösségi],[Számlázási település],[Számlázási irányítószám],[Számlázási ország],[Számlázási cím]," &
+            "[Postázási név],[Postázási település],[Postázási irányítószám],[Postázási ország],[Postázási cím],[Kapcsolattartó neve],[Telefon],[Fax],[Email],[Megjegyzés],[Ügyfél bankszámla száma],[Ügyfél bank neve],[Ügyfél bank SWIFT],[Ügyfél bank IBAN]) " &
+            "VALUES ('',?,'','','Budapest','1111','Magyarország','Fő utca 1.','','','','','','','','','','','','','','') RETURNING [id]", cNev))
+    End Function
+
+    Public Function Tetel(cNev As String, nNetto As Decimal) As Integer
+        Dim o = SqlErtek("SELECT [id] FROM pt_t_tetel WHERE [Megnevezés]=?", cNev)
+        If o IsNot Nothing Then Return CInt(o)
+        Return CInt(SqlErtek("INSERT INTO pt_t_tetel ([Megnevezés],[pt_t_mennyisegiegyseg_id],[ENG],[GER],[SLK],[ROM],[ITA],[Besorolási szám (VTSZ, SZJ, TESZOR)],[Cikkszám],[Eladási nettó egységár],[Eladási bruttó egységár],[Beszerzési nettó egységár],[pt_t_afakulcs_id],[Pénznem],[Szolgáltatás (nem vezet készletet)],[Szolgáltatás]) " &
+            "VALUES (?,(SELECT MIN([id]) FROM pt_t_mennyisegiegyseg),'','','','','','','',?,?,?,(SELECT [id] FROM pt_t_afakulcs WHERE [ÁFA kulcs]=27 ORDER BY [id] LIMIT 1),'HUF',TRUE,TRUE) RETURNING [id]", cNev, nNetto, Math.Round(nNetto * 1.27D, 2), Math.Round(nNetto * 0.6D, 2)))
+    End Function
+
     ' Új bizonylat szerkesztője a főmenüből (tömbválasztóval, ha cTomb meg van adva).
     Public Function Szerkeszto(cMenu As String, cTomb As String) As frm_M_UjBizonylatRogzitese
         Menu(cMenu)

@@ -354,11 +354,8 @@ Public Class crmTests
     <Fact>
     Public Sub J_DMS_01_Szamla_csatolt_fajljainak_iktatasa()
         Iktatokonyv("Kimenő számlák")
-        Dim nUgyfel = CInt(p.SqlErtek("INSERT INTO pt_t_ugyfel ([Ügyfélkód],[Számlázási név],[Adószám],[Adószám közösségi],[Számlázási település],[Számlázási irányítószám],[Számlázási ország],[Számlázási cím]," &
-            "[Postázási név],[Postázási település],[Postázási irányítószám],[Postázási ország],[Postázási cím],[Kapcsolattartó neve],[Telefon],[Fax],[Email],[Megjegyzés],[Ügyfél bankszámla száma],[Ügyfél bank neve],[Ügyfél bank SWIFT],[Ügyfél bank IBAN]) " &
-            "VALUES ('','Iktatott Vevő Kft.','','','Budapest','1111','Magyarország','Fő utca 1.','','','','','','','','','','','','','','') RETURNING [id]"))
-        Dim nTetel = CInt(p.SqlErtek("INSERT INTO pt_t_tetel ([Megnevezés],[pt_t_mennyisegiegyseg_id],[ENG],[GER],[SLK],[ROM],[ITA],[Besorolási szám (VTSZ, SZJ, TESZOR)],[Cikkszám],[Eladási nettó egységár],[Eladási bruttó egységár],[Beszerzési nettó egységár],[pt_t_afakulcs_id],[Pénznem],[Szolgáltatás (nem vezet készletet)],[Szolgáltatás]) " &
-            "VALUES ('Iktatott szolgáltatás',(SELECT MIN([id]) FROM pt_t_mennyisegiegyseg),'','','','','','','',1000,1270,600,(SELECT [id] FROM pt_t_afakulcs WHERE [ÁFA kulcs]=27 ORDER BY [id] LIMIT 1),'HUF',TRUE,TRUE) RETURNING [id]"))
+        Dim nUgyfel = p.Ugyfel("Iktatott Vevő Kft.")
+        Dim nTetel = p.Tetel("Iktatott szolgáltatás", 1000D)
         Dim aFajl = {"crm_teljesitesi_igazolas.pdf", "crm_szerzodes.pdf"}.Select(Function(c) IO.Path.Combine(TesztMappa(), c)).ToArray()
         For Each c In aFajl
             IO.File.WriteAllText(c, "%PDF " & IO.Path.GetFileName(c))

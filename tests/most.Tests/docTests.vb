@@ -13,22 +13,6 @@ Public Class docTests
         p = program
     End Sub
 
-    ' Ügyfél és tétel a törzsben (ha még nincs): az id-jük.
-    Private Function Ugyfel(cNev As String) As Integer
-        Dim o = p.SqlErtek("SELECT [id] FROM pt_t_ugyfel WHERE [Számlázási név]=?", cNev)
-        If o IsNot Nothing Then Return CInt(o)
-        Return CInt(p.SqlErtek("INSERT INTO pt_t_ugyfel ([Ügyfélkód],[Számlázási név],[Adószám],[Adószám közösségi],[Számlázási település],[Számlázási irányítószám],[Számlázási ország],[Számlázási cím]," &
-            "[Postázási név],[Postázási település],[Postázási irányítószám],[Postázási ország],[Postázási cím],[Kapcsolattartó neve],[Telefon],[Fax],[Email],[Megjegyzés],[Ügyfél bankszámla száma],[Ügyfél bank neve],[Ügyfél bank SWIFT],[Ügyfél bank IBAN]) " &
-            "VALUES ('',?,'','','Budapest','1111','Magyarország','Fő utca 1.','','','','','','','','','','','','','','') RETURNING [id]", cNev))
-    End Function
-
-    Private Function Tetel(cNev As String, nNetto As Decimal) As Integer
-        Dim o = p.SqlErtek("SELECT [id] FROM pt_t_tetel WHERE [Megnevezés]=?", cNev)
-        If o IsNot Nothing Then Return CInt(o)
-        Return CInt(p.SqlErtek("INSERT INTO pt_t_tetel ([Megnevezés],[pt_t_mennyisegiegyseg_id],[ENG],[GER],[SLK],[ROM],[ITA],[Besorolási szám (VTSZ, SZJ, TESZOR)],[Cikkszám],[Eladási nettó egységár],[Eladási bruttó egységár],[Beszerzési nettó egységár],[pt_t_afakulcs_id],[Pénznem],[Szolgáltatás (nem vezet készletet)],[Szolgáltatás]) " &
-            "VALUES (?,(SELECT MIN([id]) FROM pt_t_mennyisegiegyseg),'','','','','','','',?,?,?,(SELECT [id] FROM pt_t_afakulcs WHERE [ÁFA kulcs]=27 ORDER BY [id] LIMIT 1),'HUF',TRUE,TRUE) RETURNING [id]", cNev, nNetto, Math.Round(nNetto * 1.27D, 2), Math.Round(nNetto * 0.6D, 2)))
-    End Function
-
     ' Az ablak ErrorProvider-jeinek hibajelzései ("vezérlő: szöveg"), a UI szálon gyűjtve (Mono: a
     ' jelzett vezérlők az ErrorProvider "controls" táblájában vannak).
     Private Function Hibajelzesek(f As Form) As String
@@ -48,8 +32,8 @@ Public Class docTests
 
     <Fact>
     Public Sub J_DOC_01_Uj_szamla_rogzites_es_nyomtatas()
-        Dim nUgyfel = Ugyfel("Teszt Vevő Kft.")
-        Dim nTetel = Tetel("Teszt szolgáltatás", 1000D)
+        Dim nUgyfel = p.Ugyfel("Teszt Vevő Kft.")
+        Dim nTetel = p.Tetel("Teszt szolgáltatás", 1000D)
         Dim nFej = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", nUgyfel, nTetel, 3)
         Dim dt = p.Sql("SELECT [Bizonylat sorszám],[Bizonylat nettó érték],[Bizonylat bruttó érték],COALESCE([tmp],FALSE) AS [tmp],[pt_t_ugyfel_id],[Forintos számla EUR árfolyama] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej)
         Assert.Equal(nUgyfel, CInt(dt.Rows(0)("pt_t_ugyfel_id")))
@@ -81,8 +65,8 @@ Public Class docTests
     ' (9132) a sorba kerül, és a sor módosítása (csak a mennyiség) megtartja.
     <Fact>
     Public Sub J_DOC_01_Tetel_ket_fokonyvi_szammal()
-        Dim nUgyfel = Ugyfel("Teszt Könyvelő Kft.")
-        Dim nTetel = Tetel("Teszt könyvelt tétel", 1000D)
+        Dim nUgyfel = p.Ugyfel("Teszt Könyvelő Kft.")
+        Dim nTetel = p.Tetel("Teszt könyvelt tétel", 1000D)
         p.Sql("UPDATE pt_t_tetel SET [Főkönyvi szám belföldre]='9131',[Főkönyvi szám külföldre]='9132' WHERE [id]=? RETURNING [id]", nTetel)
         Dim f = p.Szerkeszto("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák")
         Dim ta = p.TetelAdatlap(f, nUgyfel)
@@ -123,8 +107,8 @@ Public Class docTests
     <InlineData("ÚjBejövőRendelésToolStripMenuItem", 5, 2540)>
     <InlineData("ÚjKimenőRendelésKészítéseToolStripMenuItem", 6, 1524)>
     Public Sub J_DOC_02_06_Dijbekero_szallito_arajanlat_rendelesek(cMenu As String, nTipus As Integer, nBrutto As Integer)
-        Dim nUgyfel = Ugyfel("Teszt Partner " & nTipus)
-        Dim nTetel = Tetel("Teszt szolgáltatás", 1000D)
+        Dim nUgyfel = p.Ugyfel("Teszt Partner " & nTipus)
+        Dim nTetel = p.Tetel("Teszt szolgáltatás", 1000D)
         Dim nFej = p.UjBizonylat(cMenu, Nothing, nUgyfel, nTetel, 2)
         Dim dt = p.Sql("SELECT f.[Bizonylat bruttó érték],COALESCE(f.[tmp],FALSE) AS [tmp],t.[pt_x_bizonylattipus_id] FROM pt_m_bizonylat_fej f JOIN pt_t_bizonylat_tombok t ON t.[id]=f.[pt_t_bizonylat_tombok_id] WHERE f.[id]=?", nFej)
         Assert.Equal(nTipus, CInt(dt.Rows(0)("pt_x_bizonylattipus_id")))
@@ -137,8 +121,8 @@ Public Class docTests
     ' benne van, az árajánlat nincs.
     <Fact>
     Public Sub J_DOC_10_11_Szamlak_megtekintese_tipusra_szurve()
-        Dim nUgyfel = Ugyfel("Teszt Böngésző Kft.")
-        Dim nTetel = Tetel("Teszt szolgáltatás", 1000D)
+        Dim nUgyfel = p.Ugyfel("Teszt Böngésző Kft.")
+        Dim nTetel = p.Tetel("Teszt szolgáltatás", 1000D)
         Dim nSzamla = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", nUgyfel, nTetel, 1)
         Dim nAjanlat = p.UjBizonylat("ÚjÁrajánlatToolStripMenuItem", Nothing, nUgyfel, nTetel, 1)
         Dim cSzamla = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nSzamla))
@@ -154,7 +138,7 @@ Public Class docTests
     ' A főprogram a rögzített számla fizetési határidejére emlékeztetőt ír (pt_emlekezteto).
     <Fact>
     Public Sub J_REM_06_Szamla_rogzitese_fizetesi_hatarido_emlekeztetot_ir()
-        Dim nFej = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", Ugyfel("Teszt Emlékeztető Kft."), Tetel("Teszt szolgáltatás", 1000D), 1)
+        Dim nFej = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", p.Ugyfel("Teszt Emlékeztető Kft."), p.Tetel("Teszt szolgáltatás", 1000D), 1)
         Dim dt = p.Sql("SELECT [Bizonylat sorszám],[Fizetési határidő] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej)
         Dim e = p.Sql("SELECT [Figyelmeztetés időpontja],[Figyelmeztetés szövege],[pt_most_modulok_ID] FROM pt_emlekezteto WHERE [Egyéb hivatkozási szám]=?", dt.Rows(0)("Bizonylat sorszám"))
         Assert.Equal(1, e.Rows.Count)
@@ -167,7 +151,7 @@ Public Class docTests
     ' (ezt ajánlja fel); a teljes kifizetés után az emlékeztető törlődik.
     <Fact>
     Public Sub J_DOC_12_Szamla_kifizetese_reszletben()
-        Dim nFej = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", Ugyfel("Teszt Fizető Kft."), Tetel("Teszt szolgáltatás", 1000D), 2)
+        Dim nFej = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", p.Ugyfel("Teszt Fizető Kft."), p.Tetel("Teszt szolgáltatás", 1000D), 2)
         Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
         p.Menu("SzámlákMegtekintéseToolStripMenuItem")
         Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
@@ -194,7 +178,7 @@ Public Class docTests
     ' mindkettő kifizetett; másodszor a program elutasítja.
     <Fact>
     Public Sub J_DOC_12_Szamla_ervenytelenitese()
-        Dim nFej = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", Ugyfel("Teszt Storno Kft."), Tetel("Teszt szolgáltatás", 1000D), 1)
+        Dim nFej = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", p.Ugyfel("Teszt Storno Kft."), p.Tetel("Teszt szolgáltatás", 1000D), 1)
         Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
         p.Menu("SzámlákMegtekintéseToolStripMenuItem")
         Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
@@ -228,7 +212,7 @@ Public Class docTests
     ' rögzített sorszámot ugyanattól a szállítótól a program elutasítja.
     <Fact>
     Public Sub J_DOC_22_Bejovo_szamla_rogzitese()
-        Dim nSzallito = Ugyfel("Teszt Szállító Kft.")
+        Dim nSzallito = p.Ugyfel("Teszt Szállító Kft.")
         BejovoSzamla(nSzallito, "SZ-2026/17", 12700)
         BejovoSzamla(nSzallito, "SZ-2026/17", 12700, "Már van ilyen sorszámmal bejövő számla")
         Dim dt = p.Sql("SELECT [Bizonylat nettó érték],[Bizonylat ÁFA érték],[Bizonylat bruttó érték],[Fizetési mód],[Ügyfél neve] FROM pt_bejovoszamla_fej WHERE [pt_t_ugyfel_id]=?", nSzallito)
@@ -305,7 +289,7 @@ Public Class docTests
         Dim aTartalom = Text.Encoding.UTF8.GetBytes("Szállítói számla képe")
         Dim cFajl = IO.Path.Combine(IO.Path.GetTempPath(), "doc_bejovo_" & Now.Ticks & ".txt")
         IO.File.WriteAllBytes(cFajl, aTartalom)
-        Dim nSzallito = Ugyfel("Teszt Csatoló Kft.")
+        Dim nSzallito = p.Ugyfel("Teszt Csatoló Kft.")
         BejovoSzamla(nSzallito, "CS-1", 1270, Nothing, cFajl)
         Dim dt = p.Sql("SELECT f.[Fájl tartalma],f.[Fájl mérete (bájt)] FROM pt_fajltarolo f JOIN pt_bejovoszamla_fej b ON f.[Megnevezés]='D_' || LPAD(b.[pt_doku_iktatas_id]::text,8,'0') || '_001' WHERE b.[pt_t_ugyfel_id]=?", nSzallito)
         Assert.Equal(aTartalom, CType(dt.Rows(0)(0), Byte()))
@@ -318,8 +302,8 @@ Public Class docTests
     ' adja): a fájl fizetési határideje marad a rögzített számlán, nem a kelt + a fizetési mód napjai.
     <Fact>
     Public Sub J_START_04_Szamla_fajlbol_a_fajl_fizetesi_hataridejevel()
-        Ugyfel("Teszt Fájlos Kft.")
-        Tetel("Teszt szolgáltatás", 1000D)
+        p.Ugyfel("Teszt Fájlos Kft.")
+        p.Tetel("Teszt szolgáltatás", 1000D)
         Dim dHatarido = Today.AddDays(40)
         Dim cFajl = IO.Path.Combine(IO.Path.GetTempPath(), "doc_szamla_" & Now.Ticks & ".txt")
         IO.File.WriteAllText(cFajl, String.Join(vbCrLf, {"[FILE_ELEJE]", "[BIZONYLAT_TIPUSA]SZÁMLA", "[_PENZNEM]HUF", "[_VEVONEVE]Teszt Fájlos Kft.", "[_VEVOIRSZAM]1111",
@@ -345,7 +329,7 @@ Public Class docTests
     ' Bejövő számlák kezelése: a rögzített számla a listában, Teljesítés → a hátralék kifizetése.
     <Fact>
     Public Sub J_DOC_25_Bejovo_szamlak_kezelese_kifizetes()
-        Dim nSzallito = Ugyfel("Teszt Beszállító Bt.")
+        Dim nSzallito = p.Ugyfel("Teszt Beszállító Bt.")
         BejovoSzamla(nSzallito, "B-77", 5080)
         Dim nFej = CInt(p.SqlErtek("SELECT [id] FROM pt_bejovoszamla_fej WHERE [pt_t_ugyfel_id]=?", nSzallito))
         p.Menu("BejövőSzámlákKezeléseToolStripMenuItem")
@@ -371,9 +355,9 @@ Public Class docTests
                   "VALUES (TRUE,1,'VJ','','Felvásárlás','Költség',5,(SELECT [id] FROM pt_t_fizetesimod WHERE [Fizetési mód]='Készpénz'),'HUF','')")
         End If
         PenztarEngedely()
-        Dim nElado = Ugyfel("Teszt Magánszemély")
+        Dim nElado = p.Ugyfel("Teszt Magánszemély")
         p.Sql("UPDATE pt_t_ugyfel SET [Személyi igazolvány száma]='' WHERE [id]=?", nElado)
-        Dim nTetel = CInt(p.SqlErtek("UPDATE pt_t_tetel SET [Szolgáltatás]=FALSE,[Szolgáltatás (nem vezet készletet)]=FALSE WHERE [id]=? RETURNING [id]", Tetel("Teszt fémhulladék", 100D)))
+        Dim nTetel = CInt(p.SqlErtek("UPDATE pt_t_tetel SET [Szolgáltatás]=FALSE,[Szolgáltatás (nem vezet készletet)]=FALSE WHERE [id]=? RETURNING [id]", p.Tetel("Teszt fémhulladék", 100D)))
         p.Menu("ÚjVételiJegyRögzítéseToolStripMenuItem")
         Dim f = p.Ablak(Of frm_VJ_UjVeteliJegyRogzitese)()
         p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
@@ -426,7 +410,7 @@ Public Class docTests
     ' Gyors bizonylatkereső: a sorszám vége egyértelmű → nyomtatási kép; ismeretlen → üzenet.
     <Fact>
     Public Sub J_DOC_19_Gyors_bizonylatkereso()
-        Dim nFej = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", Ugyfel("Teszt Kereső Kft."), Tetel("Teszt szolgáltatás", 1000D), 1)
+        Dim nFej = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", p.Ugyfel("Teszt Kereső Kft."), p.Tetel("Teszt szolgáltatás", 1000D), 1)
         Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
         p.Menu("GyorsBizonylatKeresőToolStripMenuItem")
         InputBoxValasz(cSorszam)
@@ -443,8 +427,8 @@ Public Class docTests
     ' menüpontjuk a lejártakra szűrt Bizonylat műveleteket / Bejövő számlák kezelését nyitja.
     <Fact>
     Public Sub J_DOC_26_27_Ertesitesek_lejart_kifizetetlen_szamlakrol()
-        Dim nUgyfel = Ugyfel("Teszt Késlekedő Kft.")
-        Dim nFej = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", nUgyfel, Tetel("Teszt szolgáltatás", 1000D), 1)
+        Dim nUgyfel = p.Ugyfel("Teszt Késlekedő Kft.")
+        Dim nFej = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", nUgyfel, p.Tetel("Teszt szolgáltatás", 1000D), 1)
         BejovoSzamla(nUgyfel, "LEJART-1", 1270)
         ' Eltelt az idő: mindkét számla fizetési határideje lejárt.
         Dim cSorszam = CStr(p.SqlErtek("UPDATE pt_m_bizonylat_fej SET [Fizetési határidő]=CURRENT_DATE-10 WHERE [id]=? RETURNING [Bizonylat sorszám]", nFej))
@@ -470,7 +454,7 @@ Public Class docTests
     ' Bizonylat mentése XML fájlba (alap NAV számla formátum) a Bizonylat műveletekből.
     <Fact>
     Public Sub J_DOC_15_Szamla_XML_fajlba()
-        Dim nFej = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", Ugyfel("Teszt XML Kft."), Tetel("Teszt szolgáltatás", 1000D), 4)
+        Dim nFej = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", p.Ugyfel("Teszt XML Kft."), p.Tetel("Teszt szolgáltatás", 1000D), 4)
         Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
         Dim cFajl = IO.Path.Combine(IO.Path.GetTempPath(), "doc_szamla_" & nFej & ".xml")
         IO.File.Delete(cFajl)
@@ -493,7 +477,7 @@ Public Class docTests
     ' Ghostscripttel) a választott mappába kerül; a szövegében a sorszám, a vevő és a bruttó végösszeg.
     <Fact>
     Public Sub J_DOC_15_Szamla_PDF_fajlba()
-        Dim nFej = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", Ugyfel("Teszt PDF Kft."), Tetel("Teszt szolgáltatás", 1000D), 3)
+        Dim nFej = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", p.Ugyfel("Teszt PDF Kft."), p.Tetel("Teszt szolgáltatás", 1000D), 3)
         Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
         Dim cMappa = IO.Path.Combine(IO.Path.GetTempPath(), "doc_pdf_" & Now.Ticks)
         IO.Directory.CreateDirectory(cMappa)
@@ -528,9 +512,9 @@ Public Class docTests
     ' Helyi SMTP fogadóval: az e-mail címes vevő új számlája kijelölve a Bizonylat műveletekben.
     Private Function LevelezettSzamla(nPort As Integer, cUgyfel As String, cEmail As String, ByRef cSorszam As String) As frm_M_BizonylatMuveletek
         SmtpBeallitas(nPort)
-        Dim nUgyfel = Ugyfel(cUgyfel)
+        Dim nUgyfel = p.Ugyfel(cUgyfel)
         p.SqlErtek("UPDATE pt_t_ugyfel SET [Email]=? WHERE [id]=? RETURNING [id]", cEmail, nUgyfel)
-        Dim nFej = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", nUgyfel, Tetel("Teszt szolgáltatás", 1000D), 1)
+        Dim nFej = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", nUgyfel, p.Tetel("Teszt szolgáltatás", 1000D), 1)
         cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
         p.Menu("SzámlákMegtekintéseToolStripMenuItem")
         Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
@@ -598,8 +582,8 @@ Public Class docTests
     ' tömbválasztóból folytatható; Igen → eldobja.
     <Fact>
     Public Sub J_DOC_08_Megkezdett_bizonylat_bezarasa()
-        Dim nUgyfel = Ugyfel("Teszt Félbehagyott Kft.")
-        Dim nTetel = Tetel("Teszt szolgáltatás", 1000D)
+        Dim nUgyfel = p.Ugyfel("Teszt Félbehagyott Kft.")
+        Dim nTetel = p.Tetel("Teszt szolgáltatás", 1000D)
         p.Menu("ÚjDíjbekérőKészítéseToolStripMenuItem")
         Dim f = p.Ablak(Of frm_M_UjBizonylatRogzitese)()
         Dim ta = p.TetelAdatlap(f, nUgyfel)
@@ -637,8 +621,8 @@ Public Class docTests
     ' Árajánlat módosítása a Bizonylat műveletekből: új tétel a meglévő árajánlaton, az értéke nő.
     <Fact>
     Public Sub J_DOC_13_Arajanlat_modositasa()
-        Dim nTetel = Tetel("Teszt szolgáltatás", 1000D)
-        Dim nFej = p.UjBizonylat("ÚjÁrajánlatToolStripMenuItem", Nothing, Ugyfel("Teszt Módosító Kft."), nTetel, 2)
+        Dim nTetel = p.Tetel("Teszt szolgáltatás", 1000D)
+        Dim nFej = p.UjBizonylat("ÚjÁrajánlatToolStripMenuItem", Nothing, p.Ugyfel("Teszt Módosító Kft."), nTetel, 2)
         Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
         p.Menu("ÁrajánlatokMegtekintéseToolStripMenuItem")
         Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
@@ -706,7 +690,7 @@ Public Class docTests
     <Fact>
     Public Sub J_DOC_23_Bejovo_szamla_kifizetese_penztarbol()
         PenztarEngedely()
-        Dim nSzallito = Ugyfel("Teszt Készpénzes Bt.")
+        Dim nSzallito = p.Ugyfel("Teszt Készpénzes Bt.")
         p.Menu("ÚjBejövőSzámlaRögzítéseToolStripMenuItem")
         Dim f = p.Ablak(Of frm_B_BejoSzamlaRogzitese)()
         p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
@@ -730,7 +714,7 @@ Public Class docTests
     ' szerkesztőben az árajánlat tételével nyílik, rögzítés után tételei az árajánlatéra hivatkoznak.
     <Fact>
     Public Sub J_DOC_12_Arajanlat_teljesitese_szamlaval()
-        Dim nAjanlat = p.UjBizonylat("ÚjÁrajánlatToolStripMenuItem", Nothing, Ugyfel("Teszt Teljesítő Kft."), Tetel("Teszt szolgáltatás", 1000D), 3)
+        Dim nAjanlat = p.UjBizonylat("ÚjÁrajánlatToolStripMenuItem", Nothing, p.Ugyfel("Teszt Teljesítő Kft."), p.Tetel("Teszt szolgáltatás", 1000D), 3)
         Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nAjanlat))
         p.Menu("ÁrajánlatokMegtekintéseToolStripMenuItem")
         Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
@@ -762,8 +746,8 @@ Public Class docTests
     ' tétele (mennyiség, ár, ÁFA) a csoport listájába kerül.
     <Fact>
     Public Sub J_DOC_30_Csoportos_szamlazas_valtozo_tetel()
-        Dim nUgyfel = Ugyfel("Teszt Csoporttag Kft.")
-        Dim nTetel = Tetel("Teszt havidíj", 5000D)
+        Dim nUgyfel = p.Ugyfel("Teszt Csoporttag Kft.")
+        Dim nTetel = p.Tetel("Teszt havidíj", 5000D)
         Dim nCsoport = CInt(p.SqlErtek("INSERT INTO pt_cssz_ugyfelcsoport ([Ügyfél csoport elnevezése]) VALUES ('Teszt havidíjasok') RETURNING [id]"))
         p.Sql("INSERT INTO pt_cssz_ugyfelcsoport_ugyfel ([pt_cssz_ugyfelcsoport_id],[pt_t_ugyfel_id]) VALUES (?,?) RETURNING [id]", nCsoport, nUgyfel)
         p.Menu("VáltozóTételekToolStripMenuItem")
@@ -874,10 +858,10 @@ Public Class docTests
     ' választott (PDF) nyomtatóra mind kinyomtatódik.
     <Fact>
     Public Sub J_DOC_31_Csoportos_szamlak_nyomtatasa_a_kijeloltek()
-        Dim nTetel = Tetel("Teszt havidíj", 5000D)
+        Dim nTetel = p.Tetel("Teszt havidíj", 5000D)
         Dim aSorszam As New List(Of String)
         For i = 1 To 2
-            Dim nFej = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", Ugyfel("Teszt Csoporttag " & i & " Kft."), nTetel, i)
+            Dim nFej = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", p.Ugyfel("Teszt Csoporttag " & i & " Kft."), nTetel, i)
             p.Sql("UPDATE pt_m_bizonylat_fej SET [Csoportos számla]=TRUE WHERE [id]=?", nFej)
             aSorszam.Add(CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej)))
         Next
@@ -904,7 +888,6 @@ Public Class docTests
         p.UI(Sub() f.Close())
         p.NincsHiba()
     End Sub
-
 
 End Class
 
