@@ -69,9 +69,10 @@ Public Class frm_L_keszletertekLekerdezes
         Else
             cWith += "WITH mozgas AS ( "
             cWith += "SELECT "
-            ' Each movement counts twice: for its base warehouse with the sign Mennyiség * Irány,
-            ' and for its partner warehouse with the opposite sign. With Mennyiség 5 and Irány 1,
-            ' the base gets +5 and the partner −5.
+            ' Each movement counts for its base warehouse with the sign Mennyiség * Irány, and with
+            ' the opposite sign for the warehouse that took it at once without its own document
+            ' (Bizonylat nélküli alap), as the stock changed (see Anyagkarton). A transfer's partner
+            ' warehouse is booked by its own receiving document, so it is not counted again here.
             cWith += """pt_t_tetel_id"" AS pt_t_tetel_id, "
             cWith += """Alap pt_t_raktarak_id"" AS pt_t_raktarak_id, "
             cWith += "SUM(""Mennyiség"" * ""Irány"") AS mennyiseg "
@@ -84,12 +85,12 @@ Public Class frm_L_keszletertekLekerdezes
             cWith += "UNION ALL "
             cWith += "SELECT "
             cWith += """pt_t_tetel_id"", "
-            cWith += """Partner pt_t_raktarak_id"", "
+            cWith += """Bizonylat nélküli alap pt_t_raktarak_id"", "
             cWith += "SUM(""Mennyiség"" * ""Irány"" * -1) AS mennyiseg "
             cWith += "FROM pt_v_raktar_mozgas_tetel "
             cWith += "WHERE ""Rögzítés időpontja"" < '" & cDatum & "'::DATE + INTERVAL '1 day' "
-            cWith += "AND ""Partner pt_t_raktarak_id"" IS NOT NULL "
-            cWith += "GROUP BY ""pt_t_tetel_id"",""Partner pt_t_raktarak_id"" "
+            cWith += "AND ""Bizonylat nélküli alap pt_t_raktarak_id"" IS NOT NULL "
+            cWith += "GROUP BY ""pt_t_tetel_id"",""Bizonylat nélküli alap pt_t_raktarak_id"" "
             cWith += "), mozgas_osszesitve AS ( "
             cWith += "SELECT pt_t_tetel_id, pt_t_raktarak_id, SUM(mennyiseg) AS mennyiseg "
             cWith += "FROM mozgas "
@@ -111,7 +112,7 @@ Public Class frm_L_keszletertekLekerdezes
         cSql += "SELECT "
         cSql += cSelect & ", "
         cSql += "[Mennyiség napon] * [Utolsó nettó beszerzési ár KV] AS [Tételérték beszerzési nettó egységár], "
-        cSql += "[Mennyiség napon] * [Utolsó nettó beszerzési ár KV] AS [Tételérték beszerzési bruttó egységár], "
+        cSql += "[Mennyiség napon] * ROUND([Utolsó nettó beszerzési ár KV]*(1+COALESCE([ÁFA kulcs],0)/100.0),2) AS [Tételérték beszerzési bruttó egységár], "
         cSql += "[Mennyiség napon] * [Átlagos beszerzési nettó ár KV] AS [Tételérték átlagos beszerzési nettó ár KV], "
         cSql += "[Mennyiség napon] * [Átlagos beszerzési bruttó ár KV] AS [Tételérték átlagos beszerzési bruttó ár KV], "
         cSql += "[Mennyiség napon] * [Eladási nettó egységár] AS [Tételérték eladási nettó egységár], "

@@ -107,7 +107,7 @@ Partial Public Class frm_r_BevetelezesKiadas
 
     ''' <summary>
     ''' Raktár mozgásbizonylat alapján: a kiválasztott (még be nem vételezett) forrás bizonylat tételeit
-    ''' új fejléc alá másolja; a készletet a célraktárban a BizonylatRogzitese módosítja.
+    ''' (gyári számaikkal) új fejléc alá másolja; a készletet a célraktárban a BizonylatRogzitese módosítja.
     ''' </summary>
     Public Sub BevetelezesBizonylatrol()
         Dim nForras As Integer = pt.Sval(usrcmb_Forras.SelectedValue)
@@ -122,13 +122,16 @@ Partial Public Class frm_r_BevetelezesKiadas
         pt.SQL.BeginTransaction(rdo_Bizonylatrol.Text, IsolationLevel.ReadCommitted, Nothing)
         For i As Integer = 0 To dt.Rows.Count - 1
             With dt.Rows(i)
+                Dim nUjTetel As Integer = -1
                 pt.SQL.Add2TransactionP("INSERT INTO pt_raktar_mozgas_tetel SET [pt_raktar_mozgas_fej_id]=?,[Tétel megnevezés]=?,[pt_t_tetel_id]=?,[Mértékegység]=?,[Mennyiség]=?," &
                                        "[Nyomtatandó címkék száma]=0,[Cikkszám]=?,[Lejárati dátum]=?,[LOT szám]=?,[Tétel nettó egységár]=?,[Tétel bruttó egységár]=?," &
                                        "[Tétel nettó érték]=?,[Tétel ÁFA érték]=?,[Tétel bruttó érték]=?,[Tétel megjegyzés]=?,[ÁFA kulcs]=?,[ÁFA neve]=?",
                                        {nPt_raktar_mozgas_fej_id, pt.Strim(.Item("Tétel megnevezés")), .Item("pt_t_tetel_id"), pt.Strim(.Item("Mértékegység")), pt.Sval(.Item("Mennyiség")),
                                         pt.Strim(.Item("Cikkszám")), IIf(IsDBNull(.Item("Lejárati dátum")), DBNull.Value, .Item("Lejárati dátum")), pt.Strim(.Item("LOT szám")),
                                         pt.Sval(.Item("Tétel nettó egységár")), pt.Sval(.Item("Tétel bruttó egységár")), pt.Sval(.Item("Tétel nettó érték")), pt.Sval(.Item("Tétel ÁFA érték")),
-                                        pt.Sval(.Item("Tétel bruttó érték")), pt.Strim(.Item("Tétel megjegyzés")), pt.Sval(.Item("ÁFA kulcs")), pt.Strim(.Item("ÁFA neve"))}, -1, -1, False, "id")
+                                        pt.Sval(.Item("Tétel bruttó érték")), pt.Strim(.Item("Tétel megjegyzés")), pt.Sval(.Item("ÁFA kulcs")), pt.Strim(.Item("ÁFA neve"))}, nUjTetel, -1, False, "id")
+                ' A tétel gyári számai is átkerülnek: a rögzítés ezekkel veszi be a célraktárba.
+                pt.SQL.Add2TransactionP("INSERT INTO pt_raktar_mozgas_tetel_gyariszam ([pt_raktar_mozgas_tetel_id],[Gyári szám]) SELECT ?,[Gyári szám] FROM pt_raktar_mozgas_tetel_gyariszam WHERE [pt_raktar_mozgas_tetel_id]=? ORDER BY [id]", {nUjTetel, .Item("id")})
             End With
         Next
         If pt.SQL.EndTransaction() Then

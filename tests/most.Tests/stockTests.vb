@@ -183,6 +183,47 @@ Public Class stockTests
         Return c
     End Function
 
+    ' Átadás a központi raktárból a célraktárba (Saját raktárból) egy tétellel: a még nem rögzített ablak.
+    Private Function Atadas(nCel As Integer, nTetel As Integer, nMenny As Decimal) As frm_r_BevetelezesKiadas
+        Dim f = Mozgas()
+        p.UI(Sub() f.rdo_SajatRaktar.Checked = True)
+        p.UI(Sub() f.usrcmb_Forras.SelectedValue = 1)
+        p.UI(Sub() f.cmb_CelRaktar.SelectedValue = nCel)
+        TetelFelvitel(f, nTetel, nMenny, -1, 1)
+        Return f
+    End Function
+
+    ' Átvétel a célraktárba az egytételes kiadó raktárbizonylat alapján; az átvételi bizonylat fej id-je.
+    Private Function Atvetel(nKi As Integer, nCel As Integer) As Integer
+        Dim f = Mozgas()
+        p.UI(Sub() f.rdo_Bizonylatrol.Checked = True)
+        p.UI(Sub() f.cmb_CelRaktar.SelectedValue = nCel)
+        p.UI(Sub() f.usrcmb_Forras.SelectedValue = nKi)
+        p.Varj(Function() p.UI(Function() f.Usr_datagridview1.DataGridView1.Rows.Count = 1))
+        Return Rogzites(f)
+    End Function
+
+    ' A rács tételsorának Gyári számok gombja: a számok beírása és Rendben; megvárja, hogy a sor gyári számai mentődjenek.
+    Private Sub GyariSzamok(f As frm_r_BevetelezesKiadas, nTetel As Integer, ParamArray aSzamok() As String)
+        Dim nSor = CInt(Sor(f.Usr_datagridview1, "Tétel ID", nTetel)("id"))
+        p.Indit(Sub() f.cmd_GyariSzamokmegadasa.PerformClick())
+        Dim g = p.Ablak(Of frm_x_GyariszamokFelsorolasaTetelhez)()
+        p.UI(Sub()
+                 For i = 0 To aSzamok.Length - 1
+                     g.Panel1.Controls("txt_" & (i + 1)).Text = aSzamok(i)
+                 Next
+             End Sub)
+        p.Indit(Sub() g.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() g.IsDisposed OrElse Not g.Visible))
+        ' A gyári számokat az ablak bezárása után menti.
+        p.Varj(Function() CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_raktar_mozgas_tetel_gyariszam WHERE [pt_raktar_mozgas_tetel_id]=?", nSor)) = aSzamok.Length)
+    End Sub
+
+    ' A tétel gyári számai a raktár készletén.
+    Private Function KeszletGyariSzamok(nTetel As Integer, nRaktar As Integer) As String()
+        Return p.Sql("SELECT g.[Gyári szám] FROM pt_raktar_keszlet_gyariszam g JOIN pt_raktar_keszlet k ON k.[id]=g.[pt_raktar_keszlet_id] WHERE k.[pt_t_tetel_id]=? AND k.[pt_t_raktarak_id]=? ORDER BY 1", nTetel, nRaktar).Rows.Cast(Of DataRow).Select(Function(x) CStr(x(0))).ToArray
+    End Function
+
 #End Region
 
     ''' <summary>J-STOCK-01: bevételezés beszállítótól két tétellel; forrás nélkül a Felvitel hibát jelez.</summary>
@@ -232,15 +273,66 @@ Public Class stockTests
         Assert.Equal(0D, Keszlet(nTetel, nBolt))
         Assert.Equal(-1, CInt(p.SqlErtek("SELECT [Irány] FROM pt_raktar_mozgas_fej WHERE [id]=?", nKi)))
 
-        f = Mozgas()
-        p.UI(Sub() f.rdo_Bizonylatrol.Checked = True)
-        p.UI(Sub() f.cmb_CelRaktar.SelectedValue = nBolt)
-        p.UI(Sub() f.usrcmb_Forras.SelectedValue = nKi)
-        p.Varj(Function() p.UI(Function() f.Usr_datagridview1.DataGridView1.Rows.Count = 1))
-        Rogzites(f)
+        Atvetel(nKi, nBolt)
         Assert.Equal(15D, Keszlet(nTetel, nBolt))
         Assert.Equal(25D, Keszlet(nTetel))
         Assert.True(CBool(p.SqlErtek("SELECT [Célraktár bevételezte] FROM pt_raktar_mozgas_fej WHERE [id]=?", nKi)))
+        p.NincsHiba()
+    End Sub
+
+    ''' <summary>Átadás saját raktárból gyári számos tétellel, átvétel a bizonylat alapján: a gyári szám a célraktár készletére kerül.</summary>
+    <Fact>
+    Public Sub Atadas_GyariSzamosTetelAtvetele()
+        Dim lElozo = Beallitas("set_sql_chk_GyariSzamHasznalata", True)
+        Try
+            GyariSzamosTetelAtvetele()
+        Finally
+            Beallitas("set_sql_chk_GyariSzamHasznalata", lElozo)
+        End Try
+        p.NincsHiba()
+    End Sub
+
+    Private Sub GyariSzamosTetelAtvetele()
+        Dim nGep = Tetel("Fúrógép", 15000, True), nBolt = Raktar("Bolt"), nSzallito = Ugyfel("Beszállító")
+        Dim cSzam1 = "SN-" & cJel & "-1", cSzam2 = "SN-" & cJel & "-2"
+        Dim f = Mozgas()
+        p.UI(Sub() f.usrcmb_Forras.SelectedValue = nSzallito)
+        TetelFelvitel(f, nGep, 2, 15000, 1)
+        GyariSzamok(f, nGep, cSzam1, cSzam2)
+        Rogzites(f)
+
+        f = Atadas(nBolt, nGep, 1)
+        GyariSzamok(f, nGep, cSzam1)
+        Dim nKi = Rogzites(f)
+        Assert.Equal({cSzam2}, KeszletGyariSzamok(nGep, 1))
+
+        Dim nBe = Atvetel(nKi, nBolt)
+        Assert.Equal(1D, Keszlet(nGep, nBolt))
+        Assert.Equal({cSzam1}, KeszletGyariSzamok(nGep, nBolt))
+        Assert.Equal(cSzam1, CStr(p.SqlErtek("SELECT g.[Gyári szám] FROM pt_raktar_mozgas_tetel_gyariszam g JOIN pt_raktar_mozgas_tetel t ON t.[id]=g.[pt_raktar_mozgas_tetel_id] WHERE t.[pt_raktar_mozgas_fej_id]=?", nBe)))
+    End Sub
+
+    ''' <summary>J-REP-07: készletérték korábbi napra: az átadás napján raktáranként a készlet, amely a két raktárbizonylatból (kiadás és átvétel) állt elő.</summary>
+    <Fact>
+    Public Sub Keszletertek_AtadasNapjanRaktarankent()
+        Dim nTetel = Tetel("Csavar", 100), nBolt = Raktar("Bolt")
+        Bevetelezes(Ugyfel("Beszállító"), nTetel, 20, 100)
+        Atvetel(Rogzites(Atadas(nBolt, nTetel, 5)), nBolt)
+        ' Ezek a bizonylatok tegnap készültek; ma még 3 darab érkezik.
+        p.Sql("UPDATE pt_raktar_mozgas_fej SET [Rögzítés időpontja]=[Rögzítés időpontja]-INTERVAL '1 day' WHERE [id] IN (SELECT [pt_raktar_mozgas_fej_id] FROM pt_raktar_mozgas_tetel WHERE [pt_t_tetel_id]=?)", nTetel)
+        Bevetelezes(Ugyfel("Beszállító"), nTetel, 3, 100)
+
+        p.Menu("KészletértékLekérdezésToolStripMenuItem")
+        Dim k = p.Ablak(Of frm_L_keszletertekLekerdezes)()
+        p.Varj(Function() p.UI(Function() Not k.tmr_Load.Enabled))
+        p.UI(Sub() k.cmb_Raktar.SelectedIndex = 0)
+        Dim Napon = Function() Racs(k.Usr_datagridview1).Rows.Cast(Of DataRow).Where(Function(x) CInt(x("Tétel ID")) = nTetel).
+                        OrderBy(Function(x) CInt(x("Raktár ID"))).Select(Function(x) CDec(x("Mennyiség napon"))).ToArray
+        p.Varj(Function() Napon().SequenceEqual({18D, 5D}))
+        p.UI(Sub() k.dtDatum.Value = Today.AddDays(-1))
+        p.Varj(Function() Napon().Length = 2 AndAlso Napon()(0) <> 18D)
+        Assert.Equal({15D, 5D}, Napon())
+        p.UI(Sub() k.Close())
         p.NincsHiba()
     End Sub
 
@@ -288,23 +380,12 @@ Public Class stockTests
         Sor(f.Usr_datagridview1, "Tétel ID", nTipli)
         p.UI(Sub() f.cmd_GyariSzamokmegadasa.PerformClick())
         Assert.Equal("Ez a tétel nem használ gyári számot.", p.UI(Function() f.ErrorProvider1.GetError(f.cmd_GyariSzamokmegadasa)))
-        Sor(f.Usr_datagridview1, "Tétel ID", nGep)
-        p.Indit(Sub() f.cmd_GyariSzamokmegadasa.PerformClick())
-        Dim g = p.Ablak(Of frm_x_GyariszamokFelsorolasaTetelhez)()
-        p.UI(Sub()
-                 g.Panel1.Controls("txt_1").Text = "GY-" & cJel & "-1"
-                 g.Panel1.Controls("txt_2").Text = "GY-" & cJel & "-2"
-             End Sub)
-        p.Indit(Sub() g.cmd_Rendben.PerformClick())
-        p.Varj(Function() p.UI(Function() g.IsDisposed OrElse Not g.Visible))
-        ' A gyári számokat az ablak bezárása után menti.
-        p.Varj(Function() CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_raktar_mozgas_tetel_gyariszam g JOIN pt_raktar_mozgas_tetel t ON t.[id]=g.[pt_raktar_mozgas_tetel_id] WHERE t.[pt_t_tetel_id]=?", nGep)) = 2)
+        GyariSzamok(f, nGep, "GY-" & cJel & "-1", "GY-" & cJel & "-2")
         Rogzites(f)
 
         Assert.Equal(2D, Keszlet(nGep))
         Assert.Equal(40D, Keszlet(nTipli))
-        Dim dt = p.Sql("SELECT g.[Gyári szám] FROM pt_raktar_keszlet_gyariszam g JOIN pt_raktar_keszlet k ON k.[id]=g.[pt_raktar_keszlet_id] WHERE k.[pt_t_tetel_id]=? ORDER BY 1", nGep)
-        Assert.Equal({"GY-" & cJel & "-1", "GY-" & cJel & "-2"}, dt.Rows.Cast(Of DataRow).Select(Function(x) CStr(x(0))).ToArray)
+        Assert.Equal({"GY-" & cJel & "-1", "GY-" & cJel & "-2"}, KeszletGyariSzamok(nGep, 1))
     End Sub
     ''' <summary>J-STOCK-04: a készlet lista a bevételezett tétel sorát mutatja raktárral, mennyiséggel, szabad mennyiséggel.</summary>
     <Fact>
@@ -435,12 +516,7 @@ Public Class stockTests
     Public Sub TetelreOsszesitettMozgasok()
         Dim nTetel = Tetel("Metszőolló", 2500), nBolt = Raktar("Bolt")
         Bevetelezes(Ugyfel("Beszállító"), nTetel, 40, 2500)
-        Dim f = Mozgas()
-        p.UI(Sub() f.rdo_SajatRaktar.Checked = True)
-        p.UI(Sub() f.usrcmb_Forras.SelectedValue = 1)
-        p.UI(Sub() f.cmb_CelRaktar.SelectedValue = nBolt)
-        TetelFelvitel(f, nTetel, 15, -1, 1)
-        Rogzites(f)
+        Rogzites(Atadas(nBolt, nTetel, 15))
         p.Menu("TetelreOsszesitettMozgasokMenuItem")
         Dim te = p.Ablak(Of frm_R_TetelElseEsUtolsoMozgas)()
         Dim r = Sor(te.Usr_datagridview1, "Tétel ID", nTetel)
