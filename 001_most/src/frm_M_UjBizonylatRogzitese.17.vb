@@ -379,6 +379,7 @@ Partial Public Class frm_M_UjBizonylatRogzitese
                 If cmb_NyelvMasodlagos.SelectedIndex = -1 Then cmb_NyelvMasodlagos.SelectedIndex = 0
 
                 If dtOpenLezart.Rows(0)("Fizetési határidő") Is DBNull.Value = False Then dtp_FizetesiHatarido.Value = dtOpenLezart.Rows(0)("Fizetési határidő")
+                If dtOpenLezart.Rows(0)("Árajánlat érvényes eddig") Is DBNull.Value = False Then dtp_Ervenyes.Value = dtOpenLezart.Rows(0)("Árajánlat érvényes eddig")
 
                 nSFej_Id = dtOpenLezart.Rows(0)("pt_t_fizetesimod_id")
 

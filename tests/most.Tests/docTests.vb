@@ -646,6 +646,93 @@ Public Class docTests
         p.NincsHiba()
     End Sub
 
+    ' Árajánlat tételének módosítása a Bizonylat műveletekből (mennyiség 100 → 120), majd az
+    ' editor Rögzítése: az értékek újraszámolódnak, az érvényesség dátuma marad.
+    <Fact>
+    Public Sub J_DOC_13_Arajanlat_tetel_modositasa_megtartja_az_ervenyesseget()
+        Dim dErvenyes = Today.AddDays(15)
+        Dim nUgyfel = p.Ugyfel("Teszt Érvényesség Kft.")
+        Dim nTetel = p.Tetel("Teszt szolgáltatás", 1000D)
+        Dim f = p.Szerkeszto("ÚjÁrajánlatToolStripMenuItem", Nothing)
+        Dim ta = p.TetelAdatlap(f, nUgyfel)
+        p.UI(Sub()
+                 ta.Usrcmb_Tetel.SelectedValue = nTetel
+                 ta.nud_Mennyiseg.Value = 100
+             End Sub)
+        p.Indit(Sub() ta.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() f.ugrd_Tetelek.DataGridView1.Rows.Count = 1))
+        p.UI(Sub() f.dtp_Ervenyes.Value = dErvenyes)
+        Dim nFej As Integer = p.UI(Function() f.nPt_m_bizonylat_fej_id)
+        p.Rogzites(f)
+        Dim Fej = Function() p.Sql("SELECT [Bizonylat sorszám],[Árajánlat érvényes eddig],[Bizonylat nettó érték],[Bizonylat ÁFA érték],[Bizonylat bruttó érték] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej).Rows(0)
+        Assert.Equal(dErvenyes, CDate(Fej()("Árajánlat érvényes eddig")).Date)
+        p.Menu("ÁrajánlatokMegtekintéseToolStripMenuItem")
+        Dim b = p.Ablak(Of frm_M_BizonylatMuveletek)()
+        p.RacsSorValaszt(b.UsrGrd_Bizonylatok, "Bizonylat sorszám", CStr(Fej()("Bizonylat sorszám")))
+        p.Indit(Sub() b.BizonylatMódosításaToolStripMenuItem.PerformClick())
+        Dim m = p.Ablak(Of frm_M_UjBizonylatRogzitese)()
+        p.Varj(Function() p.UI(Function() m.ugrd_Tetelek.DataGridView1.Rows.Count = 1))
+        p.UI(Sub() m.cmd_Modositas.PerformClick())
+        p.Indit(Sub()
+                    m.cmnu_TetelModosit.Close()   ' a kattintás bezárja a menüt
+                    m.TételMódosításaToolStripMenuItem.PerformClick()
+                End Sub)
+        Dim tm = p.Ablak(Of frm_M_UjBizonylatRogzitese_TetelAdatlap)()
+        p.Varj(Function() p.UI(Function() Not tm.tmr_Load.Enabled))
+        p.UI(Sub() tm.nud_Mennyiseg.Value = 120)
+        p.Indit(Sub() tm.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() tm.IsDisposed OrElse Not tm.Visible))
+        p.Indit(Sub() m.cmd_BizonylatNyomtatása.PerformClick())
+        p.Valasz("Változások rögzítve, bizonylat nyomtatása?", DialogResult.No)
+        p.Varj(Function() p.UI(Function() m.IsDisposed OrElse Not m.Visible))
+        Assert.Equal("120000|32400|152400", String.Join("|", {"Bizonylat nettó érték", "Bizonylat ÁFA érték", "Bizonylat bruttó érték"}.Select(Function(c) CDec(Fej()(c)).ToString("0"))))
+        Assert.Equal(dErvenyes, CDate(Fej()("Árajánlat érvényes eddig")).Date)
+        p.UI(Sub() b.Close())
+        p.NincsHiba()
+    End Sub
+
+    ' Előlegszámla (2 × 10 000 + 27%), majd végszámla ugyanannak az ügyfélnek (3 × 10 000): az ügyfél
+    ' választásakor a program felajánlja a nyitott előleget, a végszámla levonja, az összesen a különbözet.
+    <Fact>
+    Public Sub J_DOC_01_Vegszamla_levonja_az_elolegszamlat()
+        Dim nUgyfel = p.Ugyfel("Teszt Előlegező Kft.")
+        Dim nTetel = p.Tetel("Teszt kivitelezés", 10000D)
+        Dim f = p.Szerkeszto("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák")
+        Dim ta = p.TetelAdatlap(f, nUgyfel)
+        p.UI(Sub()
+                 ta.Usrcmb_Tetel.SelectedValue = nTetel
+                 ta.nud_Mennyiseg.Value = 2
+             End Sub)
+        p.Indit(Sub() ta.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() f.ugrd_Tetelek.DataGridView1.Rows.Count = 1))
+        p.UI(Sub() f.cmb_ElolegVagyVegszamla.SelectedIndex = f.cmb_ElolegVagyVegszamla.FindStringExact("Előlegszámla"))
+        Dim nEloleg As Integer = p.UI(Function() f.nPt_m_bizonylat_fej_id)
+        p.Rogzites(f)
+        Dim cEloleg = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=? AND [pt_x_eloleg_vagy_vegszamla_id]=1", nEloleg))
+        ' Végszámla: az ügyfél választására a program kérdez, az Igen a végszámlát választja.
+        Dim v = p.Szerkeszto("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák")
+        p.UI(Sub() v.cmb_FizetesiMod.SelectedIndex = v.cmb_FizetesiMod.FindStringExact("Utalás"))
+        p.Indit(Sub() v.cmb_Ugyfel.SelectedValue = nUgyfel)
+        p.Valasz("Kiszámlázás most?", DialogResult.Yes)
+        Dim cl = p.Ablak(Of frm_x_CheckedListbox)()
+        Assert.StartsWith(cEloleg & " - ", p.UI(Function() cl.CheckedListBox1.GetItemText(cl.CheckedListBox1.CheckedItems.Cast(Of Object)().Single())))
+        p.Indit(Sub() cl.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() v.ugrd_Tetelek.DataGridView1.Rows.Count = 1))
+        Dim tv = p.TetelAdatlap(v, nUgyfel)
+        p.UI(Sub()
+                 tv.Usrcmb_Tetel.SelectedValue = nTetel
+                 tv.nud_Mennyiseg.Value = 3
+             End Sub)
+        p.Indit(Sub() tv.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() v.ugrd_Tetelek.DataGridView1.Rows.Count = 2))
+        Dim nVeg As Integer = p.UI(Function() v.nPt_m_bizonylat_fej_id)
+        p.Rogzites(v)
+        Dim dt = p.Sql("SELECT [pt_x_eloleg_vagy_vegszamla_id],[Bizonylat nettó érték],[Bizonylat ÁFA érték],[Bizonylat bruttó érték],[Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nVeg)
+        Assert.Equal("2|10000|2700|12700", String.Join("|", dt.Rows(0).ItemArray.Take(4).Select(Function(o) CDec(o).ToString("0"))))
+        Assert.Equal(dt.Rows(0)("Bizonylat sorszám"), p.SqlErtek("SELECT DISTINCT [Végszámla bizonylat sorszáma] FROM pt_v_m_bizonylat_tetel WHERE [pt_m_bizonylat_fej_id]=?", nEloleg))
+        p.NincsHiba()
+    End Sub
+
     ' A program várt hibajelzése (frm_x_HibaUz, a fixture bezárja): megvárja és kiveszi a hibák közül.
     Private Function ElvartHiba(cReszlet As String) As String
         Try
