@@ -125,7 +125,7 @@ Public Class cls_Bizonylat
 		sqlInsertBizonylatFej &= "[Bizonylatkibocsátó adata alatt kinyomtatandó egyéb szöveg]='" & pt.SqlT(dtPt_t_bizonylat_tombok.Rows(0).Item("Bizonylatkibocsátó adata alatt kinyomtatandó egyéb szöveg"), -1, -1) & "',"
 		sqlInsertBizonylatFej &= "[Pénznem]='" & pt.SqlT(adat.Penznem, -1, -1) & "',"
 		sqlInsertBizonylatFej &= "[Tizedesek használata]=" & IIf(pt.BVal(dtPt_t_penznemekesbankszamlak.Rows(0).Item("Tizedesek használata")), "TRUE", "FALSE") & ","
-		sqlInsertBizonylatFej &= "[Árfolyam]=" & pt.SqlSzam(adat.Arfolyam, False) & ","
+		sqlInsertBizonylatFej &= "[Árfolyam]=" & pt.SqlSzam(adat.Arfolyam, False) & ",[Árfolyam HUF]=" & pt.SqlSzam(adat.Arfolyam, False) & ","
 		sqlInsertBizonylatFej &= "[Nyelv1]='" & pt.SqlT(adat.ElsodlegesNyelv, -1, -1) & "',"
 		sqlInsertBizonylatFej &= "[Nyelv2]='" & pt.SqlT(adat.MasodlagosNyelv, -1, -1) & "',"
 		sqlInsertBizonylatFej &= "[pt_t_bizonylat_tombok_id]=" & dtPt_t_bizonylat_tombok.Rows(0).Item("id") & ","

@@ -48,6 +48,9 @@ Partial Public Class cls_NAV_2018_onlineszamla
         "LEFT JOIN pt_v_t_afakulcs ON pt_v_t_afakulcs.[ÁFA neve]=pt_m_bizonylat_tetel.[ÁFA neve] " &
         "WHERE pt_m_bizonylat_tetel.pt_m_bizonylat_fej_id=" & nPt_m_bizonylat_fej_id & " " &
         "ORDER BY pt_m_bizonylat_tetel.[Sorrend]")
+        ' The HUF values come from the document views, which compute them as value × Árfolyam HUF.
+        Dim dtFejHUF As DataTable = pt.SQL.Sql2DataTableP("SELECT [Bizonylat nettó érték HUF],[Bizonylat bruttó érték HUF] FROM pt_v_m_bizonylat_fej WHERE [id]=?", {nPt_m_bizonylat_fej_id})
+        Dim dtTetelHUF As DataTable = pt.SQL.Sql2DataTableP("SELECT [id],[Tétel nettó érték HUF] FROM pt_v_m_bizonylat_tetel WHERE [pt_m_bizonylat_fej_id]=?", {nPt_m_bizonylat_fej_id})
         ' Grouped by rate and VatRateType, joined on pt_t_afakulcs_id. The item query joins the
         ' same view on ÁFA neve, so a zero-rate type can differ between line and summary.
         dtAfa = pt.SQL.Sql2DataTable("SELECT pt_m_bizonylat_tetel.[ÁFA kulcs],pt_v_t_afakulcs.[VatRateType],SUM([Tétel nettó érték]) AS [Tétel nettó érték], " & _
@@ -441,7 +444,7 @@ Partial Public Class cls_NAV_2018_onlineszamla
             s.WriteLine(pt_xml.xt("lineNetAmount", pt.XmlNum(dtTetel.Rows(ii).Item("Tétel nettó érték"), 2)))
 
             'Nyilatkozat: hogy helyesen kerekítettek e? Mi nem kontrollálhatjuk. 2015 10 15
-            s.WriteLine(pt_xml.xt("lineNetAmountHUF", pt.XmlNum(dtTetel.Rows(ii).Item("Tétel nettó érték HUF"), 2)))
+            s.WriteLine(pt_xml.xt("lineNetAmountHUF", pt.XmlNum(dtTetelHUF.Select("id=" & dtTetel.Rows(ii).Item("id"))(0).Item("Tétel nettó érték HUF"), 2)))
             s.WriteLine("</lineNetAmountData>")
 
 
@@ -544,8 +547,8 @@ Partial Public Class cls_NAV_2018_onlineszamla
         Next
 
         s.WriteLine(pt_xml.xt("invoiceNetAmount", pt.XmlNum(dtFej.Rows(0).Item("Bizonylat nettó érték"), nTizedes)))
-        ' Net and gross HUF totals come from the stored HUF columns, not from amount times rate.
-        s.WriteLine(pt_xml.xt("invoiceNetAmountHUF", pt.XmlNum(pt.Sval(dtFej.Rows(0).Item("Bizonylat nettó érték HUF")), nTizedes)))
+        ' Net and gross HUF totals come from the header view (amount × Árfolyam HUF).
+        s.WriteLine(pt_xml.xt("invoiceNetAmountHUF", pt.XmlNum(pt.Sval(dtFejHUF.Rows(0).Item("Bizonylat nettó érték HUF")), nTizedes)))
         s.WriteLine(pt_xml.xt("invoiceVatAmount", pt.XmlNum(dtFej.Rows(0).Item("Bizonylat ÁFA érték"), nTizedes)))
         ' A rate of 0 is treated as 1 here, and this total is always rounded to 0 decimals. The
         ' line and summary HUF amounts multiply by the rate without that guard.
@@ -554,7 +557,7 @@ Partial Public Class cls_NAV_2018_onlineszamla
         s.WriteLine("</summaryNormal>")
         s.WriteLine("<summaryGrossData>")
         s.WriteLine(pt_xml.xt("invoiceGrossAmount", pt.XmlNum(dtFej.Rows(0).Item("Bizonylat bruttó érték"), nTizedes)))
-        s.WriteLine(pt_xml.xt("invoiceGrossAmountHUF", pt.XmlNum(pt.Sval(dtFej.Rows(0).Item("Bizonylat bruttó érték HUF")), nTizedes)))
+        s.WriteLine(pt_xml.xt("invoiceGrossAmountHUF", pt.XmlNum(pt.Sval(dtFejHUF.Rows(0).Item("Bizonylat bruttó érték HUF")), nTizedes)))
 
         s.WriteLine("</summaryGrossData>")
         s.WriteLine("</invoiceSummary>")

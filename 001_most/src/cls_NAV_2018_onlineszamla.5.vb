@@ -20,7 +20,7 @@ Partial Public Class cls_NAV_2018_onlineszamla
             Err.Raise(1, , sAFAMentessegHatarozatlan_tetelmegnevezesek)
         End If
 
-        Dim fArfolyam As Single = 1
+        Dim fArfolyam As Double = 1
         Dim dNettoErtek As Double = 0
         Dim dAfaErtek As Double = 0
         Dim dBruttoErtek As Double = 0

@@ -288,7 +288,7 @@ Module pt_bizonylatok_keszitese_filebokbol
                 cSql &= "[Pénznem]='" & SqlT(Bizonylat.Bizonylat.SzamlaParameterek.cPenznem) & "',"
                 cSql &= "[Tizedesek használata]=" & IIf(dtPenznemsor.Rows(0)("Tizedesek használata"), "TRUE", "FALSE") & ","
                 ' A missing, zero or negative rate is stored as 1.
-                If Sval(Bizonylat.Bizonylat.SzamlaParameterek.nArfolyam) > 0 Then cSql &= "[Árfolyam]=" & Strim(SqlSzam(Bizonylat.Bizonylat.SzamlaParameterek.nArfolyam)) & "," Else cSql &= "[Árfolyam]=1,"
+                If Sval(Bizonylat.Bizonylat.SzamlaParameterek.nArfolyam) > 0 Then cSql &= "[Árfolyam]=" & Strim(SqlSzam(Bizonylat.Bizonylat.SzamlaParameterek.nArfolyam)) & ",[Árfolyam HUF]=" & Strim(SqlSzam(Bizonylat.Bizonylat.SzamlaParameterek.nArfolyam)) & "," Else cSql &= "[Árfolyam]=1,[Árfolyam HUF]=1,"
                 ' Without a primary language the document is HUN only.
                 If Bizonylat.Bizonylat.SzamlaParameterek.cElsodlegesNyelv = "" Then
                     cSql &= "[Nyelv1]='HUN',"

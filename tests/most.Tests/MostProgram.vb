@@ -604,6 +604,13 @@ Public Class MostProgram
             "VALUES (?,(SELECT MIN([id]) FROM pt_t_mennyisegiegyseg),'','','','','','','',?,?,?,(SELECT [id] FROM pt_t_afakulcs WHERE [ÁFA kulcs]=27 ORDER BY [id] LIMIT 1),'HUF',TRUE,TRUE) RETURNING [id]", cNev, nNetto, Math.Round(nNetto * 1.27D, 2), Math.Round(nNetto * 0.6D, 2)))
     End Function
 
+    ' Bizonylat szöveges fájlban ([FILE_ELEJE] … [FILE_VEGE]): új vevő, Utalás, a pénznem (devizában az árfolyam), egy 27%-os tétel (2 × 1000).
+    Public Shared Function BizonylatFajl(cWebesAzonosito As String, Optional cVevoEmail As String = "", Optional cPenznem As String = "HUF", Optional cArfolyam As String = "", Optional cTetel As String = "Teszt fájltétel") As String
+        Return String.Join(vbCrLf, {"[FILE_ELEJE]", "[BIZONYLAT_TIPUSA]SZÁMLA", "[_VEVONEVE]Teszt Fájlvevő Kft." & If(cVevoEmail <> "", vbCrLf & "[VEVOEMAIL]" & cVevoEmail, ""), "[_VEVOIRSZAM]1111", "[_VEVOTELEPULES]Budapest",
+            "[_VEVOCIM]Fő utca 2.", "[_FIZETESIMODNEVE]Utalás", "[_PENZNEM]" & cPenznem & If(cArfolyam <> "", vbCrLf & "[ARFOLYAM]" & cArfolyam, ""), "[_FIZETESIHATARIDO]" & Today.AddDays(8).ToString("yyyy-MM-dd"), "[WEBES_AZONOSITO]" & cWebesAzonosito,
+            "[TERMEKEK_ELEJE]", "[TERMEK]", "[_MEGNEVEZES]" & cTetel, "[_AFAKULCS]27%", "[_MERTEKEGYSEG]Darab", "[_MENNYISEG]2", "[_EGYSEGARNETTO]1000", "[TERMEKEK_VEGE]", "[FILE_VEGE]"})
+    End Function
+
     ' Új bizonylat szerkesztője a főmenüből (tömbválasztóval, ha cTomb meg van adva).
     Public Function Szerkeszto(cMenu As String, cTomb As String) As frm_M_UjBizonylatRogzitese
         Menu(cMenu)

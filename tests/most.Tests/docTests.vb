@@ -777,13 +777,6 @@ Public Class docTests
         p.NincsHiba()
     End Sub
 
-    ' Bizonylat szöveges fájlban ([FILE_ELEJE] … [FILE_VEGE]): új vevő, Utalás, HUF, egy 27%-os tétel (2 × 1000).
-    Private Shared Function BizonylatFajl(cWebesAzonosito As String, Optional cVevoEmail As String = "") As String
-        Return String.Join(vbCrLf, {"[FILE_ELEJE]", "[BIZONYLAT_TIPUSA]SZÁMLA", "[_VEVONEVE]Teszt Fájlvevő Kft." & If(cVevoEmail <> "", vbCrLf & "[VEVOEMAIL]" & cVevoEmail, ""), "[_VEVOIRSZAM]1111", "[_VEVOTELEPULES]Budapest",
-            "[_VEVOCIM]Fő utca 2.", "[_FIZETESIMODNEVE]Utalás", "[_PENZNEM]HUF", "[_FIZETESIHATARIDO]" & Today.AddDays(8).ToString("yyyy-MM-dd"), "[WEBES_AZONOSITO]" & cWebesAzonosito,
-            "[TERMEKEK_ELEJE]", "[TERMEK]", "[_MEGNEVEZES]Teszt fájltétel", "[_AFAKULCS]27%", "[_MERTEKEGYSEG]Darab", "[_MENNYISEG]2", "[_EGYSEGARNETTO]1000", "[TERMEKEK_VEGE]", "[FILE_VEGE]"})
-    End Function
-
     ' A fájlból készült számla: nettó, bruttó, félbehagyott-e ("2000|2540|False").
     Private Function FajlbolSzamla(cWebesAzonosito As String) As String
         Return String.Join(";", p.Sql("SELECT [Bizonylat nettó érték],[Bizonylat bruttó érték],COALESCE([tmp],FALSE) FROM pt_m_bizonylat_fej WHERE [Webes azonosító]=?", cWebesAzonosito).Rows.Cast(Of DataRow)().
@@ -796,7 +789,7 @@ Public Class docTests
     Public Sub J_DOC_20_Bizonylat_fajlbol_a_valasztott_mappat_jegyzi_meg()
         Dim cMappa = IO.Path.Combine(IO.Path.GetTempPath(), "dt_fajlbol_" & Now.Ticks)
         IO.Directory.CreateDirectory(cMappa)
-        IO.File.WriteAllText(IO.Path.Combine(cMappa, "szamla1.txt"), BizonylatFajl("DTF-1"))
+        IO.File.WriteAllText(IO.Path.Combine(cMappa, "szamla1.txt"), MostProgram.BizonylatFajl("DTF-1"))
         p.Menu("FájlToolStripMenuItem1")
         p.FajlValasztas(IO.Path.Combine(cMappa, "szamla1.txt"))
         p.Valasz("Fájlok száma: 1", DialogResult.Yes)
@@ -817,7 +810,7 @@ Public Class docTests
         m.From.Add(New MimeKit.MailboxAddress("Webshop", "webshop@pelda.example"))
         m.To.Add(New MimeKit.MailboxAddress("Robot", "robot@pelda.example"))
         m.Subject = "Rendelés DTE-1"
-        m.Body = New MimeKit.TextPart("plain") With {.Text = "Új rendelés:" & vbCrLf & BizonylatFajl("DTE-1", "vevo.robot@pelda.example"), .ContentTransferEncoding = MimeKit.ContentEncoding.QuotedPrintable}
+        m.Body = New MimeKit.TextPart("plain") With {.Text = "Új rendelés:" & vbCrLf & MostProgram.BizonylatFajl("DTE-1", "vevo.robot@pelda.example"), .ContentTransferEncoding = MimeKit.ContentEncoding.QuotedPrintable}
         Using pop As New Pop3Fogado(m.ToString()), smtp As New SmtpFogado()
             SmtpBeallitas(smtp.Port)
             p.Menu("EmailToolStripMenuItem")

@@ -91,14 +91,17 @@ Public Class webTests
         Sorszam(cNev) = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
     End Sub
 
+    ' Mai euró számla a szerkesztővel, a saját új vevőjének (más vevő nyitott tételeire a szerkesztő rákérdezne): WT tanácsadás
+    ' 2 × 100 és 5 × 8,40 EUR (27%), 392,50-es árfolyamon.
+    Private Sub EuroSzamla(cNev As String)
+        Dim nTanacs = CInt(p.SqlErtek("SELECT [id] FROM pt_t_tetel WHERE [Megnevezés]='WT tanácsadás'"))
+        Szamla(cNev, "EUR számlák", p.Ugyfel(cNev & " Webteszt Kft"), Nothing, 392.5D, {nTanacs, 2, 100}, {nTanacs, 5, 8.4D})
+    End Sub
+
     ' Érvénytelenítés a Számlák megtekintése ablakban (az időszak a számla keltjére szűrve), nyomtatás nélkül: az
     ' érvénytelenítő számla kelte a mai nap, teljesítése és árfolyama az eredetié.
     Private Sub Ervenytelenites(cNev As String, dT As Date, dI As Date)
-        p.Menu("SzámlákMegtekintéseToolStripMenuItem")
-        Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
-        p.UI(Sub() f.cmb_Penznem.SelectedIndex = 0)   ' minden pénznem (az alapértelmezett a forint)
-        Idoszak(f.Usr_DatumTolIg1, dT, dI)
-        p.RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", Sorszam(cNev))
+        Dim f = SzamlaKivalasztasa(cNev, dT, dI)
         p.Indit(Sub() f.cmd_Ervenytelenit.PerformClick())
         p.Valasz("SZÁMLA érvénytelenítésére készül", DialogResult.Yes)
         Dim e = p.Ablak(Of frm_M_BizonylatMuveletek_SzamlaErvenytelenites)()
@@ -108,6 +111,30 @@ Public Class webTests
         p.UI(Sub() f.Close())
         Sorszam(cNev & " érvénytelenítő") = CStr(p.SqlErtek("SELECT e.[Bizonylat sorszám] FROM pt_m_bizonylat_fej e JOIN pt_m_bizonylat_fej f ON f.[id]=e.[Érvénytelenített számla pt_m_bizonylat_fej_id] WHERE f.[Bizonylat sorszám]=?", Sorszam(cNev)))
     End Sub
+
+    ' Számlázás > Számlák megtekintése (Bizonylat műveletek): minden pénznem, a kelt időszaka, a számla sora kiválasztva.
+    Private Function SzamlaKivalasztasa(cNev As String, dT As Date, dI As Date) As frm_M_BizonylatMuveletek
+        p.Menu("SzámlákMegtekintéseToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
+        p.UI(Sub() f.cmb_Penznem.SelectedIndex = 0)   ' minden pénznem (az alapértelmezett a forint)
+        Idoszak(f.Usr_DatumTolIg1, dT, dI)
+        p.RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", Sorszam(cNev))
+        Return f
+    End Function
+
+    ' A kiválasztott számla NAV XML-je a Bizonylat műveletek menüpontjával, a mentés ablakban megadott fájlba: az
+    ' XML elemek értékei elemnév szerint.
+    Private Function NavXml(cNev As String, dT As Date, dI As Date, m As Func(Of frm_M_BizonylatMuveletek, ToolStripMenuItem)) As ILookup(Of String, String)
+        Dim cFajl = IO.Path.Combine(IO.Path.GetTempPath(), "wt_nav_" & Now.Ticks & ".xml")
+        Dim f = SzamlaKivalasztasa(cNev, dT, dI)
+        p.Indit(Sub() m(f).PerformClick())
+        p.FajlValasztas(cFajl)
+        p.Varj(Function() p.UI(Function() IO.File.Exists(cFajl)))   ' a UI szálon: a menüpont kezelője addigra végzett
+        Dim x = XDocument.Load(cFajl).Descendants().ToLookup(Function(e) e.Name.LocalName, Function(e) e.Value)
+        IO.File.Delete(cFajl)
+        p.UI(Sub() f.Close())
+        Return x
+    End Function
 
     ' A menüpont megnyitja a lekérdező ablakot; megvárja, hogy a betöltése (tmr_Load) lefusson.
     Private Function Lekerdezes(Of T As Form)(cMenu As String) As T
@@ -190,6 +217,49 @@ Public Class webTests
         Dim aVart = {"WT csavar|115|10500", "WT munkadíj|3|15000"}
         Assert.Equal(aVart, VarSorok(f.Usrgrd_Tetelre, aVart, "Tétel megnevezés", "Mennyiség", "Nettó érték HUF").OrderBy(Function(x) x))
         p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    ' Bizonylatok készítése fájlból > Fájl: egy forintos és egy euró számla (401,25-ös árfolyammal), egy-egy fájlból; a tételforgalom
+    ' a tételeiket forintban mutatja: az értéket, ill. az érték × árfolyamot.
+    <Fact>
+    Public Sub J_REP_10_Tetel_forgalom_fajlbol_keszult_szamlakkal()
+        Dim cMappa = IO.Path.Combine(IO.Path.GetTempPath(), "wt_fajlbol_" & Now.Ticks)
+        IO.Directory.CreateDirectory(cMappa)
+        For Each a In {({"HUF", "", "WTF forintos tétel"}), ({"EUR", "401.25", "WTF euró tétel"})}
+            Dim cFajl = IO.Path.Combine(cMappa, a(0) & ".txt")
+            IO.File.WriteAllText(cFajl, MostProgram.BizonylatFajl("WTF-" & a(0), "", a(0), a(1), a(2)))
+            p.Menu("FájlToolStripMenuItem1")
+            p.FajlValasztas(cFajl)
+            p.Valasz("Fájlok száma: 1", DialogResult.Yes)
+            Assert.Contains("Kiállított bizonylatok száma: 1", p.Valasz("Hibák száma: 0", DialogResult.OK))
+        Next
+        Dim f = Lekerdezes(Of frm_l_TetelSzolgaltatasForgalomBizonylatokAlapjan)("TételÉsSzolgáltatásForgalomBizonylatokAlapjánToolStripMenuItem")
+        Idoszak(f.Usr_DatumTolIg1, Today, Today)
+        Dim aVart = {"WTF euró tétel|2|802500", "WTF forintos tétel|2|2000"}
+        Assert.Equal(aVart, VarSorok(f.Usrgrd_Tetelre, aVart, "Tétel megnevezés", "Mennyiség", "Nettó érték HUF").OrderBy(Function(x) x))
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    ' Bizonylat műveletek > Aktuális számla mentése NAV 2.0 XML formátumban: a szerkesztővel készült euró számla forintos
+    ' értékei az érték × árfolyam (200 és 42 EUR × 392,50; nettó 242, bruttó 307,34 EUR).
+    <Fact>
+    Public Sub J_NAV_Szamla_NAV_20_XML_fajlba_devizas_szamla_forintos_ertekei()
+        EuroSzamla("WT-N2")
+        Dim x = NavXml("WT-N2", Today, Today, Function(f) f.AktuálisSzámlaMentéseNAV20XMLFormátumbanToolStripMenuItem)
+        Assert.Equal({"78500.00", "16485.00"}, x("lineNetAmountHUF"))
+        Assert.Equal({"94985.00"}, x("invoiceNetAmountHUF"))
+        Assert.Equal({"120630.95"}, x("invoiceGrossAmountHUF"))
+        p.NincsHiba()
+    End Sub
+
+    ' … NAV 3.0 XML formátumban: a bruttó forintérték pontosan 307,34 × 392,50 = 120630,95 (nyolc értékes jegy).
+    <Fact>
+    Public Sub J_NAV_Szamla_NAV_30_XML_fajlba_devizas_szamla_brutto_forintertek()
+        EuroSzamla("WT-N3")
+        Dim x = NavXml("WT-N3", Today, Today, Function(f) f.AktuálisSzámlaMentéseNAV30XMLFormátumbanToolStripMenuItem)
+        Assert.Equal({"120630.95"}, x("invoiceGrossAmountHUF"))
         p.NincsHiba()
     End Sub
 
