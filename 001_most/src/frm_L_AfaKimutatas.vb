@@ -105,7 +105,7 @@ Public Class frm_L_AfaKimutatas
             Szuresimezok(1).cErtek = "-"
         End If
 
-        Sql2Print(cSQL, Me.Text, Szuresimezok, "", {"ÁFA kötelezettség HUF"}, True, Nothing, Nothing, False, Nothing, 0, False, Nothing, "", Nothing, False, "")
+        Sql2Print(cSQL, Me.Text, Szuresimezok, "", {"ÁFA kötelezettség KV"}, True, Nothing, Nothing, False, Nothing, 0, False, Nothing, "", Nothing, False, "")
     End Sub
 
     Private Sub Usr_DatumTolIg1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Usr_DatumTolIg1.Load

@@ -192,6 +192,7 @@ hiba:
 
         If pt.EmailKuldesEgy(Split(Replace(cEmail, " ", ""), ";"), "Pénztárgépes fogyás - " & pt.CegAlapAdatok.cNev & " - " & cIdoszak, cSzoveg, Nothing, "", 0, True, "", True) Then
             pt.RegWrite_AB("AutomatikusPenztargepJelentes_ElkuldveDatum", Format(Today.AddDays(-1), "yyyy.MM.dd"), True, 0)
+            If pt.EgyBeallitasVisszaolvasasaVezerloNeveAlapjan("set_sql_txt_AutomatikusPenztargepJelentes_TranzakciokTorlese") = "1" Then pt.SQL.Sql2ExecuteP("DELETE FROM pt_pzt_nyugta WHERE [tmp]=FALSE AND [Nyugta sorszám]<>'' AND [Nyugta kelt]>=? AND [Nyugta kelt]<?", {dTol.Date, Today})
         End If
         Exit Sub
 hiba:

@@ -1494,7 +1494,7 @@ hiba:
     Private Sub TételCsoportForgalomBizonylatAlapjánToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TételCsoportForgalomBizonylatAlapjánToolStripMenuItem.Click
         pt.SqlMutat("SELECT COALESCE([Tétel csoport],'') AS [Tétel csoport],SUM([Tétel nettó érték HUF]) AS [Nettó érték HUF],SUM([Tétel bruttó érték HUF]) AS [Bruttó érték HUF]," &
                     "COUNT(DISTINCT [pt_m_bizonylat_fej_id]) AS [Számlák száma] FROM pt_v_m_bizonylat_tetel WHERE [pt_x_bizonylattipus_id]=" & pt.Biztip.Szamla &
-                    " AND [tmp]=FALSE AND [Érvénytelen]=FALSE GROUP BY COALESCE([Tétel csoport],'') ORDER BY 2 DESC", pt.R(TételCsoportForgalomBizonylatAlapjánToolStripMenuItem.Text), True, False, "", "Kelt")
+                    " AND [tmp]=FALSE AND [Érvénytelen]=FALSE AND [Érvénytelenített számla pt_m_bizonylat_fej_id]=0 GROUP BY COALESCE([Tétel csoport],'') ORDER BY 2 DESC", pt.R(TételCsoportForgalomBizonylatAlapjánToolStripMenuItem.Text), True, False, "", "Kelt")
     End Sub
 
     ''' <summary>

@@ -252,12 +252,12 @@ hiba:
     Private Sub ÁtlagosKosárértékToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ÁtlagosKosárértékToolStripMenuItem.Click
         Dim frm As New frm_x_GrafikonEsTablazat
         ShowForm(frm, frm.ToolTip1, Me, sender, False, True)
-        ' Averages the gross value per receipt date in ascending date order. With no grouping
-        ' columns there is nothing to break the chart down by.
+        ' The gross value of each receipt date over the number of its receipts, in ascending date
+        ' order. With no grouping columns there is nothing to break the chart down by.
         frm.Feltoltes("Nyugta kelt", True, True,
                        {},
                "pt_v_pzt_nyugta",
-        {"[Nyugta kelt]", "AVG([Bruttó érték]) AS [Bruttó érték átlag]"},
+        {"[Nyugta kelt]", "SUM([Bruttó érték]) / NULLIF(COUNT(DISTINCT [Nyugta sorszám]), 0) AS [Bruttó érték átlag]"},
         {"[Nyugta kelt]"}, "ASC", "", False)
     End Sub
 

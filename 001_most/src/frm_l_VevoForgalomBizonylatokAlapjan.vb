@@ -21,6 +21,7 @@ Public Class frm_l_VevoForgalomBizonylatokAlapjan
         If cmb_Tomb.SelectedValue > 0 Then cSQL += "AND " & pt.ID2EID_WhereOr(cmb_Tomb.SelectedValue, "pt_t_bizonylat_tombok") & " "
         If Usr_ComboKeresovel1.SelectedValue > 0 Then cSQL += "AND [pt_t_ugyfel_id]=" & Usr_ComboKeresovel1.SelectedValue & " "
         cSQL += "AND [Érvénytelen]=FALSE "
+        cSQL += "AND [Érvénytelenített számla pt_m_bizonylat_fej_id]=0 "
         cSQL += "AND [tmp]=FALSE "
         cSQL += "GROUP BY [Ügyfél neve], [Pénznem KV] "
 

@@ -289,7 +289,7 @@ Public Class frm_pzt_ForgalomLekerdezes
               "SUM([ÁFA érték]) AS [ÁFA érték]," +
               "SUM([Levont kedvezmény nettó]) AS [Levont kedvezmény nettó érték]," +
               "SUM([Levont kedvezmény bruttó]) AS [Levont kedvezmény bruttó érték]," +
-              "SUM([Nettó egységár]) / NULLIF(SUM([Mennyiség]), 0) AS [Eladási nettó egységár átlag],SUM([Bruttó egységár]) / NULLIF(SUM([Mennyiség]), 0) AS [Eladási bruttó egységár átlag]," +
+              "SUM([Nettó egységár] * [Mennyiség]) / NULLIF(SUM([Mennyiség]), 0) AS [Eladási nettó egységár átlag],SUM([Bruttó egységár] * [Mennyiség]) / NULLIF(SUM([Mennyiség]), 0) AS [Eladási bruttó egységár átlag]," +
               "MAX([id]) AS [ID] FROM pt_v_pzt_nyugta " & cW &
               "GROUP BY [Pénztárgép elnevezése],[Tétel megnevezés]," + cEgyebTetelMezok + pt.OpcionalisTetelMezok("", "", "", "pt_v_pzt_nyugta") + "[Tétel ID],[Mértékegység],[Pénznem],[ÁFA neve],[ÁFA kulcs] " &
               "ORDER BY [Pénztárgép elnevezése],[Tétel megnevezés] ASC "
@@ -300,8 +300,8 @@ Public Class frm_pzt_ForgalomLekerdezes
         If Me.lVanTtetelCsoport Then
           ' Rows are grouped per item group and currency, so one group in two currencies gives two
           ' rows.
-          cSql = "SELECT [Tétel csoport],SUM([Mennyiség]) AS [Mennyiség],[Pénznem],SUM([Beszerzési nettó egységár KV]) AS [Beszerzési nettó egységár HUF érték],SUM([Beszerzési bruttó egységár KV]) AS [Beszerzési bruttó egységár HUF érték]," +
-          "SUM([Nettó egységár]) AS [Nettó egységár érték],SUM([Bruttó egységár]) AS [Bruttó egységár érték],SUM([Nettó érték]) AS [Nettó érték],SUM([Bruttó érték]) AS [Bruttó érték]," +
+          cSql = "SELECT [Tétel csoport],SUM([Mennyiség]) AS [Mennyiség],[Pénznem],SUM([Beszerzési nettó egységár KV] * [Mennyiség]) AS [Beszerzési nettó egységár HUF érték],SUM([Beszerzési bruttó egységár KV] * [Mennyiség]) AS [Beszerzési bruttó egységár HUF érték]," +
+          "SUM([Nettó egységár] * [Mennyiség]) AS [Nettó egységár érték],SUM([Bruttó egységár] * [Mennyiség]) AS [Bruttó egységár érték],SUM([Nettó érték]) AS [Nettó érték],SUM([Bruttó érték]) AS [Bruttó érték]," +
           "SUM([ÁFA érték]) AS [ÁFA érték],SUM([Levont kedvezmény nettó]) AS [Levont kedvezmény nettó érték],SUM([Levont kedvezmény bruttó]) AS [Levont kedvezmény bruttó érték]," +
           "SUM([Átlagos beszerzési nettó ár KV]) AS [Átlagos beszerzési nettó ár HUF érték],SUM([Átlagos beszerzési bruttó ár KV]) AS [Átlagos beszerzési bruttó ár HUF érték]," +
           "MAX([id]) AS [ID] FROM pt_v_pzt_nyugta " & cW &

@@ -319,6 +319,59 @@ Public Class posTests
         p.NincsHiba()
     End Sub
 
+    ' Két nyugta egy csoport tételeivel, egy darabnál többel (egy régi napra téve, a többi teszt nyugtáitól elkülönítve):
+    ' 2 kenyér és 1 tej, majd 3 kenyér. A tételre összevont fül átlagos egységára, a tételcsoportra összevont fül
+    ' egységár-értékei a mennyiséggel számolnak; az átlagos kosárérték a nap bruttó forgalma a nyugták számával osztva.
+    <Fact>
+    Public Sub J_POS_06_REP_04_Osszevont_forgalom_es_atlagos_kosarertek_tobb_darabos_nyugtakon()
+        Penztargep()
+        p.Sql("INSERT INTO pt_t_tetel_csoport ([Tétel csoport]) SELECT 'Pékáru' WHERE NOT EXISTS (SELECT 1 FROM pt_t_tetel_csoport WHERE [Tétel csoport]='Pékáru')")
+        p.Sql("UPDATE pt_t_tetel SET [pt_t_tetel_csoport_id]=(SELECT MIN([id]) FROM pt_t_tetel_csoport WHERE [Tétel csoport]='Pékáru') WHERE [Vonalkód] IN (?,?)", cKenyer, cTej)
+        Dim f = PosAblak()
+        Beolvas(f, cKenyer, 2)
+        Beolvas(f, cTej)
+        Dim cElso = Rogzit(f)
+        Beolvas(f, cKenyer, 3)
+        Dim cMasodik = Rogzit(f)
+        p.UI(Sub() f.Close())
+        Dim dNap As New Date(2019, 5, 6)
+        p.Sql("UPDATE pt_pzt_nyugta SET [Nyugta kelt]=? WHERE [Nyugta sorszám] IN (?,?)", dNap.AddHours(10), cElso, cMasodik)
+
+        p.Menu("PénztárgépForgalomLekérdezéseToolStripMenuItem")
+        Dim l = p.Ablak(Of frm_pzt_ForgalomLekerdezes)()
+        p.Varj(Function() p.UI(Function() Not l.tmr_Load.Enabled))
+        p.UI(Sub()
+                 l.Usr_DatumTolIg1.chk_NeLegyenDatumSzures.Checked = False
+                 l.Usr_DatumTolIg1.dtp_UsrTol.Value = dNap
+                 l.Usr_DatumTolIg1.dtp_UsrIg.Value = dNap.AddDays(1).AddSeconds(-1)
+             End Sub)
+        p.Varj(Function() p.RacsErtekek(l.UsrGrd_Teteles, "Nyugta sorszám").Distinct().OrderBy(Function(x) x).SequenceEqual({cElso, cMasodik}))
+        ' A táblázat sorának (a kulcs oszlop értéke szerint) egy értéke, két tizedesre.
+        Dim Ertek = Function(g As usr_datagridview, cKulcsOszlop As String, cKulcs As String, cOszlop As String) p.UI(Function() Math.Round(CDec(g.DataGridView1.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(If(r.Cells(cKulcsOszlop).Value, "").ToString()) = cKulcs).Cells(cOszlop).Value), 2))
+        p.UI(Sub() l.TabControl1.SelectedTab = l.tp_TetelreOsszevont)
+        p.Varj(Function() p.RacsErtekek(l.UsrGrd_TetelreOsszevont, "Tétel megnevezés").Contains("Kenyér"))
+        Assert.Equal(400D, Ertek(l.UsrGrd_TetelreOsszevont, "Tétel megnevezés", "Kenyér", "Eladási nettó egységár átlag"))
+        Assert.Equal(508D, Ertek(l.UsrGrd_TetelreOsszevont, "Tétel megnevezés", "Kenyér", "Eladási bruttó egységár átlag"))
+        p.UI(Sub() l.TabControl1.SelectedTab = l.tp_TetelCsoportraOsszevont)
+        p.Varj(Function() p.RacsErtekek(l.UsrGrd_TetelCsoportraOsszevont, "Tétel csoport").Contains("Pékáru"))
+        Assert.Equal(2300D, Ertek(l.UsrGrd_TetelCsoportraOsszevont, "Tétel csoport", "Pékáru", "Nettó egységár érték"))
+        Assert.Equal(2921D, Ertek(l.UsrGrd_TetelCsoportraOsszevont, "Tétel csoport", "Pékáru", "Bruttó egységár érték"))
+        Assert.Equal(1700D, Ertek(l.UsrGrd_TetelCsoportraOsszevont, "Tétel csoport", "Pékáru", "Beszerzési nettó egységár HUF érték"))
+        p.UI(Sub() l.Close())
+
+        ' Átlagos kosárérték a napra: (1 397 + 1 524) / 2 nyugta.
+        p.Menu("ÁtlagosKosárértékToolStripMenuItem")
+        Dim k = p.Ablak(Of frm_x_GrafikonEsTablazat)()
+        p.UI(Sub()
+                 k.dtp_Tol.Value = dNap
+                 k.dtp_Ig.Value = dNap
+                 k.cmd_Frissites.PerformClick()
+             End Sub)
+        Assert.Equal(1460.5D, p.UI(Function() CDec(CType(k.grd_Tablazat.DataSource, DataTable).Rows.Cast(Of DataRow)().Single()(1))))
+        p.UI(Sub() k.Close())
+        p.NincsHiba()
+    End Sub
+
     <Fact>
     Public Sub J_POS_05_Szamla_penztargepes_nyugta_alapjan()
         ' A HUF számlák tömbje A4-es, lábléc kép nélkül, a PDF nyomtatóra (a számlatömb beállítása).
@@ -479,13 +532,16 @@ Public Class posTests
     <Fact>
     Public Sub J_POS_08_Napi_penztargepes_fogyas_emailben_a_nap_elso_inditasakor()
         Using smtp As New SmtpFogado()
-            ' Tegnapi pénztárgépes eladás (ma rögzítve, a kelte tegnapra téve).
+            ' Tegnapi pénztárgépes eladás (ma rögzítve, a kelte tegnapra téve) és egy mai.
             Dim f = PosAblak()
             Beolvas(f, cTej, 3)
             Dim cNyugta = Rogzit(f)
+            Beolvas(f, cKenyer)
+            Dim cMai = Rogzit(f)
             p.UI(Sub() f.Close())
             p.Sql("UPDATE pt_pzt_nyugta SET [Nyugta kelt]=[Nyugta kelt]-INTERVAL '1 day' WHERE [Nyugta sorszám]=?", cNyugta)
-            ' Beállítások: e-mail küldés a helyi SMTP fogadóra, automatikus pénztárgép jelentés bekapcsolva.
+            ' Beállítások: e-mail küldés a helyi SMTP fogadóra, automatikus pénztárgép jelentés bekapcsolva, az elküldött
+            ' tranzakciók törlésével.
             p.Menu("BeállításokToolStripMenuItem")
             Dim b = p.Ablak(Of frm_F_Beallitasok)()
             p.UI(Sub()
@@ -495,6 +551,7 @@ Public Class posTests
                      b.set_sql_txt_EmailSmtpEmail.Text = "bolt@pelda.example"
                      b.set_sql_chk_AutomatikusPenztargepJelentes_Bekapcsolva.Checked = True
                      b.set_sql_txt_AutomatikusPenztargepJelentes_EmailCime.Text = "tulajdonos@pelda.example"
+                     b.set_sql_txt_AutomatikusPenztargepJelentes_TranzakciokTorlese.Checked = True
                  End Sub)
             p.Indit(Sub() b.cmd_Rendben.PerformClick())
             p.Varj(Function() p.UI(Function() b.IsDisposed OrElse Not b.Visible))
@@ -506,6 +563,9 @@ Public Class posTests
             Assert.Contains("Tej: 3 Darab", smtp.Szoveg)
             Assert.Contains("Összesen bruttó", smtp.Szoveg)
             Assert.Equal(Format(Today.AddDays(-1), "yyyy.MM.dd"), CStr(p.SqlErtek("SELECT [Érték] FROM pt_x_reg WHERE [Kulcs]='AutomatikusPenztargepJelentes_ElkuldveDatum' ORDER BY [id] DESC LIMIT 1")))
+            ' Az elküldött tranzakciók törlése be van kapcsolva: a jelentett (tegnapi) nyugta törlődik, a mai marad.
+            p.Varj(Function() CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_pzt_nyugta WHERE [Nyugta sorszám]=?", cNyugta)) = 0)
+            Assert.Equal(1L, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_pzt_nyugta WHERE [Nyugta sorszám]=?", cMai)))
         End Using
         p.NincsHiba()
     End Sub

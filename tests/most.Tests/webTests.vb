@@ -207,6 +207,8 @@ Public Class webTests
         p.Indit(Sub() f.cmd_Nyomtat.PerformClick())
         Dim cPdf = NyomtatasPdfbe("WT-B1")
         Assert.Matches("Kelt dátumtól:\s+Dátumig:[\s\S]*2020\.03\.01\s+2020\.03\.31", cPdf)
+        ' Az összesítő sorában az ÁFA kötelezettség (a kimenő számlák ÁFÁ-ja a bejövő levonható ÁFÁ-ja nélkül).
+        Assert.Matches("Összesen \(6 sor\) :\s+16 942\.50", cPdf)
         p.UI(Sub() f.Close())
         p.NincsHiba()
     End Sub
@@ -222,6 +224,32 @@ Public Class webTests
         Dim aVart = {Sorszam("WT-E2") & "|39250|10597.5", Sorszam("WT-E2 érvénytelenítő") & "|-39250|-10597.5"}
         Assert.Equal(aVart.OrderBy(Function(x) x), VarSorok(f.Usr_datagridview1, aVart, "Bizonylat sorszám", "Bizonylat nettó érték KV", "ÁFA kötelezettség KV").OrderBy(Function(x) x))
         p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    ' Ma kelt számla és egy ma érvénytelenített (Bizonylat műveletek, Érvénytelenítés): a vevő- és a tételcsoport-forgalomból
+    ' az érvénytelenített számla az érvénytelenítőjével együtt marad ki, csak az érvényes számla számít.
+    <Fact>
+    Public Sub J_REP_09_11_Vevo_es_tetelcsoport_forgalom_az_ervenytelenitett_szamla_es_ervenytelenitoje_nelkul()
+        Dim nGamma = p.Ugyfel("Gamma Webteszt Kft")
+        Dim nAlatet = p.Tetel("WT alátét", 100)
+        p.Sql("UPDATE pt_t_tetel SET [pt_t_tetel_csoport_id]=? WHERE [id]=?", Beszur("INSERT INTO pt_t_tetel_csoport ([Tétel csoport]) VALUES ('WT alátétek') RETURNING [id]"), nAlatet)
+        ' Előbb az érvénytelenített: egy nyitott tételű számla után a szerkesztő a nyitott tételek megtekintését ajánlaná.
+        Szamla("WT-G2", "HUF számlák", nGamma, Nothing, 1, {nAlatet, 20, 100})
+        Ervenytelenites("WT-G2", Today, Today)
+        Szamla("WT-G1", "HUF számlák", nGamma, Nothing, 1, {nAlatet, 10, 100})
+        Dim f = Lekerdezes(Of frm_l_VevoForgalomBizonylatokAlapjan)("VevőForgalomBizonylatokAlapjánToolStripMenuItem1")
+        Idoszak(f.Usr_DatumTolIg1, Today, Today)
+        Dim aVart = {"Gamma Webteszt Kft|1000|1270"}
+        Assert.Equal(aVart, VarSorok(f.Usr_datagridview1, aVart, "Ügyfél neve", "Nettó érték KV", "Bruttó érték KV"))
+        p.UI(Sub() f.Close())
+        p.Menu("TételCsoportForgalomBizonylatAlapjánToolStripMenuItem")
+        Dim g = p.Ablak(Of frm_x_datagridview)()
+        p.Varj(Function() p.UI(Function() Not g.tmr_Load.Enabled))
+        Idoszak(g.Usr_DatumTolIg1, Today, Today)
+        aVart = {"WT alátétek|1000|1270|1"}
+        Assert.Equal(aVart, VarSorok(g.Usr_datagridview1, aVart, "Tétel csoport", "Nettó érték HUF", "Bruttó érték HUF", "Számlák száma"))
+        p.UI(Sub() g.Close())
         p.NincsHiba()
     End Sub
 
@@ -276,7 +304,7 @@ Public Class webTests
 
     <Fact>
     Public Sub J_REP_04_Penztargep_grafikonok()
-        p.Sql("INSERT INTO pt_pzt_nyugta ([Nyugta kelt],[Mennyiség],[Nettó egységár],[Beszerzési nettó egységár KV],[Nettó érték],[Bruttó érték]) VALUES ('2020-03-02 10:00',3,1000,800,3000,3810),('2020-03-02 11:00',1,500,300,500,635)")
+        p.Sql("INSERT INTO pt_pzt_nyugta ([Nyugta kelt],[Nyugta sorszám],[Mennyiség],[Nettó egységár],[Beszerzési nettó egységár KV],[Nettó érték],[Bruttó érték]) VALUES ('2020-03-02 10:00','WT-NY1',3,1000,800,3000,3810),('2020-03-02 11:00','WT-NY2',1,500,300,500,635)")
         Assert.Equal({"03.02|2700|3500|800"}, Grafikon("NapiBevételToolStripMenuItem", 3))
         Assert.Equal({"03.02|2222.5"}, Grafikon("ÁtlagosKosárértékToolStripMenuItem"))
         p.NincsHiba()
