@@ -389,10 +389,6 @@ Partial Class frm_Main
         MenuEngedTiltModulSzerint(10, ÁrfolyamLekérdezésToolStripMenuItem)
         MenuEngedTiltModulSzerint(53, SzervizToolStripMenuItem1)
         cmd_EUAdószámEllenőrzése.Enabled = EUAdószámEllenőrzéseToolStripMenuItem.Enabled
-        ' Permission-based gating runs after all module-based gating, so it starts from the
-        ' module-gated menu states.
-        MenurendszerEngedTiltJogosultsagSzerint()
-        If BVal(EgyBeallitasVisszaolvasasaVezerloNeveAlapjan("set_sql_LetiltottMenupontokElrejtese")) Then NemEngedelyezettMenupuntokElrejtese()
 
 
         If EgyBeallitasVisszaolvasasaVezerloNeveAlapjan("set_sql_chk_TelefonInditasabelepeskor") And VanIlyenModul(58) Then TelefonInditasa(True)

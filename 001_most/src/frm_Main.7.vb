@@ -168,8 +168,11 @@ Partial Public Class frm_Main
             fS.EgyebInfo("Menürendszer, engedélyek és egyebek...")
             AddHandler fS.Dolgozz, AddressOf dw
             fS.ShowDialog()
-            ' Under Mono the menu items read as disabled while the modal window was open.
-            ToolbarIni()
+            ' Under Mono the menu items read as disabled while the modal window was open, so the
+            ' permission-based gating (and the toolbar it rebuilds) runs now, after all module-based
+            ' gating of dw, starting from the module-gated menu states.
+            MenurendszerEngedTiltJogosultsagSzerint()
+            If BVal(EgyBeallitasVisszaolvasasaVezerloNeveAlapjan("set_sql_LetiltottMenupontokElrejtese")) Then NemEngedelyezettMenupuntokElrejtese()
             ' Exit becomes available only once the menu is built.
             KilépésToolStripMenuItem.Enabled = True
 

@@ -195,8 +195,9 @@ Module pt_jogosultsagkezeles
   End Function
 
   ''' <summary>
-  ''' Group 1 gets every right without a query. Otherwise engedely must be a column of
-  ''' pt_v_t_felhasznalocsoportok_engedelyek, and a missing row means no right.
+  ''' Group 1 gets every right without a query. Otherwise engedely names a column of
+  ''' pt_v_t_felhasznalocsoportok_engedelyek in any case ("MÓDOSÍTÁS" or "Módosítás"), and a
+  ''' missing row means no right.
   ''' </summary>
   Public Function VegpontVanJoga(menu As ToolStripMenuItem, engedely As String) As Boolean
 
@@ -205,6 +206,8 @@ Module pt_jogosultsagkezeles
 
     If dtPt_v_t_felhasznalo.Rows(0).Item("pt_t_felhasznalocsoportok_id") = 1 Then Return True
     If menu Is Nothing Then Return False
+    ' The quoted column names keep their case: [Megtekintés], [Felvitel], [Módosítás], [Törlés].
+    engedely = StrConv(engedely, VbStrConv.ProperCase)
 
     Dim SQLX As String = "SELECT [" & engedely & "] FROM pt_v_t_felhasznalocsoportok_engedelyek WHERE [Almenü elem neve]='" & pt.Sqlt(menu.Name) & "' AND [pt_t_felhasznalocsoportok_id]=" & dtPt_v_t_felhasznalo.Rows(0).Item("pt_t_felhasznalocsoportok_id") & " LIMIT 1"
     Using dtX As DataTable = SQL.Sql2DataTable(SQLX)

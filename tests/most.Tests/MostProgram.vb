@@ -97,13 +97,13 @@ Public Class MostProgram
     ''' A bejelentkező ablak kitöltése a felhasználó módján (Adatelérés: "Ezen a gépen", most_teszt;
     ''' Felhasználó: név, jelszó), majd a Rendben gomb. Nem várja meg a belépést.
     ''' </summary>
-    Public Sub Bejelentkezes(f As frm_Login, Optional cJelszo As String = Jelszo)
+    Public Sub Bejelentkezes(f As frm_Login, Optional cJelszo As String = Jelszo, Optional cFelhasznalo As String = Felhasznalo)
         UI(Sub()
                f.TabControl1.SelectedTab = f.TabPage2
                Kattint(f.lnk_EzenAGepen)
                f.txt_SqlAdatbazis.Text = Adatbazis
                f.TabControl1.SelectedTab = f.TabPage1
-               f.txt_FelhasznaloNeve.Text = Felhasznalo
+               f.txt_FelhasznaloNeve.Text = cFelhasznalo
                f.txt_FelhasznaloJelszava.Text = cJelszo
            End Sub)
         Indit(Sub() f.cmd_Rendben.PerformClick())
@@ -187,10 +187,10 @@ Public Class MostProgram
              End Function, 60)
     End Sub
 
-    ''' <summary>Kilépés, új indítás (új frm_Main, új UI szál) és bejelentkezés, ahogy a felhasználó teszi.</summary>
-    Public Sub Ujrainditas()
+    ''' <summary>Kilépés, új indítás (új frm_Main, új UI szál) és bejelentkezés (alapból a rendszergazdaként), ahogy a felhasználó teszi.</summary>
+    Public Sub Ujrainditas(Optional cFelhasznalo As String = Felhasznalo, Optional cJelszo As String = Jelszo)
         Kilepes()
-        Bejelentkezes(Inditas())
+        Bejelentkezes(Inditas(), cJelszo, cFelhasznalo)
         InditasBefejezese()
     End Sub
 
@@ -603,6 +603,27 @@ Public Class MostProgram
         Return CInt(SqlErtek("INSERT INTO pt_t_tetel ([Megnevezés],[pt_t_mennyisegiegyseg_id],[ENG],[GER],[SLK],[ROM],[ITA],[Besorolási szám (VTSZ, SZJ, TESZOR)],[Cikkszám],[Eladási nettó egységár],[Eladási bruttó egységár],[Beszerzési nettó egységár],[pt_t_afakulcs_id],[Pénznem],[Szolgáltatás (nem vezet készletet)],[Szolgáltatás]) " &
             "VALUES (?,(SELECT MIN([id]) FROM pt_t_mennyisegiegyseg),'','','','','','','',?,?,?,(SELECT [id] FROM pt_t_afakulcs WHERE [ÁFA kulcs]=27 ORDER BY [id] LIMIT 1),'HUF',TRUE,TRUE) RETURNING [id]", cNev, nNetto, Math.Round(nNetto * 1.27D, 2), Math.Round(nNetto * 0.6D, 2)))
     End Function
+
+    ''' <summary>
+    ''' Belépés a "pultos" felhasználóként. A "Pultos" csoportját (ha még nincs) a rendszergazda hozza
+    ''' létre: az Engedélyek ablak minden menüponthoz tiltott sort ad neki, ebből három menüpont
+    ''' engedélyezett (Új számla készítése: megtekintés, felvitel; Bizonylat műveletek: megtekintés,
+    ''' módosítás; Tételek és szolgáltatások: megtekintés), és a "HUF számlák" tömb.
+    ''' </summary>
+    Public Sub PultosBelepes()
+        If SqlErtek("SELECT [id] FROM pt_t_felhasznalocsoportok WHERE [Felhasználó csoport elnevezése]='Pultos'") Is Nothing Then
+            Dim nCsoport = CInt(SqlErtek("INSERT INTO pt_t_felhasznalocsoportok ([Felhasználó csoport elnevezése],[Aktív]) VALUES ('Pultos',TRUE) RETURNING [id]"))
+            Sql("INSERT INTO pt_t_felhasznalo ([Név],[Bejelentkező név],[Jelszó],[Aktív],[pt_t_felhasznalocsoportok_id]) VALUES ('Pult Péter','pultos',?,TRUE,?) RETURNING [id]", pt.EncryptData("Pult-42"), nCsoport)
+            Menu("EngedélyekToolStripMenuItem")
+            Dim f = Ablak(Of frm_t_CsoportEngedelyek)()
+            Varj(Function() UI(Function() Not f.tmr_Load.Enabled))
+            UI(Sub() f.Close())
+            Sql("UPDATE pt_t_felhasznalocsoportok_engedelyek e SET [Megtekintés]=TRUE,[Felvitel]=m.[Almenü elem neve]='ÚjSzámlaKészítéseToolStripMenuItem',[Módosítás]=m.[Almenü elem neve]='BizonylatMűveletekToolStripMenuItem' FROM pt_x_menurendszer m " &
+                "WHERE m.[id]=e.[pt_x_menurendszer_id] AND e.[pt_t_felhasznalocsoportok_id]=? AND m.[Almenü elem neve] IN ('ÚjSzámlaKészítéseToolStripMenuItem','BizonylatMűveletekToolStripMenuItem','TételekÉsSzolgáltatásokToolStripMenuItem') RETURNING e.[id]", nCsoport)
+            Sql("INSERT INTO pt_t_bizonylat_tombok_engedelyek ([pt_t_bizonylat_tombok_id],[pt_t_felhasznalocsoportok_id]) SELECT [id],? FROM pt_t_bizonylat_tombok WHERE [Tömb elnevezése]='HUF számlák' AND NOT [Módosítva] RETURNING [id]", nCsoport)
+        End If
+        Ujrainditas("pultos", "Pult-42")
+    End Sub
 
     ' Új bizonylat szerkesztője a főmenüből (tömbválasztóval, ha cTomb meg van adva).
     Public Function Szerkeszto(cMenu As String, cTomb As String) As frm_M_UjBizonylatRogzitese

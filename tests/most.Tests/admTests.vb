@@ -44,6 +44,23 @@ Public Class admTests
     End Function
 
     <Fact>
+    Public Sub Nem_rendszergazda_szamlatetelt_visz_fel_es_modosithat()
+        Try
+            p.PultosBelepes()
+            Dim nFej = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", Nothing, p.Ugyfel("Pult Vevő Kft."), p.Tetel("Pult kávé", 400), 2)
+            Assert.Equal(2D, CDec(p.SqlErtek("SELECT [Mennyiség] FROM pt_m_bizonylat_tetel WHERE [pt_m_bizonylat_fej_id]=? AND [Tétel megnevezés]='Pult kávé'", nFej)))
+            ' A megadott "MÓDOSÍTÁS" jog a bizonylat műveleteiben.
+            p.Menu("BizonylatMűveletekToolStripMenuItem")
+            Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
+            Assert.True(p.UI(Function() f.cmd_Teljesites.Enabled AndAlso f.cmd_Ervenytelenit.Enabled))
+            p.UI(Sub() f.Close())
+            p.NincsHiba()
+        Finally
+            p.Ujrainditas()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub J_ADM_14_15_Mentes_es_visszatoltes_a_mentes_adatait_adja_vissza()
         Dim cFajl As String = TempFajl(".mostbak")
         Dim nId As Integer = CInt(p.SqlErtek("SELECT MIN([id]) FROM pt_t_cegadatok"))

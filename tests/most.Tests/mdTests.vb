@@ -327,6 +327,21 @@ Public Class mdTests
     End Sub
 
     <Fact>
+    Public Sub J_MD_14_Korlatozott_csoport_csak_az_engedelyezett_menupontokat_eri_el()
+        Try
+            p.PultosBelepes()
+            Assert.Equal("False|False|True|True", String.Join("|", {"FelhasználóAdataiToolStripMenuItem", "RaktárToolStripMenuItem", "ÚjSzámlaKészítéseToolStripMenuItem", "TételekÉsSzolgáltatásokToolStripMenuItem"}.Select(Function(c) p.UI(Function() p.MenuElem(c).Enabled))))
+            p.Menu("TételekÉsSzolgáltatásokToolStripMenuItem")
+            Dim f = p.Ablak(Of frm_t_Torzskarbantarto)()
+            p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
+            Bezar(f)
+            p.NincsHiba()
+        Finally
+            p.Ujrainditas()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub J_MD_15_Hazipenztar_alapadatok()
         Dim f = Torzs("HázipénztárAlapadatokToolStripMenuItem")
         Felvisz(f, "Pénztár neve", "Valuta pénztár", "Pénztár jel", "V1", "Pénznem", "EUR", "Első bevételi bizonylat sorszáma", 1, "Első kiadási bizonylat sorszáma", 1, "Kezdő pénzkészlet", 150.5)
