@@ -21,6 +21,7 @@ Partial Public Class frm_M_UjBizonylatRogzitese_TetelAdatlap
     Private cFrmOwner_Penznem As String = ""
 
     Private nMennyisegiKedvezmenySzazalek As Single = 0
+    Private lMennyisegiKedvezmenyAlkalmazva As Boolean = False
 
     Public cPenznem_Raktarbevetelezeskor As String = ""
 

@@ -106,7 +106,10 @@ Partial Public Class frm_M_UjBizonylatRogzitese_TetelAdatlap
     End Sub
 
     Private Sub nud_Mennyiseg_ValueChanged(sender As Object, e As EventArgs) Handles nud_Mennyiseg.ValueChanged
-        ' Reset on every change so that a quantity outside all ranges drops the earlier discount.
+        ' Reset on every change so that a quantity outside all ranges drops the earlier discount:
+        ' the price offered for the item (kept in nud_EarNetto.Tag) comes back.
+        If lMennyisegiKedvezmenyAlkalmazva Then nud_EarNetto.Value = nud_EarNetto.Tag
+        lMennyisegiKedvezmenyAlkalmazva = False
         nMennyisegiKedvezmenySzazalek = 0
         ' In stock mode no quantity discount is applied.
         If lRaktarMod = False And Usrcmb_Tetel.SelectedValue > 0 Then
@@ -116,6 +119,7 @@ Partial Public Class frm_M_UjBizonylatRogzitese_TetelAdatlap
                 ' A fixed quantity price takes precedence over a percentage.
                 If pt.Sval(dt.Rows(0).Item("Mennyiségi nettó egységár")) > 0 Then
                     nud_EarNetto.Value = dt.Rows(0).Item("Mennyiségi nettó egységár")
+                    lMennyisegiKedvezmenyAlkalmazva = True
                     pt.BuborekTipp(nud_EarNetto, "Mennyiségi kedvezmény nettó egységár beállítás alkalmazva.", "Infó", ToolTipIcon.Info)
                 Else
                     If pt.Sval(dt.Rows(0).Item("Kedvezmény százalék")) > 0 Then
@@ -126,6 +130,7 @@ Partial Public Class frm_M_UjBizonylatRogzitese_TetelAdatlap
                         ' For example, Tag 1000 with 10% gives 900.
                         tKedvSzaz = (nud_EarNetto.Tag * (nMennyisegiKedvezmenySzazalek / 100))
                         nud_EarNetto.Value = (nud_EarNetto.Tag - tKedvSzaz)
+                        lMennyisegiKedvezmenyAlkalmazva = True
                         pt.BuborekTipp(nud_EarNetto, "Mennyiségi kedvezmény százalékos mérték beállítás alkalmazva.", "Infó", ToolTipIcon.Info)
                     End If
                 End If

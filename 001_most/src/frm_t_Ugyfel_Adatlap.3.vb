@@ -70,6 +70,7 @@ Partial Public Class frm_t_Ugyfel_Adatlap
                 txt_BankSWIFT.Text = pt.Strim(.Item("Ügyfél bank SWIFT"), "", False)
                 txt_bankIBAN.Text = pt.Strim(.Item("Ügyfél bank IBAN"), "", False)
                 chk_ElsoPeldanyKuldeseEmailben.Checked = pt.BVal(.Item("Ügyfél példány küldése emailben"))
+                SzamlaModjai()(pt.Sval(.Item("Számla továbbítás módja"))).Checked = True
                 If pt.BVal(.Item("Elektronikus számla kiállítása")) Then rdo_SzamlaModjaEszamla.Checked = True
                 txt_SzamlaTovabbitasEmail.Text = pt.Strim(.Item("Számlatovábbítás email"), "", False)
                 txt_UgyfelEdiKodja.Text = pt.Strim(.Item("EDI kód"), "", False)
@@ -89,6 +90,7 @@ Partial Public Class frm_t_Ugyfel_Adatlap
             End If
         End If
         grp_Webaruhaz.Enabled = pt.VanIlyenModul(105, False)
+        grp_SzallitasiCimek.Enabled = nID > 0 ' szállítási cím a már rögzített ügyfélhez vehető fel
         SzallitasiCimekMutatasa()
         SzamlaModjaBeallitasa()
         lLoaded = True
@@ -138,7 +140,7 @@ Partial Public Class frm_t_Ugyfel_Adatlap
             "[pt_t_arkategoria_csoport_id]=?,[Alapértelmezett pt_t_penznemekesbankszamlak_id]=?," &
             "[Ügyfél bankszámla száma]=?,[Ügyfél bank neve]=?,[Ügyfél bank SWIFT]=?,[Ügyfél bank IBAN]=?," &
             "[Ügyfél példány küldése emailben]=?," &
-            "[Elektronikus számla kiállítása]=?,[Számlatovábbítás email]=?," &
+            "[Elektronikus számla kiállítása]=?,[Számla továbbítás módja]=?,[Számlatovábbítás email]=?," &
             "[EDI kód]=?,[EDI kód fogadáshoz]=?,[Számlabefogadó GLN]=?," &
             "[EDI teszt üzemmód]=?,[Webes regisztráció]=?," &
             "[Aktív]=?,[Utolsó módosítás időpontja]=NOW()" &
@@ -159,7 +161,7 @@ Partial Public Class frm_t_Ugyfel_Adatlap
             CInt(pt.Sval(cmb_Arkategoria.SelectedValue)), CInt(pt.Sval(cmb_AlapertelmezettPenznem.SelectedValue)),
             pt.Strim(txt_BankSzamlaszam.Text), pt.Strim(txt_BankNeve.Text), pt.Strim(txt_BankSWIFT.Text), pt.Strim(txt_bankIBAN.Text),
             chk_ElsoPeldanyKuldeseEmailben.CheckState = CheckState.Checked,
-            rdo_SzamlaModjaEszamla.Checked, pt.Strim(txt_SzamlaTovabbitasEmail.Text),
+            rdo_SzamlaModjaEszamla.Checked, Array.FindIndex(SzamlaModjai(), Function(r) r.Checked), pt.Strim(txt_SzamlaTovabbitasEmail.Text),
             pt.Strim(txt_UgyfelEdiKodja.Text), pt.Strim(txt_UgyfelEdiKodja_fogadashoz.Text), pt.Strim(txt_UgyfelEdiKodja_kuldeshez.Text),
             chk_EditesztUzemmod.CheckState = CheckState.Checked, chk_WebaruhazbaBelephet.CheckState = CheckState.Checked,
             chk_Aktiv.CheckState = CheckState.Checked}
@@ -350,6 +352,13 @@ Partial Public Class frm_t_Ugyfel_Adatlap
 #End Region
 
 #Region "Számlázás módja"
+
+    ''' <summary>
+    ''' A számla továbbításának módjai a [Számla továbbítás módja] mező értéke (0, 1, …) szerinti sorrendben.
+    ''' </summary>
+    Private Function SzamlaModjai() As RadioButton()
+        Return {rdo_SzamlaModjaNormal, rdo_SzamlaModjaEszamla, rdo_SzamlaModjaTavszamla, rdo_SzamlaModjaEDI, rdo_SzamlaModjaEmailbenPdf}
+    End Function
 
     Private Sub SzamlaModjaBeallitasa()
         pnl_EDIparameterek.Enabled = rdo_SzamlaModjaEDI.Checked

@@ -655,6 +655,27 @@ Public Class MostProgram
         Return ta
     End Function
 
+    ''' <summary>Fájl > Beállítások, a betöltés végéig.</summary>
+    Public Function Beallitasok() As frm_F_Beallitasok
+        Menu("BeállításokToolStripMenuItem")
+        Dim f = Ablak(Of frm_F_Beallitasok)()
+        Varj(Function() UI(Function() Not f.pnl_FolyamatbanKeremVarjon.Visible))
+        Return f
+    End Function
+
+    ''' <summary>
+    ''' A beállítások Rendben gombja; az e-számla modul (bemutatóban bekapcsolva) kiszolgálójának
+    ''' adatai kötelezők, ezeket megadja, ha üresek.
+    ''' </summary>
+    Public Sub BeallitasokRendben(f As frm_F_Beallitasok)
+        UI(Sub()
+               If f.set_sql_txt_Eszamla_KiszolgaloCime.Text = "" Then f.set_sql_txt_Eszamla_KiszolgaloCime.Text = "http://127.0.0.1:1/eszamla"
+               If f.set_sql_txt_Eszamla_KiszolgaloFelhasznalo.Text = "" Then f.set_sql_txt_Eszamla_KiszolgaloFelhasznalo.Text = "teszt"
+           End Sub)
+        Indit(Sub() f.cmd_Rendben.PerformClick())
+        Varj(Function() UI(Function() f.IsDisposed OrElse Not f.Visible))
+    End Sub
+
     ''' <summary>
     ''' A cups-pdf által a kezdés óta írt PDF (a nyomtatás felhasználójának, passwd szerinti PDF könyvtárából;
     ''' a HOME ettől eltérhet), amelynek szövegében a várt részlet szerepel (a sorban más nyomtatások is

@@ -18,27 +18,6 @@ Public Class admTests
         Return Path.Combine(Path.GetTempPath(), "adm_" & Guid.NewGuid().ToString("N") & cKiterjesztes)
     End Function
 
-    ''' <summary>Fájl > Beállítások, a betöltés végéig.</summary>
-    Private Function Beallitasok() As frm_F_Beallitasok
-        p.Menu("BeállításokToolStripMenuItem")
-        Dim f = p.Ablak(Of frm_F_Beallitasok)()
-        p.Varj(Function() p.UI(Function() Not f.pnl_FolyamatbanKeremVarjon.Visible))
-        Return f
-    End Function
-
-    ''' <summary>
-    ''' A beállítások Rendben gombja; az e-számla modul (bemutatóban bekapcsolva) kiszolgálójának
-    ''' adatai kötelezők, ezeket megadja, ha üresek.
-    ''' </summary>
-    Private Sub BeallitasokRendben(f As frm_F_Beallitasok)
-        p.UI(Sub()
-                 If f.set_sql_txt_Eszamla_KiszolgaloCime.Text = "" Then f.set_sql_txt_Eszamla_KiszolgaloCime.Text = "http://127.0.0.1:1/eszamla"
-                 If f.set_sql_txt_Eszamla_KiszolgaloFelhasznalo.Text = "" Then f.set_sql_txt_Eszamla_KiszolgaloFelhasznalo.Text = "teszt"
-             End Sub)
-        p.Indit(Sub() f.cmd_Rendben.PerformClick())
-        p.Varj(Function() p.UI(Function() f.IsDisposed OrElse Not f.Visible))
-    End Sub
-
     Private Function Hiba(ep As ErrorProvider, c As Control) As String
         Return p.UI(Function() ep.GetError(c))
     End Function
@@ -183,7 +162,7 @@ Public Class admTests
     <Fact>
     Public Sub J_ADM_01_Beallitasok_mentese_es_visszaolvasasa_nem_letezo_mentesi_konyvtarat_elutasit()
         Dim cMappa As String = Path.GetTempPath()
-        Dim f = Beallitasok()
+        Dim f = p.Beallitasok()
         Dim cEredetiMappa As String = p.UI(Function() f.set_reg_txt_BiztonsagiMentesKonyvtara.Text)
         p.UI(Sub()
                  f.set_reg_txt_BiztonsagiMentesKonyvtara.Text = "/nincs/ilyen/konyvtar"
@@ -195,28 +174,28 @@ Public Class admTests
         Assert.Equal("A beállított könvytár nem elérhető!", Hiba(f.ErrorProvider1, f.set_reg_txt_BiztonsagiMentesKonyvtara))
         Assert.True(p.UI(Function() f.Visible))
         p.UI(Sub() f.set_reg_txt_BiztonsagiMentesKonyvtara.Text = cMappa)
-        BeallitasokRendben(f)
+        p.BeallitasokRendben(f)
         Assert.Equal("1", p.SqlErtek("SELECT [Érték] FROM pt_x_reg WHERE [Kulcs]='Beállítások_LOTkezelese' ORDER BY [id] DESC LIMIT 1"))
         Assert.Equal("3", p.SqlErtek("SELECT [Érték] FROM pt_x_reg WHERE [Kulcs]='Beállítások_EgysegarTizedeseinekSzama' ORDER BY [id] DESC LIMIT 1"))
         Assert.Equal(cMappa, p.UI(Function() pt.EgyBeallitasVisszaolvasasaVezerloNeveAlapjan("set_reg_txt_BiztonsagiMentesKonyvtara", "")))
         Assert.Equal(3, CInt(p.UI(Function() pt.nEgységárTizedesekSzáma)))
 
         ' Újra megnyitva a mentett értékeket mutatja; a teszt végén visszaállítja őket.
-        f = Beallitasok()
+        f = p.Beallitasok()
         Assert.True(p.UI(Function() f.set_sql_chk_LOTkezelese.Checked AndAlso f.set_sql_nud_EgysegarTizedeseinekSzama.Value = 3 AndAlso f.set_reg_txt_BiztonsagiMentesKonyvtara.Text = cMappa))
         p.UI(Sub()
                  f.set_sql_chk_LOTkezelese.Checked = False
                  f.set_sql_nud_EgysegarTizedeseinekSzama.Value = 2
                  f.set_reg_txt_BiztonsagiMentesKonyvtara.Text = cEredetiMappa
              End Sub)
-        BeallitasokRendben(f)
+        p.BeallitasokRendben(f)
         p.NincsHiba()
     End Sub
 
     <Fact>
     Public Sub J_ADM_02_Smtp_teszt_level_a_megadott_szerverre_megy_es_a_naploba_kerul()
         Using smtp As New SmtpFogado()
-            Dim f = Beallitasok()
+            Dim f = p.Beallitasok()
             p.UI(Sub() f.TabControl1.SelectedTab = f.TabPage4)
             ' Üres SMTP szerverrel a teszt nem indul.
             p.UI(Sub() f.set_sql_txt_EmailSmtpSzerver.Text = "")
@@ -252,7 +231,7 @@ Public Class admTests
 
     <Fact>
     Public Sub J_ADM_06_Webaruhazak_felvitele_modositasa_torlese()
-        Dim f = Beallitasok()
+        Dim f = p.Beallitasok()
         p.UI(Sub() f.TabControl1.SelectedTab = f.TabPage9)
         Dim nElotte As Long = CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_t_webaruhaz"))
         For Each cNev In {"Első bolt", "Második bolt"}
@@ -301,7 +280,7 @@ Public Class admTests
     Public Sub J_ADM_09_Ures_cikkszamok_feltoltese_az_azonositoval()
         Dim nId As Integer = CInt(p.Sql("INSERT INTO pt_t_tetel ([Megnevezés],[Cikkszám]) VALUES ('Cikkszám nélküli','') RETURNING [id]").Rows(0)(0))
         Dim nMasik As Integer = CInt(p.Sql("INSERT INTO pt_t_tetel ([Megnevezés],[Cikkszám]) VALUES ('Van cikkszáma','CSZ-1') RETURNING [id]").Rows(0)(0))
-        Dim f = Beallitasok()
+        Dim f = p.Beallitasok()
         p.Indit(Sub() MostProgram.Kattint(f.lnk_CikkszamGeneralasOsszestetelhez))
         p.Valasz("?", DialogResult.Yes)
         p.Valasz("Feltöltött cikkszámok száma", DialogResult.OK)
@@ -428,7 +407,7 @@ Public Class admTests
     Public Sub J_ADM_07_Megjelenes_asztal_hatterszine_es_eszkoztar_szine_a_foablakon()
         Dim cAsztal As Drawing.Color = Drawing.Color.FromArgb(10, 120, 200), cSav As Drawing.Color = Drawing.Color.FromArgb(200, 180, 20)
         Dim Kattintas = Sub(c As Control) p.Indit(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty}))
-        Dim f = Beallitasok()
+        Dim f = p.Beallitasok()
         p.UI(Sub() f.TabControl1.SelectedTab = f.TabPage7)
         Dim nSavElotte As Integer = p.UI(Function() f.pct_EszkozSavHattere.BackColor.ToArgb())
         ' A színválasztás Mégse gombja semmit nem változtat.
@@ -444,7 +423,7 @@ Public Class admTests
         p.UI(Sub() f.set_reg_chk_MdiParentOff.Checked = True)
         Assert.True(p.UI(Function() f.set_reg_cmb_MdiParentWindowState.Enabled))
         p.UI(Sub() f.set_reg_chk_MdiParentOff.Checked = False)
-        BeallitasokRendben(f)
+        p.BeallitasokRendben(f)
         Assert.Equal(p.UI(Function() pt.Color2Integer(cAsztal)), CInt(p.SqlErtek("SELECT [Érték] FROM pt_x_reg WHERE [Kulcs]='AsztalHatterénekSzíne' ORDER BY [id] DESC LIMIT 1")))
         Assert.Equal(cSav.ToArgb(), p.UI(Function() p.Foablak.ToolStrip1.BackColor.ToArgb()))
         Assert.Equal(cAsztal.ToArgb(), p.UI(Function() Application.OpenForms.OfType(Of frm_x_MostAsztal)().Single().BackColor.ToArgb()))
@@ -453,7 +432,7 @@ Public Class admTests
 
     <Fact>
     Public Sub J_ADM_10_Penztargep_jelentes_es_sarga_csekk_pozicio_mentese()
-        Dim f = Beallitasok()
+        Dim f = p.Beallitasok()
         ' A napi jelentés e-mail címe csak bekapcsolt jelentésnél adható meg.
         p.UI(Sub() f.set_sql_chk_AutomatikusPenztargepJelentes_Bekapcsolva.Checked = False)
         Assert.False(p.UI(Function() f.set_sql_txt_AutomatikusPenztargepJelentes_EmailCime.Enabled))
@@ -480,19 +459,19 @@ Public Class admTests
                 Assert.Equal(-2.0, CDbl(p.UI(Function() pt.Sval(pt.RegRead_AB("nud_SargaCsekkNyomtatasKorekcioYmm_value", 0, False, 0)))))
             End If
         Next
-        BeallitasokRendben(f)
+        p.BeallitasokRendben(f)
         Assert.True(p.UI(Function() pt.BVal(pt.EgyBeallitasVisszaolvasasaVezerloNeveAlapjan("set_sql_chk_AutomatikusPenztargepJelentes_Bekapcsolva", ""))))
         Assert.Equal("konyvelo@pelda.example", p.UI(Function() pt.EgyBeallitasVisszaolvasasaVezerloNeveAlapjan("set_sql_txt_AutomatikusPenztargepJelentes_EmailCime", "")))
         ' Kikapcsolva hagyja (belépéskor jelentést küldene).
-        f = Beallitasok()
+        f = p.Beallitasok()
         p.UI(Sub() f.set_sql_chk_AutomatikusPenztargepJelentes_Bekapcsolva.Checked = False)
-        BeallitasokRendben(f)
+        p.BeallitasokRendben(f)
         p.NincsHiba()
     End Sub
 
     <Fact>
     Public Sub J_ADM_11_Szerviz_beallitasok_a_fuggo_opciok_a_foopcioval_valtoznak()
-        Dim f = Beallitasok()
+        Dim f = p.Beallitasok()
         p.UI(Sub()
                  f.set_sql_chk_GepjarmuSzerviz.Checked = True
                  f.set_sql_chk_GepjarmuSzerviz_KilometeroraUtolagosMegadasa.Checked = True
@@ -506,10 +485,10 @@ Public Class admTests
         p.UI(Sub() f.set_sql_chk_GepjarmuSzerviz.Checked = False)
         Assert.False(p.UI(Function() f.set_sql_chk_GepjarmuSzerviz_KilometeroraUtolagosMegadasa.Enabled))
         p.UI(Sub() f.set_sql_chk_GepjarmuSzerviz.Checked = True)
-        BeallitasokRendben(f)
+        p.BeallitasokRendben(f)
         Assert.True(p.UI(Function() pt.BVal(pt.EgyBeallitasVisszaolvasasaVezerloNeveAlapjan("set_sql_chk_GepjarmuSzerviz_KilometeroraUtolagosMegadasa", ""))))
         Assert.False(p.UI(Function() pt.BVal(pt.EgyBeallitasVisszaolvasasaVezerloNeveAlapjan("set_sql_chk_SzervizNemVisszaAdottDeVisszavettMunkalapokAutKiadasa", ""))))
-        f = Beallitasok()
+        f = p.Beallitasok()
         Assert.True(p.UI(Function() f.set_sql_chk_GepjarmuSzerviz_KilometeroraUtolagosMegadasa.Checked AndAlso Not f.set_sql_chk_SzervizNemVisszaAdottMunkalapokVisszavetele.Checked))
         p.UI(Sub() f.cmd_Megsem.PerformClick())
         p.NincsHiba()
@@ -583,7 +562,7 @@ Public Class admTests
 
     <Fact>
     Public Sub J_ADM_03_Sms_teszt_adatok_nelkul_nem_indul_az_atjaro_hibajat_a_hivatkozasnal_jelzi()
-        Dim f = Beallitasok()
+        Dim f = p.Beallitasok()
         p.UI(Sub() f.TabControl1.SelectedTab = f.TabPage4)
         p.UI(Sub()
                  f.set_sql_txt_SmsEmailFelhasznalonev.Text = ""
@@ -605,7 +584,7 @@ Public Class admTests
 
     <Fact>
     Public Sub J_ADM_04_Eszamla_kiszolgalo_teszt_jelszo_es_minden_ugyfel_eszamlas()
-        Dim f = Beallitasok()
+        Dim f = p.Beallitasok()
         p.UI(Sub() f.TabControl1.SelectedTab = f.TabPage11)
         ' A ZaltaVan hitelesítő szolgáltató választásával adható meg a kiszolgáló.
         p.UI(Sub() f.set_sql_cmb_Eszamla_HitelesitoSzolgaltato.SelectedIndex = 0)
@@ -660,7 +639,7 @@ Public Class admTests
 
     <Fact>
     Public Sub J_ADM_05_Edi_szolgaltato_valasztas_es_EdiPort_kapcsolat_teszt_FTP_kiszolgalon()
-        Dim f = Beallitasok()
+        Dim f = p.Beallitasok()
         p.UI(Sub() f.TabControl1.SelectedTab = f.TabPage14)
         p.UI(Sub() f.set_sql_chk_Edi_FunkciokBekapcsolasa.Checked = False)
         Assert.False(p.UI(Function() f.tab_EdiSzolgaltato.Enabled))
@@ -697,7 +676,7 @@ Public Class admTests
         p.UI(Sub() MostProgram.Kattint(f.lnk_EdiportFtpJelszoMutat))
         Assert.NotEqual(cJel, p.UI(Function() f.set_sql_txt_EdiJelszo.PasswordChar))
         p.UI(Sub() f.set_sql_chk_Edi_FunkciokBekapcsolasa.Checked = False)
-        BeallitasokRendben(f)
+        p.BeallitasokRendben(f)
         Assert.True(p.UI(Function() pt.BVal(pt.EgyBeallitasVisszaolvasasaVezerloNeveAlapjan("set_sql_rdo_Edi_Ediport_valasztasa", ""))))
         Assert.False(p.UI(Function() pt.BVal(pt.EgyBeallitasVisszaolvasasaVezerloNeveAlapjan("set_sql_rdo_Edi_EdiTel_valasztasa", ""))))
         p.NincsHiba()
@@ -751,7 +730,7 @@ Public Class admTests
 
     <Fact>
     Public Sub J_ADM_08_Telefon_modul_a_fejlesztoi_es_kijelolt_cegen_kivul_nem_indithato()
-        Dim f = Beallitasok()
+        Dim f = p.Beallitasok()
         Assert.False(p.UI(Function() f.grp_Telefon.Enabled))
         Assert.Equal("Telefon (fejlesztés alatt, hamarosan elérhető)", p.UI(Function() f.grp_Telefon.Text))
         p.UI(Sub() f.cmd_Megsem.PerformClick())
@@ -760,7 +739,7 @@ Public Class admTests
 
     <Fact>
     Public Sub J_ADM_01_Beallitasok_penztargep_felvitele_modositasa_torlese()
-        Dim f = Beallitasok()
+        Dim f = p.Beallitasok()
         p.UI(Sub() f.TabControl1.SelectedTab = f.TabPage13)
         p.Indit(Sub() MostProgram.Kattint(f.lnk_PenztargepUj))
         Dim a = p.Ablak(Of frm_F_Beallitasok_PenztargepAdatlap)()
@@ -873,7 +852,7 @@ Public Class admTests
 
     <Fact>
     Public Sub J_ADM_06_Webaruhaz_kapcsolat_tesztek_ShopRenter_es_egyeb_API()
-        Dim f = Beallitasok()
+        Dim f = p.Beallitasok()
         p.UI(Sub() f.TabControl1.SelectedTab = f.TabPage9)
         ' Egyéb webáruház: bekapcsolva adható meg a cím és az API kulcs.
         p.UI(Sub() f.set_sql_chk_WebaruhazEgyeb.Checked = True)

@@ -457,6 +457,48 @@ Public Class crmTests
         p.NincsHiba()
     End Sub
 
+    ' A mentett ügyfél adatlapján (Módosítás) a szállítási cím felvehető, és a szállítólevél kínálja.
+    <Fact>
+    Public Sub J_CRM_06_Szallitasi_cim_a_mentett_ugyfel_adatlapjan_a_szallitolevel_kinalja()
+        Dim l = UjUgyfel("Címzett Kft.")
+        Kijelol(l.Usr_datagridview1.DataGridView1, "Számlázási név", "Címzett Kft.")
+        Dim a = UgyfelAdatlap(Sub() l.cmd_Modositas.PerformClick())
+        p.UI(Sub() a.TabControl1.SelectedTab = a.TabPage5)
+        Assert.True(p.UI(Function() a.lnk_SzallCimUj.Enabled), "Az Új cím felvitele nem választható.")
+        p.UI(Sub() MostProgram.Kattint(a.lnk_SzallCimUj))
+        p.Varj(Function() p.UI(Function() a.usrgrd_SzallitasiCimek.DataGridView1.Rows.Count = 1))
+        p.Indit(Sub() a.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() a.IsDisposed OrElse Not a.Visible))
+        Bezar(l)
+        Dim f = p.Szerkeszto("ÚjSzállítólevélToolStripMenuItem", Nothing)
+        p.UI(Sub() f.cmb_Ugyfel.SelectedValue = p.Ugyfel("Címzett Kft."))
+        p.Varj(Function() p.UI(Function() f.cmb_SzallitasiCim.FindStringExact("Zalaegerszeg Kossuth u. 1.") >= 0))
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    ' A Számlatovábbítás fülön választott mód (PDF emailben, EDI, papír) az újra megnyitott adatlapon is az.
+    <Fact>
+    Public Sub J_CRM_05_Szamlatovabbitas_modja_megmarad()
+        Dim l = UjUgyfel("Továbbított Kft.")
+        For Each SzamlaModja In New Func(Of frm_t_Ugyfel_Adatlap, RadioButton)() {Function(x) x.rdo_SzamlaModjaEmailbenPdf, Function(x) x.rdo_SzamlaModjaEDI, Function(x) x.rdo_SzamlaModjaNormal}
+            Kijelol(l.Usr_datagridview1.DataGridView1, "Számlázási név", "Továbbított Kft.")
+            Dim a = UgyfelAdatlap(Sub() l.cmd_Modositas.PerformClick())
+            p.UI(Sub()
+                     SzamlaModja(a).Checked = True
+                     If a.txt_SzamlaTovabbitasEmail.Enabled Then a.txt_SzamlaTovabbitasEmail.Text = "szamla@example.com"
+                 End Sub)
+            p.Indit(Sub() a.cmd_Rendben.PerformClick())
+            p.Varj(Function() p.UI(Function() a.IsDisposed OrElse Not a.Visible))
+            Kijelol(l.Usr_datagridview1.DataGridView1, "Számlázási név", "Továbbított Kft.")
+            a = UgyfelAdatlap(Sub() l.cmd_Modositas.PerformClick())
+            Assert.True(p.UI(Function() SzamlaModja(a).Checked), "Nem a mentett mód: " & p.UI(Function() SzamlaModja(a).Text))
+            p.UI(Sub() a.cmd_Megsem.PerformClick())
+        Next
+        Bezar(l)
+        p.NincsHiba()
+    End Sub
+
     <Fact>
     Public Sub J_SRV_07_Gepjarmu_torzs_kategoriaval_egyedi_rendszam()
         p.Sql("INSERT INTO pt_t_ugyfel ([Számlázási név],[Aktív]) VALUES ('Fuvaros Kft.',TRUE)")

@@ -98,6 +98,27 @@ Public Class docTests
         p.NincsHiba()
     End Sub
 
+    ' Mennyiségi sávok (10-49: 90, 50-től: 80): a 60 után beírt 5 egyik sávba sem esik, a sor a tételre
+    ' kínált árral (100) kerül a számlára.
+    <Fact>
+    Public Sub J_DOC_01_Mennyisegi_sav_ara_a_savon_kivul_nem_marad_meg()
+        Dim nUgyfel = p.Ugyfel("Teszt Sávos Vevő Kft.")
+        Dim nTetel = p.Tetel("Teszt sávos tétel", 100D)
+        p.Sql("INSERT INTO pt_t_tetel_mennyisegi_kedvezmeny ([pt_t_tetel_id],[Tól],[Ig],[Mennyiségi nettó egységár]) VALUES (?,10,49,90),(?,50,999999,80) RETURNING [id]", nTetel, nTetel)
+        Dim f = p.Szerkeszto("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák")
+        Dim ta = p.TetelAdatlap(f, nUgyfel)
+        p.UI(Sub() ta.Usrcmb_Tetel.SelectedValue = nTetel)
+        p.UI(Sub() ta.nud_Mennyiseg.Value = 60)
+        Assert.Equal(80D, p.UI(Function() ta.nud_EarNetto.Value))
+        p.UI(Sub() ta.nud_Mennyiseg.Value = 5)
+        p.Indit(Sub() ta.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() f.ugrd_Tetelek.DataGridView1.Rows.Count = 1))
+        Dim nFej As Integer = p.UI(Function() f.nPt_m_bizonylat_fej_id)
+        p.Rogzites(f)
+        Assert.Equal("5.00|100.00", String.Join("|", p.Sql("SELECT [Mennyiség],[Tétel nettó egységár] FROM pt_m_bizonylat_tetel WHERE [pt_m_bizonylat_fej_id]=?", nFej).Rows(0).ItemArray.Select(Function(x) CDec(x).ToString("0.00", Globalization.CultureInfo.InvariantCulture))))
+        p.NincsHiba()
+    End Sub
+
     ' A többi bizonylattípus ugyanazon a szerkesztőn át: a típus tömbje, az ügyfél, a tétel; a kimenő
     ' rendelés a beszerzési árat veszi (600), a többi az eladásit (1000).
     <Theory>

@@ -667,6 +667,37 @@ Public Class mdTests
         p.NincsHiba()
     End Sub
 
+    ' A "Beszerzési árból tételcsoportonként százalékosan képezzen eladási árat" beállítással az árkategóriás
+    ' ügyfél számláján a tétel ára a beszerzési ár (300) és az árkategória tételcsoportra beállított árrése (15 %).
+    <Fact>
+    Public Sub J_MD_22_Arres_alapu_eladasi_ar_a_szamlan()
+        p.Sql("INSERT INTO pt_t_tetel_csoport ([Tétel csoport],[Aktív]) VALUES ('Csoport A (árrés)',TRUE)")
+        p.Sql("INSERT INTO pt_t_arkategoria_csoport ([Árkategória],[Pénznem],[Aktív],[Súly a megjelenítéshez]) VALUES ('Nagyker (árrés)','HUF',TRUE,9)")
+        Dim nCsoport = CInt(p.SqlErtek("SELECT [id] FROM pt_t_tetel_csoport WHERE [Tétel csoport]='Csoport A (árrés)'"))
+        Dim nArkategoria = CInt(p.SqlErtek("SELECT [id] FROM pt_t_arkategoria_csoport WHERE [Árkategória]='Nagyker (árrés)'"))
+        p.Sql("INSERT INTO pt_t_tetel_csoport_es_pt_t_arkategoria_csoport_arres ([pt_t_tetel_csoport_id],[pt_t_arkategoria_csoport_id],[Árrés százalék]) VALUES (?,?,15) RETURNING [id]", nCsoport, nArkategoria)
+        Dim nUgyfel = p.Ugyfel("Nagyker Vevő Kft.")
+        p.Sql("UPDATE pt_t_ugyfel SET [pt_t_arkategoria_csoport_id]=? WHERE [id]=? RETURNING [id]", nArkategoria, nUgyfel)
+        Dim nTetel = p.Tetel("Epsilon lab", 500D)   ' beszerzési ára 300
+        p.Sql("UPDATE pt_t_tetel SET [pt_t_tetel_csoport_id]=? WHERE [id]=? RETURNING [id]", nCsoport, nTetel)
+        ' A beállítás bekapcsolása; a teszt végén a korábbi árképzés kerül vissza.
+        Dim b = p.Beallitasok()
+        Dim cEredeti = p.UI(Function() If(b.GroupBox5.Controls.OfType(Of RadioButton)().FirstOrDefault(Function(r) r.Checked)?.Name, b.set_sql_rdo_UtolsoAr_NeKeresse.Name))
+        p.UI(Sub() b.set_sql_rdo_BeszerzesiArbolSzamoljonEladasiArat.Checked = True)
+        p.BeallitasokRendben(b)
+        Dim f = p.Szerkeszto("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák")
+        Dim ta = p.TetelAdatlap(f, nUgyfel)
+        p.UI(Sub() ta.Usrcmb_Tetel.SelectedValue = nTetel)
+        Dim nAr = p.UI(Function() ta.nud_EarNetto.Value)
+        p.UI(Sub() ta.cmd_Megsem.PerformClick())
+        p.UI(Sub() f.Close())
+        b = p.Beallitasok()
+        p.UI(Sub() CType(b.GroupBox5.Controls(cEredeti), RadioButton).Checked = True)
+        p.BeallitasokRendben(b)
+        Assert.Equal(345D, nAr)
+        p.NincsHiba()
+    End Sub
+
     <Fact>
     Public Sub J_MD_23_Ugyfel_egyedi_arak()
         p.Sql("INSERT INTO pt_t_ugyfel ([Számlázási név],[Ügyfélkód]) VALUES ('Egyedi Ár Kft.','EA1')")
