@@ -515,8 +515,7 @@ Partial Public Class frm_Main
     End Sub
 
     Private Sub BizonylatzáróSzövegekToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BizonylatzáróSzövegekToolStripMenuItem.Click
-        Dim mSzoveg As frm_t_Torzskarbantarto.FormInputElem = TorzsMezo("Szöveg", , "A bizonylat végére nyomtatott szöveg.", True)
-        mSzoveg.lTextBox_MultiLine = True
+        Dim mSzoveg As frm_t_Torzskarbantarto.FormInputElem = TorzsMezo("Szöveg", Kontrollok.usr_RichTextBox, "A bizonylat végére nyomtatott szöveg.", True)
         TorzsMutat("Bizonylatzáró szövegek bizonylattípusonként; az új bizonylaton kiválaszthatók.", "pt_v_t_bizonylatzaroszovegek", sender,
                    TorzsMezo("Bizonylattípus megnevezése", frm_t_Torzskarbantarto.kontroll_Combobox, "", True, False, 0, "SELECT [Bizonylattípus megnevezése],[id] FROM pt_x_bizonylattipus ORDER BY [id]", "pt_x_bizonylattipus_id"),
                    TorzsMezo("Bizonylatzáró szöveg megnevezése", , "", True, False, 100), mSzoveg,

@@ -331,6 +331,8 @@ Public Class frm_t_Torzskarbantarto_Adatlap
                 If pt.Strim(ca.txt_Orszag.Text) = "" Or pt.Strim(ca.txt_Iranyitoszam.Text) = "" Or pt.Strim(ca.txt_Telepules.Text) = "" Or pt.Strim(ca.txt_Cim.Text) = "" Then Return Hiba(c, "Kötelező adat hiányzik.")
             ElseIf TypeOf c Is usr_HtmlEditor Then
                 If pt.Strim(CType(c, usr_HtmlEditor).txt_Szerkesztes.Text) = "" Then Return Hiba(c, "Kötelező adat hiányzik.")
+            ElseIf TypeOf c Is usr_RichTextBox Then
+                If pt.Strim(CType(c, usr_RichTextBox).RichTextBox1.Text) = "" Then Return Hiba(c, "Kötelező adat hiányzik.")
             ElseIf TypeOf c Is TextBoxBase Then
                 If pt.Strim(c.Text) = "" Then Return Hiba(c, "Kötelező adat hiányzik.")
             End If

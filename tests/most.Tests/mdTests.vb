@@ -52,6 +52,8 @@ Public Class mdTests
                          CType(c, DateTimePicker).Value = CDate(v)
                      ElseIf TypeOf c Is NumericUpDown Then
                          CType(c, NumericUpDown).Value = CDec(v)
+                     ElseIf TypeOf c Is usr_RichTextBox Then
+                         CType(c, usr_RichTextBox).RichTextBox1.Text = CStr(v)
                      ElseIf TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDownList Then
                          Dim cmb = CType(c, ComboBox), k = cmb.FindStringExact(CStr(v))
                          Assert.True(k >= 0, "Nincs ilyen választás: " & CStr(v) & " (" & CStr(aErtekek(n)) & ")")
@@ -555,9 +557,23 @@ Public Class mdTests
         Kitolt(a, "Bizonylattípus megnevezése", "Számla", "Bizonylatzáró szöveg megnevezése", "Üres")
         Assert.Contains("Kötelező adat hiányzik", Rendben(a))
         p.UI(Sub() a.cmd_Megsem.PerformClick())
-        Assert.Equal("Köszönjük a vásárlást!", p.SqlErtek("SELECT [Szöveg] FROM pt_t_bizonylatzaroszovegek WHERE [pt_x_bizonylattipus_id]=3 AND [Alapértelmezett]"))
-        Assert.Equal("Az ajánlat 30 napig érvényes.", p.SqlErtek("SELECT [Szöveg] FROM pt_t_bizonylatzaroszovegek WHERE [pt_x_bizonylattipus_id]=4 AND [Alapértelmezett]"))
+        ' A szöveg formázott (RTF) alakban tárolódik, ahogy az új bizonylat és a nyomtatás olvassa.
+        Dim aSzoveg = p.Sql("SELECT [Szöveg] FROM pt_t_bizonylatzaroszovegek WHERE [pt_x_bizonylattipus_id] IN (3,4) AND [Alapértelmezett] ORDER BY [pt_x_bizonylattipus_id]").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToList()
+        Assert.Equal({"Köszönjük a vásárlást!", "Az ajánlat 30 napig érvényes."}, p.UI(Function() aSzoveg.Select(Function(c) pt.Rtf2Txt(pt.Sql2Rtf(c)).Trim()).ToArray()))
         Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    ' Az adatlapon megadott alapértelmezett számla zárószöveg: az új számla tétellel rögzíthető, és ez a zárószövege.
+    <Fact>
+    Public Sub J_MD_10_Alapertelmezett_zaroszoveg_az_uj_szamlan()
+        Dim f = Torzs("BizonylatzáróSzövegekToolStripMenuItem")
+        Felvisz(f, "Bizonylattípus megnevezése", "Számla", "Bizonylatzáró szöveg megnevezése", "Viszontlátás", "Szöveg", "Viszontlátásra, köszönjük!", "Alapértelmezett", True)
+        Bezar(f)
+        Dim nFej = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", p.Ugyfel("Zárószöveges Vevő Kft."), p.Tetel("Zárószöveges tétel", 500D), 1)
+        Assert.Equal(1L, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_m_bizonylat_tetel WHERE [pt_m_bizonylat_fej_id]=?", nFej)))
+        Dim cZaro = CStr(p.SqlErtek("SELECT [Bizonylatzáró szöveg] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
+        Assert.Equal("Viszontlátásra, köszönjük!", p.UI(Function() pt.Rtf2Txt(pt.Sql2Rtf(cZaro)).Trim()))
         p.NincsHiba()
     End Sub
 
