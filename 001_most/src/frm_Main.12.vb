@@ -523,8 +523,7 @@ Partial Public Class frm_Main
     End Sub
 
     Private Sub BzonylatkísárőSzövegekEmailbenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BzonylatkísárőSzövegekEmailbenToolStripMenuItem.Click
-        Dim mSzoveg As frm_t_Torzskarbantarto.FormInputElem = TorzsMezo("Szöveg", , "Az e-mail szövege, amelyhez a bizonylat csatolva van.", True)
-        mSzoveg.lTextBox_MultiLine = True
+        Dim mSzoveg As frm_t_Torzskarbantarto.FormInputElem = TorzsMezo("Szöveg", Kontrollok.usr_RichTextBox, "Az e-mail szövege, amelyhez a bizonylat csatolva van.", True)
         TorzsMutat("Bizonylatkísérő szövegek: a bizonylat e-mailben küldésekor az e-mail tárgya és szövege.", "pt_v_t_bizonylatkiseroszovegek", sender,
                    TorzsMezo("Bizonylattípus megnevezése", frm_t_Torzskarbantarto.kontroll_Combobox, "", True, False, 0, "SELECT [Bizonylattípus megnevezése],[id] FROM pt_x_bizonylattipus ORDER BY [id]", "pt_x_bizonylattipus_id"),
                    TorzsMezo("Bizonylatkísérő szöveg megnevezése", , "", True, False, 100),

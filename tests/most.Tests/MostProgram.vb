@@ -683,6 +683,33 @@ Public Class MostProgram
         Return ta
     End Function
 
+    ' E-mail küldés a helyi SMTP fogadón át (Fájl / Beállítások / Email).
+    Public Sub SmtpBeallitas(nPort As Integer)
+        Menu("BeállításokToolStripMenuItem")
+        Dim b = Ablak(Of frm_F_Beallitasok)()
+        UI(Sub()
+               b.set_sql_txt_EmailSmtpSzerver.Text = "127.0.0.1"
+               b.set_sql_nud_EmailSmtpPort.Value = nPort
+               b.set_sql_chk_EmailSmtpSSLTLS.Checked = False
+               b.set_sql_txt_EmailSmtpEmail.Text = "szamlazas@pelda.example"
+           End Sub)
+        Indit(Sub() b.cmd_Rendben.PerformClick())
+        Varj(Function() UI(Function() b.IsDisposed OrElse Not b.Visible))
+    End Sub
+
+    ' Helyi SMTP fogadóval: az e-mail címes vevő új számlája kijelölve a Bizonylat műveletekben.
+    Public Function LevelezettSzamla(nPort As Integer, cUgyfel As String, cEmail As String, ByRef cSorszam As String) As frm_M_BizonylatMuveletek
+        SmtpBeallitas(nPort)
+        Dim nUgyfel = Ugyfel(cUgyfel)
+        SqlErtek("UPDATE pt_t_ugyfel SET [Email]=? WHERE [id]=? RETURNING [id]", cEmail, nUgyfel)
+        Dim nFej = UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", nUgyfel, Tetel("Teszt szolgáltatás", 1000D), 1)
+        cSorszam = CStr(SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
+        Menu("SzámlákMegtekintéseToolStripMenuItem")
+        Dim f = Ablak(Of frm_M_BizonylatMuveletek)()
+        RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszam)
+        Return f
+    End Function
+
     ''' <summary>Fájl > Beállítások, a betöltés végéig.</summary>
     Public Function Beallitasok() As frm_F_Beallitasok
         Menu("BeállításokToolStripMenuItem")

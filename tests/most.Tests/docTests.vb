@@ -516,33 +516,6 @@ Public Class docTests
         p.NincsHiba()
     End Sub
 
-    ' E-mail küldés a helyi SMTP fogadón át (Fájl / Beállítások / Email).
-    Private Sub SmtpBeallitas(nPort As Integer)
-        p.Menu("BeállításokToolStripMenuItem")
-        Dim b = p.Ablak(Of frm_F_Beallitasok)()
-        p.UI(Sub()
-                 b.set_sql_txt_EmailSmtpSzerver.Text = "127.0.0.1"
-                 b.set_sql_nud_EmailSmtpPort.Value = nPort
-                 b.set_sql_chk_EmailSmtpSSLTLS.Checked = False
-                 b.set_sql_txt_EmailSmtpEmail.Text = "szamlazas@pelda.example"
-             End Sub)
-        p.Indit(Sub() b.cmd_Rendben.PerformClick())
-        p.Varj(Function() p.UI(Function() b.IsDisposed OrElse Not b.Visible))
-    End Sub
-
-    ' Helyi SMTP fogadóval: az e-mail címes vevő új számlája kijelölve a Bizonylat műveletekben.
-    Private Function LevelezettSzamla(nPort As Integer, cUgyfel As String, cEmail As String, ByRef cSorszam As String) As frm_M_BizonylatMuveletek
-        SmtpBeallitas(nPort)
-        Dim nUgyfel = p.Ugyfel(cUgyfel)
-        p.SqlErtek("UPDATE pt_t_ugyfel SET [Email]=? WHERE [id]=? RETURNING [id]", cEmail, nUgyfel)
-        Dim nFej = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", nUgyfel, p.Tetel("Teszt szolgáltatás", 1000D), 1)
-        cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
-        p.Menu("SzámlákMegtekintéseToolStripMenuItem")
-        Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
-        p.RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszam)
-        Return f
-    End Function
-
     ' A megérkezett levél egyetlen PDF mellékletének szövege.
     Private Function PdfMelleklet(smtp As SmtpFogado) As String
         p.Varj(Function() smtp.Uzenet <> "", 60)
@@ -562,7 +535,7 @@ Public Class docTests
     Public Sub J_DOC_12_Szamla_kuldese_emailben_PDF_melleklettel()
         Using smtp As New SmtpFogado()
             Dim cSorszam As String = Nothing
-            Dim f = LevelezettSzamla(smtp.Port, "Teszt Levélvevő Kft.", "vevo@pelda.example", cSorszam)
+            Dim f = p.LevelezettSzamla(smtp.Port, "Teszt Levélvevő Kft.", "vevo@pelda.example", cSorszam)
             p.Indit(Sub() f.BizonylatKüléseEmailMellékletbenToolStripMenuItem.PerformClick())
             Dim m = p.Ablak(Of frm_X_EmailKuldese)(120)
             Assert.Equal("vevo@pelda.example", p.UI(Function() CStr(m.lst_EmailCimlista.Items(0))))
@@ -585,7 +558,7 @@ Public Class docTests
     Public Sub J_DOC_12_Fizetesi_emlekezteto_PDF_melleklettel()
         Using smtp As New SmtpFogado()
             Dim cSorszam As String = Nothing
-            Dim f = LevelezettSzamla(smtp.Port, "Teszt Emlékeztetett Kft.", "kesik@pelda.example", cSorszam)
+            Dim f = p.LevelezettSzamla(smtp.Port, "Teszt Emlékeztetett Kft.", "kesik@pelda.example", cSorszam)
             p.Indit(Sub() f.FizetésiEmlékeztetőKüldéseToolStripMenuItem.PerformClick())
             Dim m = p.Ablak(Of frm_X_EmailKuldese)(120)
             Assert.StartsWith(IO.Path.GetTempPath(), p.UI(Function() CStr(m.lstbox_csatoltFileneve.Items(0))).Replace("\", "/"))
@@ -920,7 +893,7 @@ Public Class docTests
         m.Subject = "Rendelés DTE-1"
         m.Body = New MimeKit.TextPart("plain") With {.Text = "Új rendelés:" & vbCrLf & MostProgram.BizonylatFajl("DTE-1", "vevo.robot@pelda.example"), .ContentTransferEncoding = MimeKit.ContentEncoding.QuotedPrintable}
         Using pop As New Pop3Fogado(m.ToString()), smtp As New SmtpFogado()
-            SmtpBeallitas(smtp.Port)
+            p.SmtpBeallitas(smtp.Port)
             p.Menu("EmailToolStripMenuItem")
             Dim b = p.Ablak(Of frm_Robot_Beallitas)()
             p.UI(Sub()

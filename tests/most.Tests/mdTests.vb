@@ -585,8 +585,31 @@ Public Class mdTests
         Kitolt(a, "Bizonylattípus megnevezése", "Számla", "Bizonylatkísérő szöveg megnevezése", "Tárgy nélkül", "Szöveg", "x")
         Assert.Contains("Kötelező adat hiányzik", Rendben(a))
         p.UI(Sub() a.cmd_Megsem.PerformClick())
-        Assert.Equal("Számla|Csatolva küldjük számlánkat.|Utalás|True", String.Join("|", p.Sql("SELECT [Tárgy],[Szöveg],[Fizetési mód],[Alapértelmezett] FROM pt_v_t_bizonylatkiseroszovegek WHERE [pt_x_bizonylattipus_id]=3").Rows(0).ItemArray))
+        ' A szöveg formázott (RTF) alakban tárolódik, ahogy a bizonylat e-mailben küldése olvassa.
+        Dim r = p.Sql("SELECT [Tárgy],[Szöveg],[Fizetési mód],[Alapértelmezett] FROM pt_v_t_bizonylatkiseroszovegek WHERE [pt_x_bizonylattipus_id]=3 AND [Bizonylatkísérő szöveg megnevezése]='Utalásos'").Rows(0)
+        Assert.Equal("Számla|Csatolva küldjük számlánkat.|Utalás|True", String.Join("|", r(0), p.UI(Function() pt.Rtf2Txt(pt.Sql2Rtf(CStr(r(1)))).Trim()), r(2), r(3)))
         Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    ' Az adatlapon megadott számla kísérőszöveg: a Bizonylat műveletekből e-mailben küldött számla levelének szövege.
+    <Fact>
+    Public Sub J_MD_11_Kiseroszoveg_az_emailben_kuldott_szamlan()
+        p.Sql("DELETE FROM pt_t_bizonylatkiseroszovegek WHERE [pt_x_bizonylattipus_id]=3 RETURNING [id]")
+        Dim f = Torzs("BzonylatkísárőSzövegekEmailbenToolStripMenuItem")
+        Felvisz(f, "Bizonylattípus megnevezése", "Számla", "Bizonylatkísérő szöveg megnevezése", "Levél", "Fizetési mód", "Utalás", "Tárgy", "Számlánk", "Szöveg", "Tisztelt Partnerünk! Mellékelten küldjük számlánkat.", "Alapértelmezett", True)
+        Bezar(f)
+        Using smtp As New SmtpFogado()
+            Dim cSorszam As String = Nothing
+            Dim b = p.LevelezettSzamla(smtp.Port, "Kísérőszöveges Vevő Kft.", "kisero@pelda.example", cSorszam)
+            p.Indit(Sub() b.BizonylatKüléseEmailMellékletbenToolStripMenuItem.PerformClick())
+            Dim m = p.Ablak(Of frm_X_EmailKuldese)(120)
+            p.Indit(Sub() m.cmd_Rendben.PerformClick())
+            p.Varj(Function() smtp.Uzenet <> "", 60)
+            Assert.Equal("Tisztelt Partnerünk! Mellékelten küldjük számlánkat.", smtp.Szoveg.Trim())
+            p.Varj(Function() p.UI(Function() m.IsDisposed OrElse Not m.Visible))
+            Bezar(b)
+        End Using
         p.NincsHiba()
     End Sub
 
