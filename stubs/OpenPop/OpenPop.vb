@@ -78,12 +78,10 @@ Namespace Mime
                 End Using
             End Get
         End Property
-        ''' <summary>A szöveges tartalom a rész saját karakterkészletével dekódolva.</summary>
+        ''' <summary>A rész dekódolt bájtjai a saját karakterkészletével (ennek híján UTF-8) szöveggé alakítva, a levél sorvégeivel.</summary>
         Public Function GetBodyAsText() As String
-            Dim t = TryCast(entitas, TextPart)
-            If t IsNot Nothing Then Return t.Text
             Dim b = Body
-            Return If(b Is Nothing, "", System.Text.Encoding.UTF8.GetString(b))
+            Return If(b Is Nothing, "", If(entitas.ContentType.CharsetEncoding, System.Text.Encoding.UTF8).GetString(b))
         End Function
         Public Sub Save(f As FileInfo)
             File.WriteAllBytes(f.FullName, If(Body, New Byte() {}))

@@ -604,6 +604,29 @@ Public Class MostProgram
             "VALUES (?,(SELECT MIN([id]) FROM pt_t_mennyisegiegyseg),'','','','','','','',?,?,?,(SELECT [id] FROM pt_t_afakulcs WHERE [ÁFA kulcs]=27 ORDER BY [id] LIMIT 1),'HUF',TRUE,TRUE) RETURNING [id]", cNev, nNetto, Math.Round(nNetto * 1.27D, 2), Math.Round(nNetto * 0.6D, 2)))
     End Function
 
+    ' Bizonylat szövege ([FILE_ELEJE] … [FILE_VEGE]), ahogy fájlban, levélben vagy a webáruháztól érkezik: új vevő, Utalás, HUF, egy 27%-os tétel (2 × 1000).
+    Public Shared Function BizonylatFajl(cWebesAzonosito As String, Optional cVevoEmail As String = "") As String
+        Return String.Join(vbCrLf, {"[FILE_ELEJE]", "[BIZONYLAT_TIPUSA]SZÁMLA", "[_VEVONEVE]Teszt Fájlvevő Kft." & If(cVevoEmail <> "", vbCrLf & "[VEVOEMAIL]" & cVevoEmail, ""), "[_VEVOIRSZAM]1111", "[_VEVOTELEPULES]Budapest",
+            "[_VEVOCIM]Fő utca 2.", "[_FIZETESIMODNEVE]Utalás", "[_PENZNEM]HUF", "[_FIZETESIHATARIDO]" & Today.AddDays(8).ToString("yyyy-MM-dd"), "[WEBES_AZONOSITO]" & cWebesAzonosito,
+            "[TERMEKEK_ELEJE]", "[TERMEK]", "[_MEGNEVEZES]Teszt fájltétel", "[_AFAKULCS]27%", "[_MERTEKEGYSEG]Darab", "[_MENNYISEG]2", "[_EGYSEGARNETTO]1000", "[TERMEKEK_VEGE]", "[FILE_VEGE]"})
+    End Function
+
+    ' A webes azonosítójú (fájlból, levélből, webáruházból készült) számla: nettó, bruttó, félbehagyott-e ("2000|2540|False").
+    Public Function FajlbolSzamla(cWebesAzonosito As String) As String
+        Return String.Join(";", Sql("SELECT [Bizonylat nettó érték],[Bizonylat bruttó érték],COALESCE([tmp],FALSE) FROM pt_m_bizonylat_fej WHERE [Webes azonosító]=?", cWebesAzonosito).Rows.Cast(Of DataRow)().
+                           Select(Function(r) CDec(r(0)).ToString("0") & "|" & CDec(r(1)).ToString("0") & "|" & CStr(r(2))))
+    End Function
+
+    ' A Beállítások ablak: a megadott beállítások (a UI szálon), majd Rendben.
+    Public Sub Beallitas(a As Action(Of frm_F_Beallitasok))
+        Menu("BeállításokToolStripMenuItem")
+        Dim b = Ablak(Of frm_F_Beallitasok)()
+        Varj(Function() UI(Function() Not b.tmr_Load.Enabled))
+        UI(Sub() a(b))
+        UI(Sub() b.cmd_Rendben.PerformClick())
+        Varj(Function() UI(Function() b.IsDisposed OrElse Not b.Visible))
+    End Sub
+
     ' Új bizonylat szerkesztője a főmenüből (tömbválasztóval, ha cTomb meg van adva).
     Public Function Szerkeszto(cMenu As String, cTomb As String) As frm_M_UjBizonylatRogzitese
         Menu(cMenu)

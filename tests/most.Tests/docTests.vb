@@ -777,31 +777,18 @@ Public Class docTests
         p.NincsHiba()
     End Sub
 
-    ' Bizonylat szöveges fájlban ([FILE_ELEJE] … [FILE_VEGE]): új vevő, Utalás, HUF, egy 27%-os tétel (2 × 1000).
-    Private Shared Function BizonylatFajl(cWebesAzonosito As String, Optional cVevoEmail As String = "") As String
-        Return String.Join(vbCrLf, {"[FILE_ELEJE]", "[BIZONYLAT_TIPUSA]SZÁMLA", "[_VEVONEVE]Teszt Fájlvevő Kft." & If(cVevoEmail <> "", vbCrLf & "[VEVOEMAIL]" & cVevoEmail, ""), "[_VEVOIRSZAM]1111", "[_VEVOTELEPULES]Budapest",
-            "[_VEVOCIM]Fő utca 2.", "[_FIZETESIMODNEVE]Utalás", "[_PENZNEM]HUF", "[_FIZETESIHATARIDO]" & Today.AddDays(8).ToString("yyyy-MM-dd"), "[WEBES_AZONOSITO]" & cWebesAzonosito,
-            "[TERMEKEK_ELEJE]", "[TERMEK]", "[_MEGNEVEZES]Teszt fájltétel", "[_AFAKULCS]27%", "[_MERTEKEGYSEG]Darab", "[_MENNYISEG]2", "[_EGYSEGARNETTO]1000", "[TERMEKEK_VEGE]", "[FILE_VEGE]"})
-    End Function
-
-    ' A fájlból készült számla: nettó, bruttó, félbehagyott-e ("2000|2540|False").
-    Private Function FajlbolSzamla(cWebesAzonosito As String) As String
-        Return String.Join(";", p.Sql("SELECT [Bizonylat nettó érték],[Bizonylat bruttó érték],COALESCE([tmp],FALSE) FROM pt_m_bizonylat_fej WHERE [Webes azonosító]=?", cWebesAzonosito).Rows.Cast(Of DataRow)().
-                           Select(Function(r) CDec(r(0)).ToString("0") & "|" & CDec(r(1)).ToString("0") & "|" & CStr(r(2))))
-    End Function
-
     ' Bizonylatok készítése fájlból > Fájl: a kiválasztott fájlból számla készül, a fájl a SIKERES
     ' mappába kerül, és a program a választott mappát jegyzi meg (a menü súgója mutatja).
     <Fact>
     Public Sub J_DOC_20_Bizonylat_fajlbol_a_valasztott_mappat_jegyzi_meg()
         Dim cMappa = IO.Path.Combine(IO.Path.GetTempPath(), "dt_fajlbol_" & Now.Ticks)
         IO.Directory.CreateDirectory(cMappa)
-        IO.File.WriteAllText(IO.Path.Combine(cMappa, "szamla1.txt"), BizonylatFajl("DTF-1"))
+        IO.File.WriteAllText(IO.Path.Combine(cMappa, "szamla1.txt"), MostProgram.BizonylatFajl("DTF-1"))
         p.Menu("FájlToolStripMenuItem1")
         p.FajlValasztas(IO.Path.Combine(cMappa, "szamla1.txt"))
         p.Valasz("Fájlok száma: 1", DialogResult.Yes)
         Assert.Contains("Kiállított bizonylatok száma: 1", p.Valasz("Hibák száma: 0", DialogResult.OK))
-        Assert.Equal("2000|2540|False", FajlbolSzamla("DTF-1"))
+        Assert.Equal("2000|2540|False", p.FajlbolSzamla("DTF-1"))
         Assert.True(IO.File.Exists(IO.Path.Combine(cMappa, "SIKERES", "szamla1.txt")))
         p.Menu("BizonylatokKészítéseFájlbólToolStripMenuItem")
         Assert.EndsWith(": " & cMappa, p.UI(Function() p.Foablak.FájlToolStripMenuItem1.ToolTipText))
@@ -817,37 +804,87 @@ Public Class docTests
         m.From.Add(New MimeKit.MailboxAddress("Webshop", "webshop@pelda.example"))
         m.To.Add(New MimeKit.MailboxAddress("Robot", "robot@pelda.example"))
         m.Subject = "Rendelés DTE-1"
-        m.Body = New MimeKit.TextPart("plain") With {.Text = "Új rendelés:" & vbCrLf & BizonylatFajl("DTE-1", "vevo.robot@pelda.example"), .ContentTransferEncoding = MimeKit.ContentEncoding.QuotedPrintable}
+        m.Body = New MimeKit.TextPart("plain") With {.Text = "Új rendelés:" & vbCrLf & MostProgram.BizonylatFajl("DTE-1", "vevo.robot@pelda.example"), .ContentTransferEncoding = MimeKit.ContentEncoding.QuotedPrintable}
         Using pop As New Pop3Fogado(m.ToString()), smtp As New SmtpFogado()
             SmtpBeallitas(smtp.Port)
-            p.Menu("EmailToolStripMenuItem")
-            Dim b = p.Ablak(Of frm_Robot_Beallitas)()
-            p.UI(Sub()
-                     b.txt_EmailSzerverNeve.Text = "localhost"
-                     b.nud_EmailSzerverPort.Value = pop.Port
-                     b.txt_EmailSzerverUser.Text = "robot"
-                     b.txt_EmailSzerverPassword.Text = "titok"
-                     b.txt_ErtesitesiEmailCim.Text = "iroda@pelda.example"
-                 End Sub)
-            p.Indit(Sub() b.cmd_Rendben.PerformClick())
-            Dim r = p.Ablak(Of frm_Robot)()
-            p.Varj(Function() p.UI(Function() r.txt_Log.Text.Contains("Ütemezés elindítva")))
-            p.Indit(Sub() r.EmailFeladadatFuttatásaToolStripMenuItem.PerformClick())
-            p.Varj(Function() p.UI(Function() r.txt_Log.Text.Contains("Bizonylatok elkészítése txt fájlokból.") AndAlso r.cmd_MostCsinald.Enabled), 120)
+            Dim cJelentes As String = Nothing
+            Dim r = RobotLevelekkel(pop.Port, cJelentes)
             Assert.Contains("Letöltött és szerverről törölt emailek száma: 1", p.UI(Function() r.txt_Log.Text))
-            Assert.Equal("2000|2540|False", FajlbolSzamla("DTE-1"))
+            Assert.Equal("2000|2540|False", p.FajlbolSzamla("DTE-1"))
             Assert.Empty(pop.Levelek)
             Dim c = PdfMelleklet(smtp)
             Assert.Contains("RCPT TO:<vevo.robot@pelda.example>", smtp.Parancsok)
             Assert.Contains(CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [Webes azonosító]='DTE-1'")), c)
-            ' A robot a tálcán jelenti az eredményt; a buborék (Monón magától nem tűnik el) bezárul.
-            Dim bub As Form = Nothing
-            p.Varj(Function()
-                       bub = p.UI(Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().Name = "BalloonWindow"))
-                       Return bub IsNot Nothing
-                   End Function)
-            Assert.Equal("Elkészítettem 1 számlát.", p.UI(Function() bub.Text))
-            p.UI(Sub() bub.Close())
+            Assert.Equal("Elkészítettem 1 számlát.", cJelentes)
+            p.Indit(Sub() r.cmd_Leallit.PerformClick())
+            p.Varj(Function() p.UI(Function() r.IsDisposed OrElse Not r.Visible))
+        End Using
+        p.NincsHiba()
+    End Sub
+
+    ' Bizonylatok készítése fájlból > Email: a robot ablaka; a postafiók (helyi POP3) adatai a robot
+    ' beállításaiban (első indításkor a robot maga kéri őket, később a Beállítás gombbal), majd az
+    ' e-mail feladat futtatása, amíg a levelekből számlák készülnek. A robot a tálcán jelenti az
+    ' eredményt (cJelentes); a buborék (Monón magától nem tűnik el) bezárul.
+    Private Function RobotLevelekkel(nPop3Port As Integer, ByRef cJelentes As String) As frm_Robot
+        Dim lElsoInditas As Boolean = p.UI(Function() pt.RegRead_AB("robot_txt_ErtesitesiEmailCim", "", True, 0) = "")
+        p.Menu("EmailToolStripMenuItem")
+        If Not lElsoInditas Then
+            Dim r0 = p.Ablak(Of frm_Robot)()
+            p.Indit(Sub() r0.cmd_Beallitas.PerformClick())
+        End If
+        Dim b = p.Ablak(Of frm_Robot_Beallitas)()
+        p.UI(Sub()
+                 b.txt_EmailSzerverNeve.Text = "localhost"
+                 b.nud_EmailSzerverPort.Value = nPop3Port
+                 b.txt_EmailSzerverUser.Text = "robot"
+                 b.txt_EmailSzerverPassword.Text = "titok"
+                 b.txt_ErtesitesiEmailCim.Text = "iroda@pelda.example"
+             End Sub)
+        p.Indit(Sub() b.cmd_Rendben.PerformClick())
+        Dim r = p.Ablak(Of frm_Robot)()
+        p.Varj(Function() p.UI(Function() b.IsDisposed OrElse Not b.Visible))
+        p.Varj(Function() p.UI(Function() r.txt_Log.Text.Contains("Ütemezés elindítva")))
+        p.Indit(Sub() r.EmailFeladadatFuttatásaToolStripMenuItem.PerformClick())
+        p.Varj(Function() p.UI(Function() r.txt_Log.Text.Contains("Bizonylatok elkészítése txt fájlokból.") AndAlso r.cmd_MostCsinald.Enabled), 120)
+        Dim bub As Form = Nothing
+        p.Varj(Function()
+                   bub = p.UI(Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().Name = "BalloonWindow"))
+                   Return bub IsNot Nothing
+               End Function)
+        cJelentes = p.UI(Function() bub.Text)
+        p.UI(Sub() bub.Close())
+        Return r
+    End Function
+
+    ' A robot két rendelés levelet kap; az egyikben a kötelező [_VEVOCIM] üres. Azt a robot
+    ' elutasítja és a hibás fájlok naplójába írja (ahogy a Fájl menüpont is), a másikból számla készül.
+    <Fact>
+    Public Sub J_DOC_20_Robot_ures_kotelezo_adatu_rendelest_nem_szamlaz()
+        Dim aLevel As New List(Of String), cHibas = "DTE-H" & Now.ToString("MMddHHmmss")   ' a robot munkamappája megmarad: egyedi azonosító
+        For Each a In {({"DTE-2", MostProgram.BizonylatFajl("DTE-2", "vevo.robot@pelda.example")}), ({cHibas, MostProgram.BizonylatFajl(cHibas).Replace("[_VEVOCIM]Fő utca 2.", "[_VEVOCIM]")})}
+            Dim m As New MimeKit.MimeMessage() With {.Subject = "Rendelés " & a(0), .Date = Now.AddSeconds(aLevel.Count)}
+            m.From.Add(New MimeKit.MailboxAddress("Webshop", "webshop@pelda.example"))
+            m.To.Add(New MimeKit.MailboxAddress("Robot", "robot@pelda.example"))
+            m.Body = New MimeKit.TextPart("plain") With {.Text = "Új rendelés:" & vbCrLf & a(1), .ContentTransferEncoding = MimeKit.ContentEncoding.QuotedPrintable}
+            ' A levél sorai CRLF-fel végződnek, ahogy a levelezőszerver adja.
+            Using s As New IO.MemoryStream()
+                m.WriteTo(New MimeKit.FormatOptions() With {.NewLineFormat = MimeKit.NewLineFormat.Dos}, s)
+                aLevel.Add(Text.Encoding.UTF8.GetString(s.ToArray()))
+            End Using
+        Next
+        Using pop As New Pop3Fogado(aLevel.ToArray()), smtp As New SmtpFogado()
+            SmtpBeallitas(smtp.Port)
+            Dim cJelentes As String = Nothing
+            Dim r = RobotLevelekkel(pop.Port, cJelentes)
+            Assert.Contains("Letöltött és szerverről törölt emailek száma: 2", p.UI(Function() r.txt_Log.Text))
+            Assert.Equal("Elkészítettem 1 számlát.", cJelentes)
+            Assert.Equal("2000|2540|False", p.FajlbolSzamla("DTE-2"))
+            Assert.Equal("", p.FajlbolSzamla(cHibas))
+            ' A hibás rendelés fájlja és naplósora a robot munkamappájának HIBAS mappájában.
+            Dim cMappa = p.UI(Function() r.tsl_LogFileneve.Text) & "TXT\HIBAS\"
+            Dim cFajl = IO.Directory.GetFiles(cMappa, "*.txt").Single(Function(x) IO.File.ReadAllText(x).Contains("[WEBES_AZONOSITO]" & cHibas))
+            Assert.Contains(IO.Path.GetFileName(cFajl) & vbTab & "A szövegfájl tartalma hibás. Kötelező adat üres értékkel szerepel: [_VEVOCIM]", IO.File.ReadAllLines(cMappa & "_hibas.txt"))
             p.Indit(Sub() r.cmd_Leallit.PerformClick())
             p.Varj(Function() p.UI(Function() r.IsDisposed OrElse Not r.Visible))
         End Using
