@@ -137,6 +137,8 @@ Public Class cls_WebesAdatatvetel
         Dim webResponse As System.Net.HttpWebResponse = webRequest.GetResponse
         Dim streamRead As IO.StreamReader = New IO.StreamReader(webResponse.GetResponseStream(), System.Text.Encoding.UTF8, True)
         Dim result As String = streamRead.ReadToEnd()
+        streamRead.Close()
+        webResponse.Close()
 
         ' Every line-break tag becomes CRLF so each tag sits on its own line; the parser splits on
         ' CRLF.

@@ -197,7 +197,7 @@ HIBA:
 
 
     Public Function String2TelszamString(cTel As String) As String
-        Return CsakszamMaradhat(cTel, nModul_SzamlazoProgram)
+        Return CsakszamMaradhat(cTel, 50)
     End Function
 
 

@@ -685,6 +685,42 @@ Public Class crmTests
         p.NincsHiba()
     End Sub
 
+    ' SMS az ügyfélnek szóközökkel írt belföldi számára: a szolgáltató (a rögzített címe helyett helyi
+    ' fogadó) a számot számjegyeivel kapja, és az SMS napló is azt őrzi.
+    <Fact>
+    Public Sub J_CRM_07_SMS_szokozokkel_irt_telefonszamra()
+        Using atjaro As New HttpFogado("result=OK")
+            Net.WebRequest.RegisterPrefix(SmsAtjaro.Cim, New SmsAtjaro())
+            SmsAtjaro.cCel = atjaro.Url
+            Try
+                p.Beallitas(Sub(b)
+                                b.set_sql_cmb_SmsSzolgaltato.SelectedIndex = b.set_sql_cmb_SmsSzolgaltato.FindStringExact("Bip! Kampámy")
+                                b.set_sql_txt_SmsEmailFelhasznalonev.Text = "sms@pelda.example"
+                                b.set_sql_txt_SmsJelszo.Text = "sms-jelszo"
+                            End Sub)
+                Dim l = UjUgyfel("SMS Címzett Kft.")
+                p.Sql("UPDATE pt_t_ugyfel SET [Telefon]='06 20 333 4444' WHERE [Számlázási név]='SMS Címzett Kft.'")
+                Kijelol(l.Usr_datagridview1.DataGridView1, "Számlázási név", "SMS Címzett Kft.")
+                Dim a = UgyfelAdatlap(Sub() l.cmd_Modositas.PerformClick())
+                p.Indit(Sub() MostProgram.Kattint(a.LinkLabel5))
+                Dim sms = p.Ablak(Of frm_x_SmsSzovegBekeresEsKuldes)()
+                Assert.Equal("06 20 333 4444", p.UI(Function() sms.cmb_Telefonszam.Text))
+                p.UI(Sub() sms.txt_SmsSzovege.Text = "Megérkezett a rendelése.")
+                p.Indit(Sub() sms.cmd_Rendben.PerformClick())
+                p.Varj(Function() p.UI(Function() sms.IsDisposed OrElse Not sms.Visible), 60)
+                p.Varj(Function() atjaro.Sor IsNot Nothing)
+                Assert.Contains("&number=06203334444&", atjaro.Sor)
+                Assert.Equal("06203334444", CStr(p.SqlErtek("SELECT [Telefonszám] FROM pt_sms_naplo WHERE [Üzenet szövege]='Megérkezett a rendelése.'")))
+                p.UI(Sub() a.cmd_Megsem.PerformClick())
+                Bezar(l)
+                p.Beallitas(Sub(b) b.set_sql_cmb_SmsSzolgaltato.SelectedIndex = b.set_sql_cmb_SmsSzolgaltato.FindStringExact("Nincs"))
+            Finally
+                SmsAtjaro.cCel = Nothing
+            End Try
+        End Using
+        p.NincsHiba()
+    End Sub
+
     <Fact>
     Public Sub J_CRM_09_Webes_jelszo_es_belepesi_adatok_levele()
         Dim l = UjUgyfel("Webvásárló Bt.")
@@ -776,4 +812,19 @@ Public Class crmTests
         Bezar(UjUgyfel(cNev))
     End Sub
 
+End Class
+
+''' <summary>
+''' Az SMS szolgáltató rögzített (https) címére menő kéréseket a program folyamatában a tesztben megadott
+''' helyi fogadóhoz irányítja (cCel); cCel nélkül a kérés a valódi címre megy.
+''' </summary>
+Public Class SmsAtjaro
+    Implements Net.IWebRequestCreate
+
+    Public Const Cim As String = "https://api.bipkampany.hu/"
+    Public Shared cCel As String
+
+    Public Function Create(uri As Uri) As Net.WebRequest Implements Net.IWebRequestCreate.Create
+        Return Net.WebRequest.CreateDefault(If(cCel Is Nothing, uri, New Uri(cCel & uri.PathAndQuery.TrimStart("/"c))))
+    End Function
 End Class

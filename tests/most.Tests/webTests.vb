@@ -467,6 +467,43 @@ Public Class webTests
         p.NincsHiba()
     End Sub
 
+    ' Egy munkamenetben három webes rendelés egymás után (helyi HTTP szerver a webáruház helyett): mindhárom
+    ' lekérés válaszából számla készül a szerkesztő Rögzítésével.
+    <Fact>
+    Public Sub J_WEB_02_Szamlazas_webaruhazbol_harom_rendeles_egymas_utan()
+        Dim l As New Net.HttpListener, nPort As Integer = New Random().Next(50001, 60000)
+        l.Prefixes.Add("http://127.0.0.1:" & nPort & "/")
+        l.Start()
+        Call New Threading.Thread(Sub()
+                                      Try
+                                          Do
+                                              Dim c = l.GetContext()
+                                              Dim v = Text.Encoding.UTF8.GetBytes(MostProgram.BizonylatFajl(c.Request.QueryString("id")).Replace(vbCrLf, "<br>"))
+                                              c.Response.ContentLength64 = v.Length   ' ahogy a webáruház küldi: hosszal, a kapcsolat nyitva marad
+                                              c.Response.OutputStream.Write(v, 0, v.Length)
+                                              c.Response.Close()
+                                          Loop
+                                      Catch
+                                      End Try
+                                  End Sub) With {.IsBackground = True}.Start()
+        Try
+            p.Beallitas(Sub(b) b.set_sql_txt_WebaruhazEgyediAdatatvetelURL.Text = "http://127.0.0.1:" & nPort & "/rendeles?id=")
+            For Each cAzonosito In {"W3-1", "W3-2", "W3-3"}
+                p.Menu("SzámlázásWebáruházbólToolStripMenuItem")
+                Dim sz = p.Ablak(Of frm_x_SzovegBeker)()
+                p.UI(Sub() sz.TextBox1.Text = cAzonosito)
+                p.Indit(Sub() sz.cmd_Rendben.PerformClick())
+                Dim f = p.Ablak(Of frm_M_UjBizonylatRogzitese)(150)
+                p.Varj(Function() p.UI(Function() f.ugrd_Tetelek.DataGridView1.Rows.Count = 1 AndAlso Not Application.OpenForms.OfType(Of frm_X_Dolgozom)().Any(Function(x) x.Visible)))
+                p.Rogzites(f)
+                Assert.Equal("2000|2540|False", p.FajlbolSzamla(cAzonosito))
+            Next
+        Finally
+            l.Close()
+        End Try
+        p.NincsHiba()
+    End Sub
+
     <Fact>
     Public Sub J_COUR_01_Csomagfeladas_ceges_telefonszam_nelkul_nem_indul()
         p.Menu("AdatfeladásFutárszolgálatFeléToolStripMenuItem")
@@ -873,16 +910,6 @@ Public Class webTests
         p.NincsHiba()
     End Sub
 
-    ' A Beállítások ablak: a megadott beállítások (a UI szálon), majd Rendben.
-    Private Sub Beallitas(a As Action(Of frm_F_Beallitasok))
-        p.Menu("BeállításokToolStripMenuItem")
-        Dim b = p.Ablak(Of frm_F_Beallitasok)()
-        p.Varj(Function() p.UI(Function() Not b.tmr_Load.Enabled))
-        p.UI(Sub() a(b))
-        p.UI(Sub() b.cmd_Rendben.PerformClick())
-        p.Varj(Function() p.UI(Function() b.IsDisposed OrElse Not b.Visible))
-    End Sub
-
     <Fact>
     Public Sub J_WEB_10_zennotor_keszlet_szinkron_helyi_webaruhazzal()
         ' A webáruház helyett helyi HTTP szerver: a kapcsolat ellenőrzésére "plant_attributes", a tételenkénti
@@ -909,11 +936,11 @@ Public Class webTests
             p.Sql("INSERT INTO pt_t_raktarak ([Raktár elnevezése],[Aktív],[Webáruház készletén megjelenik]) VALUES ('WT webraktár',TRUE,TRUE)")
             p.Sql("INSERT INTO pt_t_tetel ([Megnevezés],[Cikkszám],[Eladási nettó egységár],[Webáruházban megjelenik]) VALUES ('WT webes termék','WT-WEB1',150,TRUE)")
             p.Sql("INSERT INTO pt_raktar_keszlet ([Mennyiség],[pt_t_raktarak_id],[pt_t_tetel_id]) SELECT 7,r.[id],t.[id] FROM pt_t_raktarak r,pt_t_tetel t WHERE r.[Raktár elnevezése]='WT webraktár' AND t.[Cikkszám]='WT-WEB1'")
-            Beallitas(Sub(b)
-                          b.set_sql_chk_WebaruhazEgyeb.Checked = True
-                          b.set_sql_txt_WebaruhazEgyeb_URL.Text = "http://127.0.0.1:" & nPort
-                          b.set_sql_txt_WebaruhazEgyeb_API.Text = "WTKULCS"
-                      End Sub)
+            p.Beallitas(Sub(b)
+                            b.set_sql_chk_WebaruhazEgyeb.Checked = True
+                            b.set_sql_txt_WebaruhazEgyeb_URL.Text = "http://127.0.0.1:" & nPort
+                            b.set_sql_txt_WebaruhazEgyeb_API.Text = "WTKULCS"
+                        End Sub)
             ' A menüpont a bejelentkezéskor jelenik meg.
             p.Ujrainditas()
             p.Menu("zennotor_WebáruházKészletSzinkronToolStripMenuItem")
@@ -928,7 +955,7 @@ Public Class webTests
         Finally
             l.Close()
             ' Vissza: a webáruház-kapcsolat ki; a valódi újraindulás (új folyamat) a zennotor módot is nullázná.
-            Beallitas(Sub(b) b.set_sql_chk_WebaruhazEgyeb.Checked = False)
+            p.Beallitas(Sub(b) b.set_sql_chk_WebaruhazEgyeb.Checked = False)
             p.UI(Sub() pt_zennotor.lBekapcsolva = False)
             p.Ujrainditas()
         End Try
