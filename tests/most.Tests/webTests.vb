@@ -498,6 +498,8 @@ Public Class webTests
                 p.Rogzites(f)
                 Assert.Equal("2000|2540|False", p.FajlbolSzamla(cAzonosito))
             Next
+            ' Vissza: az adatátvételi URL nélküli beállítás.
+            p.Beallitas(Sub(b) b.set_sql_txt_WebaruhazEgyediAdatatvetelURL.Text = "")
         Finally
             l.Close()
         End Try
