@@ -632,6 +632,19 @@ Public Class MostProgram
         Ujrainditas("pultos", "Pult-42")
     End Sub
 
+    ' A webes azonosítójú (fájlból, levélből, webáruházból készült) számla: nettó, bruttó, félbehagyott-e ("2000|2540|False").
+    Public Function FajlbolSzamla(cWebesAzonosito As String) As String
+        Return String.Join(";", Sql("SELECT [Bizonylat nettó érték],[Bizonylat bruttó érték],COALESCE([tmp],FALSE) FROM pt_m_bizonylat_fej WHERE [Webes azonosító]=?", cWebesAzonosito).Rows.Cast(Of DataRow)().
+                           Select(Function(r) CDec(r(0)).ToString("0") & "|" & CDec(r(1)).ToString("0") & "|" & CStr(r(2))))
+    End Function
+
+    ' A Beállítások ablak: a megadott beállítások (a UI szálon), majd Rendben.
+    Public Sub Beallitas(a As Action(Of frm_F_Beallitasok))
+        Dim b = Beallitasok()
+        UI(Sub() a(b))
+        BeallitasokRendben(b)
+    End Sub
+
     ' Új bizonylat szerkesztője a főmenüből (tömbválasztóval, ha cTomb meg van adva).
     Public Function Szerkeszto(cMenu As String, cTomb As String) As frm_M_UjBizonylatRogzitese
         Menu(cMenu)
