@@ -261,7 +261,9 @@ Public Class frm_B_BejoSzamlaKezelese
         Dim dt As DataTable
         Dim BruttoErtekOsszesen As Double = 0
         Dim HatralakOsszesen As Double = 0
-        dt = SQL.Sql2DataTable("Select SUM([Bizonylat bruttó érték]) As [Bizonylat bruttó érték],SUM([Hátralék]) As [Hátralék], count([id]) As [Osztó] FROM pt_v_bejovoszamla_tetel WHERE " & cWHERE & " group by pt_bejovoszamla_fej_id", False, Nothing)
+        ' Az "Összes" (0.) elem minden pénznemet összead, a többi csak a választott pénznemű számlákat.
+        Dim lPenznem As Boolean = cmb_PenznemOsszes.SelectedIndex > 0
+        dt = SQL.Sql2DataTableP("Select SUM([Bizonylat bruttó érték]) As [Bizonylat bruttó érték],SUM([Hátralék]) As [Hátralék], count([id]) As [Osztó] FROM pt_v_bejovoszamla_tetel WHERE " & cWHERE & IIf(lPenznem, "AND [Pénznem]=? ", "") & " group by pt_bejovoszamla_fej_id", If(lPenznem, New Object() {cmb_PenznemOsszes.Text}, Nothing))
         Dim i As Integer
         For i = 0 To dt.Rows.Count - 1
             BruttoErtekOsszesen = BruttoErtekOsszesen + CDbl(Sval(dt.Rows(i)("Bizonylat bruttó érték") / dt.Rows(i)("Osztó")))
@@ -415,7 +417,7 @@ hiba:
     ''' </summary>
     Private Sub frm_B_BejoSzamlaKezelese_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         Penznem2Cmb(cmb_Penznem, True, "Összes")
-        SQL.Sql2ComboBox("SELECT DISTINCT [Pénznem],0 FROM pt_t_penznemekesbankszamlak ORDER BY [Pénznem]", cmb_PenznemOsszes, Nothing, False, "Pénznem", "Összes")
+        SQL.Sql2ComboBox("SELECT DISTINCT [Pénznem],0 FROM pt_t_penznemekesbankszamlak ORDER BY [Pénznem]", cmb_PenznemOsszes, Nothing, True, "Pénznem", "Összes")
         FillUgyfelCombo(usrcmb_Ugyfel, True, "", "")
         cmb_DatumMezoAlapjan.SelectedIndex = 0
         cmb_KifizetesAllapota.SelectedIndex = 0

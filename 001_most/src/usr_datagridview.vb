@@ -34,10 +34,11 @@ Partial Public Class usr_datagridview
     Public lNemTorolheto As Boolean
     Public sKiemeltSorok As sKiemeltSorok_tipus
     ''' <summary>
-    ''' Both flags start as False until code sets them.
+    ''' lLoaded starts as False until Load sets it; lElsoFeltoltes is True until the first data load
+    ''' (Adatfeltoltes) has run.
     ''' </summary>
     Private lLoaded As Boolean
-    Private lElsoFeltoltes As Boolean
+    Private lElsoFeltoltes As Boolean = True
     Private lCsakCikkszambanKeressen As Boolean
     Private cModosithatoTablaNeve As String
     ''' <summary>

@@ -588,6 +588,19 @@ Public Class MostProgram
            End Sub)
     End Sub
 
+    ' A rácsban az oszlop adott értékű sorában a másik oszlop cellájának szerkesztése, ahogy a
+    ' felhasználó: a cellába írja az új értéket, majd elhagyja a cellát.
+    Public Sub RacsCellaBeiras(g As usr_datagridview, cOszlop As String, cErtek As String, cSzerkesztettOszlop As String, cUjErtek As String)
+        RacsSorValaszt(g, cOszlop, cErtek)
+        UI(Sub()
+               Dim d = g.DataGridView1
+               d.CurrentCell = d.CurrentRow.Cells(cSzerkesztettOszlop)
+               Assert.True(d.BeginEdit(True), "A cella nem szerkeszthető: " & cSzerkesztettOszlop)
+               d.EditingControl.Text = cUjErtek
+               d.EndEdit()
+           End Sub)
+    End Sub
+
     ' Ügyfél és tétel a törzsben (ha még nincs): az id-jük.
     Public Function Ugyfel(cNev As String) As Integer
         Dim o = SqlErtek("SELECT [id] FROM pt_t_ugyfel WHERE [Számlázási név]=?", cNev)
@@ -676,6 +689,30 @@ Public Class MostProgram
         Loop Until Now > dVege
         Assert.True(False, "Nem készült nyomat (PDF) ezzel a szöveggel: " & cVart)
         Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' A nyomtatási kép (PrintPreviewDialog) Nyomtatás gombja a felhasználó módján: a CUPS PDF nyomtatóra
+    ''' megy; a közben írt, a részletet tartalmazó PDF szövege.
+    ''' </summary>
+    Public Function NyomtatasPdfbe(cReszlet As String) As String
+        Dim dKezdes = Now
+        Dim d = Ablak(Of PrintPreviewDialog)()
+        Indit(Sub()
+                  Dim tb = d.Controls.OfType(Of ToolBar)().First()
+                  GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(tb, {New ToolBarButtonClickEventArgs(tb.Buttons(0))})
+              End Sub)
+        ' A program nyomtatóválasztója (PrintDialog): a PDF nyomtató az alapértelmezett, OK.
+        Dim pd As Form = Nothing
+        Varj(Function()
+                 pd = UI(Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().DeclaringType Is GetType(CommonDialog) AndAlso x.Text = "Print"))
+                 Return pd IsNot Nothing
+             End Function)
+        Thread.Sleep(300)
+        Indit(Sub() pd.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick())
+        Dim c = UjPdfSzoveg(dKezdes, cReszlet)
+        UI(Sub() If d.Visible Then d.Close())
+        Return c
     End Function
 
     ''' <summary>Egy PDF fájl szövege (pdftotext).</summary>

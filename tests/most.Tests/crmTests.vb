@@ -316,6 +316,27 @@ Public Class crmTests
         p.NincsHiba()
     End Sub
 
+    ' Bejelentett hibák, Ráfordítások fül egy bejelölt státusszal (Műhelyben): a hibajegy ráfordítása a listában.
+    <Fact>
+    Public Sub J_SRV_02_Bejelentett_hibak_raforditasai_statuszra_szurve()
+        Dim nId = Hibajegy("M-66")
+        p.Sql("INSERT INTO pt_sz_bejelentetthiba_raforditas ([pt_sz_bejelentetthiba_id],[pt_t_tetel_id],[Mennyiség],[Tétel nettó egységár],[Ráfordítás kelt],[tmp]) VALUES (@p0,@p1,2,1000,CURRENT_DATE,FALSE)", nId, p.Tetel("Teszt szervizmunka", 1000D))
+        p.Menu("BejelentettHibákToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_sz_AdatokBongeszese)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
+        ' Minden státusz kijelölése megfordítva (egy sem), majd a Műhelyben bejelölése; a Ráfordítások fül.
+        p.UI(Sub() MostProgram.Kattint(f.lnk_SzervizKijelolesForditva))
+        p.UI(Sub()
+                 Dim n = f.chklst_SzervizStatusz.FindStringExact("Műhelyben")
+                 f.chklst_SzervizStatusz.SetItemChecked(n, True)
+                 f.chklst_SzervizStatusz.SelectedIndex = n
+                 f.TabControl1.SelectedTab = f.tp_Raforditasok
+             End Sub)
+        p.Varj(Function() p.RacsErtekek(f.Usrgrd_Raforditasok, "Megnevezés").Contains("Teszt szervizmunka"))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
     ' Iktatókönyv, amelybe a Rendszergazda iktathat (SQL-lel felvitt előfeltétel).
     Private Sub Iktatokonyv(cNev As String)
         p.Sql("INSERT INTO pt_t_doku_iktatokonyv ([Iktatókönyv neve],[Iktatókönyv jele]) VALUES (@p0,@p1)", cNev, cNev.Substring(0, 3))

@@ -251,8 +251,8 @@ Public Class docTests
     End Sub
 
     ' Bejövő számla a Bejövő számlák > Új bejövő számla rögzítése ablakkal (27%, bruttó). cHiba: a
-    ' várt hibajelzés, ekkor a Mégsem zárja.
-    Private Sub BejovoSzamla(nSzallito As Integer, cSorszam As String, nBrutto As Decimal, Optional cHiba As String = Nothing, Optional cCsatolmany As String = Nothing)
+    ' várt hibajelzés, ekkor a Mégsem zárja. Kitoltes: a felhasználó további beírásai (UI szálon).
+    Private Sub BejovoSzamla(nSzallito As Integer, cSorszam As String, nBrutto As Decimal, Optional cHiba As String = Nothing, Optional cCsatolmany As String = Nothing, Optional Kitoltes As Action(Of frm_B_BejoSzamlaRogzitese) = Nothing)
         p.Menu("ÚjBejövőSzámlaRögzítéseToolStripMenuItem")
         Dim f = p.Ablak(Of frm_B_BejoSzamlaRogzitese)()
         p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
@@ -263,6 +263,7 @@ Public Class docTests
                  f.cmb_AFAkulcs1.SelectedIndex = f.cmb_AFAkulcs1.FindStringExact("27%")
                  f.nud_Brutto1.Value = nBrutto
              End Sub)
+        If Kitoltes IsNot Nothing Then p.UI(Sub() Kitoltes(f))
         If cCsatolmany IsNot Nothing Then ' csatolt fájl: az első iktatókönyvbe iktatja
             p.UI(Sub()
                      f.TabControl1.SelectedTab = f.TabPage2
@@ -345,6 +346,75 @@ Public Class docTests
         p.NincsHiba()
     End Sub
 
+    ' Két bejövő számla a szállítótól, a rögzítő ablakkal: ALFA-2026/1 forintban, két ÁFA-sorral (27%:
+    ' bruttó 12 700, 5%: bruttó 4 200; nettó 14 000, bruttó 16 900), Iroda költséghellyel; ALFA-2026/2
+    ' euróban, 27%: bruttó 254 (nettó 200), 400-as árfolyammal, Raktár költséghellyel. Utána a Bejövő
+    ' számlák kezelése a szállítóra és minden pénznemre szűrve.
+    Private Function KetPenznemuBejovoSzamla(cSzallito As String) As frm_B_BejoSzamlaKezelese
+        Dim nSzallito = p.Ugyfel(cSzallito)
+        ' A mai EUR árfolyam a törzsben (a program a pénznem választásakor innen veszi).
+        p.Sql("INSERT INTO pt_arfolyam ([Dátum],[Pénznem],[Bázis pénznem],[Árfolyam]) SELECT CURRENT_DATE,'EUR','HUF',400 WHERE NOT EXISTS (SELECT 1 FROM pt_arfolyam WHERE [Dátum]=CURRENT_DATE AND [Pénznem]='EUR')")
+        BejovoSzamla(nSzallito, "ALFA-2026/1", 12700, Kitoltes:=Sub(f)
+                                                                  f.cmb_Koltseghely.Text = "Iroda"
+                                                                  f.cmb_AFAkulcs2.SelectedIndex = f.cmb_AFAkulcs2.FindStringExact("5%")
+                                                                  f.nud_Brutto2.Value = 4200
+                                                              End Sub)
+        BejovoSzamla(nSzallito, "ALFA-2026/2", 254, Kitoltes:=Sub(f)
+                                                                f.cmb_Koltseghely.Text = "Raktár"
+                                                                f.cmb_Penznem.SelectedIndex = f.cmb_Penznem.FindStringExact("EUR")
+                                                                f.Usr_ArfolyamBeviteliMezo1.nud_Arfolyam.Value = 400
+                                                            End Sub)
+        p.Menu("BejövőSzámlákKezeléseToolStripMenuItem")
+        Dim b = p.Ablak(Of frm_B_BejoSzamlaKezelese)()
+        p.UI(Sub()
+                 b.usrcmb_Ugyfel.SelectedValue = nSzallito
+                 b.cmb_Penznem.SelectedIndex = 0   ' a lista pénzneme: Összes
+             End Sub)
+        p.Varj(Function() p.RacsErtekek(b.Usr_datagridview1, "Bizonylat sorszám").Distinct().OrderBy(Function(x) x).SequenceEqual({"ALFA-2026/1", "ALFA-2026/2"}))
+        Return b
+    End Function
+
+    ' Költséghelyre összesítés (nyomtatás): a két ÁFA-soros számla egyszer számít, az euróé forintban.
+    <Fact>
+    Public Sub J_DOC_25_Bejovo_szamlak_koltseghelyre_osszesitve()
+        Dim b = KetPenznemuBejovoSzamla("Teszt Költséghelyes Kft.")
+        p.Indit(Sub() b.BejövőSzámlaÖsszesítésKöltséghelyreToolStripMenuItem.PerformClick())
+        Dim c = p.NyomtatasPdfbe("Iroda")
+        Assert.Matches("Iroda\s+14 000[.,]00\s+16 900[.,]00", c)
+        Assert.Matches("Raktár\s+80 000[.,]00\s+101 600[.,]00", c)
+        p.UI(Sub() b.Close())
+        p.NincsHiba()
+    End Sub
+
+    ' Az Összesen panel a választott pénznemű számlák bruttó értékét adja össze, az "Összes" mindet.
+    <Fact>
+    Public Sub J_DOC_25_Bejovo_szamlak_osszesen_penznemenkent()
+        Dim b = KetPenznemuBejovoSzamla("Teszt Devizás Szállító Kft.")
+        Dim Osszesen = Function(cPenznem As String) p.UI(Function()
+                                                             b.cmb_PenznemOsszes.SelectedIndex = b.cmb_PenznemOsszes.FindStringExact(cPenznem)
+                                                             Return b.txt_BruttoErtekOsszes.Text
+                                                         End Function)
+        Dim Penz = Function(n As Decimal) p.UI(Function() pt.PenzKiir(n, True))
+        Assert.Equal(Penz(16900), Osszesen("HUF"))
+        Assert.Equal(Penz(254), Osszesen("EUR"))
+        Assert.Equal(Penz(17154), Osszesen(" Összes"))   ' a lista első eleme
+        p.UI(Sub() b.Close())
+        p.NincsHiba()
+    End Sub
+
+    ' Bejövő számla módosítása a listában: a költséghely cellába írva tárolódik.
+    <Fact>
+    Public Sub J_DOC_22_Bejovo_szamla_koltseghelye_a_listaban()
+        Dim nSzallito = p.Ugyfel("Teszt Átíró Kft.")
+        BejovoSzamla(nSzallito, "MOD-1", 1270)
+        p.Menu("BejövőSzámlákKezeléseToolStripMenuItem")
+        Dim b = p.Ablak(Of frm_B_BejoSzamlaKezelese)()
+        p.RacsCellaBeiras(b.Usr_datagridview1, "Bizonylat sorszám", "MOD-1", "Költséghely", "Műhely")
+        p.Varj(Function() CStr(p.SqlErtek("SELECT [Költséghely] FROM pt_bejovoszamla_fej WHERE [pt_t_ugyfel_id]=?", nSzallito)) = "Műhely")
+        p.UI(Sub() b.Close())
+        p.NincsHiba()
+    End Sub
+
     ' Vételi jegy magánszemélytől: tömb (SQL), az eladó igazolványszám nélkül hibát kap, utána két
     ' tétel a beszerzési áron (60), 5% levonással; a rögzítés sorszámot ad, a házipénztárból fizet és
     ' raktárra vételez.
@@ -390,6 +460,11 @@ Public Class docTests
         p.Menu("VételiJegyekMegtekintéseToolStripMenuItem")
         Dim b = p.Ablak(Of frm_VJ_VeteliJegyBongeszese)()
         p.Varj(Function() p.RacsErtekek(b.UsrGrd_VeteliJegyek, "Bizonylat sorszáma").Contains("VJ00000001"))
+        ' Jegyenként egy sor, a jegy pénznemével és a levonás utáni értékével.
+        Dim aSorszam = p.RacsErtekek(b.UsrGrd_VeteliJegyek, "Bizonylat sorszáma"), i = aSorszam.IndexOf("VJ00000001")
+        Assert.Single(aSorszam.Where(Function(x) x = "VJ00000001"))
+        Assert.Equal("HUF", p.RacsErtekek(b.UsrGrd_VeteliJegyek, "Pénznem")(i))
+        Assert.Equal(2280D, CDec(p.RacsErtekek(b.UsrGrd_VeteliJegyek, "Nettó egységár")(i)))
         p.UI(Sub() b.Close())
         p.NincsHiba()
     End Sub

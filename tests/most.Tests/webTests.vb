@@ -205,7 +205,7 @@ Public Class webTests
         Assert.Equal(p.UI(Function() pt.PenzKiir(16942.5, False)), p.UI(Function() f.txt_AfaKotelezettsegHUF.Text))
         ' A nyomtatott kimutatás fejlécében a szűrés két határa.
         p.Indit(Sub() f.cmd_Nyomtat.PerformClick())
-        Dim cPdf = NyomtatasPdfbe("WT-B1")
+        Dim cPdf = p.NyomtatasPdfbe("WT-B1")
         Assert.Matches("Kelt dátumtól:\s+Dátumig:[\s\S]*2020\.03\.01\s+2020\.03\.31", cPdf)
         p.UI(Sub() f.Close())
         p.NincsHiba()
@@ -311,7 +311,7 @@ Public Class webTests
         ' Forintban az egyenlegközlő nyomtatható: nyitó egyenleg (márciusig) 0, záró 8 255.
         p.UI(Sub() f.cmb_Penznem.SelectedIndex = f.cmb_Penznem.FindStringExact("HUF"))
         p.Indit(Sub() f.EgyenlegközlőEgyÜgfyélreToolStripMenuItem.PerformClick())
-        Dim cPdf = NyomtatasPdfbe("Alfa Webteszt Kft")
+        Dim cPdf = p.NyomtatasPdfbe("Alfa Webteszt Kft")
         Assert.Matches(Text.RegularExpressions.Regex.Escape(Sorszam("WT-1")) & "[\s\S]*" & Text.RegularExpressions.Regex.Escape(Sorszam("WT-2")) & "[\s\S]*Záró egyenleg: 8 255", cPdf)
         p.UI(Sub() f.Close())
         p.NincsHiba()
@@ -823,40 +823,11 @@ Public Class webTests
         Dim f = p.Ablak(Of frm_fejl_SzotarKarbantartas)()
         p.Varj(Function() Sorok(f.Usr_datagridview1, "HUN").Contains("WT kosár"))
         ' A felhasználó a cellába írja a fordítást (szerkesztés, majd a cella elhagyása).
-        p.UI(Sub()
-                 Dim g = f.Usr_datagridview1.DataGridView1
-                 Dim r = g.Rows.Cast(Of DataGridViewRow)().First(Function(x) CStr(x.Cells("HUN").Value) = "WT kosár")
-                 g.CurrentCell = r.Cells("ENG")
-                 g.BeginEdit(True)
-                 g.EditingControl.Text = "WT basket"
-                 g.EndEdit()
-             End Sub)
+        p.RacsCellaBeiras(f.Usr_datagridview1, "HUN", "WT kosár", "ENG", "WT basket")
         p.Varj(Function() CStr(p.SqlErtek("SELECT [ENG] FROM pt_x_szotar WHERE [HUN]='WT kosár'")) = "WT basket")
         p.UI(Sub() f.Close())
         p.NincsHiba()
     End Sub
-
-    ' A nyomtatási kép (PrintPreviewDialog) Nyomtatás gombja a felhasználó módján: a CUPS PDF nyomtatóra megy;
-    ' a közben írt, a részletet tartalmazó PDF szövege.
-    Private Function NyomtatasPdfbe(cReszlet As String) As String
-        Dim dKezdes = Now
-        Dim d = p.Ablak(Of PrintPreviewDialog)()
-        p.Indit(Sub()
-                    Dim tb = d.Controls.OfType(Of ToolBar)().First()
-                    GetType(ToolBar).GetMethod("OnButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(tb, {New ToolBarButtonClickEventArgs(tb.Buttons(0))})
-                End Sub)
-        ' A program nyomtatóválasztója (PrintDialog): a PDF nyomtató az alapértelmezett, OK.
-        Dim pd As Form = Nothing
-        p.Varj(Function()
-                   pd = p.UI(Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().DeclaringType Is GetType(CommonDialog) AndAlso x.Text = "Print"))
-                   Return pd IsNot Nothing
-               End Function)
-        Threading.Thread.Sleep(300)
-        p.Indit(Sub() pd.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick())
-        Dim c = MostProgram.UjPdfSzoveg(dKezdes, cReszlet)
-        p.UI(Sub() If d.Visible Then d.Close())
-        Return c
-    End Function
 
     <Fact>
     Public Sub J_REP_15_Bizonylatlista_AFA_osszesito_nyomtatasa()
@@ -867,7 +838,7 @@ Public Class webTests
         p.Varj(Function() Sorok(f.UsrGrd_Bizonylatok, "Bizonylat sorszám").Contains(Sorszam("WT-3")))
         p.Indit(Sub() f.ÁFAÖsszesítőListaToolStripMenuItem.PerformClick())
         ' Az érvénytelenített számla nem számít: nettó 6000+500+10000, ÁFA 27%.
-        Dim c = NyomtatasPdfbe("2020.03.01-2020.03.31")
+        Dim c = p.NyomtatasPdfbe("2020.03.01-2020.03.31")
         Assert.Matches("27%\s+16 500\.00\s+4 455\.00\s+20 955\.00", c)
         p.UI(Sub() f.Close())
         p.NincsHiba()
