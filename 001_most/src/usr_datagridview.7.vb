@@ -76,7 +76,7 @@ Partial Public Class usr_datagridview
 
         ' Sql2Execute reports failure through cHibaSzoveg, which is checked next. The row is found
         ' by GetID of the id field chosen above.
-        pt.SQL.Sql2Execute("UPDATE " + cCelTabla + " SET [" + DataGridView1.Columns(e.ColumnIndex).HeaderText + "]='" + cSetSql + "' WHERE [id]=" + pt.Sval(GetID(cIdMezoNeve)), True, -1, False, 60, -1, cHibaSzoveg, "id")
+        pt.SQL.Sql2Execute("UPDATE " + cCelTabla + " SET [" + DataGridView1.Columns(e.ColumnIndex).HeaderText + "]='" + cSetSql + "' WHERE [id]=" & pt.Sval(GetID(cIdMezoNeve)), True, -1, False, 60, -1, cHibaSzoveg, "id")
         ' On failure the cell keeps the edited value and MezoModositva is not raised.
         If cHibaSzoveg <> "" Then
             pt_MsgBox.MsgBox(pt_dic.x("A mező módosítása nem történt meg!") + vbCrLf + vbCrLf + pt_dic.x("Hiba") + ": " + cHibaSzoveg, vbExclamation, Me.ParentForm.Text)
