@@ -684,15 +684,20 @@ Public Class MostProgram
     ' A rögzített fej azonosítója.
     Public Function UjBizonylat(cMenu As String, cTomb As String, nUgyfel As Integer, nTetel As Integer, nMennyiseg As Decimal) As Integer
         Dim f = Szerkeszto(cMenu, cTomb)
+        ElsoTetelsor(f, nUgyfel, nTetel, nMennyiseg)
+        Dim nFej As Integer = UI(Function() f.nPt_m_bizonylat_fej_id)
+        Rogzites(f)
+        Return nFej
+    End Function
+
+    ' Az új bizonylat szerkesztőjében az első tételsor: ügyfél, Utalás, tétel adatlap (tétel, mennyiség, OK).
+    Public Sub ElsoTetelsor(f As frm_M_UjBizonylatRogzitese, nUgyfel As Integer, nTetel As Integer, nMennyiseg As Decimal)
         Dim ta = TetelAdatlap(f, nUgyfel)
         UI(Sub() ta.Usrcmb_Tetel.SelectedValue = nTetel)
         UI(Sub() ta.nud_Mennyiseg.Value = nMennyiseg)
         Indit(Sub() ta.cmd_Rendben.PerformClick())
         Varj(Function() UI(Function() f.ugrd_Tetelek.DataGridView1.Rows.Count = 1))
-        Dim nFej As Integer = UI(Function() f.nPt_m_bizonylat_fej_id)
-        Rogzites(f)
-        Return nFej
-    End Function
+    End Sub
 
     ''' <summary>
     ''' Az új bizonylat szerkesztőjében az ügyfél és az "Utalás" fizetési mód, majd a Felvitel gomb: a

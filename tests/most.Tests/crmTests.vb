@@ -382,10 +382,7 @@ Public Class crmTests
             IO.File.WriteAllText(c, "%PDF " & IO.Path.GetFileName(c))
         Next
         Dim f = p.Szerkeszto("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák")
-        Dim ta = p.TetelAdatlap(f, nUgyfel)
-        p.UI(Sub() ta.Usrcmb_Tetel.SelectedValue = nTetel)
-        p.Indit(Sub() ta.cmd_Rendben.PerformClick())
-        p.Varj(Function() p.UI(Function() f.ugrd_Tetelek.DataGridView1.Rows.Count = 1))
+        p.ElsoTetelsor(f, nUgyfel, nTetel, 1)
         Dim nFej As Integer = p.UI(Function() f.nPt_m_bizonylat_fej_id)
         For Each c In aFajl
             p.Indit(Sub() MostProgram.Kattint(f.lnk_Csatol))

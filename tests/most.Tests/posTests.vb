@@ -615,10 +615,7 @@ Public Class posTests
                                      "SELECT 'Repülőjegy',10000,12700,[id],1,'HUF',0,TRUE,TRUE FROM pt_t_afakulcs WHERE [ÁFA kulcs]=27 LIMIT 1 RETURNING [id]"))
         ' Új számla a HUF számlák tömbjébe: vevő, fizetési mód, egy tétel.
         Dim f = p.Szerkeszto("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák")
-        Dim ta = p.TetelAdatlap(f, nUgyfel)
-        p.UI(Sub() ta.Usrcmb_Tetel.SelectedValue = nTetel)
-        p.Indit(Sub() ta.cmd_Rendben.PerformClick())
-        p.Varj(Function() p.UI(Function() f.ugrd_Tetelek.DataGridView1.Rows.Count = 1))
+        p.ElsoTetelsor(f, nUgyfel, nTetel, 1)
         ' NAV záradék fül: csak a beszállókártya (a termékdíj átvállalás nincs bejelölve).
         p.UI(Sub()
                  f.TabControl1.SelectedTab = f.tp_NavZaradek
