@@ -349,7 +349,9 @@ Public Class frm_B_BejoSzamlaKezelese
         cOsszeszamoltMezok = New String() {"Bizonylat nettó érték HUF", "Bizonylat bruttó érték HUF"}
         Dim GroupMezo(0) As String
         GroupMezo = New String() {"Pénznem"}
-        ' cWHERE starts with the date condition, so it gets an AND prefix to follow "WHERE 1=1".
+        ' cWHERE starts with the date condition, so it gets an AND prefix to follow "WHERE 1=1"; the
+        ' prefix goes on a local copy, the shared filter of the list and the totals stays as it is.
+        Dim cWHERE As String = Me.cWHERE
         If cWHERE <> "" And SLeft(Strim(cWHERE, "", False), 4) <> "AND " Then cWHERE = "AND " & cWHERE
         ' The grand total here scales the bar column of the report.
         Dim dt As DataTable = SQL.Sql2DataTable("SELECT SUM([Bizonylat bruttó érték HUF]) FROM pt_v_bejovoszamla_tetel WHERE 1=1 " & cWHERE, False, Nothing)

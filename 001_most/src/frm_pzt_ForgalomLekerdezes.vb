@@ -303,7 +303,7 @@ Public Class frm_pzt_ForgalomLekerdezes
           cSql = "SELECT [Tétel csoport],SUM([Mennyiség]) AS [Mennyiség],[Pénznem],SUM([Beszerzési nettó egységár KV] * [Mennyiség]) AS [Beszerzési nettó egységár HUF érték],SUM([Beszerzési bruttó egységár KV] * [Mennyiség]) AS [Beszerzési bruttó egységár HUF érték]," +
           "SUM([Nettó egységár] * [Mennyiség]) AS [Nettó egységár érték],SUM([Bruttó egységár] * [Mennyiség]) AS [Bruttó egységár érték],SUM([Nettó érték]) AS [Nettó érték],SUM([Bruttó érték]) AS [Bruttó érték]," +
           "SUM([ÁFA érték]) AS [ÁFA érték],SUM([Levont kedvezmény nettó]) AS [Levont kedvezmény nettó érték],SUM([Levont kedvezmény bruttó]) AS [Levont kedvezmény bruttó érték]," +
-          "SUM([Átlagos beszerzési nettó ár KV]) AS [Átlagos beszerzési nettó ár HUF érték],SUM([Átlagos beszerzési bruttó ár KV]) AS [Átlagos beszerzési bruttó ár HUF érték]," +
+          "SUM([Átlagos beszerzési nettó ár KV] * [Mennyiség]) AS [Átlagos beszerzési nettó ár HUF érték],SUM([Átlagos beszerzési bruttó ár KV] * [Mennyiség]) AS [Átlagos beszerzési bruttó ár HUF érték]," +
           "MAX([id]) AS [ID] FROM pt_v_pzt_nyugta " & cW &
           "GROUP BY [Tétel csoport],[Pénznem] " &
           "ORDER BY [Tétel csoport] ASC "

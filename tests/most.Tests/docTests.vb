@@ -403,6 +403,11 @@ Public Class docTests
         Dim c = p.NyomtatasPdfbe("Iroda")
         Assert.Matches("Iroda\s+14 000[.,]00\s+16 900[.,]00", c)
         Assert.Matches("Raktár\s+80 000[.,]00\s+101 600[.,]00", c)
+        ' A nyomtatás után az Összesen panel pénzneme a lista szűrésével számol (az euró számla bruttója).
+        Assert.Equal(p.UI(Function() pt.PenzKiir(254, True)), p.UI(Function()
+                                                                       b.cmb_PenznemOsszes.SelectedIndex = b.cmb_PenznemOsszes.FindStringExact("EUR")
+                                                                       Return b.txt_BruttoErtekOsszes.Text
+                                                                   End Function))
         p.UI(Sub() b.Close())
         p.NincsHiba()
     End Sub
@@ -411,6 +416,9 @@ Public Class docTests
     <Fact>
     Public Sub J_DOC_25_Bejovo_szamlak_osszesen_penznemenkent()
         Dim b = KetPenznemuBejovoSzamla("Teszt Devizás Szállító Kft.")
+        ' Számlánként egy sor: a két ÁFA-soros számla egy sorában a levonható ÁFA-ja (2 700 + 200).
+        Dim aLevonhato = p.RacsErtekek(b.Usr_datagridview1, "Bizonylat levonható ÁFA KV")
+        Assert.Equal({2900D}, p.RacsErtekek(b.Usr_datagridview1, "Bizonylat sorszám").Select(Function(x, i) (x, i)).Where(Function(s) s.x = "ALFA-2026/1").Select(Function(s) CDec(aLevonhato(s.i))))
         Dim Osszesen = Function(cPenznem As String) p.UI(Function()
                                                              b.cmb_PenznemOsszes.SelectedIndex = b.cmb_PenznemOsszes.FindStringExact(cPenznem)
                                                              Return b.txt_BruttoErtekOsszes.Text
@@ -486,6 +494,9 @@ Public Class docTests
         Assert.Single(aSorszam.Where(Function(x) x = "VJ00000001"))
         Assert.Equal("HUF", p.RacsErtekek(b.UsrGrd_VeteliJegyek, "Pénznem")(i))
         Assert.Equal(2280D, CDec(p.RacsErtekek(b.UsrGrd_VeteliJegyek, "Nettó egységár")(i)))
+        ' A tömbjére szűrve is látszik.
+        p.UI(Sub() b.cmb_VeteliJegyTomb.SelectedIndex = b.cmb_VeteliJegyTomb.FindStringExact("Felvásárlás"))
+        Assert.Contains("VJ00000001", p.RacsErtekek(b.UsrGrd_VeteliJegyek, "Bizonylat sorszáma"))
         p.UI(Sub() b.Close())
         p.NincsHiba()
     End Sub

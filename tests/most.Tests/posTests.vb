@@ -320,18 +320,27 @@ Public Class posTests
     End Sub
 
     ' Két nyugta egy csoport tételeivel, egy darabnál többel (egy régi napra téve, a többi teszt nyugtáitól elkülönítve):
-    ' 2 kenyér és 1 tej, majd 3 kenyér. A tételre összevont fül átlagos egységára, a tételcsoportra összevont fül
-    ' egységár-értékei a mennyiséggel számolnak; az átlagos kosárérték a nap bruttó forgalma a nyugták számával osztva.
+    ' 2 kenyér és 1 tej, majd 3 kenyér egy bejövő rendelésből (a nyugta így a kenyér átlagos beszerzési árát is
+    ' hordja). A tételre összevont fül átlagos egységára, a tételcsoportra összevont fül egységár- és átlagár-értékei
+    ' a mennyiséggel számolnak; az átlagos kosárérték a nap bruttó forgalma a nyugták számával osztva.
     <Fact>
     Public Sub J_POS_06_REP_04_Osszevont_forgalom_es_atlagos_kosarertek_tobb_darabos_nyugtakon()
         Penztargep()
         p.Sql("INSERT INTO pt_t_tetel_csoport ([Tétel csoport]) SELECT 'Pékáru' WHERE NOT EXISTS (SELECT 1 FROM pt_t_tetel_csoport WHERE [Tétel csoport]='Pékáru')")
         p.Sql("UPDATE pt_t_tetel SET [pt_t_tetel_csoport_id]=(SELECT MIN([id]) FROM pt_t_tetel_csoport WHERE [Tétel csoport]='Pékáru') WHERE [Vonalkód] IN (?,?)", cKenyer, cTej)
+        ' A kenyér átlagos beszerzési ára a központi raktárban: 250.
+        Dim nKenyer = CInt(p.SqlErtek("SELECT [id] FROM pt_t_tetel WHERE [Vonalkód]=?", cKenyer))
+        p.Sql("INSERT INTO pt_raktar_tetel_atlagar ([Csúsztatott nettó beszerzési átlagár KV],[Dátum],[pt_t_raktarak_id],[pt_t_tetel_id]) SELECT 250,'2019-01-01',1,? WHERE NOT EXISTS (SELECT 1 FROM pt_raktar_tetel_atlagar WHERE [pt_t_tetel_id]=?)", nKenyer, nKenyer)
+        Dim cRendeles = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", p.UjBizonylat("ÚjBejövőRendelésToolStripMenuItem", Nothing, p.Ugyfel("Teszt Rendelő Kft."), nKenyer, 3)))
         Dim f = PosAblak()
         Beolvas(f, cKenyer, 2)
         Beolvas(f, cTej)
         Dim cElso = Rogzit(f)
-        Beolvas(f, cKenyer, 3)
+        p.Indit(Sub() f.BejövőRendelésbőlToolStripMenuItem.PerformClick())
+        Dim v = p.Ablak(Of frm_x_GriddelValaszt)()
+        p.RacsSorValaszt(v.Usr_datagridview1, "Bizonylat sorszám", cRendeles)
+        p.Indit(Sub() v.cmd_Rendben.PerformClick())
+        p.Varj(Function() NyitottSorok().ContainsKey("Kenyér"))
         Dim cMasodik = Rogzit(f)
         p.UI(Sub() f.Close())
         Dim dNap As New Date(2019, 5, 6)
@@ -357,6 +366,7 @@ Public Class posTests
         Assert.Equal(2300D, Ertek(l.UsrGrd_TetelCsoportraOsszevont, "Tétel csoport", "Pékáru", "Nettó egységár érték"))
         Assert.Equal(2921D, Ertek(l.UsrGrd_TetelCsoportraOsszevont, "Tétel csoport", "Pékáru", "Bruttó egységár érték"))
         Assert.Equal(1700D, Ertek(l.UsrGrd_TetelCsoportraOsszevont, "Tétel csoport", "Pékáru", "Beszerzési nettó egységár HUF érték"))
+        Assert.Equal(750D, Ertek(l.UsrGrd_TetelCsoportraOsszevont, "Tétel csoport", "Pékáru", "Átlagos beszerzési nettó ár HUF érték"))   ' 3 × 250
         p.UI(Sub() l.Close())
 
         ' Átlagos kosárérték a napra: (1 397 + 1 524) / 2 nyugta.
