@@ -30,6 +30,18 @@ Public Class docTests
                     End Function)
     End Function
 
+    ' A szerkesztő kiválasztott tételének adatlapja a Módosítás gomb menüjéből (Tétel módosítása), betöltve.
+    Private Function TetelModositoAdatlap(f As frm_M_UjBizonylatRogzitese) As frm_M_UjBizonylatRogzitese_TetelAdatlap
+        p.UI(Sub() f.cmd_Modositas.PerformClick())
+        p.Indit(Sub()
+                    f.cmnu_TetelModosit.Close()   ' a kattintás bezárja a menüt
+                    f.TételMódosításaToolStripMenuItem.PerformClick()
+                End Sub)
+        Dim tm = p.Ablak(Of frm_M_UjBizonylatRogzitese_TetelAdatlap)()
+        p.Varj(Function() p.UI(Function() Not tm.tmr_Load.Enabled))
+        Return tm
+    End Function
+
     <Fact>
     Public Sub J_DOC_01_Uj_szamla_rogzites_es_nyomtatas()
         Dim nUgyfel = p.Ugyfel("Teszt Vevő Kft.")
@@ -79,13 +91,7 @@ Public Class docTests
         Dim Sor = Function() p.Sql("SELECT [Mennyiség],[Főkönyvi szám] FROM pt_m_bizonylat_tetel WHERE [pt_m_bizonylat_fej_id]=?", nFej)
         Assert.Equal("9132", CStr(Sor().Rows(0)("Főkönyvi szám")))
         ' Tétel módosítása (a gomb menüjéből): az adatlap a tárolt főkönyvi számmal nyílik.
-        p.UI(Sub() f.cmd_Modositas.PerformClick())
-        p.Indit(Sub()
-                    f.cmnu_TetelModosit.Close()   ' a kattintás bezárja a menüt
-                    f.TételMódosításaToolStripMenuItem.PerformClick()
-                End Sub)
-        Dim tm = p.Ablak(Of frm_M_UjBizonylatRogzitese_TetelAdatlap)()
-        p.Varj(Function() p.UI(Function() Not tm.tmr_Load.Enabled))
+        Dim tm = TetelModositoAdatlap(f)
         Assert.Equal("9132", p.UI(Function() tm.cmb_FokonyviSzam.Text))
         p.UI(Sub() tm.nud_Mennyiseg.Value = 5)
         p.Indit(Sub() tm.cmd_Rendben.PerformClick())
@@ -743,13 +749,7 @@ Public Class docTests
         p.Indit(Sub() b.BizonylatMódosításaToolStripMenuItem.PerformClick())
         Dim m = p.Ablak(Of frm_M_UjBizonylatRogzitese)()
         p.Varj(Function() p.UI(Function() m.ugrd_Tetelek.DataGridView1.Rows.Count = 1))
-        p.UI(Sub() m.cmd_Modositas.PerformClick())
-        p.Indit(Sub()
-                    m.cmnu_TetelModosit.Close()   ' a kattintás bezárja a menüt
-                    m.TételMódosításaToolStripMenuItem.PerformClick()
-                End Sub)
-        Dim tm = p.Ablak(Of frm_M_UjBizonylatRogzitese_TetelAdatlap)()
-        p.Varj(Function() p.UI(Function() Not tm.tmr_Load.Enabled))
+        Dim tm = TetelModositoAdatlap(m)
         p.UI(Sub() tm.nud_Mennyiseg.Value = 120)
         p.Indit(Sub() tm.cmd_Rendben.PerformClick())
         p.Varj(Function() p.UI(Function() tm.IsDisposed OrElse Not tm.Visible))
