@@ -658,6 +658,18 @@ Public Class MostProgram
         BeallitasokRendben(b)
     End Sub
 
+    ' A grafikon ablak (frm_x_GrafikonEsTablazat) a menüpontból, az időszak beállítása és Frissítés után.
+    Public Function GrafikonAblak(cMenu As String, dTol As Date, dIg As Date) As frm_x_GrafikonEsTablazat
+        Menu(cMenu)
+        Dim f = Ablak(Of frm_x_GrafikonEsTablazat)()
+        UI(Sub()
+               f.dtp_Tol.Value = dTol
+               f.dtp_Ig.Value = dIg
+               f.cmd_Frissites.PerformClick()
+           End Sub)
+        Return f
+    End Function
+
     ' Új bizonylat szerkesztője a főmenüből (tömbválasztóval, ha cTomb meg van adva).
     Public Function Szerkeszto(cMenu As String, cTomb As String) As frm_M_UjBizonylatRogzitese
         Menu(cMenu)

@@ -360,13 +360,7 @@ Public Class posTests
         p.UI(Sub() l.Close())
 
         ' Átlagos kosárérték a napra: (1 397 + 1 524) / 2 nyugta.
-        p.Menu("ÁtlagosKosárértékToolStripMenuItem")
-        Dim k = p.Ablak(Of frm_x_GrafikonEsTablazat)()
-        p.UI(Sub()
-                 k.dtp_Tol.Value = dNap
-                 k.dtp_Ig.Value = dNap
-                 k.cmd_Frissites.PerformClick()
-             End Sub)
+        Dim k = p.GrafikonAblak("ÁtlagosKosárértékToolStripMenuItem", dNap, dNap)
         Assert.Equal(1460.5D, p.UI(Function() CDec(CType(k.grd_Tablazat.DataSource, DataTable).Rows.Cast(Of DataRow)().Single()(1))))
         p.UI(Sub() k.Close())
         p.NincsHiba()

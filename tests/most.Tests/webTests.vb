@@ -325,29 +325,13 @@ Public Class webTests
 
     <Fact>
     Public Sub J_REP_01_Legjobb_ugyfelek_grafikon()
-        p.Menu("LegjobbÜgyfelekToolStripMenuItem")
-        Dim f = p.Ablak(Of frm_x_GrafikonEsTablazat)()
-        p.UI(Sub()
-                 f.dtp_Tol.Value = dTol
-                 f.dtp_Ig.Value = dIg
-                 f.cmd_Frissites.PerformClick()
-             End Sub)
-        Dim dt = p.UI(Function() CType(f.grd_Tablazat.DataSource, DataTable))
-        Assert.Equal({"Euró Webteszt Kft|49847.5", "Béta Webteszt Bt|12700", "Alfa Webteszt Kft|8255"}, dt.Rows.Cast(Of DataRow).Select(Function(r) Ertek(r(0)) & "|" & Ertek(r(1))))
-        Assert.Equal(3, p.UI(Function() CInt(CObj(f.Usr_GrafikonMegjelenito1).GetType().GetProperty("Chart1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(f.Usr_GrafikonMegjelenito1).Series(0).Points.Count)))
-        p.UI(Sub() f.Close())
+        Assert.Equal({"Euró Webteszt Kft|49847.5", "Béta Webteszt Bt|12700", "Alfa Webteszt Kft|8255"}, Grafikon("LegjobbÜgyfelekToolStripMenuItem"))
         p.NincsHiba()
     End Sub
 
     ' A grafikon ablak (frm_x_GrafikonEsTablazat) a menüpontból; az időszak beállítása és Frissítés után a táblázat sorai.
     Private Function Grafikon(cMenu As String, Optional nOszlop As Integer = 1) As List(Of String)
-        p.Menu(cMenu)
-        Dim f = p.Ablak(Of frm_x_GrafikonEsTablazat)()
-        p.UI(Sub()
-                 f.dtp_Tol.Value = dTol
-                 f.dtp_Ig.Value = dIg
-                 f.cmd_Frissites.PerformClick()
-             End Sub)
+        Dim f = p.GrafikonAblak(cMenu, dTol, dIg)
         Dim a = p.UI(Function() CType(f.grd_Tablazat.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", Enumerable.Range(0, nOszlop + 1).Select(Function(i) If(TypeOf r(i) Is Date, CDate(r(i)).ToString("MM.dd"), Ertek(r(i)))))).ToList())
         Dim ch As Object = CObj(f.Usr_GrafikonMegjelenito1).GetType().GetProperty("Chart1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(f.Usr_GrafikonMegjelenito1)
         Assert.Equal(a.Count, p.UI(Function() CInt(ch.Series(0).Points.Count)))
