@@ -728,16 +728,12 @@ Public Class MostProgram
 
     ' E-mail küldés a helyi SMTP fogadón át (Fájl / Beállítások / Email).
     Public Sub SmtpBeallitas(nPort As Integer)
-        Menu("BeállításokToolStripMenuItem")
-        Dim b = Ablak(Of frm_F_Beallitasok)()
-        UI(Sub()
-               b.set_sql_txt_EmailSmtpSzerver.Text = "127.0.0.1"
-               b.set_sql_nud_EmailSmtpPort.Value = nPort
-               b.set_sql_chk_EmailSmtpSSLTLS.Checked = False
-               b.set_sql_txt_EmailSmtpEmail.Text = "szamlazas@pelda.example"
-           End Sub)
-        Indit(Sub() b.cmd_Rendben.PerformClick())
-        Varj(Function() UI(Function() b.IsDisposed OrElse Not b.Visible))
+        Beallitas(Sub(b)
+                      b.set_sql_txt_EmailSmtpSzerver.Text = "127.0.0.1"
+                      b.set_sql_nud_EmailSmtpPort.Value = nPort
+                      b.set_sql_chk_EmailSmtpSSLTLS.Checked = False
+                      b.set_sql_txt_EmailSmtpEmail.Text = "szamlazas@pelda.example"
+                  End Sub)
     End Sub
 
     ' Helyi SMTP fogadóval: az e-mail címes vevő új számlája kijelölve a Bizonylat műveletekben.
