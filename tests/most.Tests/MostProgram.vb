@@ -33,6 +33,7 @@ Public Class MostProgram
     Private UISzal As Thread
     Private lNemValaszol As Boolean                      ' a UI szál egyszer már nem válaszolt: a többi hívás ne várjon rá újra
     Private Hivo As Control                              ' a UI szálon létrehozott vezérlő: ezen át fut a UI() és az Indit()
+    Private nHivoAblak As IntPtr                         ' a Hivo ablakleírója: az üzenetei a UI szál saját sorába kerülnek
     Private ReadOnly Latott As New HashSet(Of Form)      ' a már megválaszolt ablakok (csak a UI szálon)
     Private nFigyeles As Integer                         ' 1, amíg a hiba-ablakok vizsgálata a UI szálon vár
     Private cLeallt As String                            ' a kilépéssel záruló hiba szövege: a program nem megy tovább
@@ -77,7 +78,7 @@ Public Class MostProgram
                 RemoveHandler Application.ThreadException, AddressOf SzalHiba
                 AddHandler Application.ThreadException, AddressOf SzalHiba
                 Dim h As New Control
-                Dim nAblakleiro = h.Handle    ' a BeginInvoke-hoz ablakleíró kell
+                nHivoAblak = h.Handle    ' a BeginInvoke-hoz ablakleíró kell
                 Hivo = h
                 Foablak = most.My.MyProject.Forms.frm_Main
                 Application.Run(Foablak)
@@ -171,20 +172,28 @@ Public Class MostProgram
         Dim f As Form = Foablak
         Menu("KilépésToolStripMenuItem")
         ' Monón a bezárt főablak után az Application.Run néha ablak nélkül fut tovább: a program ekkor
-        ' már véget ért, a szál üzenetkezelését a fixture zárja le.
+        ' már véget ért, a szál üzenetkezelését a fixture zárja le (UISzalLeallitasa).
         Dim dBezarva As Date = Date.MaxValue
         Varj(Function()
                  If Not UISzal.IsAlive Then Return True
                  If (f.IsDisposed OrElse Not f.Visible) AndAlso dBezarva = Date.MaxValue Then dBezarva = Now
                  If dBezarva <> Date.MaxValue AndAlso Now > dBezarva.AddSeconds(5) Then
                      dBezarva = Now
-                     Try
-                         Hivo.BeginInvoke(New Action(Sub() Application.ExitThread()))
-                     Catch ex As InvalidOperationException
-                     End Try
+                     UISzalLeallitasa()
                  End If
                  Return False
              End Function, 60)
+    End Sub
+
+    ''' <summary>
+    ''' A UI szál üzenetkezelésének lezárása: WM_QUIT a Hivo ablakának, azaz a UI szál saját sorába. A Mono
+    ''' X11 rétegében az Application.ExitThread a főablaknak küldi (ha annak ablakleírója már megszűnt,
+    ''' az üzenet elvész), főablak nélkül pedig a réteg első szálának, ami újraindítás után már nem él.
+    ''' </summary>
+    Private Sub UISzalLeallitasa()
+        Dim m = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUI").GetMethods(BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic).
+            First(Function(x) x.Name = "PostMessage" AndAlso x.GetParameters().Length = 4)
+        m.Invoke(Nothing, {nHivoAblak, [Enum].ToObject(m.GetParameters()(1).ParameterType, &H12), IntPtr.Zero, IntPtr.Zero})
     End Sub
 
     ''' <summary>Kilépés, új indítás (új frm_Main, új UI szál) és bejelentkezés (alapból a rendszergazdaként), ahogy a felhasználó teszi.</summary>
@@ -832,7 +841,7 @@ Public Class MostProgram
             If UISzal.IsAlive AndAlso cLeallt Is Nothing Then Kilepes()
         Catch
             Try
-                Hivo.BeginInvoke(New Action(Sub() Application.ExitThread()))
+                UISzalLeallitasa()
             Catch
             End Try
         End Try
