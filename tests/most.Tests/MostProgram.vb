@@ -186,11 +186,16 @@ Public Class MostProgram
     End Sub
 
     ''' <summary>
-    ''' A UI szál üzenetkezelésének lezárása: WM_QUIT a Hivo ablakának, azaz a UI szál saját sorába. A Mono
-    ''' X11 rétegében az Application.ExitThread a főablaknak küldi (ha annak ablakleírója már megszűnt,
-    ''' az üzenet elvész), főablak nélkül pedig a réteg első szálának, ami újraindítás után már nem él.
+    ''' A UI szál lezárása: az Application.ExitThread bezárja a szál ablakait, utána WM_QUIT a Hivo ablakának,
+    ''' azaz a UI szál saját sorába. A Mono X11 rétegében az ExitThread a WM_QUIT-ot a főablaknak küldi (ha
+    ''' annak ablakleírója már megszűnt, az üzenet elvész), főablak nélkül pedig a réteg első szálának,
+    ''' ami újraindítás után már nem él.
     ''' </summary>
     Private Sub UISzalLeallitasa()
+        Try
+            Hivo.BeginInvoke(New Action(Sub() Application.ExitThread()))
+        Catch ex As InvalidOperationException
+        End Try
         Dim m = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUI").GetMethods(BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic).
             First(Function(x) x.Name = "PostMessage" AndAlso x.GetParameters().Length = 4)
         m.Invoke(Nothing, {nHivoAblak, [Enum].ToObject(m.GetParameters()(1).ParameterType, &H12), IntPtr.Zero, IntPtr.Zero})
@@ -399,7 +404,7 @@ Public Class MostProgram
                                             End While
                                             Return Nothing
                                         End Function)
-        Assert.True(cNemElerheto Is Nothing, "A menüpont nem érhető el: " & cNemElerheto)
+        Assert.True(cNemElerheto Is Nothing, "A menüpont nem érhető el: " & cNemElerheto & vbCrLf & "Nyitott ablakok: " & NyitottAblakok())
         ' A felhasználó kattintása bezárja a nyitott lenyíló listát (pl. a belépéskor lenyílt Értesítéseket);
         ' Monón a nyitva hagyott lista a főablak bezárásakor NullReferenceException-t dob.
         UI(Sub()

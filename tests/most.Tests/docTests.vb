@@ -753,6 +753,7 @@ Public Class docTests
         p.UI(Sub() tm.nud_Mennyiseg.Value = 120)
         p.Indit(Sub() tm.cmd_Rendben.PerformClick())
         p.Varj(Function() p.UI(Function() tm.IsDisposed OrElse Not tm.Visible))
+        p.Varj(Function() CDec(p.SqlErtek("SELECT [Mennyiség] FROM pt_m_bizonylat_tetel WHERE [pt_m_bizonylat_fej_id]=?", nFej)) = 120D)
         p.Indit(Sub() m.cmd_BizonylatNyomtatása.PerformClick())
         p.Valasz("Változások rögzítve, bizonylat nyomtatása?", DialogResult.No)
         p.Varj(Function() p.UI(Function() m.IsDisposed OrElse Not m.Visible))
