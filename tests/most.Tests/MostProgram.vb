@@ -404,7 +404,7 @@ Public Class MostProgram
                                             End While
                                             Return Nothing
                                         End Function)
-        Assert.True(cNemElerheto Is Nothing, "A menüpont nem érhető el: " & cNemElerheto & vbCrLf & "Nyitott ablakok: " & NyitottAblakok())
+        Assert.True(cNemElerheto Is Nothing, "A menüpont nem érhető el: " & cNemElerheto)
         ' A felhasználó kattintása bezárja a nyitott lenyíló listát (pl. a belépéskor lenyílt Értesítéseket);
         ' Monón a nyitva hagyott lista a főablak bezárásakor NullReferenceException-t dob.
         UI(Sub()
