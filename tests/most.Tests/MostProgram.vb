@@ -383,6 +383,14 @@ Public Class MostProgram
         Return f
     End Function
 
+    ''' <summary>
+    ''' Megvárja, hogy a UI szál ne egy betöltés Application.DoEvents-ében járjon (pl. az ablak Shown-kezelője
+    ''' lefutott): az ott feldolgozott bezárás a még futó betöltés alatt szüntetné meg az ablakot.
+    ''' </summary>
+    Public Sub Tetlen()
+        Varj(Function() UI(Function() Not New Diagnostics.StackTrace().GetFrames().Any(Function(x) x.GetMethod() IsNot Nothing AndAlso x.GetMethod().Name = "DoEvents")))
+    End Sub
+
     ''' <summary>A főablak menüjének, eszköztárának vagy állapotsorának elnevezett eleme (pl. "ÚjSzámlaKészítéseToolStripMenuItem").</summary>
     Public Function MenuElem(cNev As String) As ToolStripItem
         Dim m = UI(Function() Savok(Foablak).SelectMany(Function(s) Elemek(s.Items.Cast(Of ToolStripItem)())).FirstOrDefault(Function(x) x.Name = cNev))
@@ -396,6 +404,8 @@ Public Class MostProgram
     ''' </summary>
     Public Function Menu(cNev As String) As ToolStripItem
         Dim m = MenuElem(cNev)
+        ' A program hiba-ablaka (modális) letiltja a főablakot: a fixture előbb azt zárja le, ahogy a Varj teszi.
+        UI(Sub() HibaAblakok())
         Dim cNemElerheto As String = UI(Function()
                                             Dim x As ToolStripItem = m
                                             While x IsNot Nothing
@@ -650,7 +660,8 @@ Public Class MostProgram
             Sql("INSERT INTO pt_t_felhasznalo ([Név],[Bejelentkező név],[Jelszó],[Aktív],[pt_t_felhasznalocsoportok_id]) VALUES ('Pult Péter','pultos',?,TRUE,?) RETURNING [id]", pt.EncryptData("Pult-42"), nCsoport)
             Menu("EngedélyekToolStripMenuItem")
             Dim f = Ablak(Of frm_t_CsoportEngedelyek)()
-            Varj(Function() UI(Function() Not f.tmr_Load.Enabled))
+            ' A betöltés a sorokat a folyamatjelző (DoEvents) után szúrja be: a csoport sorai jelzik a végét.
+            Varj(Function() UI(Function() Not f.tmr_Load.Enabled) AndAlso CLng(SqlErtek("SELECT COUNT(*) FROM pt_t_felhasznalocsoportok_engedelyek WHERE [pt_t_felhasznalocsoportok_id]=?", nCsoport)) > 0)
             UI(Sub() f.Close())
             Sql("UPDATE pt_t_felhasznalocsoportok_engedelyek e SET [Megtekintés]=TRUE,[Felvitel]=m.[Almenü elem neve]='ÚjSzámlaKészítéseToolStripMenuItem',[Módosítás]=m.[Almenü elem neve]='BizonylatMűveletekToolStripMenuItem' FROM pt_x_menurendszer m " &
                 "WHERE m.[id]=e.[pt_x_menurendszer_id] AND e.[pt_t_felhasznalocsoportok_id]=? AND m.[Almenü elem neve] IN ('ÚjSzámlaKészítéseToolStripMenuItem','BizonylatMűveletekToolStripMenuItem','TételekÉsSzolgáltatásokToolStripMenuItem') RETURNING e.[id]", nCsoport)

@@ -231,6 +231,7 @@ Public Class docTests
         p.Valasz("már érvénytelenítve van", DialogResult.OK)
         ' A beállítás megmarad: a többi lista a szokásos (érvénytelenítettek nélküli) nézettel fut tovább.
         p.UI(Sub() f.chk_ErvenytelenitetteketIsMutassa.Checked = False)
+        p.Tetlen()
         p.UI(Sub() f.Close())
         p.NincsHiba()
     End Sub
@@ -552,11 +553,13 @@ Public Class docTests
         p.Menu("BefizetetlenKimenőSzámlákToolStripMenuItem")
         Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
         p.Varj(Function() p.RacsErtekek(f.UsrGrd_Bizonylatok, "Bizonylat sorszám").Contains(cSorszam))
+        p.Tetlen()
         p.UI(Sub() f.Close())
         p.UI(Sub() p.Foablak.cmd_Ertesitesek.PerformButtonClick())
         p.Menu("KifizetetlenBejövőSzámlákToolStripMenuItem")
         Dim b = p.Ablak(Of frm_B_BejoSzamlaKezelese)()
         p.Varj(Function() p.RacsErtekek(b.Usr_datagridview1, "Bizonylat sorszám").Contains("LEJART-1"))
+        p.Tetlen()
         p.UI(Sub()
                  b.Close()
                  p.Foablak.cmd_Ertesitesek.HideDropDown()

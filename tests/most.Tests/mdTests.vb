@@ -306,9 +306,11 @@ Public Class mdTests
         p.Menu("EngedélyekToolStripMenuItem")
         Dim f = p.Ablak(Of frm_t_CsoportEngedelyek)()
         p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
-        p.UI(Sub() f.cmb_Csoport.SelectedValue = nCsoport)
-        p.Varj(Function() Oszlop(f.Usr_datagridview1, "Almenü elem szövege").Contains("Gyártmány"))
-        Assert.Equal({"Könyvelők"}, Oszlop(f.Usr_datagridview1, "Felhasználó csoport elnevezése").Distinct())
+        ' A betöltés a csoportlistát is újratölti, ezért a választás addig ismétlődik, amíg a táblázat csak a csoportot mutatja.
+        p.Varj(Function()
+                   p.UI(Sub() f.cmb_Csoport.SelectedValue = nCsoport)
+                   Return Oszlop(f.Usr_datagridview1, "Almenü elem szövege").Contains("Gyártmány") AndAlso Oszlop(f.Usr_datagridview1, "Felhasználó csoport elnevezése").Distinct().SequenceEqual({"Könyvelők"})
+               End Function)
         ' A megtekintés tiltása a többi jogot is elveszi.
         Kijelol(f.Usr_datagridview1, "Almenü elem szövege", "Gyártmány")
         p.Indit(Sub() f.cmd_Modositas.PerformClick())
