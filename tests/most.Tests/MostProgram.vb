@@ -380,6 +380,8 @@ Public Class MostProgram
                  Return f IsNot Nothing
              End Function, nMasodperc)
         Thread.Sleep(300)
+        ' A menüből nyílt ablak a betöltése (Shown, DoEvents) végéig nem kész: a felhasználó addig vár.
+        If UI(Function() f.IsMdiChild) Then Tetlen()
         Return f
     End Function
 
@@ -388,7 +390,9 @@ Public Class MostProgram
     ''' lefutott): az ott feldolgozott bezárás a még futó betöltés alatt szüntetné meg az ablakot.
     ''' </summary>
     Public Sub Tetlen()
-        Varj(Function() UI(Function() Not New Diagnostics.StackTrace().GetFrames().Any(Function(x) x.GetMethod() IsNot Nothing AndAlso x.GetMethod().Name = "DoEvents")))
+        ' A legbelső üzenetkezelő hurok dönt: egy DoEvents-ben nyílt modális ablak saját hurka (RunLoop) már tétlen.
+        Varj(Function() UI(Function() New Diagnostics.StackTrace().GetFrames().Select(Function(x) If(x.GetMethod() Is Nothing, "", x.GetMethod().Name)).
+                                FirstOrDefault(Function(c) c = "DoEvents" OrElse c = "RunLoop") <> "DoEvents"))
     End Sub
 
     ''' <summary>A főablak menüjének, eszköztárának vagy állapotsorának elnevezett eleme (pl. "ÚjSzámlaKészítéseToolStripMenuItem").</summary>
