@@ -380,8 +380,6 @@ Public Class MostProgram
                  Return f IsNot Nothing
              End Function, nMasodperc)
         Thread.Sleep(300)
-        ' A menüből nyílt ablak a betöltése (Shown, DoEvents) végéig nem kész: a felhasználó addig vár.
-        If UI(Function() f.IsMdiChild) Then Tetlen()
         Return f
     End Function
 

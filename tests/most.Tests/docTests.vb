@@ -1060,6 +1060,8 @@ Public Class docTests
         Next
         p.Menu("CsoportosSzámlákNyomtatásaToolStripMenuItem")
         Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
+        ' A csoportos szűrő a megjelenéskor tölti újra a listát.
+        p.Tetlen()
         p.Varj(Function() aSorszam.All(Function(c) p.RacsErtekek(f.UsrGrd_Bizonylatok, "Bizonylat sorszám").Contains(c)))
         p.UI(Sub()
                  Dim g = f.UsrGrd_Bizonylatok.DataGridView1
