@@ -769,6 +769,7 @@ Partial Class usr_datagridview
         Me.txt_Szures.MaxLength = 250
         Me.txt_Szures.Name = "txt_Szures"
         Me.txt_Szures.Size = New System.Drawing.Size(250, 30)
+        Me.txt_Szures.TextBox.MinimumSize = New System.Drawing.Size(Me.txt_Szures.Width, 0)
         Me.txt_Szures.Text = "szűrés"
         Me.txt_Szures.ToolTipText = "Írja be ide azt az adatot amire szűkíteni szeretné a listát."
         '
@@ -807,6 +808,7 @@ Partial Class usr_datagridview
         Me.txt_Kereses.ForeColor = System.Drawing.Color.CadetBlue
         Me.txt_Kereses.Name = "txt_Kereses"
         Me.txt_Kereses.Size = New System.Drawing.Size(250, 30)
+        Me.txt_Kereses.TextBox.MinimumSize = New System.Drawing.Size(Me.txt_Kereses.Width, 0)
         Me.txt_Kereses.Text = "keresés"
         Me.txt_Kereses.Visible = False
         '

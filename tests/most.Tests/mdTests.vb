@@ -112,6 +112,21 @@ Public Class mdTests
     Private Sub Bezar(f As Form)
         p.UI(Sub() f.Close())
     End Sub
+
+    ' Gépelés a vezérlőbe a felhasználó módján: a karakterek billentyűüzenetei, majd Enter (lenyomás, felengedés).
+    Private Sub Gepel(c As Control, cSzoveg As String)
+        Dim Uzenet = Sub(nUzenet As Integer, nKod As Integer) GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {Message.Create(c.Handle, nUzenet, New IntPtr(nKod), IntPtr.Zero)})
+        p.UI(Sub()
+                 c.Focus()
+                 For Each ch In cSzoveg
+                     Uzenet(&H102, AscW(ch))   ' WM_CHAR
+                 Next
+             End Sub)
+        p.Indit(Sub()
+                    Uzenet(&H100, Keys.Enter)   ' WM_KEYDOWN
+                    Uzenet(&H101, Keys.Enter)   ' WM_KEYUP
+                End Sub)
+    End Sub
 #End Region
 
     <Fact>
@@ -223,6 +238,11 @@ Public Class mdTests
         p.UI(Sub() a.cmd_Megsem.PerformClick())
         Dim dt = p.Sql("SELECT [Tétel csoport],[Rendezési sorrend],[Aktív] FROM pt_t_tetel_csoport WHERE [Tétel csoport] IN ('Munkadíjak','Alkatrészek') ORDER BY [Rendezési sorrend]")
         Assert.Equal("Munkadíjak|1|False;Alkatrészek|2|True", String.Join(";", dt.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray))))
+        ' A lista szűrőmezője a tervezett szélességű, és a beírt szöveg (Enter) a listát szűkíti.
+        p.Varj(Function() Oszlop(f, "Tétel csoport").Contains("Munkadíjak"))
+        Assert.Equal(250, p.UI(Function() f.Usr_datagridview1.txt_Szures.Width))
+        Gepel(f.Usr_datagridview1.txt_Szures.TextBox, "Alkatr")
+        p.Varj(Function() Oszlop(f, "Tétel csoport").SequenceEqual({"Alkatrészek"}))
         Bezar(f)
         p.NincsHiba()
     End Sub
