@@ -451,10 +451,13 @@ Public Class cls_bipkampany
         myReq = System.Net.WebRequest.Create(requestString)
 
         ' GetResponse throws a WebException for HTTP error statuses, which also lands in hiba.
-        Dim response As IO.Stream = myReq.GetResponse.GetResponseStream()
+        Dim webResponse As System.Net.WebResponse = myReq.GetResponse
+        Dim response As IO.Stream = webResponse.GetResponseStream()
         Dim responseReader As New StreamReader(response)
 
         Dim sResponse As String = responseReader.ReadToEnd.ToString
+        responseReader.Close()
+        webResponse.Close()
         ' The reply is URL-decoded before the prefix test, so an encoded reply is compared in its
         ' decoded form.
         sResponse = System.Web.HttpUtility.UrlDecode(sResponse)

@@ -70,7 +70,7 @@ Partial Public Class frm_M_BizonylatMuveletek
                     .Add(pt_dic.x("Árajánlat érvényes eddig"))
                     cmb_DatumMezoAlapjan_HUN.Items.Add("Árajánlat érvényes eddig")
                     lDatumListakFeltoltendok = True
-                    cmd_Teljesites.Enabled = True
+                    cmd_Teljesites.Enabled = lVanJogaModositas
                     ToolTip1.SetToolTip(cmd_Teljesites, pt_dic.x("Szállítólevél, díjbekérő vagy számla készítése az árajánat alapján."))
                     ToolTip1.SetToolTip(cmd_Ervenytelenit, pt_dic.x("Aktuális árajánlat érvénytelenítése."))
 
@@ -78,14 +78,14 @@ Partial Public Class frm_M_BizonylatMuveletek
                     .Add(pt_dic.x("Határidő"))
                     cmb_DatumMezoAlapjan_HUN.Items.Add("Határidő")
                     lDatumListakFeltoltendok = True
-                    cmd_Teljesites.Enabled = True
+                    cmd_Teljesites.Enabled = lVanJogaModositas
                     ToolTip1.SetToolTip(cmd_Teljesites, pt_dic.x("Megrendelés teljesítése, szállítólevél, díjbekérő vagy számla készítése."))
 
                 Case pt.Biztip.Dijbekero
                     .Add(pt_dic.x("Fizetési határidő"))
                     cmb_DatumMezoAlapjan_HUN.Items.Add("Fizetési határidő")
                     lDatumListakFeltoltendok = True
-                    cmd_Teljesites.Enabled = True
+                    cmd_Teljesites.Enabled = lVanJogaModositas
                     ToolTip1.SetToolTip(cmd_Teljesites, pt_dic.x("Számla kiállítása díjbekérő alapján."))
                     ToolTip1.SetToolTip(cmd_Ervenytelenit, pt_dic.x("Aktuális díjbekérő érvénytelenítése."))
 
@@ -108,7 +108,7 @@ Partial Public Class frm_M_BizonylatMuveletek
                     cmb_DatumMezoAlapjan_HUN.Items.Add("Kifizetetés dátuma")
                     lDatumListakFeltoltendok = True 'így a kifizetési mód controlt is kell, hogy tartalmazza
                     lFizetesiModUzen = True
-                    cmd_Teljesites.Enabled = True
+                    cmd_Teljesites.Enabled = lVanJogaModositas
                     ToolTip1.SetToolTip(cmd_Teljesites, pt_dic.x("Számla alapján befizetett összeg beírása."))
                     ToolTip1.SetToolTip(cmd_Ervenytelenit, pt_dic.x("Aktuális számla érvénytelenítése (storno), új érvénytelenítő számla kiállítása mai dátummal."))
                     AktuálisSzámlaTávnyomtatásaToolStripMenuItem.Enabled = True

@@ -25,8 +25,8 @@ Public Class frm_x_GrafikonEsTablazat
     ''' <summary>
     ''' cDatumMezo: a Tól-Ig szűrés mezője; lIdosor: az X tengely ez a dátum (nap/hét/hónap/év
     ''' szerint összevonva); lOszlopDiagram: idősornál oszlop-, különben vonaldiagram;
-    ''' aSzuroMezok: ezekre a mezőkre lehet szövegesen szűrni; cRendezesIranya: az első értékoszlop
-    ''' szerinti rendezés iránya (üresen az X tengely szerint); lTortaDiagram: kördiagram.
+    ''' aSzuroMezok: ezekre a mezőkre lehet szövegesen szűrni; cRendezesIranya: idősornál a dátum,
+    ''' különben az első értékoszlop szerinti rendezés iránya (üresen az X tengely szerint); lTortaDiagram: kördiagram.
     ''' </summary>
     Public Sub Feltoltes(cDatumMezo_ As String, lIdosor_ As Boolean, lOszlopDiagram_ As Boolean, aSzuroMezok_() As String, cTablaNeve_ As String,
                          aSelectMezok_() As String, aGroupByMezok_() As String, cRendezesIranya_ As String, cWhereKifejezes_ As String, lTortaDiagram_ As Boolean)
@@ -90,7 +90,7 @@ Public Class frm_x_GrafikonEsTablazat
         If Not IsNothing(aSQL_OrderByMezok) Then
             cOrder = String.Join(",", aSQL_OrderByMezok)
         ElseIf cRendezesIranya <> "" Then
-            cOrder = "2 " & cRendezesIranya
+            cOrder = IIf(lIdosor, "1 ", "2 ") & cRendezesIranya
         Else
             cOrder = "1"
         End If

@@ -24,6 +24,8 @@ Public Class admTests
 
     <Fact>
     Public Sub Nem_rendszergazda_szamlatetelt_visz_fel_es_modosithat()
+        ' A Pultos csoport "MÓDOSÍTÁS" joga a bizonylat műveleteiben.
+        Dim Modositas = Sub(lJog As Boolean) p.Sql("UPDATE pt_t_felhasznalocsoportok_engedelyek e SET [Módosítás]=? FROM pt_x_menurendszer m, pt_t_felhasznalocsoportok c WHERE m.[id]=e.[pt_x_menurendszer_id] AND c.[id]=e.[pt_t_felhasznalocsoportok_id] AND c.[Felhasználó csoport elnevezése]='Pultos' AND m.[Almenü elem neve]='BizonylatMűveletekToolStripMenuItem' RETURNING e.[id]", lJog)
         Try
             p.PultosBelepes()
             Dim nFej = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", Nothing, p.Ugyfel("Pult Vevő Kft."), p.Tetel("Pult kávé", 400), 2)
@@ -33,8 +35,19 @@ Public Class admTests
             Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
             Assert.True(p.UI(Function() f.cmd_Teljesites.Enabled AndAlso f.cmd_Ervenytelenit.Enabled))
             p.UI(Sub() f.Close())
+            ' A "MÓDOSÍTÁS" jog nélkül a számlák listáján a Teljesítés (befizetés) sem választható.
+            Modositas(False)
+            p.Ujrainditas("pultos", "Pult-42")
+            p.Menu("BizonylatMűveletekToolStripMenuItem")
+            f = p.Ablak(Of frm_M_BizonylatMuveletek)()
+            p.Tetlen()
+            p.UI(Sub() f.cmb_BizonylatTipusok.SelectedValue = CInt(pt.Biztip.Szamla))
+            p.Tetlen()
+            Assert.False(p.UI(Function() f.cmd_Teljesites.Enabled OrElse f.cmd_Ervenytelenit.Enabled))
+            p.UI(Sub() f.Close())
             p.NincsHiba()
         Finally
+            Modositas(True)
             p.Ujrainditas()
         End Try
     End Sub

@@ -475,7 +475,8 @@ Public Class crmTests
         p.NincsHiba()
     End Sub
 
-    ' A mentett ügyfél adatlapján (Módosítás) a szállítási cím felvehető, és a szállítólevél kínálja.
+    ' A mentett ügyfél adatlapján (Módosítás) a szállítási cím felvehető, a szállítólevél kínálja, és a
+    ' rögzített szállítólevél a címet a telefonszámával és a kapcsolattartójával együtt őrzi.
     <Fact>
     Public Sub J_CRM_06_Szallitasi_cim_a_mentett_ugyfel_adatlapjan_a_szallitolevel_kinalja()
         Dim l = UjUgyfel("Címzett Kft.")
@@ -488,10 +489,14 @@ Public Class crmTests
         p.Indit(Sub() a.cmd_Rendben.PerformClick())
         p.Varj(Function() p.UI(Function() a.IsDisposed OrElse Not a.Visible))
         Bezar(l)
+        p.Sql("UPDATE pt_t_ugyfel_szallitasicim SET [Telefon]='06 92 111 222',[Kapcsolattartó neve]='Kiss Anna' WHERE [pt_t_ugyfel_id]=?", p.Ugyfel("Címzett Kft."))
         Dim f = p.Szerkeszto("ÚjSzállítólevélToolStripMenuItem", Nothing)
-        p.UI(Sub() f.cmb_Ugyfel.SelectedValue = p.Ugyfel("Címzett Kft."))
+        p.ElsoTetelsor(f, p.Ugyfel("Címzett Kft."), p.Tetel("Címkézés", 1000), 1)
         p.Varj(Function() p.UI(Function() f.cmb_SzallitasiCim.FindStringExact("Zalaegerszeg Kossuth u. 1.") >= 0))
-        p.UI(Sub() f.Close())
+        p.UI(Sub() f.cmb_SzallitasiCim.SelectedIndex = f.cmb_SzallitasiCim.FindStringExact("Zalaegerszeg Kossuth u. 1."))
+        Dim nFej As Integer = p.UI(Function() f.nPt_m_bizonylat_fej_id)
+        p.Rogzites(f)
+        Assert.Equal("Zalaegerszeg|06 92 111 222|Kiss Anna", Sorok("SELECT [Helység],[Telefon],[Kapcsolattartó neve] FROM pt_m_bizonylat_fej_szallitasicim WHERE [pt_m_bizonylat_fej_id]=?", nFej))
         p.NincsHiba()
     End Sub
 
@@ -745,39 +750,57 @@ Public Class crmTests
         p.NincsHiba()
     End Sub
 
-    ' SMS az ügyfélnek szóközökkel írt belföldi számára: a szolgáltató (a rögzített címe helyett helyi
-    ' fogadó) a számot számjegyeivel kapja, és az SMS napló is azt őrzi.
+    ' SMS az ügyfélnek szóközökkel írt belföldi számára, háromszor egymás után: a szolgáltató (a rögzített
+    ' címe helyett helyi fogadó, amely a kapcsolatot nyitva hagyja) mindegyiket a szám számjegyeivel kapja,
+    ' és az SMS napló is azt őrzi.
     <Fact>
     Public Sub J_CRM_07_SMS_szokozokkel_irt_telefonszamra()
-        Using atjaro As New HttpFogado("result=OK")
-            Net.WebRequest.RegisterPrefix(SmsAtjaro.Cim, New SmsAtjaro())
-            SmsAtjaro.cCel = atjaro.Url
-            Try
-                p.Beallitas(Sub(b)
-                                b.set_sql_cmb_SmsSzolgaltato.SelectedIndex = b.set_sql_cmb_SmsSzolgaltato.FindStringExact("Bip! Kampámy")
-                                b.set_sql_txt_SmsEmailFelhasznalonev.Text = "sms@pelda.example"
-                                b.set_sql_txt_SmsJelszo.Text = "sms-jelszo"
-                            End Sub)
-                Dim l = UjUgyfel("SMS Címzett Kft.")
-                p.Sql("UPDATE pt_t_ugyfel SET [Telefon]='06 20 333 4444' WHERE [Számlázási név]='SMS Címzett Kft.'")
+        Dim atjaro As New Net.HttpListener, nPort As Integer = New Random().Next(50001, 60000), aKeresek As New Concurrent.ConcurrentQueue(Of String)
+        atjaro.Prefixes.Add("http://127.0.0.1:" & nPort & "/")
+        atjaro.Start()
+        Call New Threading.Thread(Sub()
+                                      Try
+                                          Do
+                                              Dim c = atjaro.GetContext()
+                                              aKeresek.Enqueue(c.Request.Url.Query)
+                                              Dim v = Text.Encoding.UTF8.GetBytes("result=OK")
+                                              c.Response.ContentLength64 = v.Length
+                                              c.Response.OutputStream.Write(v, 0, v.Length)
+                                              c.Response.Close()
+                                          Loop
+                                      Catch
+                                      End Try
+                                  End Sub) With {.IsBackground = True}.Start()
+        Net.WebRequest.RegisterPrefix(SmsAtjaro.Cim, New SmsAtjaro())
+        SmsAtjaro.cCel = "http://127.0.0.1:" & nPort & "/"
+        Try
+            p.Beallitas(Sub(b)
+                            b.set_sql_cmb_SmsSzolgaltato.SelectedIndex = b.set_sql_cmb_SmsSzolgaltato.FindStringExact("Bip! Kampámy")
+                            b.set_sql_txt_SmsEmailFelhasznalonev.Text = "sms@pelda.example"
+                            b.set_sql_txt_SmsJelszo.Text = "sms-jelszo"
+                        End Sub)
+            Dim l = UjUgyfel("SMS Címzett Kft.")
+            p.Sql("UPDATE pt_t_ugyfel SET [Telefon]='06 20 333 4444' WHERE [Számlázási név]='SMS Címzett Kft.'")
+            For n = 1 To 3
                 Kijelol(l.Usr_datagridview1.DataGridView1, "Számlázási név", "SMS Címzett Kft.")
                 Dim a = UgyfelAdatlap(Sub() l.cmd_Modositas.PerformClick())
                 p.Indit(Sub() MostProgram.Kattint(a.LinkLabel5))
                 Dim sms = p.Ablak(Of frm_x_SmsSzovegBekeresEsKuldes)()
                 Assert.Equal("06 20 333 4444", p.UI(Function() sms.cmb_Telefonszam.Text))
-                p.UI(Sub() sms.txt_SmsSzovege.Text = "Megérkezett a rendelése.")
+                p.UI(Sub() sms.txt_SmsSzovege.Text = "Megérkezett a rendelése. " & n)
                 p.Indit(Sub() sms.cmd_Rendben.PerformClick())
                 p.Varj(Function() p.UI(Function() sms.IsDisposed OrElse Not sms.Visible), 60)
-                p.Varj(Function() atjaro.Sor IsNot Nothing)
-                Assert.Contains("&number=06203334444&", atjaro.Sor)
-                Assert.Equal("06203334444", CStr(p.SqlErtek("SELECT [Telefonszám] FROM pt_sms_naplo WHERE [Üzenet szövege]='Megérkezett a rendelése.'")))
+                p.Varj(Function() aKeresek.Count = n)
+                Assert.Contains("&number=06203334444&", aKeresek.Last())
+                Assert.Equal("06203334444", CStr(p.SqlErtek("SELECT [Telefonszám] FROM pt_sms_naplo WHERE [Üzenet szövege]=?", "Megérkezett a rendelése. " & n)))
                 p.UI(Sub() a.cmd_Megsem.PerformClick())
-                Bezar(l)
-                p.Beallitas(Sub(b) b.set_sql_cmb_SmsSzolgaltato.SelectedIndex = b.set_sql_cmb_SmsSzolgaltato.FindStringExact("Nincs"))
-            Finally
-                SmsAtjaro.cCel = Nothing
-            End Try
-        End Using
+            Next
+            Bezar(l)
+            p.Beallitas(Sub(b) b.set_sql_cmb_SmsSzolgaltato.SelectedIndex = b.set_sql_cmb_SmsSzolgaltato.FindStringExact("Nincs"))
+        Finally
+            SmsAtjaro.cCel = Nothing
+            atjaro.Close()
+        End Try
         p.NincsHiba()
     End Sub
 

@@ -363,6 +363,11 @@ Public Class posTests
         Dim k = p.GrafikonAblak("ÁtlagosKosárértékToolStripMenuItem", dNap, dNap)
         Assert.Equal(1460.5D, p.UI(Function() CDec(CType(k.grd_Tablazat.DataSource, DataTable).Rows.Cast(Of DataRow)().Single()(1))))
         p.UI(Sub() k.Close())
+        ' Az első nyugta a következő napra kerül: a napok dátum szerint jönnek, nem az átlaguk szerint (1 524, majd 1 397).
+        p.Sql("UPDATE pt_pzt_nyugta SET [Nyugta kelt]=? WHERE [Nyugta sorszám]=?", dNap.AddDays(1).AddHours(10), cElso)
+        k = p.GrafikonAblak("ÁtlagosKosárértékToolStripMenuItem", dNap, dNap.AddDays(1))
+        Assert.Equal({"05.06|1524", "05.07|1397"}, p.UI(Function() CType(k.grd_Tablazat.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CDate(r(0)).ToString("MM.dd") & "|" & CDec(r(1)).ToString("0.##", Globalization.CultureInfo.InvariantCulture)).ToArray()))
+        p.UI(Sub() k.Close())
         p.NincsHiba()
     End Sub
 

@@ -318,17 +318,21 @@ Public Class stockTests
         Dim nTetel = Tetel("Csavar", 100), nBolt = Raktar("Bolt")
         Bevetelezes(Ugyfel("Beszállító"), nTetel, 20, 100)
         Atvetel(Rogzites(Atadas(nBolt, nTetel, 5)), nBolt)
-        ' Ezek a bizonylatok tegnap készültek; ma még 3 darab érkezik.
+        ' Ezek a bizonylatok tegnap készültek; ma még 3 darab érkezik, 120-as áron.
         p.Sql("UPDATE pt_raktar_mozgas_fej SET [Rögzítés időpontja]=[Rögzítés időpontja]-INTERVAL '1 day' WHERE [id] IN (SELECT [pt_raktar_mozgas_fej_id] FROM pt_raktar_mozgas_tetel WHERE [pt_t_tetel_id]=?)", nTetel)
-        Bevetelezes(Ugyfel("Beszállító"), nTetel, 3, 100)
+        Bevetelezes(Ugyfel("Beszállító"), nTetel, 3, 120)
 
         p.Menu("KészletértékLekérdezésToolStripMenuItem")
         Dim k = p.Ablak(Of frm_L_keszletertekLekerdezes)()
         p.Varj(Function() p.UI(Function() Not k.tmr_Load.Enabled))
         p.UI(Sub() k.cmb_Raktar.SelectedIndex = 0)
-        Dim Napon = Function() Racs(k.Usr_datagridview1).Rows.Cast(Of DataRow).Where(Function(x) CInt(x("Tétel ID")) = nTetel).
-                        OrderBy(Function(x) CInt(x("Raktár ID"))).Select(Function(x) CDec(x("Mennyiség napon"))).ToArray
+        Dim Oszlop = Function(cOszlop As String) Racs(k.Usr_datagridview1).Rows.Cast(Of DataRow).Where(Function(x) CInt(x("Tétel ID")) = nTetel).
+                        OrderBy(Function(x) CInt(x("Raktár ID"))).Select(Function(x) If(IsDBNull(x(cOszlop)), -1D, CDec(x(cOszlop)))).ToArray
+        Dim Napon = Function() Oszlop("Mennyiség napon")
         p.Varj(Function() Napon().SequenceEqual({18D, 5D}))
+        ' Az átadással kapott árunál is az utolsó beszállítói bevételezés ára és azzal számolt értéke.
+        Assert.Equal({120D, 120D}, Oszlop("Utolsó nettó beszerzési ár KV"))
+        Assert.Equal({2160D, 600D}, Oszlop("Tételérték beszerzési nettó egységár"))
         p.UI(Sub() k.dtDatum.Value = Today.AddDays(-1))
         p.Varj(Function() Napon().Length = 2 AndAlso Napon()(0) <> 18D)
         Assert.Equal({15D, 5D}, Napon())
