@@ -26,7 +26,8 @@ Public Class frm_x_GrafikonEsTablazat
     ''' cDatumMezo: a Tól-Ig szűrés mezője; lIdosor: az X tengely ez a dátum (nap/hét/hónap/év
     ''' szerint összevonva); lOszlopDiagram: idősornál oszlop-, különben vonaldiagram;
     ''' aSzuroMezok: ezekre a mezőkre lehet szövegesen szűrni; cRendezesIranya: idősornál a dátum,
-    ''' különben az első értékoszlop szerinti rendezés iránya (üresen az X tengely szerint); lTortaDiagram: kördiagram.
+    ''' különben az első értékoszlop szerinti rendezés iránya (üresen az X tengely szerint);
+    ''' lTortaDiagram: kördiagram.
     ''' </summary>
     Public Sub Feltoltes(cDatumMezo_ As String, lIdosor_ As Boolean, lOszlopDiagram_ As Boolean, aSzuroMezok_() As String, cTablaNeve_ As String,
                          aSelectMezok_() As String, aGroupByMezok_() As String, cRendezesIranya_ As String, cWhereKifejezes_ As String, lTortaDiagram_ As Boolean)

@@ -560,6 +560,14 @@ Public Class MostProgram
         InditasBefejezese()
     End Sub
 
+    ' Billentyű a vezérlőn (lenyomás és felengedés), ahogy a felhasználó.
+    Public Sub Billentyu(c As Control, k As Keys)
+        Indit(Sub()
+                  GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
+                  GetType(Control).GetMethod("OnKeyUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
+              End Sub)
+    End Sub
+
     ''' <summary>Kattintás egy hivatkozáscímkén, ahogy a felhasználó teszi (a UI szálon hívandó).</summary>
     Public Shared Sub Kattint(lnk As LinkLabel)
         GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(lnk, {New LinkLabelLinkClickedEventArgs(lnk.Links(0))})
@@ -695,6 +703,18 @@ Public Class MostProgram
                f.cmd_Frissites.PerformClick()
            End Sub)
         Return f
+    End Function
+
+    ' A grafikon ablak táblázatának sorai: a dátum (hó.nap) és az első nOszlop érték, "|" jellel elválasztva.
+    Public Function GrafikonSorok(f As frm_x_GrafikonEsTablazat, Optional nOszlop As Integer = 1) As List(Of String)
+        Return UI(Function() CType(f.grd_Tablazat.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", Enumerable.Range(0, nOszlop + 1).Select(Function(i) If(TypeOf r(i) Is Date, CDate(r(i)).ToString("MM.dd"), Ertek(r(i)))))).ToList())
+    End Function
+
+    ' Egy érték szövegként: a számok tizedespont mellett legfeljebb két tizedessel, záró nullák nélkül.
+    Public Shared Function Ertek(v As Object) As String
+        If IsDBNull(v) OrElse v Is Nothing Then Return ""
+        If TypeOf v Is Decimal OrElse TypeOf v Is Double OrElse TypeOf v Is Single Then Return CDec(v).ToString("0.##", Globalization.CultureInfo.InvariantCulture)
+        Return CStr(v)
     End Function
 
     ' Új bizonylat szerkesztője a főmenüből (tömbválasztóval, ha cTomb meg van adva).

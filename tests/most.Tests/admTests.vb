@@ -1052,6 +1052,47 @@ Public Class HttpFogado
 End Class
 
 ''' <summary>
+''' Helyi HTTP kiszolgáló (a webáruház vagy az SMS szolgáltató helyett): minden kérésre a kérésből
+''' számolt választ adja hosszal, és a kapcsolatot nyitva hagyja, ahogy a valódi kiszolgálók. A kérések
+''' lekérdezés részét sorban őrzi.
+''' </summary>
+Public Class HttpValaszolo
+    Implements IDisposable
+
+    Private ReadOnly l As New Net.HttpListener
+    Private ReadOnly nPort As Integer = New Random().Next(50001, 60000)
+    Public ReadOnly Keresek As New Concurrent.ConcurrentQueue(Of String)
+
+    Public Sub New(Valasz As Func(Of Net.HttpListenerRequest, String))
+        l.Prefixes.Add(Url)
+        l.Start()
+        Call New Threading.Thread(Sub()
+                                      Try
+                                          Do
+                                              Dim c = l.GetContext()
+                                              Keresek.Enqueue(c.Request.Url.Query)
+                                              Dim v = Text.Encoding.UTF8.GetBytes(Valasz(c.Request))
+                                              c.Response.ContentLength64 = v.Length
+                                              c.Response.OutputStream.Write(v, 0, v.Length)
+                                              c.Response.Close()
+                                          Loop
+                                      Catch
+                                      End Try
+                                  End Sub) With {.IsBackground = True}.Start()
+    End Sub
+
+    Public ReadOnly Property Url As String
+        Get
+            Return "http://127.0.0.1:" & nPort & "/"
+        End Get
+    End Property
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        l.Close()
+    End Sub
+End Class
+
+''' <summary>
 ''' Helyi TCP fogadó a tesztekhez: a loopback egy szabad portján figyel, minden kapcsolatot külön szálon
 ''' a leszármazott Kiszolgal eljárása szolgál ki.
 ''' </summary>

@@ -755,52 +755,37 @@ Public Class crmTests
     ' és az SMS napló is azt őrzi.
     <Fact>
     Public Sub J_CRM_07_SMS_szokozokkel_irt_telefonszamra()
-        Dim atjaro As New Net.HttpListener, nPort As Integer = New Random().Next(50001, 60000), aKeresek As New Concurrent.ConcurrentQueue(Of String)
-        atjaro.Prefixes.Add("http://127.0.0.1:" & nPort & "/")
-        atjaro.Start()
-        Call New Threading.Thread(Sub()
-                                      Try
-                                          Do
-                                              Dim c = atjaro.GetContext()
-                                              aKeresek.Enqueue(c.Request.Url.Query)
-                                              Dim v = Text.Encoding.UTF8.GetBytes("result=OK")
-                                              c.Response.ContentLength64 = v.Length
-                                              c.Response.OutputStream.Write(v, 0, v.Length)
-                                              c.Response.Close()
-                                          Loop
-                                      Catch
-                                      End Try
-                                  End Sub) With {.IsBackground = True}.Start()
-        Net.WebRequest.RegisterPrefix(SmsAtjaro.Cim, New SmsAtjaro())
-        SmsAtjaro.cCel = "http://127.0.0.1:" & nPort & "/"
-        Try
-            p.Beallitas(Sub(b)
-                            b.set_sql_cmb_SmsSzolgaltato.SelectedIndex = b.set_sql_cmb_SmsSzolgaltato.FindStringExact("Bip! Kampámy")
-                            b.set_sql_txt_SmsEmailFelhasznalonev.Text = "sms@pelda.example"
-                            b.set_sql_txt_SmsJelszo.Text = "sms-jelszo"
-                        End Sub)
-            Dim l = UjUgyfel("SMS Címzett Kft.")
-            p.Sql("UPDATE pt_t_ugyfel SET [Telefon]='06 20 333 4444' WHERE [Számlázási név]='SMS Címzett Kft.'")
-            For n = 1 To 3
-                Kijelol(l.Usr_datagridview1.DataGridView1, "Számlázási név", "SMS Címzett Kft.")
-                Dim a = UgyfelAdatlap(Sub() l.cmd_Modositas.PerformClick())
-                p.Indit(Sub() MostProgram.Kattint(a.LinkLabel5))
-                Dim sms = p.Ablak(Of frm_x_SmsSzovegBekeresEsKuldes)()
-                Assert.Equal("06 20 333 4444", p.UI(Function() sms.cmb_Telefonszam.Text))
-                p.UI(Sub() sms.txt_SmsSzovege.Text = "Megérkezett a rendelése. " & n)
-                p.Indit(Sub() sms.cmd_Rendben.PerformClick())
-                p.Varj(Function() p.UI(Function() sms.IsDisposed OrElse Not sms.Visible), 60)
-                p.Varj(Function() aKeresek.Count = n)
-                Assert.Contains("&number=06203334444&", aKeresek.Last())
-                Assert.Equal("06203334444", CStr(p.SqlErtek("SELECT [Telefonszám] FROM pt_sms_naplo WHERE [Üzenet szövege]=?", "Megérkezett a rendelése. " & n)))
-                p.UI(Sub() a.cmd_Megsem.PerformClick())
-            Next
-            Bezar(l)
-            p.Beallitas(Sub(b) b.set_sql_cmb_SmsSzolgaltato.SelectedIndex = b.set_sql_cmb_SmsSzolgaltato.FindStringExact("Nincs"))
-        Finally
-            SmsAtjaro.cCel = Nothing
-            atjaro.Close()
-        End Try
+        Using atjaro As New HttpValaszolo(Function(k) "result=OK")
+            Net.WebRequest.RegisterPrefix(SmsAtjaro.Cim, New SmsAtjaro())
+            SmsAtjaro.cCel = atjaro.Url
+            Try
+                p.Beallitas(Sub(b)
+                                b.set_sql_cmb_SmsSzolgaltato.SelectedIndex = b.set_sql_cmb_SmsSzolgaltato.FindStringExact("Bip! Kampámy")
+                                b.set_sql_txt_SmsEmailFelhasznalonev.Text = "sms@pelda.example"
+                                b.set_sql_txt_SmsJelszo.Text = "sms-jelszo"
+                            End Sub)
+                Dim l = UjUgyfel("SMS Címzett Kft.")
+                p.Sql("UPDATE pt_t_ugyfel SET [Telefon]='06 20 333 4444' WHERE [Számlázási név]='SMS Címzett Kft.'")
+                For n = 1 To 3
+                    Kijelol(l.Usr_datagridview1.DataGridView1, "Számlázási név", "SMS Címzett Kft.")
+                    Dim a = UgyfelAdatlap(Sub() l.cmd_Modositas.PerformClick())
+                    p.Indit(Sub() MostProgram.Kattint(a.LinkLabel5))
+                    Dim sms = p.Ablak(Of frm_x_SmsSzovegBekeresEsKuldes)()
+                    Assert.Equal("06 20 333 4444", p.UI(Function() sms.cmb_Telefonszam.Text))
+                    p.UI(Sub() sms.txt_SmsSzovege.Text = "Megérkezett a rendelése. " & n)
+                    p.Indit(Sub() sms.cmd_Rendben.PerformClick())
+                    p.Varj(Function() p.UI(Function() sms.IsDisposed OrElse Not sms.Visible), 60)
+                    p.Varj(Function() atjaro.Keresek.Count = n)
+                    Assert.Contains("&number=06203334444&", atjaro.Keresek.Last())
+                    Assert.Equal("06203334444", CStr(p.SqlErtek("SELECT [Telefonszám] FROM pt_sms_naplo WHERE [Üzenet szövege]=?", "Megérkezett a rendelése. " & n)))
+                    p.UI(Sub() a.cmd_Megsem.PerformClick())
+                Next
+                Bezar(l)
+                p.Beallitas(Sub(b) b.set_sql_cmb_SmsSzolgaltato.SelectedIndex = b.set_sql_cmb_SmsSzolgaltato.FindStringExact("Nincs"))
+            Finally
+                SmsAtjaro.cCel = Nothing
+            End Try
+        End Using
         p.NincsHiba()
     End Sub
 

@@ -113,19 +113,15 @@ Public Class mdTests
         p.UI(Sub() f.Close())
     End Sub
 
-    ' Gépelés a vezérlőbe a felhasználó módján: a karakterek billentyűüzenetei, majd Enter (lenyomás, felengedés).
+    ' Gépelés a vezérlőbe a felhasználó módján: a karakterek billentyűüzenetei (WM_CHAR), majd Enter.
     Private Sub Gepel(c As Control, cSzoveg As String)
-        Dim Uzenet = Sub(nUzenet As Integer, nKod As Integer) GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {Message.Create(c.Handle, nUzenet, New IntPtr(nKod), IntPtr.Zero)})
         p.UI(Sub()
                  c.Focus()
                  For Each ch In cSzoveg
-                     Uzenet(&H102, AscW(ch))   ' WM_CHAR
+                     GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {Message.Create(c.Handle, &H102, New IntPtr(AscW(ch)), IntPtr.Zero)})
                  Next
              End Sub)
-        p.Indit(Sub()
-                    Uzenet(&H100, Keys.Enter)   ' WM_KEYDOWN
-                    Uzenet(&H101, Keys.Enter)   ' WM_KEYUP
-                End Sub)
+        p.Billentyu(c, Keys.Enter)
     End Sub
 #End Region
 

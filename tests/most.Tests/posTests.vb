@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports most
 
 ''' <summary>
@@ -65,14 +64,6 @@ Public Class posTests
         Return f
     End Function
 
-    ' Billentyű a vezérlőn (lenyomás és felengedés), ahogy a felhasználó.
-    Private Sub Billentyu(c As Control, k As Keys)
-        p.Indit(Sub()
-                    GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
-                    GetType(Control).GetMethod("OnKeyUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
-                End Sub)
-    End Sub
-
     ' Vonalkód beolvasása (mennyiséggel) és Enter; megvárja, hogy a fizetendő összeg frissüljön.
     Private Sub Beolvas(f As frm_k_PultosEladasPenztargeppel, cVonalkod As String, Optional nMennyiseg As Decimal = 1)
         Dim cElozo As String = p.UI(Function() f.lbl_Fizetendo.Text)
@@ -80,7 +71,7 @@ Public Class posTests
                  f.nud_PosMennyiseg.Value = nMennyiseg
                  f.txt_PosVonalkod.Text = cVonalkod
              End Sub)
-        Billentyu(f.txt_PosVonalkod, Keys.Return)
+        p.Billentyu(f.txt_PosVonalkod, Keys.Return)
         p.Varj(Function() p.UI(Function() f.lbl_Fizetendo.Text <> cElozo OrElse f.pnl_Hiba.Visible))
     End Sub
 
@@ -199,7 +190,7 @@ Public Class posTests
         Beolvas(f, "1234567890")
         Assert.True(p.UI(Function() f.pnl_Hiba.Visible))
         p.Varj(Function() p.UI(Function() f.lbl_FolytatasEscvel.Visible))
-        Billentyu(f, Keys.Escape)
+        p.Billentyu(f, Keys.Escape)
         p.Varj(Function() p.UI(Function() f.pnl_Munkaterulet.Enabled))
         Assert.Equal(1778D, Fizetendo(f))
 
@@ -366,7 +357,7 @@ Public Class posTests
         ' Az első nyugta a következő napra kerül: a napok dátum szerint jönnek, nem az átlaguk szerint (1 524, majd 1 397).
         p.Sql("UPDATE pt_pzt_nyugta SET [Nyugta kelt]=? WHERE [Nyugta sorszám]=?", dNap.AddDays(1).AddHours(10), cElso)
         k = p.GrafikonAblak("ÁtlagosKosárértékToolStripMenuItem", dNap, dNap.AddDays(1))
-        Assert.Equal({"05.06|1524", "05.07|1397"}, p.UI(Function() CType(k.grd_Tablazat.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CDate(r(0)).ToString("MM.dd") & "|" & CDec(r(1)).ToString("0.##", Globalization.CultureInfo.InvariantCulture)).ToArray()))
+        Assert.Equal({"05.06|1524", "05.07|1397"}, p.GrafikonSorok(k))
         p.UI(Sub() k.Close())
         p.NincsHiba()
     End Sub

@@ -82,6 +82,8 @@ Public Class webTests
                  End Sub)
             p.Indit(Sub() ta.cmd_Rendben.PerformClick())
             p.Varj(Function() p.UI(Function() ta.IsDisposed OrElse Not ta.Visible))
+            ' A sor mentése az adatlap bezárása után (DoEvents mellett) fut: a következő sor csak utána jöhet.
+            p.Tetlen()
         Next
         p.Varj(Function() p.UI(Function() f.ugrd_Tetelek.DataGridView1.Rows.Count = aTetelek.Length))
         If nArfolyam <> 1 Then p.UI(Sub() f.Usr_ArfolyamBeviteliMezo_HUF.nud_Arfolyam.Value = nArfolyam)
@@ -157,13 +159,7 @@ Public Class webTests
     ' A táblázat sorai "oszlop1|oszlop2|…" alakban (a megadott oszlopok értékei, számok kerekítve).
     Private Function Sorok(g As usr_datagridview, ParamArray aOszlopok() As String) As List(Of String)
         Return p.UI(Function() g.DataGridView1.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(
-            Function(r) String.Join("|", aOszlopok.Select(Function(c) Ertek(r.Cells(c).Value)))).ToList())
-    End Function
-
-    Private Shared Function Ertek(v As Object) As String
-        If IsDBNull(v) OrElse v Is Nothing Then Return ""
-        If TypeOf v Is Decimal OrElse TypeOf v Is Double OrElse TypeOf v Is Single Then Return CDec(v).ToString("0.##", Globalization.CultureInfo.InvariantCulture)
-        Return CStr(v)
+            Function(r) String.Join("|", aOszlopok.Select(Function(c) MostProgram.Ertek(r.Cells(c).Value)))).ToList())
     End Function
 
     ' Vár, amíg a táblázat a várt sorokat mutatja (a frissítés a UI szálon fut), és visszaadja őket
@@ -270,7 +266,7 @@ Public Class webTests
         ' Kelt szerint: az érvénytelenített WT-4 is (érvénytelenítője a mai napon kelt); az euró számla forintban.
         Dim aVart = {"Bejövő|WT-B1|2000|-540", "Kimenő|" & Sorszam("WT-1") & "|6000|1620", "Kimenő|" & Sorszam("WT-2") & "|500|135", "Kimenő|" & Sorszam("WT-3") & "|10000|2700",
                      "Kimenő|" & Sorszam("WT-4") & "|9000|2430", "Kimenő|" & Sorszam("WT-E1") & "|39250|10597.5"}
-        Dim aSorok = p.UI(Function() f.Usr_datagridview1.DataGridView1.Rows.Cast(Of DataGridViewRow)().Select(Function(r) String.Join("|", {"Számla iránya", "Bizonylat sorszám", "Bizonylat nettó érték KV", "ÁFA kötelezettség KV"}.Select(Function(c) Ertek(r.Cells(c).Value)))).ToList())
+        Dim aSorok = p.UI(Function() f.Usr_datagridview1.DataGridView1.Rows.Cast(Of DataGridViewRow)().Select(Function(r) String.Join("|", {"Számla iránya", "Bizonylat sorszám", "Bizonylat nettó érték KV", "ÁFA kötelezettség KV"}.Select(Function(c) MostProgram.Ertek(r.Cells(c).Value)))).ToList())
         Assert.Equal(aVart.OrderBy(Function(x) x), aSorok.OrderBy(Function(x) x))
         Assert.Equal(p.UI(Function() pt.PenzKiir(16942.5, False)), p.UI(Function() f.txt_AfaKotelezettsegHUF.Text))
         ' A nyomtatott kimutatás fejlécében a szűrés két határa.
@@ -332,7 +328,7 @@ Public Class webTests
     ' A grafikon ablak (frm_x_GrafikonEsTablazat) a menüpontból; az időszak beállítása és Frissítés után a táblázat sorai.
     Private Function Grafikon(cMenu As String, Optional nOszlop As Integer = 1) As List(Of String)
         Dim f = p.GrafikonAblak(cMenu, dTol, dIg)
-        Dim a = p.UI(Function() CType(f.grd_Tablazat.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", Enumerable.Range(0, nOszlop + 1).Select(Function(i) If(TypeOf r(i) Is Date, CDate(r(i)).ToString("MM.dd"), Ertek(r(i)))))).ToList())
+        Dim a = p.GrafikonSorok(f, nOszlop)
         Dim ch As Object = CObj(f.Usr_GrafikonMegjelenito1).GetType().GetProperty("Chart1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(f.Usr_GrafikonMegjelenito1)
         Assert.Equal(a.Count, p.UI(Function() CInt(ch.Series(0).Points.Count)))
         p.UI(Sub() f.Close())
@@ -464,7 +460,7 @@ Public Class webTests
         Assert.Contains("összesen 1 rendelés", p.Valasz("Rendelések felolvasása lefutott", DialogResult.OK))
         Assert.StartsWith("ER000000", CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [Vevői rendelés sorszáma]='R-100'")))
         Dim dt = p.Sql("SELECT f.[pt_x_bizonylattipus_id],f.[tmp],f.[Ügyfél neve],t.[Tétel megnevezés],t.[Mennyiség],t.[Tétel nettó érték],t.[Tétel bruttó érték] FROM pt_m_bizonylat_fej f JOIN pt_m_bizonylat_tetel t ON t.[pt_m_bizonylat_fej_id]=f.[id] WHERE f.[Vevői rendelés sorszáma]='R-100'")
-        Assert.Equal("5|False|Delta EDI Webteszt Kft|WT EDI termék|5|600|762", String.Join("|", dt.Rows.Cast(Of DataRow).Single().ItemArray.Select(Function(v) Ertek(v))))
+        Assert.Equal("5|False|Delta EDI Webteszt Kft|WT EDI termék|5|600|762", String.Join("|", dt.Rows.Cast(Of DataRow).Single().ItemArray.Select(Function(v) MostProgram.Ertek(v))))
         ' Ugyanaz a rendelés másodszor és ismeretlen termékkód: hibajelzés, új rendelés nem keletkezik.
         p.Menu("EDIRendelésekFájlbólToolStripMenuItem")
         p.FajlValasztas(cJo)
@@ -500,7 +496,7 @@ Public Class webTests
         Assert.Contains("Kiállított bizonylatok száma: 2", c)
         Assert.Contains("Hibák száma: 1", c)
         Dim dt = p.Sql("SELECT f.[Webes azonosító],f.[Bizonylat bruttó érték],t.[ÁFA neve],f.[Bizonylatzáró szöveg szöveg] FROM pt_m_bizonylat_fej f JOIN pt_m_bizonylat_tetel t ON t.[pt_m_bizonylat_fej_id]=f.[id] WHERE f.[Webes azonosító] LIKE 'RN-%' AND NOT f.[tmp] ORDER BY 1")
-        Assert.Equal("RN-1|2540|27%;RN-2|500|TAM", String.Join(";", dt.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", {r(0), Ertek(r(1)), r(2)}))))
+        Assert.Equal("RN-1|2540|27%;RN-2|500|TAM", String.Join(";", dt.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", {r(0), MostProgram.Ertek(r(1)), r(2)}))))
         Assert.Contains("mentes az adó alól", CStr(dt.Rows(1)(3)))
         Assert.Contains("Ismeretlen ÁFA kulcs: XYZ", IO.File.ReadAllText(IO.Directory.GetFiles(cMappa, "_hibas.txt", IO.SearchOption.AllDirectories).Single()))
         ' A két elkészült számla PDF másolata (Ghostscripttel, gswin32c.exe) az import SIKERES mappájában: a sorszámával és a vevővel.
@@ -553,23 +549,8 @@ Public Class webTests
     ' lekérés válaszából számla készül a szerkesztő Rögzítésével.
     <Fact>
     Public Sub J_WEB_02_Szamlazas_webaruhazbol_harom_rendeles_egymas_utan()
-        Dim l As New Net.HttpListener, nPort As Integer = New Random().Next(50001, 60000)
-        l.Prefixes.Add("http://127.0.0.1:" & nPort & "/")
-        l.Start()
-        Call New Threading.Thread(Sub()
-                                      Try
-                                          Do
-                                              Dim c = l.GetContext()
-                                              Dim v = Text.Encoding.UTF8.GetBytes(MostProgram.BizonylatFajl(c.Request.QueryString("id")).Replace(vbCrLf, "<br>"))
-                                              c.Response.ContentLength64 = v.Length   ' ahogy a webáruház küldi: hosszal, a kapcsolat nyitva marad
-                                              c.Response.OutputStream.Write(v, 0, v.Length)
-                                              c.Response.Close()
-                                          Loop
-                                      Catch
-                                      End Try
-                                  End Sub) With {.IsBackground = True}.Start()
-        Try
-            p.Beallitas(Sub(b) b.set_sql_txt_WebaruhazEgyediAdatatvetelURL.Text = "http://127.0.0.1:" & nPort & "/rendeles?id=")
+        Using web As New HttpValaszolo(Function(k) MostProgram.BizonylatFajl(k.QueryString("id")).Replace(vbCrLf, "<br>"))
+            p.Beallitas(Sub(b) b.set_sql_txt_WebaruhazEgyediAdatatvetelURL.Text = web.Url & "rendeles?id=")
             For Each cAzonosito In {"W3-1", "W3-2", "W3-3"}
                 p.Menu("SzámlázásWebáruházbólToolStripMenuItem")
                 Dim sz = p.Ablak(Of frm_x_SzovegBeker)()
@@ -582,9 +563,7 @@ Public Class webTests
             Next
             ' Vissza: az adatátvételi URL nélküli beállítás.
             p.Beallitas(Sub(b) b.set_sql_txt_WebaruhazEgyediAdatatvetelURL.Text = "")
-        Finally
-            l.Close()
-        End Try
+        End Using
         p.NincsHiba()
     End Sub
 
@@ -933,7 +912,7 @@ Public Class webTests
         ' A beolvasott fájl a FELDOLGOZOTT almappába kerül; a 0 egységár az ügyfél egyedi ára (itt nincs: 0).
         Assert.True(IO.File.Exists(IO.Path.Combine(cMappa, "FELDOLGOZOTT", "wt_edi_200.xml")))
         Assert.False(IO.File.Exists(IO.Path.Combine(cMappa, "wt_edi_200.xml")))
-        Assert.Equal("1|4|200;2|1|0", String.Join(";", p.Sql("SELECT t.[Sorrend],t.[Mennyiség],t.[Tétel nettó érték] FROM pt_m_bizonylat_tetel t JOIN pt_m_bizonylat_fej f ON f.[id]=t.[pt_m_bizonylat_fej_id] WHERE f.[Vevői rendelés sorszáma]='R-200' ORDER BY 1").Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray.Select(Function(v) Ertek(v))))))
+        Assert.Equal("1|4|200;2|1|0", String.Join(";", p.Sql("SELECT t.[Sorrend],t.[Mennyiség],t.[Tétel nettó érték] FROM pt_m_bizonylat_tetel t JOIN pt_m_bizonylat_fej f ON f.[id]=t.[pt_m_bizonylat_fej_id] WHERE f.[Vevői rendelés sorszáma]='R-200' ORDER BY 1").Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray.Select(Function(v) MostProgram.Ertek(v))))))
         p.NincsHiba()
     End Sub
 
