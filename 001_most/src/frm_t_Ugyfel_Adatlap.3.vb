@@ -387,9 +387,9 @@ Partial Public Class frm_t_Ugyfel_Adatlap
 #Region "Szállítási címek"
 
     Private Sub SzallitasiCimekMutatasa()
-        usrgrd_SzallitasiCimek.Adatfeltoltes("SELECT [Szállítási cím megnevezése],[Név],[Ország],[Irányítószám],[Helység],[Cím],[EDI kód],[Email(ek)],[Email címre bizonylat küldése],[Alapértelmezett],[id] " &
+        usrgrd_SzallitasiCimek.Adatfeltoltes("SELECT [Szállítási cím megnevezése],[Név],[Ország],[Irányítószám],[Helység],[Cím],[Kapcsolattartó neve],[Telefon],[EDI kód],[Email(ek)],[Email címre bizonylat küldése],[Alapértelmezett],[id] " &
                                              "FROM pt_t_ugyfel_szallitasicim WHERE [pt_t_ugyfel_id]=" & nID & " ORDER BY [Szállítási cím megnevezése]",
-                                             {"Szállítási cím megnevezése", "Név", "Ország", "Irányítószám", "Helység", "Cím", "EDI kód", "Email(ek)", "Email címre bizonylat küldése", "Alapértelmezett"},
+                                             {"Szállítási cím megnevezése", "Név", "Ország", "Irányítószám", "Helység", "Cím", "Kapcsolattartó neve", "Telefon", "EDI kód", "Email(ek)", "Email címre bizonylat küldése", "Alapértelmezett"},
                                              "", Nothing, Nothing, "pt_t_ugyfel_szallitasicim")
     End Sub
 
