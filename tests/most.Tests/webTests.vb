@@ -73,7 +73,8 @@ Public Class webTests
     ' teszt mai számláitól). A sorszám a Sorszam(cNev)-be kerül.
     Private Sub Szamla(cNev As String, cTomb As String, nUgyfel As Integer, dKelt As Date, nArfolyam As Decimal, ParamArray aTetelek()() As Object)
         Dim f = p.Szerkeszto("ÚjSzámlaKészítéseToolStripMenuItem", cTomb)
-        For Each sor In aTetelek
+        For i = 1 To aTetelek.Length
+            Dim sor = aTetelek(i - 1), n = i
             Dim ta = p.TetelAdatlap(f, nUgyfel)
             p.UI(Sub()
                      ta.Usrcmb_Tetel.SelectedValue = sor(0)
@@ -81,11 +82,10 @@ Public Class webTests
                      ta.nud_EarNetto.Value = CDec(sor(2))
                  End Sub)
             p.Indit(Sub() ta.cmd_Rendben.PerformClick())
-            p.Varj(Function() p.UI(Function() ta.IsDisposed OrElse Not ta.Visible))
-            ' A sor mentése az adatlap bezárása után (DoEvents mellett) fut: a következő sor csak utána jöhet.
+            ' A sor mentése az adatlap bezárása után (DoEvents mellett) fut: a következő sor csak akkor jöhet, ha már a rácsban van.
+            p.Varj(Function() p.UI(Function() f.ugrd_Tetelek.DataGridView1.Rows.Count = n))
             p.Tetlen()
         Next
-        p.Varj(Function() p.UI(Function() f.ugrd_Tetelek.DataGridView1.Rows.Count = aTetelek.Length))
         If nArfolyam <> 1 Then p.UI(Sub() f.Usr_ArfolyamBeviteliMezo_HUF.nud_Arfolyam.Value = nArfolyam)
         Dim nFej As Integer = p.UI(Function() f.nPt_m_bizonylat_fej_id)
         p.Rogzites(f)
