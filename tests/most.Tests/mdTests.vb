@@ -82,6 +82,8 @@ Public Class mdTests
         Kitolt(a, aErtekek)
         Assert.Equal("", Rendben(a))
         p.Varj(Function() p.UI(Function() Not f.UseWaitCursor AndAlso Application.OpenForms.OfType(Of frm_t_Torzskarbantarto_Adatlap)().Count() = 0))
+        ' A táblázat újratöltése (DoEvents mellett) az adatlap bezárása után fut.
+        p.Tetlen()
     End Sub
 
     ' A táblázat sorai: az adott oszlop értékei.
