@@ -515,33 +515,16 @@ Public Class webTests
         p.Menu("SzámlázásWebáruházbólToolStripMenuItem")
         p.Valasz("Nincs beállítva a webáruház adatátvételi URL-je", DialogResult.OK)
         ' A webáruház helyett helyi HTTP szerver: a válaszból hiányzik a [FILE_VEGE] sor.
-        Dim l As New Net.HttpListener, nPort As Integer = New Random().Next(20000, 40000), cKeres As String = Nothing
-        l.Prefixes.Add("http://127.0.0.1:" & nPort & "/")
-        l.Start()
-        Try
-            l.BeginGetContext(Sub(ar)
-                                  Dim c = l.EndGetContext(ar)
-                                  cKeres = c.Request.Url.PathAndQuery
-                                  Dim v = Text.Encoding.UTF8.GetBytes("[FILE_ELEJE]<br>[_VEVONEVE]Web Vevő<br>")
-                                  c.Response.OutputStream.Write(v, 0, v.Length)
-                                  c.Response.Close()
-                              End Sub, Nothing)
-            p.Menu("BeállításokToolStripMenuItem")
-            Dim b = p.Ablak(Of frm_F_Beallitasok)()
-            p.Varj(Function() p.UI(Function() Not b.tmr_Load.Enabled))
-            p.UI(Sub() b.set_sql_txt_WebaruhazEgyediAdatatvetelURL.Text = "http://127.0.0.1:" & nPort & "/rendeles?id=")
-            p.UI(Sub() b.cmd_Rendben.PerformClick())
-            p.Varj(Function() p.UI(Function() b.IsDisposed OrElse Not b.Visible))
+        Using web As New HttpValaszolo(Function(k) "[FILE_ELEJE]<br>[_VEVONEVE]Web Vevő<br>")
+            p.Beallitas(Sub(b) b.set_sql_txt_WebaruhazEgyediAdatatvetelURL.Text = web.Url & "rendeles?id=")
             p.Menu("SzámlázásWebáruházbólToolStripMenuItem")
             Dim sz = p.Ablak(Of frm_x_SzovegBeker)()
             p.UI(Sub() sz.TextBox1.Text = " W-77 ")
             p.Indit(Sub() sz.cmd_Rendben.PerformClick())
             Assert.Contains("nem tartalmaz [FILE_VEGE] sort", p.VartHiba("Webes válasz"))
-            Assert.Equal("/rendeles?id=W-77", cKeres)
+            Assert.Equal({"?id=W-77"}, web.Keresek)
             Assert.Equal(0L, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_m_bizonylat_fej WHERE [Webes azonosító]='W-77'")))
-        Finally
-            l.Close()
-        End Try
+        End Using
         p.NincsHiba()
     End Sub
 
@@ -948,46 +931,25 @@ Public Class webTests
     Public Sub J_WEB_10_zennotor_keszlet_szinkron_helyi_webaruhazzal()
         ' A webáruház helyett helyi HTTP szerver: a kapcsolat ellenőrzésére "plant_attributes", a tételenkénti
         ' készlet/ár küldésre {"status":"success"} a válasz.
-        Dim l As New Net.HttpListener, nPort As Integer = New Random().Next(40001, 50000), aKeresek As New List(Of String)
-        l.Prefixes.Add("http://127.0.0.1:" & nPort & "/")
-        l.Start()
-        Dim Kiszolgal As AsyncCallback = Nothing
-        Kiszolgal = Sub(ar)
-                        Try
-                            Dim c = l.EndGetContext(ar)
-                            SyncLock aKeresek
-                                aKeresek.Add(c.Request.Url.Query)
-                            End SyncLock
-                            Dim v = Text.Encoding.UTF8.GetBytes(If(c.Request.Url.Query.Contains("&setstock"), "{""status"":""success""}", "{""plant_attributes"":[]}"))
-                            c.Response.OutputStream.Write(v, 0, v.Length)
-                            c.Response.Close()
-                            l.BeginGetContext(Kiszolgal, Nothing)
-                        Catch
-                        End Try
-                    End Sub
-        l.BeginGetContext(Kiszolgal, Nothing)
+        Dim web As New HttpValaszolo(Function(k) If(k.Url.Query.Contains("&setstock"), "{""status"":""success""}", "{""plant_attributes"":[]}"))
         Try
             p.Sql("INSERT INTO pt_t_raktarak ([Raktár elnevezése],[Aktív],[Webáruház készletén megjelenik]) VALUES ('WT webraktár',TRUE,TRUE)")
             p.Sql("INSERT INTO pt_t_tetel ([Megnevezés],[Cikkszám],[Eladási nettó egységár],[Webáruházban megjelenik]) VALUES ('WT webes termék','WT-WEB1',150,TRUE)")
             p.Sql("INSERT INTO pt_raktar_keszlet ([Mennyiség],[pt_t_raktarak_id],[pt_t_tetel_id]) SELECT 7,r.[id],t.[id] FROM pt_t_raktarak r,pt_t_tetel t WHERE r.[Raktár elnevezése]='WT webraktár' AND t.[Cikkszám]='WT-WEB1'")
             p.Beallitas(Sub(b)
                             b.set_sql_chk_WebaruhazEgyeb.Checked = True
-                            b.set_sql_txt_WebaruhazEgyeb_URL.Text = "http://127.0.0.1:" & nPort
+                            b.set_sql_txt_WebaruhazEgyeb_URL.Text = web.Url.TrimEnd("/"c)
                             b.set_sql_txt_WebaruhazEgyeb_API.Text = "WTKULCS"
                         End Sub)
             ' A menüpont a bejelentkezéskor jelenik meg.
             p.Ujrainditas()
             p.Menu("zennotor_WebáruházKészletSzinkronToolStripMenuItem")
             Dim c = p.Valasz("Kész:", DialogResult.OK)
-            Dim cKeres As String
-            SyncLock aKeresek
-                cKeres = aKeresek.FirstOrDefault(Function(x) x.Contains("model=WT-WEB1"))
-            End SyncLock
-            Assert.Equal("?api=WTKULCS&setstock&model=WT-WEB1&price=150.0000&quantity=7&ver=zaldavik", cKeres)
+            Assert.Equal("?api=WTKULCS&setstock&model=WT-WEB1&price=150.0000&quantity=7&ver=zaldavik", web.Keresek.FirstOrDefault(Function(x) x.Contains("model=WT-WEB1")))
             Dim nTetelek = CInt(p.SqlErtek("SELECT COUNT(*) FROM pt_t_tetel WHERE [Webáruházban megjelenik] AND [Aktív] AND COALESCE([Cikkszám],'')<>''"))
             Assert.Contains("Weben sikeresen frissített tételek: " & nTetelek, c)
         Finally
-            l.Close()
+            web.Dispose()
             ' Vissza: a webáruház-kapcsolat ki; a valódi újraindulás (új folyamat) a zennotor módot is nullázná.
             p.Beallitas(Sub(b) b.set_sql_chk_WebaruhazEgyeb.Checked = False)
             p.UI(Sub() pt_zennotor.lBekapcsolva = False)
