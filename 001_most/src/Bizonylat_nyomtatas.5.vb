@@ -271,7 +271,7 @@ Partial Module bizonylat_nyomtatas
             ReDim pluszbeszorzo(UBound(szamok))
 
             For i = 0 To szamok.Length - 1
-                If ((i + 1) Mod 2 <> 0) Then
+                If ((szamok.Length - i) Mod 2 = 0) Then
                     pluszbeszorzo(i) = szamok(i) * 1
                 Else
                     pluszbeszorzo(i) = szamok(i) * 2
