@@ -21,7 +21,7 @@ Public Class IdleTime
             lastInput.cbSize = Runtime.InteropServices.Marshal.SizeOf(lastInput)
             If GetLastInputInfo(lastInput) Then
                 ' Both values are millisecond tick counts; 2500 ms gives 2.5, stored as Integer 2.
-                Return (Environment.TickCount - lastInput.dwTime) / 1000.0
+                Return ((CLng(Environment.TickCount) - lastInput.dwTime) And &HFFFFFFFFL) / 1000.0
             End If
             ' A failed call reads as zero idle time.
             Return 0
