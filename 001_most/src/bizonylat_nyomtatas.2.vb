@@ -46,6 +46,7 @@ Partial Module bizonylat_nyomtatas
                 ' printed the normal way.
                 If pt.BVal(dt.Rows(0)("E-számla")) Then
                     Dim eszla As New cls_ZaldaVikEszamla
+                    Dim lNincsPdfFilename As Boolean = (cPdfFilename = "")
                     If cPdfFilename = "" Then
                         cPdfFilename = Environ("TMP") & "\" & PdfFileNeve(nPt_m_bizonylat_fej_id)
                     Else
@@ -62,6 +63,7 @@ Partial Module bizonylat_nyomtatas
                         End If
                         Return True
                     End If
+                    If lNincsPdfFilename Then cPdfFilename = ""
                 Else
                     If Not cPdfFilename = "" Then
                         If System.IO.Path.GetDirectoryName(cPdfFilename) = "" Then
