@@ -68,11 +68,13 @@ Partial Module bizonylat_nyomtatas
                     If imgLogo.Height > nMaxImageHeight Then
                         Dim nArany As Single = imgLogo.Height / nMaxImageHeight
                         Dim thumbImage As Bitmap = New Bitmap(imgLogo, CInt(imgLogo.Width / nArany), CInt(imgLogo.Height / nArany))
+                        imgLogo.Dispose()
                         imgLogo = thumbImage
                     End If
                     If imgLogo.Width > nMaxImageWidth Then
                         Dim nArany As Single = imgLogo.Width / nMaxImageWidth
                         Dim thumbImage As Bitmap = New Bitmap(imgLogo, CInt(imgLogo.Width / nArany), CInt(imgLogo.Height / nArany))
+                        imgLogo.Dispose()
                         imgLogo = thumbImage
                     End If
                     ' Right-aligned to the printable area and placed 0.5 cm below the top margin.
@@ -106,6 +108,7 @@ Partial Module bizonylat_nyomtatas
             End If
             Dim fntCimzettFont As Font = New System.Drawing.Font(p.fntAlapertelmezettNormal.Name, 12, FontStyle.Regular)
             p.SzovegNyomtatXY(cTetelSzoveg, fntCimzettFont, Brushes.Black, p.Cm(10) + p.Cm(2.5), p.Cm(5), g, HorizontalAlignment.Left, False, p.CmX(6))
+            fntCimzettFont.Dispose()
             ' A short fold mark 1 cm long, 8 cm from the top edge of the paper. The top margin is
             ' subtracted because p works in margin-relative Y.
             p.VonalNyomtat(0, p.Cm(8) - p.nTmargo, p.Cm(1), p.Cm(8) - p.nTmargo, g, p.penAlapertelmezettVonal)
@@ -614,8 +617,8 @@ Partial Module bizonylat_nyomtatas
                 ' just above the separator.
                 Dim dtKoltsegHely As DataTable = SQL.Sql2DataTable("SELECT [Költséghely besorolás] FROM pt_v_m_bizonylat_tetel WHERE [pt_m_bizonylat_fej_id]=" & dtFej.Rows(0)("id") & " " &
                          "LIMIT 1")
-                Dim cKoltsegHely As String
-                cKoltsegHely = Strim(dtKoltsegHely.Rows(0)("Költséghely besorolás"))
+                Dim cKoltsegHely As String = ""
+                If dtKoltsegHely.Rows.Count > 0 Then cKoltsegHely = Strim(dtKoltsegHely.Rows(0)("Költséghely besorolás"))
                 p.SzovegNyomtatY(cKoltsegHely, p.fntAlapertelmezettKicsiKover, Brushes.Gray, Y - p.SzovegMerese(g, "X", p.fntAlapertelmezettKicsiKover).Height, g, HorizontalAlignment.Right, 1, 1, False, False)
             End If
             '<----- Áthúzások
@@ -925,7 +928,7 @@ Partial Module bizonylat_nyomtatas
                     ' VAT 27.01.
                     aAFAgyAlap(nSor2) = SRound(aAFAgyAlap(nSor2), nPenzTizedesekSzama)
                     aAFAgyBrutto(nSor2) = SRound(aAFAgyBrutto(nSor2), nPenzTizedesekSzama)
-                    Dim fAFAgyAfa As Single = aAFAgyBrutto(nSor2) - aAFAgyAlap(nSor2)
+                    Dim fAFAgyAfa As Double = aAFAgyBrutto(nSor2) - aAFAgyAlap(nSor2)
                     Dim cAFAkulcsMegnevezese As String = ""
                     ' Only documents whose Kelt is on or after the date in this test get a label
                     ' in column 4. The label is the exemption-reason value of the VAT key followed
@@ -1070,7 +1073,7 @@ Partial Module bizonylat_nyomtatas
                 If dt.Rows.Count > 0 Then
                     ' Each source document number is listed once. The trailing comma is removed
                     ' afterwards.
-                    If InStr(cBizSzamok, Strim(dt.Rows(0)("Bizonylat sorszám"))) = 0 Then
+                    If InStr("," & cBizSzamok, "," & Strim(dt.Rows(0)("Bizonylat sorszám")) & ",") = 0 Then
                         cBizSzamok = cBizSzamok & Strim(dt.Rows(0)("Bizonylat sorszám")) & ","
                         nCount = nCount + 1
                     End If
@@ -1183,6 +1186,8 @@ Partial Module bizonylat_nyomtatas
                         ' The stream stays open because an image created from a stream needs it
                         ' for the image's lifetime. A decode failure leaves the image out of the
                         ' height.
+                        If Not IsNothing(imgLablecLogo) Then imgLablecLogo.Dispose()
+                        imgLablecLogo = Nothing
                         ms = New System.IO.MemoryStream(BizonylatLabecKep)
                         imgLablecLogo = Image.FromStream(ms)
                         nLablecMagassag = nLablecMagassag + imgLablecLogo.Height
