@@ -38,12 +38,13 @@ Partial Module bizonylat_nyomtatas
                 maxSzelesseg = p.CmX(7) / 2
             End If
             Try
-                imgLogo = Image.FromFile(cLogoFileName)
+                imgLogo = Image.FromStream(New MemoryStream(File.ReadAllBytes(cLogoFileName)))
                 ' Height is capped first. Both sides are divided by the same ratio, so the aspect
                 ' ratio is kept. Example: 400x100 with a limit of 80 gives ratio 1.25 and 320x80.
                 If (imgLogo.Height > minMagassag) Then
                     Dim arany As Single = imgLogo.Height / minMagassag
                     Dim imgNew As System.Drawing.Image = New Bitmap(imgLogo, imgLogo.Width / arany, imgLogo.Height / arany)
+                    imgLogo.Dispose()
                     imgLogo = imgNew
                 End If
                 ' The width check runs on the already shrunk image. Continuing the example with a
@@ -51,6 +52,7 @@ Partial Module bizonylat_nyomtatas
                 If (imgLogo.Width > maxSzelesseg) Then
                     Dim arany As Single = imgLogo.Width / maxSzelesseg
                     Dim imgNew As System.Drawing.Image = New Bitmap(imgLogo, imgLogo.Width / arany, imgLogo.Height / arany)
+                    imgLogo.Dispose()
                     imgLogo = imgNew
                 End If
             Catch eEx As Exception
@@ -332,7 +334,8 @@ Partial Module bizonylat_nyomtatas
         nY += p.SzovegNyomtatXY(Strim(dtFej.Rows(0).Item("Ügyfél cím")), p.fntAlapertelmezettNormal, Brushes.Black, nX + 3, nY, g, HorizontalAlignment.Left, False, 0, False, False).Height
         nY += p.SzovegNyomtatXY(Strim(dtFej.Rows(0).Item("Ügyfél irányítószám")), p.fntAlapertelmezettNormalNagy, Brushes.Black, nX + 3, nY, g, HorizontalAlignment.Left, False, 0, False, False).Height
 
-
+        fntCimFont.Dispose()
+        fntCimKisebbFont.Dispose()
     End Sub
 
 End Module
