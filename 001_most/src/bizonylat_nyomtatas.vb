@@ -98,6 +98,7 @@ Partial Module bizonylat_nyomtatas
             End If
         End If
 
+        Dim cElotag As String = cResult
         Try
             Dim iDtFajtak = pt.t(iDt.Rows(0).Item("Bizonylattípus megnevezése"))
             ' The translated type name is used only when exactly one translation row exists. The
@@ -105,9 +106,8 @@ Partial Module bizonylat_nyomtatas
             If iDtFajtak.Rows.Count = 1 Then
                 cResult &= "" & pt.Strim(iDtFajtak.Rows(0).Item(iDt.Rows(0).Item("Nyelv1")), "", False)
             End If
-            ' cResult is empty here only when no tax-number prefix and no translated name were
-            ' added.
-            If cResult = "" Then
+            ' cResult still equals the prefix here only when no translated name was added.
+            If cResult = cElotag Then
                 cResult &= pt.Strim(iDt.Rows(0).Item("Bizonylattípus megnevezése"), "", False)
             Else
                 ' A second language, when set, is appended after an underscore, giving
@@ -119,8 +119,8 @@ Partial Module bizonylat_nyomtatas
             End If
 
         Catch ex As Exception
-            ' Any error during translation starts the name over from the stored type name.
-            cResult = ""
+            ' Any error during translation starts the name over from the prefix and the stored type name.
+            cResult = cElotag
             cResult = cResult & pt.Strim(iDt.Rows(0).Item("Bizonylattípus megnevezése"), "", False)
 
         End Try
@@ -182,9 +182,10 @@ Partial Module bizonylat_nyomtatas
             End If
         End If
 
-        ' The PDF is written to the temp path first. If printing fails, no e-mail is sent, yet the
-        ' function still returns True.
-        If EgyBizonylatNyomtatasa(nPt_m_bizonylat_fej_id, Nothing, cBizonylatSorszam, False, lEredeti, False, False, False, False) Then
+        ' The PDF is written to the temp path first. If printing fails, no e-mail is sent and the
+        ' function returns False.
+        Dim lPdfElkeszult As Boolean = EgyBizonylatNyomtatasa(nPt_m_bizonylat_fej_id, Nothing, cBizonylatSorszam, False, lEredeti, False, False, False, False)
+        If lPdfElkeszult Then
             If cTargy = "" Then
                 cTargy = "Csatolva küldjük " & Trim(iDt.Rows(0).Item("Bizonylat sorszám")) & " sorszámú " & Trim(UCase(iDt.Rows(0).Item("Bizonylattípus megnevezése"))) & " bizonylatot."
 
@@ -209,7 +210,7 @@ Partial Module bizonylat_nyomtatas
         Catch ex As Exception
         End Try
 
-        Return True
+        Return lPdfElkeszult
 
     End Function
 
