@@ -108,7 +108,7 @@ Module bizonylat_nyomtatas_pos
             '                VEVŐ ADATAI alatt
             '                RENDELÉS SZÁMA
             '                RENDELÉS NAPJA.
-            If dtTomb.Rows(0)("Bizonylatkibocsátó adata alatt kinyomtatandó egyéb szöveg") <> "" Then
+            If Strim(dtTomb.Rows(0)("Bizonylatkibocsátó adata alatt kinyomtatandó egyéb szöveg"), "", False) <> "" Then
                 myPos.WriteText(dtTomb.Rows(0)("Bizonylatkibocsátó adata alatt kinyomtatandó egyéb szöveg"), True, -1)
 
             End If
