@@ -83,6 +83,7 @@ Module bizonylat_nyomtatas_pos_esc_202407
 
                         ' Nyomtatási kód generálása *************************************************************************************************************************************************************************
                         ProcessUserControlForPrinting(uC)
+                        uC.Dispose()
                     Next
                     ' Each item row is closed here, even when its last column does not start a new
                     ' line.
@@ -107,6 +108,7 @@ Module bizonylat_nyomtatas_pos_esc_202407
                         ' The True flag swaps each field value for its column total before
                         ' formatting, so the totals line keeps the same column widths.
                         ProcessUserControlForPrinting(uC, True)
+                        uC.Dispose()
                     Next
                     clsP.AddText(vbCrLf)
                 End If
@@ -213,7 +215,8 @@ Module bizonylat_nyomtatas_pos_esc_202407
                         End If
 
                     Case usr_PosMezoNyomtatasParameter.AdatForras.pt_v_m_bizonylat_tetel
-                        Dim sToPrint As String = dtPt_v_m_bizonylat_tetel.Rows(nTetel)(usrC.tscmb_MezoKivalaszt.Text)
+                        Dim sToPrint As String = ""
+                        If Not lMindosszesenSortNyomtassa Then sToPrint = dtPt_v_m_bizonylat_tetel.Rows(nTetel)(usrC.tscmb_MezoKivalaszt.Text)
 
                         ' Mindösszesen sor esetén oszlopösszes nyomtatása
                         If lMindosszesenSortNyomtassa Then
@@ -353,9 +356,10 @@ hiba:
         ' Backslashes and quotes are escaped so the name stays one WQL string literal.
         Dim safePrinterName As String = If(printerName, "").Replace("\", "\\").Replace("'", "\'")
         Dim query As String = $"SELECT ShareName, SystemName FROM Win32_Printer WHERE Name = '{safePrinterName}'"
-        Dim searcher As New Management.ManagementObjectSearcher(query)
+        Using searcher As New Management.ManagementObjectSearcher(query)
+        Using results As Management.ManagementObjectCollection = searcher.Get()
 
-        For Each queryObj As Management.ManagementObject In searcher.Get()
+        For Each queryObj As Management.ManagementObject In results
             Dim shareName = queryObj("ShareName")?.ToString()
             Dim systemName = queryObj("SystemName")?.ToString()
 
@@ -365,6 +369,8 @@ hiba:
                 Return $"\\{systemName}\{shareName}"
             End If
         Next queryObj
+        End Using
+        End Using
 
         Return Nothing
     End Function
