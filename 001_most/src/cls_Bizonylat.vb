@@ -150,6 +150,7 @@ Public Class cls_Bizonylat
 		x.RichTextBox1.Text = adat.BizonylatZaroSzoveg
 		sqlInsertBizonylatFej &= "[Bizonylatzáró szöveg]='" & pt.Rtf2Sql(x.RichTextBox1.Rtf) & "',"
 		sqlInsertBizonylatFej &= "[Bizonylatzáró szöveg szöveg]='" & pt.SqlT(x.RichTextBox1.Text, -1, -1) & "'"
+		x.Dispose()
 		' LastInsertId receives the new header id. Every item insert and the totals update depend
 		' on it.
 		pt.SQL.Add2Transaction(sqlInsertBizonylatFej, LastInsertId, -1, False, "id")
@@ -242,6 +243,7 @@ Public Class cls_Bizonylat
 		Return LastInsertId
 
 L0:
+		If x IsNot Nothing Then x.Dispose()
 		pt.SQL.CancelTransaction()
 		Throw Err.GetException
 	End Function
