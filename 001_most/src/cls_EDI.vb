@@ -863,9 +863,8 @@ hiba:
         ' with the committed order.
         SQL.Add2Transaction("UPDATE pt_edi_naplo SET [pt_m_bizonylat_fej_id]=" & nPt_m_bizonylat_fej_id & ",[Sikeres]=TRUE WHERE [id]=" & nId, -1, -1, False, "id")
         KovetkezoBizonylatSorszamKiirasa(dt_bizt.Rows(0)("id"), nPt_m_bizonylat_fej_id, DateTime.MinValue)
-        SQL.EndTransaction()
+        XmlFile2Rendeles = SQL.EndTransaction()
 
-        XmlFile2Rendeles = True
         Exit Function
 
 hiba:
@@ -1170,7 +1169,7 @@ hiba:
         If cSzerzodesSzam <> "" Then
             cXmlStr &= "<Reference>" & vbCrLf
             cXmlStr &= "<RefType>DOCUMENTNUMBER</RefType>" & vbCrLf
-            cXmlStr &= "<Reference>" & cSzerzodesSzam & "</Reference>" & vbCrLf
+            cXmlStr &= "<Reference>" & XmlStr(cSzerzodesSzam, False) & "</Reference>" & vbCrLf
             cXmlStr &= "</Reference>" & vbCrLf
         End If
 
@@ -1501,7 +1500,11 @@ hiba:
 
         ' File.WriteAllText without an encoding writes UTF-8 without a byte order mark. This
         ' matches the UTF-8 declaration in the XML and how Naploz reads the file back.
-        IO.File.WriteAllText(cFileName, Bizonylat2Xml(nPt_m_bizonylat_fej_id))
+        Dim cSzamlaXml As String = Bizonylat2Xml(nPt_m_bizonylat_fej_id)
+        If cSzamlaXml = "" Then
+            Err.Raise(1, Nothing, "Nem sikerült a számla XML létrehozása.")
+        End If
+        IO.File.WriteAllText(cFileName, cSzamlaXml)
 
         Dim lErvesUploadVolt = SzamlaKuldese(nPt_m_bizonylat_fej_id, cFileName)
 
