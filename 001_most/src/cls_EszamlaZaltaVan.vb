@@ -70,9 +70,7 @@ hiba:
             Dim cFileSpec As String
             cFileSpec = cEszamlaMasolatUtvonal & "\" & PdfFileNeve(nPt_m_bizonylat_fej_id)
             If IO.File.Exists(cFileSpec) Then IO.File.Delete(cFileSpec)
-            Dim ujfajl As IO.FileStream = New IO.FileStream(cFileSpec, IO.FileMode.Create)
-            ujfajl.Write(cReply, 0, cReply.Length)
-            ujfajl.Close()
+            IO.File.WriteAllBytes(cFileSpec, cReply)
         End If
         Application.UseWaitCursor = False
         Return True
