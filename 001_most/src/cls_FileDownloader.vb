@@ -14,7 +14,7 @@ Public Class cls_FileDownloader
 
     Public Function DownloadStart() As String
         ' Program update letöltése
-        Dim cFileNev As String = Mid(cURL, InStrRev(cURL, "/"), 9999)
+        Dim cFileNev As String = Mid(cURL, InStrRev(cURL, "/") + 1, 9999)
 
         frmD = New frm_X_Dolgozom()
         AddHandler frmD.Dolgozz, AddressOf Me.Dolgozz
@@ -30,6 +30,7 @@ Public Class cls_FileDownloader
         frmD.Label1.Text = "0 bájt letöltve..."
 
         AddHandler webClient.DownloadProgressChanged, AddressOf client_ProgressChanged
+        AddHandler webClient.DownloadFileCompleted, AddressOf client_DownloadCompleted
         webClient.DownloadFileAsync(New Uri("https://most.zaldavik.hu/download/zaldavik_most_telepito.exe"), cDestinationPath)
     End Sub
 
@@ -39,7 +40,10 @@ Public Class cls_FileDownloader
         Dim percentage = dBytesReceived / dTotalBytesToReceive * 100
         frmD.Usr_ProgressBar1.Value = Integer.Parse(Math.Truncate(percentage).ToString())
         frmD.Label1.Text = Trim(Format(SRound(dBytesReceived / 1024 / 1024, 2), "### ###0.00")) & " Megabájt letöltve..."
-        If dBytesReceived = dTotalBytesToReceive Then
+    End Sub
+
+    Private Sub client_DownloadCompleted(sender As Object, e As System.ComponentModel.AsyncCompletedEventArgs)
+        If e.Error Is Nothing AndAlso Not e.Cancelled Then
             Dim cClArg As String
             cClArg = "/SILENT /CLOSEAPPLICATIONS /DIR='" & Application.StartupPath & "' /TYPE='kliens'"
             cClArg = Replace(cClArg, "'", """")
