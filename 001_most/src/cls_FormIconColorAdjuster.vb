@@ -29,6 +29,8 @@ Public Class cls_FormIconColorAdjuster
             Next
 
             form.Icon = BitmapToIcon(newIconBitmap)
+            iconBitmap.Dispose()
+            newIconBitmap.Dispose()
         Catch ex As Exception
             MessageBox.Show("Hiba történt az ikon színének módosítása közben: " & ex.Message)
         End Try
@@ -40,6 +42,15 @@ Public Class cls_FormIconColorAdjuster
 
     Private Function BitmapToIcon(bitmap As Bitmap) As Icon
         Dim hIcon As IntPtr = bitmap.GetHicon()
-        Return Icon.FromHandle(hIcon)
+        Try
+            Using tempIcon As Icon = Icon.FromHandle(hIcon)
+                Return CType(tempIcon.Clone(), Icon)
+            End Using
+        Finally
+            ' Mono (Linux) has no user32: the call would throw there.
+            If Environment.OSVersion.Platform <> PlatformID.Unix Then DestroyIcon(hIcon)
+        End Try
     End Function
+
+    Private Declare Function DestroyIcon Lib "user32.dll" (hIcon As IntPtr) As Boolean
 End Class
