@@ -21,7 +21,7 @@ Public Class cls_FtpClient
             request.EnableSsl = True
             ServicePointManager.ServerCertificateValidationCallback =
     Function(sender, certificate, chain, sslPolicyErrors)
-        Return True ' Elfogadja az összes tanúsítványt
+        Return sslPolicyErrors = System.Net.Security.SslPolicyErrors.None ' Csak érvényes tanúsítványt fogad el
     End Function
         Else
             request.EnableSsl = False
@@ -46,7 +46,7 @@ Public Class cls_FtpClient
                 reqFTP.EnableSsl = True
                 ServicePointManager.ServerCertificateValidationCallback =
         Function(sender, certificate, chain, sslPolicyErrors)
-            Return True ' Elfogadja az összes tanúsítványt
+            Return sslPolicyErrors = System.Net.Security.SslPolicyErrors.None ' Csak érvényes tanúsítványt fogad el
         End Function
             Else
                 reqFTP.EnableSsl = False
@@ -80,12 +80,12 @@ hiba:
             ftpReq.EnableSsl = True
             ServicePointManager.ServerCertificateValidationCallback =
     Function(sender, certificate, chain, sslPolicyErrors)
-        Return True ' Elfogadja az összes tanúsítványt
+        Return sslPolicyErrors = System.Net.Security.SslPolicyErrors.None ' Csak érvényes tanúsítványt fogad el
     End Function
         End If
         ServicePointManager.ServerCertificateValidationCallback =
     Function(sender, certificate, chain, sslPolicyErrors)
-        Return True ' Elfogadja az összes tanúsítványt
+        Return sslPolicyErrors = System.Net.Security.SslPolicyErrors.None ' Csak érvényes tanúsítványt fogad el
     End Function
         ftpReq.Credentials = New NetworkCredential(cUser, cPassword)
 
@@ -127,10 +127,11 @@ hiba:
             reqFTP.EnableSsl = True
             ServicePointManager.ServerCertificateValidationCallback =
 Function(sender, certificate, chain, sslPolicyErrors)
-Return True ' Elfogadja az összes tanúsítványt
+Return sslPolicyErrors = System.Net.Security.SslPolicyErrors.None ' Csak érvényes tanúsítványt fogad el
 End Function
         End If
-        reader = New IO.StreamReader(reqFTP.GetResponse().GetResponseStream)
+        Dim ftpResponse As FtpWebResponse = reqFTP.GetResponse()
+        reader = New IO.StreamReader(ftpResponse.GetResponseStream)
         Dim line As String = reader.ReadLine()
         While Not line Is Nothing
             If IsNothing(t) Then
@@ -142,6 +143,8 @@ End Function
             line = reader.ReadLine()
         End While
 
+        reader.Close()
+        ftpResponse.Close()
         Return t
 hiba:
         If lSilent = False Then
@@ -169,6 +172,7 @@ hiba:
         reqFTP.Credentials = New NetworkCredential(cUser, cPassword)
         Dim respFTP As FtpWebResponse
         respFTP = reqFTP.GetResponse
+        respFTP.Close()
         Return True
 hiba:
         HibaUz("FTP fájl törlése a szerveren nem sikerült!", Err.GetException, False, True, False, "")
@@ -184,7 +188,9 @@ hiba:
         request.UseBinary = True
 
         Dim response As FtpWebResponse = request.GetResponse()
-        Return response.ContentLength
+        Dim nSize As Long = response.ContentLength
+        response.Close()
+        Return nSize
 hiba:
         HibaUz("FTP fájl méretének lekérdezése a szerveren nem sikerült!", Err.GetException, False, True, False, "")
         Return 0
@@ -213,7 +219,7 @@ hiba:
         request.EnableSsl = True
         ServicePointManager.ServerCertificateValidationCallback =
     Function(sender, certificate, chain, sslPolicyErrors)
-        Return True ' Elfogadja az összes tanúsítványt
+        Return sslPolicyErrors = System.Net.Security.SslPolicyErrors.None ' Csak érvényes tanúsítványt fogad el
     End Function
         request.Credentials = New NetworkCredential(cUser, cPassword)
         Dim response As FtpWebResponse = request.GetResponse()
