@@ -145,7 +145,7 @@ Public Class cls_Mailer
 
             pt.SQL.Sql2Execute("UPDATE pt_email_kuldes_naplo SET [Küldés vége]=NOW(),[Sikeres]=TRUE WHERE [id]=" & nNaploId, False, -1, True, 60, -1, "", "id")
 
-            ' Attachments are disposed only after a successful send, which releases their files.
+            ' Attachments are disposed after the send, whether it succeeds or fails, which releases their files.
             For Each att As Net.Mail.Attachment In mail.Attachments
                 att.Dispose()
             Next att
@@ -163,6 +163,10 @@ Public Class cls_Mailer
                 cHibaUzenet = ex.InnerException.Message
             End If
             pt.SQL.Sql2Execute("UPDATE pt_email_kuldes_naplo SET [Küldés vége]=NOW(),[Sikeres]=FALSE,[Hibaüzenet]='" & pt.SqlT(cHibaUzenet, -1, -1) & "' WHERE [id]=" & nNaploId, False, -1, True, 60, -1, "", "id")
+
+            For Each att As Net.Mail.Attachment In mail.Attachments
+                att.Dispose()
+            Next att
 
             pt.HibaUz("Email küldése NEM sikerült!", ex, False, False, False, "")
             Return False
