@@ -16,13 +16,14 @@ Partial Public Class cls_NAV_2018_onlineszamla
         ' LIMIT 1 on the id. penzforgelsz comes through a left join and is null when no clause row
         ' exists.
         dtFej = pt.SQL.Sql2DataTable("SELECT pt_m_bizonylat_fej.*,pt_m_bizonylat_fej_nav_zaradek.penzforgelsz FROM pt_m_bizonylat_fej LEFT JOIN pt_m_bizonylat_fej_nav_zaradek ON pt_m_bizonylat_fej_nav_zaradek.pt_m_bizonylat_fej_id=pt_m_bizonylat_fej.id WHERE pt_m_bizonylat_fej.id=" & nPt_m_bizonylat_fej_id & " LIMIT 1")
-        ' The address is copied into the stored header only. dtFej is not re-read, so this run
-        ' still writes the empty value at customerAddress.
+        ' The address is copied into the stored header and into the loaded row, so this run
+        ' writes it at customerAddress.
         If pt.Strim(dtFej.Rows(0).Item("Ügyfél cím"), "") = "" Then '2023 03 átmeneti javítás
             Dim dt1 As DataTable = pt.SQL.Sql2DataTable("SELECT [Számlázási cím] FROM pt_t_ugyfel WHERE [id]=" & dtFej.Rows(0).Item("pt_t_ugyfel_id") & " " & "LIMIT 1")
             If dt1.Rows.Count = 1 Then
                 If pt.Strim(dt1.Rows(0).Item("Számlázási cím"), "") <> "" Then
                     pt.SQL.Sql2Execute("UPDATE pt_m_bizonylat_fej SET [Ügyfél cím]='" & pt.SqlT(dt1.Rows(0).Item("Számlázási cím")) & "' WHERE [id]=" & dtFej.Rows(0).Item("id"))
+                    dtFej.Rows(0).Item("Ügyfél cím") = dt1.Rows(0).Item("Számlázási cím")
                 End If
             End If
         End If
@@ -361,8 +362,8 @@ Partial Public Class cls_NAV_2018_onlineszamla
                     s.WriteLine("<lineModificationReference>")
 
                     ' A stored reference above zero means this line replaces that line of the
-                    ' corrected invoice. Otherwise the line is added after the current invoice's
-                    ' own line count: with 3 lines, ii = 0 gives 4.
+                    ' corrected invoice. Otherwise the line is added after the corrected invoice's
+                    ' line count: with 3 lines, ii = 0 gives 4.
                     If dtTetel.Rows(ii).Item("NAV Online Számla lineModificationReference") > 0 Then
                         s.WriteLine(pt_xml.xt("lineNumberReference", CStr(dtTetel.Rows(ii).Item("NAV Online Számla lineModificationReference"))))
                         s.WriteLine(pt_xml.xt("lineOperation", "MODIFY"))
@@ -371,7 +372,7 @@ Partial Public Class cls_NAV_2018_onlineszamla
                         'Ez hamarosan kikopik, a legújabb verzióban már nem így csináljuk
                         '2015 01 20
                         'alapértelmezett sorok szorzata: ahány helyesbítém, annyiszorozata az eredeti számla sorainak
-                        s.WriteLine(pt_xml.xt("lineNumberReference", CStr(dtTetel.Rows.Count + ii + 1)))
+                        s.WriteLine(pt_xml.xt("lineNumberReference", CStr(nTetel_offset + ii + 1)))
                         s.WriteLine(pt_xml.xt("lineOperation", "CREATE"))
 
                     End If
@@ -473,14 +474,14 @@ Partial Public Class cls_NAV_2018_onlineszamla
             s.WriteLine("<lineVatData>")
             s.WriteLine(pt_xml.xt("lineVatAmount", pt.XmlNum(dtTetel.Rows(ii).Item("Tétel ÁFA érték"), 2)))
             'Nyilatkozat: hogy helyesen kerekítettek e? Mi nem kontrollálhatjuk. 2015 10 15
-            s.WriteLine(pt_xml.xt("lineVatAmountHUF", pt.XmlNum(dtTetel.Rows(ii).Item("Tétel ÁFA érték") * dtFej.Rows(0).Item("Árfolyam"), 2)))
+            s.WriteLine(pt_xml.xt("lineVatAmountHUF", pt.XmlNum(dtTetel.Rows(ii).Item("Tétel ÁFA érték") * IIf(dtFej.Rows(0).Item("Árfolyam") = 0, 1, dtFej.Rows(0).Item("Árfolyam")), 2)))
             s.WriteLine("</lineVatData>")
 
 
             s.WriteLine("<lineGrossAmountData>")
             s.WriteLine(pt_xml.xt("lineGrossAmountNormal", pt.XmlNum(dtTetel.Rows(ii).Item("Tétel bruttó érték"), 2)))
             'Nyilatkozat: hogy helyesen kerekítettek e? Mi nem kontrollálhatjuk. 2015 10 15
-            s.WriteLine(pt_xml.xt("lineGrossAmountNormalHUF", pt.XmlNum(dtTetel.Rows(ii).Item("Tétel bruttó érték") * dtFej.Rows(0).Item("Árfolyam"), 2)))
+            s.WriteLine(pt_xml.xt("lineGrossAmountNormalHUF", pt.XmlNum(dtTetel.Rows(ii).Item("Tétel bruttó érték") * IIf(dtFej.Rows(0).Item("Árfolyam") = 0, 1, dtFej.Rows(0).Item("Árfolyam")), 2)))
             s.WriteLine("</lineGrossAmountData>")
             s.WriteLine("</lineAmountsNormal>")
 
@@ -551,7 +552,7 @@ Partial Public Class cls_NAV_2018_onlineszamla
         s.WriteLine(pt_xml.xt("invoiceNetAmountHUF", pt.XmlNum(pt.Sval(dtFejHUF.Rows(0).Item("Bizonylat nettó érték HUF")), nTizedes)))
         s.WriteLine(pt_xml.xt("invoiceVatAmount", pt.XmlNum(dtFej.Rows(0).Item("Bizonylat ÁFA érték"), nTizedes)))
         ' A rate of 0 is treated as 1 here, and this total is always rounded to 0 decimals. The
-        ' line and summary HUF amounts multiply by the rate without that guard.
+        ' summary HUF amounts multiply by the rate without that guard.
         s.WriteLine(pt_xml.xt("invoiceVatAmountHUF", pt.XmlNum(dtFej.Rows(0).Item("Bizonylat ÁFA érték") * IIf(dtFej.Rows(0).Item("Árfolyam") = 0, 1, dtFej.Rows(0).Item("Árfolyam")), 0)))
 
         s.WriteLine("</summaryNormal>")
@@ -568,6 +569,7 @@ Partial Public Class cls_NAV_2018_onlineszamla
         s.Close()
         Return FileName
 hiba:
+        If s IsNot Nothing Then s.Close()
         pt.HibaUz(pt_dic.x("NAV online számla XML adatfájl elkészítése nem sikerült."), Err.GetException)
         Return ""
     End Function
