@@ -53,13 +53,14 @@ Partial Public Class cls_NAV_2018_onlineszamla
         End If
 
         ' A missing customer address is filled in the database from the master billing address.
-        ' dtFej was loaded before this update, so this run builds customerAddress from the value
-        ' read above.
+        ' dtFej was loaded before this update, so the filled value is also copied into dtFej for
+        ' customerAddress in this run.
         If pt.Strim(dtFej.Rows(0).Item("Ügyfél cím"), "", False) = "" Then
             Dim dttxxx As DataTable = pt.SQL.Sql2DataTable("SELECT [Számlázási cím] FROM pt_t_ugyfel WHERE [id]=" & dtFej.Rows(0).Item("pt_t_ugyfel_id") & " LIMIT 1", False, Nothing)
             If dttxxx.Rows.Count = 1 Then
                 If pt.Strim(dttxxx.Rows(0).Item("Számlázási cím"), "", False) <> "" Then
                     pt.SQL.Sql2Execute("UPDATE pt_m_bizonylat_fej SET [Ügyfél cím]='" & pt.SqlT(dttxxx.Rows(0).Item("Számlázási cím"), -1, -1) & "' WHERE [id]=" & dtFej.Rows(0).Item("id"), False, -1, True, 60, -1, "", "id")
+                    dtFej.Rows(0).Item("Ügyfél cím") = dttxxx.Rows(0).Item("Számlázási cím")
                 End If
             End If
         End If
@@ -558,8 +559,8 @@ Partial Public Class cls_NAV_2018_onlineszamla
                 xmlWriter.WriteLine(pt_xml.xt("lineNatureIndicator", IIf(dtTetel.Rows(i).Item("Szolgáltatás"), "SERVICE", "PRODUCT"), False, ""))
             End If
 
-            ' The limit of 512 characters applies to the text after XmlStr.
-            Dim sLineDescription As String = pt.SLeft(pt.XmlStr(dtTetel.Rows(i).Item("Tétel megnevezés"), False), 512)
+            ' The limit of 512 characters applies to the text before XmlStr.
+            Dim sLineDescription As String = pt.XmlStr(pt.SLeft(dtTetel.Rows(i).Item("Tétel megnevezés"), 512), False)
             xmlWriter.WriteLine(pt_xml.xt("lineDescription", sLineDescription, False, ""))
             '<quantity>quantity</quantity>
             xmlWriter.WriteLine(pt_xml.xt("quantity", pt.XmlNum(dtTetel.Rows(i).Item("Mennyiség"), 6), False, ""))
@@ -675,13 +676,14 @@ Partial Public Class cls_NAV_2018_onlineszamla
         xmlWriter.WriteLine("</invoice>")
         xmlWriter.WriteLine("</invoiceMain>")
         xmlWriter.WriteLine("</InvoiceData>")
-        ' The file is closed only on this success path.
+        ' The file is closed here on success, and at L0 after a failure.
         xmlWriter.Close()
 
         Return Xml
 L0:
         ' The message includes the id so the invoice can be found. Callers must treat "" as
         ' failure.
+        If xmlWriter IsNot Nothing Then xmlWriter.Close()
         pt.HibaUz(pt_dic.x("NAV online számla XML adatfájl elkészítése nem sikerült.") & " Bizonylat ID=" & nPt_m_bizonylat_fej_id & " (Ezzel a sorszámmal a számla megkereshető!)", Err.GetException, False, True, False, "")
         Return ""
     End Function 'Szamla2Xml_30
