@@ -323,6 +323,7 @@ Partial Public Class cls_NAV_2018_onlineszamla
         Dim nHiba As Integer = 60
         Dim cTransactionID As String = ""
         Dim cSorszám As String = ""
+        Dim cFileir As String = ""
 
         Dim dt = pt.SQL.Sql2DataTable("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=" & nPt_m_bizonylat_fej_id & " LIMIT 1")
         ' Raised before the Try, so this goes to the caller instead of the error message below.
@@ -360,7 +361,7 @@ Partial Public Class cls_NAV_2018_onlineszamla
                                   $"<annulmentCode>{nAnnulmentCode.ToString()}</annulmentCode>" &
                                   $"<annulmentReason>{Security.SecurityElement.Escape(cAnnulmentReason)}</annulmentReason>" &
                                   "</InvoiceAnnulment>"
-            Dim cFileir As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName() & ".xml")
+            cFileir = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName() & ".xml")
             IO.File.WriteAllText(cFileir, xmlString, New Text.UTF8Encoding(False))
 
             manageAnnulmentRequest.AddSzamlaXmlfromFile(cFileir)
@@ -403,6 +404,8 @@ Partial Public Class cls_NAV_2018_onlineszamla
                       "Hibakövetés kód: " & nHiba & ".", ex)
             Return False
 
+        Finally
+            If cFileir <> "" AndAlso IO.File.Exists(cFileir) Then pt.FileDelete(cFileir)
         End Try
 
     End Function
