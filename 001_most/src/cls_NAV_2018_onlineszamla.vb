@@ -184,7 +184,7 @@ Partial Public Class cls_NAV_2018_onlineszamla
                 Return True
             End If
 
-            Err.Raise(21, , "A NAV Online Számla renszere nem működik. TokenExchange üres tokent adott vissza." & vbCrLf & Err.Description)
+            Err.Raise(21, , "A NAV Online Számla renszere nem működik. TokenExchange üres tokent adott vissza." & vbCrLf & cErrorMessage)
             Return False
         End If
 
@@ -278,8 +278,12 @@ Partial Public Class cls_NAV_2018_onlineszamla
 
             Return oSzlaTokenExchange.decodedExchangeToken
         Else
-            Dim doc2 As XDocument = XDocument.Parse(oSzlaTokenExchange.errorresponse)
-            cErrorMessage = pt.XmlbolEgyErtekKiolvas(oSzlaTokenExchange.errorresponse, "message")
+            Try
+                Dim doc2 As XDocument = XDocument.Parse(oSzlaTokenExchange.errorresponse)
+                cErrorMessage = pt.XmlbolEgyErtekKiolvas(oSzlaTokenExchange.errorresponse, "message")
+            Catch ex As Exception
+                cErrorMessage = oSzlaTokenExchange.errorresponse
+            End Try
             Return Nothing
         End If
     End Function
