@@ -90,6 +90,7 @@ Public Class cls_PosNyomtato
         Return True
 L0:
         HibaUz("A tesztoldal nyomtatása nem sikerült.", Err.GetException, False, True, False, "")
+        pHlp.ClosePrint()
     End Function
 
     Public Sub Vege()
