@@ -487,8 +487,8 @@ Public Class RawPrinterHelper202407
                         ' Write your printer-specific bytes to the printer.  
                         pUnmanagedBytes = Marshal.AllocCoTaskMem(dwCount)
                         System.Runtime.InteropServices.Marshal.Copy(pBytes, 0, pUnmanagedBytes, dwCount)
-                        ' bSuccess is True only when WritePrinter succeeds. Any exception leaves
-                        ' it False and is not rethrown.
+                        ' bSuccess is True only when WritePrinter succeeds. Any exception is
+                        ' reported to the user and leaves it False.
                         bSuccess = WritePrinter(hPrinter, pUnmanagedBytes, dwCount, dwWritten)
                         EndPagePrinter(hPrinter)
                     End If
@@ -498,9 +498,10 @@ Public Class RawPrinterHelper202407
                 End If
 
                 ClosePrinter(hPrinter)
+                hPrinter = System.IntPtr.Zero
             End If
         Catch ex As Exception
-
+            HibaUz("Nyomtatás a POS nyomtatóra nem sikerült: " & szPrinterName, ex, False, True, False, "")
         Finally
             ' Both unmanaged buffers are freed in Finally, so they are released on every path.
             If pUnmanagedBytes <> System.IntPtr.Zero Then
