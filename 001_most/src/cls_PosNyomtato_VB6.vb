@@ -147,7 +147,9 @@ L0:
         Dim nHorzJust As Single = 0
         Dim nTop As Single = oPrinter.CurrentY
         If (cFileName <> "") AndAlso IO.File.Exists(cFileName) Then
-            img = New Drawing.Bitmap(Drawing.Image.FromFile(cFileName))
+            Using imgFile As Drawing.Image = Drawing.Image.FromFile(cFileName)
+                img = New Drawing.Bitmap(imgFile)
+            End Using
         Else
             Exit Sub
         End If
@@ -278,10 +280,10 @@ L0:
             cUjszoveg = ""
             aSzavak = Split(aSorok(i), " ")
             For j = 0 To UBound(aSzavak)
-                ' A word joins the current line only while the joined text stays narrower than
+                ' A word starts an empty line, or joins the current line only while the joined text stays narrower than
                 ' nWidth. Otherwise the line so far is printed and the word starts a new one, so a
                 ' single word wider than nWidth is still printed alone on one line.
-                If GetSize(cUjszoveg & IIf(cUjszoveg = "", "", " ") & aSzavak(j)).Width < nWidth Then
+                If cUjszoveg = "" OrElse GetSize(cUjszoveg & IIf(cUjszoveg = "", "", " ") & aSzavak(j)).Width < nWidth Then
                     cUjszoveg += IIf(cUjszoveg = "", "", " ") & aSzavak(j)
                     lUjsor = False
                 Else
