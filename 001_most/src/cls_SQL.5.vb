@@ -116,7 +116,12 @@ Partial Public Class cls_sql
 
     Public Function GetPw(sec As SecureString) As String
         ' The result is an ordinary String, so the value is outside protected memory from here on.
-        Return Marshal.PtrToStringBSTR(Marshal.SecureStringToBSTR(sec))
+        Dim ptrBstr As IntPtr = Marshal.SecureStringToBSTR(sec)
+        Try
+            Return Marshal.PtrToStringBSTR(ptrBstr)
+        Finally
+            Marshal.ZeroFreeBSTR(ptrBstr)
+        End Try
     End Function
 
     Public Sub New()
