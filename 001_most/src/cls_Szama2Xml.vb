@@ -99,9 +99,9 @@ Public Class cls_Szama2Xml
         cXml &= "</Header>" & vbCrLf
 
         cXml &= "<Items>" & vbCrLf
-        ' Each array has four slots, indexes 0 to 3, one per distinct VAT rate in first-seen
-        ' order. -1 marks a free slot. A fifth distinct rate ends the search with i = 4, and the
-        ' accumulation lines then throw IndexOutOfRangeException.
+        ' Each array starts with four slots, indexes 0 to 3, one per distinct VAT rate in first-seen
+        ' order. -1 marks a free slot. A further distinct rate ends the search with i past the last
+        ' slot, and the arrays are then grown by one slot.
         Dim vatOptions(3) As Double
         Dim vatNV(3) As Double
         Dim vatAfa(3) As Double
@@ -133,6 +133,13 @@ Public Class cls_Szama2Xml
                     Exit For
                 End If
             Next
+            If i > UBound(vatOptions) Then
+                ReDim Preserve vatOptions(i)
+                ReDim Preserve vatNV(i)
+                ReDim Preserve vatAfa(i)
+                ReDim Preserve vatBr(i)
+                vatOptions(i) = dtPt_m_bizonylat_tetel.Rows(i1).Item("ÁFA kulcs")
+            End If
             vatNV(i) += dtPt_m_bizonylat_tetel.Rows(i1).Item("Tétel nettó érték")
             vatAfa(i) += dtPt_m_bizonylat_tetel.Rows(i1).Item("Tétel ÁFA érték")
             vatBr(i) += dtPt_m_bizonylat_tetel.Rows(i1).Item("Tétel bruttó érték")
@@ -172,9 +179,9 @@ Public Class cls_Szama2Xml
 
         cXml &= "</EInvoice>"
 
-        ' The declaration is built with single quotes and converted here to double quotes. Any
-        ' apostrophe inside field values also becomes a double quote.
-        cXml = Replace(cXml, "'", Chr(34))
+        ' The declaration is built with single quotes and converted here to double quotes. Only
+        ' the four quotes of the declaration are converted; field values keep their apostrophes.
+        cXml = Replace(cXml, "'", Chr(34), 1, 4)
         Return cXml
     End Function
 
