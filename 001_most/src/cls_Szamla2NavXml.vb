@@ -331,10 +331,10 @@ Public Class cls_Szamla2NavXml
         s &= "<fizetendo>" & pt.XmlSzam(nBB, 2) & "</fizetendo>" & vbCrLf 'fizetendő
         If lBovitettTartalom Then
             s &= "<ftafaertekossz>" & pt.XmlSzam(T1.Rows(0)("Bizonylat ÁFA érték") * nArfolyam, 2) & "</ftafaertekossz>" & vbCrLf
-            ' CInt rounds to the nearest whole number, with halves going to the even neighbour,
-            ' before the five-forint rounding is applied. For example, 1234.5 becomes 1234 and
+            ' The total is rounded to the nearest whole number, with halves going away from zero,
+            ' before the five-forint rounding is applied. For example, 1234.5 becomes 1235 and
             ' 1235.5 becomes 1236.
-            s &= "<bruttoarossz_otforintra_kerekitve>" & pt.XmlSzam(pt.OtForintosKerekites(CInt(nBB)), 2) & "</bruttoarossz_otforintra_kerekitve>" & vbCrLf
+            s &= "<bruttoarossz_otforintra_kerekitve>" & pt.XmlSzam(pt.OtForintosKerekites(CInt(Math.Round(nBB, MidpointRounding.AwayFromZero))), 2) & "</bruttoarossz_otforintra_kerekitve>" & vbCrLf
         End If
         s &= "</vegosszeg>" & vbCrLf
         s &= "</osszesites>" & vbCrLf
