@@ -84,6 +84,7 @@ Public Class cls_Tavszamla
 
         If Not TmTavszamlaKapcsolodas() Then Return False
 
+        Try
         Dim ws_pt As New hu.zaldavik.tavszamla.zaldavik_tavszamla
         Dim dt As DataTable
         Dim dt_ugyfel As DataTable
@@ -142,12 +143,13 @@ Public Class cls_Tavszamla
         sqlcmd.Parameters.AddWithValue("@ADOSZAM", drPt_t_cegadatok("Adószám").ToString())
         sqlcmd.Parameters.AddWithValue("@SORSZAM", Strim(dt.Rows(0)("Bizonylat sorszám"), "", False))
 
-        ' A failed insert is only reported. The email and the local record still go ahead.
+        ' A failed insert is reported and stops the sending. The email and the local record are skipped.
         Try
             If sqlcmd.ExecuteNonQuery() = 1 Then
             End If
         Catch ex As Exception
             HibaUz("Adatbázisművelet a távoli szerveren sikertelen.", ex, True, False, False, "")
+            Return False
         End Try
 
         'Értesítő üzenet kiküldése
@@ -155,6 +157,7 @@ Public Class cls_Tavszamla
         Try
             cError_inner = ws_pt.ErtesitoEmailKuldese(cUniqueSID, drPt_t_cegadatok("Név"), drPt_t_cegadatok("Email"), cToEmail)
         Catch ex_inner As Exception
+            cError_inner = ex_inner.Message
             If cError_inner <> "" Then
                 HibaUz("Értesítő email küldése nem sikerült!", Nothing, False, False, False, "") 'ez amúgy nem belső server error hanem ha valami hiba van mondjuk egy email cím formai hibája.
             End If
@@ -163,10 +166,10 @@ Public Class cls_Tavszamla
         'Az m_bizonylat_fej_tavszamla tábla frissítése
         SQL.Sql2Execute("UPDATE pt_m_bizonylat_fej_tavszamla SET [Érvényes rekord]=FALSE WHERE [pt_m_bizonylat_fej_id]=" & nPt_m_bizonylat_fej_id & " LIMIT 1" &
                         "", False, -1, True, 60, -1, "", "id")
-        ' The local record stores the customer's stored email even when cToEmail was supplied. It
+        ' The local record stores the recipient address actually used. It
         ' also sets a 7-day deadline.
         SQL.Sql2Execute("INSERT INTO pt_m_bizonylat_fej_tavszamla SET [pt_m_bizonylat_fej_id]=" & nPt_m_bizonylat_fej_id &
-                        ",[Távszámla címzett email]='" & SqlT(dt_ugyfel.Rows(0)("Email"), -1, -1) & "'" &
+                        ",[Távszámla címzett email]='" & SqlT(cToEmail, -1, -1) & "'" &
                         ",[SID]='" & SqlT(cUniqueSID, -1, -1) & "'" &
                         ",[Érvényes rekord]=TRUE" &
                         ", [Távszámla távnyomtatási határidő]='" & SQL.SqlDatum(Now.AddDays(7), False, False) & "'" &
@@ -174,8 +177,11 @@ Public Class cls_Tavszamla
                         "", False, -1, True, 60, -1, "", "id")
         PGcon.Close()
 
-        ' Returns True whenever the connection opened, even if the insert or the email failed.
+        ' Returns True once the remote insert succeeded, even if the email failed.
         Return True
+        Finally
+            PGcon.Close()
+        End Try
     End Function
 
 End Class
