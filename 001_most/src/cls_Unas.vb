@@ -30,6 +30,7 @@ Public Class cls_Unas
             lOk = True
         Else
             dtPt_t_webaruhaz = pt.SQL.Sql2DataTable("SELECT * FROM pt_t_webaruhaz WHERE [id]=" & nPt_t_webaruhaz_id & " LIMIT 1")
+            lOk = True
         End If
         With dtPt_t_webaruhaz.Rows(0)
             cAuth += "<Username>" & .Item("UNAS Username") & "</Username>"
@@ -536,14 +537,15 @@ Hiba:
 
         ' When the item has a local sale period, a sale price entry carrying those dates is sent
         ' along with the normal price.
-        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT [Kezdő időpont],[Befejező időpont] FROM pt_v_t_tetel_akciosar WHERE [Cikkszám] LIKE '" & SqlT(cCikkszam) & "' LIMIT 1")
+        Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT [Kezdő időpont],[Befejező időpont],[Akciós ár nettó] FROM pt_v_t_tetel_akciosar WHERE [Cikkszám] LIKE '" & SqlT(cCikkszam) & "' LIMIT 1")
         If dt.Rows.Count = 1 Then
+            Dim nAkciosNetto As Double = dt.Rows(0).Item("Akciós ár nettó")
             cMessage += "<Price>"
             cMessage += "<Type>sale</Type>"
             cMessage += "<Start>" & Format(dt.Rows(0).Item("Kezdő időpont"), "yyyy.MM.dd") & "</Start>"
             cMessage += "<End>" & Format(dt.Rows(0).Item("Befejező időpont"), "yyyy.MM.dd") & "</End>"
-            cMessage += "<Net>" & XmlSzam(nNettoEgysegar) & "</Net>"
-            cMessage += "<Gross>" & XmlSzam(Brutto(nNettoEgysegar, nAfaKulcs)) & "</Gross>"
+            cMessage += "<Net>" & XmlSzam(nAkciosNetto) & "</Net>"
+            cMessage += "<Gross>" & XmlSzam(Brutto(nAkciosNetto, nAfaKulcs)) & "</Gross>"
             cMessage += "</Price>"
         End If
 
@@ -602,6 +604,16 @@ Hiba:
         '(O)  < ![CDATA[close_ok]]></Status>              Megrendelés lezárva
         '(O)  < ![CDATA[close_fault]]></Status>           Megrendelés kiesett
 
+        Dim cStatusz As String
+        Select Case eUnasOrderTypes
+            Case UnasOrderTypes.open_normal
+                cStatusz = "Beérkezett új megrendelés"
+            Case UnasOrderTypes.close_fault
+                cStatusz = "Megrendelés kiesett"
+            Case Else
+                cStatusz = "Megrendelés lezárva"
+        End Select
+
         If Strim(cMegrendelesSzama) = "" Then Return False
 
         Dim WS As New UnasShopWSDLService
@@ -614,7 +626,7 @@ Hiba:
         cMessage += "   <Order>"
         cMessage += "      <Key>" & cMegrendelesSzama & "</Key>"
         cMessage += "      <Action>modify</Action>"
-        cMessage += "      <Status><![CDATA[Megrendelés lezárva]]></Status>"
+        cMessage += "      <Status><![CDATA[" & cStatusz & "]]></Status>"
         cMessage += "    </Order>"
         cMessage += "</Orders>"
 
@@ -730,7 +742,7 @@ Hiba:
 
         Dim RendelesSzamok() As String = SzamlazhatoRendelesekSorszamai()
 
-        If SUBound(RendelesSzamok) > 0 Then
+        If SUBound(RendelesSzamok) >= 0 Then
             For i = 0 To SUBound(RendelesSzamok)
                 ' Szamlaz reports its own errors and returns Nothing for a failed or unknown key.
                 Dim EgeszBizonylat As cls_WebesAdatatvetel.EgeszBizonylat = Szamlaz(RendelesSzamok(i))
