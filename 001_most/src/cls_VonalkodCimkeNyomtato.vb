@@ -203,8 +203,8 @@ Public Class cls_VonalkodCimkeNyomtato
 			cls_P.nRmargo -= cls_P.CmX(nXO / 10)
 
 			nYO = FelsoMargoLekerese()
-			cls_P.nTmargo += cls_P.CmX(nYO / 10)
-			cls_P.nBmargo -= cls_P.CmX(nYO / 10)
+			cls_P.nTmargo += cls_P.CmY(nYO / 10)
+			cls_P.nBmargo -= cls_P.CmY(nYO / 10)
 		End If
 
 		If IsNagyCimke() Then
@@ -216,7 +216,9 @@ Public Class cls_VonalkodCimkeNyomtato
 		If IsNagyCimke() And cFejlecSzovege <> "" Then
 			' The header is printed only on large labels. nAlaskezdo records where the text
 			' rectangle starts below it.
-			nY = nY + cls_P.SzovegNyomtatXY(cFejlecSzovege, New Font(fntCimkehez.Name, fntCimkehez.Size, FontStyle.Bold), Brushes.Black, 0, nY, g, HorizontalAlignment.Center, False, cls_P.nNyomtatasSzelesseg, False, False).Height
+			Using fntFejlec As New Font(fntCimkehez.Name, fntCimkehez.Size, FontStyle.Bold)
+				nY = nY + cls_P.SzovegNyomtatXY(cFejlecSzovege, fntFejlec, Brushes.Black, 0, nY, g, HorizontalAlignment.Center, False, cls_P.nNyomtatasSzelesseg, False, False).Height
+			End Using
 
 			nAlaskezdo = nY
 
@@ -250,7 +252,7 @@ Public Class cls_VonalkodCimkeNyomtato
 			cls_P.KepNyomtat((cls_P.nNyomtatasSzelesseg - img.Width) / 2 - IIf(IsNagyCimke(), 6, 0), nBarcode128Ypx, img, g)
 
 			If lBarcodeHumanReadable Then
-				cls_P.SzovegNyomtatXY(dtPt_t_tetel.Rows(0).Item("Vonalkód"), New Font(fntBarcodeReadable.Name, fntBarcodeReadable.Size, FontStyle.Regular), Brushes.Black, 0, nBarcode128Ypx + img.Height + 3, g, HorizontalAlignment.Center, False, cls_P.nNyomtatasSzelesseg, False, False)
+				cls_P.SzovegNyomtatXY(dtPt_t_tetel.Rows(0).Item("Vonalkód"), fntBarcodeReadable, Brushes.Black, 0, nBarcode128Ypx + img.Height + 3, g, HorizontalAlignment.Center, False, cls_P.nNyomtatasSzelesseg, False, False)
 			End If
 
 
@@ -273,6 +275,7 @@ Public Class cls_VonalkodCimkeNyomtato
 
 					Dim fntBruttoEgysegAr As New Font(fntCimkehez.Name, 12, FontStyle.Regular)
 					Dim fntNettoEgysegAr As New Font(fntCimkehez.Name, 6, FontStyle.Regular)
+					Dim fntKoverCimkehez As New Font(fntCimkehez.Name, fntCimkehez.Size, FontStyle.Bold)
 
 					Dim cBrutto As String = pt.PenzKiir(dtPt_t_tetel.Rows(0).Item("Eladási bruttó egységár"), IIf(pt.UA(dtPt_t_tetel.Rows(0).Item("Pénznem"), -1) = "HUF", False, True))
 					Dim cNetto As String = pt.PenzKiir(dtPt_t_tetel.Rows(0).Item("Eladási nettó egységár"), IIf(pt.UA(dtPt_t_tetel.Rows(0).Item("Pénznem"), -1) = "HUF", False, True))
@@ -281,9 +284,9 @@ Public Class cls_VonalkodCimkeNyomtato
 					nY += cls_P.VonalatHuz(nY, g, Pens.Black)
 					nY += 3
 
-					cls_P.SzovegNyomtatXY("Bruttó ár/" & dtPt_t_tetel.Rows(0).Item("Mértékegység") & ":", New Font(fntCimkehez.Name, fntCimkehez.Size, FontStyle.Bold), Brushes.Black, 0, nY, g, HorizontalAlignment.Left, False, 0, False, False)
-					nMarase = cls_P.SzovegMerese(g, cBrutto & " " & dtPt_t_tetel.Rows(0).Item("Pénznem"), New Font(fntCimkehez.Name, fntCimkehez.Size, FontStyle.Bold)).Width
-					nY += cls_P.SzovegNyomtatXY(cBrutto & " " & dtPt_t_tetel.Rows(0).Item("Pénznem"), New Font(fntCimkehez.Name, fntCimkehez.Size, FontStyle.Bold), Brushes.Black, cls_P.nNyomtatasSzelesseg - nMarase, nY, g, HorizontalAlignment.Left, False, 0, False, False).Height
+					cls_P.SzovegNyomtatXY("Bruttó ár/" & dtPt_t_tetel.Rows(0).Item("Mértékegység") & ":", fntKoverCimkehez, Brushes.Black, 0, nY, g, HorizontalAlignment.Left, False, 0, False, False)
+					nMarase = cls_P.SzovegMerese(g, cBrutto & " " & dtPt_t_tetel.Rows(0).Item("Pénznem"), fntKoverCimkehez).Width
+					nY += cls_P.SzovegNyomtatXY(cBrutto & " " & dtPt_t_tetel.Rows(0).Item("Pénznem"), fntKoverCimkehez, Brushes.Black, cls_P.nNyomtatasSzelesseg - nMarase, nY, g, HorizontalAlignment.Left, False, 0, False, False).Height
 
 
 					cls_P.SzovegNyomtatXY("Nettó ár/" & dtPt_t_tetel.Rows(0).Item("Mértékegység") & ":", fntCimkehez, Brushes.Black, 0, nY, g, HorizontalAlignment.Left, False, 0, False, False)
@@ -296,6 +299,9 @@ Public Class cls_VonalkodCimkeNyomtato
 						nMarase = cls_P.SzovegMerese(g, nBruttoEgysegar & " " & dtPt_t_tetel.Rows(0).Item("Pénznem"), fntCimkehez).Width
 						nY += cls_P.SzovegNyomtatXY(nBruttoEgysegar & " " & dtPt_t_tetel.Rows(0).Item("Pénznem"), fntCimkehez, Brushes.Black, cls_P.nNyomtatasSzelesseg - nMarase, nY, g, HorizontalAlignment.Left, False, 0, False, False).Height
 					End If
+					fntBruttoEgysegAr.Dispose()
+					fntNettoEgysegAr.Dispose()
+					fntKoverCimkehez.Dispose()
 				End If
 
 
@@ -310,6 +316,7 @@ Public Class cls_VonalkodCimkeNyomtato
 					End If
 
 					nSzovegAlja = nBarcode128Ypx - cls_P.SzovegMerese(g, cVl3_TetelDarabAr, fntVl3_Noneve).Height
+					fntVl3_Noneve.Dispose()
 
 					nY = nSzovegAlja
 
@@ -378,8 +385,10 @@ Public Class cls_VonalkodCimkeNyomtato
 			drawFormat.LineAlignment = StringAlignment.Center
 
 			g.DrawString(cString, fntCimkehez, Brushes.Black, rfejlec, drawFormat)
+			img.Dispose()
 
 		End If
+		fntBarcodeReadable.Dispose()
 
 	End Sub
 
@@ -486,6 +495,7 @@ Public Class cls_VonalkodCimkeNyomtato
 		nBarcode128Ypx += cls_P.KepNyomtat(5, nBarcode128Ypx, img, g).Height + 2
 
 		cls_P.SzovegNyomtatY(cBarcode, cls_P.fntAlapertelmezettNormal, Brushes.Black, nBarcode128Ypx, g, HorizontalAlignment.Center, 1, 1, False, False)
+		img.Dispose()
 
 
 	End Sub
@@ -609,7 +619,7 @@ Public Class cls_VonalkodCimkeNyomtato
 		dtPt_t_tetel = pt.SQL.Sql2DataTable("SELECT * FROM pt_v_t_tetel WHERE id=" & nPt_t_tetel_id & " LIMIT 1", False, Nothing)
 		Dim dtPt_t_vonalkodcimke_meret As DataTable = pt.SQL.Sql2DataTable("SELECT * FROM pt_t_vonalkodcimke_meret WHERE [id]=" & frmFrm_x_TermekCimkeNyomtato_Adatlap.cmb_CimkeMerete.SelectedValue & " LIMIT 1", False, Nothing)
 
-		VonalkodCimkeMeret.nPt_t_vonalkodcimke_meret_id = nPt_t_vonalkodcimke_funkcio_id
+		VonalkodCimkeMeret.nPt_t_vonalkodcimke_meret_id = dtPt_t_vonalkodcimke_meret.Rows(0).Item("id")
 		VonalkodCimkeMeret.nMagassagMm = dtPt_t_vonalkodcimke_meret.Rows(0).Item("Magasság mm")
 		VonalkodCimkeMeret.nSzelessegMm = dtPt_t_vonalkodcimke_meret.Rows(0).Item("Szélesség mm")
 
@@ -672,7 +682,9 @@ Public Class cls_VonalkodCimkeNyomtato
 			Dim nMarase As SizeF
 
 			If pt.Strim(frmFrm_x_TermekCimkeNyomtato_Adatlap.txt_FejlecSzoveg.Text, "", False) <> "" Then
-				nMarase = cls_P.SzovegNyomtatXY(pt.Strim(frmFrm_x_TermekCimkeNyomtato_Adatlap.txt_FejlecSzoveg.Text, "", False), XmlStringToFont(frmFrm_x_TermekCimkeNyomtato_Adatlap.txt_FejlecSzoveg.Tag), Brushes.Black, 0, CsakMer(nMertekesenTolteniY), g, HorizontalAlignment.Center, False, cls_P.nNyomtatasSzelesseg, False, False)
+				Using fntElem As Font = XmlStringToFont(frmFrm_x_TermekCimkeNyomtato_Adatlap.txt_FejlecSzoveg.Tag)
+					nMarase = cls_P.SzovegNyomtatXY(pt.Strim(frmFrm_x_TermekCimkeNyomtato_Adatlap.txt_FejlecSzoveg.Text, "", False), fntElem, Brushes.Black, 0, CsakMer(nMertekesenTolteniY), g, HorizontalAlignment.Center, False, cls_P.nNyomtatasSzelesseg, False, False)
+				End Using
 				' The header is its own element and gets its own gap.
 				nMertekesenTolteniY += (nMarase.Height + nNyomtatottElemekKozottiTavolsag)
 				nNyomtatottElemSzama += 1
@@ -682,7 +694,9 @@ Public Class cls_VonalkodCimkeNyomtato
 			If frmFrm_x_TermekCimkeNyomtato_Adatlap.chk_TetelMegnevezesNyomtatasa.CheckState = CheckState.Checked Then
 				Dim cMegnevezes As String = pt.Strim(dtPt_t_tetel.Rows(0).Item("Megnevezés"), "", False)
 				cMegnevezes = pt.RoviditettSzoveg(cMegnevezes, frmFrm_x_TermekCimkeNyomtato_Adatlap.nud_TetelMegnevezesNyomtatasaMaxKar.Value)
-				nMarase = cls_P.SzovegNyomtatXY(cMegnevezes, XmlStringToFont(frmFrm_x_TermekCimkeNyomtato_Adatlap.chk_TetelMegnevezesNyomtatasa.Tag), Brushes.Black, 0, CsakMer(nMertekesenTolteniY), g, HorizontalAlignment.Center, False, cls_P.nNyomtatasSzelesseg, False, False)
+				Using fntElem As Font = XmlStringToFont(frmFrm_x_TermekCimkeNyomtato_Adatlap.chk_TetelMegnevezesNyomtatasa.Tag)
+					nMarase = cls_P.SzovegNyomtatXY(cMegnevezes, fntElem, Brushes.Black, 0, CsakMer(nMertekesenTolteniY), g, HorizontalAlignment.Center, False, cls_P.nNyomtatasSzelesseg, False, False)
+				End Using
 				nMertekesenTolteniY += nMarase.Height
 				lVolt = True
 			End If
@@ -691,7 +705,9 @@ Public Class cls_VonalkodCimkeNyomtato
 				If pt.Strim(dtPt_t_tetel.Rows(0).Item("Tétel megjegyzés"), "", False) <> "" Then
 					Dim cTeteMegjegyzes As String = pt.Strim(dtPt_t_tetel.Rows(0).Item("Tétel megjegyzés"), "", False)
 					cTeteMegjegyzes = pt.RoviditettSzoveg(cTeteMegjegyzes, frmFrm_x_TermekCimkeNyomtato_Adatlap.nud_TeteMegjegyzesNyomtatasMaxkar.Value)
-					nMarase = cls_P.SzovegNyomtatXY(cTeteMegjegyzes, XmlStringToFont(frmFrm_x_TermekCimkeNyomtato_Adatlap.chk_TeteMegjegyzesNyomtatas.Tag), Brushes.Black, 0, CsakMer(nMertekesenTolteniY), g, HorizontalAlignment.Center, False, cls_P.nNyomtatasSzelesseg, False, False)
+					Using fntElem As Font = XmlStringToFont(frmFrm_x_TermekCimkeNyomtato_Adatlap.chk_TeteMegjegyzesNyomtatas.Tag)
+						nMarase = cls_P.SzovegNyomtatXY(cTeteMegjegyzes, fntElem, Brushes.Black, 0, CsakMer(nMertekesenTolteniY), g, HorizontalAlignment.Center, False, cls_P.nNyomtatasSzelesseg, False, False)
+					End Using
 					nMertekesenTolteniY += nMarase.Height
 					lVolt = True
 				End If
@@ -699,7 +715,9 @@ Public Class cls_VonalkodCimkeNyomtato
 
 			If pt.Cikkszamhasznalata() = True Then
 				If frmFrm_x_TermekCimkeNyomtato_Adatlap.chk_TetelCikkszamNyomtatasa.CheckState = CheckState.Checked Then
-					nMarase = cls_P.SzovegNyomtatXY(pt.Strim(dtPt_t_tetel.Rows(0).Item("Cikkszám"), "", False), XmlStringToFont(frmFrm_x_TermekCimkeNyomtato_Adatlap.chk_TetelCikkszamNyomtatasa.Tag), Brushes.Black, 0, CsakMer(nMertekesenTolteniY), g, HorizontalAlignment.Center, False, cls_P.nNyomtatasSzelesseg, False, False)
+					Using fntElem As Font = XmlStringToFont(frmFrm_x_TermekCimkeNyomtato_Adatlap.chk_TetelCikkszamNyomtatasa.Tag)
+						nMarase = cls_P.SzovegNyomtatXY(pt.Strim(dtPt_t_tetel.Rows(0).Item("Cikkszám"), "", False), fntElem, Brushes.Black, 0, CsakMer(nMertekesenTolteniY), g, HorizontalAlignment.Center, False, cls_P.nNyomtatasSzelesseg, False, False)
+					End Using
 					nMertekesenTolteniY += nMarase.Height
 					lVolt = True
 				End If
@@ -718,8 +736,10 @@ Public Class cls_VonalkodCimkeNyomtato
 				' The separator above the price is drawn only in pass 2, and only if something is
 				' already above it. Both passes add the same 3 units, so the measured height
 				' matches the drawn height.
-				If nMertekesenTolteniY > 0 And nNyomtatottElemSzama > 0 And nSavok = 2 Then
-					cls_P.VonalatHuz(nMertekesenTolteniY, g, New Pen(Brushes.Black))
+				If nMertekesenTolteniY > 0 And nNyomtatottElemSzama > 0 Then
+					If nSavok = 2 Then
+						cls_P.VonalatHuz(nMertekesenTolteniY, g, Pens.Black)
+					End If
 					nMertekesenTolteniY += 3
 				End If
 
@@ -762,11 +782,15 @@ Public Class cls_VonalkodCimkeNyomtato
 				' unit stands alone.
 				cArNyomtatasaModJeloloSzoveg &= IIf(cArNyomtatasaModJeloloSzoveg <> "", " / ", "") & dtPt_t_tetel.Rows(0).Item("Mértékegység")
 
-				nMarase = cls_P.SzovegNyomtatXY(pt.Strim(cArNyomtatasaModJeloloSzoveg, "", False), XmlStringToFont(frmFrm_x_TermekCimkeNyomtato_Adatlap.txt_ArNyomtatasaFelettiSzoveg.Tag), Brushes.Black, 0, CsakMer(nMertekesenTolteniY), g, HorizontalAlignment.Left, False, cls_P.nNyomtatasSzelesseg, False, False)
+				Using fntElem As Font = XmlStringToFont(frmFrm_x_TermekCimkeNyomtato_Adatlap.txt_ArNyomtatasaFelettiSzoveg.Tag)
+					nMarase = cls_P.SzovegNyomtatXY(pt.Strim(cArNyomtatasaModJeloloSzoveg, "", False), fntElem, Brushes.Black, 0, CsakMer(nMertekesenTolteniY), g, HorizontalAlignment.Left, False, cls_P.nNyomtatasSzelesseg, False, False)
+				End Using
 				nMertekesenTolteniY += nMarase.Height
 
 
-				nMarase = cls_P.SzovegNyomtatXY(pt.Strim(cArNyomtatasaModSzoveg, "", False), XmlStringToFont(frmFrm_x_TermekCimkeNyomtato_Adatlap.cmb_ArNyomtatasaMod.Tag), Brushes.Black, 0, CsakMer(nMertekesenTolteniY), g, HorizontalAlignment.Right, False, cls_P.nNyomtatasSzelesseg, False, False)
+				Using fntElem As Font = XmlStringToFont(frmFrm_x_TermekCimkeNyomtato_Adatlap.cmb_ArNyomtatasaMod.Tag)
+					nMarase = cls_P.SzovegNyomtatXY(pt.Strim(cArNyomtatasaModSzoveg, "", False), fntElem, Brushes.Black, 0, CsakMer(nMertekesenTolteniY), g, HorizontalAlignment.Right, False, cls_P.nNyomtatasSzelesseg, False, False)
+				End Using
 				nMertekesenTolteniY += nMarase.Height
 
 				If frmFrm_x_TermekCimkeNyomtato_Adatlap.chk_TetelEgysegnyiArNyomtatasa.CheckState = CheckState.Checked Then
@@ -781,7 +805,9 @@ Public Class cls_VonalkodCimkeNyomtato
 						cMegjegyzes += " " & pt.UA(dtPt_t_tetel.Rows(0).Item("Pénznem"), -1)
 						cMegjegyzes += " / " & cUnitBruttoEgysegar
 
-						nMarase = cls_P.SzovegNyomtatXY(pt.Strim(cMegjegyzes, "", False), XmlStringToFont(frmFrm_x_TermekCimkeNyomtato_Adatlap.chk_TetelEgysegnyiArNyomtatasa.Tag), Brushes.Black, 0, CsakMer(nMertekesenTolteniY), g, HorizontalAlignment.Left, False, cls_P.nNyomtatasSzelesseg, False, False)
+						Using fntElem As Font = XmlStringToFont(frmFrm_x_TermekCimkeNyomtato_Adatlap.chk_TetelEgysegnyiArNyomtatasa.Tag)
+							nMarase = cls_P.SzovegNyomtatXY(pt.Strim(cMegjegyzes, "", False), fntElem, Brushes.Black, 0, CsakMer(nMertekesenTolteniY), g, HorizontalAlignment.Left, False, cls_P.nNyomtatasSzelesseg, False, False)
+						End Using
 						nMertekesenTolteniY += nMarase.Height
 					End If
 				End If
@@ -790,7 +816,7 @@ Public Class cls_VonalkodCimkeNyomtato
 					' The line below the price is drawn only when the barcode or its readable text
 					' follows.
 					If Not (frmFrm_x_TermekCimkeNyomtato_Adatlap.chk_VonalkodNyomtatas.CheckState = CheckState.Unchecked And frmFrm_x_TermekCimkeNyomtato_Adatlap.chk_VonalkodOlvashatoNyomtatasa.CheckState = CheckState.Unchecked) Then
-						cls_P.VonalatHuz(nMertekesenTolteniY, g, New Pen(Brushes.Black))
+						cls_P.VonalatHuz(nMertekesenTolteniY, g, Pens.Black)
 					End If
 				End If
 				nMertekesenTolteniY += nNyomtatottElemekKozottiTavolsag
@@ -812,13 +838,16 @@ Public Class cls_VonalkodCimkeNyomtato
 				Dim nMarasereKepnyomtatas As Size
 
 				nMarasereKepnyomtatas = cls_P.KepNyomtat((cls_P.nNyomtatasSzelesseg - img.Width - cls_P.nLmargo) / 2, CsakMer(nMertekesenTolteniY), img, g)
+				img.Dispose()
 
 				nMertekesenTolteniY += nMarasereKepnyomtatas.Height
 				nMertekesenTolteniY += 3
 
 				If frmFrm_x_TermekCimkeNyomtato_Adatlap.chk_VonalkodOlvashatoNyomtatasa.CheckState = CheckState.Checked Then
 					' The readable text is wrapped in asterisks, so "123" prints as "*123*".
-					nMarase = cls_P.SzovegNyomtatXY("*" & pt.Strim(dtPt_t_tetel.Rows(0).Item("Vonalkód"), "", False) & "*", XmlStringToFont(frmFrm_x_TermekCimkeNyomtato_Adatlap.chk_VonalkodOlvashatoNyomtatasa.Tag), Brushes.Black, 0, CsakMer(nMertekesenTolteniY), g, HorizontalAlignment.Center, False, cls_P.nNyomtatasSzelesseg, False, False)
+					Using fntElem As Font = XmlStringToFont(frmFrm_x_TermekCimkeNyomtato_Adatlap.chk_VonalkodOlvashatoNyomtatasa.Tag)
+						nMarase = cls_P.SzovegNyomtatXY("*" & pt.Strim(dtPt_t_tetel.Rows(0).Item("Vonalkód"), "", False) & "*", fntElem, Brushes.Black, 0, CsakMer(nMertekesenTolteniY), g, HorizontalAlignment.Center, False, cls_P.nNyomtatasSzelesseg, False, False)
+					End Using
 
 					nMertekesenTolteniY += nMarase.Height
 				End If
@@ -831,7 +860,9 @@ Public Class cls_VonalkodCimkeNyomtato
 
 			' The print date is a two-digit year, then month, then day, with no separators.
 			If frmFrm_x_TermekCimkeNyomtato_Adatlap.chk_CimkeNyomtatasDatumNyomtat.CheckState Then
-				nMarase = cls_P.SzovegNyomtatXY(Format(Now, "yyMMdd"), XmlStringToFont(frmFrm_x_TermekCimkeNyomtato_Adatlap.chk_CimkeNyomtatasDatumNyomtat.Tag), Brushes.Black, 0, CsakMer(nMertekesenTolteniY), g, HorizontalAlignment.Right, False, cls_P.nNyomtatasSzelesseg, False, False)
+				Using fntElem As Font = XmlStringToFont(frmFrm_x_TermekCimkeNyomtato_Adatlap.chk_CimkeNyomtatasDatumNyomtat.Tag)
+					nMarase = cls_P.SzovegNyomtatXY(Format(Now, "yyMMdd"), fntElem, Brushes.Black, 0, CsakMer(nMertekesenTolteniY), g, HorizontalAlignment.Right, False, cls_P.nNyomtatasSzelesseg, False, False)
+				End Using
 				nMertekesenTolteniY += nMarase.Height
 				nMertekesenTolteniY += nNyomtatottElemekKozottiTavolsag
 				nNyomtatottElemSzama += 1
