@@ -210,6 +210,8 @@ Public Class cls_WebesAdatatvetel
 
 hiba:
 
+        If streamRead IsNot Nothing Then streamRead.Close()
+        If webResponse IsNot Nothing Then webResponse.Close()
         pt.HibaUz(Err.GetException.Message & vbCrLf & vbCrLf & "Webes válasz: " & vbCrLf & cAdatok, Err.GetException, False, False, False, "")
 
         Exit Function
@@ -295,8 +297,8 @@ hiba:
         ' country is not looked up again.
         If pt.CegJalvora() Then
             With Bizonylat.Vevo.PostazasiCim
-                .cNev = EgyAdat("SZALLITAS_NEV")
-                If .cNev <> "" Then
+                If EgyAdat("SZALLITAS_NEV") <> "" Then
+                    .cNev = EgyAdat("SZALLITAS_NEV")
                     If EgyAdat("SZALLITAS_CEGNEV") <> "" Then Bizonylat.Vevo.PostazasiCim.cNev = EgyAdat("SZALLITAS_CEGNEV") & " (" & Bizonylat.Vevo.PostazasiCim.cNev & ")"
                     .cCim = EgyAdat("SZALLITAS_CIM")
                     .cIrszam = EgyAdat("SZALLITAS_IRSZAM")
@@ -622,7 +624,7 @@ hiba:
                 ' after the tag: "[A]" found at 1 with length 3 gives j = 3, the fourth character.
                 nStart = nStart + Len(cAdatNeve) - 1
                 ' Kell egy ciklus, amely végignézi a stringet:
-                For j = nStart To Len(cAdatok)
+                For j = nStart To Len(cAdatok) - 1
                     ' The value runs up to the next "[", so a value containing "[" is cut there.
                     If cAdatok(j) <> "[" Then
                         ' Ha nem "["-jel kezdődik a karakter,
