@@ -173,6 +173,7 @@ L0:
         Exit Function
 L0:
         Dim cExcMessage As String = Err.Description
+        If binWriter IsNot Nothing Then binWriter.Close()
         HibaUz("Eszámla készítése nem sikerült (PT)." & vbCrLf & cExcMessage, Err.GetException())
         Return False
     End Function
