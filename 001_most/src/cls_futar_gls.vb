@@ -141,24 +141,24 @@ Public Class cls_futar_gls
         ' A shipping address stored on the document replaces the customer's postal address. LIMIT
         ' 1 means there are only 0 or 1 rows.
         If dt2.Rows.Count = 1 Then
-            zip_csc_nev = dt2.Rows(0).Item("Név")
+            zip_csc_nev = pt.Strim(dt2.Rows(0).Item("Név"), "", False)
             zip_csc_cim = dt2.Rows(0).Item("Cím")
             zip_csc_hely = dt2.Rows(0).Item("Helység")
             zip_csc_irsz = dt2.Rows(0).Item("Irányítószám")
             zip_csc_orszagkod = pt.Orszag2Orszagkod(CStr(dt2.Rows(0).Item("Ország")), False, False)
-            zip_csc_ker_nev = dt2.Rows(0).Item("Kapcsolattartó neve")
-            zip_csc_tel = dt2.Rows(0).Item("Telefon")
+            zip_csc_ker_nev = pt.Strim(dt2.Rows(0).Item("Kapcsolattartó neve"), "", False)
+            zip_csc_tel = pt.Strim(dt2.Rows(0).Item("Telefon"), "", False)
             ' Only the first of the semicolon-separated addresses is sent.
-            zip_csc_emailek = Trim(CStr(dt2.Rows(0).Item("Email(ek)")).Split(";"c)(0))
+            zip_csc_emailek = Trim(pt.Strim(dt2.Rows(0).Item("Email(ek)"), "", False).Split(";"c)(0))
         Else
-            zip_csc_nev = dtUgyfel.Rows(0).Item("Postázási név")
+            zip_csc_nev = pt.Strim(dtUgyfel.Rows(0).Item("Postázási név"), "", False)
             zip_csc_cim = dtUgyfel.Rows(0).Item("Postázási cím")
             zip_csc_hely = dtUgyfel.Rows(0).Item("Postázási település")
             zip_csc_irsz = dtUgyfel.Rows(0).Item("Postázási irányítószám")
             zip_csc_orszagkod = pt.Orszag2Orszagkod(CStr(dtUgyfel.Rows(0).Item("Postázási ország")), False, False)
-            zip_csc_ker_nev = dtUgyfel.Rows(0).Item("Kapcsolattartó neve")
-            zip_csc_tel = dtUgyfel.Rows(0).Item("Telefon")
-            zip_csc_emailek = dtUgyfel.Rows(0).Item("Email")
+            zip_csc_ker_nev = pt.Strim(dtUgyfel.Rows(0).Item("Kapcsolattartó neve"), "", False)
+            zip_csc_tel = pt.Strim(dtUgyfel.Rows(0).Item("Telefon"), "", False)
+            zip_csc_emailek = pt.Strim(dtUgyfel.Rows(0).Item("Email"), "", False)
         End If
         ' An empty or unknown country defaults to HU.
         If pt.Strim(zip_csc_orszagkod, "", False) = "" Then
