@@ -11,6 +11,7 @@ Public Class cls_pop3
     Private nPOP_port As Integer
     Private nUzenetekSzama As Integer
     Dim client As New Pop3Client()
+    Private lCsendes As Boolean
 
     ''' <summary>
     ''' Connects, downloads up to nLetoltendoEmailDb messages newest first and keeps them in
@@ -28,7 +29,9 @@ Public Class cls_pop3
         nPOP_port = nPort
 
         ' SSL is always requested here, whatever port is given.
+        lCsendes = lSilent
         aMessage = FetchAllMessages(cPOP_szerver, nPOP_port, True, cPOP_felhasznalo, cPOP_jelszo, nLetoltendoEmailDb)
+        lCsendes = False
 
         If Not IsNothing(aMessage) Then
             nEmailekSzamaSzerveren = aMessage.Count
@@ -69,7 +72,7 @@ hiba:
             Dim lLetoltes As Boolean = True
 
             If cCsakEzFeladoEmail <> "" Then
-                If UA(aMessage(i).Headers.From.Address, -1) <> UA(cCsakEzFeladoEmail, -1) Then
+                If aMessage(i).Headers.From Is Nothing OrElse UA(aMessage(i).Headers.From.Address, -1) <> UA(cCsakEzFeladoEmail, -1) Then
                     lLetoltes = False
                 End If
             End If
@@ -100,7 +103,7 @@ hiba:
                 Dim msg As MessagePart = aMessage(i).FindFirstPlainTextVersion()
 
                 If Not IsNothing(msg) Then
-                    System.IO.File.WriteAllText(aFiles(UBound(aFiles)), System.Text.Encoding.UTF8.GetString(msg.Body), System.Text.Encoding.UTF8)
+                    System.IO.File.WriteAllText(aFiles(UBound(aFiles)), msg.GetBodyAsText(), System.Text.Encoding.UTF8)
                 Else
                     'ha nem találja meg a kifejezetten txt body-t, akkor mindent letölt, HTML-t is.
                     aMessage(i).Save(New System.IO.FileInfo(cFile))
@@ -116,6 +119,10 @@ hiba:
 
         Next
 
+        If lTorlesSzerverrol And client.Connected Then
+            client.Disconnect()
+        End If
+
         Return aFiles
 
 hiba:
@@ -129,6 +136,10 @@ hiba:
     Function FetchAllMessages(ByVal hostname As String, ByVal port As Integer, ByVal useSsl As Boolean, ByVal username As String, ByVal password As String, nLetoltendoEmailDb As Integer) As List(Of Message)
 
         On Error GoTo hiba
+
+        If client.Connected Then
+            client.Disconnect()
+        End If
 
         client.Connect(hostname, port, useSsl)
         ' Authenticate ourself towards the server
@@ -161,7 +172,9 @@ hiba:
 
 hiba:
 
-        HibaUz("Emailek letöltése közben hiba történt.", Err.GetException, False, True, True, "")
+        If Not lCsendes Then
+            HibaUz("Emailek letöltése közben hiba történt.", Err.GetException, False, True, True, "")
+        End If
 
         Return Nothing
 
@@ -175,6 +188,8 @@ hiba:
         ' Authenticate ourself towards the server
         client.Authenticate(username, password)
         Dim messageCount As Integer = client.GetMessageCount()
+
+        client.Disconnect()
 
         Return messageCount
 

@@ -34,6 +34,11 @@ Namespace Pop3
         Public Sub Disconnect()
             If kliens.IsConnected Then kliens.Disconnect(True)
         End Sub
+        Public ReadOnly Property Connected As Boolean
+            Get
+                Return kliens.IsConnected
+            End Get
+        End Property
     End Class
 End Namespace
 
