@@ -426,7 +426,6 @@ L0:
         Next
 
         MsgBox(pt_dic.x("Cls_printing osztály a kért papírméretet nem találta") & ": " & papName, MsgBoxStyle.Critical, Nothing)
-        End
         Return result
     End Function
 #End Region ' NYOMTATÁS
@@ -790,8 +789,8 @@ L0:
         Dim nX_Valtozo As Single = 0
         Dim nY_Masodlagos As Single = 0
 
-        Dim oFntMasodlagos As Font = New Font(betutipus.Name, Math.Max(betutipus.Size / 2, 7), FontStyle.Italic)
-        If lEredetiFontMindkétNyelvhez Then oFntMasodlagos = betutipus
+        Dim oFntMasodlagos As Font = betutipus
+        If Not lEredetiFontMindkétNyelvhez Then oFntMasodlagos = New Font(betutipus.Name, Math.Max(betutipus.Size / 2, 7), FontStyle.Italic)
 
         If lKellForditani Then
 
@@ -833,6 +832,8 @@ L0:
             If nX <> -1 And nY <> -1 Then PrintBox(cSzoveg2, oFntMasodlagos, nX_Valtozo + nLmargo, IIf(nY = -1, -1, nY_Masodlagos), g, igazitas, nSzelesseg, ecset, lFillRectangle)
 
         End If
+
+        If Not lEredetiFontMindkétNyelvhez Then oFntMasodlagos.Dispose()
 
         Return oMeret
 
@@ -996,12 +997,12 @@ L0:
                 ' Skálázás (arányos)
                 If y.Height > Cm(3) Then
                     Dim nArany As Single = y.Height / Cm(3)
-                    y = New Bitmap(y, CInt(y.Width / nArany), CInt(y.Height / nArany))
+                    y = KepAtmeretezese(y, CInt(y.Width / nArany), CInt(y.Height / nArany))
                 End If
 
                 If y.Width > Cm(4) Then
                     Dim nArany As Single = y.Width / Cm(4)
-                    y = New Bitmap(y, CInt(y.Width / nArany), CInt(y.Height / nArany))
+                    y = KepAtmeretezese(y, CInt(y.Width / nArany), CInt(y.Height / nArany))
                 End If
 
                 ' Megjelenítés
@@ -1014,6 +1015,8 @@ L0:
 
             Catch ex As Exception
 
+            Finally
+                If y IsNot Nothing Then y.Dispose()
             End Try
 
         End If
@@ -1064,6 +1067,12 @@ L0:
 
         Return nMagasag
 
+    End Function
+
+    Private Function KepAtmeretezese(kep As Image, nSzelesseg As Integer, nMagassag As Integer) As Image
+        Dim oUj As Image = New Bitmap(kep, nSzelesseg, nMagassag)
+        kep.Dispose()
+        Return oUj
     End Function
 #End Region ' FEJLÉC NYOMTATÁSA
 
@@ -1222,11 +1231,11 @@ L0:
         cRtf = Mid(cRtf, charFrom + 1, charFrom + nNyomtatottKarakterekSzama)
 
         ' Korábban kiszámolt méretek
-        If cRtf = cRtfElso Then Return tElsoMeret
-        If cRtf = cRtfMasodik Then Return tMasodikMeret
-        If cRtf = cRtfHarmadik Then Return nHarmadikMeret
-        If cRtf = cRtfNegyedik Then Return nNegyedikMeret
-        If cRtf = cRtfOtodik Then Return nOtodikMeret
+        If cRtf = cRtfElso Then rtbp.Dispose() : Return tElsoMeret
+        If cRtf = cRtfMasodik Then rtbp.Dispose() : Return tMasodikMeret
+        If cRtf = cRtfHarmadik Then rtbp.Dispose() : Return nHarmadikMeret
+        If cRtf = cRtfNegyedik Then rtbp.Dispose() : Return nNegyedikMeret
+        If cRtf = cRtfOtodik Then rtbp.Dispose() : Return nOtodikMeret
 
 
         Dim nAdosszSzelesseg As Single = 0
@@ -1251,6 +1260,8 @@ L0:
 
         Next
 
+        rtbp.Dispose()
+
         nOsszmarg = nOsszmarg + nAktSor
 
         PrintRtf = New SizeF(nNyomtatasSzelesseg, nOsszmarg)
@@ -1262,9 +1273,10 @@ L0:
         If nOtodikMeret.Width = 0 Then nOtodikMeret = PrintRtf : cRtfOtodik = cRtf : Return nOtodikMeret
 
 
-        Return nOtodikMeret
+        Return PrintRtf
 
 L0:
+        If rtbp IsNot Nothing Then rtbp.Dispose()
         If Strim(cRtf, "", False) <> "" And Fejlesztes() Then HibaUz("RTF nyomtatási hiba." & vbCrLf & "RTF:" & vbCrLf & cRtf & vbCrLf, Err.GetException, False, True, False, "")
 
         Return New SizeF(0, 0)
@@ -1714,7 +1726,7 @@ L0:
 
         Dim p As Point = New Point(nX + nLmargo, nY + nTmargo)
 
-        If nY > 0 Then g.DrawImage(iKep, p)
+        If nY >= 0 Then g.DrawImage(iKep, p)
 
         Return iKep.Size
 
