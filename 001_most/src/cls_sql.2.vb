@@ -42,7 +42,7 @@ Partial Public Class cls_sql
         FM(3).SqlMezoNeve = "Székhely helység" : FM(3).SqlMezoErteke = "Nincsváros"
         FM(4).SqlMezoNeve = "Székhely irányítószám" : FM(4).SqlMezoErteke = "1111"
         FM(5).SqlMezoNeve = "Székhely ország" : FM(5).SqlMezoErteke = "Nincsország"
-        FM(6).SqlMezoNeve = "EV nyilvántartási szám" : FM(6).SqlMezoErteke = ""
+        FM(8).SqlMezoNeve = "EV nyilvántartási szám" : FM(8).SqlMezoErteke = ""
         FM(6).SqlMezoNeve = "Cégjegyzék szám" : FM(6).SqlMezoErteke = "Cg.11111111"
         FM(7).SqlMezoNeve = "Székhely cím" : FM(7).SqlMezoErteke = "Nincs utca 1."
 
