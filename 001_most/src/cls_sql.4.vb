@@ -171,6 +171,7 @@ hiba:
         Do Until nHanyszor > 3
             Try
                 dr = oTransCommand.ExecuteReader
+                dr.Close()
                 Exit Do
             Catch ex As Exception
                 nHanyszor += 1
@@ -319,7 +320,7 @@ hiba:
         cValue = cmb.Text
         cEleresiUT = "UPPER([" & cGyorsKeres_Filtere & "]) LIKE '" & UCase(SqlT(cmb.Text, -1, -1)) & "%' AND "
         cSelect = Replace(cmb.Tag, "WHERE ", "WHERE " & cEleresiUT)
-        cSelect = cSelect & "LIMIT " & nCmbMaximalisSorokSzama
+        cSelect = cSelect & " LIMIT " & nCmbMaximalisSorokSzama
 
         tblGyorsKereses = Sql2DataTable(cSelect, False, Nothing)
         cmb.DisplayMember = tblGyorsKereses.Columns(0).ColumnName
@@ -369,9 +370,11 @@ kilep:
             cmb.DataSource = dt
         Else
             cmb.Tag = cSql
+            RemoveHandler cmb.TextChanged, AddressOf cmb_TextChanged
             AddHandler cmb.TextChanged, AddressOf cmb_TextChanged
 
             'Handler a tmr_cmb-hez
+            RemoveHandler tmr_Gepeles.Tick, AddressOf tmr_cmb_TextChanged_Tick
             AddHandler tmr_Gepeles.Tick, AddressOf tmr_cmb_TextChanged_Tick
 
             cmb.PerformLayout()
