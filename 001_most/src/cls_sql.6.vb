@@ -86,7 +86,7 @@ Partial Public Class cls_sql
 
         ' Backticks and brackets are skipped and the first comma ends the name, e.g. "SELECT
         ' [nev],[id] FROM t" gives "nev". Without a comma the rest of the statement is returned.
-        For x As Integer = 8 To cSqlSelect.Length - 1
+        For x As Integer = 7 To cSqlSelect.Length - 1
             If cSqlSelect.Chars(x) <> "`" And cSqlSelect.Chars(x) <> "[" And cSqlSelect.Chars(x) <> "]" And cSqlSelect.Chars(x) <> "," Then
                 ElsoMezoNeve = ElsoMezoNeve & cSqlSelect.Chars(x)
             Else
