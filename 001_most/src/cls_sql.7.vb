@@ -317,6 +317,7 @@ hiba:
     ''' </summary>
     Public Sub AdatbazisMentes_csinald(ByRef fDolgozom As frm_X_Dolgozom)
         On Error GoTo hiba
+        Dim nCommitTimeout_eredeti As Integer = PGcon.CommitTimeout
 
         ' Deletes any old file at the target, so a failed run cannot leave the previous backup
         ' there looking like a new one.
@@ -324,8 +325,7 @@ hiba:
             IO.File.Delete(cBackupRestoreFileNeve)
         End If
 
-        Dim nCommitTimeout_eredeti As Integer = PGcon.CommitTimeout
-        ' Restored to the saved value only on the success path below.
+        ' Restored to the saved value on both the success path and the error path below.
         PGcon.CommitTimeout = 0
 
         oPgSqlDump = New Devart.Data.PostgreSql.PgSqlDump(PGcon)
@@ -372,8 +372,12 @@ hiba:
         Exit Sub
 
 hiba:
+        PGcon.CommitTimeout = nCommitTimeout_eredeti
         pt.HibaUz("A biztonsági mentés közben hiba történt.", Err.GetException())
         Me.frmDolg.DialogResult = Windows.Forms.DialogResult.Cancel
+        If IO.File.Exists(cFileNeveTmp) Then
+            IO.File.Delete(cFileNeveTmp)
+        End If
         Exit Sub
     End Sub
 
