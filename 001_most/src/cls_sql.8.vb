@@ -65,7 +65,7 @@ Partial Public Class cls_sql
         sinWriter.AutoFlush = True
         ' The command is typed into cmd.exe rather than started directly. The following "exit"
         ' makes cmd end after pg_dump returns, which is what ends the HasExited loop.
-        sinWriter.Write(pg_dump_exe & " " & cParancs & Environment.NewLine)
+        sinWriter.Write(Chr(34) & pg_dump_exe & Chr(34) & " " & cParancs & Environment.NewLine)
 
         sinWriter.Write("exit" & Environment.NewLine)
         sinWriter.Flush()
@@ -230,12 +230,18 @@ legvege:
         sr.Close()
 
         If Not lOK Then
+            System.IO.File.Delete(cTitkositatlan)
             Err.Raise(1, , "A kiválasztott fájl visszatöltése nem lehetséges mert a formátuma hibás.")
             Return False
         End If
 
         Dim dmp As New Devart.Data.PostgreSql.PgSqlDump(PGcon)
-        dmp.Restore(cTitkositatlan)
+        Try
+            dmp.Restore(cTitkositatlan)
+        Catch
+            System.IO.File.Delete(cTitkositatlan)
+            Throw
+        End Try
 
         'Restore errors
         Dim nErrors As Integer = 0
@@ -244,8 +250,8 @@ legvege:
         If Fejlesztes() Then
             System.IO.File.Copy(cTitkositatlan, "D:\TMP\postgre_sql_restore.sql", True)
         End If
-        ' The decrypted plain text is removed once the restore returns. An exception from Restore
-        ' skips this deletion.
+        ' The decrypted plain text is removed once the restore returns. If Restore throws, it is
+        ' removed before the exception propagates.
         System.IO.File.Delete(cTitkositatlan)
 
         If nErrors <> 0 Then
@@ -350,6 +356,7 @@ legvege:
 hiba:
         HibaUz("Adatbázis visszatöltése sikertelen!", Err.GetException, False, False, False, "")
         fDolgozo.DialogResult = DialogResult.Cancel
+        If File.Exists(cTitkositatlan) Then File.Delete(cTitkositatlan)
 
     End Sub
 
@@ -551,9 +558,9 @@ v:
 
             ref_frm_X_Dolgozom.lbl_EgyebInfo.Text = "Visszatöltés..."
             ref_frm_X_Dolgozom.lbl_EgyebInfo.Refresh()
-            ' Lines are joined with no separator. A statement is sent once the joined text, with
-            ' trailing spaces trimmed, ends in ";".
-            cParancsa = cParancsa & sr.ReadLine
+            ' Lines are joined with a line feed after each. A statement is sent once the joined
+            ' text, with trailing white space trimmed, ends in ";".
+            cParancsa = cParancsa & sr.ReadLine & vbLf
             counter += 1
 
             ' The bar moves 1000 steps per 1000 lines read. The call after the loop covers the
@@ -563,19 +570,19 @@ v:
                 Application.DoEvents()
             End If
 
-            If Right(RTrim(cParancsa), 1) = ";" Then
+            If Right(cParancsa.TrimEnd(), 1) = ";" Then
 
                 cmd.CommandText = cParancsa
                 Try
                     cmd.ExecuteNonQuery()
                 Catch ex As Exception
-                    ' These markers are searched for in the statement text, case-insensitively,
-                    ' not in the error message. A failing statement that contains one is dropped
+                    ' These markers are searched for in the statement text and in the error
+                    ' message, case-insensitively. A failing statement that matches one is dropped
                     ' silently and not counted.
                     Dim KiZaroJelek() As String = {"SET DEFAULT nextval", "unterminated quoted string at or near"}
                     Dim kihagy As Boolean = False
                     For i = 0 To UBound(KiZaroJelek)
-                        If InStr(UCase(cParancsa), UCase(KiZaroJelek(i))) > 0 Then kihagy = True
+                        If InStr(UCase(cParancsa), UCase(KiZaroJelek(i))) > 0 OrElse InStr(UCase(ex.Message), UCase(KiZaroJelek(i))) > 0 Then kihagy = True
                     Next
                     If Not kihagy Then
                         HibaUz("Adatbázis visszatöltése közben hiba történt!" & vbCrLf & vbCrLf & cParancsa, ex, False, True, False, "")
