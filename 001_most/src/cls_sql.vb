@@ -155,7 +155,7 @@ Partial Public Class cls_sql
             If UA(cAdatbazis, -1) <> "POSTGRES" Then
                 If cAdatbazis <> "pt_most" Then
                     If pt_MsgBox.MsgBox("A megadott '" & cAdatbazis & "' még nem létezik, üres adatbázis létrehozása?", vbYesNo + vbQuestion, Nothing) = vbNo Then
-                        cHibaSzovege = "A megadott '" & cAdatbazis & "' nem létezik"
+                        HibaObj = New Exception("A megadott '" & cAdatbazis & "' nem létezik")
                         GoTo LHiba
                     End If
                 End If
@@ -312,7 +312,7 @@ LHiba:
         If Mid(cSQL, 1, 11) = "INSERT INTO" And SRight(cSQL, 1) <> ";" Then
             cSQL = cSQL & " RETURNING " & cReturningIdMezoNeve
             Dim dt As DataTable = Sql2DataTable(cSQL, lLehetRossz)
-            If Not IsNothing(dt) Then
+            If Not IsNothing(dt) AndAlso dt.Columns.Count > 0 Then
                 nSorokSzama = 1
                 If dt.Rows.Count > 0 Then
                     nLastInsertedId = dt.Rows(0)(0)
