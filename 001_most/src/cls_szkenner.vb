@@ -47,6 +47,8 @@ Partial Public Class cls_szkenner
                     Dim centerX As Double = (gfx.PageSize.Width - imageWidth) / 2
                     Dim centerY As Double = (gfx.PageSize.Height - imageHeight) / 2
                     gfx.DrawImage(image, centerX, centerY, imageWidth, imageHeight)
+                    gfx.Dispose()
+                    image.Dispose()
 
                 Next
                 document.Save(cFileNeve)
@@ -62,6 +64,11 @@ Partial Public Class cls_szkenner
                     FileDelete(cTempFiles(i))
                 Next
             Else
+                If Not IsNothing(cTempFiles) Then
+                    For i = 0 To UBound(cTempFiles)
+                        FileDelete(cTempFiles(i))
+                    Next
+                End If
                 cFileNeve = ""
             End If
             Return cFileNeve
