@@ -56,7 +56,7 @@ Public Class frm_D_Kereses_ElintezesAtadas
             ' The note is appended to the existing text, not replacing it. Each entry starts after
             ' a blank line with the time and the author's name.
             Dim c As String = pt.SqlT(vbCrLf & vbCrLf & pt.Snow(False, False) & ", " & pt.Strim(pt.dtPt_v_t_felhasznalo.Rows(0).Item("Név"), "", False) & ": " & vbCrLf & Me.txt_Feljegyzes.Text, -1, -1)
-            pt.SQL.Add2Transaction("UPDATE pt_doku_iktatas SET [Szöveges feljegyzés]=[Szöveges feljegyzés] || '" & pt.SqlT(c, -1, -1) & "' WHERE [id]=" & Me.nPt_doku_iktatas_id & " " & "LIMIT 1", -1, -1, False, "id")
+            pt.SQL.Add2Transaction("UPDATE pt_doku_iktatas SET [Szöveges feljegyzés]=[Szöveges feljegyzés] || '" & c & "' WHERE [id]=" & Me.nPt_doku_iktatas_id & " " & "LIMIT 1", -1, -1, False, "id")
         End If
         '--SAJÁT TRANSACTION lezárása:
         pt.SQL.Add2Transaction("UPDATE pt_doku_iktatas_kaptak SET [Elintézés vagy átadás dátuma]=NOW(),[Elintézve vagy átadva]=TRUE WHERE [pt_doku_iktatas_id]=" & Me.nPt_doku_iktatas_id & " AND [pt_t_felhasznalo_id]=" & pt.dtPt_v_t_felhasznalo.Rows(0).Item("id") & " " & "LIMIT 1", -1, -1, False, "id")
