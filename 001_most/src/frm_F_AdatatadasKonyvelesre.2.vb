@@ -107,7 +107,7 @@ Partial Public Class frm_F_AdatatadasKonyvelesre
         Dim R As Integer, KI As Integer
         Dim fullFN As String
 
-        fullFN = Replace(txt_Dir.Text & "\ptmost2infoteka_" & Format(Now, "yyyyMMddHHmmss") + ".xml", "\\", "\")
+        fullFN = Path.Combine(txt_Dir.Text, "ptmost2infoteka_" & Format(Now, "yyyyMMddHHmmss") + ".xml")
         ' beállítjuk a save-t
         Dim sfd As New SaveFileDialog
         sfd.FileName = fullFN
@@ -118,6 +118,7 @@ Partial Public Class frm_F_AdatatadasKonyvelesre
         dt = Get_SzamlaFejlecek()
         Dim file As FileStream = New FileStream(fullFN, FileMode.Create, FileAccess.Write)
         Dim sw As StreamWriter = New StreamWriter(file)
+        Try
 
         sw.WriteLine("<?xml version=""1.0"" encoding=""utf-8""?>")
         sw.WriteLine("<konyveles xmlns:xsd=""http://www.w3.org/2001/XMLSchema"" xmlns:xsi=""http://www.w3.org/2001/XMLSchema-instance"">")
@@ -125,8 +126,8 @@ Partial Public Class frm_F_AdatatadasKonyvelesre
         sw.WriteLine("<verzio>" & Application.ProductVersion & "</verzio>")
         sw.WriteLine("<feladdatum>" & pt.XmlDatum(Now) & "</feladdatum>")
         sw.WriteLine("<feladido>" & pt.XmlIdo(Now) & "</feladido>")
-        sw.WriteLine("<cegnev>" & pt.drPt_t_cegadatok("Név") & "</cegnev>")
-        sw.WriteLine("<felhasznalo>" & pt.dtPt_v_t_felhasznalo.Rows(0)("Név") & "</felhasznalo>")
+        sw.WriteLine("<cegnev>" & pt.XmlStr(pt.drPt_t_cegadatok("Név"), False) & "</cegnev>")
+        sw.WriteLine("<felhasznalo>" & pt.XmlStr(pt.dtPt_v_t_felhasznalo.Rows(0)("Név"), False) & "</felhasznalo>")
 
         ' progressbar beállítása
         ToolStripProgressBar1.Value = 0
@@ -181,10 +182,12 @@ Partial Public Class frm_F_AdatatadasKonyvelesre
         Next
         sw.WriteLine("</konyveles>")
 
-        sw.Close()
+        Finally
+            sw.Close()
+        End Try
 
         If pt_MsgBox.MsgBox("Kész:" + ToolTip1.GetToolTip(Me.cmd_Rendben) + vbNewLine + pt_dic.x("Fájlt tartalmazó mappa megnyitása?"), MsgBoxStyle.Information + vbYesNo, Me.Text) = MsgBoxResult.Yes Then
-            Process.Start(txt_Dir.Text)
+            Process.Start(Path.GetDirectoryName(fullFN))
         End If
     End Sub
 
