@@ -14,6 +14,7 @@ Partial Public Class frm_F_AdatatadasKonyvelesre
         ' FileMode.Create overwrites any existing import.txt in the chosen folder.
         Dim fs As FileStream = New FileStream(File, FileMode.Create, FileAccess.Write)
         Dim sw As StreamWriter = New StreamWriter(fs)
+        Try
 
         Dim osszesen As Double
         For i = 0 To dt.Rows.Count - 1
@@ -130,8 +131,10 @@ Partial Public Class frm_F_AdatatadasKonyvelesre
             sw.Write(vbCrLf)
         Next
 
+        Finally
         ' Closing flushes the buffered text, so the file is complete before the folder is offered.
         sw.Close()
+        End Try
 
         If pt_MsgBox.MsgBox("Kész:" & ToolTip1.GetToolTip(cmd_Rendben) & vbCrLf & "Fájlt tartalmazó mappa megnyitása?", MsgBoxStyle.YesNo + MsgBoxStyle.Information, Text) = MsgBoxResult.Yes Then Process.Start(txt_Dir.Text)
     End Sub
@@ -171,7 +174,7 @@ hiba:
     Public Function PadL(ByVal cMit As String, ByVal nHossz As Int32) As String
         'bal igazítás hosszra, jobbról feltölt szóközzel
         Dim cTmp As String
-        cMit = SRight(cMit, nHossz)
+        cMit = SLeft(cMit, nHossz)
         cTmp = cMit & Space(nHossz - cMit.Length)
         Return cTmp
     End Function
