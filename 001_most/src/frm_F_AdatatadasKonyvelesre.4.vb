@@ -172,6 +172,13 @@ Partial Public Class frm_F_AdatatadasKonyvelesre
             Dim cCSEKKKOD As String = ""
 
             For j = 0 To rstetelAfa.Rows.Count - 1
+                If nAfaSorszam > 4 Then
+                    ADOConn.Close()
+                    Dolgozom(Me, False)
+                    HibaUz("A számla négynél több áfakulcsot tartalmaz, amit az RLB60 nem támogat! Az adatátadás NEM sikeres." & vbCrLf &
+                           "Számla sorszáma: " & Trim(rofej.Rows(i)("Bizonylat sorszám")))
+                    Exit Sub
+                End If
                 ' The rate is read from the VAT name with the % removed, for example "27%" gives
                 ' 27, which becomes code 11. Any rate not listed here aborts the whole export.
                 Select Case Sval(Replace(rstetelAfa.Rows(j)("ÁFA neve"), "%", ""))
@@ -179,7 +186,7 @@ Partial Public Class frm_F_AdatatadasKonyvelesre
                     Case 27 : szamla_kotelez_tetel_afa(nAfaSorszam) = 11
                     Case 15 : szamla_kotelez_tetel_afa(nAfaSorszam) = 2
                     Case 5 : szamla_kotelez_tetel_afa(nAfaSorszam) = 3
-                    Case 0 And SLeft(Trim(rstetelAfa.Rows(j)("ÁFA neve")), 1) <> "0" : szamla_kotelez_tetel_afa(nAfaSorszam) = 4
+                    Case 0 : szamla_kotelez_tetel_afa(nAfaSorszam) = If(SLeft(Trim(rstetelAfa.Rows(j)("ÁFA neve")), 1) <> "0", 4, 5)
                     Case 0 : szamla_kotelez_tetel_afa(nAfaSorszam) = 5
                     Case 12 : szamla_kotelez_tetel_afa(nAfaSorszam) = 6
                     Case 20 : szamla_kotelez_tetel_afa(nAfaSorszam) = 9
@@ -198,7 +205,7 @@ Partial Public Class frm_F_AdatatadasKonyvelesre
                 szamla_kotelez_tetel_nettoHUF(nAfaSorszam) = rstetelAfa.Rows(j)("Tétel nettó érték") * rofej.Rows(i)("Árfolyam")
                 szamla_kotelez_tetel_afaHUF(nAfaSorszam) = rstetelAfa.Rows(j)("Tétel ÁFA érték") * rofej.Rows(i)("Árfolyam")
 
-                nBruttoHUF += rstetelAfa.Rows(j)("Tétel nettó érték") + (rstetelAfa.Rows(j)("Tétel ÁFA érték") * rofej.Rows(i)("Árfolyam"))
+                nBruttoHUF += (rstetelAfa.Rows(j)("Tétel nettó érték") * rofej.Rows(i)("Árfolyam")) + (rstetelAfa.Rows(j)("Tétel ÁFA érték") * rofej.Rows(i)("Árfolyam"))
 
                 ' The invoice is foreign-currency only when Pénznem is not "HUF" and neither
                 ' starts nor ends with "FT" (case-insensitive). Only then are the unconverted
@@ -454,6 +461,7 @@ Partial Public Class frm_F_AdatatadasKonyvelesre
                 ADOConn.Execute(cSQL)
             Catch ex As Exception
                 HibaUz(x("Hiba az átadás közben.") & vbCrLf & vbCrLf & cSQL, ex)
+                ADOConn.Close()
 
                 Dolgozom(Me, False)
                 Me.Close()
