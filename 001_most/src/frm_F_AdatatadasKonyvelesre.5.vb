@@ -108,7 +108,7 @@ Partial Public Class frm_F_AdatatadasKonyvelesre
             HessynXmlFilenev_sw.WriteLine("<Arfolyamok>")
             HessynXmlFilenev_Proforma_sw.WriteLine("<Arfolyamok>")
             For i = 0 To rDT_Arfolyamok.Rows.Count - 1
-                lSor = ("<Arfolyam Datum='" & Format(rDT_Arfolyamok.Rows(i)("Kelt"), "yyyy-MM-dd") & "' ErtekelesiArfolyam='1' MnbArfolyam='" & rDT_Arfolyamok.Rows(i)("Árfolyam") & "' AtvaltasiMennyiseg='1' DevizaNev='" & rDT_Arfolyamok.Rows(i)("Pénznem") & "' DevizaJel='" & rDT_Arfolyamok.Rows(i)("Pénznem") & "'/>")
+                lSor = ("<Arfolyam Datum='" & Format(rDT_Arfolyamok.Rows(i)("Kelt"), "yyyy-MM-dd") & "' ErtekelesiArfolyam='1' MnbArfolyam='" & Convert.ToString(rDT_Arfolyamok.Rows(i)("Árfolyam"), System.Globalization.CultureInfo.InvariantCulture) & "' AtvaltasiMennyiseg='1' DevizaNev='" & rDT_Arfolyamok.Rows(i)("Pénznem") & "' DevizaJel='" & rDT_Arfolyamok.Rows(i)("Pénznem") & "'/>")
                 lSor = pt.Apo2Ide(lSor)
                 HessynXmlFilenev_sw.WriteLine(lSor)
                 HessynXmlFilenev_Proforma_sw.WriteLine(lSor)
@@ -128,7 +128,7 @@ Partial Public Class frm_F_AdatatadasKonyvelesre
         rDT_Ugyfelek = pt.SQL.Sql2DataTable("SELECT DISTINCT [pt_t_ugyfel_id],[Ügyfél neve],[Ügyfél adószám],[Ügyfél adószám közösségi],[pt_t_fizetesimod_id],pt_t_fizetesimod.[Befizetés pénztárba] FROM pt_m_bizonylat_fej LEFT JOIN pt_t_fizetesimod ON pt_t_fizetesimod.id=pt_m_bizonylat_fej.pt_t_fizetesimod_id WHERE " & Where & " ORDER BY [pt_t_ugyfel_id]", False, Nothing)
         For i = 0 To rDT_Ugyfelek.Rows.Count - 1
             ' A single header with client id 0 stops the whole export.
-            If pt.Sval(rDT_Ugyfelek.Rows(i)("pt_t_ugyfel_id")) = 0 Then Err.Raise(1, , "A kijelölt időszak olyan számlatételt tartalmaz amihez a pt_t_ugyfel_id értéke nulla. Az adatátadás nem lehetséges ebből az időszakból.")
+            If pt.Sval(rDT_Ugyfelek.Rows(i)("pt_t_ugyfel_id")) = 0 Then HessynXmlFilenev_sw.Close() : HessynXmlFilenev_Proforma_sw.Close() : Err.Raise(1, , "A kijelölt időszak olyan számlatételt tartalmaz amihez a pt_t_ugyfel_id értéke nulla. Az adatátadás nem lehetséges ebből az időszakból.")
 
             lSor = "<Partner " & vbCrLf
             lSor &= "PartnerEgyediXmlAzonosito='" & pt.Sval(rDT_Ugyfelek.Rows(i)("pt_t_ugyfel_id")) & "'" & vbCrLf
@@ -215,7 +215,7 @@ Partial Public Class frm_F_AdatatadasKonyvelesre
                 End If
             End If
 
-            If (pt.Sval(rDT_Fejlecek.Rows(i)("Helyesbített számla sorszáma"))) <> 0 Then
+            If (pt.Sval(rDT_Fejlecek.Rows(i)("Helyesbített számla sorszáma"))) <> 0 OrElse (pt.Strim(rDT_Fejlecek.Rows(i)("Helyesbített számla sorszáma"), "", False) <> "" AndAlso Not IsNumeric(pt.Strim(rDT_Fejlecek.Rows(i)("Helyesbített számla sorszáma"), "", False))) Then
                 lSor = lSor & "HelyesbitettBizonylatszam='" & pt.XmlStr(rDT_Fejlecek.Rows(i)("Helyesbített számla sorszáma"), False) & "'" & vbCrLf
             End If
             lSor &= ">"
@@ -307,7 +307,7 @@ Partial Public Class frm_F_AdatatadasKonyvelesre
                         End If
                     End If
                 End If
-                If AfaTipus = -1 Then Err.Raise(1, , "ÁFA típusának megállapítása Hessyn felé nem sikerült.")
+                If AfaTipus = -1 Then HessynXmlFilenev_sw.Close() : HessynXmlFilenev_Proforma_sw.Close() : Err.Raise(1, , "ÁFA típusának megállapítása Hessyn felé nem sikerült.")
                 lSor = ""
                 lSor &= "<AfaTetel" & vbCrLf
                 lSor &= "AfaTipus='" & AfaTipus & "'" & vbCrLf
