@@ -30,6 +30,7 @@ Partial Public Class frm_F_AdatatadasKonyvelesre
         ' between invoices appears once for each variant. A payment-method index of 0 adds no
         ' payment filter.
         Dim Parlist As DataTable = SQL.Sql2DataTable("SELECT DISTINCT [pt_t_ugyfel_id],[Ügyfél neve],[Ügyfél irányítószám],[Ügyfél település],[Ügyfél cím],[Ügyfél adószám],[Ügyfél adószám közösségi] FROM pt_m_bizonylat_fej WHERE " & Usr_DatumTolIg1.SqlBetween(cmb_Datum.Text, "") & " AND [Bizonylat sorszám] NOT LIKE 'tmp%' AND " & ID2EID_WhereOr(cmb_SzamlaTomb.SelectedValue, "pt_t_bizonylat_tombok", "") & " " & IIf(cmb_FizetesiMod.SelectedIndex = 0, "", "AND pt_m_bizonylat_fej.[Fizetési mód]='" & SqlT(cmb_FizetesiMod.Text, -1, -1) & "' "), False, Nothing)
+        Try
         ' The header row is written only when Fejlesztes() is true. Otherwise the file starts
         ' directly with data rows.
         If Fejlesztes() Then
@@ -156,7 +157,7 @@ Partial Public Class frm_F_AdatatadasKonyvelesre
                 If Szla_Nyomt_Adat.Rows(k).Item("Bizonylat bruttó érték") >= 0 Then
                     SW.Write("+;")
                 Else
-                    SW.Write(""";"";")
+                    SW.Write("-;")
                 End If
 
                 'ELLENSZÁMLANÖVÉNYEK:
@@ -255,7 +256,9 @@ Partial Public Class frm_F_AdatatadasKonyvelesre
                 SW.Write(vbNewLine)
             Next
         Next
-        SW.Close()
+        Finally
+            SW.Close()
+        End Try
 
 
         ' The invoice writer is already closed, so the variable is reused for the partner file.
