@@ -348,6 +348,8 @@ Partial Public Class frm_F_AdatatadasKonyvelesre
 ' Reached from any failing step. The files then hold only the lines written before the error.
 Err0:
         Pt.HibaUz("Az exportálás " & cmb_KonyveloSzoftver.Text & " szoftverbe nem lehetséges.", Err.GetException, False, True, False, "")
+        If F IsNot Nothing Then F.Close()
+        If FUg IsNot Nothing Then FUg.Close()
         Pt.Dolgozom(Me, False)
 
         Me.Close()
@@ -449,7 +451,7 @@ Err0:
 
     Private Sub lnk_AlapertelmezettUgyfelFokonyviSzam_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnk_AlapertelmezettUgyfelFokonyviSzam.LinkClicked
         Dim cRo As String
-        cRo = InputBox(ToolTip1.GetToolTip(lnk_AlapertelmezettTetelFokonyviSzam) & " (kötőjel a beállítás törléshez)", lnk_AlapertelmezettTetelFokonyviSzam.Text, Pt.RegRead_AB("AlapértelmezettÜgyfélFőkönyviSzám", "", True, 0))
+        cRo = InputBox(ToolTip1.GetToolTip(lnk_AlapertelmezettUgyfelFokonyviSzam) & " (kötőjel a beállítás törléshez)", lnk_AlapertelmezettUgyfelFokonyviSzam.Text, Pt.RegRead_AB("AlapértelmezettÜgyfélFőkönyviSzám", "", True, 0))
         ' Cancel or empty input keeps the setting, and a single "-" clears it after the
         ' 20-character cut.
         If cRo = "" Then Exit Sub
