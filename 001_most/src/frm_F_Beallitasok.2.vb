@@ -184,21 +184,27 @@ Partial Public Class frm_F_Beallitasok
     Sub RunAtStartup(ByVal ApplicationName As String, ByVal ApplicationPath As String)
         'Default if app installed ("SOFTWARE\Microsoft\Windows\CurrentVersion\Run")
         'Default if app uninstalled ("SOFTWARE\Microsoft\Windows\CurrentVersion\RunOnce")
-        With Microsoft.Win32.Registry.CurrentUser.CreateSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run")
-            .OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
-            .SetValue(ApplicationName, ApplicationPath)
-        End With
+        Using runKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run")
+            With runKey
+                Dim nyitottKulcs As Microsoft.Win32.RegistryKey = .OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
+                If nyitottKulcs IsNot Nothing Then nyitottKulcs.Close()
+                .SetValue(ApplicationName, ApplicationPath)
+            End With
+        End Using
     End Sub
 
     Public Sub RemoveValue(ByVal ApplicationName As String)
         'Default if app installed ("SOFTWARE\Microsoft\Windows\CurrentVersion\Run")
         'Default if app uninstalled ("SOFTWARE\Microsoft\Windows\CurrentVersion\RunOnce")
-        With Microsoft.Win32.Registry.CurrentUser.CreateSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run")
-            .OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
-            ' False suppresses the exception when no value exists, so removing a start-up entry
-            ' that was never set is harmless.
-            .DeleteValue(ApplicationName, False)
-        End With
+        Using runKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run")
+            With runKey
+                Dim nyitottKulcs As Microsoft.Win32.RegistryKey = .OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
+                If nyitottKulcs IsNot Nothing Then nyitottKulcs.Close()
+                ' False suppresses the exception when no value exists, so removing a start-up entry
+                ' that was never set is harmless.
+                .DeleteValue(ApplicationName, False)
+            End With
+        End Using
     End Sub
 
     ''' <summary>
