@@ -602,7 +602,7 @@ Partial Class frm_F_Beallitasok
         'set_sql_chk_DRS_bekapcsolva
         '
         Me.set_sql_chk_DRS_bekapcsolva.AutoSize = True
-        Me.set_sql_chk_DRS_bekapcsolva.Location = New System.Drawing.Point(16, -50)
+        Me.set_sql_chk_DRS_bekapcsolva.Location = New System.Drawing.Point(16, 24)
         Me.set_sql_chk_DRS_bekapcsolva.Name = "set_sql_chk_DRS_bekapcsolva"
         Me.set_sql_chk_DRS_bekapcsolva.Size = New System.Drawing.Size(256, 17)
         Me.set_sql_chk_DRS_bekapcsolva.TabIndex = 0
