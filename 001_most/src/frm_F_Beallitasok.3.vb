@@ -145,12 +145,14 @@ hiba:
     ''' </summary>
     Public Sub HatterkepMutat()
         pt.frm_Main_ref.cProgramHatterFileneve = ""
+        Dim regiKep As Image = Me.pct_Hatterkep.Image
         If System.IO.File.Exists(cEgyebekHatterkepFileNeve) Then
             Me.pct_Hatterkep.Image = Image.FromFile(cEgyebekHatterkepFileNeve)
         Else
             Me.pct_Hatterkep.Image = Nothing
             pt.SetError(Me.pct_Hatterkep, ErrorProvider1, "Képfájl nem található!")
         End If
+        If regiKep IsNot Nothing AndAlso regiKep IsNot Me.pct_Hatterkep.Image Then regiKep.Dispose()
     End Sub
     Private Sub set_sql_rdo_HatterVirag_CheckedChanged(sender As Object, e As EventArgs) Handles set_sql_rdo_HatterVirag.CheckedChanged
         Dim rdb As RadioButton = sender
@@ -208,7 +210,10 @@ hiba:
     End Sub
 
     Private Sub rdo_WebaruhazUnas_CheckedChanged(sender As Object, e As EventArgs) Handles set_sql_rdo_WebaruhazUnas.CheckedChanged
-        If set_sql_rdo_WebaruhazUnas.Checked Then Me.grp_UnasWebaruhazak.Enabled = True
+        If set_sql_rdo_WebaruhazUnas.Checked Then
+            Me.grp_UnasWebaruhazak.Enabled = True
+            set_sql_txt_WebaruhazEgyediAdatatvetelURL.Enabled = False
+        End If
     End Sub
 
     Private Sub rdo_WebaruhazEgyedi_CheckedChanged(sender As Object, e As EventArgs) Handles set_sql_rdo_WebaruhazEgyedi.CheckedChanged
