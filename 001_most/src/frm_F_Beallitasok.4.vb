@@ -52,7 +52,7 @@ Partial Public Class frm_F_Beallitasok
 
   Private Sub LinkLabel6_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel6.LinkClicked
     Dim FBD As New FolderBrowserDialog
-    FBD.SelectedPath = set_reg_txt_BiztonsagiMentesKonyvtara.Text
+    FBD.SelectedPath = set_reg_txt_BizonylatKiallitasUtanXmlExportIde.Text
     FBD.Description = "Válassza ki azt a könyvtárat ahová az XML fájlok kerüljenek."
     If FBD.ShowDialog = DialogResult.OK Then
       set_reg_txt_BizonylatKiallitasUtanXmlExportIde.Text = FBD.SelectedPath
@@ -453,6 +453,7 @@ Partial Public Class frm_F_Beallitasok
     If set_reg_chk_NekeszuljonBiztonsagiMentes.CheckState = Windows.Forms.CheckState.Unchecked Then
       set_reg_txt_BiztonsagiMentesKonyvtara.Enabled = True
     Else
+      set_reg_txt_BiztonsagiMentesKonyvtara.Enabled = False
       set_reg_txt_BiztonsagiMentesKonyvtara.Text = ""
     End If
     lbl_BiztonsagiMentesKonyvtara.Enabled = set_reg_txt_BiztonsagiMentesKonyvtara.Enabled
