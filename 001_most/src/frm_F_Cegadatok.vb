@@ -201,7 +201,7 @@ Public Class frm_F_Cegadatok
         Logovalasztas()
     End Sub
     ''' <summary>
-    ''' The Tag is set only after Image.FromFile succeeds. A file that fails to load leaves the
+    ''' The Tag is set only after Image.FromStream succeeds. A file that fails to load leaves the
     ''' previous logo and Tag in place.
     ''' </summary>
     Private Sub Logovalasztas()
@@ -209,8 +209,10 @@ Public Class frm_F_Cegadatok
         ofd.Filter = "Képek|*.BMP;*.JPG;*.GIF;*.PNG;*.WMF"
         If ofd.ShowDialog() = DialogResult.OK Then
             Try
-                pct_Logo.Image = Image.FromFile(ofd.FileName)
+                Dim oRegiKep As Image = pct_Logo.Image
+                pct_Logo.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(ofd.FileName)))
                 pct_Logo.Tag = ofd.FileName
+                If oRegiKep IsNot Nothing Then oRegiKep.Dispose()
             Catch ex As Exception
                 pt_MsgBox.MsgBox("A kiválasztott fájlt beolvasása közben hiba történt:" & vbCrLf & Err.Description, MsgBoxStyle.Exclamation, Me.Text)
             End Try
