@@ -40,7 +40,7 @@ Public Class frm_F_UjVerzioEllenorzeseEsFrissites_2017
         Me.cmd_Rendben.Enabled = False
         Me.Label4.Enabled = False
         AddHandler webClient.DownloadProgressChanged, AddressOf client_ProgressChanged
-        AddHandler webClient.DownloadFileCompleted, AddressOf client_DownloadFileCompleted
+        AddHandler webClient.DownloadFileCompleted, AddressOf client_DownloadFileCompletedEllenorzott
         Dim acURL As String = "https://most.zaldavik.hu/download/zaldavik_most_telepito.exe"
         Dim acUpdateUrl As String = "https://most.zaldavik.hu/download/zaldavik_most_frissites.exe"
         Try
@@ -66,9 +66,27 @@ Public Class frm_F_UjVerzioEllenorzeseEsFrissites_2017
         Me.cmd_Rendben.Enabled = False
         Me.Label4.Enabled = False
         AddHandler webClient.DownloadProgressChanged, AddressOf client_ProgressChanged
-        AddHandler webClient.DownloadFileCompleted, AddressOf client_DownloadFileCompleted
+        AddHandler webClient.DownloadFileCompleted, AddressOf client_DownloadFileCompletedEllenorzott
         webClient.DownloadFileAsync(New Uri("http://most.zaldavik.hu/download/zaldavik_most_telepito.exe"), cDestinationPath)
     End Sub
+
+    Private Sub client_DownloadFileCompletedEllenorzott(sender As Object, e As System.ComponentModel.AsyncCompletedEventArgs)
+        If e.Cancelled Then Return
+        If e.Error IsNot Nothing Then
+            pt.Dolgozom(Me, False)
+            Return
+        End If
+        client_DownloadFileCompleted()
+    End Sub
+
+    Private Function UjabbVerzio(acWeb As String, acHelyi As String) As Boolean
+        Dim vWeb As Version = Nothing
+        Dim vHelyi As Version = Nothing
+        If Version.TryParse(acWeb, vWeb) AndAlso Version.TryParse(acHelyi, vHelyi) Then
+            Return vWeb > vHelyi
+        End If
+        Return acWeb > Mid(acHelyi, 1, acWeb.Length)
+    End Function
 
     Public Sub client_DownloadFileCompleted()
         Dim acCommandArgument$ = "/SILENT " &
@@ -85,7 +103,9 @@ Public Class frm_F_UjVerzioEllenorzeseEsFrissites_2017
         Dim bytesIn As Double = Double.Parse(e.BytesReceived.ToString())
         Dim totalBytes As Double = Double.Parse(e.TotalBytesToReceive.ToString())
         Dim percentage As Double = bytesIn / totalBytes * 100
-        Me.ProgressBar1.Value = Int32.Parse(Math.Truncate(percentage).ToString())
+        If totalBytes > 0 Then
+            Me.ProgressBar1.Value = Int32.Parse(Math.Truncate(percentage).ToString())
+        End If
         Me.lbl_Byte.Text = Trim(Format(pt.SRound(bytesIn / 1024 / 1024, 2), "### ###0.00")) & " " & pt_dic.x("Megabájt letöltve...")
     End Sub
 
@@ -117,7 +137,7 @@ Public Class frm_F_UjVerzioEllenorzeseEsFrissites_2017
             Me.lbl_Statusz.Text = pt_dic.x("Internetes lekérdezés nem sikerült! Van internet kapcsolat?")
             Me.lbl_Statusz.ForeColor = Color.Red
         Else
-            If acWebVerzio > Mid(Application.ProductVersion, 1, acWebVerzio.Length) Then
+            If UjabbVerzio(acWebVerzio, Application.ProductVersion) Then
                 Me.lbl_Statusz.Text = pt_dic.x("Az Ön rendszere frissítésre szorul! Az elérhető verziószám:") & " " & acWebVerzio & "."
                 Me.lbl_Statusz.ForeColor = Color.Red
             Else
@@ -132,6 +152,7 @@ Public Class frm_F_UjVerzioEllenorzeseEsFrissites_2017
             If Not acWebDatum.HasValue Then
                 Me.lbl_KiadasDatumSzerintVanUjabb.Text = "A dátum szerinti kiadás lekérdezése nem sikerült (hiba)!"
                 Me.lbl_KiadasDatumSzerintVanUjabb.ForeColor = Color.Red
+                Me.lbl_KiadasDatumSzerintVanUjabb.Visible = True
             End If
             If Not Me.lForce Then
                 Me.cmd_Rendben.Enabled = True
