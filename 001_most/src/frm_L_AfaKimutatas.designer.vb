@@ -159,7 +159,7 @@ Partial Class frm_L_AfaKimutatas
         Me.cmd_Nyomtat.Text = "Nyomtat"
         Me.cmd_Nyomtat.TextAlign = System.Drawing.ContentAlignment.BottomCenter
         Me.cmd_Nyomtat.UseVisualStyleBackColor = True
-        Me.cmd_Nyomtat.UseWaitCursor = True
+        Me.cmd_Nyomtat.UseWaitCursor = False
         '
         'Usr_datagridview1
         '
