@@ -325,6 +325,8 @@ Public Class frm_Login
             Me.cmd_Megsem.Enabled = True
             Me.cmd_Rendben.Enabled = True
             Return ""
+        Finally
+            pgcon.Dispose()
         End Try
 
         Return cAdatbazisNeve
