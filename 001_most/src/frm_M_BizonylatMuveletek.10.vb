@@ -84,7 +84,7 @@ Partial Public Class frm_M_BizonylatMuveletek
             ElseIf lDTSz.Rows.Count = 0 Then
                 MsgBox("Nem található aktív számla tömb HUF pénznemben, megnevezés nem tartalmaz '*web*'-et, ezért ez a funkció nem használható.", vbExclamation, Text)
             Else
-                Dim lSorok() As Integer = Nothing
+                Dim lSorok() As Integer = {}
                 Select Case TabControl1.SelectedTab.Name
                     Case tp_Bizonylatok.Name
                         ReDim lSorok(UsrGrd_Bizonylatok.DataGridView1.SelectedRows.Count - 1)
@@ -263,15 +263,15 @@ Partial Public Class frm_M_BizonylatMuveletek
         If Not ComboFormalValaszt(lSQL, "ÁFA neve", lUz, lNevAfa, lAfa) Then Exit Sub
         lUz = ""
         lUz = lUz & "A kiválasztott új ÁFA kulcs: " & lNevAfa & vbNewLine
-        lUz = lUz & "Módosításra kijelölt tételsorok száma: " & UsrGrd_Bizonylatok.DataGridView1.SelectedRows.Count & vbNewLine
+        lUz = lUz & "Módosításra kijelölt tételsorok száma: " & UsrGrd_TetelesMegjelenites.DataGridView1.SelectedRows.Count & vbNewLine
         lUz = lUz & vbNewLine
         lUz = lUz & "Indulhat az ÁFA kulcs kódok cseréje?"
         If MsgBox(lUz, vbQuestion + vbYesNo, Text) <> vbYes Then Exit Sub
         Dolgozom(Me, True)
-        frm_Main_ref.ProgressBarStart(UsrGrd_Bizonylatok.DataGridView1.SelectedRows.Count, "Új ÁFA kódok rögzítése.")
+        frm_Main_ref.ProgressBarStart(UsrGrd_TetelesMegjelenites.DataGridView1.SelectedRows.Count, "Új ÁFA kódok rögzítése.")
         ' All line updates go through one transaction.
         SQL.BeginTransaction("Új ÁFA kódok rögzítése.")
-        For i As Integer = 0 To UsrGrd_Bizonylatok.DataGridView1.SelectedRows.Count - 1
+        For i As Integer = 0 To UsrGrd_TetelesMegjelenites.DataGridView1.SelectedRows.Count - 1
             frm_Main_ref.ProgressBarLepj()
             ' The same new name is written to all three VAT name columns together with the key id,
             ' so they stay consistent.
@@ -280,7 +280,7 @@ Partial Public Class frm_M_BizonylatMuveletek
                                 "[ÁFA neve]='" & SqlT(lNevAfa) & "'," &
                                 "[ÁFA neve másodlagos]='" & SqlT(lNevAfa) & "'," &
                                 "[ÁFA neve elsődleges]='" & SqlT(lNevAfa) & "' " &
-                                "WHERE [id]=" & UsrGrd_Bizonylatok.GetIDFromSelectedRows(i, "id"))
+                                "WHERE [id]=" & UsrGrd_TetelesMegjelenites.GetIDFromSelectedRows(i, "id"))
         Next
         SQL.EndTransaction()
         frm_Main_ref.ProgressBarStop()
@@ -314,7 +314,7 @@ Partial Public Class frm_M_BizonylatMuveletek
     End Sub
     Private Sub IdoszakraOsszevontGridFeltoltese()
         If lLoaded = False Then Exit Sub
-        Dim lDatumMezo As String = cmb_DatumMezoAlapjan.Text
+        Dim lDatumMezo As String = cmb_DatumMezoAlapjan_HUN.Text
         Dim lSQLb, lCsoportosit, lCsoportosito As String
         lSQLb = ""
         lCsoportosit = ""
@@ -324,11 +324,11 @@ Partial Public Class frm_M_BizonylatMuveletek
             Case 0
                 lCsoportosit = "[" & lDatumMezo & "]::date"
             Case 1
-                ' EXTRACT(WEEK) gives the ISO week but YEAR gives the calendar year, so
-                ' 2021-01-01, which is in ISO week 53, is grouped as "2021.53". The week is
+                ' EXTRACT(WEEK) gives the ISO week and ISOYEAR the matching ISO year, so
+                ' 2021-01-01, which is in ISO week 53, is grouped as "2020.53". The week is
                 ' zero-padded so that the text key sorts in date order, "2024.05" before
                 ' "2024.12".
-                lCsoportosit = "EXTRACT(YEAR FROM [" & lDatumMezo & "]) || '.' || LPAD(EXTRACT(WEEK FROM [" & lDatumMezo & "])::text, 2, '0')"
+                lCsoportosit = "EXTRACT(ISOYEAR FROM [" & lDatumMezo & "]) || '.' || LPAD(EXTRACT(WEEK FROM [" & lDatumMezo & "])::text, 2, '0')"
             Case 2
                 ' The month is padded for the same reason. Without it, "2024.10" would sort before
                 ' "2024.2".
