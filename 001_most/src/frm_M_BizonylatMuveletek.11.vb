@@ -66,9 +66,9 @@ Partial Public Class frm_M_BizonylatMuveletek
         text &= "<Laborabrechnung xmlns:xsi='http://www.w3.org/2001/XMLSchema-instance' xsi:noNamespaceSchemaLocation='Laborabrechnungsdaten_(KZBV-VDZI-VDDS).xsd'>" & vbCrLf
 
         text &= "<Rechnung " &
-"Laborname='" & pt.Strim(pt.drPt_t_cegadatok("Név")) & "' " &
+"Laborname='" & System.Security.SecurityElement.Escape(pt.Strim(pt.drPt_t_cegadatok("Név"))) & "' " &
 "Labor-ID='' " &
-"Herstellungsort='" & pt.Strim(pt.drPt_t_cegadatok("Székhely helység")) & "' " &
+"Herstellungsort='" & System.Security.SecurityElement.Escape(pt.Strim(pt.drPt_t_cegadatok("Székhely helység"))) & "' " &
 "Abrechnungsbereich='" & pt.SqlT(pt_m_bizonylat_fej_fogeszati_regio_kod) & "' " &
 "NEM_Einzelpreis='0' " &
 "NEM_Abrechnungseinheiten='0' " &
@@ -108,8 +108,8 @@ Partial Public Class frm_M_BizonylatMuveletek
                 tetel_megnevezés = Mid(tetel_megnevezés, 1, 50)
                 text &= "<Position " &
                     "Art='NBL' " &
-                    "Beschreibung='" & tetel_megnevezés & "' " &
-                    "Nummer='" & pt.Strim(pt_m_bizonylat_tetel_table.Rows(j).Item("Cikkszám")) & "' " &
+                    "Beschreibung='" & System.Security.SecurityElement.Escape(tetel_megnevezés) & "' " &
+                    "Nummer='" & System.Security.SecurityElement.Escape(pt.Strim(pt_m_bizonylat_tetel_table.Rows(j).Item("Cikkszám"))) & "' " &
                     "Einzelpreis='" & NemetSzam(pt_m_bizonylat_tetel_table.Rows(j).Item("Tétel nettó egységár")) & "' " &
                     "Menge='" & pt.Strim(Math.Round(pt_m_bizonylat_tetel_table.Rows(j).Item("Mennyiség") * 1000, 0)) & "' " &
                     "></Position>" & vbCrLf
@@ -123,13 +123,12 @@ Partial Public Class frm_M_BizonylatMuveletek
         text &= "</Laborabrechnung>"
 
 
-        ' Attributes are built with single quotes and switched to double quotes only here. Any
-        ' apostrophe inside a name, description or note is switched as well.
+        ' Attributes are built with single quotes and switched to double quotes only here. An
+        ' apostrophe inside a name, description or note is already written as an entity.
         text = Replace(text, "'", """")
-        text = Replace(text, Chr(132), "ae")
-        text = Replace(text, Chr(228), "ae")
-        text = Replace(text, Chr(148), "oe")
-        text = Replace(text, Chr(129), "ue")
+        text = Replace(text, ChrW(228), "ae")
+        text = Replace(text, ChrW(246), "oe")
+        text = Replace(text, ChrW(252), "ue")
 
 
         ' Encoding.UTF8 writes a byte order mark at the start of the file. An existing file with
@@ -186,7 +185,7 @@ Partial Public Class frm_M_BizonylatMuveletek
 
         pt.Dolgozom(Me, True)
 
-        pt.frm_Main_ref.ProgressBarStart(UsrGrd_TetelesMegjelenites.DataGridView1.SelectedRows.Count, KövetkezőBizonylatraNemKellÁtadniToolStripMenuItem1.Text, False)
+        pt.frm_Main_ref.ProgressBarStart(db_osszes, KövetkezőBizonylatraNemKellÁtadniToolStripMenuItem1.Text, False)
 
         Dim kijeloltek() As Integer = Nothing
 
@@ -237,6 +236,7 @@ Partial Public Class frm_M_BizonylatMuveletek
 
         End If
 
+        pt.frm_Main_ref.ProgressBarStop("", False)
         pt.Dolgozom(Me, False)
 
     End Sub
