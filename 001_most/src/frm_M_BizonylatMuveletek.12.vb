@@ -66,6 +66,7 @@ Partial Public Class frm_M_BizonylatMuveletek
                         System.IO.File.Delete(cFileName)
                     Catch ex As Exception
                         pt.HibaUz("Fájl törlése nem sikerült: " & cFileName, Err.GetException)
+                        pt.Dolgozom(Me, False)
                         Exit Sub
                     End Try
                 End If
@@ -73,9 +74,11 @@ Partial Public Class frm_M_BizonylatMuveletek
                 If cEDI.SzamlaKuldese(nPt_m_bizonylat_fej_id, cFileName) Then
                     pt_MsgBox.MsgBox(pt_dic.x("Kész") & ": " & EDIFeladásIsmétléseTávoliFTPSzervereToolStripMenuItem.Text & ".", MsgBoxStyle.Information, Me.Text)
                 Else
-
+                    pt.Dolgozom(Me, False)
+                    pt_MsgBox.MsgBox("A számla továbbítása EDI rendszer felé nem sikerült. Fájl neve:" & cFileName, MsgBoxStyle.Exclamation, Me.Text)
+                    Exit Sub
                 End If
-                ' This runs whether or not the send succeeded. The file is removed in both cases.
+                ' This runs only after a successful send. The XML of a failed send stays in TEMP.
                 pt.Delay(1000)
                 System.IO.File.Delete(cFileName)
                 pt.Dolgozom(Me, False)
@@ -312,8 +315,8 @@ Partial Public Class frm_M_BizonylatMuveletek
                 ' Every other filter is reset so the found document is not hidden. The date range
                 ' is narrowed to that document's value in the date field chosen in
                 ' cmb_DatumMezoAlapjan, so that name must also be a column of pt_m_bizonylat_fej.
-                Usr_DatumTolIg1.dtp_UsrTol.Value = dt.Rows(0).Item(cmb_DatumMezoAlapjan.Text)
-                Usr_DatumTolIg1.dtp_UsrIg.Value = dt.Rows(0).Item(cmb_DatumMezoAlapjan.Text)
+                Usr_DatumTolIg1.dtp_UsrTol.Value = dt.Rows(0).Item(cmb_DatumMezoAlapjan_HUN.Text)
+                Usr_DatumTolIg1.dtp_UsrIg.Value = dt.Rows(0).Item(cmb_DatumMezoAlapjan_HUN.Text)
                 cmb_Penznem.SelectedIndex = 0
                 cmb_KifizetesAllapota.SelectedIndex = 0
                 cmb_FizetesiMod.SelectedIndex = 0
