@@ -41,6 +41,7 @@ Partial Public Class frm_M_BizonylatMuveletek
 
         'alapálapotra állítjuk őket, szükség esetetn a bizonylat típus alapján külön-külön engedélyezzük majd
         AktuálisSzámlaTávnyomtatásaToolStripMenuItem.Enabled = False
+        cmd_Teljesites.Enabled = False
         chk_Teljesitheto.CheckState = CheckState.Indeterminate
         chk_Teljesitheto.Enabled = True
         cmb_ElolegVagyVegszamla.Enabled = False
@@ -92,6 +93,7 @@ Partial Public Class frm_M_BizonylatMuveletek
                 Case pt.Biztip.Szallito
                     .Add(pt_dic.x("Teljesítés dátuma"))
                     cmb_DatumMezoAlapjan_HUN.Items.Add("Teljesítés dátuma")
+                    cmd_Teljesites.Enabled = lVanJogaModositas
                     ToolTip1.SetToolTip(cmd_Ervenytelenit, pt_dic.x("Aktuális szállítólevél érvénytelenítése."))
                     ToolTip1.SetToolTip(cmd_Teljesites, pt_dic.x("Díjbekérő vagy számla készítése szállítólevél alapján."))
 
@@ -228,7 +230,7 @@ Partial Public Class frm_M_BizonylatMuveletek
         Usr_DatumTolIg1.dtp_UsrTol.Value = DateAdd(DateInterval.Month, -6, Now)
         Usr_DatumTolIg1.dtp_UsrIg.Value = DateAdd(DateInterval.Day, -1, Now)
         ' The link is enabled only for invoices, whose date list contains this entry.
-        cmb_DatumMezoAlapjan.SelectedIndex = cmb_DatumMezoAlapjan.FindStringExact("Fizetési határidő")
+        cmb_DatumMezoAlapjan.SelectedIndex = cmb_DatumMezoAlapjan_HUN.FindStringExact("Fizetési határidő")
         cmb_KifizetesAllapota.SelectedIndex = 1
         cmb_FizetesiMod.SelectedIndex = 0
         lLoaded = True
@@ -309,7 +311,7 @@ Partial Public Class frm_M_BizonylatMuveletek
         sTmpSQL &= "[Bizonylat nettó érték],[Bizonylat ÁFA érték],[Bizonylat bruttó érték],"
         sTmpSQL &= "[Bizonylat tárgya szöveg],"
         sTmpSQL &= "[IBAN],[SWIFT],[Bankszámlaszám],[Bank neve, címe],"
-        sTmpSQL &= "[Árfolyam],"
+        If cmb_Penznem.Text = "HUF" Then sTmpSQL &= "[Árfolyam],"
         sTmpSQL &= "[Vevői rendelés sorszáma],[Vevői rendelés dátuma],"
 
         sTmpSQL &= "[Teljesíthető],"
