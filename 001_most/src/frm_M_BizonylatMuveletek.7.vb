@@ -312,8 +312,8 @@ Partial Public Class frm_M_BizonylatMuveletek
                 aNyomtatandoIDk = UsrGrd_TetelesMegjelenites.GetIDFromAllSelectedRows("Bizonylat ID")
         End Select
 
-        ' The progress bar is sized from the selected rows of UsrGrd_Bizonylatok.
-        pt.ref_frm_X_Dolgozom.Usr_ProgressBar1.Start(UsrGrd_Bizonylatok.DataGridView1.SelectedRows.Count)
+        ' The progress bar is sized from the collected document ids.
+        pt.ref_frm_X_Dolgozom.Usr_ProgressBar1.Start(UBound(aNyomtatandoIDk) + 1)
         pt.ref_frm_X_Dolgozom.cmd_Megsem.Enabled = True
 
         For i As Integer = 0 To UBound(aNyomtatandoIDk)
