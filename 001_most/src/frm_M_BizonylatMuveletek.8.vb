@@ -137,10 +137,10 @@ Partial Public Class frm_M_BizonylatMuveletek
         cSzoveg &= drPt_t_cegadatok("Név") & vbCrLf
         cSzoveg &= drPt_t_cegadatok("Székhely irányítószám") & " " & drPt_t_cegadatok("Székhely helység") & " " & drPt_t_cegadatok("Székhely cím") & vbCrLf
         If Strim(drPt_t_cegadatok("Telefon"), "", False) <> "" Then
-            cSzoveg &= drPt_t_cegadatok("Telefon") & vbCr
+            cSzoveg &= drPt_t_cegadatok("Telefon") & vbCrLf
         End If
         If Strim(drPt_t_cegadatok("Weboldal"), "", False) <> "" Then
-            cSzoveg &= drPt_t_cegadatok("Weboldal") & vbCr
+            cSzoveg &= drPt_t_cegadatok("Weboldal") & vbCrLf
         End If
 
         ' Reloads only the distinct addresses of the customers on the invoice. dt now holds just
