@@ -43,15 +43,14 @@ Partial Public Class frm_M_BizonylatMuveletek
             str_WhereFeltetel += "[pt_t_bizonylat_tombok_id]=" & dt_Tetelek.Rows(ii)("id")
             If ii <> dt_Tetelek.Rows.Count - 1 Then str_WhereFeltetel += " OR "
         Next
-        ' With no matching blocks the filter becomes empty rather than "()", which would be
+        ' With no matching blocks the filter becomes "(FALSE) " rather than "()", which would be
         ' invalid SQL. Otherwise it is closed, e.g. "([pt_t_bizonylat_tombok_id]=5 OR
         ' [pt_t_bizonylat_tombok_id]=8) ".
-        If str_WhereFeltetel = "(" Then str_WhereFeltetel = "" Else str_WhereFeltetel += ") "
+        If str_WhereFeltetel = "(" Then str_WhereFeltetel = "(FALSE) " Else str_WhereFeltetel += ") "
 
         ' Only rows dated from 2021-01-01 whose TransactionID is '-' and that were not taken over
         ' from the PTSZ program get both NAV columns set to '...' before the status refresh runs.
-        ' When the block filter is empty, every such row of this document type is touched,
-        ' whatever its block.
+        ' When no block of this document type is outside register mode, no row is touched.
         pt.SQL.Sql2Execute("UPDATE pt_m_bizonylat_fej SET [NAV Online Számla TransactionID]='...',[NAV Online Számla invoiceStatus]='...' WHERE [Kelt]>='" & pt.SQL.SqlDatum(New Date(2021, 1, 1), False, False) & "' AND [NAV Online Számla TransactionID]='-' AND [PTSZ programból átvett bizonylat]=FALSE " & "AND [pt_x_bizonylattipus_id]=" & 3 & " " & (IIf(str_WhereFeltetel <> "", "AND " & str_WhereFeltetel, "")), False, -1, True, 60, -1, "", "id")
 
         NavOnlineSzamlakStatuszFrissitese()
@@ -118,16 +117,18 @@ Partial Public Class frm_M_BizonylatMuveletek
 
             ' Same preference as below, but this first query also accepts a generic text flagged
             ' as default. When it returns nothing, the plainer query below is tried.
-            Dim dt_Szoveg As DataTable = pt.SQL.Sql2DataTable("SELECT * FROM pt_t_bizonylatkiseroszovegek WHERE [pt_x_bizonylattipus_id]=" & pt.Sval(cmb_BizonylatTipusok.SelectedValue) & " AND [pt_t_fizetesimod_id]=" & lFizetesimod_id & " OR [pt_t_fizetesimod_id]=0 AND [Alapértelmezett]=TRUE ORDER BY [pt_t_fizetesimod_id] DESC LIMIT 1", False, Nothing)
+            Dim dt_Szoveg As DataTable = pt.SQL.Sql2DataTable("SELECT * FROM pt_t_bizonylatkiseroszovegek WHERE [pt_x_bizonylattipus_id]=" & pt.Sval(cmb_BizonylatTipusok.SelectedValue) & " AND ([pt_t_fizetesimod_id]=" & lFizetesimod_id & " OR ([pt_t_fizetesimod_id]=0 AND [Alapértelmezett]=TRUE)) ORDER BY [pt_t_fizetesimod_id] DESC LIMIT 1", False, Nothing)
             If dt_Szoveg.Rows.Count = 0 Then
                 dt_Szoveg = pt.SQL.Sql2DataTable("SELECT * FROM pt_t_bizonylatkiseroszovegek WHERE [pt_x_bizonylattipus_id]=" & pt.Sval(cmb_BizonylatTipusok.SelectedValue) & " AND ([pt_t_fizetesimod_id]=" & lFizetesimod_id & " OR [pt_t_fizetesimod_id]=0)  ORDER BY [pt_t_fizetesimod_id] DESC LIMIT 1", False, Nothing)
             End If
 
-            ' When no cover text is found, subject and body keep their values from the previous
-            ' document in the loop, or stay empty on the first.
+            ' When no cover text is found, subject and body start empty.
             If dt_Szoveg.Rows.Count = 1 Then
                 cTargy = pt.Strim(dt_Szoveg.Rows(0).Item("Tárgy"), "", False)
                 cSzoveg = pt.Strim(pt.Rtf2Txt(pt.Sql2Rtf(dt_Szoveg.Rows(0).Item("Szöveg"))), "", False)
+            Else
+                cTargy = ""
+                cSzoveg = ""
             End If
 
             ' The PDF is written to the user's TEMP folder. Its file name is appended to the
@@ -202,6 +203,9 @@ Partial Public Class frm_M_BizonylatMuveletek
                 If dt_Szoveg.Rows.Count = 1 Then
                     cTargy = pt.Strim(dt_Szoveg.Rows(0).Item("Tárgy"), "", False)
                     cSzoveg = pt.Strim(pt.Rtf2Txt(pt.Sql2Rtf(dt_Szoveg.Rows(0).Item("Szöveg"))), "", False)
+                Else
+                    cTargy = ""
+                    cSzoveg = ""
                 End If
 
                 PdfFileNeve = Environ("TEMP") & "\" & bizonylat_nyomtatas.PdfFileNeve(dt_Adatok.Rows(0).Item("id"), "", "", False, False)
