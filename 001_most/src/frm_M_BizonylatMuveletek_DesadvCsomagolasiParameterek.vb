@@ -7,6 +7,8 @@ Public Class frm_M_BizonylatMuveletek_DesadvCsomagolasiParameterek
     ''' Package type codes offered in the "Csomag típus" cell menu.
     ''' </summary>
     Private aCsomagTipus() As String = {"200", "201", "202", "203", "204", "205", "206", "PK", "SL", "CT"}
+    Private lRaklapVisszaallitas As Boolean = False
+    Private ck_CsomagTipusMenu As ContextMenuStrip
 
     Private Sub rdo_RaklapHasznalat_Raklapos_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdo_RaklapHasznalat_Raklapos.CheckedChanged
 
@@ -18,6 +20,7 @@ Public Class frm_M_BizonylatMuveletek_DesadvCsomagolasiParameterek
 
         lbl_RaklapokSzama.Enabled = True
         nud_RaklapokSzama.Enabled = True
+        If lRaklapVisszaallitas Then Exit Sub
 
         'Töröljük az összes fület
         For Each ck_Tab As TabPage In TabControl1.TabPages
@@ -123,7 +126,9 @@ Public Class frm_M_BizonylatMuveletek_DesadvCsomagolasiParameterek
 
             If pt_MsgBox.MsgBox("Ezzel a választással az eddig létrehozott raklapok törlődnek, biztosan ezt szeretné?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, Me.Text) = MsgBoxResult.No Then
                 ' Answering No checks the pallet radio again, which unchecks this one.
+                lRaklapVisszaallitas = True
                 rdo_RaklapHasznalat_Raklapos.Checked = True
+                lRaklapVisszaallitas = False
                 Exit Sub
             End If
 
@@ -149,6 +154,7 @@ Public Class frm_M_BizonylatMuveletek_DesadvCsomagolasiParameterek
         ck_Panel.Dock = DockStyle.Fill
         TabControl1.TabPages(0).Controls.Add(ck_Panel)
 
+        RemoveHandler UsrGrd_Rakomany.CellBeginEdit, AddressOf Rakomany_NincsRaklap_CellBeginEdit
         AddHandler UsrGrd_Rakomany.CellBeginEdit, AddressOf Rakomany_NincsRaklap_CellBeginEdit
 
         'feltöltjük a rakományadatok grideket
@@ -162,7 +168,9 @@ Public Class frm_M_BizonylatMuveletek_DesadvCsomagolasiParameterek
         ' The column is identified by its header text, so renaming the "Csomag típus" column turns
         ' this menu off.
         If UsrGrd_Rakomany.DataGridView1.Columns(e.ColumnIndex).HeaderText = "Csomag típus" Then
+            If ck_CsomagTipusMenu IsNot Nothing Then ck_CsomagTipusMenu.Dispose()
             Dim ck_ContextMenuStrip As New ContextMenuStrip
+            ck_CsomagTipusMenu = ck_ContextMenuStrip
             Dim ck_Rect As Rectangle
 
             ck_ContextMenuStrip.ShowImageMargin = False
@@ -227,6 +235,7 @@ Public Class frm_M_BizonylatMuveletek_DesadvCsomagolasiParameterek
         Dim mypen As Pen = New Pen(SystemColors.ControlDarkDark, 5)
         ' Draws a 5-pixel line on the left edge of the splitter so it is visible.
         e.Graphics.DrawLine(mypen, rect.Left, rect.Top, rect.Left, rect.Bottom)
+        mypen.Dispose()
 
     End Sub
 
