@@ -122,8 +122,10 @@ Partial Class frm_M_BizonylatMuveletek_KijeloltBizonylatokNyomtatasa
         '
         'frm_M_BizonylatMuveletek_KijeloltBizonylatokNyomtatasa
         '
+        Me.AcceptButton = Me.cmd_Rendben
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.CancelButton = Me.cmd_Megsem
         Me.ClientSize = New System.Drawing.Size(800, 450)
         Me.Controls.Add(Me.Label3)
         Me.Controls.Add(Me.Label4)
