@@ -17,6 +17,7 @@ Public Class frm_M_Bizonylat_OsszevontLekerdezes
         'Bizonylat típusok feltöltése
         pt.BizonylatTipusokFelolvasasaCmbbe(Me.cmb_BizonylatTipusok, False, "Összes")
 
+        Me.cmb_Osszevonas.Items.Clear()
         Me.cmb_Osszevonas.Items.Add("Tétel megnevezés")
         Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT COUNT(*) FROM pt_t_tetel_csoport")
         ' "Tétel csoport" is offered only when group rows exist, so list positions shift and the
