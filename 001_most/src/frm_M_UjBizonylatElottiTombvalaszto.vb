@@ -105,6 +105,7 @@ Public Class frm_M_UjBizonylatElottiTombvalaszto
         pt.Dolgozom(Me, False)
         Exit Sub
 HIBA:
+        pt.Dolgozom(Me, False)
         pt.HibaUz("Megkezdett bizonylatok felolvasása nem sikerült.", Err.GetException(), False, True, False, "")
     End Sub
 
