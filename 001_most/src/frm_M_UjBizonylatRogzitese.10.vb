@@ -3,10 +3,10 @@ Partial Public Class frm_M_UjBizonylatRogzitese
 
 	''' <summary>
 	''' Proportional share of a total. For example, a value of 1000 over 4 units gives 250 for 1
-	''' unit. This is Single division, so a total quantity of zero yields Infinity, or NaN when the
+	''' unit. This is Double division, so a total quantity of zero yields Infinity, or NaN when the
 	''' value is also zero, and no error is raised.
 	''' </summary>
-	Private Function Aranyosan(ByVal nOsszesErtek As Single, ByVal nOsszesMennyiseg As Single, ByVal nReszMennyiseg As Single) As Single
+	Private Function Aranyosan(ByVal nOsszesErtek As Double, ByVal nOsszesMennyiseg As Double, ByVal nReszMennyiseg As Double) As Double
 		Return nOsszesErtek / nOsszesMennyiseg * nReszMennyiseg
 	End Function
 
@@ -24,13 +24,12 @@ Partial Public Class frm_M_UjBizonylatRogzitese
 		
 	Private Sub dtp_Kelt_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dtp_Kelt.ValueChanged
 		' Static, so the value lasts for the life of this form instance. Once the user confirms a
-		' non-today date, every later change exits here and skips the header and deadline steps
-		' below as well.
+		' non-today date, later changes are not questioned again, but the header and deadline
+		' steps below still run.
 		Static ez As Boolean
-		If ez Then Exit Sub
 		
 		' While the form is still loading, date changes are not questioned.
-		If lLoaded Then
+		If lLoaded AndAlso Not ez Then
 			'megváltoztatta az aktuális dátumot:
 			If Format(dtp_Kelt.Value, "yyyy.MM.dd") <> Format(Now, "yyyy.MM.dd") Then
 				If pt_MsgBox.MsgBox("Ön a rendszerdátumtól eltérő dátumot állított be. Biztosan a most megadott dátum a kelt (aktuális) dátum?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, Nothing) = MsgBoxResult.No Then
@@ -62,7 +61,10 @@ Partial Public Class frm_M_UjBizonylatRogzitese
 		
 		''jöhet a nyomtatási kép:
 		UseWaitCursor = True
-		If Not Kotelezokrendben(True, True) Then Exit Sub
+		If Not Kotelezokrendben(True, True) Then
+			UseWaitCursor = False
+			Exit Sub
+		End If
 		
 		' Lets the wait cursor appear before the long header and print steps.
 		Application.DoEvents()
