@@ -416,10 +416,10 @@ Partial Public Class frm_M_UjBizonylatRogzitese
                     With dtSzallcim.Rows(0)
                         CmbSelect(cmb_SzallOrszag, .Item("Ország"), False, False)
                         CmbSelect(cmb_SzallHelyseg, .Item("Helység"), False, False)
-                        cmb_SzallIrszam.Text = .Item("Irányítószám")
-                        txt_SzallNev.Text = .Item("Név")
-                        txt_SzallEDIkod.Text = .Item("EDI kód")
-                        txt_SzallCim.Text = .Item("Cím")
+                        cmb_SzallIrszam.Text = Strim(.Item("Irányítószám"), "", False)
+                        txt_SzallNev.Text = Strim(.Item("Név"), "", False)
+                        txt_SzallEDIkod.Text = Strim(.Item("EDI kód"), "", False)
+                        txt_SzallCim.Text = Strim(.Item("Cím"), "", False)
                     End With
                 End If
                 dtSzallcim.Dispose()
