@@ -595,18 +595,21 @@ Partial Public Class frm_M_UjBizonylatRogzitese
                         'Megnézi, hogy az elsőzáró tételből van-e foglalása
                         dtm_FennalloLefoglalasok = pt.SQL.Sql2DataTable("SELECT * FROM pt_gy_keszlet_foglalas WHERE [pt_t_ugyfel_id]=" & cmb_Ugyfel.SelectedValue & " AND [pt_t_tetel_id]=" & dtm_Lefoglalasok.Rows(i)("pt_t_tetel_id") & " " &
                                                                     "ORDER BY [id]")
+                        Dim nMaradekMennyiseg As Decimal = pt.Sval(dtm_Lefoglalasok.Rows(i)("Mennyiség"))
                         For j As Integer = 0 To dtm_FennalloLefoglalasok.Rows.Count - 1
-                            ' A reservation no larger than the line quantity is deleted, and a
-                            ' larger one is reduced by it. For example, 10 reserved and 4 invoiced
+                            If nMaradekMennyiseg <= 0 Then Exit For
+                            ' A reservation no larger than the remaining line quantity is deleted,
+                            ' and a larger one is reduced by it. For example, 10 reserved and 4 invoiced
                             ' leaves 6. Reservations are matched by customer and item only, not by
                             ' warehouse.
-                            If dtm_FennalloLefoglalasok.Rows(j)("Lefoglalt mennyiség") - dtm_Lefoglalasok.Rows(i)("Mennyiség") <= 0 Then
+                            If pt.Sval(dtm_FennalloLefoglalasok.Rows(j)("Lefoglalt mennyiség")) - nMaradekMennyiseg <= 0 Then
                                 pt.SQL.Sql2Execute("DELETE FROM pt_gy_keszlet_foglalas WHERE [id]=" & dtm_FennalloLefoglalasok.Rows(j)("id") & " " &
                                                    "LIMIT 1", , , , , , , "id")
                             Else
-                                pt.SQL.Sql2Execute("UPDATE pt_gy_keszlet_foglalas SET [Lefoglalt mennyiség]=[Lefoglalt mennyiség]-" & pt.SqlSzam(dtm_Lefoglalasok.Rows(i)("Mennyiség")) & " WHERE [id]=" & dtm_FennalloLefoglalasok.Rows(j)("id") & " " &
+                                pt.SQL.Sql2Execute("UPDATE pt_gy_keszlet_foglalas SET [Lefoglalt mennyiség]=[Lefoglalt mennyiség]-" & pt.SqlSzam(nMaradekMennyiseg) & " WHERE [id]=" & dtm_FennalloLefoglalasok.Rows(j)("id") & " " &
                                                    "LIMIT 1", , , , , , , "id")
                             End If
+                            nMaradekMennyiseg -= pt.Sval(dtm_FennalloLefoglalasok.Rows(j)("Lefoglalt mennyiség"))
                         Next
                     Next
                 End If
