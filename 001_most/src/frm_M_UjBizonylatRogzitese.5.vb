@@ -41,7 +41,7 @@ Partial Public Class frm_M_UjBizonylatRogzitese
         ' set. NOW() stays literal text, so the comparison at the end still works.
         SQLstr4Ins &= IIf(lModositasMod, "", "[Sorszám]=" & cTmpSorszam & ",") &
             IIf(dtPt_t_bizonylat_tombok.Rows(0).Item("pt_x_bizonylattipus_id") = pt.Biztip.Szamla, "[pt_x_eloleg_vagy_vegszamla_id]=" & cmb_ElolegVagyVegszamla.SelectedValue & ",", "") &
-            IIf(pt.Strim(WebesBizonylat.SzamlaParameterek.cWebesAzonosito, "", False) <> "", "[Webes azonosító]='" & pt.SLeft(pt.SqlT(WebesBizonylat.SzamlaParameterek.cWebesAzonosito, -1, -1), 20) & "',", "") &
+            IIf(pt.Strim(WebesBizonylat.SzamlaParameterek.cWebesAzonosito, "", False) <> "", "[Webes azonosító]='" & pt.SqlT(WebesBizonylat.SzamlaParameterek.cWebesAzonosito, -1, 20) & "',", "") &
             "[Egységár tizedesek száma]=" & pt.nEgységárTizedesekSzáma & "," &
             "[pt_t_sz_szerviz_id]=" & pt.Sval(WebesBizonylat.SzamlaParameterek.nPt_t_sz_szerviz_id) & "," &
             IIf(lModositasMod, "[Bizonylat utolsó módosítás időpontja]=NOW(),", "") &
@@ -105,8 +105,8 @@ Partial Public Class frm_M_UjBizonylatRogzitese
             "[Ügyfél irányítószám]='" & pt.SqlT(dtPt_t_ugyfel.Rows(0).Item("Számlázási irányítószám"), -1, -1) & "'," &
             "[Ügyfélkód]='" & pt.SqlT(dtPt_t_ugyfel.Rows(0).Item("Ügyfélkód"), -1, -1) & "'," &
             "[Ügyfél email]='" & pt.SqlT(dtPt_t_ugyfel.Rows(0).Item("Email"), -1, -1) & "'," &
-            "[Ügyfél telefon]='" & pt.SLeft(pt.SqlT(dtPt_t_ugyfel.Rows(0).Item("Telefon"), -1, -1), 50) & "'," &
-            "[Ügyfél fax]='" & pt.SLeft(pt.SqlT(dtPt_t_ugyfel.Rows(0).Item("Fax"), -1, -1), 50) & "'," &
+            "[Ügyfél telefon]='" & pt.SqlT(dtPt_t_ugyfel.Rows(0).Item("Telefon"), -1, 50) & "'," &
+            "[Ügyfél fax]='" & pt.SqlT(dtPt_t_ugyfel.Rows(0).Item("Fax"), -1, 50) & "'," &
             "[Ügyfél EDI kód]='" & pt.SqlT(dtPt_t_ugyfel.Rows(0).Item("EDI kód"), -1, -1) & "'," &
             "[Aláírásra és bélyegzésre legyen hely]=" & IIf(dtPt_t_bizonylat_tombok.Rows(0).Item("Aláírásra és bélyegzésre legyen hely"), "TRUE", "FALSE") & "," &
             "[pt_t_bizonylat_tombok_id]=" & nPt_t_bizonylat_tombok_id & "," &
