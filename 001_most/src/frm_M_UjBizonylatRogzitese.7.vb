@@ -39,7 +39,7 @@ Partial Public Class frm_M_UjBizonylatRogzitese
             End If
 
             Dim dtTET_VAT As DataTable
-            dtTET_VAT = PalackAfakulcsaDt(dtFej_Drs.Rows(i)("DRS NAV ÁFA kód"), dtFej_Drs.Rows(0)("pt_t_afakulcs_id"))
+            dtTET_VAT = PalackAfakulcsaDt(dtFej_Drs.Rows(i)("DRS NAV ÁFA kód"), dtFej_Drs.Rows(i)("pt_t_afakulcs_id"))
 
             Dim Datum As DateTime
 
