@@ -64,7 +64,7 @@ Partial Public Class frm_M_UjBizonylatRogzitese
                          "[Ügyfél bank neve]='" & pt.SqlT(.EgyebVevoAdatok.cBankNeveEsCime) & "'," &
                          "[Ügyfél bank SWIFT]='" & pt.SqlT(.EgyebVevoAdatok.cSWIFT) & "'," &
                          "[Ügyfél bank IBAN]='" & pt.SqlT(.EgyebVevoAdatok.cIBAN) & "'," &
-                         "[Főkönyvi szám]='" & pt.SLeft(pt.SqlT(.EgyebVevoAdatok.cFokonyviSzam), 20) & "'"
+                         "[Főkönyvi szám]='" & pt.SqlT(.EgyebVevoAdatok.cFokonyviSzam, -1, 20) & "'"
         End With
         ' Ha nincs vevő:
         If (drUgyfel.Rows.Count = 0) Then
@@ -229,12 +229,13 @@ Partial Public Class frm_M_UjBizonylatRogzitese
                         Exit For
                     End If
                 Next
-                ' This failure leaves only the item loop. The delivery fields, language elements,
-                ' display and optional print after it still run.
+                ' This failure rolls back and stops the whole import. The delivery fields,
+                ' language elements, display and optional print after it do not run.
                 If lVanAFA = False Then
                     pt.SQL.CancelTransaction()
                     pt_MsgBox.MsgBox("A webes felületről kapott ÁFA megnevezés nem szerepel az ÁFA kulcsok törzsben:" & vbCrLf & pt.SqlT(WebesBizonylat.Tetelek(w).cAfaKulcs), MsgBoxStyle.Exclamation, Nothing)
-                    Exit For
+                    frmDolgW.Close()
+                    Exit Sub
                 End If
                 ' The currency is checked once, on the first item. drPenznem is then reused for
                 ' every new item created below.
@@ -290,12 +291,12 @@ Partial Public Class frm_M_UjBizonylatRogzitese
                                "[ITA]=''," &
                                "[Szolgáltatás]=FALSE," &
                                "[Besorolási szám]='" & pt.SqlT(WebesBizonylat.Tetelek(w).cVtszSzj) & "'," &
-                               "[Cikkszám]='" & pt.SqlT(WebesBizonylat.Tetelek(w).cCikkszam) & "'," &
+                               "[Cikkszám]='" & UCase(pt.SqlT(WebesBizonylat.Tetelek(w).cCikkszam)) & "'," &
                                "[Vonalkód]='" & pt.SqlT(WebesBizonylat.Tetelek(w).cVonalkod) & "'," &
                                "[Eladási nettó egységár]=0," &
                                "[Eladási bruttó egységár]=0," &
-                               "[Főkönyvi szám belföldre]='" & pt.SLeft(pt.SqlT(WebesBizonylat.Tetelek(w).cFokonyviSzam_Belfoldre), 20) & "'," &
-                               "[Főkönyvi szám külföldre]='" & pt.SLeft(pt.SqlT(WebesBizonylat.Tetelek(w).cFokonyviSzam_Kulfoldre), 20) & "'," &
+                               "[Főkönyvi szám belföldre]='" & pt.SqlT(WebesBizonylat.Tetelek(w).cFokonyviSzam_Belfoldre, -1, 20) & "'," &
+                               "[Főkönyvi szám külföldre]='" & pt.SqlT(WebesBizonylat.Tetelek(w).cFokonyviSzam_Kulfoldre, -1, 20) & "'," &
                                "[pt_t_afakulcs_id]=" & drAfakulcs.Rows(i)("id") & "," &
                                "[Pénznem]='" & pt.SqlT(drPenznem.Rows(0)("Pénznem")) & "'," &
                                "[Aktív]=TRUE", , lPt_t_tetel_id)
@@ -318,12 +319,12 @@ Partial Public Class frm_M_UjBizonylatRogzitese
                 End If
 
                 ' Example: a net unit price of 1000, quantity 3 and 27 % VAT give a gross unit
-                ' price of 1270, net 3000, gross 3810 and VAT 810. All of these are Single values.
-                Dim nGros As Single = WebesBizonylat.Tetelek(w).nEgysegarNetto * (1 + drAfakulcs.Rows(i)("ÁFA kulcs") / 100)
-                Dim nNetErtek As Single = WebesBizonylat.Tetelek(w).nEgysegarNetto * WebesBizonylat.Tetelek(w).nMennyiseg
-                Dim nGrosErtek As Single = nNetErtek * (1 + drAfakulcs.Rows(i)("ÁFA kulcs") / 100)
-                Dim nAfaErtek As Single = nGrosErtek - nNetErtek
-                Dim nForintErtekNetto As Single
+                ' price of 1270, net 3000, gross 3810 and VAT 810. All of these are Double values.
+                Dim nGros As Double = WebesBizonylat.Tetelek(w).nEgysegarNetto * (1 + drAfakulcs.Rows(i)("ÁFA kulcs") / 100)
+                Dim nNetErtek As Double = WebesBizonylat.Tetelek(w).nEgysegarNetto * WebesBizonylat.Tetelek(w).nMennyiseg
+                Dim nGrosErtek As Double = nNetErtek * (1 + drAfakulcs.Rows(i)("ÁFA kulcs") / 100)
+                Dim nAfaErtek As Double = nGrosErtek - nNetErtek
+                Dim nForintErtekNetto As Double
                 If WebesBizonylat.SzamlaParameterek.nArfolyam > 0 Then
                     nForintErtekNetto = nNetErtek * WebesBizonylat.SzamlaParameterek.nArfolyam
                 Else
