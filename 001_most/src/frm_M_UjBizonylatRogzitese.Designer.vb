@@ -2399,6 +2399,7 @@ Partial Class frm_M_UjBizonylatRogzitese
         'nud_NAV_gazolaj_beszerz_km_ora_allas
         '
         Me.nud_NAV_gazolaj_beszerz_km_ora_allas.Location = New System.Drawing.Point(16, 80)
+        Me.nud_NAV_gazolaj_beszerz_km_ora_allas.Maximum = New Decimal(New Integer() {1410065407, 2, 0, 0})
         Me.nud_NAV_gazolaj_beszerz_km_ora_allas.Name = "nud_NAV_gazolaj_beszerz_km_ora_allas"
         Me.nud_NAV_gazolaj_beszerz_km_ora_allas.Size = New System.Drawing.Size(184, 20)
         Me.nud_NAV_gazolaj_beszerz_km_ora_allas.TabIndex = 2
