@@ -176,6 +176,7 @@ Public Class frm_M_UjBizonylatRogzitese_Adatgyujtorol
 ' Shows the failing line number and text and returns False; rows inserted before the failure are
 ' not in a transaction here.
 L0:
+        If fileReader IsNot Nothing Then fileReader.Close()
         pt.HibaUz(pt_dic.x("Fájl feldolgozása közben hiba történt") & vbCrLf &
                   pt_dic.x("Sorszám=") & nSorIndex & vbCrLf &
                   pt_dic.x("Sor=") & Sor, Err.GetException)
