@@ -49,6 +49,7 @@ Partial Public Class frm_M_UjBizonylatRogzitese
                    x("Másik felhasználó") & ": " & .Rows(0).Item("Név") & vbCrLf &
                    x("A rögzített bizonylat sorszáma") & ": " & .Rows(0).Item("Bizonylat sorszám"), MsgBoxStyle.Exclamation, Me.Text)
             Me.Dispose()
+            Exit Sub
           End If
 
           ' Compares the document's recorded user with the current user, which is the first row of
@@ -71,6 +72,7 @@ errLabel:
     ErrorProvider1.Clear()
 
     HaMasbefejezteEztBizonylatotAkkorZarjaBeFormot()
+    If Me.IsDisposed Then Exit Sub
 
     If Not FejlecOk() Then Exit Sub
 
@@ -79,13 +81,17 @@ errLabel:
     '--------------------------------------------------------------------'
     '--Ellenorzi, hogy meg van-e adva minden mező
     If cmb_FizetesiMod.Visible Then
-      If ComboBoxUres(cmb_FizetesiMod, ErrorProvider1, False, lbl_FizetesiMod) Then Exit Sub
+      If ComboBoxUres(cmb_FizetesiMod, ErrorProvider1, False, lbl_FizetesiMod) Then
+        Dolgozom(Me, False)
+        Exit Sub
+      End If
     End If
 
     '--------------------------------------------------------------------'
     '--Ellenorzi, hogy nem egyezoek-e a nyelvek
     If cmb_NyelvElsodleges.Text = cmb_NyelvMasodlagos.Text Then
       SetError(cmb_NyelvElsodleges, ErrorProvider1, "Azonos nyelvek!")
+      Dolgozom(Me, False)
       Exit Sub
     End If
     '--------------------------------------------------------------------'
@@ -222,6 +228,7 @@ errLabel:
 
     '--Túl olcsó tételek kiemelése
     nTulOlcsoTetelDb = 0
+    ugrd_Tetelek.sKiemeltSorok.aId = Nothing
     ' Both prices are converted to HUF at today's rate. For example, with a purchase price of 1000
     ' HUF and a 20 % minimum margin, a net unit price below 1200 HUF is flagged.
     If nMinimalisArresSz > 0 Then
