@@ -417,6 +417,7 @@ HIBAKEZELES:
             'Ez azért kell, hogw ha töltgeti a lejárati dátumot, akkor mire odaér, hogy csinálna vele valamit, addigra disabled és felesleges számszázelemekkel tölti fel.
             cmb_LejaratiDatumKiadaskor.Enabled = False
             lbl_LejaratiDatumKiadaskorEsbevetelkor.Enabled = False
+            Exit Sub
         End If
 
         ' In warehouse mode, lots and expiry dates come from the source warehouse, so without one
