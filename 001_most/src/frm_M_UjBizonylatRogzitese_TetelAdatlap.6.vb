@@ -413,7 +413,7 @@ Partial Public Class frm_M_UjBizonylatRogzitese_TetelAdatlap
             ' Only the net price is copied for a clone. Gross is not copied and is recalculated
             ' from net and the selected VAT rate.
             nud_EarNetto.Value = dt.Rows(0).Item("Tétel nettó egységár")
-            txt_Megjegyzes.Text = dt.Rows(0).Item("Megjegyzés")
+            txt_Megjegyzes.Text = Strim(dt.Rows(0).Item("Megjegyzés"), "", False)
         End If
         Dolgozom(Me, False)
     End Sub
