@@ -191,7 +191,7 @@ Partial Public Class frm_M_UjBizonylatRogzitese_TetelAdatlap
         ' customer (pt_t_ugyfel_id not 0).
         Dim cSql As String = "SELECT [Kelt],[Mennyiség],[Mértékegység],[Számlázási név],[Adószám],[Ügyfélkód]," & pt.OpcionalisTetelMezok("", "", "", "", True) & "[id] " &
             "FROM pt_v_r_rendelesre_feladott_tetelek " &
-            "WHERE [Kelt]>='" & pt.SQL.SqlDatum(DateAndTime.Now.AddMonths(-6), True, False) & "' AND [Beérkezett mennyiség]<[Mennyiség] AND [pt_t_tetel_id]=" & pt.Sval(Usrcmb_Tetel.SelectedValue) & " AND [pt_t_ugyfel_id]<>0 "
+            "WHERE [Kelt]>='" & pt.SQL.SqlDatum(DateAndTime.Now.AddMonths(-6), True, False) & "' AND [Beérkezett mennyiség]<[Mennyiség] AND [pt_t_ugyfel_id]<>0 "
         If chk_Foglalas_OsszesKirendeltetel.CheckState = CheckState.Unchecked Then cSql = cSql & "AND [pt_t_tetel_id]=" & pt.Sval(Usrcmb_Tetel.SelectedValue) & " "
         If cvolt = cSql Then Exit Sub
         cvolt = cSql
@@ -394,7 +394,7 @@ Partial Public Class frm_M_UjBizonylatRogzitese_TetelAdatlap
         End If
     End Sub
 
-    Private Sub lbl_LotSzam_Click(sender As Object, e As EventArgs) Handles lbl_LotSzam.Click
+    Private Sub lbl_LotSzam_Click(sender As Object, e As EventArgs) Handles lbl_LotSzam.Click, lbl_LotSzam.EnabledChanged
 
         If Me.lbl_LotSzam.Enabled = True Then
             Me.lbl_LotSzam.Font = New Drawing.Font(lbl_LejaratiDatumKiadaskorEsbevetelkor.Font.Name, lbl_LejaratiDatumKiadaskorEsbevetelkor.Font.Size, FontStyle.Bold)
