@@ -4,6 +4,7 @@ Public Class frm_M_UjBizonylatRogzitese_TetelAdatlap_beszerzesiEsEladasiArakModo
     ''' </summary>
     Public nPt_t_tetel_id As Integer
     Public dtPt_t_tetel As DataTable
+    Private bArresSzazalekSzamitasa As Boolean
     Private Sub cmd_Megsem_Click(sender As Object, e As EventArgs) Handles cmd_Megsem.Click
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
         Me.Close()
@@ -39,7 +40,12 @@ Public Class frm_M_UjBizonylatRogzitese_TetelAdatlap_beszerzesiEsEladasiArakModo
         ' A zero or negative purchase price leaves the markup unchanged instead of dividing by
         ' zero. Example: purchase 200, sale 250 gives 100 * 50 / 200 = 25.
         If nud_UjNettobeszerzesi.Value > 0 Then
-            pt.SetNumericUpDownValue(nud_ArresSzazalek, 100 * (nKulonbseg / nud_UjNettobeszerzesi.Value))
+            bArresSzazalekSzamitasa = True
+            Try
+                pt.SetNumericUpDownValue(nud_ArresSzazalek, 100 * (nKulonbseg / nud_UjNettobeszerzesi.Value))
+            Finally
+                bArresSzazalekSzamitasa = False
+            End Try
         End If
         '////////////////////////////////////
     End Sub
@@ -93,7 +99,7 @@ Public Class frm_M_UjBizonylatRogzitese_TetelAdatlap_beszerzesiEsEladasiArakModo
             nud_UjNettoEladasi.Value = nud_JelenlegiNettoEladasi.Value
             nud_UjBruttoEadasi.Value = nud_JelenlegiBruttoEladasi.Value
             If nud_JelenlegiNettoEladasi.Value > 0 Then
-                If dtPt_t_tetel.Rows(0)("Beszerzési nettó egységár") > 0 Then
+                If pt.Sval(dtPt_t_tetel.Rows(0)("Beszerzési nettó egységár")) > 0 Then
                     pt.SetNumericUpDownValue(nud_JelenlegiArresSzazalek, 100 * ((nud_JelenlegiNettoEladasi.Value - nud_JelenlegiNettoBeszerzesi.Value) / dtPt_t_tetel.Rows(0)("Beszerzési nettó egységár")))
                 End If
             Else
@@ -103,7 +109,7 @@ Public Class frm_M_UjBizonylatRogzitese_TetelAdatlap_beszerzesiEsEladasiArakModo
         '////////////////////////////////////
         Dim nKulonbseg As Decimal
         ' If either stored price is zero, the markup box keeps its previous value.
-        If dtPt_t_tetel.Rows.Count > 0 AndAlso pt.Sval(dtPt_t_tetel.Rows(0)("Beszerzési nettó egységár")) > 0 And pt.Sval(dtPt_t_tetel.Rows(0)("Eladási nettó egységár")) > 0 Then
+        If dtPt_t_tetel.Rows.Count > 0 AndAlso pt.Sval(dtPt_t_tetel.Rows(0)("Beszerzési nettó egységár")) > 0 AndAlso pt.Sval(dtPt_t_tetel.Rows(0)("Eladási nettó egységár")) > 0 Then
             nKulonbseg = dtPt_t_tetel.Rows(0)("Eladási nettó egységár") - dtPt_t_tetel.Rows(0)("Beszerzési nettó egységár")
             pt.SetNumericUpDownValue(nud_ArresSzazalek, 100 * (nKulonbseg / dtPt_t_tetel.Rows(0)("Beszerzési nettó egységár")))
         Else
@@ -148,7 +154,9 @@ Public Class frm_M_UjBizonylatRogzitese_TetelAdatlap_beszerzesiEsEladasiArakModo
     End Sub
 
     Private Sub NumericUpDown1_ValueChanged(sender As Object, e As EventArgs) Handles nud_ArresSzazalek.ValueChanged
-        EladasiArSzamitasaSzazalekAlapjan()
+        If Not bArresSzazalekSzamitasa Then
+            EladasiArSzamitasaSzazalekAlapjan()
+        End If
     End Sub
     Public Sub EladasiArSzamitasaSzazalekAlapjan()
         On Error GoTo err_
@@ -178,8 +186,8 @@ err_:
         If Not (nud_UjBruttoEadasi.Value = pt.Brutto(nud_UjNettoEladasi.Value, dtPt_t_tetel.Rows(0)("ÁFA kulcs"))) Then
             nud_UjBruttoEadasi.Value = pt.Brutto(nud_UjNettoEladasi.Value, dtPt_t_tetel.Rows(0)("ÁFA kulcs"))
         End If
-        ' Setting the markup re-enters EladasiArSzamitasaSzazalekAlapjan through its ValueChanged,
-        ' which recomputes the net sale price from the new markup.
+        ' Setting the markup here does not re-run EladasiArSzamitasaSzazalekAlapjan, so the
+        ' typed net sale price is kept as entered.
         UjArresSzazalekKiszamitasa()
 
         Exit Sub
