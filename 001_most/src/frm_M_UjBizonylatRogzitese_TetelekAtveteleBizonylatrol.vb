@@ -182,7 +182,7 @@ Public Class frm_M_UjBizonylatRogzitese_TetelekAtveteleBizonylatrol
                             nAdottTetelAranyosanBruttoErtek_Penzneme = pt.Brutto(nAdottTetelAranyosanNettoErtek_Penzneme, dt_Tetel.Rows(0).Item("ÁFA kulcs"))
                             nTetelAranyosanBruttoErtek_HUF = pt.AratszamolArfolyamon(nAdottTetelAranyosanBruttoErtek_Penzneme, .Item("Pénznem"), "HUF", Now, False)
                             nTetelAranyosanNettoErtek_HUF = pt.Netto(nTetelAranyosanBruttoErtek_HUF, dt_Tetel.Rows(0).Item("ÁFA kulcs"))
-                            nTetelAranyosBruttoEgysegar_HUF = pt.Brutto(.Item("Tétel nettó egységár"), dt_Tetel.Rows(0).Item("ÁFA kulcs"))
+                            nTetelAranyosBruttoEgysegar_HUF = pt.Brutto(nTetelAranyos_EGysegar_HUF, dt_Tetel.Rows(0).Item("ÁFA kulcs"))
                         End If
                     End If
                     ' The VAT value is stored as gross minus net. For example, a rate that turns
