@@ -45,9 +45,9 @@ Public Class frm_M_UjBizonylatRogzitese_Vonalkoddal
             End If
             dtGy.Dispose()
         End If
-        ' Sorrend is the count of lines taken before the insert. With 3 existing lines the new
-        ' line gets 3.
-        dt_max = pt.SQL.Sql2DataTable("SELECT COUNT(*) FROM pt_m_bizonylat_tetel WHERE [pt_m_bizonylat_fej_id]=" & fOwner_UjBizonylatRogzitese.nPt_m_bizonylat_fej_id)
+        ' Sorrend is one more than the highest order number below 99999 on the document, or 1 for
+        ' the first line, as in TetelRogzitVagyModosit; the lines at 99999 stay last.
+        dt_max = pt.SQL.Sql2DataTable("SELECT COALESCE(MAX([Sorrend]),0)+1 FROM pt_m_bizonylat_tetel WHERE [pt_m_bizonylat_fej_id]=" & fOwner_UjBizonylatRogzitese.nPt_m_bizonylat_fej_id & " AND [Sorrend]<99999")
         nMax = Convert.ToInt32(pt.Sval(dt_max.Rows(0)(0)))
         nTetelNettoEladasiEgysegar = pt.TetelNettoEladasiEgysegaraBeallitasokSzerint(dtPt_v_t_tetel.Rows(0)("id"), fOwner_UjBizonylatRogzitese.cmb_Ugyfel.SelectedValue, pt.SLeft(fOwner_UjBizonylatRogzitese.cmb_Penznem.Text, 3))
         nAFAkulcs = dtAFA.Rows(0)("ÁFA kulcs")
@@ -126,7 +126,12 @@ Public Class frm_M_UjBizonylatRogzitese_Vonalkoddal
                 Dim dtGy As DataTable = pt.SQL.Sql2DataTable("SELECT pt_raktar_keszlet.pt_t_tetel_id FROM pt_raktar_keszlet_gyariszam LEFT JOIN pt_raktar_keszlet ON pt_raktar_keszlet.id=pt_raktar_keszlet_gyariszam.pt_raktar_keszlet_id WHERE [Gyári szám]='" & pt.SqlT(txt_Vonalkod.Text) & "' AND pt_raktar_keszlet.pt_t_raktarak_id=" & pt.Sval(cmb_raktar.SelectedValue) & " LIMIT 1")
                 If dtGy.Rows.Count = 1 Then
                     dtPt_v_t_tetel = pt.SQL.Sql2DataTable("SELECT * FROM pt_v_t_tetel WHERE [id]=" & dtGy.Rows(0)("pt_t_tetel_id") & " " & "LIMIT 1")
-                    UjBizonylatRogzitese_tetelfelvitel()
+                    Select Case Owner.GetType().Name
+                        Case "frm_M_UjBizonylatRogzitese"
+                            UjBizonylatRogzitese_tetelfelvitel()
+                        Case "frm_r_BevetelezesKiadas"
+                            BevetelezesKiadas_tetelfelvitel()
+                    End Select
                     txt_Vonalkod.Text = ""
                     txt_Vonalkod.Focus()
                 Else
