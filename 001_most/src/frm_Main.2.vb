@@ -273,7 +273,7 @@ h1:     Err.Clear()
             pt_MsgBox.MsgBox(cNincsTabla, MsgBoxStyle.Information, "Export")
             Exit Sub
         End If
-        Dim dgOrigin As New DataGridView
+        Dim dgOrigin As DataGridView = Nothing
         Dim ctrlOrigin As Control = fAktivFoablak
 
         ' Walks the active child's controls in tab order, starting from the form itself, and stops
@@ -306,7 +306,7 @@ h1:     Err.Clear()
         ' The last export folder is kept in the registry between runs.
         fSaveFileDialog.InitialDirectory = pt.RegRead("Export_InitialDirectory", "")
         If fSaveFileDialog.ShowDialog() = DialogResult.OK Then
-            pt.RegWrite("Export_InitialDirectory", fSaveFileDialog.InitialDirectory)
+            pt.RegWrite("Export_InitialDirectory", System.IO.Path.GetDirectoryName(fSaveFileDialog.FileName))
             ' The busy indicator is switched off whether DataGridExport returns True or False.
             pt.Dolgozom(Me, True)
             If pt.DataGridExport(dgOrigin, fSaveFileDialog.FileName) Then
