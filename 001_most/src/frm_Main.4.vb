@@ -461,17 +461,19 @@ Partial Class frm_Main
                         Application.DoEvents()
                         Pt.Delay(3000)
                     End While
-                    ' Each line of the returned page text is looked up as a web identifier. Any
-                    ' line without a matching document header is counted as an order not yet
+                    ' Each non-blank line of the returned page text is looked up as a web identifier.
+                    ' Any line without a matching document header is counted as an order not yet
                     ' downloaded.
                     Dim sSorok() As String = Split(wb.Document.Body.InnerText, vbCrLf)
                     For nRowIndex As Integer = 0 To sSorok.Length - 1
+                        If Strim(sSorok(nRowIndex)) = "" Then Continue For
                         Dim dtRendeles As DataTable = SQL.Sql2DataTable("SELECT [id] FROM pt_m_bizonylat_fej WHERE [Webes azonosító]='" & SqlT(sSorok(nRowIndex)) & "' LIMIT 1")
                         If dtRendeles.Rows.Count = 0 Then
                             nMegrenldelesekSzama += 1
                         End If
 
                     Next
+                    wb.Dispose()
                 End If
             Next
             If nMegrenldelesekSzama > 0 Then
