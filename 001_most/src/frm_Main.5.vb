@@ -61,7 +61,7 @@ Partial Public Class frm_Main
                 {"[Tétel megnevezés]", "COUNT(*) AS [Számlák száma]"},
                 {"[Tétel megnevezés]"}, "DESC",
                 "pt_x_bizonylattipus_id=" & eBizonylatTipusok.Szamla &
-                " AND [tmp]=FALSE", False)
+                " AND [tmp]=FALSE AND [Érvénytelen]=FALSE AND [Érvénytelenített számla pt_m_bizonylat_fej_id]=0 ", False)
         ShowForm(frm, frm.ToolTip1, Me, sender, False, True)
 
     End Sub
