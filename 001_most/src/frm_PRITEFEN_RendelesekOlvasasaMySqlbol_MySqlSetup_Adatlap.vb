@@ -27,6 +27,8 @@ Public Class frm_PRITEFEN_RendelesekOlvasasaMySqlbol_MySqlSetup_Adatlap
         RegWrite_AB(nud_PRITEFEN_MySql_Port.Name, CStr(nud_PRITEFEN_MySql_Port.Value), True, 0)
         RegWrite_AB(txt_PRITEFEN_MySql_Felhasznalo.Name, txt_PRITEFEN_MySql_Felhasznalo.Text, True, 0)
         RegWrite_AB(txt_PRITEFEN_MySql_Jelszo.Name, txt_PRITEFEN_MySql_Jelszo.Text, True, 0)
+        DialogResult = DialogResult.OK
+        Me.Close()
     End Sub
 
     Private Sub txt_Jelszo_TextChanged(sender As Object, e As EventArgs) Handles txt_PRITEFEN_MySql_Jelszo.TextChanged
