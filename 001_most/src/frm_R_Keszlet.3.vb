@@ -95,7 +95,7 @@ Partial Public Class frm_R_Keszlet
 
             ' The movement records only the difference, new minus old. For example, stock 10
             ' corrected to 7 gives -3, and a row with no change gives 0.
-            Dim dQty As Single = CSng(ofrm_aff.nud_KeszletMennyiseg.Value - dtAdat.Rows(0)("Mennyiség"))
+            Dim dQty As Decimal = CDec(ofrm_aff.nud_KeszletMennyiseg.Value - dtAdat.Rows(0)("Mennyiség"))
             ' The values scale with the signed difference. For example, net 100, gross 127 and
             ' dQty -3 give net -300, VAT -81 and gross -381. KeszletModosit runs while this string
             ' is built, which is before EndTransaction.
