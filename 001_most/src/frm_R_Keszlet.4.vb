@@ -334,7 +334,7 @@ Partial Public Class frm_R_Keszlet
             ' lines of that item.
             adat = SQL.Sql2DataTable("SELECT [Megnevezés],[pt_t_tetel_id],[Növény méret],[Növény csomagolás],[Tétel megjegyzés],[Növény formára vágott],[Növény szaporító],SUM([Szabad mennyiség]) AS [Szabad mennyiség],[Eladási nettó egységár],[Pénznem],[Maximum megjeleníthető mennyiség],[Minimum megjeleníthető mennyiség] FROM pt_v_raktar_keszlet " & cW & "GROUP BY [Megnevezés],[pt_t_tetel_id],[Növény méret],[Növény csomagolás],[Tétel megjegyzés],[Növény formára vágott],[Növény szaporító],[Eladási nettó egységár],[Pénznem],[Maximum megjeleníthető mennyiség],[Minimum megjeleníthető mennyiség] ", False, Nothing)
 
-            Dim sw As New System.IO.StreamWriter(frm.FileName)
+            Using sw As New System.IO.StreamWriter(frm.FileName)
 
             ' The header order must match the per-row writes below. The first column holds
             ' pt_t_tetel_id. Fields are tab-separated.
@@ -388,7 +388,7 @@ Partial Public Class frm_R_Keszlet
                 sw.Write(vbCrLf)
             Next
 
-            sw.Close()
+            End Using
             Dolgozom(Me, False)
 
             If MsgBox("Kész: " & TerméktörzsMentéseFájlbaToolStripMenuItem.Text & vbCrLf & "Fájlt tartalmazó mappa nyitása?", vbYesNo + vbInformation, Me.Text) = vbYes Then
@@ -411,7 +411,7 @@ Partial Public Class frm_R_Keszlet
 
             ' tetel.csv has no header row. Its columns are name, barcode, net, gross, currency and
             ' image path, tab-separated.
-            Dim sw As New System.IO.StreamWriter(frm.SelectedPath & "/tetel.csv")
+            Using sw As New System.IO.StreamWriter(frm.SelectedPath & "/tetel.csv")
             Dim cFajlNev As String
 
             For i As Integer = 0 To adat.Rows.Count - 1
@@ -442,7 +442,7 @@ Partial Public Class frm_R_Keszlet
                 sw.Write(vbCrLf)
             Next
 
-            sw.Close()
+            End Using
 
             Dolgozom(Me, False)
             MsgBox("Kész: " & TerméktörzsMentéseFájlbaVonalkódnyomtatóhozToolStripMenuItem.Text & ", ide: " & frm.SelectedPath, vbInformation, Me.Text)
