@@ -20,7 +20,7 @@ Partial Public Class frm_R_Keszlet
 			Else
 				dt_Keszlet = pt.SQL.Sql2DataTable("SELECT [Szabad mennyiség],[pt_t_raktarak_id] FROM pt_v_raktar_keszlet WHERE [id]=" & nKeszletID & " LIMIT 1", False, Nothing)
 				' Splitting is allowed only from a positive free quantity.
-				If dt_Keszlet.Rows(0).Item("Szabad mennyiség") <= 0 Or nKeszletID <= 0 Then
+				If nKeszletID <= 0 OrElse dt_Keszlet.Rows.Count = 0 OrElse dt_Keszlet.Rows(0).Item("Szabad mennyiség") <= 0 Then
 					Call pt.SetError(sender, ErrorProvider1, pt_Dic.X("A kiválasztott tételből nincs szabad készlet!"))
 					Call pt.Dolgozom(Me, False)
 				Else
@@ -101,7 +101,7 @@ Partial Public Class frm_R_Keszlet
 										   "[Bizonylat nettó érték]=0," &
 										   "[Bizonylat ÁFA érték]=0," &
 										   "[Bizonylat bruttó érték]=0," &
-										   "[Árfolyam]=" & fArf & "," &
+										   "[Árfolyam]=" & pt.SqlSzam(fArf, False) & "," &
 										   "[Bizonylat megjegyzés]='" & pt.SqlT(pt_Dic.X("Összekapcsolt tétel szétbontása"), -1, -1) & "'," &
 										   "[Célraktár bevételezte]=TRUE",
 										   nRaktarMozgasFejId, -1, False, "id")
@@ -156,7 +156,7 @@ Partial Public Class frm_R_Keszlet
 										   "[Bizonylat nettó érték]=0," &
 										   "[Bizonylat ÁFA érték]=0," &
 										   "[Bizonylat bruttó érték]=0," &
-										   "[Árfolyam]=" & fArf & "," &
+										   "[Árfolyam]=" & pt.SqlSzam(fArf, False) & "," &
 										   "[Bizonylat megjegyzés]='" & pt.SqlT(pt_Dic.X("Összekapcsolt tétel szétbontása"), -1, -1) & "'," &
 										   "[Célraktár bevételezte]=TRUE",
 										   nRaktarMozgasFejId, -1, False, "id")
@@ -200,6 +200,8 @@ Partial Public Class frm_R_Keszlet
 								Call Usr_datagridview1.AdatFrissites(False)
 								Call pt.Dolgozom(Me, False)
 								Call pt_MsgBox.MsgBox(pt_Dic.X("Kész") & ": " & ToolTip1.GetToolTip(sender), MsgBoxStyle.Information, cmd_Szetbont.Text)
+							Else
+								Call pt.Dolgozom(Me, False)
 							End If
 						End If
 					End If
