@@ -131,13 +131,13 @@ Partial Public Class frm_R_Keszlet
                 ' Parameters are appended with "&", so the stored API address must already contain
                 ' its query part.
                 URL &= "&"
-                URL &= "model=" & WebCikksz & "&price=" & WebEladAr & "&quantity=" & SzabadMenny
+                URL &= "model=" & Uri.EscapeDataString(WebCikksz) & "&price=" & WebEladAr & "&quantity=" & SzabadMenny
                 ' Sale price and dates are sent only when a positive sale price was found. DTakc
                 ' then has exactly one row.
                 If AkcsAr > 0 Then
                     URL &= "&price_action=" & WebAkcsAr
-                    URL &= "&price_action_start=" & Format(DTakc.Rows(0).Item("Kezdő időpont"), "yyyy.MM.dd HH:mm")
-                    URL &= "&price_action_end=" & Format(DTakc.Rows(0).Item("Befejező időpont"), "yyyy.MM.dd HH:mm")
+                    URL &= "&price_action_start=" & Uri.EscapeDataString(Format(DTakc.Rows(0).Item("Kezdő időpont"), "yyyy.MM.dd HH:mm"))
+                    URL &= "&price_action_end=" & Uri.EscapeDataString(Format(DTakc.Rows(0).Item("Befejező időpont"), "yyyy.MM.dd HH:mm"))
 
                 End If
 
@@ -145,11 +145,11 @@ Partial Public Class frm_R_Keszlet
                 Dim Json_String_Valasz As String = ReadUrl2String(URL)
 
                 Dim Serializer As New JavaScriptSerializer()
-                ' The response must be a JSON object with string values. A row counts as updated
+                ' The response must be a JSON object. A row counts as updated
                 ' only when "status" equals "success".
-                Dim dct As Dictionary(Of String, String) = Serializer.Deserialize(Of Dictionary(Of String, String))(Json_String_Valasz)
+                Dim dct As Dictionary(Of String, Object) = Serializer.Deserialize(Of Dictionary(Of String, Object))(Json_String_Valasz)
 
-                If dct("status") = "success" Then
+                If dct IsNot Nothing AndAlso dct.ContainsKey("status") AndAlso Convert.ToString(dct("status")) = "success" Then
                     OssznDb += 1
                 Else
                     ' The server's reply is shown only for a single-row sync, so a batch does not
@@ -363,11 +363,11 @@ On Error GoTo Hiba
         Dim PolchelyEvSzama As Integer = TombenKeres(ImportSor, "Polchely")
         Dim CikkszamEvSzama As Integer = TombenKeres(ImportSor, "Cikkszám")
 
-        ImportSor = Split(sr.ReadLine, vbTab)
+        If sr.EndOfStream Then ImportSor = Nothing Else ImportSor = Split(sr.ReadLine, vbTab)
 
 
         SQL.BeginTransaction()
-        Do Until sr.EndOfStream
+        Do Until ImportSor Is Nothing
 
             ' The warehouse row is cached and queried again only when the name differs by UA
             ' comparison, so a file sorted by warehouse needs one lookup per warehouse.
@@ -387,7 +387,7 @@ On Error GoTo Hiba
             ' This lookup runs inside the transaction, so a shelf inserted by an earlier row of
             ' the same file is found here instead of being inserted twice.
             DTpolchely = SQL.Sql2DataTableTranzakcioban("SELECT [id] FROM pt_t_raktarak_polchely WHERE [pt_t_raktarak_id]=" & DTraktar.Rows(0).Item("id") & " " &
-                                                   "AND [Polchely]='" & SqlT(ImportSor(PolchelyEvSzama)) & "' " &
+                                                   "AND [Polchely]='" & SqlT(SLeft(ImportSor(PolchelyEvSzama), 50)) & "' " &
                                                    "LIMIT 1")
             If DTpolchely.Rows.Count = 0 Then
                 ' Polchely_id receives the id of the new row. The stored shelf name is cut to 50
@@ -423,7 +423,7 @@ On Error GoTo Hiba
 
             End If
 
-            ImportSor = Split(sr.ReadLine, vbTab)
+            If sr.EndOfStream Then ImportSor = Nothing Else ImportSor = Split(sr.ReadLine, vbTab)
 
 
             frm_Main_ref.ProgressBarLepj()
@@ -438,12 +438,16 @@ On Error GoTo Hiba
             FillGrid()
             Dolgozom(Me, False)
             MsgBox("Kész: " & ToolTip1.GetToolTip(lnk_PolcHelyImport), vbInformation, Me.Text)
+        Else
+            frm_Main_ref.ProgressBarStop()
+            Dolgozom(Me, False)
         End If
 
 
         Exit Sub
 Hiba:
         HibaUz("A fájl feldolgozása közben hiba történt. Sor=" & sCounter, Err.GetException)
+        If sr IsNot Nothing Then sr.Close()
 
         frm_Main_ref.ProgressBarStop()
         Dolgozom(Me, False)
