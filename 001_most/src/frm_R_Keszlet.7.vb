@@ -129,7 +129,7 @@ Partial Public Class frm_R_Keszlet
         SQL.Sql2ComboBox("SELECT [Tétel csoport],[id] FROM pt_t_tetel_csoport ORDER BY [Tétel csoport]", cmb_TetelCsoport, Nothing, True, "", "Összes")
 
         If CBool(EgyBeallitasVisszaolvasasaVezerloNeveAlapjan("set_sql_chk_GyariSzamHasznalata", "")) Then
-            cmd_GyariSzamokMegtekintése.Enabled = True
+            cmd_GyariSzamokMegtekintése.Enabled = (nTura_pt_t_raktarak_id = 0)
         Else
             cmd_GyariSzamokMegtekintése.Enabled = False
         End If
