@@ -96,7 +96,7 @@ Partial Public Class frm_R_Keszlet
         End If
 
         If CegQuaviNix() Or CegObnoVik() Then
-            veget_ér_3 &= ",[Hivatalos listaár] "
+            veget_ér_3 &= IIf(chk_TetelreOsszevon.CheckState = CheckState.Checked, ",MAX([Hivatalos listaár]) AS [Hivatalos listaár] ", ",[Hivatalos listaár] ")
         End If
 
         If chk_TetelreOsszevon.CheckState = CheckState.Unchecked Then
@@ -148,7 +148,10 @@ Partial Public Class frm_R_Keszlet
         End If
 
         Dim veget_ér_5 As String = ""
-        veget_ér_5 &= ",[Tételérték eladási nettó egységár],[Tételérték eladási bruttó egységár],[Tételérték beszerzési nettó egységár],[Tételérték beszerzési bruttó egységár],[Tételérték átlagos beszerzési nettó ár KV],[Tételérték átlagos beszerzési bruttó ár KV] "
+        veget_ér_5 &= ",[Tételérték eladási nettó egységár],[Tételérték eladási bruttó egységár] "
+        If Not dtPt_v_t_felhasznalo.Rows(0)("Beszerzési árak elrejtése") Then
+            veget_ér_5 &= ",[Tételérték beszerzési nettó egységár],[Tételérték beszerzési bruttó egységár],[Tételérték átlagos beszerzési nettó ár KV],[Tételérték átlagos beszerzési bruttó ár KV] "
+        End If
         If chk_TetelreOsszevon.CheckState = CheckState.Checked Then
             'végigmegyek rajta, és mindegyik elejére rárakom a SUM-ot. én csak ennynyit változtatok rajta
             Dim veget_ér_5B As String = ""
