@@ -227,7 +227,7 @@ L0:
 
             Dim cFajlNev As String
 
-            Dim client As New Pop3Client()
+            Using client As New Pop3Client()
             client.Connect(cEmailSzerverNeve, nEmailSzerverPortja, True)
             client.Authenticate(cEmailSzerverUser, cEmailSzerverPassword)
 
@@ -241,6 +241,9 @@ L0:
 
                 Dim rawEmail As Byte() = client.GetMessageAsBytes(i + 1)
                 cFajlNev = cWorkDirEmail & "\" & message.Headers.DateSent.ToString("yyyyMMddHHmmssff") & ".eml"
+                If IO.File.Exists(cFajlNev) Then
+                    cFajlNev = cWorkDirEmail & "\" & message.Headers.DateSent.ToString("yyyyMMddHHmmssff") & "_" & Guid.NewGuid().ToString("N") & ".eml"
+                End If
 
                 IO.File.WriteAllBytes(cFajlNev, rawEmail)
 
@@ -251,6 +254,7 @@ L0:
 
             client.Disconnect()
             Naploz("Letöltött és szerverről törölt emailek száma: " & Downloaded)
+            End Using
         End If
 
         For Each cEmailFile As String In Directory.GetFiles(cWorkDirEmail, "*.eml")
@@ -289,7 +293,7 @@ L0:
             Dim nElatafileVege = mtext.LastIndexOf("[FILE_VEGE]")
 
 
-            If nElatafileEleje <> -1 AndAlso nElatafileVege <> -1 Then
+            If nElatafileEleje <> -1 AndAlso nElatafileVege <> -1 AndAlso nElatafileVege > nElatafileEleje Then
 
                 Dim ff = nElatafileVege + "[FILE_VEGE]".Length - nElatafileEleje
 
@@ -327,6 +331,9 @@ L0:
         Exit Sub
 L0:
         pt.HibaUz("Feladat végrehajtása közben hiba történt.", Err.GetException, False, True, True, "")
+        pt.Dolgozom(Me, False)
+        cmd_MostCsinald.Enabled = True
+        cmd_Beallitas.Enabled = True
     End Sub
 
     Private Sub frm_Robot_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
@@ -340,6 +347,7 @@ L0:
                 Else
                     'ha nem zárta be a beállítást, akkor kilépünk, mert nincs beállítási adat
                     Me.Close()
+                    Exit Sub
                 End If
 
 

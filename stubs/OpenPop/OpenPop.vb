@@ -6,6 +6,7 @@ Imports MimeKit
 
 Namespace Pop3
     Public Class Pop3Client
+        Implements IDisposable
         Private ReadOnly kliens As New MailKit.Net.Pop3.Pop3Client()
 
         Public Sub Connect(cSzerver As String, nPort As Integer, lSsl As Boolean)
@@ -39,6 +40,10 @@ Namespace Pop3
                 Return kliens.IsConnected
             End Get
         End Property
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Disconnect()
+            kliens.Dispose()
+        End Sub
     End Class
 End Namespace
 
