@@ -196,7 +196,7 @@ Public Class frm_Telefon
     End Sub
 
     Private Sub AbtoPhone_OnClearedConnection(connectionId As Integer, lineId As Integer) Handles AbtoPhone.OnClearedConnection
-        StatusLog("Kapcsolat megszakadt, connectionId=" & connectionId & ", lineId=" & nLineId & " (OnClearedConnection)")
+        StatusLog("Kapcsolat megszakadt, connectionId=" & connectionId & ", lineId=" & lineId & " (OnClearedConnection)")
 
         tmr_KimenioHivasBeepBeep.Enabled = False
 
