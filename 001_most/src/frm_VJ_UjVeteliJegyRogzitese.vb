@@ -186,6 +186,7 @@ Public Class frm_VJ_UjVeteliJegyRogzitese
         ErrorProvider1.Clear()
         If Not FejlecAdatokRendben() Then Exit Sub
         If Usr_datagridview1.DataGridView1.Rows.Count = 0 Then SetError(sender, ErrorProvider1, "A bizonylat nem tartalmaz egyetlen tételt sem.") : Exit Sub
+        FejlecLetrehozasaFrissitese()
         ' The sum has no [pt_t_tetel_id] filter, so it includes the negative deduction line. Items
         ' of 10000 with a 15 percent deduction give 8500.
         Dim dt As DataTable = SQL.Sql2DataTable("SELECT SUM([Mennyiség]*[Nettó egységár]) FROM pt_vetelijegy_tetel WHERE [pt_vetelijegy_fej_id]=" & nPt_vetelijegy_fej_id)
@@ -267,6 +268,7 @@ Public Class frm_VJ_UjVeteliJegyRogzitese
             ' this line, or it would be overwritten.
             cmb_VeteliJegyTomb.SelectedValue = dr.Rows(0)("pt_t_vetelijegy_tomb_id")
             UsrCmb_Ugyfel.SelectedValue = dr.Rows(0)("pt_t_ugyfel_id")
+            CmbSelectByValue(cmb_FizetesiMod, dr.Rows(0)("pt_t_fizetesimod_id"))
             txt_BizonylatZaroSzoveg.Text = dr.Rows(0)("Bizonylatzáró szöveg")
         End If
         lLoaded = True
