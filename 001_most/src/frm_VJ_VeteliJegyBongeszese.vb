@@ -77,6 +77,8 @@ Public Class frm_VJ_VeteliJegyBongeszese
 
         pt.SQL.EndTransaction()
 
+        cE_W = ""
+
 
         Fillgrid()
 
