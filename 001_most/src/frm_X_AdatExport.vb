@@ -35,6 +35,7 @@ Public Class frm_X_AdatExport
         Else
             ' False overwrites any existing file.
             Dim KiirofájlVolt As IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(cFileName, False)
+            Try
             Dim Aktsor As String = ""
             Dim EgyTetel As String
 
@@ -66,7 +67,9 @@ Public Class frm_X_AdatExport
                 ' Lets the progress bar repaint while the loop runs on the UI thread.
                 Application.DoEvents()
             Next
+            Finally
             KiirofájlVolt.Close()
+            End Try
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
             Me.Close()
         End If
