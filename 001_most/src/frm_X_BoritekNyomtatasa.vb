@@ -80,7 +80,7 @@ Public Class frm_X_BoritekNyomtatasa
         ' saved font, not necessarily the one shown in txt_Cim.
         Dim nBoritekFontSize As Integer = pt.RegRead_AB("boritek_font_size", 11, True, 0)
         Dim eBoritekFontStyle As FontStyle = pt.RegRead_AB("boritek_font_style", 0, True, 0)
-        Dim aBoritekFont As Font = New Font(pt.RegRead_AB("boritek_font_name", "Ariel", True, 0), nBoritekFontSize, eBoritekFontStyle)
+        Dim aBoritekFont As Font = New Font(pt.RegRead_AB("boritek_font_name", "Arial", True, 0), nBoritekFontSize, eBoritekFontStyle)
 
         ' nTop already includes nYO, so the sender DrawString below does not add it again.
         Dim nTop As Integer = cls.Cm(0.5) + nYO
@@ -114,6 +114,8 @@ Public Class frm_X_BoritekNyomtatasa
                     nTop += .Height + 10
                     e.Graphics.DrawImage(.Image, cls.nLmargo + nXO, cls.nTmargo + nYO, .Width, .Height)
                 End With
+                PictureBox_.Image.Dispose()
+                PictureBox_.Dispose()
             End If
 
         End If
@@ -188,7 +190,7 @@ Public Class frm_X_BoritekNyomtatasa
 
 
 
-            If pt.Strim(dt.Rows(0)("Postázási név"), "", False) <> pt.Strim(dt.Rows(0)("Kapcsolattartó neve"), "", False) Then 'ha a Postázási név és a kapcsolattartó név nem egyezik
+            If dt.Rows.Count > 0 AndAlso pt.Strim(dt.Rows(0)("Postázási név"), "", False) <> pt.Strim(dt.Rows(0)("Kapcsolattartó neve"), "", False) Then 'ha a Postázási név és a kapcsolattartó név nem egyezik
                 ' The contact name becomes its own address line only when it differs from the
                 ' postal name and the saved checkbox setting is on, which defaults to 1.
                 If pt.BVal(pt.RegRead_AB(Me.Name & "_" & chk_CimzettKapcsolattartoNevenekNyomtatasa.Name, 1, False, 0)) Then sKapcsolattartoneve = pt.Strim(dt.Rows(0)("Kapcsolattartó neve"), "", False) & vbCrLf
@@ -226,7 +228,7 @@ Public Class frm_X_BoritekNyomtatasa
             nBoritekFontSize = pt.RegRead_AB("boritek_font_size", 11, True, 0)
             eBoritekFontStyle = pt.RegRead_AB("boritek_font_style", 0, True, 0)
 
-            txt_Cim.Font = New Font(pt.RegRead_AB("boritek_font_name", "Ariel", True, 0), nBoritekFontSize, eBoritekFontStyle)
+            txt_Cim.Font = New Font(pt.RegRead_AB("boritek_font_name", "Arial", True, 0), nBoritekFontSize, eBoritekFontStyle)
         End If
     End Sub
 
