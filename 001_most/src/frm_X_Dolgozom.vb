@@ -106,7 +106,11 @@ Public Class frm_X_Dolgozom
     ''' it.
     ''' </summary>
     Private Sub BackgroundWorker1_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
-        DialogResult = System.Windows.Forms.DialogResult.OK
+        If e.Error IsNot Nothing Then
+            DialogResult = System.Windows.Forms.DialogResult.Abort
+        Else
+            DialogResult = System.Windows.Forms.DialogResult.OK
+        End If
         Close()
     End Sub
 
