@@ -19,13 +19,14 @@ Public Class frm_X_NyomtatvanyNyomtatasa
     Private Sub cmd_Rendben_Click(sender As Object, e As EventArgs) Handles cmd_Rendben.Click
         Select Case lst_Nyomtatvanyok.SelectedIndex
             Case 0
-                Dim frm As New frm_X_NyomtatvanyNyomtatasa_BelfoldiPostaUtalvany
+                Using frm As New frm_X_NyomtatvanyNyomtatasa_BelfoldiPostaUtalvany
                 frm.nPt_t_ugyfel_id = nPt_t_ugyfel_id
                 ' The picker closes only when the print dialog returns OK. Cancelling it leaves
                 ' the list open for another choice.
                 If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                     Me.Close()
                 End If
+                End Using
             Case 1
             Case 2
         End Select
