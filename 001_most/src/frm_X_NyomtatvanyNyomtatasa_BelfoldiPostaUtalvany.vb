@@ -44,6 +44,8 @@ Public Class frm_X_NyomtatvanyNyomtatasa_BelfoldiPostaUtalvany
         g.DrawString(Trim(dt.Rows(0)("Számlázási település")), fnt, Brushes.Black, cls.CmX(8), cls.CmY(6.8))
         g.DrawString(Trim(dt.Rows(0)("Számlázási cím")), fnt, Brushes.Black, cls.CmX(8), cls.CmY(7.2))
         ElosztvaKiir(g, fnt1, Trim(dt.Rows(0)("Számlázási irányítószám")), cls.CmX(8), cls.CmY(7.8), cls.Cm(0.5))
+        fnt.Dispose()
+        fnt1.Dispose()
     End Sub
 
     Public Sub OldaltartalmanakNyomtatasa(ByRef sender As Object, ByRef e As System.Drawing.Printing.PrintPageEventArgs, ByRef cls As cls_printing)
@@ -115,6 +117,8 @@ Public Class frm_X_NyomtatvanyNyomtatasa_BelfoldiPostaUtalvany
         dtCeg.Dispose()
         g.DrawString(Trim(dt.Rows(0)("Számlázási név")), fnt, Brushes.Black, cls.CmX(7), cls.CmY(1.8))
         g.DrawString(Trim(dt.Rows(0)("Számlázási irányítószám")) & "-" & Trim(dt.Rows(0)("Számlázási település")) & ", " & Trim(dt.Rows(0)("Számlázási cím")), fnt, Brushes.Black, cls.CmX(7), cls.CmY(1.8 + 0.4))
+        fnt.Dispose()
+        fnt1.Dispose()
     End Sub
 
     Public Sub ElosztvaKiir(ByRef g As Graphics, ByRef fnt As Font, cMit As String, nX As Single, nY As Single, nBetukoz As Single)
