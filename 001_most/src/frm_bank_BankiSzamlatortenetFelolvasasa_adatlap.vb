@@ -104,6 +104,8 @@ Public Class frm_bank_BankiSzamlatortenetFelolvasasa_adatlap
 
             pt.Dolgozom(Me, False)
 
+            If DialogResult = DialogResult.Cancel Then Exit Sub
+
             ' Only the Tiszántúli reader fills cHibaUzenet. The counters in the summary are only
             ' updated by the OTP path.
             If rdo_CsakOlvassaBe.Checked Then
@@ -244,8 +246,10 @@ Public Class frm_bank_BankiSzamlatortenetFelolvasasa_adatlap
 
 hiba:
 
+        If sr IsNot Nothing Then sr.Close()
         pt.SQL.CancelTransaction()
         pt.HibaUz("A feldolgozás közben hiba történt. Hibát okozó sor: " & nSor, Err.GetException(), False, True)
+        DialogResult = DialogResult.Cancel
         Me.Close()
 
         Exit Sub
@@ -382,6 +386,8 @@ megszakitva:
 
             dtTabla.AcceptChanges()
 
+            _WebBrowser.Dispose()
+
             ' The count matches the loop, which skips row 0.
             Usr_ProgressBar1.Start(dtTabla.Rows.Count - 1)
 
@@ -390,6 +396,10 @@ megszakitva:
             For nRow = 1 To dtTabla.Rows.Count - 1
 
                 nSor = nRow
+
+                If Not cmd_Megsem.Enabled Then
+                    GoTo megszakitva
+                End If
 
                 Usr_ProgressBar1.Lepj()
 
@@ -420,6 +430,17 @@ megszakitva:
 Hiba:
         pt.SQL.CancelTransaction()
         pt.HibaUz("A feldolgozás közben hiba történt. Hibát okozó sor:  " & nSor, Err.GetException(), False, True)
+        DialogResult = DialogResult.Cancel
+        Me.Close()
+
+        Exit Sub
+
+megszakitva:
+
+        pt.SQL.CancelTransaction()
+        pt.Dolgozom(Me, False)
+        pt_MsgBox.MsgBox(pt_dic.x("Folyamat megszakítva, egy befizetés sem került feldolgozásra."), vbExclamation, Me.Text)
+        DialogResult = DialogResult.Cancel
         Me.Close()
 
     End Sub
