@@ -98,7 +98,7 @@ Public Class frm_chat
 
         ' beszélgetési sor esemény
         dt = pt.SQL.Sql2DataTable("SELECT MAX([Kelt]) FROM pt_chat_uzenet", False, Nothing)
-        If dt.Rows.Count > 0 Then
+        If dt.Rows.Count > 0 AndAlso Not IsDBNull(dt.Rows(0)(0)) Then
             ' The alert fires only when a newer message time appears, and that time becomes the
             ' new baseline.
             If dt.Rows(0)(0) > dUtolsoUzenetErkezett Then
@@ -225,7 +225,7 @@ Public Class frm_chat
         Dim cDataGridView As DataGridView = CType(sender, DataGridView)
         Dim cDataGridViewRow As DataGridViewRow = cDataGridView.Rows(e.RowIndex)
 
-        If pt.BVal(cDataGridViewRow.Cells("Jelen van").Value) = True Then
+        If Convert.ToString(cDataGridViewRow.Cells("Jelen van").Value) = "Jelen van" Then
             cDataGridViewRow.DefaultCellStyle.ForeColor = Color.Black
             cDataGridViewRow.DefaultCellStyle.BackColor = Color.LightGreen
         Else
@@ -278,7 +278,7 @@ L0:
         If e.Button = MouseButtons.Right Then
             ' CellMouseDown fires before MouseClick. This makes the context menu act on the row
             ' that was right-clicked.
-            grd_BeszelgetesekListaja.CurrentCell = grd_BeszelgetesekListaja.Item(e.ColumnIndex, e.RowIndex)
+            grd_BeszelgetesekListaja.CurrentCell = grd_BeszelgetesekListaja.Item(Math.Max(e.ColumnIndex, 0), e.RowIndex)
         End If
     End Sub
 
