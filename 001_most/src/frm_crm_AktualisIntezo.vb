@@ -9,6 +9,18 @@ Public Class frm_crm_AktualisIntezo
 
     Private nMaxAlfolyamatokSzama As Integer = 0
 
+    Private Sub VezerlokFelszabaditasa(ByVal vezerlok As Control.ControlCollection)
+        For i As Integer = vezerlok.Count - 1 To 0 Step -1
+            Dim c As Control = vezerlok(i)
+            VezerlokFelszabaditasa(c.Controls)
+            Dim sajatFont As Font = Nothing
+            If c.Parent IsNot Nothing AndAlso Not Object.ReferenceEquals(c.Font, c.Parent.Font) Then sajatFont = c.Font
+            ToolTip1.SetToolTip(c, Nothing)
+            c.Dispose()
+            If sajatFont IsNot Nothing Then sajatFont.Dispose()
+        Next
+    End Sub
+
     Private Sub TablazatEpitese()
         Dim dt As DataTable
         ' Sorted by count descending, so row 0 holds the largest number of active sub-steps under
@@ -28,6 +40,7 @@ Public Class frm_crm_AktualisIntezo
 
                 ' The grid is rebuilt on every show, so old controls and styles are cleared first
                 ' to keep them from stacking.
+                VezerlokFelszabaditasa(tlp_Adatok.Controls)
                 tlp_Adatok.Controls.Clear()
                 tlp_Adatok.ColumnStyles.Clear()
                 tlp_Adatok.RowStyles.Clear()
