@@ -99,7 +99,7 @@ Public Class frm_crm_UgyUjFelvitel_Adatlap
     End If
 
 
-    If pt.ComboBoxUres(cmb_Fofolyamat, ErrorProvider1, False, lbl_Alfolyamat) Then Exit Sub
+    If pt.ComboBoxUres(cmb_Fofolyamat, ErrorProvider1, False, Nothing) Then Exit Sub
     If pt.ComboBoxUres(cmb_Alfolyamat, ErrorProvider1, False, lbl_Alfolyamat) Then Exit Sub
     If pt.TextBoxUres(txt_Jegyzet, ErrorProvider1, Nothing) Then Exit Sub
 
