@@ -216,7 +216,7 @@ HIBA:
         If pt_MsgBox.MsgBox(ToolTip1.GetToolTip(sender), MsgBoxStyle.YesNo Or MsgBoxStyle.Question, Me.Text) <> vbYes Then Exit Sub
 
         pt.Dolgozom(Me, True)
-        pt.SQL.BeginTransaction(cmd_Szamlazandorajelol.Text, IsolationLevel.ReadCommitted, Nothing)
+        pt.SQL.BeginTransaction(cmd_Torles.Text, IsolationLevel.ReadCommitted, Nothing)
         For I As Integer = 0 To Usr_datagridview1.DataGridView1.SelectedRows.Count - 1
             pt.SQL.Add2Transaction("DELETE FROM pt_cssz_valtozotetelek WHERE [id]=" & Usr_datagridview1.GetIDFromSelectedRows(I, "id"), -1, -1, False, "id")
         Next
