@@ -41,7 +41,7 @@ Partial Module bizonylat_nyomtatas
         Dim nBrutto As Integer
         Dim sBarcode1 As String
 
-        nBrutto = pt.SRound(pt.OtForintosKerekites(dtFej.Rows(CInt(0))("Bizonylat bruttó érték")), 0)
+        nBrutto = pt.SRound(pt.OtForintosKerekites(pt.SRound(dtFej.Rows(CInt(0))("Bizonylat bruttó érték"), 0)), 0)
 
         '-----------------------------------
         'Barcode nomtatása

@@ -1039,7 +1039,7 @@ Partial Module bizonylat_nyomtatas
             ' It is based on the gross stored on the header, not the total printed above.
             If dtFizmod.Rows.Count = 1 And dtFej.Rows(0)("Pénznem") = "HUF" Then
                 If dtFizmod.Rows(0)("Befizetés pénztárba") Then
-                    Dim cKeszpenzSzoveg As String = "A készpénzben fizetendő összeg kerekítve " & Trim(Format(OtForintosKerekites(Sval(dtFej.Rows(0)("Bizonylat bruttó érték"))), "### ### ### ##0")) & " HUF."
+                    Dim cKeszpenzSzoveg As String = "A készpénzben fizetendő összeg kerekítve " & Trim(Format(OtForintosKerekites(SRound(Sval(dtFej.Rows(0)("Bizonylat bruttó érték")), 0)), "### ### ### ##0")) & " HUF."
                     sz = p.SzovegNyomtatY(cKeszpenzSzoveg, p.fntAlapertelmezettNormal, brushCimkekEsAdatok, Y, g,,, 1, 1)
                     Y = Y + sz.Height
                     Y = Y + p.Sorkoz(1, g)

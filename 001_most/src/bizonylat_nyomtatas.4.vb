@@ -149,7 +149,7 @@ Partial Module bizonylat_nyomtatas
         nEgyenlegOsszegeCsekkhez = dtFej.Rows(0).Item("Kiállításkor nyilvántartott egyenleg")
         ' The result is stored in an Integer, so balances outside the Integer range throw
         ' OverflowException here.
-        nGyOsszeg = SRound(OtForintosKerekites(nEgyenlegOsszegeCsekkhez), 0)
+        nGyOsszeg = SRound(OtForintosKerekites(SRound(nEgyenlegOsszegeCsekkhez, 0)), 0)
         nY += p.VonalatHuz(nY, g, Pens.LightGray)
         nY += 5
         nYKezd = nY

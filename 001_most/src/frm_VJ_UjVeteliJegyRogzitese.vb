@@ -195,9 +195,9 @@ Public Class frm_VJ_UjVeteliJegyRogzitese
         frm.cPenznem = dtPt_v_t_vetelijegy_tomb.Rows(0)("Pénznem")
         frm.lbl_Penznem.Text = dtPt_v_t_vetelijegy_tomb.Rows(0)("Pénznem")
         Dim sOsszeg As Single = dt.Rows(0)(0)
-        ' CInt rounds to the nearest whole number, sending .5 to the even neighbour, before the
+        ' SRound rounds to the nearest whole number, halves away from zero, before the
         ' HUF rounding is applied.
-        If dtPt_v_t_vetelijegy_tomb.Rows(0)("Pénznem") = "HUF" Then sOsszeg = OtForintosKerekites(CInt(sOsszeg))
+        If dtPt_v_t_vetelijegy_tomb.Rows(0)("Pénznem") = "HUF" Then sOsszeg = OtForintosKerekites(SRound(sOsszeg, 0))
         frm.lbl_Osszeg.Text = Format(sOsszeg, IIf(dtPt_v_t_vetelijegy_tomb.Rows(0)("Pénznem") = "HUF", "### ### ### ##0.00", "### ### ### ##0.00"))
         frm.lbl_Kerdes.Text = K(ToolTip1.GetToolTip(sender))
         If ShowForm(frm, ToolTip1, Me, sender, True, False) = Windows.Forms.DialogResult.OK Then

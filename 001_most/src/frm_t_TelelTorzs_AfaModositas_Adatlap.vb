@@ -57,9 +57,9 @@ Public Class frm_t_TelelTorzs_AfaModositas_Adatlap
                 EredetiEladoiNetto = (EredetiEladoiBrutto / (100 + EredetiAfaNeveSzama)) * 100
             End If
             If rdo_OtForintrakerekit.Checked = True Then
-                ' CInt turns the gross into a whole number first, rounding .5 to the even value,
+                ' SRound turns the gross into a whole number first, rounding .5 away from zero,
                 ' before five-forint rounding.
-                EredetiEladoiBrutto = pt.OtForintosKerekites(CInt(EredetiEladoiBrutto))
+                EredetiEladoiBrutto = pt.OtForintosKerekites(pt.SRound(EredetiEladoiBrutto, 0))
                 EredetiEladoiNetto = (EredetiEladoiBrutto / (100 + EredetiAfaNeveSzama)) * 100
             End If
 

@@ -17,8 +17,8 @@ Public Class frm_x_VisszajaroKiszamolasKeszpenzEseten
         cPenznem = cPenznem_
         If (cPenznem = "HUF") Then
             lTizedesekHasznalata = False
-            ' CInt makes it a whole number before the five-forint rounding.
-            nFizetendoOsszeg = pt.OtForintosKerekites(CInt(nFizetendoOsszeg))
+            ' SRound makes it a whole number, halves away from zero, before the five-forint rounding.
+            nFizetendoOsszeg = pt.OtForintosKerekites(pt.SRound(nFizetendoOsszeg, 0))
         Else
             lTizedesekHasznalata = True
         End If
@@ -69,7 +69,7 @@ Hiba:
         ' Underpayment is clamped to 0, e.g. 1000 received for 1500 due gives 0.
         Dim nVisszaJaroOsszeg As Single = Math.Max(nud_AtvettOsszeg.Value - pt.Sval(lbl_FizetendoOsszeg.Text), 0)
         If (cPenznem = "HUF") Then
-            nVisszaJaroOsszeg = pt.OtForintosKerekites(CInt(nVisszaJaroOsszeg))
+            nVisszaJaroOsszeg = pt.OtForintosKerekites(pt.SRound(nVisszaJaroOsszeg, 0))
         End If
 
         lbl_VisszaJaroOsszeg.Text = pt.PenzKiir(nVisszaJaroOsszeg, lTizedesekHasznalata)
