@@ -32,8 +32,9 @@ Partial Public Class frm_M_BizonylatMuveletek
                     ' path is used again.
                     cFileName = Environ("TEMP") & "\" & Replace(bizonylat_nyomtatas.PdfFileNeve(nPt_m_bizonylat_fej_id), ".pdf", ".xml")
 
-                    System.IO.File.WriteAllText(cFileName, cEDI.Bizonylat2Xml(nPt_m_bizonylat_fej_id))
-                    If cEDI.SzamlaKuldese(nPt_m_bizonylat_fej_id, cFileName) Then
+                    Dim cSzamlaXml As String = cEDI.Bizonylat2Xml(nPt_m_bizonylat_fej_id)
+                    System.IO.File.WriteAllText(cFileName, cSzamlaXml)
+                    If cSzamlaXml <> "" AndAlso cEDI.SzamlaKuldese(nPt_m_bizonylat_fej_id, cFileName) Then
                         ' The file is kept for one second after a successful send and then
                         ' deleted. A failed delete is ignored so that a leftover file does not
                         ' stop the remaining invoices.
@@ -70,8 +71,9 @@ Partial Public Class frm_M_BizonylatMuveletek
                         Exit Sub
                     End Try
                 End If
-                System.IO.File.WriteAllText(cFileName, cEDI.Bizonylat2Xml(nPt_m_bizonylat_fej_id))
-                If cEDI.SzamlaKuldese(nPt_m_bizonylat_fej_id, cFileName) Then
+                Dim cSzamlaXml As String = cEDI.Bizonylat2Xml(nPt_m_bizonylat_fej_id)
+                System.IO.File.WriteAllText(cFileName, cSzamlaXml)
+                If cSzamlaXml <> "" AndAlso cEDI.SzamlaKuldese(nPt_m_bizonylat_fej_id, cFileName) Then
                     pt_MsgBox.MsgBox(pt_dic.x("Kész") & ": " & EDIFeladásIsmétléseTávoliFTPSzervereToolStripMenuItem.Text & ".", MsgBoxStyle.Information, Me.Text)
                 Else
                     pt.Dolgozom(Me, False)

@@ -196,7 +196,7 @@ Partial Public Class frm_M_UjBizonylatRogzitese
             Dim cEdi_xml As String = EDI.Bizonylat2Xml(nPt_m_bizonylat_fej_id)
             String2File(cEdi_xml, BizonylatFilenevEDI)
             '' akkor kell kiküldeni, ha minden ok !
-            Nyomtatta_a_bizonylatot_Es_Edi_Kuldes_hibas = EDI.SzamlaKuldese(nPt_m_bizonylat_fej_id, BizonylatFilenevEDI)
+            Nyomtatta_a_bizonylatot_Es_Edi_Kuldes_hibas = cEdi_xml <> "" AndAlso EDI.SzamlaKuldese(nPt_m_bizonylat_fej_id, BizonylatFilenevEDI)
             File.Delete(BizonylatFilenevEDI) '' mindenképpen törölni kell, nem maradhat az adott mappában ( a mentési könyvtár engedélyezés vizsgálat fájl létezése miatt)
             ' The XML file has already been deleted above whether the send worked or not.
             If Not Nyomtatta_a_bizonylatot_Es_Edi_Kuldes_hibas Then

@@ -103,10 +103,7 @@ Partial Module pt
     Public Function TavszamlaKuldes(nPt_m_bizonylat_fej_id As Integer, Optional cToEmail As String = "", Optional lMasolat As Boolean = False) As Boolean
 
         Dim cls_tavszmla As New cls_Tavszamla
-        Call cls_tavszmla.TavszamlaKuldes(nPt_m_bizonylat_fej_id, cToEmail, lMasolat)
-        Dim lSiker As Boolean = True
-
-        Return True
+        Return cls_tavszmla.TavszamlaKuldes(nPt_m_bizonylat_fej_id, cToEmail, lMasolat)
     End Function
 
     Public Function AsciiToUTF8(InputStr As String) As String
