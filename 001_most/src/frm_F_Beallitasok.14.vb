@@ -309,7 +309,9 @@ Partial Public Class frm_F_Beallitasok
 
     Private Sub set_sql_rdo_HatterSzin_CheckedChanged(sender As Object, e As EventArgs) Handles set_sql_rdo_HatterSzin.CheckedChanged
         If Not set_sql_rdo_HatterSzin.Checked Then Exit Sub
+        Dim oRegiKep As Image = pct_Hatterkep.Image
         pct_Hatterkep.Image = Nothing
+        If oRegiKep IsNot Nothing Then oRegiKep.Dispose()
         pct_Hatterkep.BackColor = pt.Integer2Color(pt.RegRead_AB("AsztalHatterénekSzíne", 0, True, 0))
     End Sub
 

@@ -94,7 +94,9 @@ Partial Public Class frm_F_Webaruhaz_Beallitasok
         ofd.Filter = "Képek(*.BMP;*.JPG;*.GIF,*.PNG)|*.BMP;*.JPG;*.GIF;*.PNG"
         If ofd.ShowDialog() <> DialogResult.OK Then Exit Sub
         cLogoFileName = ofd.FileName
-        pct_Logo.Image = Image.FromFile(cLogoFileName)
+        Dim oRegiKep As Image = pct_Logo.Image
+        pct_Logo.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(cLogoFileName)))
+        If oRegiKep IsNot Nothing Then oRegiKep.Dispose()
     End Sub
 
     Private Sub lnk_NelegyenLogo_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnk_NelegyenLogo.LinkClicked

@@ -22,6 +22,7 @@ Public Class frm_x_Gyorshir
                 pt_gyorshir_id = CInt(Sval(tmpWebBrowser1.Document.Body.InnerText))
                 RegWrite("UtolsóMegjelenítettGyorshírId", Str(pt_gyorshir_id))
             End If
+            tmpWebBrowser1.Dispose()
 
             Dolgozom(Me, False)
         End If

@@ -41,17 +41,21 @@ Public Class frm_x_RtfNyomtat
         If FI.Length = 0 Then cLogoFileName = ""
 
         If cLogoFileName <> "" Then
-            imgLogo = Image.FromFile(cLogoFileName)
+            imgLogo = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(cLogoFileName)))
             ' The logo is shrunk to at most 5 cm high, then 7 cm wide, keeping its proportions. If
             ' p.Cm(5) is 200 and p.Cm(7) is 280, a 600x400 image becomes 300x200, then about
             ' 280x187.
             If imgLogo.Height > p.Cm(5) Then
                 Dim OszFakt As Single = imgLogo.Height / p.Cm(5)
-                imgLogo = New Bitmap(imgLogo, imgLogo.Width / OszFakt, imgLogo.Height / OszFakt)
+                Dim imgUj As Image = New Bitmap(imgLogo, imgLogo.Width / OszFakt, imgLogo.Height / OszFakt)
+                imgLogo.Dispose()
+                imgLogo = imgUj
             End If
             If imgLogo.Width > p.Cm(7) Then
                 Dim OszFakt As Single = imgLogo.Width / p.Cm(7)
-                imgLogo = New Bitmap(imgLogo, imgLogo.Width / OszFakt, imgLogo.Height / OszFakt)
+                Dim imgUj As Image = New Bitmap(imgLogo, imgLogo.Width / OszFakt, imgLogo.Height / OszFakt)
+                imgLogo.Dispose()
+                imgLogo = imgUj
             End If
         End If
 

@@ -216,10 +216,12 @@ Partial Module pt
         cmb_Webaruhazak.ValueMember = "id"
 
         If cmb_Webaruhazak.Items.Count > 0 Then cmb_Webaruhazak.SelectedIndex = 0
+        conn.Dispose()
 
         Exit Sub
 
 hiba:
+        If conn IsNot Nothing Then conn.Dispose()
         ' The message lists user, host, database and SSL mode, but never the password. On any
         ' error the combo box is not rebound.
         HibaUz("Adatbázishoz tartozó webáruházak elérési adatainak lekérdezése nem sikerült." &

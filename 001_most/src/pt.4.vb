@@ -310,7 +310,7 @@ Partial Module pt
 
 
     Function BoritekNyomtatasa(nPt_t_ugyfel_id As Integer) As Boolean
-        Dim frm As New frm_X_BoritekNyomtatasa
+        Using frm As New frm_X_BoritekNyomtatasa
         frm.nPt_t_ugyfel_id = nPt_t_ugyfel_id
         frm.Text = x("Boríték nyomtatása")
         FormFordit(frm, frm.ToolTip1)
@@ -320,6 +320,7 @@ Partial Module pt
         Else
             Return False
         End If
+        End Using
     End Function
 
 

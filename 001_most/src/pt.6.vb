@@ -134,7 +134,7 @@ Partial Module pt
                     ' For pt_t_cegadatok the file must load as an image; otherwise "" is returned
                     ' and the temp file stays on disk.
                     If cTablaneve = "pt_t_cegadatok" Then
-                        Dim rImage As System.Drawing.Image = System.Drawing.Image.FromFile(cTempFile)
+                        System.Drawing.Image.FromFile(cTempFile).Dispose()
                     End If
                 Catch ex As Exception
                     Return ""
