@@ -38,7 +38,9 @@ Public Class cls_FileDownloader
         Dim dBytesReceived = Double.Parse(e.BytesReceived.ToString())
         Dim dTotalBytesToReceive = Double.Parse(e.TotalBytesToReceive.ToString())
         Dim percentage = dBytesReceived / dTotalBytesToReceive * 100
-        frmD.Usr_ProgressBar1.Value = Integer.Parse(Math.Truncate(percentage).ToString())
+        If dTotalBytesToReceive > 0 Then
+            frmD.Usr_ProgressBar1.Value = Integer.Parse(Math.Truncate(percentage).ToString())
+        End If
         frmD.Label1.Text = Trim(Format(SRound(dBytesReceived / 1024 / 1024, 2), "### ###0.00")) & " Megabájt letöltve..."
     End Sub
 

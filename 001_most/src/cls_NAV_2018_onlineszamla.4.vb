@@ -56,8 +56,6 @@ Partial Public Class cls_NAV_2018_onlineszamla
             End If
 
         Else
-            Dim oErrResp As XDocument = XDocument.Parse(pt_nav.NameSpaceKidob(oInvoiceQuery.errorresponse))
-
             Dim cXml As String = pt_nav.NameSpaceKidob(oInvoiceQuery.errorresponse)
             ' The error code and message are appended, each ending in CRLF.
             cHibaUzenet &= pt.XmlbolEgyErtekKiolvas(cXml, "errorCode") & vbCrLf

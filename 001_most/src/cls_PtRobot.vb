@@ -117,7 +117,7 @@ Public Class cls_PtRobot
                     Or InStr(message.Headers.Subject, "Bankkártyás IPN finished üzenet") > 0 Then
                     Dim cKiolvasottTartalom As String = ""
                     If Not IsNothing(message.MessagePart.Body) Then
-                        cKiolvasottTartalom = System.Text.Encoding.UTF8.GetString(message.MessagePart.Body)
+                        cKiolvasottTartalom = message.MessagePart.GetBodyAsText()
                     Else
                         Try
                             cKiolvasottTartalom = message.FindFirstPlainTextVersion().GetBodyAsText()
@@ -125,7 +125,9 @@ Public Class cls_PtRobot
                             cKiolvasottTartalom = "Az üzenet message.MessagePart.Body értéke Nothing, nem sikerült lekérni."
                         End Try
                     End If
-                    File.WriteAllText(cSmsDir & "\" & Format(message.Headers.DateSent, "yyyyMMddHHmmss") & ".message", cKiolvasottTartalom)
+                    Dim cSmsFajl As String = cSmsDir & "\" & Format(message.Headers.DateSent, "yyyyMMddHHmmss") & ".message"
+                    If File.Exists(cSmsFajl) Then cSmsFajl = cSmsDir & "\" & Format(message.Headers.DateSent, "yyyyMMddHHmmss") & "_" & Guid.NewGuid().ToString("N") & ".message"
+                    File.WriteAllText(cSmsFajl, cKiolvasottTartalom)
                 End If
 
 
@@ -146,6 +148,8 @@ Public Class cls_PtRobot
             client.Disconnect()
         Catch ex As Exception
             pt.frm_Main_ref.nti_PtRobot.ShowBalloonTip(3000, "Robot", "POP3 feldolgozás nem sikerült. " & ex.Message, ToolTipIcon.Error)
+        Finally
+            client.Dispose()
         End Try
 
 
@@ -316,7 +320,7 @@ kov_mm:
                     Or InStr(message.Headers.Subject, "Bankkártyás IPN finished üzenet") > 0 Then
                     Dim cKiolvasottTartalom As String = ""
                     If Not IsNothing(message.MessagePart.Body) Then
-                        cKiolvasottTartalom = System.Text.Encoding.UTF8.GetString(message.MessagePart.Body)
+                        cKiolvasottTartalom = message.MessagePart.GetBodyAsText()
                     Else
                         Try
                             cKiolvasottTartalom = message.FindFirstPlainTextVersion().GetBodyAsText()
@@ -324,7 +328,9 @@ kov_mm:
                             cKiolvasottTartalom = "Az üzenet message.MessagePart.Body értéke Nothing, nem sikerült lekérni."
                         End Try
                     End If
-                    File.WriteAllText(cSmsDir & "\" & Format(message.Headers.DateSent, "yyyyMMddHHmmss") & ".message", cKiolvasottTartalom)
+                    Dim cSmsFajl As String = cSmsDir & "\" & Format(message.Headers.DateSent, "yyyyMMddHHmmss") & ".message"
+                    If File.Exists(cSmsFajl) Then cSmsFajl = cSmsDir & "\" & Format(message.Headers.DateSent, "yyyyMMddHHmmss") & "_" & Guid.NewGuid().ToString("N") & ".message"
+                    File.WriteAllText(cSmsFajl, cKiolvasottTartalom)
                 End If
 
 
@@ -345,6 +351,8 @@ kov_mm:
             client.Disconnect()
         Catch ex As Exception
             pt.frm_Main_ref.nti_PtRobot.ShowBalloonTip(3000, "Robot", "POP3 feldolgozás nem sikerült. " & ex.Message, ToolTipIcon.Error)
+        Finally
+            client.Dispose()
         End Try
 
 
