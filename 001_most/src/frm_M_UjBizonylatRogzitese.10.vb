@@ -58,6 +58,7 @@ Partial Public Class frm_M_UjBizonylatRogzitese
 	
 	Private Sub cmd_BizonylatElonezet_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmd_BizonylatElonezet.Click
 		HaMasbefejezteEztBizonylatotAkkorZarjaBeFormot()
+		If Me.IsDisposed Then Exit Sub
 		
 		''jöhet a nyomtatási kép:
 		UseWaitCursor = True
@@ -85,6 +86,7 @@ Partial Public Class frm_M_UjBizonylatRogzitese
 	Private Sub TetelModositas()
 	
 		HaMasbefejezteEztBizonylatotAkkorZarjaBeFormot()
+		If Me.IsDisposed Then Exit Sub
 		
 		Dim nPt_m_bizonylat_tetel_id As Integer = pt.GridId(ugrd_Tetelek.DataGridView1)
 		' Zero or less means there is no usable item id, so there is nothing to edit.
@@ -271,6 +273,7 @@ Partial Public Class frm_M_UjBizonylatRogzitese
 	Private Sub Bizonylatrol()
 	
 		HaMasbefejezteEztBizonylatotAkkorZarjaBeFormot()
+		If Me.IsDisposed Then Exit Sub
 
 		If Not Kotelezokrendben(False, True) Then Exit Sub
 		
@@ -370,6 +373,7 @@ Partial Public Class frm_M_UjBizonylatRogzitese
 	Private Sub Vonalkoddal()
 		
 		HaMasbefejezteEztBizonylatotAkkorZarjaBeFormot()
+		If Me.IsDisposed Then Exit Sub
 
 		' The message appears only when both barcode use and serial number use are off.
 		If Not pt.Vonalkodhasznalata() And pt.EgyBeallitasVisszaolvasasaVezerloNeveAlapjan("set_sql_chk_GyariSzamHasznalata", "") = False Then

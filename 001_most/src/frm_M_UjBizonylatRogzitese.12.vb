@@ -6,6 +6,7 @@ Partial Public Class frm_M_UjBizonylatRogzitese
 
         ErrorProvider1.Clear()
         HaMasbefejezteEztBizonylatotAkkorZarjaBeFormot()
+        If Me.IsDisposed Then Exit Sub
         If ugrd_Tetelek.DataGridView1.RowCount = 0 Then Exit Sub
 
         Dim dt As DataTable = SQL.Sql2DataTable("SELECT [Mennyiség],[Forrás pt_t_raktarak_id],[pt_t_tetel_id],[Gyári szám használata] FROM pt_v_m_bizonylat_tetel" & " WHERE [id]=" & GridId(ugrd_Tetelek.DataGridView1) & " LIMIT 1")

@@ -11,6 +11,7 @@ Partial Public Class frm_M_UjBizonylatRogzitese
         ' This must run before the line is read, so that a document closed by someone else is not
         ' changed.
         HaMasbefejezteEztBizonylatotAkkorZarjaBeFormot()
+        If Me.IsDisposed Then Exit Sub
         If ugrd_Tetelek.DataGridView1.RowCount = 0 Then Exit Sub
 
         Dim dtRekordok As DataTable

@@ -88,6 +88,7 @@ Partial Public Class frm_M_UjBizonylatRogzitese
     ''' </summary>
     Private Sub Foglalasbol()
         HaMasbefejezteEztBizonylatotAkkorZarjaBeFormot()
+        If Me.IsDisposed Then Exit Sub
         If Not FejlecOk() Then Exit Sub
         FejlecLetrehozasaVagyModositasa()
         If nPt_m_bizonylat_fej_id <= 0 Then Exit Sub

@@ -133,6 +133,7 @@ Partial Public Class frm_M_UjBizonylatRogzitese
         End If
         '------------
         HaMasbefejezteEztBizonylatotAkkorZarjaBeFormot()
+        If Me.IsDisposed Then Exit Sub
         ' The button is disabled before DoEvents lets pending window messages run. It is
         ' re-enabled on every rejection path and when the print form is cancelled.
         cmd_BizonylatNyomtatása.Enabled = False
@@ -541,6 +542,7 @@ Partial Public Class frm_M_UjBizonylatRogzitese
         End If
         If pt.ShowForm(f, f.ToolTip1, Me, Nothing, True, False) = DialogResult.OK Then
             HaMasbefejezteEztBizonylatotAkkorZarjaBeFormot()
+            If Me.IsDisposed Then Exit Sub
             '''''''''''''''''
             'Ha szervizes a cég akkor a szerviz idt be kell irni a számlázottakhoz, hogy ne jelenjen meg újból a számlázandók ablakában
             If pt.VanIlyenModul(53) Then

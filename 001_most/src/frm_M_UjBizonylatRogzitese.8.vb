@@ -15,6 +15,7 @@ Partial Public Class frm_M_UjBizonylatRogzitese
         Dim sDest As String = ""
 
         HaMasbefejezteEztBizonylatotAkkorZarjaBeFormot()
+        If Me.IsDisposed Then Exit Sub
         If ugrd_Tetelek.DataGridView1.RowCount = 0 Then
             pt_MsgBox.MsgBox("Az aktuális bizonylaton még nincs egyetlen tétel sem, ezért nem lehetséges tétel törlése.", MsgBoxStyle.Exclamation, Me.Text)
             Exit Sub
