@@ -502,7 +502,7 @@ Public Class cls_ShopRenter
                     cSql &= "[Ügyfél ország]='" & SqlT(dtUgyfel.Rows(0)("Számlázási ország")) & "',"
                     cSql &= "[Ügyfél email]='" & SqlT(dtUgyfel.Rows(0)("Email")) & "',"
                     cSql &= "[Ügyfél telefon]='" & SqlT(dtUgyfel.Rows(0)("Telefon")) & "',"
-                    cSql &= "[Ügyfél cím]='" & SLeft(SqlT(dtUgyfel.Rows(0)("Számlázási cím")), 100) & "' "
+                    cSql &= "[Ügyfél cím]='" & SqlT(dtUgyfel.Rows(0)("Számlázási cím"), -1, 100) & "' "
 
                     'FEJ RÖGZÍTÉSE
                     '-------------

@@ -30,9 +30,9 @@ Public Class cls_WebesAdatatvetel
         Dim cVtszSzj As String
         Dim cAfaKulcs As String
         Dim cMertekegyseg As String
-        Dim nMennyiseg As Single
+        Dim nMennyiseg As Double
         Dim cRaktarNeveKiadashoz As String
-        Dim nEgysegarNetto As Single
+        Dim nEgysegarNetto As Double
         Dim nPt_t_tetel_id As Integer
         Dim cFokonyviSzam_Belfoldre As String
         Dim cFokonyviSzam_Kulfoldre As String

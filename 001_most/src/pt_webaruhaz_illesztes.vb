@@ -488,7 +488,7 @@ Katch:
         cUgyfelHozzaadasaUpdateSetSql += "[Ügyfél bank neve]='" & SqlT(.EgyebVevoAdatok.cBankNeveEsCime, -1, -1) & "',"
         cUgyfelHozzaadasaUpdateSetSql += "[Ügyfél bank SWIFT]='" & SqlT(.EgyebVevoAdatok.cSWIFT, -1, -1) & "',"
         cUgyfelHozzaadasaUpdateSetSql += "[Ügyfél bank IBAN]='" & SqlT(.EgyebVevoAdatok.cIBAN, -1, -1) & "',"
-        cUgyfelHozzaadasaUpdateSetSql += "[Főkönyvi szám]='" & SLeft(SqlT(.EgyebVevoAdatok.cFokonyviSzam, -1, -1), 20) & "'"
+        cUgyfelHozzaadasaUpdateSetSql += "[Főkönyvi szám]='" & SqlT(.EgyebVevoAdatok.cFokonyviSzam, -1, 20) & "'"
         ' For a new customer the statement has no WHERE part, and the new id arrives in
         ' nVevo_pt_t_ugyfel_id. For an existing one the variable already holds its id.
         SQL.Add2Transaction(cUgyfelHozzaadasaUpdateSql & cUgyfelHozzaadasaUpdateSetSql & cUgyfelHozzaadasaUpdateWhereSql, nVevo_pt_t_ugyfel_id, -1, False, "id")
@@ -625,12 +625,12 @@ Katch:
                               "[ITA]=''," &
                               "[Szolgáltatás]=FALSE," &
                               "[Besorolási szám]='" & SqlT(r.Tetelek(nIndex).cVtszSzj, -1, -1) & "'," &
-                              "[Cikkszám]='" & SqlT(r.Tetelek(nIndex).cCikkszam, -1, -1) & "'," &
+                              "[Cikkszám]='" & UCase(SqlT(r.Tetelek(nIndex).cCikkszam, -1, -1)) & "'," &
                               "[Vonalkód]='" & SqlT(r.Tetelek(nIndex).cVonalkod, -1, -1) & "'," &
                               "[Eladási nettó egységár]=0," &
                               "[Eladási bruttó egységár]=0," &
-                              "[Főkönyvi szám belföldre]='" & SLeft(SqlT(r.Tetelek(nIndex).cFokonyviSzam_Belfoldre, -1, -1), 20) & "'," &
-                              "[Főkönyvi szám külföldre]='" & SLeft(SqlT(r.Tetelek(nIndex).cFokonyviSzam_Kulfoldre, -1, -1), 20) & "'," &
+                              "[Főkönyvi szám belföldre]='" & SqlT(r.Tetelek(nIndex).cFokonyviSzam_Belfoldre, -1, 20) & "'," &
+                              "[Főkönyvi szám külföldre]='" & SqlT(r.Tetelek(nIndex).cFokonyviSzam_Kulfoldre, -1, 20) & "'," &
                               "[pt_t_afakulcs_id]=" & dtAfa.Rows(nTorzsAfaIndex)("id") & "," &
                               "[Pénznem]='" & SqlT(dtBankszamla.Rows(0)("Pénznem"), -1, -1) & "'," &
                               "[Aktív]=TRUE", pt_t_tetel_id, -1, False, "id")
