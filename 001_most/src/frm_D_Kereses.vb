@@ -609,10 +609,8 @@ L0:
             Case 0 'Nap
                 cDateGroupBy = "[" & cDatumMezo & "]::date"
             Case 1 'Hét
-                ' In PostgreSQL, EXTRACT(WEEK) gives the ISO week while EXTRACT(YEAR) gives the
-                ' calendar year. Days at a year boundary can therefore be labelled with week 01 or
-                ' 52/53 of the wrong year.
-                cDateGroupBy = "EXTRACT(YEAR FROM [" & cDatumMezo & "]) || '.' || LPAD(EXTRACT(WEEK FROM [" & cDatumMezo & "])::text, 2, '0')"
+                ' EXTRACT(WEEK) gives the ISO week and ISOYEAR the matching ISO year.
+                cDateGroupBy = "EXTRACT(ISOYEAR FROM [" & cDatumMezo & "]) || '.' || LPAD(EXTRACT(WEEK FROM [" & cDatumMezo & "])::text, 2, '0')"
             Case 2 'Hónap
                 cDateGroupBy = "EXTRACT(YEAR FROM [" & cDatumMezo & "]) || '.' || LPAD(EXTRACT(MONTH FROM [" & cDatumMezo & "])::text, 2, '0')"
             Case 3 'Negyedév

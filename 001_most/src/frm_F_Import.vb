@@ -286,7 +286,7 @@ Public Class frm_F_Import
                         ' A source without a "Fizetés pénztárba" column keeps "NEM", which is
                         ' stored as FALSE.
                         If VanIlyenRsMezo(rs, "Fizetés pénztárba") Then cBefizetesPenztarba = CStr(rs.Fields("Fizetés pénztárba").Value)
-                        Call pt.SQL.Sql2Execute("INSERT INTO pt_t_fizetesimod SET [Fizetési mód]='" & pt.SqlT(pt.SqlT(rs.Fields("Neve").Value)) & "'," & "[Számlát állítsa kifizetettre]=" & IIf(pt.UA(pt.Strim(rs.Fields("Azonnali kifizetés").Value, "", False)) = "IGEN", "TRUE", "FALSE") & "," & "[Alapértelmezett fizetési határidő napokban]=" & pt.Sval(rs.Fields("Határidő napokban").Value) & "," & "[Befizetés pénztárba]=" & IIf(pt.UA(pt.Strim(cBefizetesPenztarba)) = "IGEN", "TRUE", "FALSE") & "," & "[pt_x_sargacsekknyomtatasimodok_id]=1, " & "[Új ügyfél esetén ez az alapértelmezett]=FALSE," & "[ENG]='',[SLK]='',[ROM]='',[ITA]=''")
+                        Call pt.SQL.Sql2Execute("INSERT INTO pt_t_fizetesimod SET [Fizetési mód]='" & pt.SqlT(rs.Fields("Neve").Value) & "'," & "[Számlát állítsa kifizetettre]=" & IIf(pt.UA(pt.Strim(rs.Fields("Azonnali kifizetés").Value, "", False)) = "IGEN", "TRUE", "FALSE") & "," & "[Alapértelmezett fizetési határidő napokban]=" & pt.Sval(rs.Fields("Határidő napokban").Value) & "," & "[Befizetés pénztárba]=" & IIf(pt.UA(pt.Strim(cBefizetesPenztarba)) = "IGEN", "TRUE", "FALSE") & "," & "[pt_x_sargacsekknyomtatasimodok_id]=1, " & "[Új ügyfél esetén ez az alapértelmezett]=FALSE," & "[ENG]='',[SLK]='',[ROM]='',[ITA]=''")
                     End If
                     rs.MoveNext()
                 Loop

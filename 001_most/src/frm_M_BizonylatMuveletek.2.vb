@@ -8,7 +8,7 @@ Partial Public Class frm_M_BizonylatMuveletek
 
     Private feltoltottTabok As New HashSet(Of Integer)
 
-    Private cmb_DatumMezoAlapjan_HUN As New ComboBox
+    Friend cmb_DatumMezoAlapjan_HUN As New ComboBox
     Private cEW As String = ""
     Private lVanJogaModositas As Boolean = False
 

@@ -276,7 +276,7 @@ Partial Public Class frm_Main
                                                                  f.lLoaded = False
                                                                  f.Usr_DatumTolIg1.dtp_UsrTol.Value = DateAdd(DateInterval.Month, -6, Now)
                                                                  f.Usr_DatumTolIg1.dtp_UsrIg.Value = DateAdd(DateInterval.Day, -1, Now)
-                                                                 f.cmb_DatumMezoAlapjan.SelectedIndex = f.cmb_DatumMezoAlapjan.FindStringExact("Fizetési határidő")
+                                                                 f.cmb_DatumMezoAlapjan.SelectedIndex = f.cmb_DatumMezoAlapjan_HUN.FindStringExact("Fizetési határidő")
                                                                  f.cmb_KifizetesAllapota.SelectedIndex = 1
                                                                  f.cmb_FizetesiMod.SelectedIndex = 0
                                                                  f.lLoaded = True
