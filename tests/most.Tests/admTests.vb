@@ -362,6 +362,43 @@ Public Class admTests
         p.NincsHiba()
     End Sub
 
+    ' Novitax export (Utalás fizetési móddal szűrve): az érvénytelenítő (negatív bruttójú) számla sorában a Plusz-Mínusz mező "-".
+    <Fact>
+    Public Sub J_ADM_28_Novitax_export_az_ervenytelenito_szamlat_minusz_jellel_irja()
+        Dim nFej = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", p.Ugyfel("Novitax Storno Kft."), p.Tetel("Teszt szolgáltatás", 1000D), 1)
+        Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
+        p.Menu("SzámlákMegtekintéseToolStripMenuItem")
+        Dim m = p.Ablak(Of frm_M_BizonylatMuveletek)()
+        p.RacsSorValaszt(m.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszam)
+        p.Indit(Sub() m.cmd_Ervenytelenit.PerformClick())
+        p.Valasz("SZÁMLA érvénytelenítésére készül", DialogResult.Yes)
+        Dim e = p.Ablak(Of frm_M_BizonylatMuveletek_SzamlaErvenytelenites)()
+        p.UI(Sub() e.chk_NeNyomtasson.Checked = True)
+        p.Indit(Sub() e.cmd_Rendben.PerformClick())
+        p.Valasz("A bizonylat érvénytelenítése megtörtént!", DialogResult.OK)
+        p.Tetlen()
+        p.UI(Sub() m.Close())
+        Dim r = p.Sql("SELECT [Bizonylat sorszám],[pt_t_bizonylat_tombok_id] FROM pt_m_bizonylat_fej WHERE [Érvénytelenített számla pt_m_bizonylat_fej_id]=?", nFej).Rows(0)
+        Dim cStorno = Microsoft.VisualBasic.Right(CStr(r(0)), 10)
+
+        Dim cMappa As String = TempFajl("")
+        p.Menu("AdatátadásKettősKönyvitelreToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_F_AdatatadasKonyvelesre)()
+        p.Varj(Function() p.UI(Function() f.cmb_SzamlaTomb.Items.Count > 0 AndAlso Not f.tmr_Load.Enabled))
+        p.UI(Sub()
+                 f.cmb_KonyveloSzoftver.SelectedIndex = 5
+                 f.txt_Dir.Text = cMappa
+                 f.cmb_SzamlaTomb.SelectedValue = CInt(r(1))
+                 f.cmb_FizetesiMod.SelectedIndex = f.cmb_FizetesiMod.FindStringExact("Utalás")
+             End Sub)
+        p.Indit(Sub() f.cmd_Rendben.PerformClick())
+        p.Valasz("Átadott számlák száma", DialogResult.OK)
+        Dim aMezok = File.ReadAllLines(Directory.GetFiles(cMappa, "ntax_szamla_*.csv").Single()).Select(Function(s) s.Split(";"c)).Single(Function(a) a(2) = cStorno)
+        Assert.Equal("-|311", aMezok(17) & "|" & aMezok(18))
+        Directory.Delete(cMappa, True)
+        p.NincsHiba()
+    End Sub
+
     <Fact>
     Public Sub J_ADM_18_Bemutato_modulok_ki_es_bekapcsolasa_a_modulvizsgalatot_valtoztatja()
         Const cKulcs As String = "SELECT [Érték] FROM pt_x_reg WHERE [Kulcs]='DEMO_MODUL_BEKI_58' ORDER BY [id] DESC LIMIT 1"

@@ -479,6 +479,31 @@ Public Class stockTests
         p.NincsHiba()
     End Sub
 
+    ''' <summary>J-STOCK-07: a számla tétele a vevő foglalásait csak a számlázott mennyiségig csökkenti (3 + 4 foglalt, 4 számlázva: 3 marad).</summary>
+    <Fact>
+    Public Sub Foglalasok_SzamlazasCsakASzamlazottMennyisegetVonjaLe()
+        Dim nTetel = Tetel("Fogó", 1000), nVevo = p.Ugyfel("Foglaló vevő " & cJel)
+        Bevetelezes(Ugyfel("Beszállító"), nTetel, 20, 1000)
+        Dim k = KeszletAblak(nTetel)
+        Assert.Equal("", Foglalas(k.f, nVevo, 3, 0))
+        Assert.Equal("", Foglalas(k.f, nVevo, 4, 0))
+        p.UI(Sub() k.f.Close())
+        Assert.Equal(2L, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_gy_keszlet_foglalas WHERE [pt_t_tetel_id]=? AND [pt_t_ugyfel_id]=?", nTetel, nVevo)))
+        Dim f = p.Szerkeszto("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák")
+        Dim ta = p.TetelAdatlap(f, nVevo)
+        p.UI(Sub()
+                 ta.Usrcmb_Tetel.SelectedValue = nTetel
+                 ta.nud_Mennyiseg.Value = 4
+                 ta.cmb_Raktar.SelectedValue = 1
+             End Sub)
+        p.Indit(Sub() ta.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() f.ugrd_Tetelek.DataGridView1.Rows.Count = 1))
+        p.Rogzites(f)
+        Assert.Equal(16D, Keszlet(nTetel))
+        Assert.Equal(3D, CDec(If(p.SqlErtek("SELECT SUM([Lefoglalt mennyiség]) FROM pt_gy_keszlet_foglalas WHERE [pt_t_tetel_id]=? AND [pt_t_ugyfel_id]=?", nTetel, nVevo), 0D)))
+        p.NincsHiba()
+    End Sub
+
     ''' <summary>J-STOCK-08: rendelésre feladás a készlet ablakból; a Rendelésre feladott tételek listája mutatja.</summary>
     <Fact>
     Public Sub RendelesreFeladottTetelek_Lista()
@@ -1061,6 +1086,28 @@ Public Class stockTests
         p.UI(Sub() l.Close())
         p.UI(Sub() k.f.Close())
     End Sub
+
+    ''' <summary>J-STOCK-04 (polchely import): a fejléces, tabulátorral tagolt fájl minden adatsora (az utolsó is) polchelyhez rendeli a készlet sorát.</summary>
+    <Fact>
+    Public Sub Keszlet_PolchelyImport()
+        Dim nTetel1 = Tetel("Polcos egy", 100), nTetel2 = Tetel("Polcos kettő", 100)
+        Bevetelezes(Ugyfel("Beszállító"), nTetel1, 2, 100, nTetel2, 3, 100)
+        Dim cRaktar = CStr(p.SqlErtek("SELECT [Raktár elnevezése] FROM pt_t_raktarak WHERE [id]=1"))
+        Dim cFajl = IO.Path.Combine(IO.Path.GetTempPath(), "polchely_" & cJel & ".txt")
+        IO.File.WriteAllText(cFajl, String.Join(vbCrLf, {"Raktár elnevezése" & vbTab & "Polchely" & vbTab & "Cikkszám",
+                                                         cRaktar & vbTab & "P1-" & cJel & vbTab & "C-" & cJel & "-Polcos egy",
+                                                         cRaktar & vbTab & "P2-" & cJel & vbTab & "C-" & cJel & "-Polcos kettő"}) & vbCrLf, Text.Encoding.UTF8)
+        Dim k = KeszletAblak(nTetel1)
+        p.Indit(Sub() MostProgram.Kattint(k.f.lnk_PolcHelyImport))
+        p.Valasz("Folytatás a fájl kiválasztásával?", DialogResult.Yes)
+        p.FajlValasztas(cFajl)
+        p.Valasz("Kész: ", DialogResult.OK)
+        p.UI(Sub() k.f.Close())
+        Dim Polc = Function(nTetel As Integer) CStr(p.SqlErtek("SELECT pc.[Polchely] FROM pt_raktar_keszlet k JOIN pt_t_raktarak_polchely pc ON pc.[id]=k.[pt_t_raktarak_polchely_id] WHERE k.[pt_t_raktarak_id]=1 AND k.[pt_t_tetel_id]=?", nTetel))
+        Assert.Equal("P1-" & cJel & "|P2-" & cJel, Polc(nTetel1) & "|" & Polc(nTetel2))
+        p.NincsHiba()
+    End Sub
+
     ''' <summary>Bevételezés szabályai: a beszállító külső bizonylatszáma nem ismétlődhet (kis-nagybetűtől függetlenül), tétel nélkül nincs rögzítés, a Mégsem a félkész bizonylatot készletmozgás nélkül törli.</summary>
     <Fact>
     Public Sub Bevetelezes_KulsoSorszamUresBizonylatMegsem()
