@@ -966,26 +966,15 @@ Public Class admTests
 End Class
 
 ''' <summary>
-''' Helyi SMTP fogadó a teszthez: egy kapcsolatot szolgál ki (EHLO, MAIL, RCPT, DATA, QUIT), a
-''' kapott parancsokat és az üzenetet megőrzi.
+''' Helyi SMTP fogadó a teszthez: minden kapcsolatot kiszolgál (EHLO, MAIL, RCPT, DATA, QUIT), a
+''' kapott parancsokat, a leveleket sorban és az utolsó üzenetet megőrzi.
 ''' </summary>
 Public Class SmtpFogado
-    Implements IDisposable
+    Inherits TcpFogado
 
-    Private ReadOnly l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
     Public ReadOnly Parancsok As New List(Of String)
+    Public ReadOnly Levelek As New List(Of String)
     Public Uzenet As String = ""
-
-    Public Sub New()
-        l.Start()
-        Call New Threading.Thread(AddressOf Fogad) With {.IsBackground = True}.Start()
-    End Sub
-
-    Public ReadOnly Property Port As Integer
-        Get
-            Return CType(l.LocalEndpoint, Net.IPEndPoint).Port
-        End Get
-    End Property
 
     ''' <summary>A levél szövege (MIME dekódolva).</summary>
     Public ReadOnly Property Szoveg As String
@@ -995,9 +984,9 @@ Public Class SmtpFogado
         End Get
     End Property
 
-    Private Sub Fogad()
+    Protected Overrides Sub Kiszolgal(c As Net.Sockets.TcpClient)
         Try
-            Using c = l.AcceptTcpClient(), s = c.GetStream(), r As New StreamReader(s), w As New StreamWriter(s) With {.AutoFlush = True, .NewLine = vbCrLf}
+            Using k = c, s = k.GetStream(), r As New StreamReader(s), w As New StreamWriter(s) With {.AutoFlush = True, .NewLine = vbCrLf}
                 w.WriteLine("220 teszt")
                 Do
                     Dim sor As String = r.ReadLine()
@@ -1015,7 +1004,10 @@ Public Class SmtpFogado
                                 If d Is Nothing OrElse d = "." Then Exit Do
                                 sb.AppendLine(d)
                             Loop
-                            Uzenet = sb.ToString()
+                            SyncLock Levelek
+                                Levelek.Add(sb.ToString())
+                                Uzenet = sb.ToString()
+                            End SyncLock
                             w.WriteLine("250 rendben")
                         Case "QUIT"
                             w.WriteLine("221 viszlat")
@@ -1026,10 +1018,6 @@ Public Class SmtpFogado
             End Using
         Catch
         End Try
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        l.Stop()
     End Sub
 End Class
 

@@ -482,6 +482,8 @@ Public Class docTests
             p.Varj(Function() p.UI(Function() t.IsDisposed OrElse Not t.Visible))
         Next
         p.Varj(Function() p.UI(Function() f.Usr_datagridview1.DataGridView1.Rows.Count = 3))
+        ' A tételek után átírt záró szöveg a rögzítéskor a fejlécbe kerül.
+        p.UI(Sub() f.txt_BizonylatZaroSzoveg.Text = "Záró szöveg a rögzítéskor")
         p.Indit(Sub() f.cmd_Rogzit.PerformClick())
         Dim r = p.Ablak(Of frm_VJ_UjVeteliJegyRogzitese_Rogzit)()
         Assert.True(p.UI(Function() r.chk_KifizetesPenztarbol.Checked AndAlso r.chk_BevetelezesRaktarra.Checked))
@@ -490,6 +492,7 @@ Public Class docTests
         Dim dt = p.Sql("SELECT [Bizonylat sorszáma],(SELECT SUM([Mennyiség]*[Nettó egységár]) FROM pt_vetelijegy_tetel t WHERE t.[pt_vetelijegy_fej_id]=f.[id]) AS [Érték] FROM pt_vetelijegy_fej f WHERE [pt_t_ugyfel_id]=?", nElado)
         Assert.Equal("VJ00000001", CStr(dt.Rows(0)("Bizonylat sorszáma")))
         Assert.Equal(2280D, CDec(dt.Rows(0)("Érték")))
+        Assert.Equal("Záró szöveg a rögzítéskor", CStr(p.SqlErtek("SELECT [Bizonylatzáró szöveg] FROM pt_vetelijegy_fej WHERE [pt_t_ugyfel_id]=? AND [Bizonylat sorszáma]='VJ00000001'", nElado)))
         Assert.Equal(40D, CDec(p.SqlErtek("SELECT SUM([Mennyiség]) FROM pt_raktar_keszlet WHERE [pt_t_tetel_id]=?", nTetel)))
         Assert.Equal(-2280D, CDec(p.SqlErtek("SELECT SUM(t.[Összeg]*f.[Irány]) FROM pt_penztarbizonylat_tetel t JOIN pt_penztarbizonylat_fejlec f ON f.[id]=t.[pt_penztarbizonylat_fejlec_id] WHERE f.[Be/Ki fizető neve]=?", "Teszt Magánszemély")))
         ' J-DOC-29: a rögzített vételi jegy a böngészőben.
@@ -593,21 +596,39 @@ Public Class docTests
     ' Ghostscripttel) a választott mappába kerül; a szövegében a sorszám, a vevő és a bruttó végösszeg.
     <Fact>
     Public Sub J_DOC_15_Szamla_PDF_fajlba()
-        Dim nFej = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", p.Ugyfel("Teszt PDF Kft."), p.Tetel("Teszt szolgáltatás", 1000D), 3)
-        Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
+        Dim cSorszam As String = Nothing
+        Dim c = SzamlaPdfSzovege(p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", p.Ugyfel("Teszt PDF Kft."), p.Tetel("Teszt szolgáltatás", 1000D), 3), cSorszam)
+        Assert.Contains(cSorszam, c)
+        Assert.Contains("Teszt PDF Kft.", c)
+        Assert.Contains("3 810.00", c)
+        p.NincsHiba()
+    End Sub
+
+    ' A számla (Számlák megtekintése > Aktuális bizonylat PDF-be) PDF fájljának szövege.
+    Private Function SzamlaPdfSzovege(nFej As Integer, ByRef cSorszam As String) As String
+        Dim cSzam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
+        cSorszam = cSzam
         Dim cMappa = IO.Path.Combine(IO.Path.GetTempPath(), "doc_pdf_" & Now.Ticks)
         IO.Directory.CreateDirectory(cMappa)
         p.Menu("SzámlákMegtekintéseToolStripMenuItem")
         Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
-        p.RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszam)
+        p.RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSzam)
         p.Indit(Sub() f.AktuálisBizonylatPDFbeToolStripMenuItem.PerformClick())
         p.MappaValasztas(cMappa)
         p.Varj(Function() IO.Directory.GetFiles(cMappa).Length > 0 AndAlso Not p.UI(Function() Application.OpenForms.OfType(Of frm_X_Dolgozom)().Any(Function(x) x.Visible)), 120)
-        Dim c = MostProgram.PdfSzoveg(IO.Directory.GetFiles(cMappa).Single())
-        Assert.Contains(cSorszam, c)
-        Assert.Contains("Teszt PDF Kft.", c)
-        Assert.Contains("3 810.00", c)
         p.UI(Sub() f.Close())
+        Return MostProgram.PdfSzoveg(IO.Directory.GetFiles(cMappa).Single())
+    End Function
+
+    ' Aktuális bizonylat PDF-be, nagy összeggel: az ÁFA-részletezés sora forintra pontos
+    ' (70 000 004 + 18 900 001 = 88 900 005), nem egyszeres pontosságú (18 900 000, 88 900 004).
+    <Fact>
+    Public Sub J_DOC_15_Szamla_PDF_fajlba_AFA_reszletezes_nagy_osszeggel()
+        Dim c = SzamlaPdfSzovege(p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", p.Ugyfel("Teszt PDF Nagy Kft."), p.Tetel("Teszt nagy értékű gép", 70000004D), 1), Nothing)
+        Assert.Contains("18 900 001.00", c)
+        Assert.Contains("88 900 005.00", c)
+        Assert.DoesNotContain("18 900 000.00", c)
+        Assert.DoesNotContain("88 900 004.00", c)
         p.NincsHiba()
     End Sub
 
@@ -1041,6 +1062,37 @@ Public Class docTests
             Dim cMappa = p.UI(Function() r.tsl_LogFileneve.Text) & "TXT\HIBAS\"
             Dim cFajl = IO.Directory.GetFiles(cMappa, "*.txt").Single(Function(x) IO.File.ReadAllText(x).Contains("[WEBES_AZONOSITO]" & cHibas))
             Assert.Contains(IO.Path.GetFileName(cFajl) & vbTab & "A szövegfájl tartalma hibás. Kötelező adat üres értékkel szerepel: [_VEVOCIM]", IO.File.ReadAllLines(cMappa & "_hibas.txt"))
+            p.Indit(Sub() r.cmd_Leallit.PerformClick())
+            p.Varj(Function() p.UI(Function() r.IsDisposed OrElse Not r.Visible))
+        End Using
+        p.NincsHiba()
+    End Sub
+
+    ' A robot két rendelés levelet kap azonos küldési időponttal; mindkettőből számla készül (az .eml
+    ' fájl neve az időpontból képződik, a második nem írhatja felül az elsőt).
+    <Fact>
+    Public Sub J_DOC_20_Robot_azonos_idopontu_levelekbol_mindket_szamla_elkeszul()
+        Dim cId = Now.ToString("MMddHHmmss"), dKuldes = DateTimeOffset.Now, aLevel As New List(Of String)
+        For Each cAzon In {"DTE-A" & cId, "DTE-B" & cId}
+            Dim m As New MimeKit.MimeMessage() With {.Subject = "Rendelés " & cAzon, .Date = dKuldes}
+            m.From.Add(New MimeKit.MailboxAddress("Webshop", "webshop@pelda.example"))
+            m.To.Add(New MimeKit.MailboxAddress("Robot", "robot@pelda.example"))
+            m.Body = New MimeKit.TextPart("plain") With {.Text = "Új rendelés:" & vbCrLf & MostProgram.BizonylatFajl(cAzon, "vevo.robot@pelda.example"), .ContentTransferEncoding = MimeKit.ContentEncoding.QuotedPrintable}
+            Using s As New IO.MemoryStream()
+                m.WriteTo(New MimeKit.FormatOptions() With {.NewLineFormat = MimeKit.NewLineFormat.Dos}, s)
+                aLevel.Add(Text.Encoding.UTF8.GetString(s.ToArray()))
+            End Using
+        Next
+        ' Két számla, két PDF-es levél a vevőnek: a fogadó több levelet is fogad.
+        Using pop As New Pop3Fogado(aLevel.ToArray()), smtp As New SmtpFogado()
+            p.SmtpBeallitas(smtp.Port)
+            Dim cJelentes As String = Nothing
+            Dim r = RobotLevelekkel(pop.Port, cJelentes)
+            Assert.Contains("Letöltött és szerverről törölt emailek száma: 2", p.UI(Function() r.txt_Log.Text))
+            Assert.Equal("Elkészítettem 2 számlát.", cJelentes)
+            Assert.Equal(2, smtp.Levelek.Count)
+            Assert.Equal("2000|2540|False", p.FajlbolSzamla("DTE-A" & cId))
+            Assert.Equal("2000|2540|False", p.FajlbolSzamla("DTE-B" & cId))
             p.Indit(Sub() r.cmd_Leallit.PerformClick())
             p.Varj(Function() p.UI(Function() r.IsDisposed OrElse Not r.Visible))
         End Using

@@ -338,8 +338,10 @@ Public Class webTests
     <Fact>
     Public Sub J_REP_02_Tetel_rangsor_grafikonok()
         Assert.Equal({"WT tanácsadás|49847.5", "WT munkadíj|19050", "WT csavar|1905"}, Grafikon("LegnagyobbÉrtékbenFogyóTételekToolStripMenuItem"))
-        ' A leggyakrabban vásárolt tételek a tételsorokat számolják (az érvénytelen számláét is).
-        Assert.Equal({"WT csavar|3", "WT munkadíj|2", "WT tanácsadás|1"}, Grafikon("LegtöbbAlkalommalVásároltTételekToolStripMenuItem"))
+        ' A leggyakrabban vásárolt tételek az érvényes számlák tételsorait számolják (az érvénytelenített WT-4 nélkül, mint a többi rangsor).
+        Dim aGyakori = Grafikon("LegtöbbAlkalommalVásároltTételekToolStripMenuItem")
+        Assert.Equal({"WT csavar|2", "WT munkadíj|2"}, aGyakori.Take(2).OrderBy(Function(x) x, StringComparer.Ordinal))
+        Assert.Equal({"WT tanácsadás|1"}, aGyakori.Skip(2))
         Assert.Equal({"Alfa Webteszt Kft|2", "Béta Webteszt Bt|1", "Euró Webteszt Kft|1"}, Grafikon("LeggyakrabbanVásárlóÜgyfelekToolStripMenuItem"))
         p.NincsHiba()
     End Sub
@@ -535,16 +537,37 @@ Public Class webTests
         Using web As New HttpValaszolo(Function(k) MostProgram.BizonylatFajl(k.QueryString("id")).Replace(vbCrLf, "<br>"))
             p.Beallitas(Sub(b) b.set_sql_txt_WebaruhazEgyediAdatatvetelURL.Text = web.Url & "rendeles?id=")
             For Each cAzonosito In {"W3-1", "W3-2", "W3-3"}
-                p.Menu("SzámlázásWebáruházbólToolStripMenuItem")
-                Dim sz = p.Ablak(Of frm_x_SzovegBeker)()
-                p.UI(Sub() sz.TextBox1.Text = cAzonosito)
-                p.Indit(Sub() sz.cmd_Rendben.PerformClick())
-                Dim f = p.Ablak(Of frm_M_UjBizonylatRogzitese)(150)
-                p.Varj(Function() p.UI(Function() f.ugrd_Tetelek.DataGridView1.Rows.Count = 1 AndAlso Not Application.OpenForms.OfType(Of frm_X_Dolgozom)().Any(Function(x) x.Visible)))
-                p.Rogzites(f)
+                p.Rogzites(WebesRendeles(cAzonosito))
                 Assert.Equal("2000|2540|False", p.FajlbolSzamla(cAzonosito))
             Next
             ' Vissza: az adatátvételi URL nélküli beállítás.
+            p.Beallitas(Sub(b) b.set_sql_txt_WebaruhazEgyediAdatatvetelURL.Text = "")
+        End Using
+        p.NincsHiba()
+    End Sub
+
+    ' Számlázás webáruházból: a megadott azonosítójú rendelés a szerkesztőben, egy tételsorral betöltve.
+    Private Function WebesRendeles(cAzonosito As String) As frm_M_UjBizonylatRogzitese
+        p.Menu("SzámlázásWebáruházbólToolStripMenuItem")
+        Dim sz = p.Ablak(Of frm_x_SzovegBeker)()
+        p.UI(Sub() sz.TextBox1.Text = cAzonosito)
+        p.Indit(Sub() sz.cmd_Rendben.PerformClick())
+        Dim f = p.Ablak(Of frm_M_UjBizonylatRogzitese)(150)
+        p.Varj(Function() p.UI(Function() f.ugrd_Tetelek.DataGridView1.Rows.Count = 1 AndAlso Not Application.OpenForms.OfType(Of frm_X_Dolgozom)().Any(Function(x) x.Visible)))
+        Return f
+    End Function
+
+    ' Webes rendelés nagy egységárral (2 × 185 184, 27 %): a tételsor ÁFA- és bruttó értéke fillérre pontos
+    ' (99 999.36 és 470 367.36), nem egyszeres pontossággal számolt (pl. 99 999.38 és 470 367.4).
+    <Fact>
+    Public Sub J_WEB_02_Szamlazas_webaruhazbol_a_tetel_erteke_fillerre_pontos()
+        Dim cAzonosito = "WC-" & Now.ToString("HHmmss")
+        Using web As New HttpValaszolo(Function(k) MostProgram.BizonylatFajl(k.QueryString("id"), "", "HUF", "", "WT nagy értékű tétel").Replace("[_EGYSEGARNETTO]1000", "[_EGYSEGARNETTO]185184").Replace(vbCrLf, "<br>"))
+            p.Beallitas(Sub(b) b.set_sql_txt_WebaruhazEgyediAdatatvetelURL.Text = web.Url & "rendeles?id=")
+            Dim f = WebesRendeles(cAzonosito)
+            Dim r = p.Sql("SELECT t.[Tétel nettó érték],t.[Tétel ÁFA érték],t.[Tétel bruttó érték] FROM pt_m_bizonylat_tetel t JOIN pt_m_bizonylat_fej f ON f.[id]=t.[pt_m_bizonylat_fej_id] WHERE f.[Webes azonosító]=?", cAzonosito).Rows(0)
+            Assert.Equal("370368|99999.36|470367.36", String.Join("|", r.ItemArray.Select(Function(x) MostProgram.Ertek(x))))
+            p.Rogzites(f)
             p.Beallitas(Sub(b) b.set_sql_txt_WebaruhazEgyediAdatatvetelURL.Text = "")
         End Using
         p.NincsHiba()
