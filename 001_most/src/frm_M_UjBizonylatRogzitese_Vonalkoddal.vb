@@ -104,12 +104,7 @@ Public Class frm_M_UjBizonylatRogzitese_Vonalkoddal
                 dtPt_v_t_tetel = pt.SQL.Sql2DataTable("SELECT * FROM pt_v_t_tetel WHERE [Vonalkód]='" & pt.SqlT(txt_Vonalkod.Text) & "' OR [id]=" & nId & " LIMIT 1")
                 If dtPt_v_t_tetel.Rows.Count = 1 Then
                     ' Other owner types write nothing, but the fields below are still reset.
-                    Select Case Owner.GetType().Name
-                        Case "frm_M_UjBizonylatRogzitese"
-                            UjBizonylatRogzitese_tetelfelvitel()
-                        Case "frm_r_BevetelezesKiadas"
-                            BevetelezesKiadas_tetelfelvitel()
-                    End Select
+                    TetelfelvitelTulajdonosba()
                     ' Quantity goes back to 1 after every scan, so a typed quantity applies to one
                     ' scan only.
                     nud_Mennyiseg.Value = 1
@@ -126,12 +121,7 @@ Public Class frm_M_UjBizonylatRogzitese_Vonalkoddal
                 Dim dtGy As DataTable = pt.SQL.Sql2DataTable("SELECT pt_raktar_keszlet.pt_t_tetel_id FROM pt_raktar_keszlet_gyariszam LEFT JOIN pt_raktar_keszlet ON pt_raktar_keszlet.id=pt_raktar_keszlet_gyariszam.pt_raktar_keszlet_id WHERE [Gyári szám]='" & pt.SqlT(txt_Vonalkod.Text) & "' AND pt_raktar_keszlet.pt_t_raktarak_id=" & pt.Sval(cmb_raktar.SelectedValue) & " LIMIT 1")
                 If dtGy.Rows.Count = 1 Then
                     dtPt_v_t_tetel = pt.SQL.Sql2DataTable("SELECT * FROM pt_v_t_tetel WHERE [id]=" & dtGy.Rows(0)("pt_t_tetel_id") & " " & "LIMIT 1")
-                    Select Case Owner.GetType().Name
-                        Case "frm_M_UjBizonylatRogzitese"
-                            UjBizonylatRogzitese_tetelfelvitel()
-                        Case "frm_r_BevetelezesKiadas"
-                            BevetelezesKiadas_tetelfelvitel()
-                    End Select
+                    TetelfelvitelTulajdonosba()
                     txt_Vonalkod.Text = ""
                     txt_Vonalkod.Focus()
                 Else
@@ -141,6 +131,16 @@ Public Class frm_M_UjBizonylatRogzitese_Vonalkoddal
             End If
         End If
     End Sub
+    ' Adds the scanned item to the owner form: a document line or a stock movement line.
+    Private Sub TetelfelvitelTulajdonosba()
+        Select Case Owner.GetType().Name
+            Case "frm_M_UjBizonylatRogzitese"
+                UjBizonylatRogzitese_tetelfelvitel()
+            Case "frm_r_BevetelezesKiadas"
+                BevetelezesKiadas_tetelfelvitel()
+        End Select
+    End Sub
+
     ''' <summary>
     ''' Writes one stock movement line valued at the item's purchase net unit price, with the same
     ''' VAT arithmetic as the invoice path.

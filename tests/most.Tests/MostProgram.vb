@@ -611,6 +611,20 @@ Public Class MostProgram
         Return UI(Function() g.DataGridView1.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow AndAlso g.DataGridView1.Columns.Contains(cOszlop)).Select(Function(r) CStr(If(r.Cells(cOszlop).Value, "").ToString())).ToList())
     End Function
 
+    ' A Számlák megtekintése ablak kijelölt számlájának érvénytelenítése nyomtatás nélkül (lKifizetett: az
+    ' érvénytelenítő számla kifizetett állapotú).
+    Public Sub Ervenytelenites(f As frm_M_BizonylatMuveletek, Optional lKifizetett As Boolean = False)
+        Indit(Sub() f.cmd_Ervenytelenit.PerformClick())
+        Valasz("SZÁMLA érvénytelenítésére készül", DialogResult.Yes)
+        Dim e = Ablak(Of frm_M_BizonylatMuveletek_SzamlaErvenytelenites)()
+        UI(Sub()
+               If lKifizetett Then e.chk_LegyenKifizetettAllapotu.Checked = True
+               e.chk_NeNyomtasson.Checked = True
+           End Sub)
+        Indit(Sub() e.cmd_Rendben.PerformClick())
+        Valasz("A bizonylat érvénytelenítése megtörtént!", DialogResult.OK)
+    End Sub
+
     ' A rácsban az oszlop adott értékű sorának kiválasztása (aktuális sor), ha már látszik.
     Public Sub RacsSorValaszt(g As usr_datagridview, cOszlop As String, cErtek As String)
         Varj(Function() RacsErtekek(g, cOszlop).Contains(cErtek))

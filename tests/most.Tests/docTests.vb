@@ -210,15 +210,7 @@ Public Class docTests
         p.Menu("SzámlákMegtekintéseToolStripMenuItem")
         Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
         p.RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszam)
-        p.Indit(Sub() f.cmd_Ervenytelenit.PerformClick())
-        p.Valasz("SZÁMLA érvénytelenítésére készül", DialogResult.Yes)
-        Dim e = p.Ablak(Of frm_M_BizonylatMuveletek_SzamlaErvenytelenites)()
-        p.UI(Sub()
-                 e.chk_LegyenKifizetettAllapotu.Checked = True
-                 e.chk_NeNyomtasson.Checked = True
-             End Sub)
-        p.Indit(Sub() e.cmd_Rendben.PerformClick())
-        p.Valasz("A bizonylat érvénytelenítése megtörtént!", DialogResult.OK)
+        p.Ervenytelenites(f, True)
         Dim dt = p.Sql("SELECT [Bizonylat bruttó érték],[Érvénytelen],(SELECT SUM([Kifizetett összeg]) FROM pt_m_bizonylat_kifizetett_osszegek k WHERE k.[pt_m_bizonylat_fej_id]=f.[id]) AS [Kifizetve] FROM pt_m_bizonylat_fej f WHERE [id]=? OR [Érvénytelenített számla pt_m_bizonylat_fej_id]=? ORDER BY [id]", nFej, nFej)
         Assert.Equal(2, dt.Rows.Count)
         Assert.True(CBool(dt.Rows(0)("Érvénytelen")))
@@ -1003,6 +995,19 @@ Public Class docTests
     ' beállításaiban (első indításkor a robot maga kéri őket, később a Beállítás gombbal), majd az
     ' e-mail feladat futtatása, amíg a levelekből számlák készülnek. A robot a tálcán jelenti az
     ' eredményt (cJelentes); a buborék (Monón magától nem tűnik el) bezárul.
+    ' A webshop rendelés levele a robot postafiókjába, a megadott küldési időponttal. A levél sorai
+    ' CRLF-fel végződnek, ahogy a levelezőszerver adja.
+    Private Function RendelesLevel(cAzonosito As String, cBizonylat As String, dKuldes As DateTimeOffset) As String
+        Dim m As New MimeKit.MimeMessage() With {.Subject = "Rendelés " & cAzonosito, .Date = dKuldes}
+        m.From.Add(New MimeKit.MailboxAddress("Webshop", "webshop@pelda.example"))
+        m.To.Add(New MimeKit.MailboxAddress("Robot", "robot@pelda.example"))
+        m.Body = New MimeKit.TextPart("plain") With {.Text = "Új rendelés:" & vbCrLf & cBizonylat, .ContentTransferEncoding = MimeKit.ContentEncoding.QuotedPrintable}
+        Using s As New IO.MemoryStream()
+            m.WriteTo(New MimeKit.FormatOptions() With {.NewLineFormat = MimeKit.NewLineFormat.Dos}, s)
+            Return Text.Encoding.UTF8.GetString(s.ToArray())
+        End Using
+    End Function
+
     Private Function RobotLevelekkel(nPop3Port As Integer, ByRef cJelentes As String) As frm_Robot
         Dim lElsoInditas As Boolean = p.UI(Function() pt.RegRead_AB("robot_txt_ErtesitesiEmailCim", "", True, 0) = "")
         p.Menu("EmailToolStripMenuItem")
@@ -1040,15 +1045,7 @@ Public Class docTests
     Public Sub J_DOC_20_Robot_ures_kotelezo_adatu_rendelest_nem_szamlaz()
         Dim aLevel As New List(Of String), cHibas = "DTE-H" & Now.ToString("MMddHHmmss")   ' a robot munkamappája megmarad: egyedi azonosító
         For Each a In {({"DTE-2", MostProgram.BizonylatFajl("DTE-2", "vevo.robot@pelda.example")}), ({cHibas, MostProgram.BizonylatFajl(cHibas).Replace("[_VEVOCIM]Fő utca 2.", "[_VEVOCIM]")})}
-            Dim m As New MimeKit.MimeMessage() With {.Subject = "Rendelés " & a(0), .Date = Now.AddSeconds(aLevel.Count)}
-            m.From.Add(New MimeKit.MailboxAddress("Webshop", "webshop@pelda.example"))
-            m.To.Add(New MimeKit.MailboxAddress("Robot", "robot@pelda.example"))
-            m.Body = New MimeKit.TextPart("plain") With {.Text = "Új rendelés:" & vbCrLf & a(1), .ContentTransferEncoding = MimeKit.ContentEncoding.QuotedPrintable}
-            ' A levél sorai CRLF-fel végződnek, ahogy a levelezőszerver adja.
-            Using s As New IO.MemoryStream()
-                m.WriteTo(New MimeKit.FormatOptions() With {.NewLineFormat = MimeKit.NewLineFormat.Dos}, s)
-                aLevel.Add(Text.Encoding.UTF8.GetString(s.ToArray()))
-            End Using
+            aLevel.Add(RendelesLevel(a(0), a(1), Now.AddSeconds(aLevel.Count)))
         Next
         Using pop As New Pop3Fogado(aLevel.ToArray()), smtp As New SmtpFogado()
             p.SmtpBeallitas(smtp.Port)
@@ -1074,14 +1071,7 @@ Public Class docTests
     Public Sub J_DOC_20_Robot_azonos_idopontu_levelekbol_mindket_szamla_elkeszul()
         Dim cId = Now.ToString("MMddHHmmss"), dKuldes = DateTimeOffset.Now, aLevel As New List(Of String)
         For Each cAzon In {"DTE-A" & cId, "DTE-B" & cId}
-            Dim m As New MimeKit.MimeMessage() With {.Subject = "Rendelés " & cAzon, .Date = dKuldes}
-            m.From.Add(New MimeKit.MailboxAddress("Webshop", "webshop@pelda.example"))
-            m.To.Add(New MimeKit.MailboxAddress("Robot", "robot@pelda.example"))
-            m.Body = New MimeKit.TextPart("plain") With {.Text = "Új rendelés:" & vbCrLf & MostProgram.BizonylatFajl(cAzon, "vevo.robot@pelda.example"), .ContentTransferEncoding = MimeKit.ContentEncoding.QuotedPrintable}
-            Using s As New IO.MemoryStream()
-                m.WriteTo(New MimeKit.FormatOptions() With {.NewLineFormat = MimeKit.NewLineFormat.Dos}, s)
-                aLevel.Add(Text.Encoding.UTF8.GetString(s.ToArray()))
-            End Using
+            aLevel.Add(RendelesLevel(cAzon, MostProgram.BizonylatFajl(cAzon, "vevo.robot@pelda.example"), dKuldes))
         Next
         ' Két számla, két PDF-es levél a vevőnek: a fogadó több levelet is fogad.
         Using pop As New Pop3Fogado(aLevel.ToArray()), smtp As New SmtpFogado()

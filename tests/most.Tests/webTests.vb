@@ -104,12 +104,7 @@ Public Class webTests
     ' érvénytelenítő számla kelte a mai nap, teljesítése és árfolyama az eredetié.
     Private Sub Ervenytelenites(cNev As String, dT As Date, dI As Date)
         Dim f = SzamlaKivalasztasa(cNev, dT, dI)
-        p.Indit(Sub() f.cmd_Ervenytelenit.PerformClick())
-        p.Valasz("SZÁMLA érvénytelenítésére készül", DialogResult.Yes)
-        Dim e = p.Ablak(Of frm_M_BizonylatMuveletek_SzamlaErvenytelenites)()
-        p.UI(Sub() e.chk_NeNyomtasson.Checked = True)
-        p.Indit(Sub() e.cmd_Rendben.PerformClick())
-        p.Valasz("A bizonylat érvénytelenítése megtörtént!", DialogResult.OK)
+        p.Ervenytelenites(f)
         p.UI(Sub() f.Close())
         Sorszam(cNev & " érvénytelenítő") = CStr(p.SqlErtek("SELECT e.[Bizonylat sorszám] FROM pt_m_bizonylat_fej e JOIN pt_m_bizonylat_fej f ON f.[id]=e.[Érvénytelenített számla pt_m_bizonylat_fej_id] WHERE f.[Bizonylat sorszám]=?", Sorszam(cNev)))
     End Sub
