@@ -334,7 +334,7 @@ Public Class cls_Szamla2NavXml
             ' The total is rounded to the nearest whole number, with halves going away from zero,
             ' before the five-forint rounding is applied. For example, 1234.5 becomes 1235 and
             ' 1235.5 becomes 1236.
-            s &= "<bruttoarossz_otforintra_kerekitve>" & pt.XmlSzam(pt.OtForintosKerekites(CInt(Math.Round(nBB, MidpointRounding.AwayFromZero))), 2) & "</bruttoarossz_otforintra_kerekitve>" & vbCrLf
+            s &= "<bruttoarossz_otforintra_kerekitve>" & pt.XmlSzam(pt.OtForintosKerekites(pt.SRound(nBB, 0)), 2) & "</bruttoarossz_otforintra_kerekitve>" & vbCrLf
         End If
         s &= "</vegosszeg>" & vbCrLf
         s &= "</osszesites>" & vbCrLf

@@ -66,9 +66,9 @@ Partial Public Class frm_M_BizonylatMuveletek
         text &= "<Laborabrechnung xmlns:xsi='http://www.w3.org/2001/XMLSchema-instance' xsi:noNamespaceSchemaLocation='Laborabrechnungsdaten_(KZBV-VDZI-VDDS).xsd'>" & vbCrLf
 
         text &= "<Rechnung " &
-"Laborname='" & System.Security.SecurityElement.Escape(pt.Strim(pt.drPt_t_cegadatok("Név"))) & "' " &
+"Laborname='" & pt.XmlStr(pt.drPt_t_cegadatok("Név")) & "' " &
 "Labor-ID='' " &
-"Herstellungsort='" & System.Security.SecurityElement.Escape(pt.Strim(pt.drPt_t_cegadatok("Székhely helység"))) & "' " &
+"Herstellungsort='" & pt.XmlStr(pt.drPt_t_cegadatok("Székhely helység")) & "' " &
 "Abrechnungsbereich='" & pt.SqlT(pt_m_bizonylat_fej_fogeszati_regio_kod) & "' " &
 "NEM_Einzelpreis='0' " &
 "NEM_Abrechnungseinheiten='0' " &
@@ -108,8 +108,8 @@ Partial Public Class frm_M_BizonylatMuveletek
                 tetel_megnevezés = Mid(tetel_megnevezés, 1, 50)
                 text &= "<Position " &
                     "Art='NBL' " &
-                    "Beschreibung='" & System.Security.SecurityElement.Escape(tetel_megnevezés) & "' " &
-                    "Nummer='" & System.Security.SecurityElement.Escape(pt.Strim(pt_m_bizonylat_tetel_table.Rows(j).Item("Cikkszám"))) & "' " &
+                    "Beschreibung='" & pt.XmlStr(tetel_megnevezés) & "' " &
+                    "Nummer='" & pt.XmlStr(pt_m_bizonylat_tetel_table.Rows(j).Item("Cikkszám")) & "' " &
                     "Einzelpreis='" & NemetSzam(pt_m_bizonylat_tetel_table.Rows(j).Item("Tétel nettó egységár")) & "' " &
                     "Menge='" & pt.Strim(Math.Round(pt_m_bizonylat_tetel_table.Rows(j).Item("Mennyiség") * 1000, 0)) & "' " &
                     "></Position>" & vbCrLf

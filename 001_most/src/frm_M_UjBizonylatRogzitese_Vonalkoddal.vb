@@ -131,6 +131,7 @@ Public Class frm_M_UjBizonylatRogzitese_Vonalkoddal
             End If
         End If
     End Sub
+
     ' Adds the scanned item to the owner form: a document line or a stock movement line.
     Private Sub TetelfelvitelTulajdonosba()
         Select Case Owner.GetType().Name

@@ -588,23 +588,22 @@ Public Class docTests
     ' Ghostscripttel) a választott mappába kerül; a szövegében a sorszám, a vevő és a bruttó végösszeg.
     <Fact>
     Public Sub J_DOC_15_Szamla_PDF_fajlba()
-        Dim cSorszam As String = Nothing
-        Dim c = SzamlaPdfSzovege(p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", p.Ugyfel("Teszt PDF Kft."), p.Tetel("Teszt szolgáltatás", 1000D), 3), cSorszam)
-        Assert.Contains(cSorszam, c)
+        Dim nFej = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", p.Ugyfel("Teszt PDF Kft."), p.Tetel("Teszt szolgáltatás", 1000D), 3)
+        Dim c = SzamlaPdfSzovege(nFej)
+        Assert.Contains(CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej)), c)
         Assert.Contains("Teszt PDF Kft.", c)
         Assert.Contains("3 810.00", c)
         p.NincsHiba()
     End Sub
 
     ' A számla (Számlák megtekintése > Aktuális bizonylat PDF-be) PDF fájljának szövege.
-    Private Function SzamlaPdfSzovege(nFej As Integer, ByRef cSorszam As String) As String
-        Dim cSzam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
-        cSorszam = cSzam
+    Private Function SzamlaPdfSzovege(nFej As Integer) As String
+        Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
         Dim cMappa = IO.Path.Combine(IO.Path.GetTempPath(), "doc_pdf_" & Now.Ticks)
         IO.Directory.CreateDirectory(cMappa)
         p.Menu("SzámlákMegtekintéseToolStripMenuItem")
         Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
-        p.RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSzam)
+        p.RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszam)
         p.Indit(Sub() f.AktuálisBizonylatPDFbeToolStripMenuItem.PerformClick())
         p.MappaValasztas(cMappa)
         p.Varj(Function() IO.Directory.GetFiles(cMappa).Length > 0 AndAlso Not p.UI(Function() Application.OpenForms.OfType(Of frm_X_Dolgozom)().Any(Function(x) x.Visible)), 120)
@@ -616,7 +615,7 @@ Public Class docTests
     ' (70 000 004 + 18 900 001 = 88 900 005), nem egyszeres pontosságú (18 900 000, 88 900 004).
     <Fact>
     Public Sub J_DOC_15_Szamla_PDF_fajlba_AFA_reszletezes_nagy_osszeggel()
-        Dim c = SzamlaPdfSzovege(p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", p.Ugyfel("Teszt PDF Nagy Kft."), p.Tetel("Teszt nagy értékű gép", 70000004D), 1), Nothing)
+        Dim c = SzamlaPdfSzovege(p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", p.Ugyfel("Teszt PDF Nagy Kft."), p.Tetel("Teszt nagy értékű gép", 70000004D), 1))
         Assert.Contains("18 900 001.00", c)
         Assert.Contains("88 900 005.00", c)
         Assert.DoesNotContain("18 900 000.00", c)
