@@ -30,9 +30,11 @@ Public Class frm_cssz_Valtozotetelek_Adatlap
             nud_Mennyiseg.Value = CDec(vevoTabla.Rows(0)("Mennyiség"))
             nud_nettoEgysegar.Value = CDec(vevoTabla.Rows(0)("Nettó egységár"))
             cmb_AfaKulcs.SelectedValue = vevoTabla.Rows(0)("pt_t_afakulcs_id")
+            txt_Megjegyzes.Text = vevoTabla.Rows(0)("Megjegyzés").ToString()
         End If
 
         lLoaded = True
+        If nID > 0 Then cmb_AfaKulcs_SelectedIndexChanged(cmb_AfaKulcs, EventArgs.Empty)
     End Sub
 
     Private Sub cmd_Megsem_Click(sender As Object, e As EventArgs) Handles cmd_Megsem.Click
