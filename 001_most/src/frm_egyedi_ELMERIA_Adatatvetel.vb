@@ -88,7 +88,7 @@ Public Class frm_egyedi_ELMERIA_Adatatvetel
         cSzamlaAdat &= "[_VEVOIRSZAM]" & HaUres(pt.Strim(szerzodesdt.Rows(0)("irsz"), "", False), "0000") & vbNewLine
         cSzamlaAdat &= "[_VEVOTELEPULES]" & HaUres(pt.Strim(szerzodesdt.Rows(0)("varos"), "", False), "-") & vbNewLine
         cSzamlaAdat &= "[_VEVOCIM]" & HaUres(pt.Strim(szerzodesdt.Rows(0)("utca"), "", False), "-") & vbNewLine
-        cSzamlaAdat &= "[VEVOADOSZAM]" & pt.Strim(AdoszamNormalizal(szerzodesdt.Rows(0)("adsz")), "", False) & vbNewLine
+        cSzamlaAdat &= "[VEVOADOSZAM]" & pt.Strim(AdoszamNormalizal(pt.Strim(szerzodesdt.Rows(0)("adsz"), "", False)), "", False) & vbNewLine
         cSzamlaAdat &= "[_FIZETESIMODNEVE]Utalás" & vbNewLine
 
         ' Fejléc fizetési határidõ
@@ -241,6 +241,7 @@ Public Class frm_egyedi_ELMERIA_Adatatvetel
         Return True
 
 hiba:
+        If (conn IsNot Nothing) Then conn.Close()
         pt.Dolgozom(Me, False)
         cSzamlaAdatTxt = ""
         pt.HibaUz("Az adatok átvétele MS-SQL adatbázisból nem sikerült.", Err.GetException(), False, True, False, "")
