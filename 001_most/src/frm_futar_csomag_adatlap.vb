@@ -231,10 +231,12 @@ Public Class frm_futar_csomag_adatlap
         ' alignment changes whether it is filtered. The handler is removed before it is added
         ' because the grid reuses its editing TextBox, which would otherwise collect duplicate
         ' handlers.
+        Dim txt As TextBox = TryCast(e.Control, TextBox)
+        If txt IsNot Nothing Then
+            RemoveHandler txt.KeyPress, AddressOf NumericColumn_KeyPress
+        End If
         If dgvCsomagok.CurrentCell.OwningColumn.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight Then
-            Dim txt As TextBox = TryCast(e.Control, TextBox)
             If txt IsNot Nothing Then
-                RemoveHandler txt.KeyPress, AddressOf NumericColumn_KeyPress
                 AddHandler txt.KeyPress, AddressOf NumericColumn_KeyPress
             End If
         End If
