@@ -225,6 +225,7 @@ hiba:
         Else
             If txt_PosVonalkod.Enabled Then txt_PosVonalkod.Focus()
         End If
+        TK.Dispose()
         Exit Sub
     End Sub
 
