@@ -198,8 +198,8 @@ Partial Public Class frm_k_PultosEladasPenztargeppel
                         SQL.Add2Transaction("UPDATE pt_pzt_nyugta " _
                                             & "SET [Bruttó egységár]=" & SqlSzam(dBrutto) & "," _
                                             & "[Bruttó érték]=" & SqlSzam(dBrutto) & "*[Mennyiség]," _
-                                            & "[Nettó egységár]=" & SqlSzam(Netto(dNetto, dt_Tetelek.Rows(i)("ÁFA kulcs"))) & "," _
-                                            & "[Nettó érték]=" & SqlSzam(Netto(dNetto, dt_Tetelek.Rows(i)("ÁFA kulcs"))) & "*[Mennyiség] " _
+                                            & "[Nettó egységár]=" & SqlSzam(dNetto) & "," _
+                                            & "[Nettó érték]=" & SqlSzam(dNetto) & "*[Mennyiség] " _
                                             & "WHERE [id]=" & dt_Tetelek.Rows(i)("id") & " " _
                                             & "")
 
