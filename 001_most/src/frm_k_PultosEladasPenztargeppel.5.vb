@@ -69,7 +69,7 @@ Partial Public Class frm_k_PultosEladasPenztargeppel
                 & "[Bruttó érték]=" & SqlSzam(Brutto(dtPalack_utoBuflete.Rows(I)("DRS italcsomagolás visszaváltási nettó díj") * dtPalack_utoBuflete.Rows(I)("SUM:Mennyiség"), dtAfa.Rows(0)("ÁFA kulcs"))) & "," _
                 & "[Mértékegység]='" & SqlT(dtPalack_utoBuflete.Rows(I)("Mértékegység")) & "'," _
                 & "[ÁFA kulcs]=" & SqlSzam(dtAfa.Rows(0)("ÁFA kulcs")) & "," _
-                & "[ÁFA neve]='" & SqlSzam(dtAfa.Rows(0)("ÁFA neve")) & "'," _
+                & "[ÁFA neve]='" & SqlT(dtAfa.Rows(0)("ÁFA neve")) & "'," _
                 & "[pt_t_afakulcs_id]=" & dtAfa.Rows(0)("id") & " " _
                 & ""
             ' The WHERE clause is added only for the update; the insert must not get one.
