@@ -147,11 +147,13 @@ Partial Public Class frm_k_PultosEladasPenztargeppel
 
         'Ügyfél kiválasztása
         tssl_UgyfelNeve.Tag = 0
+        tssl_UgyfelNeve.Text = "Ismeretlen vevő"
+        nud_KedvezmenySzazalek.Value = 0
         If dtPt_m_bizonylat_tetel.Rows.Count > 0 Then
             dtPt_t_ugyfel = SQL.Sql2DataTable("SELECT * FROM pt_t_ugyfel WHERE [id]=" & dtPt_m_bizonylat_tetel.Rows(0)("pt_t_ugyfel_id") & " " _
                                                                                      & "LIMIT 1", False, Nothing)
             If dtPt_t_ugyfel.Rows.Count = 1 Then
-                tssl_UgyfelNeve.Tag = dtPt_m_bizonylat_tetel.Rows(0)("pt_t_ugyfel_id")
+                UgyfelKedvFelolvasEsKiir(CInt(dtPt_m_bizonylat_tetel.Rows(0)("pt_t_ugyfel_id")))
             End If
 
         End If
@@ -276,38 +278,47 @@ Partial Public Class frm_k_PultosEladasPenztargeppel
                 dtPt_v_t_tetel = SQL.Sql2DataTable("SELECT * FROM pt_v_t_tetel WHERE [id]=" & nPtTetelId & " LIMIT 1", False, Nothing)
                 ' The deposit fee, line name and VAT come from the bottle type linked to the
                 ' scanned item. They do not come from the scanned item's own price.
-                dtPt_x_drs_palacktipus = SQL.Sql2DataTable("SELECT * FROM pt_x_drs_palacktipus WHERE [id]=" & dtPt_v_t_tetel.Rows(0)("pt_x_drs_palacktipus_id"), False, Nothing)
-                dtPt_t_tetel = pt_drs.DrsPalacktipus2DtPt_t_tetel(CInt(dtPt_x_drs_palacktipus.Rows(0)("id")))
-                ' The scanned item's own VAT key is passed along with the bottle type's VAT code.
-                dtPt_t_afakulcs = pt_drs.PalackAfakulcsaDt(dtPt_x_drs_palacktipus.Rows(0)("DRS NAV ÁFA kód"), CInt(dtPt_v_t_tetel.Rows(0)("pt_t_afakulcs_id")))
+                If IsDBNull(dtPt_v_t_tetel.Rows(0)("pt_x_drs_palacktipus_id")) Then
+                    dtPt_x_drs_palacktipus = Nothing
+                Else
+                    dtPt_x_drs_palacktipus = SQL.Sql2DataTable("SELECT * FROM pt_x_drs_palacktipus WHERE [id]=" & dtPt_v_t_tetel.Rows(0)("pt_x_drs_palacktipus_id"), False, Nothing)
+                End If
+                If dtPt_x_drs_palacktipus Is Nothing OrElse dtPt_x_drs_palacktipus.Rows.Count = 0 Then
+                    Call HibaBox("A tételhez nincs palacktípus rendelve!")
+                Else
+                    dtPt_t_tetel = pt_drs.DrsPalacktipus2DtPt_t_tetel(CInt(dtPt_x_drs_palacktipus.Rows(0)("id")))
+                    ' The scanned item's own VAT key is passed along with the bottle type's VAT code.
+                    dtPt_t_afakulcs = pt_drs.PalackAfakulcsaDt(dtPt_x_drs_palacktipus.Rows(0)("DRS NAV ÁFA kód"), CInt(dtPt_v_t_tetel.Rows(0)("pt_t_afakulcs_id")))
 
 
-                cSQL = ""
-                cSQL += "INSERT INTO pt_pzt_nyugta SET "
-                ' Quantity and both values are negated so the return reduces the sale total. For
-                ' example, a 50 net fee with quantity 2 gives [Mennyiség] -2 and [Nettó érték]
-                ' -100. The gross amounts are derived from the net fee with the bottle's VAT rate.
-                cSQL += "[tmp]=TRUE,[Nyugta sorszám]='',[Vonalkód]='',[Nyugta kelt]='" & SQL.SqlDatum(Snow(False, False), False, True) & "',[pt_t_penztargep_id]=" & nPt_t_penztargep_id & ",[pt_t_raktarak_id]=0,[pt_t_felhasznalo_id]=" & dtPt_v_t_felhasznalo.Rows(0)("id") & "," _
-                        & "[pt_t_tetel_id]=" & dtPt_t_tetel.Rows(0)("id") & "," _
-                        & "[Mennyiség]=" & SqlSzam(nud_PosMennyiseg.Value * (-1), False) & "," _
-                        & "[Tétel megnevezés]='" & SqlT(dtPt_x_drs_palacktipus.Rows(0)("DRS díjtétel megnevezése"), -1, -1) & "'," _
-                        & "[Nettó egységár]=" & SqlSzam(dtPt_x_drs_palacktipus.Rows(0)("DRS italcsomagolás visszaváltási nettó díj"), False) & "," _
-                        & "[Nettó érték]=" & SqlSzam((dtPt_x_drs_palacktipus.Rows(0)("DRS italcsomagolás visszaváltási nettó díj") * nud_PosMennyiseg.Value) * (-1), False) & "," _
-                        & "[Bruttó egységár]=" & SqlSzam(Brutto(CDbl(dtPt_x_drs_palacktipus.Rows(0)("DRS italcsomagolás visszaváltási nettó díj")), CDbl(dtPt_t_afakulcs.Rows(0)("ÁFA kulcs"))), False) & "," _
-                        & "[Bruttó érték]=" & SqlSzam(Brutto((dtPt_x_drs_palacktipus.Rows(0)("DRS italcsomagolás visszaváltási nettó díj") * nud_PosMennyiseg.Value) * (-1), CDbl(dtPt_t_afakulcs.Rows(0)("ÁFA kulcs"))), False) & "," _
-                        & "[Mértékegység]='" & SqlT(dtPt_v_t_tetel.Rows(0)("Mértékegység"), -1, -1) & "'," _
-                        & "[ÁFA kulcs]=" & SqlSzam(dtPt_t_afakulcs.Rows(0)("ÁFA kulcs"), False) & "," _
-                        & "[ÁFA neve]='" & SqlT(dtPt_t_afakulcs.Rows(0)("ÁFA neve"), -1, -1) & "'," _
-                        & "[pt_t_afakulcs_id]=" & dtPt_t_afakulcs.Rows(0)("id") _
-                        & ""
+                    cSQL = ""
+                    cSQL += "INSERT INTO pt_pzt_nyugta SET "
+                    ' Quantity and both values are negated so the return reduces the sale total. For
+                    ' example, a 50 net fee with quantity 2 gives [Mennyiség] -2 and [Nettó érték]
+                    ' -100. The gross amounts are derived from the net fee with the bottle's VAT rate.
+                    cSQL += "[tmp]=TRUE,[Nyugta sorszám]='',[Vonalkód]='',[Nyugta kelt]='" & SQL.SqlDatum(Snow(False, False), False, True) & "',[pt_t_penztargep_id]=" & nPt_t_penztargep_id & ",[pt_t_raktarak_id]=0,[pt_t_felhasznalo_id]=" & dtPt_v_t_felhasznalo.Rows(0)("id") & "," _
+                            & "[pt_t_tetel_id]=" & dtPt_t_tetel.Rows(0)("id") & "," _
+                            & "[Mennyiség]=" & SqlSzam(nud_PosMennyiseg.Value * (-1), False) & "," _
+                            & "[Tétel megnevezés]='" & SqlT(dtPt_x_drs_palacktipus.Rows(0)("DRS díjtétel megnevezése"), -1, -1) & "'," _
+                            & "[Nettó egységár]=" & SqlSzam(dtPt_x_drs_palacktipus.Rows(0)("DRS italcsomagolás visszaváltási nettó díj"), False) & "," _
+                            & "[Nettó érték]=" & SqlSzam((dtPt_x_drs_palacktipus.Rows(0)("DRS italcsomagolás visszaváltási nettó díj") * nud_PosMennyiseg.Value) * (-1), False) & "," _
+                            & "[Bruttó egységár]=" & SqlSzam(Brutto(CDbl(dtPt_x_drs_palacktipus.Rows(0)("DRS italcsomagolás visszaváltási nettó díj")), CDbl(dtPt_t_afakulcs.Rows(0)("ÁFA kulcs"))), False) & "," _
+                            & "[Bruttó érték]=" & SqlSzam(Brutto((dtPt_x_drs_palacktipus.Rows(0)("DRS italcsomagolás visszaváltási nettó díj") * nud_PosMennyiseg.Value) * (-1), CDbl(dtPt_t_afakulcs.Rows(0)("ÁFA kulcs"))), False) & "," _
+                            & "[Mértékegység]='" & SqlT(dtPt_v_t_tetel.Rows(0)("Mértékegység"), -1, -1) & "'," _
+                            & "[ÁFA kulcs]=" & SqlSzam(dtPt_t_afakulcs.Rows(0)("ÁFA kulcs"), False) & "," _
+                            & "[ÁFA neve]='" & SqlT(dtPt_t_afakulcs.Rows(0)("ÁFA neve"), -1, -1) & "'," _
+                            & "[pt_t_afakulcs_id]=" & dtPt_t_afakulcs.Rows(0)("id") _
+                            & ""
 
 
-                SQL.Sql2Execute(cSQL, False, -1, True, 60, -1, "", "id")
+                    SQL.Sql2Execute(cSQL, False, -1, True, 60, -1, "", "id")
 
-                ' The quantity is reset to 1 so the next scan does not reuse a larger count.
-                nud_PosMennyiseg.Value = 1
+                    ' The quantity is reset to 1 so the next scan does not reuse a larger count.
+                    nud_PosMennyiseg.Value = 1
 
-                FillGrid()
+                    FillGrid()
+
+                End If
 
             End If
 
