@@ -174,9 +174,8 @@ Public Class frm_l_BevetelekEsKiadasokBizonylatonkent
 
         Dolgozom(Me, True)
         Dim dtnyit_eg As DataTable = SQL.Sql2DataTable("SELECT SUM([Egyenleg]) AS [Egyenleg] FROM pt_v_bevetel_es_kiadas_tartozik_kovetel WHERE [Kelt]<'" & SQL.SqlDatum(Usr_DatumTolIg1.dtp_UsrTol.Value, False, True) & "' AND [Pénznem]='" & SqlT(cmb_Penznem.Text, -1, -1) & "' ", False, Nothing)
-        ' Uses the last refresh's cW, including any client filter, while the other queries here
-        ' filter only by currency.
-        Dim dtzar_eg As DataTable = SQL.Sql2DataTable("SELECT SUM([Egyenleg]) AS [Egyenleg] FROM pt_v_bevetel_es_kiadas_tartozik_kovetel " & cW, False, Nothing)
+        ' Filters by the date range and currency only, like the other queries here.
+        Dim dtzar_eg As DataTable = SQL.Sql2DataTable("SELECT SUM([Egyenleg]) AS [Egyenleg] FROM pt_v_bevetel_es_kiadas_tartozik_kovetel WHERE " & Usr_DatumTolIg1.SqlBetween("Kelt", "") & " AND [Pénznem]='" & SqlT(cmb_Penznem.Text, -1, -1) & "' ", False, Nothing)
         Dim nagyozo(2) As cls_printing.str_CimkeAdattal
         nagyozo(0).cCimke = x("Időszak") & ":"
         nagyozo(0).cErtek = Format(Usr_DatumTolIg1.dtp_UsrTol.Value, "yyyy.MM.dd") & "-" & Format(Usr_DatumTolIg1.dtp_UsrIg.Value, "yyyy.MM.dd")
@@ -190,8 +189,8 @@ Public Class frm_l_BevetelekEsKiadasokBizonylatonkent
         sqlb &= "FROM pt_v_bevetel_es_kiadas_tartozik_kovetel "
         sqlb &= "WHERE " & Usr_DatumTolIg1.SqlBetween("Kelt", "") & " "
         sqlb &= "AND [Pénznem]='" & SqlT(cmb_Penznem.Text, -1, -1) & "' "
-        ' Rows are grouped by client name, so clients with the same name print as one line.
-        sqlb &= "GROUP BY [Ügyfél neve] "
+        ' Rows are grouped by client, so clients with the same name print as separate lines.
+        sqlb &= "GROUP BY [Ügyfél ID],[Ügyfél neve] "
         sqlb &= "ORDER BY [Ügyfél neve] "
 
         Sql2Print(sqlb, ÖsszesitettEgyenlegToolStripMenuItem.Text, nagyozo, "Záró egyenleg: " & PenzKiir(CDbl(Sval(dtnyit_eg.Rows(0)(0)) + Sval(dtzar_eg.Rows(0)(0))), True) & " " & cmb_Penznem.Text, {"Követel bruttó érték", "Tartozik bruttó érték", "Egyenleg"}, False, Nothing, Nothing, False, Nothing, 0, False, Nothing, "", Nothing, False, "")
