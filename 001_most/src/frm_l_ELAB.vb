@@ -235,6 +235,7 @@ Public Class frm_l_ELAB
         If pt_MsgBox.MsgBox(pt.K(ToolTip1.GetToolTip(sender)) & vbNewLine & pt_dic.x("(több percet vehet igénybe)"), MsgBoxStyle.YesNo + MsgBoxStyle.Question, Me.Text) = MsgBoxResult.Yes Then
             AddHandler frmD.Dolgozz, AddressOf cmd_BeszerzesiAtlagarUjraszamol_Dolgozom
             frmD.ShowDialog()
+            RemoveHandler frmD.Dolgozz, AddressOf cmd_BeszerzesiAtlagarUjraszamol_Dolgozom
             pt_MsgBox.MsgBox("Kész: " & ToolTip1.GetToolTip(sender), MsgBoxStyle.Information, Me.Text)
         End If
 
