@@ -24,8 +24,8 @@ Public Class frm_l_TetelSzolgaltatasForgalomBizonylatokAlapjan
         ' "Mennyiség", not the first one added.
         cmb_Sorrend.SelectedIndex = 0
 
-        TombokFeltoltese()
         lLoaded = True
+        TombokFeltoltese()
         Fillgrid()
     End Sub
     Sub TombokFeltoltese()
@@ -67,7 +67,7 @@ Public Class frm_l_TetelSzolgaltatasForgalomBizonylatokAlapjan
             cSQL &= "ORDER BY [" & cmb_Sorrend.Text & "] "
         End If
 
-        Usrgrd_Tetelre.Adatfeltoltes(cSQL, Nothing, "pt_m_bizonylat_fej", {"Bizonylat nettó érték HUF", "Bizonylat bruttó érték HUF"})
+        Usrgrd_Tetelre.Adatfeltoltes(cSQL, Nothing, "pt_m_bizonylat_fej", {"Nettó érték HUF"})
 
         pt.Dolgozom(Me, False)
     End Sub
