@@ -26,8 +26,8 @@ Public Class frm_l_VevoForgalomBizonylatokAlapjan
         cSQL += "GROUP BY [Ügyfél neve], [Pénznem KV] "
 
         Usr_datagridview1.Adatfeltoltes(cSQL, Nothing, "pt_m_bizonylat_fej",
-                                        {"Bizonylat nettó érték KV",
-                                        "Bizonylat bruttó érték KV"})
+                                        {"Nettó érték KV",
+                                        "Bruttó érték KV"})
         pt.Dolgozom(Me, False)
     End Sub
 
@@ -114,6 +114,6 @@ Public Class frm_l_VevoForgalomBizonylatokAlapjan
         pt_print.Sql2Print(cSQL, Text,
                            sCimkek,
                            "",
-                           {"Nettó érték HUF", "Bruttó érték HUF"})
+                           {"Nettó érték KV", "Bruttó érték KV"})
     End Sub
 End Class
