@@ -71,7 +71,7 @@ Public Class frm_nav_BejovoUgyfelEgySzamlajanakKivalasztasaHaVan
                 ' The period is queried in 34-day windows. For example, 365 days gives Ceiling(365
                 ' / 34) = 11 windows. Each window runs from its start to start+34 days, capped at
                 ' the end date.
-                Dim nCikkHossz As Integer = Math.Ceiling(DateDiff(DateInterval.Day, Usr_DatumTolIg1.dtp_UsrTol.Value, Usr_DatumTolIg1.dtp_UsrIg.Value) / 34)
+                Dim nCikkHossz As Integer = Math.Max(1, Math.Ceiling(DateDiff(DateInterval.Day, Usr_DatumTolIg1.dtp_UsrTol.Value, Usr_DatumTolIg1.dtp_UsrIg.Value) / 34))
                 Dim dDatumTol As Date = Usr_DatumTolIg1.dtp_UsrTol.Value
                 Dim dDatumIg As Date = pt.MinDate(Usr_DatumTolIg1.dtp_UsrTol.Value.AddDays(34), Usr_DatumTolIg1.dtp_UsrIg.Value)
                 For i As Integer = 1 To nCikkHossz
@@ -191,6 +191,9 @@ Public Class frm_nav_BejovoUgyfelEgySzamlajanakKivalasztasaHaVan
             Usr_NavOnlineSzamlaXmlNezo1.Ini(XDocument.Parse(cRes))
             xDoc = Xml.Linq.XDocument.Parse(pt_nav.NameSpaceKidob(cRes))
 
+        Else
+            xDoc = Nothing
+            pt_MsgBox.MsgBox(cErrorText, MsgBoxStyle.Exclamation, Text)
         End If
         pt.Dolgozom(Me, False)
         lst_Szamlak.Enabled = True
@@ -207,7 +210,7 @@ Public Class frm_nav_BejovoUgyfelEgySzamlajanakKivalasztasaHaVan
 
     Private Sub cmd_Rendben_Click(sender As System.Object, e As System.EventArgs) Handles cmd_Rendben.Click
 
-        If lst_Szamlak.SelectedIndex < 0 Then
+        If lst_Szamlak.SelectedIndex < 0 OrElse xDoc Is Nothing Then
             pt.SetError(lbl_SzamlaSorszamok, ErrorProvider1, pt_dic.x("Nincs kiválasztva számla."))
             Exit Sub
         End If
@@ -266,14 +269,14 @@ Public Class frm_nav_BejovoUgyfelEgySzamlajanakKivalasztasaHaVan
         End If
 
 
-        ' The caller gets the document from the most recent successful preview or file load.
+        ' The caller gets the document of the selected invoice's preview or of the file load.
         xKivalasztottSzamla = xDoc
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub
 
     Private Sub lnk_NemKonyvel_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnk_NemKonyvel.LinkClicked
-        If lst_Szamlak.SelectedIndex < 0 Then
+        If lst_Szamlak.SelectedIndex < 0 OrElse xDoc Is Nothing Then
             Exit Sub
         End If
 
@@ -290,6 +293,7 @@ Public Class frm_nav_BejovoUgyfelEgySzamlajanakKivalasztasaHaVan
                 pt.SQL.Sql2Execute("INSERT INTO pt_bejovoszamla_nav_nemkonyvel SET [Számla sorszám]='" & pt.SqlT(lst_Szamlak.Items(lst_Szamlak.SelectedIndex)) & "',[Adószám]='" & pt.SqlT(ugyf.cAdoszam) & "'")
                 ' Only the list item is removed. The parallel arrays keep their entries.
                 lst_Szamlak.Items.RemoveAt(lst_Szamlak.SelectedIndex)
+                SzamlaDbListabanKiir()
                 pt.Dolgozom(Me, False)
             End If
             lst_Szamlak.Enabled = True
