@@ -28,7 +28,7 @@ Partial Public Class frm_r_BevetelezesKiadas
             nKivalasztasraKerult = -1
             ' A row matches when the invoice line name equals either its own or its foreign item
             ' name.
-            For nDbSorok = 0 To UBound(aNavOszTetelek)
+            For nDbSorok = 0 To pt.SUBound(aNavOszTetelek)
                 If pt.UA(aNavOszTetelek(nDbSorok).cMegnevezes, -1) = pt.UA(dtR_raktar_tetel_Tetel.Rows(0)("Tétel megnevezés"), -1) Or
                    pt.UA(aNavOszTetelek(nDbSorok).cMegnevezes, -1) = pt.UA(dtR_raktar_tetel_Tetel.Rows(0)("Idegen tétel megnevezés"), -1) Then
                     nKivalasztasraKerult = nDbSorok
@@ -36,7 +36,10 @@ Partial Public Class frm_r_BevetelezesKiadas
                 End If
             Next
             If nKivalasztasraKerult = -1 Then
-                Err.Raise(1, , "Nem találta meg a tételt a NAV számla adat XML-ben.")
+                SQL.CancelTransaction()
+                Dolgozom(Me, False)
+                pt_MsgBox.MsgBox("Nem találta meg a tételt a NAV számla adat XML-ben.", MsgBoxStyle.Exclamation, Text)
+                Exit Sub
             End If
 
 
@@ -225,6 +228,7 @@ hiba:
             If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 Usr_datagridview1.AdatFrissites(False)
             End If
+            f.Dispose()
         Else
             pt_MsgBox.MsgBox("Az aktuális felhasználónak nincs engedélye erre a funkcióra.", MsgBoxStyle.Information, Text)
         End If
