@@ -33,7 +33,10 @@ Partial Public Class frm_r_BevetelezesKiadas
             FejlecLetrehozasaVagyModositasa()
 
             ' Lines need a saved header. Without a positive header id nothing is inserted.
-            If nPt_raktar_mozgas_fej_id <= 0 Then Exit Sub
+            If nPt_raktar_mozgas_fej_id <= 0 Then
+                pt.Dolgozom(Me, False)
+                Exit Sub
+            End If
 
             pt.SQL.BeginTransaction("Adatbázis művelet", IsolationLevel.ReadCommitted, Nothing)
             For i As Integer = 0 To dt_Mozgas.Rows.Count - 1
@@ -59,7 +62,7 @@ Partial Public Class frm_r_BevetelezesKiadas
                    "[Tétel nettó érték]=" & pt.SqlSzam(dt_Mozgas.Rows(i)("Tétel nettó érték"), False) & "," &
                    "[Tétel ÁFA érték]=" & pt.SqlSzam(dt_Mozgas.Rows(i)("Tétel ÁFA érték"), False) & "," &
                    "[Tétel bruttó érték]=" & pt.SqlSzam(dt_Mozgas.Rows(i)("Tétel bruttó érték"), False) & "," &
-                   "[Tétel megjegyzés]='" & pt.SqlT(dt_Mozgas.Rows(i)("Mértékegység"), -1, -1) & "'," &
+                   "[Tétel megjegyzés]='" & pt.SqlT(dt_Mozgas.Rows(i)("Megjegyzés"), -1, -1) & "'," &
                    "[ÁFA kulcs]=" & pt.SqlSzam(dt_Mozgas.Rows(i)("ÁFA kulcs"), False) & "," &
                    "[ÁFA neve]='" & pt.SqlT(dt_Mozgas.Rows(i)("ÁFA neve"), -1, -1) & "' "
                 pt.SQL.Add2Transaction(Sql, -1, -1, False, "id")
