@@ -269,6 +269,7 @@ Public Class frm_t_CsoportEngedelyek
                     pt.SQL.Add2Transaction("DELETE FROM pt_x_menurendszer WHERE [id]=" & Dt.Rows(i).Item("id"))
                 Next
                 pt.SQL.EndTransaction()
+                FillGrid(True)
 
             End If
         End If
