@@ -30,11 +30,9 @@ Public Class frm_t_TelelTorzs_AfaModositas_Adatlap
             ToolStripProgressBar1.Increment(1)
             dt = pt.SQL.Sql2DataTable("SELECT [Eladási nettó egységár],[Eladási bruttó egységár] FROM pt_t_tetel WHERE [id]=" & CLng(oSelectedRows(i).Cells(IdOszlop).Value) & " ", False, Nothing)
 
-            EredetiEladoiNetto = pt.Sval(dt.Rows(0)("Eladási nettó egységár"))
-            EredetiEladoiBrutto = pt.Sval(dt.Rows(0)("Eladási bruttó egységár"))
-
             If dt.Rows.Count = 1 Then
-
+                EredetiEladoiNetto = pt.Sval(dt.Rows(0)("Eladási nettó egységár"))
+                EredetiEladoiBrutto = pt.Sval(dt.Rows(0)("Eladási bruttó egységár"))
 
                 If rdo_NettoMarad.Checked = True Then
                     ' For example, net 1000 at 27% gives gross 1270.
