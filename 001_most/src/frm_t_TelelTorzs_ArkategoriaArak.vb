@@ -127,6 +127,8 @@ Public Class frm_t_TelelTorzs_ArkategoriaArak
 
         Dim nSorSzam As Integer = 0
 
+        Dim objReader As System.IO.StreamReader = Nothing
+
         Dim cTetelAzonosito As String
 
         cTetelAzonosito = EgyBeallitasVisszaolvasasaVezerloNeveAlapjan("set_sql_cmb_TetelKivalasztasaUjBizonylatKeszitesekor")
@@ -147,7 +149,6 @@ Public Class frm_t_TelelTorzs_ArkategoriaArak
 
                 dtArkategoria = SQL.Sql2DataTable("SELECT * FROM pt_t_arkategoria_csoport WHERE [Aktív]=TRUE")
 
-                Dim objReader As System.IO.StreamReader
                 objReader = My.Computer.FileSystem.OpenTextFileReader(ofd.FileName(), System.Text.Encoding.UTF8)
                 Dim ln As String
 
@@ -220,8 +221,11 @@ Public Class frm_t_TelelTorzs_ArkategoriaArak
 
                 End While
 
+                objReader.Close()
+
                 ' The grid is refilled and success is reported only when the commit succeeds.
                 If SQL.EndTransaction() Then
+                    cESQL = ""
                     FillGrid()
                     pt_MsgBox.MsgBox("A fájl feldolgozása kész, összesen " & nSorSzam & " ár került feldolgozásra.", MsgBoxStyle.Information, Me.Text)
                 End If
@@ -233,6 +237,7 @@ Public Class frm_t_TelelTorzs_ArkategoriaArak
 
         Exit Sub
 hiba:
+        If objReader IsNot Nothing Then objReader.Close()
         SQL.CancelTransaction()
         Dolgozom(Me, False)
         HibaUz("A fájl feldolgozása nem sikerült. Sor: " & nSorSzam, Err.GetException(), False)
