@@ -19,6 +19,7 @@ Public Class frm_t_TetelEsSzolgaltatas_MennyisegiKedvezmenyLepcsok
             cmd_Rendben.Enabled = False
             pt_MsgBox.MsgBox("A kijelölt tételeknek egyforma mennyiségi mértékegységgel kell rendelkezniük.", MsgBoxStyle.Exclamation, Nothing)
             Me.Close()
+            Exit Sub
         Else
             txt_Mertekegyseg.Text = CStr(dt.Rows(0).Item("Mértékegység"))
         End If
