@@ -326,7 +326,7 @@ Partial Public Class frm_t_Torzskarbantarto
             End If
         Next
         Dim csql As String = ""
-        csql += "SELECT [Tétel csoport],"
+        csql += "SELECT [Tétel csoport]" & If(cMezok = "", "", ",")
         csql += cMezok & " "
         csql += "FROM pt_t_tetel_csoport "
         csql += cJoinok
