@@ -19,7 +19,7 @@ Partial Public Class frm_t_Torzskarbantarto
 
 
         nTabIndex = 0
-        For i As Integer = 0 To UBound(k_mind) - 1
+        For i As Integer = 0 To UBound(k_mind)
             k_mind(i).lCsoportosModositasMiattElrejtve = False
         Next
         ' Layout is suspended while controls are added one by one and resumed at the end.
@@ -371,7 +371,9 @@ Partial Public Class frm_t_Torzskarbantarto
                             If f.lCsoportosModositas Then
                                 Dim c As CheckBox = GetControl(f, "chk_modositasra_jelolve_" & CStr(i))
                                 'mondatom én, hoy megjelenítsem a módosítási checkboxot a checkből
-                                c.Top = x.Top + 1
+                                If Not IsNothing(c) Then
+                                    c.Top = x.Top + 1
+                                End If
                             End If
                         End If
                 Case IControlTypes.Textbox
@@ -540,7 +542,7 @@ Partial Public Class frm_t_Torzskarbantarto
 
                         nYkord = nYkord + x.Height + 12
                         f.ToolTip1.SetToolTip(x, k_mind(i).cTooltip)
-                        f.TabControl1.TabPages(0).Controls.Add(x)
+                        f.TabControl1.TabPages(nTabIndex).Controls.Add(x)
                         k_mind(i).cControlReferencia_Inputelem = x
                     End If
 
@@ -575,7 +577,7 @@ Partial Public Class frm_t_Torzskarbantarto
 
                 ltt.Text = k_mind(i).cTooltip
                 ltt.AutoSize = False
-                ltt.Font = New Font(ltt.Name, lbl_Felvitel.Font.Size + 2, FontStyle.Italic)
+                ltt.Font = New Font(lbl_Felvitel.Font.Name, lbl_Felvitel.Font.Size + 2, FontStyle.Italic)
                 ' A height of 0 means unset and falls back to 23 px.
                 If k_mind(i).nToolTip_LegyenKirakvaVezerloAla_Height = 0 Then
                     ltt.Height = 23
@@ -611,6 +613,8 @@ Partial Public Class frm_t_Torzskarbantarto
             f.TabControl1.TabPages(nTabIndex).BackColor = Color.White
 
 
+            ' The last field page's height counts too, as at every new tab.
+            nTopMax = Math.Max(nTopMax, nYkord)
             nYkord = 24
             Dim cimCikkszam As New Label
             cimCikkszam.Text = pt_dic.x("Cikkszám") + ":"
@@ -734,9 +738,9 @@ Partial Public Class frm_t_Torzskarbantarto
         Next
         Dim h_min As Integer = 520
         Dim h_max As Integer = Screen.PrimaryScreen.WorkingArea.Height * (5 / 6)
-        ' nTopMax grows only when a new tab starts, so the final nYkord is used only when no UjTab
-        ' entry occurred.
-        If nTopMax = 0 Then
+        ' nTopMax grows when a new tab starts, and the final nYkord is compared too, so the last
+        ' page's height also counts.
+        If nYkord > nTopMax Then
             nTopMax = nYkord
         End If
         ' The form height is the tallest tab plus 170, capped at 5/6 of the primary screen's
