@@ -86,7 +86,9 @@ Partial Public Class frm_t_Torzskarbantarto
         End If
         Exit Sub
 hiba:
+        pt.SQL.CancelTransaction()
         pt.Dolgozom(Me, False)
+        pt.frm_Main_ref.ProgressBarStop()
         pt.HibaUz("Tételek létrehozása nem sikerült.", Err.GetException)
     End Sub
 
@@ -175,7 +177,7 @@ hiba:
 
                 pt.frm_Main_ref.ProgressBarStart(nXpartAllomanySorokSzama)
 
-                Dim TextStreamInput As StreamReader = New StreamReader(cOpenFajlNev)
+                Using TextStreamInput As StreamReader = New StreamReader(cOpenFajlNev)
 
                 While Not TextStreamInput.EndOfStream
 
@@ -244,6 +246,7 @@ hiba:
                         End If
                     End If
                 End While  ' While Not .EndOfStream
+                End Using
                 pt.frm_Main_ref.ProgressBarStop()
 
                 pt.Dolgozom(Me, False)
