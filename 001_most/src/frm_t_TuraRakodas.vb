@@ -98,6 +98,7 @@ Public Class frm_t_TuraRakodas
                          "AND [Túra pt_t_raktarak_id]=" & Me.cmb_TuraElnevezese.SelectedValue & " " &
                          "AND [Túra elindítás időpontja] IS NULL " &
                          "ORDER BY [id]")
+        If dt4.Rows.Count = 0 Then pt.SQL.EndTransaction() : pt.Dolgozom(Me, False) : Exit Sub
         ' The source warehouse, the currency and the document totals are all read from the first
         ' item, so every item of the tour is expected to share them.
         dt5 = pt.SQL.Sql2DataTable("SELECT * FROM pt_t_raktarak WHERE id=" & dt4.Rows(0)("Forrás pt_t_raktarak_id") & " LIMIT 1")
@@ -297,7 +298,7 @@ Public Class frm_t_TuraRakodas
         pt.Dolgozom(Me, True)
         pt.SQL.BeginTransaction(Me.ToolTip1.GetToolTip(sender), IsolationLevel.ReadCommitted)
         For i = 0 To Usr_datagridview1.DataGridView1.SelectedRows.Count - 1
-            pt.SQL.Add2Transaction("UPDATE pt_m_bizonylat_fej SET [Túra pt_t_raktarak_id]=0,[Túra dátum]=NULL WHERE [id]=" & Usr_datagridview1.GetID("pt_m_bizonylat_fej_id") & " LIMIT 1")
+            pt.SQL.Add2Transaction("UPDATE pt_m_bizonylat_fej SET [Túra pt_t_raktarak_id]=0,[Túra dátum]=NULL WHERE [id]=" & Usr_datagridview1.DataGridView1.SelectedRows(i).Cells("pt_m_bizonylat_fej_id").Value & " LIMIT 1")
         Next
         pt.SQL.EndTransaction()
         Usr_datagridview1.AdatFrissites(False)
