@@ -31,15 +31,20 @@ Public Class frm_teszt_2
     ''' </summary>
     Private Async Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         ' 3. A felhasználó bejelentkeztetése és a token beszerzése
-        Dim result As AuthenticationResult = Await app.AcquireTokenInteractive(scopes).ExecuteAsync()
+        Dim result As AuthenticationResult
+        Try
+            result = Await app.AcquireTokenInteractive(scopes).ExecuteAsync()
+        Catch ex As MsalClientException When ex.ErrorCode = MsalError.AuthenticationCanceledError
+            Return
+        End Try
 
         ' 4. Az access_token kinyerése
         Dim accessToken As String = result.AccessToken
 
         ' 5. A Graph API hívása az access_token segítségével
-        Dim client As New HttpClient()
+        Using client As New HttpClient()
         client.DefaultRequestHeaders.Authorization = New Headers.AuthenticationHeaderValue("Bearer", accessToken)
-        Dim response As HttpResponseMessage = Await client.GetAsync("https://graph.microsoft.com/v1.0/me/messages")
+        Using response As HttpResponseMessage = Await client.GetAsync("https://graph.microsoft.com/v1.0/me/messages")
 
         ' 6. A válasz feldolgozása
         If response.IsSuccessStatusCode Then
@@ -49,5 +54,7 @@ Public Class frm_teszt_2
             ' A válasz deszerializálása JSON-ből .NET objektumba
             Dim jsonResponse As JsonElement = JsonSerializer.Deserialize(Of JsonElement)(responseContent)
         End If
+        End Using
+        End Using
     End Sub
 End Class
