@@ -64,6 +64,7 @@ Public Class frm_tmp_hibaseszamlakalairasa
 
             If Not cmd_Stop.Enabled Then Exit For
         Next
+        IO.File.Delete(TempFilePDF)
     End Sub
 
     Private Sub cmd_Stop_Click(sender As Object, e As EventArgs) Handles cmd_Stop.Click
@@ -84,6 +85,7 @@ Public Class frm_tmp_hibaseszamlakalairasa
         pgConStringBuilder_pt_eszamla.ConnectionLifetime = 300
         pgConStringBuilder_pt_eszamla.KeepAlive = 60
         pgConStringBuilder_pt_eszamla.Charset = "UTF8"
+        If pgCon_pt_eszamla IsNot Nothing Then pgCon_pt_eszamla.Dispose()
         pgCon_pt_eszamla = New Devart.Data.PostgreSql.PgSqlConnection(pgConStringBuilder_pt_eszamla.ConnectionString)
         Try
             pgCon_pt_eszamla.Open()
