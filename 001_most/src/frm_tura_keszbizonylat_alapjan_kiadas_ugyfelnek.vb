@@ -50,6 +50,7 @@ Public Class frm_tura_keszbizonylat_alapjan_kiadas_ugyfelnek
 
         ' Stock changes and handover times for all selected documents end together here.
         SQL.EndTransaction()
+        FillGrid()
 
     End Sub
 
