@@ -95,6 +95,7 @@ L0:
         BejeloltSorokId_visszatoltese()
         'Ha csak egy sor van, azt bejelöljük
         If CheckedListBox1.Items.Count = 1 Then CheckedListBox1.SetItemCheckState(0, CheckState.Checked)
+        Call KijelotStatuszKiir()
         pt.Dolgozom(pt.frm_Main_ref, False)
 
     End Sub
