@@ -199,6 +199,7 @@ Hiba:
         End If
         Dolgozom(Me, True)
 
+        On Error GoTo Hiba
         Dim Item As ListViewItem = ListView1.SelectedItems(0)
         Dim fd As New SaveFileDialog
         cFN = pt.GetFile2Database(Sval(Item.Tag))
@@ -206,6 +207,10 @@ Hiba:
         Diagnostics.Process.Start(cFN)
 
         Dolgozom(Me, False)
+        Exit Sub
+Hiba:
+        pt.Dolgozom(Me, False)
+        pt.HibaUz("Fájl megtekintése nem sikerült.", Err.GetException)
     End Sub
 
 
