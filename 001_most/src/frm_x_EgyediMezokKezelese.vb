@@ -99,7 +99,7 @@ Public Class frm_x_EgyediMezokKezelese
     Private Sub FillGrid()
         Dim cSql As String = ""
 
-        cSql += "SELECT [Mező neve],[Mező megjegyzés],[Kötelező],[Egyedi],[Felsorolás értékei],[Bizonylaton legyen kinyomtatva],"
+        cSql += "SELECT [Mező neve],[Mező megjegyzés],[Kötelező],[Egyedi],[Felsorolás értékei],"
         Select Case cAlapTablaNeve
             ' Only these tables allow the print-on-document option; the flag is set here, so
             ' FillGrid must run before either data sheet is opened.
