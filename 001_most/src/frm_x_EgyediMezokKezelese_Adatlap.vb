@@ -43,9 +43,9 @@ Public Class frm_x_EgyediMezokKezelese_Adatlap
     End Sub
 
     Private Sub cmb_AdatTipus_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmb_AdatTipus.SelectedIndexChanged
-        ToolTip1.SetToolTip(sender, pt_crm.aEgyediMezoTipusok(cmb_AdatTipus.SelectedIndex).cMegjegyzes)
         txt_FelsorolasErtekei.Enabled = False
         If (cmb_AdatTipus.SelectedIndex >= 0) Then
+            ToolTip1.SetToolTip(sender, pt_crm.aEgyediMezoTipusok(cmb_AdatTipus.SelectedIndex).cMegjegyzes)
             ' Only this type has list values. When the box stays disabled, the OK handler does not
             ' require them.
             If (pt_crm.aEgyediMezoTipusok(cmb_AdatTipus.SelectedIndex).nId = 50) Then ' Ha felsorlás
@@ -74,9 +74,9 @@ Public Class frm_x_EgyediMezokKezelese_Adatlap
                     Exit Sub
                 End If
             Next
-            ' ILIKE compares without regard to case, so a name differing only in case counts as
+            ' Both sides are lowered before comparing, so a name differing only in case counts as
             ' taken.
-            rs = pt.SQL.Sql2DataTable("SELECT * FROM pt_x_egyedimezo WHERE [Mező neve] ILIKE '" & pt.SqlT(txt_Elnevezes.Text, -1, -1) & "' AND [Tábla neve]='" & frmSzulo.cAlapTablaNeve & "' LIMIT 1", False, Nothing)
+            rs = pt.SQL.Sql2DataTable("SELECT * FROM pt_x_egyedimezo WHERE LOWER([Mező neve]) = LOWER('" & pt.SqlT(txt_Elnevezes.Text, -1, -1) & "') AND [Tábla neve]='" & frmSzulo.cAlapTablaNeve & "' LIMIT 1", False, Nothing)
             If (rs.Rows.Count() <> 0) Then
                 pt.SetError(txt_Elnevezes, ErrorProvider1, "Már van ilyen elnevezésű mező!")
                 Exit Sub
