@@ -111,6 +111,9 @@ Public Class frm_x_FelhobeMentes
         Return True
 hiba:
         pt.HibaUz("A felhőbe mentés közben hiba történt.", Err.GetException(), False, False, False, "")
+        If pt.SQL.PGcon.CommitTimeout = 0 Then pt.SQL.PGcon.CommitTimeout = nCommitTimeout
+        pt.FileTorol(cSqlBakFileNeve)
+        pt.Dolgozom(Me, False)
         Return False
     End Function
 
