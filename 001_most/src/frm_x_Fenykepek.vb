@@ -185,11 +185,17 @@ Public Class frm_x_Fenykepek
                     If SRight(TabPage1.Controls(c).Name.ToString, 1) = Trim(Str(lista_Utolso)) Then
 
                         Dim oKepValaszto As usr_Kepvalaszto = TabPage1.Controls(c)
-                        ' Image.FromFile keeps the returned file locked for as long as the image
-                        ' is in use.
+                        ' The picture is copied into memory, so the returned file is not kept
+                        ' locked while the image is in use.
                         Dim ImagePath As String = pt.GetFile2Database(dt_kepmentes.Rows(r)("id"), "", "pt_fajltarolo", "Fájl tartalma", "Fájl mérete (bájt)")
 
-                        oKepValaszto.PictureBox1.Image = System.Drawing.Image.FromFile(ImagePath)
+                        Dim oRegiKep As System.Drawing.Image = oKepValaszto.PictureBox1.Image
+                        Using fs As New System.IO.FileStream(ImagePath, System.IO.FileMode.Open, System.IO.FileAccess.Read)
+                            Using oFajlKep As System.Drawing.Image = System.Drawing.Image.FromStream(fs)
+                                oKepValaszto.PictureBox1.Image = New System.Drawing.Bitmap(oFajlKep)
+                            End Using
+                        End Using
+                        If oRegiKep IsNot Nothing Then oRegiKep.Dispose()
                         ' The path is kept in Tag because cmd_Rendben_Click passes it back when
                         ' saving.
                         oKepValaszto.PictureBox1.Tag = ImagePath
