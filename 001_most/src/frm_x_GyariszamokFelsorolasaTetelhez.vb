@@ -41,7 +41,7 @@ Public Class frm_x_GyariszamokFelsorolasaTetelhez
         ErrorProvider1.Clear()
         ' Stops at the first empty box or failed stock check. Duplicates are checked only after
         ' every box passes.
-        For i = 1 To nMennyiseg
+        For i = 1 To Math.Abs(nMennyiseg)
             txt_aktualis = Panel1.Controls.Item("txt_" & i)
             If pt.Strim(txt_aktualis.Text) = "" Then
                 pt.SetError(txt_aktualis, ErrorProvider1, pt_dic.x("Nem lehet üres."))
@@ -67,10 +67,10 @@ Public Class frm_x_GyariszamokFelsorolasaTetelhez
             End If
 
         Next
-        If EgyformatTalalt(nMennyiseg) Then Exit Sub
+        If EgyformatTalalt(Math.Abs(nMennyiseg)) Then Exit Sub
 
-        ReDim aGyariszamok(nMennyiseg - 1)
-        For i = 1 To nMennyiseg
+        ReDim aGyariszamok(Math.Abs(nMennyiseg) - 1)
+        For i = 1 To Math.Abs(nMennyiseg)
             aGyariszamok(i - 1) = Panel1.Controls.Item("txt_" & i).Text
         Next
         DialogResult = Windows.Forms.DialogResult.OK
@@ -169,7 +169,7 @@ Public Class frm_x_GyariszamokFelsorolasaTetelhez
 
             ' Filling starts at this box. Pieces beyond the last box are dropped, and focus ends
             ' on the last box filled.
-            For i = CInt(pt.Sval(txt_aktualis.Tag)) To nMennyiseg
+            For i = CInt(pt.Sval(txt_aktualis.Tag)) To Math.Abs(nMennyiseg)
                 If nInd > UBound(aSorok) Then Exit For
                 Panel1.Controls.Item("txt_" & i).Text = aSorok(nInd)
                 Panel1.Controls.Item("txt_" & i).Focus()
@@ -186,14 +186,18 @@ Public Class frm_x_GyariszamokFelsorolasaTetelhez
             End If
 
             If nEbbenRaktarbanLetezniekellGyariszamnak_pt_t_raktarak_id > 0 Then
-                If Not GyariszamVanKeszleten(txt_aktualis) Then
+                If nIrany = -1 AndAlso Not GyariszamVanKeszleten(txt_aktualis) Then
                     pt.SetError(txt_aktualis, ErrorProvider1, pt_dic.x("Nincs ilyen gyáriszám a készleten."))
+                    Exit Sub
+                End If
+                If nIrany <> -1 AndAlso GyariszamVanKeszleten(txt_aktualis) Then
+                    pt.SetError(txt_aktualis, ErrorProvider1, pt_dic.x("Ez a gyáriszám már készleten van."))
                     Exit Sub
                 End If
             End If
 
             ' Enter in the last box runs the full OK validation.
-            If txt_aktualis.Tag = nMennyiseg Then
+            If txt_aktualis.Tag = Math.Abs(nMennyiseg) Then
                 cmd_Rendben.PerformClick()
             Else
                 Dim x As TextBox = Panel1.Controls.Item("txt_" & txt_aktualis.Tag + 1)
