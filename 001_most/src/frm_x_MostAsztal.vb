@@ -31,7 +31,13 @@ Public Class frm_x_MostAsztal
         Else
             Dim cFileName As String
             cFileName = pt.GetFile2Database(-1, "programhatter", "pt_fajltarolo", "Fájl tartalma", "Fájl mérete (bájt)")
-            If IO.File.Exists(cFileName) Then BackgroundImage = System.Drawing.Image.FromFile(cFileName)
+            If IO.File.Exists(cFileName) Then
+                Dim oRegiKep As Image = BackgroundImage
+                Using oKep As Image = System.Drawing.Image.FromFile(cFileName)
+                    BackgroundImage = New Bitmap(oKep)
+                End Using
+                If oRegiKep IsNot Nothing Then oRegiKep.Dispose()
+            End If
 
         End If
     End Sub
@@ -57,7 +63,11 @@ Public Class frm_x_MostAsztal
         Dim nWidth As Integer = 300
         pct_Logo.SizeMode = PictureBoxSizeMode.AutoSize
         TeddAtlatszova(cLogoFile)
-        pct_Logo.Image = Drawing.Image.FromFile(cLogoFile) '.Png rész miatt.
+        Dim cKepFile As String = cLogoFile & ".png"
+        If Not IO.File.Exists(cKepFile) Then cKepFile = cLogoFile
+        Using oKep As Image = Drawing.Image.FromFile(cKepFile) '.Png rész miatt.
+            pct_Logo.Image = New Bitmap(oKep)
+        End Using
         pct_Logo.Tag = cLogoFile
         pct_Logo.Refresh()
         ' Only wider logos are shrunk, keeping the aspect ratio. Example: 600×150 gives ratio 0.5,
@@ -99,13 +109,19 @@ Public Class frm_x_MostAsztal
         Next
         Marshal.Copy(rgbValues, 0, ptr, bytes)
         bmp.UnlockBits(bmpData)
+        bmpData = Nothing
 
         bmp.MakeTransparent(Color.White)
 
         bmp.Save(cFileName & ".png")
+        bmp.Dispose()
         Exit Sub
 Err_:
         HibaUz(x("Logo átlátszóvá alakítása közben hiba történt."), Err.GetException(), False, True, False, "")
+        If bmp IsNot Nothing Then
+            If bmpData IsNot Nothing Then bmp.UnlockBits(bmpData)
+            bmp.Dispose()
+        End If
     End Sub
     Public Sub BeallitasokBeolvasasa()
         HatterKepBeolvasasa()
