@@ -45,6 +45,7 @@ Partial Class frm_x_MsgBox_SzovegesNaploval
         Me.cmd_Ok.Size = New System.Drawing.Size(136, 48)
         Me.cmd_Ok.TabIndex = 1
         Me.cmd_Ok.Text = "Bezár"
+        Me.cmd_Ok.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.cmd_Ok.UseVisualStyleBackColor = True
         '
         'txt_Uzenet
@@ -63,6 +64,8 @@ Partial Class frm_x_MsgBox_SzovegesNaploval
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AcceptButton = Me.cmd_Ok
+        Me.CancelButton = Me.cmd_Ok
         Me.ClientSize = New System.Drawing.Size(818, 452)
         Me.Controls.Add(Me.txt_Uzenet)
         Me.Controls.Add(Me.cmd_Ok)
