@@ -137,8 +137,10 @@ Partial Class frm_x_NyelvfuggoSzovegekBekerese
         '
         'frm_x_NyelvfuggoSzovegekBekerese
         '
+        Me.AcceptButton = Me.cmd_Rendben
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.CancelButton = Me.cmd_Megsem
         Me.ClientSize = New System.Drawing.Size(559, 422)
         Me.Controls.Add(Me.Label4)
         Me.Controls.Add(Me.Label5)
