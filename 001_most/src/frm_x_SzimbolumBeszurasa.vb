@@ -25,6 +25,8 @@ Public Class frm_x_SzimbolumBeszurasa
         cmb_Font.Font = New Font("Microsoft Sans Serif, 11.25pt", 11.25)
         cmb_Font.ItemHeight = 20
 
+        lLoaded = False
+        cmb_Font.Items.Clear()
         Dim pfcFontCollection As New System.Drawing.Text.InstalledFontCollection
         For Each ff As FontFamily In pfcFontCollection.Families
             cmb_Font.Items.Add(ff.Name)
@@ -62,12 +64,13 @@ Public Class frm_x_SzimbolumBeszurasa
 
         ' The brush is disposed in Finally so it is freed even if drawing throws.
         Dim myBrush As Brush = Nothing
+        Dim myFont As Font = Nothing
+        Dim ff As FontFamily = Nothing
         Try
             myBrush = New SolidBrush(e.ForeColor)
 
             Dim strFontName As String = CStr(cmb_Font.Items.Item(e.Index))
-            Dim myFont As Font = Nothing
-            Dim ff As New FontFamily(strFontName)
+            ff = New FontFamily(strFontName)
             ' Some families lack a Regular face, so Bold, then Italic, is tried instead.
             If ff.IsStyleAvailable(FontStyle.Regular) Then
                 myFont = New Font(ff, 14, FontStyle.Regular)
@@ -81,6 +84,8 @@ Public Class frm_x_SzimbolumBeszurasa
         Finally
             If (myBrush IsNot Nothing) Then myBrush.Dispose()
             myBrush = Nothing
+            If (myFont IsNot Nothing) Then myFont.Dispose()
+            If (ff IsNot Nothing) Then ff.Dispose()
         End Try
     End Sub
 
