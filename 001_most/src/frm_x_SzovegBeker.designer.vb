@@ -121,6 +121,7 @@ Partial Class frm_x_SzovegBeker
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.CancelButton = Me.cmd_Megsem
         Me.ClientSize = New System.Drawing.Size(643, 281)
         Me.Controls.Add(Me.chk_EgyebParameter)
         Me.Controls.Add(Me.Usr_Info_label1)
