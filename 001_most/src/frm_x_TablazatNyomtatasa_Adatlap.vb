@@ -123,6 +123,8 @@ Public Class frm_x_TablazatNyomtatasa_Adatlap
             Next
         Next
 
+        If dt.Rows.Count = 0 Then Exit Sub
+
         If pt.Strim(dt.Rows.Item(0)("Nyomtatás sorrend"), "", False) <> "" Then pt.CmbSelect(cmb_Sorrend, pt.Strim(dt.Rows.Item(0)("Nyomtatás sorrend"), "", False), True, False)
 
         If dt.Rows.Item(0)("Fekvő") Then
