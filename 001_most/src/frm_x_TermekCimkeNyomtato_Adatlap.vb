@@ -62,8 +62,8 @@ Public Class frm_x_TermekCimkeNyomtato_Adatlap
 
         If Not pt.Cikkszamhasznalata Then
             ' With article numbers off, the checkbox is also cleared. Profile loading at the end
-            ' of this method sets checkboxes from the XML again, and only the unit-price box is
-            ' cleared after that.
+            ' of this method sets checkboxes from the XML again, and the unit-price and
+            ' article-number boxes are cleared after that.
             cmd_TetelCikkszamFont.Enabled = False
             chk_TetelCikkszamNyomtatasa.Enabled = False
             chk_TetelCikkszamNyomtatasa.CheckState = CheckState.Unchecked
@@ -455,6 +455,8 @@ Public Class frm_x_TermekCimkeNyomtato_Adatlap
         ' The unit-price option cannot stay checked from a profile while the setting that enables
         ' it is off.
         If Not chk_TetelEgysegnyiArNyomtatasa.Enabled Then chk_TetelEgysegnyiArNyomtatasa.CheckState = CheckState.Unchecked
+        ' The same holds for the article-number option when article numbers are switched off.
+        If Not pt.Cikkszamhasznalata Then chk_TetelCikkszamNyomtatasa.CheckState = CheckState.Unchecked
     End Sub
     Private Sub cmb_CimkeFunkcio_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmb_CimkeFunkcio.SelectedIndexChanged
         If pt.Sval(cmb_CimkeFunkcio.SelectedValue) > 0 Then
@@ -612,8 +614,8 @@ Public Class frm_x_TermekCimkeNyomtato_Adatlap
         If sCimkeFunyeve <> "" Then
             pt.SQL.Sql2Execute("INSERT INTO pt_t_vonalkodcimke_funkcio SET [Címkefunkció elnevezése]='" & pt.SqlT(sCimkeFunyeve, -1, 30) & "' ", True, -1, True, 60, -1, "", "id")
             cP.NyomtatottCimke_Funkcio2Combo(cmb_CimkeFunkcio)
-            ' After the list is refilled, the new profile is found again by its name.
-            pt.CmbSelect(cmb_CimkeFunkcio, sCimkeFunyeve, False, False)
+            ' After the list is refilled, the new profile is found again by its stored name.
+            pt.CmbSelect(cmb_CimkeFunkcio, pt.SLeft(pt.Strim(sCimkeFunyeve), 30), False, False)
         End If
     End Sub
 
