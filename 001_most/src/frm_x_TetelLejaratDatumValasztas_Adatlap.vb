@@ -21,8 +21,8 @@ Public Class frm_x_TetelLejaratDatumValasztas_Adatlap
       pt.SetError(cmd_Rendben, ErrorProvider1, pt_dic.x("A kiválasztott sorban nem elegendő a mennyiség."))
       Exit Sub
     End If
-    dKivalasztottDatum = Usr_datagridview1.DataGridView1.CurrentRow.Cells("Lejárati dátum").Value
-    cKivalasztottLot = Usr_datagridview1.DataGridView1.CurrentRow.Cells("LOT szám").Value
+    If IsDBNull(Usr_datagridview1.DataGridView1.CurrentRow.Cells("Lejárati dátum").Value) Then dKivalasztottDatum = Nothing Else dKivalasztottDatum = Usr_datagridview1.DataGridView1.CurrentRow.Cells("Lejárati dátum").Value
+    If IsDBNull(Usr_datagridview1.DataGridView1.CurrentRow.Cells("LOT szám").Value) Then cKivalasztottLot = "" Else cKivalasztottLot = Usr_datagridview1.DataGridView1.CurrentRow.Cells("LOT szám").Value
     Me.DialogResult = DialogResult.OK
     Me.Close()
 
