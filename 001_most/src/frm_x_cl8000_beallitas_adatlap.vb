@@ -6,11 +6,12 @@ Public Class frm_x_cl8000_beallitas_adatlap
     End Sub
 
     Private Sub cmd_ProgramUtvonala_Click(sender As Object, e As EventArgs) Handles cmd_ProgramUtvonala.Click
-        Dim FileDialog1 As New OpenFileDialog()
-        FileDialog1.Filter = "Data_Read.exe|Data_Read.exe"
-        If FileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            Me.txt_ProgramUtvonala.Text = FileDialog1.FileName
-        End If
+        Using FileDialog1 As New OpenFileDialog()
+            FileDialog1.Filter = "Data_Read.exe|Data_Read.exe"
+            If FileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                Me.txt_ProgramUtvonala.Text = FileDialog1.FileName
+            End If
+        End Using
     End Sub
 
     Private Sub cmd_Rendben_Click(sender As Object, e As EventArgs) Handles cmd_Rendben.Click
