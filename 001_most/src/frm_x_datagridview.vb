@@ -93,10 +93,11 @@ Public Class frm_x_datagridview
                     cSQL2 = cSQL
                     cRest = ""
                 End If
-                ' When a WHERE already exists, the new conditions are added with AND inside
-                ' parentheses.
-                If InStr(1, cSQL2, " WHERE ", CompareMethod.Text) > 0 Then
-                    cSQL2 &= " AND (" & DatumszuresSzoveg & ")"
+                ' When a WHERE already exists, the existing and the new conditions are each put
+                ' inside parentheses and joined with AND.
+                Dim nWhere As Integer = InStr(1, cSQL2, " WHERE ", CompareMethod.Text)
+                If nWhere > 0 Then
+                    cSQL2 = SLeft(cSQL2, nWhere + 6) & "(" & Mid(cSQL2, nWhere + 7) & ") AND (" & DatumszuresSzoveg & ")"
                 Else
                     cSQL2 &= " WHERE " & DatumszuresSzoveg
                 End If
