@@ -176,6 +176,9 @@ Public Class frm_x_fizetes_bankkartyaval
                 EsemenyKiir("Várakozás terminálra... " & nJ & "/5")
                 Await System.Threading.Tasks.Task.Delay(1500)
                 Application.DoEvents()
+                If Me.IsDisposed OrElse Not Me.Visible Then
+                    Exit Sub
+                End If
                 Dim result As myPOS.RequestResult = t.GetStatus()
 
                 EsemenyKiir("Terminál állapota: " & result.ToString)
@@ -218,6 +221,9 @@ Public Class frm_x_fizetes_bankkartyaval
                 Else
                     Await System.Threading.Tasks.Task.Delay(1500)
                     Application.DoEvents()
+                    If Me.IsDisposed OrElse Not Me.Visible Then
+                        Exit Sub
+                    End If
                 End If
             Next
 
