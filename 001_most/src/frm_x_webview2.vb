@@ -116,6 +116,7 @@ Public Class frm_x_webview2
 
         If WebView21.Source Is Nothing OrElse
            Not String.Equals(e.Request.Uri, WebView21.Source.AbsoluteUri, StringComparison.OrdinalIgnoreCase) Then
+            Exit Sub
         End If
 
         ' Several failing responses can arrive together; the flag lets only one redirect and
