@@ -245,7 +245,7 @@ Namespace hu.zaldavik.tavszamla
         End Sub
         
         '''<remarks/>
-        <System.Web.Services.Protocols.SoapRpcMethodAttribute("urn:http://tavszamla.zaldavik.hu/index.php#TavszamlaNyomtatasiDatumanakLekerdezese", RequestNamespace:="urn:TavszamlaNyomtatasiDatumanakLekerdezese", ResponseNamespace:="urn:TavszamlaNyomtatasiDatumanakLekerdezese")>  _
+        <System.Web.Services.Protocols.SoapRpcMethodAttribute("urn:http://tavszamla.zaldavik.hu/index.php#TavszamlaKiNyomtatva", RequestNamespace:="urn:TavszamlaKiNyomtatva", ResponseNamespace:="urn:TavszamlaKiNyomtatva")>  _
         Public Function TavszamlaKiNyomtatva(ByVal KuldoAdoszam As String, ByVal SzamlaSorszama As String) As <System.Xml.Serialization.SoapElementAttribute("return")> String
             ' Takes the same tax number and invoice number pair as TavszamlaNyomtatasTiltasa.
             Dim results() As Object = Me.Invoke("TavszamlaKiNyomtatva", New Object() {KuldoAdoszam, SzamlaSorszama})
