@@ -5,7 +5,7 @@ Partial Module pt
 
     Public Sub BizonylatvegehezEgyKedvezmenysorFelvitele(nPt_m_bizonylat_fej_id As Integer, nKedvezmenySzazaleka As Single)
         Dim a As DataTable = SQL.Sql2DataTable("SELECT SUM([Tétel nettó érték]) AS [SUM Tétel nettó érték], SUM([Tétel nettó érték KV]) AS [SUM Tétel nettó érték KV] FROM pt_v_m_bizonylat_tetel WHERE pt_m_bizonylat_fej_id=" & nPt_m_bizonylat_fej_id, False, Nothing)
-        Dim nTetelValue As Double = Convert.ToSingle(Sval(a.Rows(0)("SUM Tétel nettó érték"))) * (nKedvezmenySzazaleka / 100.0F) * -1
+        Dim nTetelValue As Double = Convert.ToDouble(Sval(a.Rows(0)("SUM Tétel nettó érték"))) * (CDec(nKedvezmenySzazaleka) / 100) * -1
         Dim nTetelValueKV As Double = a.Rows(0)("SUM Tétel nettó érték KV") * (nKedvezmenySzazaleka / 100.0F) * -1
 
 
