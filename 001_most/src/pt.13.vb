@@ -134,10 +134,10 @@ Partial Module pt
                         If ip.Address.AddressFamily = AddressFamily.InterNetwork Then
                             If ipheal.Equals(ip.Address) Then
                                 Dim properties As IPInterfaceProperties = netInterface.GetIPProperties()
-                                ' When an interface has several gateways, the last one listed
-                                ' wins.
+                                ' When an interface has several IPv4 gateways, the last one
+                                ' listed wins.
                                 For Each address As GatewayIPAddressInformation In properties.GatewayAddresses
-                                    gateway = address.Address.ToString
+                                    If address.Address.AddressFamily = AddressFamily.InterNetwork Then gateway = address.Address.ToString
                                 Next
                                 If properties.DnsAddresses.Count > 0 Then
                                 End If
@@ -155,8 +155,9 @@ Partial Module pt
             ArrayReszei = Split(hostadd(i).ToString, ".")
             If UBound(ArrayReszei) = 3 Then
                 ' Picks the first host address that shares its first three octets with the
-                ' gateway. If none matches, the function returns "".
-                If result(0) = ArrayReszei(0) And result(1) = ArrayReszei(1) And result(2) = ArrayReszei(2) Then
+                ' gateway, or the first IPv4 host address when there is no IPv4 gateway. If
+                ' none matches, the function returns "".
+                If UBound(result) < 3 OrElse (result(0) = ArrayReszei(0) And result(1) = ArrayReszei(1) And result(2) = ArrayReszei(2)) Then
                     GetIp = hostadd(i).ToString
 
                     Exit For
