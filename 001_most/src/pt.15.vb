@@ -151,6 +151,7 @@ Partial Module pt
         ' throws, counts as the page not existing.
         Try
             Reply = CType(Request.GetResponse, Net.HttpWebResponse)
+            Reply.Close()
         Catch ex As Exception
             Return False
         End Try
@@ -161,8 +162,9 @@ Partial Module pt
     'A numeric up downnak ha nagy számot tettek az adatbázisba akkor nem merült bizonyos értékekre ezért szintén a tartományon belülre kell vágni, hogy egyáltalán beülhessen a value értéke
     Public Sub SetNumericUpDownValue(ByRef nud As NumericUpDown, nValue As Double)
         Try
-            ' Values outside Minimum to Maximum are ignored, so the control keeps its previous
-            ' value instead of throwing.
+            ' Values outside Minimum to Maximum are clipped into range instead of throwing.
+            If nValue < nud.Minimum Then nValue = nud.Minimum
+            If nValue > nud.Maximum Then nValue = nud.Maximum
             If nValue >= nud.Minimum And nValue <= nud.Maximum Then
                 nud.Value = nValue
             End If
@@ -425,6 +427,7 @@ HibaKezelo:
     End Function
 
     Public Function String2File(cMit As String, Optional cFileName As String = "") As Boolean
+        On Error GoTo HibaKezelo
         If cFileName = "" Then
             Dim dlgSave As New SaveFileDialog
             ' Cancelling the dialog returns False; Err.Description is empty then, so no message is
@@ -443,6 +446,7 @@ HibaKezelo:
         Return True
 
 HibaKezelo:
+        If stream IsNot Nothing Then stream.Close()
         If Err.Description <> "" Then
             Call HibaUz("Fájl írása közben hiba történt.", Err.GetException(), False, False, False, "")
         End If
