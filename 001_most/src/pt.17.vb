@@ -15,7 +15,7 @@ Partial Module pt
 
         Static dtPt_t_raktarak As DataTable = Nothing
 
-        If IsNothing(dDatum) Then dDatum = Now
+        If dDatum = Nothing Then dDatum = Now
 
         If IsNothing(dtPt_t_raktarak) Then
             dtPt_t_raktarak = SQL.Sql2DataTable("SELECT * FROM pt_t_raktarak WHERE [id]=" & nPt_t_raktar_id & " LIMIT 1")
