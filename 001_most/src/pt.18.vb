@@ -172,11 +172,11 @@ Partial Module pt
     End Sub
 
     Public Function VanNyitvaBizonylat() As Boolean
-        ' This instance is only used to compare type names. If a form of that type is already
+        ' Only the type names are compared. If a form of that type is already
         ' open, it is brought forward with an error marker and the caller gets True.
-        Dim frmBizonylat As New frm_M_UjBizonylatRogzitese
+        Dim frmBizonylat As frm_M_UjBizonylatRogzitese = Nothing
         For Each frm As Form In frm_Main_ref.MdiChildren
-            If frmBizonylat.GetType.Name = frm.GetType.Name Then
+            If GetType(frm_M_UjBizonylatRogzitese).Name = frm.GetType.Name Then
                 frmBizonylat = frm
                 frmBizonylat.Focus()
                 frmBizonylat.BringToFront()
@@ -227,10 +227,10 @@ Partial Module pt
 
     Public Sub GombhozTartozoMenuMegjelenitese(ByRef cnt As Object, ByRef cmnu As ContextMenuStrip, Optional lHaEgyElemeVanAkkorKattRa As Boolean = True)
         pt_dic.Control_Fordit(cmnu)
-        ' GetType.Name gives the runtime type name, so only an object whose type is exactly
-        ' Control is placed above the control and right-aligned with it. Any other object places
-        ' the menu above the mouse.
-        If cnt.GetType.Name.ToString = "Control" Then
+        ' A button on a form, of any button type, gets the menu above it and right-aligned with it.
+        ' Any other object (a grid, a link, a tool strip item, a button on no form) places the
+        ' menu above the mouse.
+        If TypeOf cnt Is ButtonBase AndAlso CType(cnt, Control).Parent IsNot Nothing Then
             cmnu.Show(CType(cnt, Control), New Point((-1 * (cmnu.Width - cnt.Width)), (-1 * cmnu.Height)))
         Else
             cmnu.Show(Control.MousePosition.X, (Control.MousePosition.Y - cmnu.Height))
