@@ -319,7 +319,7 @@ hiba:
                 Return 1
             Case "RENDELÉS", "BEJÖVŐ RENDELÉS"
                 Return 5
-            Case "SZÁLLÍTÓ"
+            Case "SZÁLLÍTÓ", "SZÁLLÍTÓLEVÉL"
                 Return 2
             Case "SZÁMLA"
                 Return 3
