@@ -100,9 +100,9 @@ Partial Module pt
                            dTetelElsoMozgasanakKelte = dtRaktar_beszerzes.Rows(0)("Kelt")
                         Else
                            ' Reached only with exactly one emptying movement and negative stock.
-                           ' Exit For leaves the whole row loop, so this line and every later line
-                           ' keep their old price columns.
-                           Exit For
+                           ' Averaging covers all incoming movements since #1/1/2000#, as with
+                           ' zero stock.
+                           dTetelElsoMozgasanakKelte = #1/1/2000#
                         End If
                      End If
                   End If
