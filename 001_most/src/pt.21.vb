@@ -271,7 +271,7 @@ hiba:   If Fejlesztes() Then HibaUz("NyelvmezokbeallitasaBizonylaton", Err().Get
         Try
             b = Convert.FromBase64String(cTartalom$)
         Catch ex As Exception
-            b = String2ByteArray(cTartalom$)  'base64 nem sikerült, valószínüleg eredeti fájl
+            b = File.ReadAllBytes(cBase64FormatumuFileneve$)  'base64 nem sikerült, valószínüleg eredeti fájl
         End Try
         cTartalom$ = ""
         Dim fs As FileStream
@@ -356,7 +356,7 @@ hiba:   frm_Main_ref.ProgressBarStop("")
         If Not Fejlesztes() Then On Error GoTo hiba
 
         ' cFajlNeve is ByRef, so the caller receives the generated path.
-        If cFajlNeve$ = "" Then cFajlNeve$ = Environ("TEMP") & "\nyugtatetelek_idoszakra_osszesitve_" & Format(dTol, "yyyMMddhhMM") & "_" & Format(dIg, "yyyMMddhhMM") & "_" & SQL.PGcon.Database & ".csv"
+        If cFajlNeve$ = "" Then cFajlNeve$ = Environ("TEMP") & "\nyugtatetelek_idoszakra_osszesitve_" & Format(dTol, "yyyMMddHHmm") & "_" & Format(dIg, "yyyMMddHHmm") & "_" & SQL.PGcon.Database & ".csv"
 
         ' This one list feeds both SELECT and GROUP BY, so every non-summed column stays grouped.
         ' Receipts are totalled per item across the whole period.
@@ -420,7 +420,7 @@ hiba:   HibaUz("Penztarbizonylatok2Fajlba nem sikerült", Err().GetException)
     Public Function IrhatoKonyvtar(cDir$) As Boolean
         If Not Directory.Exists(cDir$) Then Return False
         ' This avoids a doubled separator when cDir ends with a backslash.
-        Dim cTempfile$ = Replace(cDir$ & "\zaldavik_teszt.tmp", "\\", "\")
+        Dim cTempfile$ = Path.Combine(cDir$, "zaldavik_teszt.tmp")
         Try
             ' Writability is proven by actually creating and deleting a file; any failure counts
             ' as not writable.
@@ -452,6 +452,8 @@ hiba:   HibaUz("Penztarbizonylatok2Fajlba nem sikerült", Err().GetException)
             requestStream.Close()
             Dim responsedummy As System.Net.WebResponse = request.GetResponse()
             Dim responseStream As Stream = responsedummy.GetResponseStream()
+            responseStream.Close()
+            responsedummy.Close()
             'itt már nem kérdezem meg hogy mi jött vissza értékként, mert ePos esetében mindig üres :(
             Return ""
         Else
