@@ -138,9 +138,7 @@ Partial Module pt
             TetelWebaruhazbanMegjelenikMezoHasznalva = True
         Else
             If VanIlyenModul(pt.nModul_Webaruhaz, False) Then
-                If pt_zennotor.lBekapcsolva Then
-                    TetelWebaruhazbanMegjelenikMezoHasznalva = True
-                End If
+                TetelWebaruhazbanMegjelenikMezoHasznalva = True
             End If
         End If
 
@@ -215,12 +213,12 @@ Partial Module pt
 
         If SLeft(cOrszagNeve, 4) = "UKRA" Then
             lEU_tagallam = False
-            Return "UK"
+            Return "UA"
         End If
 
         If SLeft(cOrszagNeve, 4) = "SZER" Then
             lEU_tagallam = False
-            Return "SR"
+            Return "RS"
         End If
 
         If Strim(cOrszagNeve, "", False) = "UK" Then
@@ -365,6 +363,7 @@ Partial Module pt
 
         Dim nPerc As Int32 = Sval(Mid(cOraPerc, 4, 2))
         If nPerc > 59 Then Return False
+        If nOra = 24 And nPerc > 0 Then Return False
 
         Return True
 
@@ -500,13 +499,13 @@ L0:
             "AD62EB"}
 
         Dim percentage As Single = 1
-        ' nIndex is 1-based, and 1 to 15 map straight onto the palette. Example: 16 gives 16 Mod
-        ' 14 + 1 = 3, the third colour.
+        ' nIndex is 1-based, and 1 to 15 map straight onto the palette. Example: 16 gives
+        ' (16 - 1) Mod 15 = 0, the first colour.
         If nIndex - 1 <= UBound(cColors) Then
             ' Every palette colour is lightened by the same fixed amount.
             Return ControlPaint.Light(ConvertToRbg(cColors(nIndex - 1)), percentage)
         Else
-            Return ControlPaint.Light(ConvertToRbg(cColors(nIndex Mod UBound(cColors) + 1)), percentage)
+            Return ControlPaint.Light(ConvertToRbg(cColors((nIndex - 1) Mod cColors.Length)), percentage)
         End If
 
     End Function
