@@ -117,7 +117,7 @@ hiba:
     End Sub
     Public Function AzVagyA(ByVal cSzoveg As String, ByVal lNagyAzVagyA As Boolean)
         Dim MGH As String
-        MGH = "QWRTZPASDFGHJKLXCVBNM"
+        MGH = "QWRTZPSDFGHJKLXCVBNM"
         ' Picks the Hungarian article: "a" when the first letter is in the consonant list,
         ' otherwise "az". Any character not listed, such as a vowel or a digit, gets "az". An
         ' empty string throws on Substring.
@@ -270,6 +270,7 @@ hiba:
         If InStr(cNev, " BT") > 0 Then Return True
         If InStr(cNev, " KFT.") > 0 Then Return True
         If InStr(cNev, " BT.") > 0 Then Return True
+        If InStr(cNev, " E.V.") > 0 Then Return True
         ' Dots are dropped so that endings such as " LTD." or " GMBH." also match the end checks
         ' below.
         cNev = Replace(cNev, ".", "")
