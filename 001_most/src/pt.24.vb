@@ -57,7 +57,7 @@ Partial Module pt
         '-----------------------------------
         If lOnlineNavotNeEllenorizze = False Then
             ' The online check fills cHibaOka and the communication flag through ByRef.
-            If Trim(cAdoszam) <> "" And Not AdoszaobvoZozeseNavOsz(cAdoszam, cHibaOka, lSikeresNavOszKommunikacio) Then
+            If Trim(cAdoszam) <> "" AndAlso Not AdoszaobvoZozeseNavOsz(cAdoszam, cHibaOka, lSikeresNavOszKommunikacio) Then
                 Return False
             End If
         End If
@@ -209,6 +209,7 @@ Partial Module pt
         ' failed connection.
         If dt.Rows.Count = 0 Then Err.Raise(1, Nothing, "Nem található webáruház a(z) " & ConnectionStringBuilder.Host & " szerveren '" & cRegWebaruhazakKod & "' felhőkóddal.", Nothing, Nothing)
 
+        cmb_Webaruhazak.DataSource = Nothing
         cmb_Webaruhazak.Items.Clear()
 
         cmb_Webaruhazak.DataSource = dt
@@ -306,6 +307,7 @@ hiba:
         Using g As Graphics = Graphics.FromImage(bitmap)
             Dim hatterecset As SolidBrush = New SolidBrush(cHatterszin)
             g.FillRectangle(hatterecset, 0, 0, nSzelessegPx, nMagassagPx)
+            hatterecset.Dispose()
         End Using
 
         Dim pic As New PictureBox()
@@ -313,6 +315,7 @@ hiba:
 
 
         EgyszinuKep = pic.Image
+        pic.Dispose()
 
     End Function
 
@@ -346,7 +349,7 @@ hiba:
 
         cNev = SLeft(cNev, cNev.Length - 1)
 
-        cNev = R(cm.Text) & "/" & cNev
+        cNev = R(If(cm.OwnerItem IsNot Nothing, cm.OwnerItem.Text, cm.Text)) & "/" & cNev
 
         SQL.Sql2Execute("INSERT INTO pt_x_login_naplo_tevekenyseg SET " &
                    "[pt_x_login_naplo_id]=" & frm_Main_ref.nPt_x_login_naplo_id & "," &
