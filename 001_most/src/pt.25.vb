@@ -126,7 +126,7 @@ HATAR:
 
         Dim dTizedes As DataTable = SQL.Sql2DataTable("SELECT [Tizedesek használata] FROM pt_t_penznemekesbankszamlak WHERE [Pénznem]='" & SqlT(cPenznem, -1, -1) & "' LIMIT 1", False, Nothing)
         If Not dTizedes.Rows.Count > 0 Then
-            Return lSaveErtek
+            Return False
         End If
         cSavePenznem = cPenznem
 
