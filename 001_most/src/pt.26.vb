@@ -330,7 +330,7 @@ Partial Module pt
                     If Strim(cSorok(i), "") = "" Then Continue For
                     Dim cMezok = Split(cSorok(i), vbTab)
 
-                    Dim cAktualisTetelNev As String = cMezok(nTetelOszlopIndex)
+                    Dim cAktualisTetelNev As String = Strim(cMezok(nTetelOszlopIndex), "")
                     If cAktualisTetelNev = "" Then
                         Err.Raise(1, , "Üres '" & cTetelOszlopNev & "' a " & (i + 1).ToString & ". sorban.")
                         Exit Sub
@@ -407,6 +407,7 @@ Partial Module pt
                 ' If EndTransaction returns False, no message is shown and execution continues to
                 ' the cleanup below.
                 If SQL.EndTransaction() Then
+                    frm_Main_ref.ProgressBarStop()
                     Dolgozom(frm_Main_ref, False)
                     MsgBox("Kész: Mennyiségi kedvezmények importálása", MsgBoxStyle.Information)
                     Exit Sub
