@@ -214,6 +214,7 @@ Partial Module pt
         Dim dt As DataTable
         Dim d As Date
         Static dDatum As Date
+        Static dEltolas As TimeSpan
 
         On Error GoTo err
 
@@ -221,14 +222,16 @@ Partial Module pt
             dt = SQL.Sql2DataTable("SELECT CURRENT_TIMESTAMP", True, Nothing)
             d = dt.Rows(0)(0)
             dDatum = Now
+            dEltolas = d - dDatum
         Else
             ' The server time is queried again only when the last query is more than a minute old.
             If dDatum < Now.AddMinutes(-1) Then
                 dt = SQL.Sql2DataTable("SELECT CURRENT_TIMESTAMP", True, Nothing)
                 d = dt.Rows(0)(0)
                 dDatum = Now
+                dEltolas = d - dDatum
             Else
-                d = dDatum
+                d = Now.Add(dEltolas)
             End If
         End If
 
@@ -657,6 +660,8 @@ KovElem:
             fNew.Write(binData, 0, binData.Length)
         Else
             'Az adatok nincsenek feltöltve
+            fNew.Close()
+            File.Delete(cTempFile)
             cTempFile = ""
         End If
 
