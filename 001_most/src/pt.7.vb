@@ -177,11 +177,12 @@ Partial Module pt
         Dim TextXxxx As [String] = Application.StartupPath & "\gswin32c.exe"
         If Not System.IO.File.Exists(TextXxxx) Then
             MsgBox("PDF fájl létreozása nem lehetséges mert egy fájl hiányzik:" & vbCrLf & TextXxxx, MsgBoxStyle.Critical)
+            process.Dispose()
             Return False
         End If
 
         If Not System.IO.File.Exists(cPsFileName) Then
-            Err.Raise("Fájl nem található: " & cPsFileName)
+            Throw New System.IO.FileNotFoundException("Fájl nem található: " & cPsFileName)
         End If
 
         ' The old PDF is deleted first, so the existence check after the run shows that this run
@@ -203,6 +204,7 @@ Partial Module pt
         ' The wait has no timeout and the exit code is not read. Success is judged only by whether
         ' the output file exists.
         process.WaitForExit()
+        process.Dispose()
 
 
         If Not System.IO.File.Exists(cPdfFileName) Then
@@ -213,6 +215,7 @@ Partial Module pt
 hiba:
 
         MsgBox("PDF fájl létrehozása nem sikerült: " & Err.Description, MsgBoxStyle.Critical)
+        If process IsNot Nothing Then process.Dispose()
         Return False
     End Function
     'TenylegesNapiArfolyam esetben az Árfolyam caseknél le kell szűrni.
