@@ -242,14 +242,14 @@ hiba:
 
         Select Case cNyelv
             Case "ENG", "GER", "SLK", "ROM", "ITA"
-                cTmp = SqlT(rsTmp.Rows(0)(cNyelv))
+                cTmp = rsTmp.Rows(0)(cNyelv).ToString()
                 ' An empty translation falls back to the Hungarian text only when lElsodleges is
                 ' set.
                 If Strim(cTmp, "", False) = "" And lElsodleges Then
-                    cTmp = SqlT(rsTmp.Rows(0)(cMagyarMezoNeve))
+                    cTmp = rsTmp.Rows(0)(cMagyarMezoNeve).ToString()
                 End If
             Case Else
-                cTmp = SqlT(rsTmp.Rows(0)(cMagyarMezoNeve))
+                cTmp = rsTmp.Rows(0)(cMagyarMezoNeve).ToString()
         End Select
 
         rsTmp.Dispose()
@@ -330,7 +330,12 @@ hiba:
 
 hiba:
         Err.Clear()
-        Return t(cMagyarSzoveg)
+        Dim rsHiba As New DataTable
+        For Each cOszlop As String In {"HUN", "ENG", "GER", "SLK", "ROM", "ITA"}
+            rsHiba.Columns.Add(cOszlop, GetType(String))
+        Next
+        rsHiba.Rows.Add(cMagyarSzoveg, "", "", "", "", "")
+        Return rsHiba
     End Function
 
     Public Function Fejlesztes() As Boolean
@@ -446,7 +451,7 @@ hiba:
         ' gives "(pt_t_tetel_id=5 OR pt_t_tetel_id=9 OR pt_t_tetel_id=5)".
         If cIdFieldName = "" Then cIdFieldName = cTableName & "_id"
         Dim table_eid As DataTable = SQL.Sql2DataTable("SELECT [eid] FROM " & cTableName & " WHERE [id]=" & nID)
-        If table_eid.Rows.Count <> 0 Then
+        If table_eid.Rows.Count <> 0 AndAlso Not IsDBNull(table_eid.Rows(0)("eid")) Then
             table_eid = SQL.Sql2DataTable("SELECT [id] FROM " & cTableName & " WHERE [eid]=" & table_eid.Rows(0)("eid"))
             For i As Integer = 0 To table_eid.Rows.Count - 1
                 If cIdFieldName = "" Then
@@ -467,10 +472,11 @@ hiba:
         Return cWHERE
     End Function
     Public Function Rtf2Txt(ByVal cRtf As String) As String
-        Dim rchTmb As New RichTextBox
-        ' An invalid RTF string makes this assignment throw.
-        rchTmb.Rtf = cRtf
-        Return rchTmb.Text
+        Using rchTmb As New RichTextBox
+            ' An invalid RTF string makes this assignment throw.
+            rchTmb.Rtf = cRtf
+            Return rchTmb.Text
+        End Using
     End Function
 
 
