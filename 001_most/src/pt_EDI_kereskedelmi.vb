@@ -87,7 +87,7 @@ Partial Module pt
         Return ""
     End Function
     Public Function VerzioszamLekerdezeseWebrol_20231102ig() As String
-        Dim wb As New WebBrowser
+        Using wb As New WebBrowser
         Dim n As Integer = 0
 
         Dim cTxt As String = ""
@@ -99,7 +99,7 @@ Partial Module pt
             Delay(500)
             n += 1
         Loop
-        If Not n < 6 Then VerzioszamLekerdezeseWebrol_20231102ig = "" : Exit Function
+        If wb.ReadyState <> WebBrowserReadyState.Complete Then VerzioszamLekerdezeseWebrol_20231102ig = "" : Exit Function
         If Mid(wb.Document.Body.InnerText, 1, 2) <> "OK" Then VerzioszamLekerdezeseWebrol_20231102ig = "" : Exit Function
         If Mid(wb.Document.Body.InnerText, 1, 2) = "OK" Then
             ' Skips "OK" and the next two characters, then keeps the text up to the first line
@@ -110,6 +110,7 @@ Partial Module pt
         Else
             VerzioszamLekerdezeseWebrol_20231102ig = ""
         End If
+        End Using
     End Function
     ''' <summary>
     ''' Turns the first three dot-separated parts into two-digit groups, so "3.14.2" gives "031402",
