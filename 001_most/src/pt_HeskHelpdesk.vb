@@ -12,7 +12,7 @@ Module pt_HeskHelpdesk
       pt_MsgBox.MsgBox("Az ügyfél email címe üres.", MsgBoxStyle.Exclamation)
     Else
       Dim s_q As String = pt.Strim(dt1.Rows(0).Item("Email"), "")
-      Dim url As String = "http://support.example/admin/find_tickets.php?q=" & s_q & "&what=email&category=0&owner=0&dt=&s_my=1&s_ot=1&s_un=1&limit=9999&more2=0&asc=0&sort=lastchange"
+      Dim url As String = "http://support.example/admin/find_tickets.php?q=" & Uri.EscapeDataString(s_q) & "&what=email&category=0&owner=0&dt=&s_my=1&s_ot=1&s_un=1&limit=9999&more2=0&asc=0&sort=lastchange"
       Process.Start(url)
     End If
 
