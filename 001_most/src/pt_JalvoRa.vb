@@ -22,8 +22,9 @@ Module pt_JalvoRa
 
       ' Az alkotó tételek készletének összeadása, azaz összkészlet
       Dim dt1 As DataTable = SQL.Sql2DataTable("SELECT SUM([Szabad mennyiség]) AS [Szabad mennyiség],[Eladási bruttó egységár],[ÁFA kulcs],[Cikkszám] FROM pt_v_raktar_keszlet WHERE [pt_t_tetel_id]=" & aPt_t_tetel_id(i) & " GROUP BY [Eladási bruttó egységár],[ÁFA kulcs],[Cikkszám] ")
+      If dt1.Rows.Count = 0 Then Continue For
       ' Only the first price/VAT group's stock is used when an item has several.
-      Dim nKeszlet As Integer = dt1.Rows(0).Item("Szabad mennyiség").Value
+      Dim nKeszlet As Integer = CInt(dt1.Rows(0).Item("Szabad mennyiség"))
       Dim nNetto As Double = pt.Netto(dt1.Rows(0).Item("Eladási bruttó egységár"), dt1.Rows(0).Item("ÁFA kulcs"))
 
       ' Akció
@@ -59,14 +60,14 @@ Module pt_JalvoRa
         ' The configured address must already contain a query string, since parameters are
         ' appended after "&".
         sUrl &= "&"
-        sUrl &= "model=" & cikkszam & "&price=" & arStr & "&quantity=" & nKeszlet
+        sUrl &= "model=" & Uri.EscapeDataString(cikkszam) & "&price=" & arStr & "&quantity=" & nKeszlet
 
         ' Sale fields are sent only for a positive sale price, with start and end as yyyy.MM.dd
         ' HH:mm.
         If akcio_netto > 0 Then
           sUrl &= "&price_action=" & akcioStr
-          sUrl &= "&price_action_start=" & Format(dt2.Rows(0).Item("Kezdő időpont"), "yyyy.MM.dd HH:mm")
-          sUrl &= "&price_action_end=" & Format(dt2.Rows(0).Item("Befejező időpont"), "yyyy.MM.dd HH:mm")
+          sUrl &= "&price_action_start=" & Uri.EscapeDataString(Format(dt2.Rows(0).Item("Kezdő időpont"), "yyyy.MM.dd HH:mm"))
+          sUrl &= "&price_action_end=" & Uri.EscapeDataString(Format(dt2.Rows(0).Item("Befejező időpont"), "yyyy.MM.dd HH:mm"))
         End If
 
         Dim visszakodolt_valasz As String = ReadUrl2String(sUrl)
