@@ -11,8 +11,8 @@ Module pt_PenztarbizonylatNyomtatasa
     ''' <summary>
     ''' Report totals carried across pages until the last one prints them.
     ''' </summary>
-    Private nGyOsszesBevetel As Single = 0
-    Private nGyOsszesKiadas As Single = 0
+    Private nGyOsszesBevetel As Decimal = 0
+    Private nGyOsszesKiadas As Decimal = 0
     ''' <summary>
     ''' -1 means no row printed yet; printing continues at nSorNyomtatva + 1.
     ''' </summary>
@@ -334,7 +334,7 @@ Module pt_PenztarbizonylatNyomtatasa
             Dim dt As DataTable = SQL.Sql2DataTable("SELECT SUM([Összeg] * [Irány]) AS [Eredmény] FROM pt_v_penztarbizonylat_tetel WHERE pt_t_hazipenztar_alapadatok_id=" & nPt_t_hazipenztar_alapadatok_id & " AND [Kelt]<'" & SQL.SqlDatum(dTol) & "'")
             ' The opening balance is every earlier net movement (Összeg times Irány, where Irány
             ' is +1 or -1) plus the cash desk's configured opening stock.
-            Dim nKezdoPenzekeszlet As Single = Sval(dt.Rows(0)("Eredmény")) + dtPt_v_t_hazipenztar_alapadatok.Rows(0)("Kezdő pénzkészlet")
+            Dim nKezdoPenzekeszlet As Double = Sval(dt.Rows(0)("Eredmény")) + dtPt_v_t_hazipenztar_alapadatok.Rows(0)("Kezdő pénzkészlet")
             dt.Dispose()
 
             'Zárókészlet:
@@ -502,7 +502,7 @@ Module pt_PenztarbizonylatNyomtatasa
                             "[Irány]=" & sFejlec.nIrany & "," &
                             "[pt_t_hazipenztar_alapadatok_id]=" & sFejlec.nPt_t_hazipenztar_alapadatok_id & "," &
                             "[pt_t_felhasznalo_id]=" & dtPt_v_t_felhasznalo.Rows(0)("id") & "," &
-                            "[Be/Ki fizető neve]='" & SLeft(SqlT(sFejlec.cBeKiFizetoNeve), 100) & "'" &
+                            "[Be/Ki fizető neve]='" & SqlT(SLeft(sFejlec.cBeKiFizetoNeve, 100)) & "'" &
                             "", nPt_penztarbizonylat_fejlec_id,
                             , , "id")
 
