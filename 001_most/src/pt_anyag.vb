@@ -75,12 +75,11 @@ Partial Module pt
         ' The setting is in megabytes. For example, 5 gives 5 * 1024 * 1024 = 5,242,880 bytes. A
         ' setting of 2048 or more does not fit in an Integer.
         Dim nMaxFileMeretByte As Integer = Sval(EgyBeallitasVisszaolvasasaVezerloNeveAlapjan("set_sql_cmb_IktatasMaximalisFileMeretMb", "")) * 1024 * 1024
-        ' An empty or zero setting falls back to a 1024-byte limit, not to "no limit".
-        If nMaxFileMeretByte = 0 Then nMaxFileMeretByte = 1024
+        ' An empty or zero setting means 16 megabytes, the first choice of the settings form.
+        If nMaxFileMeretByte = 0 Then nMaxFileMeretByte = 16 * 1024 * 1024
 
         If oFileInfo.Length > nMaxFileMeretByte Then
-            ' With the 1024-byte fallback, the limit is shown as 1024 / 1024 / 1024 = 0.00
-            ' megabytes.
+            ' The limit is shown in megabytes, with two decimals.
             MsgBox(x("A kiválasztott fájl mérete nagyobb mint a beállított maximális:") & " " & Format(nMaxFileMeretByte / 1024 / 1024, "### ### ### ##0.00") & " " & x("megabyte:") & vbCrLf & cFileName, MsgBoxStyle.Exclamation, Nothing)
             Return False
         Else
@@ -390,9 +389,12 @@ HIBA:
         ozyradapter.SelectCommand = cmd
         ozyradapter.Fill(dt)
 
+        con.Dispose()
+
         Return dt
 
 HIBA:
+        If con IsNot Nothing Then con.Dispose()
         HibaUz("DBF állomány felolvasása sikertelen. File neve: " & cDbfFileNeveUtvonallal, Err.GetException)
         Return Nothing
 
@@ -508,6 +510,8 @@ HIBA:
         Dim webClient As New WebClient
         Dim r As New StreamReader(webClient.OpenRead(url))
         Dim xml As String = r.ReadToEnd
+        r.Dispose()
+        webClient.Dispose()
 
         ' The start and end date are the same, so at most one observation comes back. Days without
         ' a published rate, such as weekends, return 0.
@@ -532,6 +536,8 @@ HIBA:
         Return Sval(cAdatResz)
 
 HIBA:
+        If r IsNot Nothing Then r.Dispose()
+        If webClient IsNot Nothing Then webClient.Dispose()
         If Not lSilent Then
             HibaUz("Árfolyam lekérdezése EKB rendszeréből sikertelen. URL:" & vbCrLf & url, Err.GetException, False, False, False, "")
         End If
@@ -555,8 +561,11 @@ HIBA:
         Dim webClient As New WebClient
         Dim r As New StreamReader(webClient.OpenRead(url))
         Dim xml As String = r.ReadToEnd
+        r.Dispose()
+        webClient.Dispose()
 
         Dim p As Integer = InStr(xml, "<generic:ObsValue value=")
+        If p = 0 Then Return 0
         Dim cAdatResz As String = Mid(xml, p + "<generic:ObsValue value=".Length + 1)
 
         p = InStr(cAdatResz, """")
@@ -565,6 +574,8 @@ HIBA:
         Return Sval(cAdatResz)
 
 HIBA:
+        If r IsNot Nothing Then r.Dispose()
+        If webClient IsNot Nothing Then webClient.Dispose()
         If Not lSilent Then
             HibaUz("Árfolyam lekérdezése MKB rendszeréből sikertelen, URL:" & vbCrLf & url, Err.GetException, False, False, False, "")
         End If
