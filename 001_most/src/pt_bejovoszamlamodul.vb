@@ -28,6 +28,7 @@ Module pt_bejovoszamlamodul
         frm_K.Text = pt_dic.x("Bejövő számla fájlok")
 
         frm_K.ShowDialog()
+        frm_K.Dispose()
 
     End Sub
 
