@@ -141,8 +141,8 @@ Partial Public Class cls_sql
             Return originalSql
         End If
 
-        ' Regex pattern to find "ORDER BY" and match everything following it
-        Dim pattern As String = "\bORDER BY\b.*$"
+        ' Regex pattern to find "ORDER BY" and match it up to a following LIMIT or the end
+        Dim pattern As String = "\bORDER BY\b.*?(?=\s+LIMIT\b|$)"
 
         ' New "ORDER BY" clause
         Dim newOrderBy As String = "ORDER BY " & newOrderByFields
@@ -150,9 +150,9 @@ Partial Public Class cls_sql
         ' Use Regex.Replace to substitute the existing "ORDER BY" clause with the new one
         Dim updatedSql As String = Regex.Replace(originalSql, pattern, newOrderBy, RegexOptions.IgnoreCase)
 
-        ' The match runs from ORDER BY to the end of the string, so a LIMIT after it is replaced
-        ' too. Example: "... ORDER BY a LIMIT 10" with "b" gives "... ORDER BY b". Since "." does
-        ' not cross a newline, ORDER BY must be on the last line.
+        ' The match runs from ORDER BY up to a following LIMIT or the end of the string, so a LIMIT
+        ' after it is kept. Example: "... ORDER BY a LIMIT 10" with "b" gives "... ORDER BY b LIMIT 10".
+        ' Since "." does not cross a newline, the ORDER BY clause must not span lines.
         Return updatedSql
     End Function
 
@@ -176,7 +176,7 @@ Partial Public Class cls_sql
         Dim lekeres As String = "SELECT numeric_scale FROM information_schema.columns WHERE table_schema = 'public' AND table_name = '" & pt.SqlT(Replace(cTablaNeve, "pt_v_", "pt_"), -1, -1) & "' AND column_name = '" & pt.SqlT(cMezoNeve, -1, -1) & "' LIMIT 1"
         Dim dt As DataTable = pt.SQL.Sql2DataTable(lekeres, False, Nothing)
 
-        If Not IsNothing(dt) AndAlso dt.Rows.Count = 1 Then Return CInt(dt.Rows(0)("numeric_scale"))
+        If Not IsNothing(dt) AndAlso dt.Rows.Count = 1 Then Return If(IsDBNull(dt.Rows(0)("numeric_scale")), -1, CInt(dt.Rows(0)("numeric_scale")))
 
         Return -1
 
