@@ -522,7 +522,7 @@ Module pt_crm
                 ' case-sensitive.
                 For n = 0 To d_adat.Columns.Count - 1
                     Dim cMezonev As String = d_adat.Columns(n).ColumnName
-                    cLinkCim = Replace(cLinkCim, "<" & cMezonev & ">", d_adat.Rows(0)(n).ToString)
+                    cLinkCim = Replace(cLinkCim, "<" & cMezonev & ">", Uri.EscapeDataString(d_adat.Rows(0)(n).ToString))
                 Next
                 ' Line breaks are removed so a link stored on several lines becomes one address.
                 cLinkCim = Replace(cLinkCim, vbCrLf, "")
