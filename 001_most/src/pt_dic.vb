@@ -62,12 +62,12 @@ Module pt_dic
         ' Only top-level controls get their tooltips here; containers handle their children in
         ' Control_Fordit.
         For i = 0 To f.Controls.Count - 1
+            Dim cToolTipFelira_HUN As String = ""
+            If IsNothing(oToolTip) = False Then cToolTipFelira_HUN = oToolTip.GetToolTip(f.Controls(i))
             Control_Fordit(f.Controls(i))
 
             If IsNothing(oToolTip) = False Then
-                Dim cToolTipFelira_HUN As String
                 Dim cToolTipFelira_LOCALIZED As String
-                cToolTipFelira_HUN = oToolTip.GetToolTip(f.Controls(i))
                 cToolTipFelira_LOCALIZED = x(cToolTipFelira_HUN)
                 ' The tooltip is rewritten only when the translation differs.
                 If cToolTipFelira_HUN <> cToolTipFelira_LOCALIZED Then
@@ -142,7 +142,7 @@ Module pt_dic
             Case "CheckBox"
                 Dim c3 As CheckBox = c
                 c3.Text = x(c3.Text)
-                oToolTip.SetToolTip(c3, x(oToolTip.GetToolTip(c3)))
+                If IsNothing(oToolTip) = False Then oToolTip.SetToolTip(c3, x(oToolTip.GetToolTip(c3)))
             Case "RadioButton"
                 Dim c4 As RadioButton = c
                 c4.Text = x(c4.Text)
@@ -165,20 +165,20 @@ Module pt_dic
                 DataGridView_Fordit(c)
             Case "StatusStrip"
                 Dim c7 As StatusStrip = c
-                oToolTip.SetToolTip(c7, x(oToolTip.GetToolTip(c7)))
+                If IsNothing(oToolTip) = False Then oToolTip.SetToolTip(c7, x(oToolTip.GetToolTip(c7)))
             Case "MdiClient"    ' do nothing
             Case "TextBox"
                 Dim c8 As TextBox = c
-                oToolTip.SetToolTip(c8, x(oToolTip.GetToolTip(c8)))
+                If IsNothing(oToolTip) = False Then oToolTip.SetToolTip(c8, x(oToolTip.GetToolTip(c8)))
             Case "CheckedListBox"
                 Dim c9 As CheckedListBox = c
-                oToolTip.SetToolTip(c9, x(oToolTip.GetToolTip(c9)))
+                If IsNothing(oToolTip) = False Then oToolTip.SetToolTip(c9, x(oToolTip.GetToolTip(c9)))
             Case "BindingNavigator"
                 Dim c10 As BindingNavigator = c
-                oToolTip.SetToolTip(c10, x(oToolTip.GetToolTip(c10)))
+                If IsNothing(oToolTip) = False Then oToolTip.SetToolTip(c10, x(oToolTip.GetToolTip(c10)))
             Case "ListBox"
                 Dim c22 As ListBox = c
-                oToolTip.SetToolTip(c22, x(oToolTip.GetToolTip(c22)))
+                If IsNothing(oToolTip) = False Then oToolTip.SetToolTip(c22, x(oToolTip.GetToolTip(c22)))
             Case "PictureBox"
                 If IsNothing(oToolTip) = False Then
                     Dim cPICTUREBOX As PictureBox = c
@@ -186,10 +186,10 @@ Module pt_dic
                 End If
             Case "DateTimePicker"
                 Dim [cDATE] As DateTimePicker = c
-                oToolTip.SetToolTip([cDATE], x(oToolTip.GetToolTip([cDATE])))
+                If IsNothing(oToolTip) = False Then oToolTip.SetToolTip([cDATE], x(oToolTip.GetToolTip([cDATE])))
             Case "NumericUpDown"
                 Dim cNUMIRICUPDOWN As NumericUpDown = c
-                oToolTip.SetToolTip(cNUMIRICUPDOWN, x(oToolTip.GetToolTip(cNUMIRICUPDOWN)))
+                If IsNothing(oToolTip) = False Then oToolTip.SetToolTip(cNUMIRICUPDOWN, x(oToolTip.GetToolTip(cNUMIRICUPDOWN)))
             Case "ComboBox"
                 If IsNothing(oToolTip) = False Then
                     Dim cb As ComboBox = c
@@ -240,9 +240,9 @@ Module pt_dic
 
         If lSzotarbekapcsolva = False Then Exit Sub
         For i = 0 To d.Columns.Count - 1
-            ' After the first loop every Tag is filled, so each Tag is set to the header text as
-            ' it was before this call translated it.
-            If pt.Strim(d.Columns.Item(i).Tag, "", False) <> "" Then d.Columns.Item(i).Tag = d.Columns.Item(i).HeaderText
+            ' After the first loop every Tag is filled, so the original header text kept in Tag
+            ' is not overwritten.
+            If pt.Strim(d.Columns.Item(i).Tag, "", False) = "" Then d.Columns.Item(i).Tag = d.Columns.Item(i).HeaderText
             d.Columns.Item(i).HeaderText = x(d.Columns.Item(i).HeaderText)
         Next
     End Sub
