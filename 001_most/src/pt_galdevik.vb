@@ -428,7 +428,7 @@ Module pt_galdevik
             sfd.FileName = DatumOraPercMp(Date.MinValue) & "_SLSRPT.edi"
         Else
             HibaUz("GALDEVIK interface a Fájl menüpont alatt nincs megfelelően beállíta (fájlok útvonala).", Nothing, False, True, False, "")
-            Return (False)
+            Return ""
         End If
 
         sw = New StreamWriter(cFileWithPath, False, System.Text.Encoding.UTF8)
@@ -451,6 +451,7 @@ Module pt_galdevik
 
         Dim cErtekesitesKelt As String = ""
         Dim nTetel As Integer = 0
+        Dim nSzegmensek As Integer = 8
         Dim cNettoAr As String = ""
 
         For i As Integer = 0 To dt.Rows.Count - 1
@@ -462,6 +463,7 @@ Module pt_galdevik
                 sw.WriteLine("LOC+162+5990081009007::9'")
                 sw.WriteLine("DTM+356:" & cErtekesitesKelt & ":102'")
                 nTetel = 0
+                nSzegmensek += 2
             End If
 
             nTetel += 1
@@ -469,10 +471,11 @@ Module pt_galdevik
             cNettoAr = SqlSzam(SRound(dt.Rows(i)("Beszerzési nettó egységár tételtörzsben") / 315, 2), False)
             ' The quantity is rounded to whole pieces.
             sw.WriteLine("QTY+153:" & Trim(SRound(dt.Rows(i)("Mennyiség"), 0).ToString) & ":PCE'")
+            nSzegmensek += 2
 
         Next
 
-        sw.WriteLine("UNT+2+1'")
+        sw.WriteLine("UNT+" & (nSzegmensek + 1) & "+1'")
         sw.WriteLine("UNZ+1+4456'")
 
         sw.Close()
@@ -480,6 +483,7 @@ Module pt_galdevik
         ' The sequence number is stored only after the file is closed, so a failed write does not
         ' consume it.
         RegWrite_AB("SLSRPT_SN", nSorszamSLSRPT, True, 0)
+        RegWrite_AB("SLSRPT_BGM", nBGM, True, 0)
 
         Return (cFileWithPath)
 
@@ -527,7 +531,7 @@ Module pt_galdevik
 
         Next
 
-        sw.WriteLine("UNT+" & dt.Rows.Count & "+1'")
+        sw.WriteLine("UNT+" & (10 + 2 * dt.Rows.Count) & "+1'")
         sw.WriteLine("UNZ+1+34647741'")
 
         sw.Close()
