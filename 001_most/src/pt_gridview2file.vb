@@ -50,6 +50,8 @@ Module pt_gridview2file
                 Err.Raise(vbObjectError + 513, , "Ismeretlen fájl formátum kérése.")
         End Select
 
+        Try
+
         ' Index of the last visible column, so that no tab follows the last field. Example:
         ' columns 0 to 4 with column 4 hidden gives 3.
         nUtSorOsz = 0
@@ -155,6 +157,15 @@ Module pt_gridview2file
             Case Else
                 Err.Raise(vbObjectError + 513, , "Ismeretlen fájl formátum kérése.")
         End Select
+
+        Finally
+            ' The grid and the busy form are restored first, because Close may throw again
+            ' after a disk error.
+            grd.Enabled = True
+            DolgozomForm("", False)
+            If fileWriter IsNot Nothing Then fileWriter.Close()
+            If outFile IsNot Nothing Then outFile.Close()
+        End Try
 
         oPrg.Value = 0
         grd.Enabled = True
