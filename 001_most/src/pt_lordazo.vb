@@ -49,7 +49,8 @@ Module pt_lordazo
 
               Dim cikkszam As String = columns(4)
               Dim megnevezes As String = columns(9)
-              Dim mennyiseg As Double = columns(17)
+              Dim mennyiseg As Double = 0
+              Double.TryParse(columns(17), mennyiseg)
               ' Column 25 is a line total such as "US$1,234.50". The prefix and thousands
               ' separators are removed before parsing.
               Dim sOsszar As String = Replace(columns(25), "US$", "")
@@ -71,8 +72,8 @@ Module pt_lordazo
               Console.WriteLine($"Cikkszám: {cikkszam}, Megnevezés: {megnevezes}, Mennyiség: {mennyiseg}, Nettó: {nNetto}")
 
               ' Numbers are written with the current culture's decimal separator.
-              writer.WriteLine(cikkszam & vbTab & vbTab &
-                                megnevezes & vbTab &
+              writer.WriteLine(megnevezes & vbTab &
+                                cikkszam & vbTab & vbTab &
                                 mennyiseg & vbTab &
                                 nNetto & vbTab &
                                 "EAM")
