@@ -154,7 +154,7 @@ Module pt_nav
                                   "Erről feltétlenül győződjön meg a(z) " & frm_Main_ref.SzámlázásToolStripMenuItem.Text & "/" & frm_Main_ref.BizonylatMűveletekToolStripMenuItem.Text & " menüpont alatt!" & vbCrLf &
                                   vbCrLf & cHibaraPelda & "." & vbCrLf &
                                   vbCrLf & pt_dic.x("Ellenőrzés most?"),
-                                   MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question Or MsgBoxStyle.MsgBoxHelp,
+                                   MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.MsgBoxHelp,
                                    frm_Main_ref.Text) = MsgBoxResult.Yes Then
                             nValasz = MsgBoxResult.Yes
                             frm_Main_ref.SzámlákMegtekintéseToolStripMenuItem.PerformClick()
@@ -1226,14 +1226,14 @@ Module pt_nav
 
             ' A helyesbített számla ÁFA értéke is hozzáadódik:
             If Strim(dt0.Rows(0).Item("Helyesbített számla sorszáma"), "", False) <> "" Then
-                Dim dtHelyesbitett As DataTable = SQL.Sql2DataTable("SELECT [Bizonylat ÁFA érték] * [Árfolyam] AS [ÁFA HUF] " &
+                Dim dtHelyesbitett As DataTable = SQL.Sql2DataTable("SELECT [Bizonylat ÁFA érték], [Árfolyam] " &
                                            "FROM pt_m_bizonylat_fej WHERE [Bizonylat sorszám]='" &
                                            SqlT(Strim(dt0.Rows(0).Item("Helyesbített számla sorszáma"), "", False)) & "'")
                 ' The corrected invoice's VAT is added to this one. Example: 60000 + 50000 =
                 ' 110000 HUF is reported, although neither amount reaches 100000 alone. The
                 ' corrected invoice number must exist in pt_m_bizonylat_fej, because Rows(0) is
                 ' read directly.
-                nÁfaHuf += Math.Abs(Sval(dtHelyesbitett.Rows(0).Item("ÁFA HUF")))
+                nÁfaHuf += Math.Abs(Sval(dtHelyesbitett.Rows(0).Item("Bizonylat ÁFA érték")) * IIf(Sval(dtHelyesbitett.Rows(0).Item("Árfolyam")) = 0, 1, Sval(dtHelyesbitett.Rows(0).Item("Árfolyam"))))
             End If
 
             ' Below 100000 HUF of combined VAT, an earlier invoice is not reported.
