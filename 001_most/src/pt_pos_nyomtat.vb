@@ -64,6 +64,7 @@ Module pt_pos_nyomtat
         If dtPt_v_pzt_nyugta.Rows.Count = 0 Then
             pt_MsgBox.MsgBox("Nyugta nyomtatása nem lehetséges mert nincs ilyen sorszám: " &
                       cNyugtaSorszama, vbExclamation, Nothing)
+            pt.Dolgozom(pt.frm_Main_ref, False)
             Exit Sub
         End If
         ' Same query cut to one row; FejlecNyomtatas reads only its first row, so this must be
