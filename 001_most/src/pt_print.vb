@@ -90,6 +90,7 @@ Module pt_print
         ReDim aCimkekAdattal(-1)
         cRiportLablecSzoveg = ""
         ReDim aSumOszlopkNevei(-1)
+        nCsoportokSzama = 1
         ReDim aOszlopSzelessegekSzazalekban(-1)
         lFekvo = False
 
@@ -130,9 +131,13 @@ Module pt_print
 
             Dim aTalalatok() As DataRow = dtRiport.Select(cSzuresKifejezes)
 
-            ' CopyToDataTable throws when the filter matches no row, so an empty result ends here
-            ' with an exception.
-            dtRiport = aTalalatok.CopyToDataTable()
+            ' CopyToDataTable throws when the filter matches no row, so an empty result keeps
+            ' only the columns.
+            If aTalalatok.Length > 0 Then
+                dtRiport = aTalalatok.CopyToDataTable()
+            Else
+                dtRiport = dtRiport.Clone()
+            End If
 
         End If
 
@@ -140,7 +145,7 @@ Module pt_print
         ' file. Exactly 5000 rows still print.
         If dtRiport.Rows.Count > 5000 Then
 
-            If pt_MsgBox.MsgBox(pt_dic.x("A nyomtatásra szánt dokumentum túlságosan hosszú.") & vbCrLf & pt_dic.x("Mentés adat fájlba?"), MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+            If pt_MsgBox.MsgBox(pt_dic.x("A nyomtatásra szánt dokumentum túlságosan hosszú.") & vbCrLf & pt_dic.x("Mentés adat fájlba?"), MsgBoxStyle.Critical + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
 
                 Dim dialog As New SaveFileDialog()
 
@@ -326,10 +331,10 @@ Module pt_print
                 i = i * 5
             End If
 
-            ' Still -1 means no row has fit yet in this print run. If even the first row cannot
+            ' n = nEddigNyomtatva + 1 means no row has fit yet on this page. If even this row cannot
             ' fit under the header, the only way out is to stop. Otherwise pages would be
             ' requested without end.
-            If nEddigNyomtatva = -1 Then
+            If n = nEddigNyomtatva + 1 Then
 
                 '-- Nem fértek ki a margón az első bejegyzések --
                 If nY + i > p.nAlsolablecFelsoSzele Then
@@ -448,18 +453,16 @@ Module pt_print
 
                         cElsoOszloponkentCsoportositvaAlahuzElozoErtek = pt.Strim(dtRiport.Rows(n)(0))
 
-                    Else
+                    End If
 
-                        If Not n = dtRiport.Rows.Count - 1 Then
+                    If Not n = dtRiport.Rows.Count - 1 Then
 
-                            If Not pt.Strim(dtRiport.Rows(n + 1)(0)) = cElsoOszloponkentCsoportositvaAlahuzElozoErtek Then
+                        If Not pt.Strim(dtRiport.Rows(n + 1)(0)) = cElsoOszloponkentCsoportositvaAlahuzElozoErtek Then
 
-                                cElsoOszloponkentCsoportositvaAlahuzElozoErtek = pt.Strim(dtRiport.Rows(n + 1)(0))
+                            cElsoOszloponkentCsoportositvaAlahuzElozoErtek = pt.Strim(dtRiport.Rows(n + 1)(0))
 
-                                nY = nY + p.VonalatHuz(nY, g, Pens.Black)
-                                nY = nY + p.VonalatHuz(nY, g, Pens.Black)
-
-                            End If
+                            nY = nY + p.VonalatHuz(nY, g, Pens.Black)
+                            nY = nY + p.VonalatHuz(nY, g, Pens.Black)
 
                         End If
 
@@ -485,44 +488,46 @@ Module pt_print
         '- A riportok sum-oszlopa -
         If Not IsNothing(aSumOszlopkNevei) And nEddigNyomtatva + 1 = dtRiport.Rows.Count Then
 
-            ' The caption line is printed only if one bold line per group fits above the footer.
+            ' The caption and the totals are printed only if one bold line per group fits above the
+            ' footer.
             If nY + (p.Sorkoz(1, g, p.fntAlapertelmezettKover) * (nCsoportokSzama)) > p.nAlsolablecFelsoSzele Then
                 e.HasMorePages = True
             Else
                 p.SzovegNyomtatY("Összesen (" & nEddigNyomtatva + 1 & " sor) :", p.fntAlapertelmezettKover, Brushes.Black, nY, g, HorizontalAlignment.Left, 1, 1)
-            End If
 
-            For n = 0 To UBound(aSumOszlopkNevei)
+                For n = 0 To UBound(aSumOszlopkNevei)
 
-                For m = 0 To UBound(aOszlop)
+                    For m = 0 To UBound(aOszlop)
 
-                    If aSumOszlopkNevei(n) = aOszlop(m).cCim Then
+                        If aSumOszlopkNevei(n) = aOszlop(m).cCim Then
 
-                        For nSumCsoport = 0 To pt.SUBound(aOszlop(m).nSum_Szamitott)
+                            For nSumCsoport = 0 To pt.SUBound(aOszlop(m).nSum_Szamitott)
 
-                            ' The group-name column index must still be inside aOszlop after the
-                            ' trailing id column has been dropped.
-                            If Not nCsoportNevOszlopa > UBound(aOszlop) Then
+                                ' The group-name column index must still be inside aOszlop after
+                                ' the trailing id column has been dropped.
+                                If Not nCsoportNevOszlopa > UBound(aOszlop) Then
 
-                                p.SzovegNyomtatY_Oszlopba(Format(aOszlop(m).cSum_Csoport(nSumCsoport), aOszlop(nCsoportNevOszlopa).cFormat), p.fntAlapertelmezettKover, Brushes.Black, nCsoportNevOszlopa, nY + (p.Sorkoz(1, g, p.fntAlapertelmezettKover) * nSumCsoport), g, aOszlop(nCsoportNevOszlopa).nAligment, aOszlop)
-                                p.SzovegNyomtatY_Oszlopba(Format(aOszlop(m).nSum_Szamitott(nSumCsoport), aOszlop(m).cFormat), p.fntAlapertelmezettKover, Brushes.Black, m, nY + (p.Sorkoz(1, g, p.fntAlapertelmezettKover) * nSumCsoport), g, aOszlop(m).nAligment, aOszlop)
+                                    p.SzovegNyomtatY_Oszlopba(Format(aOszlop(m).cSum_Csoport(nSumCsoport), aOszlop(nCsoportNevOszlopa).cFormat), p.fntAlapertelmezettKover, Brushes.Black, nCsoportNevOszlopa, nY + (p.Sorkoz(1, g, p.fntAlapertelmezettKover) * nSumCsoport), g, aOszlop(nCsoportNevOszlopa).nAligment, aOszlop)
+                                    p.SzovegNyomtatY_Oszlopba(Format(aOszlop(m).nSum_Szamitott(nSumCsoport), aOszlop(m).cFormat), p.fntAlapertelmezettKover, Brushes.Black, m, nY + (p.Sorkoz(1, g, p.fntAlapertelmezettKover) * nSumCsoport), g, aOszlop(m).nAligment, aOszlop)
 
-                            End If
+                                End If
 
-                        Next
-                        Exit For
-                    End If
+                            Next
+                            Exit For
+                        End If
+
+                    Next
 
                 Next
 
-            Next
+                nY = nY + (p.Sorkoz(1, g, p.fntAlapertelmezettKover) * nCsoportokSzama)
 
-            nY = nY + p.Sorkoz(1, g, p.fntAlapertelmezettKover)
+            End If
 
         End If
 
         '- A záró szöveg -
-        If nEddigNyomtatva + 1 = dtRiport.Rows.Count Then
+        If nEddigNyomtatva + 1 = dtRiport.Rows.Count And Not e.HasMorePages Then
 
             ' The closing text is measured with its leading blank line, the same way it is
             ' printed.
@@ -723,7 +728,7 @@ Module pt_print
             Next
 
             '-- Summás oszlop esetén a számaik szélessége is számít --
-            If aOszlop(n).lSum And pt.SUBound(aOszlop(n).nSum_Szamitott) > 0 Then
+            If aOszlop(n).lSum And pt.SUBound(aOszlop(n).nSum_Szamitott) >= 0 Then
                 aOszlop(n).nSzelesseg = Math.Max(aOszlop(n).nSzelesseg, g.MeasureString(pt.SFormat(aOszlop(n).nSum_Szamitott(0), aOszlop(n).cFormat) & "_", p.fntAlapertelmezettNormal).Width)
             End If
 
