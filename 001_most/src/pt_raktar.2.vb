@@ -75,12 +75,17 @@ Partial Module pt_raktar
         Dim hDTl As DataTable
         ' Year = 1 is an unset Date (Nothing), which means no date filter. With no date and no
         ' lot, this picks whichever lot row of the stock row comes first.
-        hDTl = SQL.Sql2DataTable("SELECT * " &
+        cSql = "SELECT * " &
               "FROM pt_raktar_keszlet_lejaratidatum " &
               "WHERE [pt_raktar_keszlet_id]=" & nPt_raktar_keszlet_id & " " &
               IIf(dLejaratiDatum.Year = 1, "", "AND [Lejárati dátum]='" & SQL.SqlDatum(dLejaratiDatum) & "' ") &
               IIf(cLotSzam = "", "", "AND [LOT szám]='" & SqlT(cLotSzam) & "' ") &
-              "LIMIT 1")
+              "LIMIT 1"
+        If SQL.lTransactionActive Then
+            hDTl = SQL.Sql2DataTableTranzakcioban(cSql)
+        Else
+            hDTl = SQL.Sql2DataTable(cSql)
+        End If
 
         ' Explicit lot path: used only when a date or lot number is given and the quantity is not
         ' zero.
@@ -162,10 +167,15 @@ Partial Module pt_raktar
 
                     ' Lot rows are consumed only for items whose expiry handling is switched on.
                     If BVal(hDTtetel.Rows(0).Item("Lejárati dátum kezelése")) Then
-                        hDTl = SQL.Sql2DataTable("SELECT * " &
+                        cSql = "SELECT * " &
                                 "FROM pt_raktar_keszlet_lejaratidatum " &
                                 "WHERE [pt_raktar_keszlet_id]=" & hDt.Rows(0).Item("id") & " " &
-                                "ORDER BY [Lejárati dátum]")
+                                "ORDER BY [Lejárati dátum]"
+                        If SQL.lTransactionActive Then
+                            hDTl = SQL.Sql2DataTableTranzakcioban(cSql)
+                        Else
+                            hDTl = SQL.Sql2DataTable(cSql)
+                        End If
 
                         For i = 0 To hDTl.Rows.Count - 1
                             Dim dLejartMennyiseg As Single = Math.Min(hDTl.Rows(i).Item("Mennyiség"), dMennyisegLejaratTorlsre)
