@@ -193,12 +193,13 @@ Partial Module pt_raktar
         cOpcionalisTetelMezok = Replace(cOpcionalisTetelMezok, "[Besorolási szám],", "")
         cOpcionalisTetelMezok = Replace(cOpcionalisTetelMezok, "[Keresztreferencia cikkszámok],", "")
         Dim cOpcionalisTetelMezok2 As String = ""
-        If EgyBeallitasVisszaolvasasaVezerloNeveAlapjan("set_sql_chk_lejaratiDatumKezelese", "") Then cOpcionalisTetelMezok2 &= ",[Lejárati dátum] AS [Lej.dátum] "
-        If EgyBeallitasVisszaolvasasaVezerloNeveAlapjan("set_sql_chk_LOTkezelese", "") Then cOpcionalisTetelMezok2 &= ",[LOT szám] AS [LOT] "
+        Dim cOpcionalisTetelMezok2GroupBy As String = ""
+        If EgyBeallitasVisszaolvasasaVezerloNeveAlapjan("set_sql_chk_lejaratiDatumKezelese", "") Then cOpcionalisTetelMezok2 &= ",[Lejárati dátum] AS [Lej.dátum] " : cOpcionalisTetelMezok2GroupBy &= ",[Lejárati dátum] "
+        If EgyBeallitasVisszaolvasasaVezerloNeveAlapjan("set_sql_chk_LOTkezelese", "") Then cOpcionalisTetelMezok2 &= ",[LOT szám] AS [LOT] " : cOpcionalisTetelMezok2GroupBy &= ",[LOT szám] "
         ' Quantities are summed per shelf location and item, so the same item on the same shelf
         ' prints once. The list is ordered by shelf. Direction -1 gives a pick list, any other
         ' value a put-away list.
-        Sql2Print("SELECT [Polchely],[Tétel megnevezés]" & cOpcionalisTetelMezok2 & ", " & cOpcionalisTetelMezok & "[Tétel megjegyzés],SUM([Mennyiség]) AS [Mennyiség],[Mértékegység] " & cSor2 & " FROM pt_v_raktar_mozgas_tetel WHERE [pt_raktar_mozgas_fej_id]=" & nPt_raktar_mozgas_fej_id & " GROUP BY [Polchely],[Tétel megnevezés]" & cOpcionalisTetelMezok2 & ", " & cOpcionalisTetelMezok & "[Tétel megjegyzés],[Mértékegység] " & cSor2 & " ORDER BY [Polchely]", IIf(dtKig.Rows(0)("Irány") = -1, "Leszedési lista", "Felpakolási lista") & "", {str_fent1, str_fent2, str_fent3, str_fent4, str_fent5},
+        Sql2Print("SELECT [Polchely],[Tétel megnevezés]" & cOpcionalisTetelMezok2 & ", " & cOpcionalisTetelMezok & "[Tétel megjegyzés],SUM([Mennyiség]) AS [Mennyiség],[Mértékegység] " & cSor2 & " FROM pt_v_raktar_mozgas_tetel WHERE [pt_raktar_mozgas_fej_id]=" & nPt_raktar_mozgas_fej_id & " GROUP BY [Polchely],[Tétel megnevezés]" & cOpcionalisTetelMezok2GroupBy & ", " & cOpcionalisTetelMezok & "[Tétel megjegyzés],[Mértékegység] " & cSor2 & " ORDER BY [Polchely]", IIf(dtKig.Rows(0)("Irány") = -1, "Leszedési lista", "Felpakolási lista") & "", {str_fent1, str_fent2, str_fent3, str_fent4, str_fent5},
                    Strim(dtKig.Rows(0)("Bizonylat megjegyzés"), "", False), cCimkek, cNormalFontok, Nothing, Nothing, False, Nothing, 0, False, Nothing, "", Nothing, False, dtKig.Rows(0)("Bizonylat sorszáma"))
 
     End Sub
