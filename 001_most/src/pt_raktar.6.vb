@@ -152,7 +152,7 @@ Partial Module pt_raktar
         Dim cSql As String = ""
         ' Expiry, lot, quantity and unit are joined into one display text, with id as the value.
         ' "Összes" is offered as the all-entries choice.
-        cSql += "SELECT [Lejárati dátum] || [LOT szám] || [Mennyiség] || [Mértékegység],[id] "
+        cSql += "SELECT CONCAT_WS(' ',[Lejárati dátum],[LOT szám],[Mennyiség],[Mértékegység]),[id] "
         cSql += "FROM pt_v_raktar_keszlet_lejaratidatum "
         cSql += "WHERE [pt_t_raktarak_id]=" & nPt_t_raktarak_id & " "
         cSql += "AND [pt_t_tetel_id]=" & nPt_t_tetel_id & " "
