@@ -15,6 +15,7 @@ Module pt_raltalin
         Dim dir As New System.Windows.Forms.FolderBrowserDialog
         Dim cFileCaption As String = "faccap.txt"
         Dim cFileLine As String = "faclin.txt"
+        Dim sw As StreamWriter = Nothing
 
         dir.SelectedPath = pt.RegRead("RALTALIN_dir")
         dir.Description = "A kiválasztott könyvtárban kell legyen " & cFileCaption & " és " & cFileLine & " elnevezésű állomány."
@@ -50,7 +51,6 @@ Module pt_raltalin
 
             Dim cTargetDir As String
             Dim cFajlNev As String
-            Dim sw As StreamWriter
 
             ' A new folder per run, named to the second, keeps earlier import files from being
             ' overwritten or imported again.
@@ -187,7 +187,9 @@ Module pt_raltalin
 
         Exit Sub
 hiba:
+        pt.Dolgozom(pt.frm_Main_ref, False)
         pt.HibaUz("Az számla adatállományok feldolgozása hibával megszakadt.", Err.GetException)
+        If sw IsNot Nothing Then sw.Close()
 
     End Sub
 
