@@ -32,7 +32,7 @@ Module pt_vies
 
     End Sub
     '******************************************************************************************************************************
-    Function EuAdoszaobvoZozese(cEuAdoszam As String, ByRef lErvenyes As Boolean, Optional ByRef cMegnevezes As String = "", Optional ByRef cCim As String = "", Optional dLekeresDatuma As Date = Nothing, Optional lSilent As Boolean = False, Optional lNaplozzukIs As Boolean = True, Optional ByRef cEllenorzesiHiba As String = "") As Integer
+    Function EuAdoszaobvoZozese(cEuAdoszam As String, ByRef lErvenyes As Boolean, Optional ByRef cMegnevezes As String = "", Optional ByRef cCim As String = "", Optional ByRef dLekeresDatuma As Date = Nothing, Optional lSilent As Boolean = False, Optional lNaplozzukIs As Boolean = True, Optional ByRef cEllenorzesiHiba As String = "") As Integer
 
         ' This is cleared first so that callers never see error text left over from an earlier
         ' call.
@@ -226,7 +226,7 @@ Module pt_vies
 
                 If Not lOkeSikerült Then
                     If Not lSilent Then
-                        pt.Dolgozom(pt.frm_Main_ref, True)
+                        pt.Dolgozom(pt.frm_Main_ref, False)
                         pt.HibaUz("A VIES adószám-ellenőrzés nem sikerült.", ex, False, True, False, "")
                     End If
                     ' A failed lookup returns -1 even though its log row was written, so the row's
