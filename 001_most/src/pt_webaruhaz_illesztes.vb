@@ -144,7 +144,7 @@ Katch:
         Else
           dt = SQL.Sql2DataTable(cSql, False, Nothing)
         End If
-        If dt.Rows.Count = 0 Then Return True
+        If dt.Rows.Count = 0 Then Continue For
         Dim nMennyiseg As Integer = dt.Rows(0)("Szabad mennyiség")
         ' A maximum of 0 means no cap. The minimum is then held back, with a floor of zero. For
         ' example, free 50, max 30, min 5 gives 25, and free 3, min 5 gives 0.
@@ -600,11 +600,11 @@ Katch:
           ' The barcode update runs before the lookup. It changes every item with that article
           ' number, or with that name when no article number is given, not only the first.
           If r.Tetelek(nIndex).cVonalkod <> "" Then
-            SQL.Add2Transaction("UPDATE pt_t_tetel SET [Vonalkód]='" & SqlT(r.Tetelek(nIndex).cVonalkod, -1, -1) & "' WHERE [Cikkszám]='" & UCase(SqlT(r.Tetelek(nIndex).cCikkszam, -1, -1)) & "'", -1, -1, False, "id")
+            SQL.Add2Transaction("UPDATE pt_t_tetel SET [Vonalkód]='" & SqlT(r.Tetelek(nIndex).cVonalkod, -1, -1) & "' WHERE UPPER([Cikkszám])='" & UCase(SqlT(r.Tetelek(nIndex).cCikkszam, -1, -1)) & "'", -1, -1, False, "id")
           End If
 
           ' Article numbers are compared upper-cased.
-          dtTetel = SQL.Sql2DataTableTranzakcioban("SELECT * FROM pt_t_tetel WHERE [Cikkszám]='" & UCase(SqlT(r.Tetelek(nIndex).cCikkszam, -1, -1)) & "' LIMIT 1")
+          dtTetel = SQL.Sql2DataTableTranzakcioban("SELECT * FROM pt_t_tetel WHERE UPPER([Cikkszám])='" & UCase(SqlT(r.Tetelek(nIndex).cCikkszam, -1, -1)) & "' LIMIT 1")
         Else
           'cikkszám nélkül, csak megnevezés alapján: (ez nem fog működni ha ugyanaz a termék több áfa kulccsal is létezik)
           If r.Tetelek(nIndex).cVonalkod <> "" Then
@@ -661,7 +661,7 @@ Katch:
         ' the order of r.Tetelek.
         SQL.Add2Transaction("INSERT INTO pt_m_bizonylat_tetel SET " &
                             "[pt_m_bizonylat_fej_id]=" & pt_m_bizonylat_fej_id & "," &
-                            "[pt_t_tetel_id]=" & r.Tetelek(nIndex).nPt_t_tetel_id & "," &
+                            "[pt_t_tetel_id]=" & CStr(pt_t_tetel_id) & "," &
                             "[Tétel megnevezés]='" & SqlT(dtTetel.Rows(0)("Megnevezés"), -1, -1) & "'," &
                             "[Tétel megnevezés elsődleges]='" & SqlT(dtTetel.Rows(0)("Megnevezés"), -1, -1) & "'," &
                             "[Tétel megnevezés másodlagos]=''," &
