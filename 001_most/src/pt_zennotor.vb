@@ -49,6 +49,7 @@ Module pt_zennotor
         End If
         Exit Function
 hiba:
+        If objstream IsNot Nothing Then objstream.Close()
         HibaUz("Az URL és API ellenőrzése közben hiba történt.", Err.GetException)
         Return False
     End Function
