@@ -41,7 +41,12 @@ Public Class usr_GrafikonMegjelenito
         For i As Integer = 0 To UBound(cSourceAdatok)
             ' Single quotes are doubled so that the category can be used as a RowFilter string
             ' literal.
-            dv.RowFilter = "[" & dt.Columns(0).ColumnName & "]='" & cSourceAdatok(i).Replace("'", "''") & "' "
+            If cSourceAdatok(i) = "üres" Then
+                ' The "üres" placeholder stands for empty or null categories.
+                dv.RowFilter = "TRIM(ISNULL(CONVERT([" & dt.Columns(0).ColumnName & "], 'System.String'), ''))='' OR CONVERT([" & dt.Columns(0).ColumnName & "], 'System.String')='üres' "
+            Else
+                dv.RowFilter = "[" & dt.Columns(0).ColumnName & "]='" & cSourceAdatok(i).Replace("'", "''") & "' "
+            End If
             For j As Integer = 0 To UBound(cSeriesek)
                 nOsszeg = 0
                 ' Only the first row for a category and series pair is used. Pairs with no row are
@@ -79,6 +84,7 @@ L0:
         ' GrafikonFeltoltes2. That path ignores dt2 and has no hatched style, so lFeketeFeher is
         ' cleared for the caller.
         If dt.Columns.Count > 2 Then
+            cGrafikonCime_ = cGrafikonCime
             GrafikonFeltoltes2(dt, cGrafikonCime, cXtengelyCime, cYtengelyCime, l3D, lErtekekMegjelenitese)
             lFeketeFeher = False
             Exit Sub
