@@ -6,12 +6,13 @@ Public Class usr_NumerikusBillentyuzet
         Dim bCellakTavolsag As Integer = 10
         ' Three columns with four 10-pixel gaps; width 736 gives (736 - 40) / 3 = 232.
         Dim bCellaSzelesseg As Integer = (Me.Width - 4 * bCellakTavolsag) / 3
+        Dim bCellaMagassag As Integer = (Me.Height - 5 * bCellakTavolsag) / 4
         Dim bTop As Integer
         Dim bLeft As Integer
         Dim bCount As Integer = 0
 
         For argy = 1 To 4
-            bTop = bCellakTavolsag + (bCellakTavolsag + bCellaSzelesseg) * (argy - 1)
+            bTop = bCellakTavolsag + (bCellakTavolsag + bCellaMagassag) * (argy - 1)
             For arg = 1 To 3
                 With Me
                     bCount += 1
@@ -22,7 +23,7 @@ Public Class usr_NumerikusBillentyuzet
                     bGomb.Top = bTop
                     bGomb.Left = bLeft
                     bGomb.Width = bCellaSzelesseg
-                    bGomb.Height = bCellaSzelesseg
+                    bGomb.Height = bCellaMagassag
 
                     ' Handlers are attached only on the first resize; without lLoaded every later
                     ' resize would add another, raising BillentyuLeutve several times per click.
