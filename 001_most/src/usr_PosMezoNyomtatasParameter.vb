@@ -185,6 +185,7 @@ Public Class usr_PosMezoNyomtatasParameter
                     tscmb_MezoKivalaszt.Visible = True
                 End If
 
+                tscmb_MezoKivalaszt.Items.Clear()
                 'Kilistázzuk az adatmezők neveit (kivéve a fejenként újraírakozó adatokat és a tételenként újraírakozó azonos nevű adatokat
                 For i As Integer = 0 To segedTabla.Rows.Count - 1
                     ' True means the column is listed. For the item source it becomes False when
