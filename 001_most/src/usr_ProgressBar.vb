@@ -38,9 +38,9 @@ Public Class usr_ProgressBar
         ' Lép 1-et ( vagy a paraméterben adottal)
         Try
             ProgressBar1.Increment(CInt(nValue))
-            ' Refreshes only when Value lands on a multiple of the step count. With 100, the
-            ' labels update at 100, 200 and so on.
-            If ProgressBar1.Value Mod nFormFrissitesEnnyiRekordonkent = 0 Then
+            ' Refreshes when Value lands on a multiple of the step count or reaches the maximum.
+            ' With 100, the labels update at 100, 200 and so on.
+            If ProgressBar1.Value Mod nFormFrissitesEnnyiRekordonkent = 0 OrElse ProgressBar1.Value = ProgressBar1.Maximum Then
                 IdokSzamolasa()
                 Me.Refresh()
                 Application.DoEvents()
@@ -54,7 +54,7 @@ Public Class usr_ProgressBar
 
         Try
             Dim tsElteltIdo As TimeSpan = Now.Subtract(dStartTime)
-            lbl_ElteltIdo.Text = "+" & tsElteltIdo.ToString("hh\:mm\:ss")
+            lbl_ElteltIdo.Text = "+" & Math.Floor(tsElteltIdo.TotalHours).ToString("00") & tsElteltIdo.ToString("\:mm\:ss")
             Dim nSzazalekErtek As Single = CSng(ProgressBar1.Value / ProgressBar1.Maximum * 100)
             lbl_Szazalek.Text = Format(nSzazalekErtek, "#0.00") & "%"
             ' The spaces in the pattern group digits, as in 1 234 567. Trim drops the blanks left
@@ -65,7 +65,7 @@ Public Class usr_ProgressBar
             ' at 25% gives 1.2 s, so 75 × 1.2 = 90 s remain.
             Dim nAtlagosSec As Single = CSng(tsElteltIdo.TotalSeconds / nSzazalekErtek)
             Dim tsMaradekIdo As TimeSpan = TimeSpan.FromSeconds((100 - nSzazalekErtek) * nAtlagosSec)
-            lbl_HatraLevoIdo.Text = "-" & tsMaradekIdo.ToString("hh\:mm\:ss")
+            lbl_HatraLevoIdo.Text = "-" & Math.Floor(tsMaradekIdo.TotalHours).ToString("00") & tsMaradekIdo.ToString("\:mm\:ss")
             lbl_VarhatoBefejezesIdopont.Text = Format(Now.AddSeconds(tsMaradekIdo.TotalSeconds), "HH:mm")
         Catch ex As Exception
 
