@@ -74,7 +74,7 @@ hiba:
         ' Status bar errors are swallowed so clicking or typing is never interrupted.
         On Error GoTo hiba
         nKurzorPoz = TextBox1.SelectionStart
-        Dim cText = Mid(TextBox1.Text, 2, nKurzorPoz)
+        Dim cText = Mid(TextBox1.Text, 1, nKurzorPoz)
         Dim cKar = vbCrLf
         Dim n, nSor, nOszlop As Integer
         Dim nAHely = 0
@@ -108,7 +108,7 @@ hiba:
         If cKeres <> "" Then
             ' Case-insensitive. InStr is 1-based, so a selection at 10 with length 3 resumes at
             ' index 12, past the current match start.
-            Dim n As Integer = InStr(TextBox1.SelectionStart + cKeres.Length, UCase(TextBox1.Text), UCase(cKeres))
+            Dim n As Integer = InStr(TextBox1.SelectionStart + Math.Min(TextBox1.SelectionLength, 1) + 1, UCase(TextBox1.Text), UCase(cKeres))
             If n > 0 Then
                 ' Converts InStr's 1-based result to a 0-based SelectionStart.
                 TextBox1.SelectionStart = n - 1
