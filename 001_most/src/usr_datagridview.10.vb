@@ -63,7 +63,7 @@ Partial Public Class usr_datagridview
     Private Sub DataGridView1_CellBeginEdit(sender As Object, e As DataGridViewCellCancelEventArgs) Handles DataGridView1.CellBeginEdit
         ' The value is captured before editing begins so that end-edit handlers can compare it
         ' with the new value.
-        cEredetiErtek = DataGridView1.CurrentCell.Value.ToString()
+        cEredetiErtek = Convert.ToString(DataGridView1.CurrentCell.Value)
         RaiseEvent CellBeginEdit(sender, e)
     End Sub
     Private Sub DataGridView1_Resize(sender As Object, e As EventArgs) Handles DataGridView1.Resize
