@@ -265,9 +265,10 @@ hiba:
 
     Private Sub AdatfeltoltesFolyamatban(ByVal lFolyamatban As Boolean)
 
-        ' Without the row-count combo visible, this returns at once: no panel is shown and no
-        ' ResumeLayout runs.
+        ' Without the row-count combo visible, this returns at once: no panel is shown, and only
+        ' the grid layout is resumed when the load ends.
         If Not cmb_MegjelenitettSorokSzama.Visible Then
+            If Not lFolyamatban Then DataGridView1.ResumeLayout()
             Exit Sub
         End If
 
