@@ -231,7 +231,7 @@ Partial Public Class usr_datagridview
         End If
 
         ' *************************************** ennek a részét pedig majd az idő legvégére halasztjuk : ************************************
-        cSQL_GRIDBEN = cSELECT_KULSO & IIf(cWHERE_FULL <> "", "WHERE " & cWHERE_FULL & " ", "") & cGROUPBY_KULSO & " " & cORDERBY_KULSO & " " & cLIMIT_KULSO
+        cSQL_GRIDBEN = cSELECT_KULSO & IIf(cWHERE_FULL <> "", "WHERE " & cWHERE_FULL & " ", "") & cGROUPBY_KULSO & " " & cORDERBY_KULSO & " " & cLIMIT_FULL
 
         table = SQL.Sql2DataTable(cSQL_GRIDBEN)
         Try
