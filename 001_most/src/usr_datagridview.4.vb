@@ -56,7 +56,7 @@ Partial Public Class usr_datagridview
             Next
 
             ' The button is enabled only when at least one template was found.
-            If dokumKitoltoLista.Rows.Count > 0 Then cmd_DokuKitoltoValaszt.Enabled = True
+            cmd_DokuKitoltoValaszt.Enabled = (dokumKitoltoLista.Rows.Count > 0)
 
 
         Else
@@ -112,7 +112,13 @@ Partial Public Class usr_datagridview
             If Not IsNothing(Me.Controls.Item("sum_" & i)) Then
                 ' The old box is removed first, so Controls.Item finds only the new box with this
                 ' name.
-                Me.Controls.Remove(Me.Controls.Item("sum_" & i))
+                Dim regiBox As Control = Me.Controls.Item("sum_" & i)
+                Me.Controls.Remove(regiBox)
+                ' Only a sum box can still hold the bold font made for it below; the hidden boxes
+                ' share the grid's font (or the form's), which must not be disposed.
+                Dim regiFont As Font = IIf(regiBox.Text <> "" AndAlso regiBox.Font IsNot txt_Darab.Font, regiBox.Font, Nothing)
+                regiBox.Dispose()
+                If regiFont IsNot Nothing Then regiFont.Dispose()
             End If
 
             ' Összesítő sor elkészítése
@@ -166,7 +172,9 @@ Partial Public Class usr_datagridview
                     SumBox.BackColor = txt_Darab.BackColor
                     SumBox.ForeColor = txt_Darab.ForeColor
                     SumBox.BorderStyle = txt_Darab.BorderStyle
+                    Dim regiFont As Font = SumBox.Font
                     SumBox.Font = txt_Darab.Font
+                    If regiFont IsNot txt_Darab.Font AndAlso regiFont IsNot DataGridView1.Font Then regiFont.Dispose()
                     SumBox.Visible = True
                     SumBox.ReadOnly = True
                     SumBox.Width = DataGridView1.Columns(i).Width
@@ -229,7 +237,7 @@ hiba:
 
         ' Brackets are removed because the filter wraps column names in [ ], and a bracket in the
         ' search text would break the expression.
-        txt_Szures.Text = Replace(Replace(txt_Szures.Text, "[", ""), "]", "")
+        cKeres = Replace(Replace(cKeres, "[", ""), "]", "")
 
         Idomeres(Now)
         If cKeres = cSzuresText Then
@@ -280,7 +288,7 @@ hiba:
             If lCsakCikkszambanKeressen Then
 
                 cWHERE &= "[" & "Cikkszám" & "] LIKE '" & UCase(SqlT(BC(cKeres), -1, -1)) & "%' "
-                cW &= cWHERE & " AND "
+                cW &= cWHERE
 
             Else
 
