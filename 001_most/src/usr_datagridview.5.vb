@@ -14,7 +14,7 @@ Partial Public Class usr_datagridview
 
         ' Runs of whitespace become one space so splitting on " " gives no empty words; "  ab   cd
         ' " becomes "ab cd", two words.
-        cKeres = System.Text.RegularExpressions.Regex.Replace(cKeres.Trim(), "\s+", " ")
+        cKeres = System.Text.RegularExpressions.Regex.Replace(cKeres.Replace("[", "").Replace("]", "").Trim(), "\s+", " ")
         txt_Szures.Text = cKeres
 
         ' A hidden control returns 0 before touching the filter, but the box text has already been
@@ -57,7 +57,7 @@ Partial Public Class usr_datagridview
             If lCsakCikkszambanKeressen Then
                 'csak cikkszámban keressen
                 cFeltetel = cFeltetel & "[Cikkszám] LIKE '" & UCase(pt.SqlT(pt.BC(cKeres), -1, -1)) + "%' "
-                cWHERE_ELSO = cWHERE_ELSO & cFeltetel & " AND "
+                cWHERE_ELSO = cWHERE_ELSO & cFeltetel
             Else
 
                 For i = 0 To UBound(aTomb)
@@ -117,7 +117,7 @@ Partial Public Class usr_datagridview
                                                                     Next
                                                                     cSzuresAutomatikus &= ") OR "
                                                                 Else
-                                                                    cSzuresAutomatikus = cSzuresAutomatikus & "[Cikkszám] LIKE '" & pt.SqlT(cKeres, -1, -1) + "%' OR "
+                                                                    cSzuresAutomatikus = cSzuresAutomatikus & "[Cikkszám] LIKE '" & pt.SqlT(UCase(cKeres), -1, -1) + "%' OR "
                                                                 End If
                                                             Else
 
