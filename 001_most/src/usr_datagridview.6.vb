@@ -88,7 +88,7 @@ Partial Public Class usr_datagridview
 
                 Case "DateTime"
                     'dátum és idő estén
-                    If table.Rows.Count > 1 Then
+                    If table.Rows.Count > 0 Then
                         If pt.Strim(table.Rows(0)(a), "", False) <> "" Then
                             Dim dr As DateTime = table.Rows(0)(a)
                             If dr.Hour = 0 And dr.Minute = 0 And dr.Second = 0 Then
@@ -105,7 +105,7 @@ Partial Public Class usr_datagridview
         Next a
 
         If Not nElsőLáthatóOszlop = -1 And DataGridView1.Rows.Count > 0 Then
-            If DataGridView1.Rows(0).Cells.Count > nElsőLáthatóOszlop + 1 Then
+            If DataGridView1.Rows(0).Cells.Count > nElsőLáthatóOszlop Then
                 ' CurrentCell must be a visible cell, which is why the first visible column is
                 ' used rather than column 0.
                 DataGridView1.CurrentCell = DataGridView1.Rows(0).Cells(nElsőLáthatóOszlop)
@@ -154,7 +154,7 @@ hiba:
                     ' each position, so the list shows columns in on-screen order.
                     If i = DataGridView1.Columns(a).DisplayIndex Then
                         If pt.SRight(DataGridView1.Columns(a).HeaderText, 3) <> "_id" And pt.Strim(DataGridView1.Columns(a).HeaderText, "", False) <> "id" Then
-                            lValue = IIf(pt.RegRead_AB(FindFormName() & ":" & Me.Name & ":" & DataGridView1.Columns(a).HeaderText, 0, False, 0) = 1, True, False)
+                            lValue = IIf(pt.RegRead_AB(FindFormName() & ":" & Me.Name & ":" & DataGridView1.Columns(a).HeaderText, 1, False, 0) = 1, True, False)
                             CheckedListBox1.Items.Add(DataGridView1.Columns(a).HeaderText, lValue)
                             Exit For
                         End If
@@ -567,7 +567,7 @@ hiba:
         ' Column 0 is skipped. Values of 100 or more characters, or containing a line break, open
         ' in a separate text view.
         If e.ColumnIndex > 0 Then
-            Dim cAzonosito As String = DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value.ToString
+            Dim cAzonosito As String = Convert.ToString(DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value)
             If cAzonosito.Length >= 100 Or InStr(cAzonosito, ChrW(13) & ChrW(10)) > 0 Then
                 pt.SzovegMutat(DataGridView1.Columns(e.ColumnIndex).HeaderText & " mező tartalma", cAzonosito, Me.ParentForm, "txt")
             End If
