@@ -60,7 +60,8 @@ Partial Public Class usr_datagridview
                     Dim dDatum As Date = DateTime.Parse(cUjErtek).Date
                     cSetSql = pt.SQL.SqlDatum(dDatum, False, True)
                 Catch ex As Exception
-
+                    DataGridView1.CurrentCell.Value = cEredetiErtek
+                    Exit Sub
                 End Try
             Case "date"
                 Try
@@ -424,7 +425,11 @@ hiba:
         Next
 
         ' Biztos helyre tesszük a vágólapra
-        Clipboard.SetText(sb.ToString())
+        If sb.Length > 0 Then
+            Clipboard.SetText(sb.ToString())
+        Else
+            Clipboard.Clear()
+        End If
 
         Return True
     End Function
