@@ -22,8 +22,8 @@ Public Class usr_t_torzskarbantarto
                 c_sql += "[" & k_mind(n).cText & "],"
             End If
             If k_mind(n).lNyelvekEngedve Then lVanJohetnyelv = True
-            ' Language columns are added once, when the loop reaches the second-to-last element.
-            If n + 1 = k_mind.Count - 1 Then
+            ' Language columns are added once, when the loop reaches the last element.
+            If n = k_mind.Count - 1 Then
                 If lVanJohetnyelv Then c_sql += "[ENG],[GER],[ITA],[ROM],[SLK],"
             End If
         Next
