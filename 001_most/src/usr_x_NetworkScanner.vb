@@ -9,7 +9,7 @@ Public Class usr_x_NetworkScanner
     Private Function GetMacFromArp(ip As String) As String
         Dim macAddress As String = ""
         Try
-            Dim pProcess As New Process()
+            Using pProcess As New Process()
             pProcess.StartInfo.FileName = "arp"
             pProcess.StartInfo.Arguments = "-a"
             pProcess.StartInfo.UseShellExecute = False
@@ -37,6 +37,7 @@ Public Class usr_x_NetworkScanner
                     End If
                 End If
             Next
+            End Using
         Catch
         End Try
         ' Returns an empty string when no line matches or anything throws, including arp being
@@ -50,7 +51,7 @@ Public Class usr_x_NetworkScanner
     ''' </summary>
     Private Function IsMacPresent(macToFind As String) As Boolean
         Try
-            Dim pProcess As New Process()
+            Using pProcess As New Process()
             pProcess.StartInfo.FileName = "arp"
             pProcess.StartInfo.Arguments = "-a"
             pProcess.StartInfo.UseShellExecute = False
@@ -68,13 +69,14 @@ Public Class usr_x_NetworkScanner
             Dim lines() As String = output.Split(vbLf)
             For Each line As String In lines
                 ' Ha olyan sor, amely mac-et tartalmazza, nézzük meg benne cleanMac
-                If line.ToUpper().Contains(cleanMac) Then
+                If cleanMac.Length > 0 AndAlso line.ToUpper().Contains(cleanMac) Then
                     Return True
                 End If
             Next
 
             ' Nem találtuk meg
             Return False
+            End Using
         Catch
             ' Hiba esetén inkább false
             Return False
@@ -97,9 +99,10 @@ Public Class usr_x_NetworkScanner
             ' not the last value of i.
             tasks.Add(Task.Run(Sub()
                                    Try
-                                       Dim ping As New Ping()
+                                       Using ping As New Ping()
                                        ' Rövid timeout, nem vagyunk kíváncsi eredményre, csak az ARP cache feltöltésére
                                        ping.Send(ip, timeoutMs)
+                                       End Using
                                    Catch
                                        ' Hiba esetén csendben továbblépünk
                                    End Try
