@@ -8,10 +8,10 @@ Module vb_pt_x_szotar_feltoltese
         ' Raise this number whenever an entry is added or changed, so existing installations run
         ' the updates again on next call.
         Dim Verzio As Integer = 13
-        ' A missing registry value reads as "0", so a first run always fills the dictionary. A
-        ' stored 3 is skipped unless forced. VB's Or and And do not short-circuit, so the registry
+        ' A missing registry value reads as "0", so a first run always fills the dictionary.
+        ' VB's Or does not short-circuit, so the registry
         ' is read even when lForce is True.
-        If lForce Or (pt.Sval(pt.RegRead_AB("SzótárVerzió", "0", True, 0)) < Verzio And pt.Sval(pt.RegRead_AB("SzótárVerzió", "0", True, 0)) <> 3) Then
+        If lForce Or (pt.Sval(pt.RegRead_AB("SzótárVerzió", "0", True, 0)) < Verzio) Then
             ' Argument order is the Hungarian key, then English, German, Italian, Romanian and
             ' Slovak.
             pt.SzotarUpdate("SZÁMLA", "INVOICE", "RECHNUNG", "FATTURA", "FACTURA", "FAKTÚRA")
