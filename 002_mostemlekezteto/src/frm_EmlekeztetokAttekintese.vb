@@ -14,12 +14,18 @@ Public Class frm_EmlekeztetokAttekintese
 
             Adatbazisok2CmbCeg(cmb_Ceg)
 
-            If cmb_Ceg.Items.Count = 1 Then
-                ' Index 0 is set before the saved index is read, so a restore that throws still
-                ' leaves the first company selected.
+            If cmb_Ceg.Items.Count >= 1 Then
+                ' The saved index is read first, because selecting index 0 writes over it. Index 0
+                ' is set before the saved index is applied, so no saved index (-1) or a restore
+                ' that throws still leaves the first company selected.
+                Dim oMentett As Object = Nothing
+                Try
+                    oMentett = RegRead(Me.Name & "_" & cmb_Ceg.Name, -1)
+                Catch ex As Exception
+                End Try
                 cmb_Ceg.SelectedIndex = 0
                 Try
-                    cmb_Ceg.SelectedIndex = RegRead(Me.Name & "_" & cmb_Ceg.Name, -1)
+                    If oMentett > -1 Then cmb_Ceg.SelectedIndex = oMentett
                 Catch ex As Exception
                 End Try
             End If
