@@ -11,6 +11,7 @@ Public Class frm_LoadEmlekezteto
             Dim frm As New frm_EgyFeladatElintezese
             frm.StartPosition = FormStartPosition.CenterScreen
             frm.ShowDialog()
+            frm.Dispose()
             ' The handled reminder is dropped, so the search picks the new earliest one.
             pt_emlekezteto.nKovetkezoFeladat_pt_emlekezteto_id = 0
             KovetkezoEmlekeztetoKikeresese()
@@ -42,6 +43,7 @@ Public Class frm_LoadEmlekezteto
             If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                 NotifyIcon1.ShowBalloonTip(500, Application.ProductName, "Új emlékeztető rögzítése megtörtént.", ToolTipIcon.Info)
             End If
+            frm.Dispose()
             UjEmlekeztetoIrasaInProgressFlag = False
         End If
     End Sub
@@ -125,8 +127,8 @@ Public Class frm_LoadEmlekezteto
         End If
         Exit Sub
 HibaKezelo:
-        Err.Clear()
         If pt_emlekezteto.Fejlesztes Then Call pt_emlekezteto.HibaUz("FEJLESZTÉS Következő emlékeztető kikeresése: ", Err.GetException)
+        Err.Clear()
     End Sub
 
     Private frmEmlekeztetokAttekinteseInProgress As Boolean
