@@ -87,7 +87,7 @@ Public Class frm_UjEmlekezteto
         ' Disabled first so the deferred load runs once per showing.
         tmr_Load.Enabled = False
         pt_emlekezteto.Adatbazisok2CmbCeg(cmb_Ceg)
-        If cmb_Ceg.Items.Count = 1 Then
+        If cmb_Ceg.Items.Count > 0 Then
             cmb_Ceg.SelectedIndex = 0
             Try
                 ' A failing read or an out-of-range stored index is swallowed, leaving index 0

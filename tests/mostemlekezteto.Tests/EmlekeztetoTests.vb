@@ -40,19 +40,16 @@ Public Class EmlekeztetoTests
 
     <Fact>
     Public Sub J_REM_02_Uj_emlekezteto_a_kivalasztott_ceg_adatbazisaba_kerul()
+        ' Béta (index 1) was chosen last time: with several companies the dialog opens on it.
+        pt_emlekezteto.RegWrite("frm_UjEmlekezteto_cmb_Ceg", "1")
         p.Indit(Sub() p.Foablak.ÚjEmlékeztetőÍrásaToolStripMenuItem.PerformClick())
         Dim f = p.Ablak(Of frm_UjEmlekezteto)()
         p.Varj(Function() p.UI(Function() f.cmb_Ceg.Items.Count = 2))
+        Assert.Equal("Béta Bt", p.UI(Function() f.cmb_Ceg.Text))
         Dim dMikor As Date = Now.AddHours(3)
-        ' No company chosen yet: the dialog refuses and stays open.
         p.UI(Sub()
                  f.dtp_Mikor.Value = dMikor
                  f.txt_Szoveg.Text = "Béta: árajánlat küldése"
-                 f.cmd_Rogzit.PerformClick()
-             End Sub)
-        Assert.Equal("Nincs kiválasztva cég.", p.UI(Function() f.ErrorProvider1.GetError(f.lbl_Ceg)))
-        p.UI(Sub()
-                 f.cmb_Ceg.SelectedIndex = f.cmb_Ceg.Items.IndexOf("Béta Bt")
                  f.cmd_Rogzit.PerformClick()
              End Sub)
         p.Varj(Function() p.UI(Function() Not f.Visible))
