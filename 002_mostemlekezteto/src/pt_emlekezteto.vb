@@ -37,7 +37,8 @@ Module pt_emlekezteto
     End Structure
 
     Public Sub Adatbazisok2CmbCeg(ByRef cmb_Ceg As ComboBox)
-        If IsNothing(aAdatbazisok) Then cmb_Ceg.Items.Clear() : Exit Sub
+        cmb_Ceg.Items.Clear()
+        If IsNothing(aAdatbazisok) Then Exit Sub
         For i = 0 To UBound(aAdatbazisok)
             cmb_Ceg.Items.Add(aAdatbazisok(i).cCeg)
         Next
@@ -155,7 +156,7 @@ Module pt_emlekezteto
     End Function
 
     Public Function SqlDatum(Optional ByVal dDatum As Date = Nothing) As String
-        If IsNothing(dDatum) Then dDatum = Now()
+        If dDatum = Nothing Then dDatum = Now()
         Return Replace(Replace(Format(dDatum, "yyyy-MM-dd"), " ", ""), ".", "-") & " " & Format(dDatum, "HH:mm:ss")
     End Function
 
@@ -226,7 +227,12 @@ hiba:
     End Sub
 
     Public Function GetPw(ByVal sec As System.Security.SecureString) As String
-        Return Runtime.InteropServices.Marshal.PtrToStringBSTR(Runtime.InteropServices.Marshal.SecureStringToBSTR(sec))
+        Dim pBstr As IntPtr = Runtime.InteropServices.Marshal.SecureStringToBSTR(sec)
+        Try
+            Return Runtime.InteropServices.Marshal.PtrToStringBSTR(pBstr)
+        Finally
+            Runtime.InteropServices.Marshal.ZeroFreeBSTR(pBstr)
+        End Try
         ' Bevett szokás, hogy kódolni kell a memóriában is 
         ' a stringet. Ha ezt használod, akkor azt a 
         ' "szokást" is meg kell szegni.
@@ -446,6 +452,7 @@ hiba:
             sAdatbazisNeve = Trim(dStrukturatabla.Rows(0)("Adatbázis neve"))
             PgSQLConn2.Close()
         Catch ex As Exception
+            If PgSQLConn2.State = ConnectionState.Open Then PgSQLConn2.Close()
             oHiba = ex
             GoTo hiba
         End Try
