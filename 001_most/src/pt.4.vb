@@ -261,7 +261,7 @@ Partial Module pt
 
     Public Function VeletlenSzam(nMin As Integer, nMax As Integer) As Integer
         Dim nVisszaadott As Integer = 0
-        Dim Rnd As New Random()
+        Static Rnd As New Random()
         ' The upper bound is exclusive, so nMax itself is never returned.
         nVisszaadott = Rnd.Next(nMin, nMax)
         Return nVisszaadott
@@ -271,7 +271,7 @@ Partial Module pt
         ' 26 lower-case letters, 26 upper-case letters and 10 digits, 62 characters in all. An
         ' nHossz of 0 or less returns an empty string.
         Dim cKarakterhalmaz As String = "qwertzuioplkjhgfdsayxcvbnmABCDEFGHIJKLMNOPQRSTUVWXYZ0123456789"
-        Dim rnd As New Random()
+        Static rnd As New Random()
         Dim cVisszaadott As String = ""
 
         Dim nEgyKarakterListabeliSorszama As Integer
