@@ -40,6 +40,11 @@ Public Class frm_x_RtfNyomtat
         ' An empty logo file is treated as having no logo.
         If FI.Length = 0 Then cLogoFileName = ""
 
+        ' The previous run's logo is released before the new one is read.
+        If imgLogo IsNot Nothing Then
+            imgLogo.Dispose()
+            imgLogo = Nothing
+        End If
         If cLogoFileName <> "" Then
             imgLogo = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(cLogoFileName)))
             ' The logo is shrunk to at most 5 cm high, then 7 cm wide, keeping its proportions. If

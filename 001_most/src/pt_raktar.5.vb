@@ -16,9 +16,10 @@ Partial Module pt_raktar
         fromTetelLejaratDatumValasztas_Adatlap.nSzuksegesMennyiseg = nSzuksegesMennyiseg
 
         If ShowForm(fromTetelLejaratDatumValasztas_Adatlap, frm_Main_ref.ToolTip1, fOwnernek) = DialogResult.OK Then
-            ' Read from CurrentRow, so the grid must have a selected row when the form returns OK.
-            cLot = fromTetelLejaratDatumValasztas_Adatlap.Usr_datagridview1.DataGridView1.CurrentRow.Cells("LOT szám").Value
-            dlejaratatiDatum = fromTetelLejaratDatumValasztas_Adatlap.Usr_datagridview1.DataGridView1.CurrentRow.Cells("Lejárati dátum").Value
+            ' The form has read the selected row; an empty LOT or date cell comes back as "" or
+            ' Nothing.
+            cLot = fromTetelLejaratDatumValasztas_Adatlap.cKivalasztottLot
+            dlejaratatiDatum = fromTetelLejaratDatumValasztas_Adatlap.dKivalasztottDatum
 
             Return DialogResult.OK
         Else
