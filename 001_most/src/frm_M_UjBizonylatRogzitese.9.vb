@@ -261,9 +261,9 @@ Partial Public Class frm_M_UjBizonylatRogzitese
                 If pt.Strim(WebesBizonylat.Tetelek(w).cCikkszam, "", False) <> "" Then
 
                     If WebesBizonylat.Tetelek(w).cVonalkod <> "" Then
-                        pt.SQL.Sql2Execute("UPDATE pt_t_tetel SET [Vonalkód]='" & pt.SqlT(WebesBizonylat.Tetelek(w).cVonalkod) & "' WHERE [Cikkszám]='" & UCase(pt.SqlT(WebesBizonylat.Tetelek(w).cCikkszam)) & "'")
+                        pt.SQL.Sql2Execute("UPDATE pt_t_tetel SET [Vonalkód]='" & pt.SqlT(WebesBizonylat.Tetelek(w).cVonalkod) & "' WHERE UPPER([Cikkszám])='" & UCase(pt.SqlT(WebesBizonylat.Tetelek(w).cCikkszam)) & "'")
                     End If
-                    drTetel = pt.SQL.Sql2DataTable("SELECT * FROM pt_t_tetel WHERE [Cikkszám]='" & UCase(pt.SqlT(WebesBizonylat.Tetelek(w).cCikkszam)) & "' LIMIT 1")
+                    drTetel = pt.SQL.Sql2DataTable("SELECT * FROM pt_t_tetel WHERE UPPER([Cikkszám])='" & UCase(pt.SqlT(WebesBizonylat.Tetelek(w).cCikkszam)) & "' LIMIT 1")
                 Else
                     If WebesBizonylat.Tetelek(w).cVonalkod <> "" Then
                         pt.SQL.Sql2Execute("UPDATE pt_t_tetel SET [Vonalkód]='" & pt.SqlT(WebesBizonylat.Tetelek(w).cVonalkod) & "' WHERE [Megnevezés]='" & pt.SqlT(WebesBizonylat.Tetelek(w).cMegnevezes) & "'")
