@@ -516,6 +516,23 @@ Public Class docTests
         p.Varj(Function() p.UI(Function() f.IsDisposed OrElse Not f.Visible))
     End Sub
 
+    ' Kedvezménysor a bizonylat végére: 10% egy 12 345 678.90 nettó értékű díjbekérőn pontosan
+    ' -1 234 567.89 (az összeg és a százalék sem megy át egyszeres pontosságon).
+    <Fact>
+    Public Sub J_DOC_09_Kedvezmenysor_nagy_osszegu_bizonylaton()
+        Dim nUgyfel = p.Ugyfel("Teszt Kedvezményes Kft.")
+        Dim nTetel = p.Tetel("Teszt nagy értékű munka", 12345678.9D)
+        Dim f = p.Szerkeszto("ÚjDíjbekérőKészítéseToolStripMenuItem", Nothing)
+        p.ElsoTetelsor(f, nUgyfel, nTetel, 1)
+        Dim nFej As Integer = p.UI(Function() f.nPt_m_bizonylat_fej_id)
+        p.Indit(Sub() f.cmd_KedvezmenysorFelvitele.PerformClick())
+        p.Beiras("százalékos kedvezménysor", "10")
+        p.Varj(Function() p.UI(Function() f.ugrd_Tetelek.DataGridView1.Rows.Count = 2))
+        Assert.Equal(-1234567.89D, CDec(p.SqlErtek("SELECT [Tétel nettó érték] FROM pt_m_bizonylat_tetel WHERE [pt_m_bizonylat_fej_id]=? AND [Tétel megnevezés elsődleges]='Kedvezmény'", nFej)))
+        p.Rogzites(f)
+        p.NincsHiba()
+    End Sub
+
     ' Gyors bizonylatkereső: a sorszám vége egyértelmű → nyomtatási kép; ismeretlen → üzenet.
     <Fact>
     Public Sub J_DOC_19_Gyors_bizonylatkereso()
@@ -941,6 +958,31 @@ Public Class docTests
         Assert.Equal(2D, CDec(dt.Rows(0)("Mennyiség")))
         Assert.Equal(5000D, CDec(dt.Rows(0)("Nettó egységár")))
         p.Varj(Function() p.UI(Function() f.Usr_datagridview1.DataGridView1.Rows.Count = 1))
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    ' Változó tétel módosítása: a tárolt megjegyzés megmarad, a bruttó egységár a tétel ÁFA-kulcsával
+    ' számolódik (5000 nettó, 27% → 6350).
+    <Fact>
+    Public Sub J_DOC_30_Csoportos_szamlazas_valtozo_tetel_modositasa()
+        Dim nUgyfel = p.Ugyfel("Teszt Negyedéves Tag Kft.")
+        Dim nTetel = p.Tetel("Teszt negyedéves díj", 5000D)
+        Dim nCsoport = CInt(p.SqlErtek("INSERT INTO pt_cssz_ugyfelcsoport ([Ügyfél csoport elnevezése]) VALUES ('Teszt negyedévesek') RETURNING [id]"))
+        p.Sql("INSERT INTO pt_cssz_ugyfelcsoport_ugyfel ([pt_cssz_ugyfelcsoport_id],[pt_t_ugyfel_id]) VALUES (?,?) RETURNING [id]", nCsoport, nUgyfel)
+        Dim nID = CInt(p.SqlErtek("INSERT INTO pt_cssz_valtozotetelek ([pt_cssz_ugyfelcsoport_id],[pt_t_ugyfel_id],[pt_t_tetel_id],[Mennyiség],[Nettó egységár],[Bruttó egységár],[pt_t_afakulcs_id],[Megjegyzés]) " &
+                                  "SELECT ?,?,?,1,5000,0,[pt_t_afakulcs_id],'Áprilisi díj' FROM pt_t_tetel WHERE [id]=? RETURNING [id]", nCsoport, nUgyfel, nTetel, nTetel))
+        p.Menu("VáltozóTételekToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_cssz_Valtozotetelek)()
+        p.UI(Sub() f.cmb_UgyfelCsoport.SelectedValue = nCsoport)
+        p.Varj(Function() p.UI(Function() f.Usr_datagridview1.DataGridView1.Rows.Count = 1))
+        p.Indit(Sub() f.cmd_Modositas.PerformClick())
+        Dim a = p.Ablak(Of frm_cssz_Valtozotetelek_Adatlap)()
+        p.Indit(Sub() a.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() a.IsDisposed OrElse Not a.Visible))
+        Dim dt = p.Sql("SELECT [Megjegyzés],[Bruttó egységár] FROM pt_cssz_valtozotetelek WHERE [id]=?", nID)
+        Assert.Equal("Áprilisi díj", CStr(dt.Rows(0)("Megjegyzés")))
+        Assert.Equal(6350D, CDec(dt.Rows(0)("Bruttó egységár")))
         p.UI(Sub() f.Close())
         p.NincsHiba()
     End Sub

@@ -278,6 +278,27 @@ Public Class posTests
         p.NincsHiba()
     End Sub
 
+    ' Ügyfélkártya a már beolvasott tétel után, átárazással: a vevő 10%-os kedvezményével a kenyér
+    ' nettó egységára 360, bruttója 457,20 (a nettó ár nem csökken még egyszer az ÁFÁ-val).
+    <Fact>
+    Public Sub J_POS_03_Ugyfelkartya_atarazas()
+        Dim f = PosAblak()
+        If p.SqlErtek("SELECT [id] FROM pt_t_ugyfel WHERE [Ügyfélkód]='V010'") Is Nothing Then
+            p.Sql("INSERT INTO pt_t_ugyfel ([Számlázási név],[Ügyfélkód],[Kedvezmény százaléka]) VALUES ('Kártyás Vevő Kft.','V010',10)")
+        End If
+        Beolvas(f, cKenyer)
+        p.UI(Sub() f.txt_PosVonalkod.Text = "V010")
+        p.Billentyu(f.txt_PosVonalkod, Keys.Return)
+        p.Valasz("ügyfélkártya szerint", DialogResult.Yes)
+        Dim cSor = "SELECT [Bruttó egységár],[Nettó egységár] FROM pt_pzt_nyugta WHERE [tmp]=TRUE AND [Tétel megnevezés]='Kenyér'"
+        p.Varj(Function() CDec(p.Sql(cSor).Rows(0)(0)) = 457.2D)
+        Assert.Equal(360D, CDec(p.Sql(cSor).Rows(0)(1)))
+        p.Indit(Sub() f.cmd_Megsem.PerformClick())
+        p.Valasz("nyitott bizonylat", DialogResult.Yes)
+        p.Varj(Function() p.UI(Function() f.IsDisposed OrElse Not f.Visible))
+        p.NincsHiba()
+    End Sub
+
     <Fact>
     Public Sub J_POS_11_Penztarbizonylatok_megtekintese_engedelyezett_penztar_nelkul()
         ' Az új adatbázis EUR pénztárára a felhasználónak nincs engedélye.

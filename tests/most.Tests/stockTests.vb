@@ -391,6 +391,36 @@ Public Class stockTests
         Assert.Equal(40D, Keszlet(nTipli))
         Assert.Equal({"GY-" & cJel & "-1", "GY-" & cJel & "-2"}, KeszletGyariSzamok(nGep, 1))
     End Sub
+    ''' <summary>J-STOCK-03: bevételezéskor a gyári számok Enterrel, ahogy a vonalkódolvasó küldi: a még nem készleten lévő szám a következő mezőre lép, az utolsó után a számok mentődnek.</summary>
+    <Fact>
+    Public Sub Bevetelezes_GyariSzamokEnterrel()
+        Dim lElozo = Beallitas("set_sql_chk_GyariSzamHasznalata", True)
+        Try
+            Dim nGep = Tetel("Csiszoló", 9000, True), nSzallito = Ugyfel("Beszállító")
+            Dim aSzamok = {"EN-" & cJel & "-1", "EN-" & cJel & "-2"}
+            Dim f = Mozgas()
+            p.UI(Sub() f.usrcmb_Forras.SelectedValue = nSzallito)
+            TetelFelvitel(f, nGep, 2, 9000, 1)
+            Dim nSor = CInt(Sor(f.Usr_datagridview1, "Tétel ID", nGep)("id"))
+            p.Indit(Sub() f.cmd_GyariSzamokmegadasa.PerformClick())
+            Dim g = p.Ablak(Of frm_x_GyariszamokFelsorolasaTetelhez)()
+            p.Varj(Function() p.UI(Function() g.Panel1.Controls.ContainsKey("txt_2")))
+            For i = 1 To 2
+                Dim n = i
+                Dim t = p.UI(Function() CType(g.Panel1.Controls("txt_" & n), TextBox))
+                p.UI(Sub() t.Text = aSzamok(n - 1))
+                p.Billentyu(t, Keys.Enter)
+            Next
+            p.Varj(Function() p.UI(Function() g.IsDisposed OrElse Not g.Visible))
+            p.Varj(Function() CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_raktar_mozgas_tetel_gyariszam WHERE [pt_raktar_mozgas_tetel_id]=?", nSor)) = 2)
+            Assert.Equal(aSzamok, p.Sql("SELECT [Gyári szám] FROM pt_raktar_mozgas_tetel_gyariszam WHERE [pt_raktar_mozgas_tetel_id]=? ORDER BY [id]", nSor).Rows.Cast(Of DataRow).Select(Function(x) CStr(x(0))).ToArray)
+            Rogzites(f)
+        Finally
+            Beallitas("set_sql_chk_GyariSzamHasznalata", lElozo)
+        End Try
+        p.NincsHiba()
+    End Sub
+
     ''' <summary>J-STOCK-04: a készlet lista a bevételezett tétel sorát mutatja raktárral, mennyiséggel, szabad mennyiséggel.</summary>
     <Fact>
     Public Sub Keszlet_MegtekinteseBevetelezesUtan()
@@ -419,6 +449,23 @@ Public Class stockTests
         p.Indit(Sub() l.cmd_Nyomtat.PerformClick())
         Assert.Contains(cSorszam, NyomtatasiKep())
         p.UI(Sub() l.Close())
+        p.NincsHiba()
+    End Sub
+
+    ''' <summary>J-STOCK-05: a raktárbizonylat polchely szerinti listája lejárati dátum kezeléssel is elkészül.</summary>
+    <Fact>
+    Public Sub RaktarBizonylatok_PolchelySzerintiListaLejaratiDatummal()
+        Dim nFej = Bevetelezes(Ugyfel("Beszállító"), Tetel("Fogó", 900), 2, 900)
+        Dim lElozo = Beallitas("set_sql_chk_lejaratiDatumKezelese", True)
+        Try
+            Dim l = Lista("RaktárBizonylatokToolStripMenuItem")
+            Sor(l.Usr_datagridview1, "Raktárbizonylat ID", nFej)
+            p.Indit(Sub() l.Usr_datagridview1.PolchelySzerintiListaToolStripMenuItem.PerformClick())
+            NyomtatasiKep()
+            p.UI(Sub() l.Close())
+        Finally
+            Beallitas("set_sql_chk_lejaratiDatumKezelese", lElozo)
+        End Try
         p.NincsHiba()
     End Sub
 
@@ -1168,6 +1215,8 @@ Public Class stockTests
         Dim nFej = BizonylatFej(6, nSzallito, "KR-" & cJel)
         p.Sql("UPDATE pt_m_bizonylat_tetel SET [Tétel nettó egységár]=100,[Tétel nettó érték]=500 WHERE [id]=?", BizonylatTetel(nFej, nA, 5))
         p.Sql("UPDATE pt_m_bizonylat_tetel SET [Tétel nettó egységár]=50,[Tétel nettó érték]=100 WHERE [id]=?", BizonylatTetel(nFej, nB, 2))
+        ' A rendelés sorának megjegyzése a mozgás tételének megjegyzésébe kerül (nem a mértékegység).
+        p.Sql("UPDATE pt_m_bizonylat_tetel SET [Megjegyzés]='Sürgős' WHERE [pt_m_bizonylat_fej_id]=? AND [pt_t_tetel_id]=?", nFej, nA)
         Dim f = Mozgas()
         p.Indit(Sub() f.usrcmb_Forras.SelectedValue = nSzallito)
         p.Valasz("Az ügyfélnek van nem bevételezett kimenő rendelése.", DialogResult.Yes)
@@ -1179,6 +1228,7 @@ Public Class stockTests
         Assert.Equal(5D, Keszlet(nA))
         Assert.Equal(2D, Keszlet(nB))
         Assert.Equal(600D, CDec(p.SqlErtek("SELECT SUM([Tétel nettó érték]) FROM pt_raktar_mozgas_tetel WHERE [pt_t_tetel_id] IN (?,?)", nA, nB)))
+        Assert.Equal("Sürgős", CStr(p.SqlErtek("SELECT [Tétel megjegyzés] FROM pt_raktar_mozgas_tetel WHERE [pt_t_tetel_id]=?", nA)))
 
         f = Mozgas()
         p.UI(Sub() f.usrcmb_Forras.SelectedValue = nSzallito)

@@ -230,6 +230,19 @@ Public Class EmlekeztetoTests
     End Sub
 
     <Fact>
+    Public Sub Hiba_Attekintes_tobb_cegnel_a_legutobb_valasztott_ceggel_nyilik()
+        ' Béta (index 1) was chosen last time: the overview opens on it, with its reminders listed.
+        pt_emlekezteto.RegWrite("frm_EmlekeztetokAttekintese_cmb_Ceg", "1")
+        p.Indit(Sub() p.Foablak.ÖsszesMegtekintéseToolStripMenuItem.PerformClick())
+        Dim f = p.Ablak(Of frm_EmlekeztetokAttekintese)()
+        Assert.Equal("Béta Bt", p.UI(Function() f.cmb_Ceg.Text))
+        Assert.Equal({"Béta: bevallás határidő"}, p.UI(Function() f.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(x) CStr(x.Cells(1).Value)).ToArray()))
+        p.UI(Sub() f.cmd_Rogzit.PerformClick())
+        p.Varj(Function() p.UI(Function() Not f.Visible))
+        Assert.Empty(p.Hibak)
+    End Sub
+
+    <Fact>
     Public Sub Hiba_Attekintesben_a_Mikor_cella_datuma_szerkesztheto()
         p.Indit(Sub() p.Foablak.ÖsszesMegtekintéseToolStripMenuItem.PerformClick())
         Dim f = p.Ablak(Of frm_EmlekeztetokAttekintese)()
