@@ -928,7 +928,7 @@ Public Class docTests
     End Sub
 
     ' Csoportos számlázás változó tételei: csoport nélkül a felvitelt elutasítja; a csoport tagjának
-    ' tétele (mennyiség, ár, ÁFA) a csoport listájába kerül.
+    ' tétele (mennyiség, ár, ÁFA, megjegyzés) a csoport listájába kerül, és módosítható.
     <Fact>
     Public Sub J_DOC_30_Csoportos_szamlazas_valtozo_tetel()
         Dim nUgyfel = p.Ugyfel("Teszt Csoporttag Kft.")
@@ -949,38 +949,24 @@ Public Class docTests
                  a.nud_Mennyiseg.Value = 2
                  a.nud_nettoEgysegar.Value = 5000
                  a.cmb_AfaKulcs.SelectedIndex = a.cmb_AfaKulcs.FindStringExact("27%")
+                 a.txt_Megjegyzes.Text = "Áprilisi díj"
              End Sub)
         p.Indit(Sub() a.cmd_Rendben.PerformClick())
         p.Varj(Function() p.UI(Function() a.IsDisposed OrElse Not a.Visible))
-        Dim dt = p.Sql("SELECT [pt_t_tetel_id],[Mennyiség],[Nettó egységár] FROM pt_cssz_valtozotetelek WHERE [pt_cssz_ugyfelcsoport_id]=? AND [pt_t_ugyfel_id]=?", nCsoport, nUgyfel)
+        Dim cSor = "SELECT [pt_t_tetel_id],[Mennyiség],[Nettó egységár],[Bruttó egységár],[Megjegyzés] FROM pt_cssz_valtozotetelek WHERE [pt_cssz_ugyfelcsoport_id]=? AND [pt_t_ugyfel_id]=?"
+        Dim dt = p.Sql(cSor, nCsoport, nUgyfel)
         Assert.Equal(1, dt.Rows.Count)
         Assert.Equal(nTetel, CInt(dt.Rows(0)("pt_t_tetel_id")))
         Assert.Equal(2D, CDec(dt.Rows(0)("Mennyiség")))
         Assert.Equal(5000D, CDec(dt.Rows(0)("Nettó egységár")))
         p.Varj(Function() p.UI(Function() f.Usr_datagridview1.DataGridView1.Rows.Count = 1))
-        p.UI(Sub() f.Close())
-        p.NincsHiba()
-    End Sub
-
-    ' Változó tétel módosítása: a tárolt megjegyzés megmarad, a bruttó egységár a tétel ÁFA-kulcsával
-    ' számolódik (5000 nettó, 27% → 6350).
-    <Fact>
-    Public Sub J_DOC_30_Csoportos_szamlazas_valtozo_tetel_modositasa()
-        Dim nUgyfel = p.Ugyfel("Teszt Negyedéves Tag Kft.")
-        Dim nTetel = p.Tetel("Teszt negyedéves díj", 5000D)
-        Dim nCsoport = CInt(p.SqlErtek("INSERT INTO pt_cssz_ugyfelcsoport ([Ügyfél csoport elnevezése]) VALUES ('Teszt negyedévesek') RETURNING [id]"))
-        p.Sql("INSERT INTO pt_cssz_ugyfelcsoport_ugyfel ([pt_cssz_ugyfelcsoport_id],[pt_t_ugyfel_id]) VALUES (?,?) RETURNING [id]", nCsoport, nUgyfel)
-        Dim nID = CInt(p.SqlErtek("INSERT INTO pt_cssz_valtozotetelek ([pt_cssz_ugyfelcsoport_id],[pt_t_ugyfel_id],[pt_t_tetel_id],[Mennyiség],[Nettó egységár],[Bruttó egységár],[pt_t_afakulcs_id],[Megjegyzés]) " &
-                                  "SELECT ?,?,?,1,5000,0,[pt_t_afakulcs_id],'Áprilisi díj' FROM pt_t_tetel WHERE [id]=? RETURNING [id]", nCsoport, nUgyfel, nTetel, nTetel))
-        p.Menu("VáltozóTételekToolStripMenuItem")
-        Dim f = p.Ablak(Of frm_cssz_Valtozotetelek)()
-        p.UI(Sub() f.cmb_UgyfelCsoport.SelectedValue = nCsoport)
-        p.Varj(Function() p.UI(Function() f.Usr_datagridview1.DataGridView1.Rows.Count = 1))
+        ' Módosítás változtatás nélkül: a megjegyzés megmarad, a bruttó egységár a tétel ÁFA-kulcsával
+        ' számolódik (5000 nettó, 27% → 6350).
         p.Indit(Sub() f.cmd_Modositas.PerformClick())
-        Dim a = p.Ablak(Of frm_cssz_Valtozotetelek_Adatlap)()
+        a = p.Ablak(Of frm_cssz_Valtozotetelek_Adatlap)()
         p.Indit(Sub() a.cmd_Rendben.PerformClick())
         p.Varj(Function() p.UI(Function() a.IsDisposed OrElse Not a.Visible))
-        Dim dt = p.Sql("SELECT [Megjegyzés],[Bruttó egységár] FROM pt_cssz_valtozotetelek WHERE [id]=?", nID)
+        dt = p.Sql(cSor, nCsoport, nUgyfel)
         Assert.Equal("Áprilisi díj", CStr(dt.Rows(0)("Megjegyzés")))
         Assert.Equal(6350D, CDec(dt.Rows(0)("Bruttó egységár")))
         p.UI(Sub() f.Close())
