@@ -43,18 +43,18 @@ Public Class frm_teszt_2
 
         ' 5. A Graph API hívása az access_token segítségével
         Using client As New HttpClient()
-        client.DefaultRequestHeaders.Authorization = New Headers.AuthenticationHeaderValue("Bearer", accessToken)
-        Using response As HttpResponseMessage = Await client.GetAsync("https://graph.microsoft.com/v1.0/me/messages")
+            client.DefaultRequestHeaders.Authorization = New Headers.AuthenticationHeaderValue("Bearer", accessToken)
+            Using response As HttpResponseMessage = Await client.GetAsync("https://graph.microsoft.com/v1.0/me/messages")
 
-        ' 6. A válasz feldolgozása
-        If response.IsSuccessStatusCode Then
-            ' The body is read only for a success status.
-            Dim responseContent As String = Await response.Content.ReadAsStringAsync()
+                ' 6. A válasz feldolgozása
+                If response.IsSuccessStatusCode Then
+                    ' The body is read only for a success status.
+                    Dim responseContent As String = Await response.Content.ReadAsStringAsync()
 
-            ' A válasz deszerializálása JSON-ből .NET objektumba
-            Dim jsonResponse As JsonElement = JsonSerializer.Deserialize(Of JsonElement)(responseContent)
-        End If
-        End Using
+                    ' A válasz deszerializálása JSON-ből .NET objektumba
+                    Dim jsonResponse As JsonElement = JsonSerializer.Deserialize(Of JsonElement)(responseContent)
+                End If
+            End Using
         End Using
     End Sub
 End Class
