@@ -179,73 +179,73 @@ hiba:
 
                 Using TextStreamInput As StreamReader = New StreamReader(cOpenFajlNev)
 
-                While Not TextStreamInput.EndOfStream
+                    While Not TextStreamInput.EndOfStream
 
-                    pt.frm_Main_ref.ProgressBarLepj()
-                    nXpartAllomanySorSzamlalo += 1
-                    If nXpartAllomanySorSzamlalo Mod 100 <> 0 Then
-                        Application.DoEvents()
-                    End If
-
-                    cArray = TextStreamInput.ReadLine
-                    cDiv = ""
-                    ' Only lines starting with "<SET>" carry division data. All other lines only
-                    ' advance the progress bar.
-                    If pt.SLeft(cArray, 5) = "<SET>" Then
-                        nIndex = InStr(cArray, "<DVC>")
-                        ' This reads the second character after the "<DVC>" tag, which is 5
-                        ' characters long. Any letter other than C, T or V leaves cDiv empty, and
-                        ' the line is skipped.
-                        Select Case Mid(cArray, nIndex + 6, 1)
-                            Case "C"
-                                cDiv = "Car"
-                            Case "T"
-                                cDiv = "Truck"
-                            Case "V"
-                                cDiv = "Van"
-                        End Select
-
-                        If cDiv <> "" Then
-                            ' This takes the text between <CP1> and </CP1>. For "<CP1>ABC</CP1>"
-                            ' starting at position p, the start is p+5 and the length is (p+8)-p-5
-                            ' = 3, giving "ABC".
-                            cItemID = Mid(cArray, InStr(cArray, "<CP1>") + 5, InStr(cArray, "</CP1>") - InStr(cArray, "<CP1>") - 5)
-                            ' Every item whose article number is the catalogue id followed by "/"
-                            ' matches, for example "ABC/1" and "ABC/22". Each match gets the same
-                            ' division code.
-                            dt1 = pt.SQL.Sql2DataTable("SELECT [id] " &
-                                                       "FROM pt_t_tetel " &
-                                                       "WHERE [Cikkszám] LIKE '" & pt.SqlT(cItemID) & "/%'")
-
-                            For j As Integer = 0 To dt1.Rows.Count - 1
-                                dt2 = pt.SQL.Sql2DataTableTranzakcioban("SELECT [egyedimezo_id] " &
-                                                                    "FROM pt_t_tetel_egyedimezo " &
-                                                                    "WHERE egyedimezo_pt_t_tetel_id=" & dt1.Rows(j)("id") &
-                                                                    " LIMIT 1")
-
-                                cSQL = ""
-
-                                ' The lookup uses LIMIT 1, so it returns 0 or 1 rows. With no row
-                                ' a custom-field record is inserted for the item; otherwise the
-                                ' existing one is updated.
-                                If dt2.Rows.Count = 0 Then
-                                    cSQL += "INSERT INTO pt_t_tetel_egyedimezo SET "
-                                    cSQL += "[egyedimezo_pt_t_tetel_id]=" & dt1.Rows(j)("id") & ","
-                                Else
-                                    cSQL += "UPDATE pt_t_tetel_egyedimezo SET "
-                                End If
-                                cSQL += "[Diviziós kód]='" & cDiv & "' "
-
-                                ' The WHERE clause is added only for the update. The insert form
-                                ' uses SET syntax and needs no filter.
-                                If dt2.Rows.Count = 1 Then
-                                    cSQL += "WHERE [egyedimezo_id]=" & dt2.Rows(0)("egyedimezo_id")
-                                End If
-                                pt.SQL.Sql2Execute(cSQL, False, -1, True, 60, -1, "", "egyedimezo_id")
-                            Next
+                        pt.frm_Main_ref.ProgressBarLepj()
+                        nXpartAllomanySorSzamlalo += 1
+                        If nXpartAllomanySorSzamlalo Mod 100 <> 0 Then
+                            Application.DoEvents()
                         End If
-                    End If
-                End While  ' While Not .EndOfStream
+
+                        cArray = TextStreamInput.ReadLine
+                        cDiv = ""
+                        ' Only lines starting with "<SET>" carry division data. All other lines only
+                        ' advance the progress bar.
+                        If pt.SLeft(cArray, 5) = "<SET>" Then
+                            nIndex = InStr(cArray, "<DVC>")
+                            ' This reads the second character after the "<DVC>" tag, which is 5
+                            ' characters long. Any letter other than C, T or V leaves cDiv empty, and
+                            ' the line is skipped.
+                            Select Case Mid(cArray, nIndex + 6, 1)
+                                Case "C"
+                                    cDiv = "Car"
+                                Case "T"
+                                    cDiv = "Truck"
+                                Case "V"
+                                    cDiv = "Van"
+                            End Select
+
+                            If cDiv <> "" Then
+                                ' This takes the text between <CP1> and </CP1>. For "<CP1>ABC</CP1>"
+                                ' starting at position p, the start is p+5 and the length is (p+8)-p-5
+                                ' = 3, giving "ABC".
+                                cItemID = Mid(cArray, InStr(cArray, "<CP1>") + 5, InStr(cArray, "</CP1>") - InStr(cArray, "<CP1>") - 5)
+                                ' Every item whose article number is the catalogue id followed by "/"
+                                ' matches, for example "ABC/1" and "ABC/22". Each match gets the same
+                                ' division code.
+                                dt1 = pt.SQL.Sql2DataTable("SELECT [id] " &
+                                                           "FROM pt_t_tetel " &
+                                                           "WHERE [Cikkszám] LIKE '" & pt.SqlT(cItemID) & "/%'")
+
+                                For j As Integer = 0 To dt1.Rows.Count - 1
+                                    dt2 = pt.SQL.Sql2DataTableTranzakcioban("SELECT [egyedimezo_id] " &
+                                                                        "FROM pt_t_tetel_egyedimezo " &
+                                                                        "WHERE egyedimezo_pt_t_tetel_id=" & dt1.Rows(j)("id") &
+                                                                        " LIMIT 1")
+
+                                    cSQL = ""
+
+                                    ' The lookup uses LIMIT 1, so it returns 0 or 1 rows. With no row
+                                    ' a custom-field record is inserted for the item; otherwise the
+                                    ' existing one is updated.
+                                    If dt2.Rows.Count = 0 Then
+                                        cSQL += "INSERT INTO pt_t_tetel_egyedimezo SET "
+                                        cSQL += "[egyedimezo_pt_t_tetel_id]=" & dt1.Rows(j)("id") & ","
+                                    Else
+                                        cSQL += "UPDATE pt_t_tetel_egyedimezo SET "
+                                    End If
+                                    cSQL += "[Diviziós kód]='" & cDiv & "' "
+
+                                    ' The WHERE clause is added only for the update. The insert form
+                                    ' uses SET syntax and needs no filter.
+                                    If dt2.Rows.Count = 1 Then
+                                        cSQL += "WHERE [egyedimezo_id]=" & dt2.Rows(0)("egyedimezo_id")
+                                    End If
+                                    pt.SQL.Sql2Execute(cSQL, False, -1, True, 60, -1, "", "egyedimezo_id")
+                                Next
+                            End If
+                        End If
+                    End While  ' While Not .EndOfStream
                 End Using
                 pt.frm_Main_ref.ProgressBarStop()
 

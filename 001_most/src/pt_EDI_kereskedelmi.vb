@@ -88,28 +88,28 @@ Partial Module pt
     End Function
     Public Function VerzioszamLekerdezeseWebrol_20231102ig() As String
         Using wb As New WebBrowser
-        Dim n As Integer = 0
+            Dim n As Integer = 0
 
-        Dim cTxt As String = ""
-        Dim cUrl As String = "https://updates.example/download/most_telepito.php?v=2&aktver=" & Application.ProductVersion & "&adoszam=" & CegAlapAdatok.cAdoszam & "&timestamp=" & Format(Now, "yyyyMMddHHmmss")
-        wb.Navigate(cUrl)
-        ' Waits at most six rounds of Delay(500).
-        Do Until wb.ReadyState = WebBrowserReadyState.Complete Or n > 5
-            Application.DoEvents()
-            Delay(500)
-            n += 1
-        Loop
-        If wb.ReadyState <> WebBrowserReadyState.Complete Then VerzioszamLekerdezeseWebrol_20231102ig = "" : Exit Function
-        If Mid(wb.Document.Body.InnerText, 1, 2) <> "OK" Then VerzioszamLekerdezeseWebrol_20231102ig = "" : Exit Function
-        If Mid(wb.Document.Body.InnerText, 1, 2) = "OK" Then
-            ' Skips "OK" and the next two characters, then keeps the text up to the first line
-            ' break.
-            cTxt = Mid(wb.Document.Body.InnerText, 5)
-            cTxt = Mid(cTxt, 1, InStr(cTxt, vbCrLf) - 1)
-            VerzioszamLekerdezeseWebrol_20231102ig = cTxt
-        Else
-            VerzioszamLekerdezeseWebrol_20231102ig = ""
-        End If
+            Dim cTxt As String = ""
+            Dim cUrl As String = "https://updates.example/download/most_telepito.php?v=2&aktver=" & Application.ProductVersion & "&adoszam=" & CegAlapAdatok.cAdoszam & "&timestamp=" & Format(Now, "yyyyMMddHHmmss")
+            wb.Navigate(cUrl)
+            ' Waits at most six rounds of Delay(500).
+            Do Until wb.ReadyState = WebBrowserReadyState.Complete Or n > 5
+                Application.DoEvents()
+                Delay(500)
+                n += 1
+            Loop
+            If wb.ReadyState <> WebBrowserReadyState.Complete Then VerzioszamLekerdezeseWebrol_20231102ig = "" : Exit Function
+            If Mid(wb.Document.Body.InnerText, 1, 2) <> "OK" Then VerzioszamLekerdezeseWebrol_20231102ig = "" : Exit Function
+            If Mid(wb.Document.Body.InnerText, 1, 2) = "OK" Then
+                ' Skips "OK" and the next two characters, then keeps the text up to the first line
+                ' break.
+                cTxt = Mid(wb.Document.Body.InnerText, 5)
+                cTxt = Mid(cTxt, 1, InStr(cTxt, vbCrLf) - 1)
+                VerzioszamLekerdezeseWebrol_20231102ig = cTxt
+            Else
+                VerzioszamLekerdezeseWebrol_20231102ig = ""
+            End If
         End Using
     End Function
     ''' <summary>

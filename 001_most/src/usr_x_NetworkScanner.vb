@@ -10,33 +10,33 @@ Public Class usr_x_NetworkScanner
         Dim macAddress As String = ""
         Try
             Using pProcess As New Process()
-            pProcess.StartInfo.FileName = "arp"
-            pProcess.StartInfo.Arguments = "-a"
-            pProcess.StartInfo.UseShellExecute = False
-            pProcess.StartInfo.RedirectStandardOutput = True
-            pProcess.StartInfo.CreateNoWindow = True
-            pProcess.Start()
+                pProcess.StartInfo.FileName = "arp"
+                pProcess.StartInfo.Arguments = "-a"
+                pProcess.StartInfo.UseShellExecute = False
+                pProcess.StartInfo.RedirectStandardOutput = True
+                pProcess.StartInfo.CreateNoWindow = True
+                pProcess.Start()
 
-            ' Read the whole output before calling WaitForExit. If arp fills the redirected pipe
-            ' buffer while nobody is reading, both processes block.
-            Dim output As String = pProcess.StandardOutput.ReadToEnd()
-            pProcess.WaitForExit()
+                ' Read the whole output before calling WaitForExit. If arp fills the redirected pipe
+                ' buffer while nobody is reading, both processes block.
+                Dim output As String = pProcess.StandardOutput.ReadToEnd()
+                pProcess.WaitForExit()
 
-            ' Windows output ends lines with CR LF, so each piece keeps a trailing CR. The Trim
-            ' below removes it.
-            Dim lines() As String = output.Split(vbLf)
+                ' Windows output ends lines with CR LF, so each piece keeps a trailing CR. The Trim
+                ' below removes it.
+                Dim lines() As String = output.Split(vbLf)
 
-            ' There is no early exit, so if several lines contain the address, the last one wins.
-            For Each line As String In lines
-                If line.Contains(ip) Then
-                    ' A Windows arp -a row reads "address  physical-address  type", so the second
-                    ' token is the hardware address in dash form.
-                    Dim parts() As String = line.Trim().Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)
-                    If parts.Length >= 2 Then
-                        macAddress = parts(1).ToUpper()
+                ' There is no early exit, so if several lines contain the address, the last one wins.
+                For Each line As String In lines
+                    If line.Contains(ip) Then
+                        ' A Windows arp -a row reads "address  physical-address  type", so the second
+                        ' token is the hardware address in dash form.
+                        Dim parts() As String = line.Trim().Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)
+                        If parts.Length >= 2 Then
+                            macAddress = parts(1).ToUpper()
+                        End If
                     End If
-                End If
-            Next
+                Next
             End Using
         Catch
         End Try
@@ -52,30 +52,30 @@ Public Class usr_x_NetworkScanner
     Private Function IsMacPresent(macToFind As String) As Boolean
         Try
             Using pProcess As New Process()
-            pProcess.StartInfo.FileName = "arp"
-            pProcess.StartInfo.Arguments = "-a"
-            pProcess.StartInfo.UseShellExecute = False
-            pProcess.StartInfo.RedirectStandardOutput = True
-            pProcess.StartInfo.CreateNoWindow = True
-            pProcess.Start()
+                pProcess.StartInfo.FileName = "arp"
+                pProcess.StartInfo.Arguments = "-a"
+                pProcess.StartInfo.UseShellExecute = False
+                pProcess.StartInfo.RedirectStandardOutput = True
+                pProcess.StartInfo.CreateNoWindow = True
+                pProcess.Start()
 
-            Dim output As String = pProcess.StandardOutput.ReadToEnd()
-            pProcess.WaitForExit()
+                Dim output As String = pProcess.StandardOutput.ReadToEnd()
+                pProcess.WaitForExit()
 
-            ' Normalizáljuk a bemenetet: csupa nagybetű, kötőjel kötőjellel, ne legyen ':' karakter
-            Dim cleanMac As String = macToFind.Trim().ToUpper().Replace(":", "-")
+                ' Normalizáljuk a bemenetet: csupa nagybetű, kötőjel kötőjellel, ne legyen ':' karakter
+                Dim cleanMac As String = macToFind.Trim().ToUpper().Replace(":", "-")
 
-            ' Soronként vizsgáljuk meg a kimenetet
-            Dim lines() As String = output.Split(vbLf)
-            For Each line As String In lines
-                ' Ha olyan sor, amely mac-et tartalmazza, nézzük meg benne cleanMac
-                If cleanMac.Length > 0 AndAlso line.ToUpper().Contains(cleanMac) Then
-                    Return True
-                End If
-            Next
+                ' Soronként vizsgáljuk meg a kimenetet
+                Dim lines() As String = output.Split(vbLf)
+                For Each line As String In lines
+                    ' Ha olyan sor, amely mac-et tartalmazza, nézzük meg benne cleanMac
+                    If cleanMac.Length > 0 AndAlso line.ToUpper().Contains(cleanMac) Then
+                        Return True
+                    End If
+                Next
 
-            ' Nem találtuk meg
-            Return False
+                ' Nem találtuk meg
+                Return False
             End Using
         Catch
             ' Hiba esetén inkább false
@@ -100,8 +100,8 @@ Public Class usr_x_NetworkScanner
             tasks.Add(Task.Run(Sub()
                                    Try
                                        Using ping As New Ping()
-                                       ' Rövid timeout, nem vagyunk kíváncsi eredményre, csak az ARP cache feltöltésére
-                                       ping.Send(ip, timeoutMs)
+                                           ' Rövid timeout, nem vagyunk kíváncsi eredményre, csak az ARP cache feltöltésére
+                                           ping.Send(ip, timeoutMs)
                                        End Using
                                    Catch
                                        ' Hiba esetén csendben továbblépünk
