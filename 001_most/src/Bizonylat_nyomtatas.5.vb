@@ -41,7 +41,7 @@ Partial Module bizonylat_nyomtatas
         Dim nBrutto As Integer
         Dim sBarcode1 As String
 
-        nBrutto = pt.SRound(pt.OtForintosKerekites(pt.SRound(dtFej.Rows(CInt(0))("Bizonylat bruttó érték"), 0)), 0)
+        nBrutto = pt.SRound(pt.OtForintosKerekites(pt.SRound(dtFej.Rows(0)("Bizonylat bruttó érték"), 0)), 0)
 
         '-----------------------------------
         'Barcode nomtatása
@@ -84,12 +84,12 @@ Partial Module bizonylat_nyomtatas
 
         Dim cLuhnSzam As String
 
-        If CBool(dtFej.Rows(CInt(0))("tmp")) = True Then
+        If CBool(dtFej.Rows(0)("tmp")) = True Then
 
             cLuhnSzam = "?????"
 
         Else
-            cLuhnSzam = pt.CsakszamMaradhat(pt.Strim(dtFej.Rows(CInt(0))("Bizonylat sorszám"), "", False), 20)
+            cLuhnSzam = pt.CsakszamMaradhat(pt.Strim(dtFej.Rows(0)("Bizonylat sorszám"), "", False), 20)
         End If
 
 
@@ -98,7 +98,7 @@ Partial Module bizonylat_nyomtatas
 
         Dim cSzamlaszam_for_barcode As String = cLuhnSzam
 
-        If CBool(dtPt_t_bizonylat_tombok.Rows(CInt(0))("Évszám megjelenítése a bizonylat sorszáma előtt")) Then
+        If CBool(dtPt_t_bizonylat_tombok.Rows(0)("Évszám megjelenítése a bizonylat sorszáma előtt")) Then
             cSzamlaszam_for_barcode = ""
 
             cSzamlaszam_for_barcode += Mid(cLuhnSzam, 1, 4) + vbCrLf
@@ -106,7 +106,7 @@ Partial Module bizonylat_nyomtatas
         End If
 
 
-        cSzamlaszam_for_barcode = cSzamlaszam_for_barcode & vbCrLf & Format(dtFej.Rows(CInt(0))("Fizetési határidő"), "yyyy.MM.dd")
+        cSzamlaszam_for_barcode = cSzamlaszam_for_barcode & vbCrLf & Format(dtFej.Rows(0)("Fizetési határidő"), "yyyy.MM.dd")
 
 
         Dim cBarcode As String
@@ -157,11 +157,11 @@ Partial Module bizonylat_nyomtatas
         Dim nCimY As Single
         nCimY = nFopenUgyfelNeveY + p.Cm(5.6) + nPy
 
-        cUgyfelNev(0) = pt.SLeft(pt.Strim(dtFej.Rows(CInt(0))("Ügyfél neve"), "", False), 25)
-        cUgyfelNev(1) = pt.SLeft(pt.Strim(dtFej.Rows(CInt(0))("Ügyfél település"), "", False), 25)
-        cUgyfelNev(2) = pt.SLeft(pt.Strim(dtFej.Rows(CInt(0))("Ügyfél cím"), "", False), 25)
+        cUgyfelNev(0) = pt.SLeft(pt.Strim(dtFej.Rows(0)("Ügyfél neve"), "", False), 25)
+        cUgyfelNev(1) = pt.SLeft(pt.Strim(dtFej.Rows(0)("Ügyfél település"), "", False), 25)
+        cUgyfelNev(2) = pt.SLeft(pt.Strim(dtFej.Rows(0)("Ügyfél cím"), "", False), 25)
         cUgyfelNev(3) = ""
-        cUgyfelNev(4) = pt.SLeft(pt.Strim(dtFej.Rows(CInt(0))("Ügyfél irányítószám"), "", False), 25)
+        cUgyfelNev(4) = pt.SLeft(pt.Strim(dtFej.Rows(0)("Ügyfél irányítószám"), "", False), 25)
 
 
         For i = 0 To UBound(cUgyfelNev)
@@ -179,10 +179,10 @@ Partial Module bizonylat_nyomtatas
         Dim cSor5 As String
         cSor5 = ""
 
-        cSor5 += pt.Strim(dtFej.Rows(CInt(0))("Bankszámlaszám"), "", False)
+        cSor5 += pt.Strim(dtFej.Rows(0)("Bankszámlaszám"), "", False)
 
         cSor5 += vbCrLf
-        cSor5 += pt.Strim(dtCegadatok.Rows(CInt(0))("Név"), "", False)
+        cSor5 += pt.Strim(dtCegadatok.Rows(0)("Név"), "", False)
 
     End Sub
 
@@ -230,14 +230,14 @@ Partial Module bizonylat_nyomtatas
             'BIZONYLAT LÁBLÉC Szerkeszthető Szöveg, RTF formátum:
             '-----------------------
             Dim cBizonylatZaro As String
-            If pt.Strim(dtFej.Rows(CInt(0))("Bizonylatzáró szöveg"), "", False) <> "" Then
-                cCSzoveg = pt.Sql2Rtf(dtFej.Rows(CInt(0))("Bizonylatzáró szöveg"))
+            If pt.Strim(dtFej.Rows(0)("Bizonylatzáró szöveg"), "", False) <> "" Then
+                cCSzoveg = pt.Sql2Rtf(dtFej.Rows(0)("Bizonylatzáró szöveg"))
             Else
-                If pt.Strim(dtFej.Rows(CInt(0))("Bizonylatzáró szöveg szöveg"), "", False) <> "" Then
+                If pt.Strim(dtFej.Rows(0)("Bizonylatzáró szöveg szöveg"), "", False) <> "" Then
                     'Ha van bizonylatfej felülírása
-                    cBizonylatZaro = pt.Strim(dtFej.Rows(CInt(0))("Bizonylatzáró szöveg szöveg"), "", False)
+                    cBizonylatZaro = pt.Strim(dtFej.Rows(0)("Bizonylatzáró szöveg szöveg"), "", False)
                     cCSzoveg = pt.Txt2Rtf(pt.Strim(cBizonylatZaro, "", False), False)
-                    pt.SQL.Sql2Execute("UPDATE pt_m_bizonylat_fej SET [Bizonylatzáró szöveg]='" & pt.Rtf2Sql(cCSzoveg) & "' WHERE [id]=" & dtFej.Rows(CInt(0))("id"), False, -1, True, 60, -1, "", "id")
+                    pt.SQL.Sql2Execute("UPDATE pt_m_bizonylat_fej SET [Bizonylatzáró szöveg]='" & pt.Rtf2Sql(cCSzoveg) & "' WHERE [id]=" & dtFej.Rows(0)("id"), False, -1, True, 60, -1, "", "id")
                 End If
             End If
 
@@ -336,48 +336,48 @@ Partial Module bizonylat_nyomtatas
                                          dtPt_t_ugyfel.Rows(0)("Számlázási irányítószám"), dtPt_t_ugyfel.Rows(0)("Számlázási település"), dtPt_t_ugyfel.Rows(0)("Számlázási cím"))
 
 
-        If pt.Strim(dtPt_t_ugyfel.Rows(CInt(0))("Adószám"), "", False) <> "" Then _
-            cMit &= pt.t2("Adószám") & ": " & pt.Strim(dtPt_t_ugyfel.Rows(CInt(0))("Adószám"), "", False) & vbCrLf
+        If pt.Strim(dtPt_t_ugyfel.Rows(0)("Adószám"), "", False) <> "" Then _
+            cMit &= pt.t2("Adószám") & ": " & pt.Strim(dtPt_t_ugyfel.Rows(0)("Adószám"), "", False) & vbCrLf
 
-        If pt.Strim(dtPt_t_ugyfel.Rows(CInt(0))("Csoportazonosító szám"), "", False) <> "" Then _
-            cMit &= pt.t2("Csoportazonosító szám") & ": " & pt.Strim(dtPt_t_ugyfel.Rows(CInt(0))("Csoportazonosító szám"), "", False) & vbCrLf
+        If pt.Strim(dtPt_t_ugyfel.Rows(0)("Csoportazonosító szám"), "", False) <> "" Then _
+            cMit &= pt.t2("Csoportazonosító szám") & ": " & pt.Strim(dtPt_t_ugyfel.Rows(0)("Csoportazonosító szám"), "", False) & vbCrLf
 
-        If pt.Strim(dtPt_t_ugyfel.Rows(CInt(0))("Adószám közösségi"), "", False) <> "" Then _
-            cMit &= pt.t2("EU adószám") & ": " & pt.Strim(dtPt_t_ugyfel.Rows(CInt(0))("Adószám közösségi"), "", False) & vbCrLf
+        If pt.Strim(dtPt_t_ugyfel.Rows(0)("Adószám közösségi"), "", False) <> "" Then _
+            cMit &= pt.t2("EU adószám") & ": " & pt.Strim(dtPt_t_ugyfel.Rows(0)("Adószám közösségi"), "", False) & vbCrLf
 
-        If pt.Strim(dtPt_t_ugyfel.Rows(CInt(0))("EDI kód"), "", False) <> "" Then _
-            cMit &= "EDI-GLN: " & dtPt_t_ugyfel.Rows(CInt(0))("EDI kód") & vbCrLf
+        If pt.Strim(dtPt_t_ugyfel.Rows(0)("EDI kód"), "", False) <> "" Then _
+            cMit &= "EDI-GLN: " & dtPt_t_ugyfel.Rows(0)("EDI kód") & vbCrLf
 
         '---------
         'Kapcsolattartó megjelenítése
         '----------
-        If pt.Sval(dtFej.Rows(CInt(0))("pt_t_ugyfel_kapcsolattarto_id")) = 0 Then
+        If pt.Sval(dtFej.Rows(0)("pt_t_ugyfel_kapcsolattarto_id")) = 0 Then
 
             'ha van nevezett kapcsolattartó
 
-            If pt.Strim(dtFej.Rows(CInt(0))("Kapcsolattartó neve"), "", False) <> "" Then _
-                cMit &= pt.t2("Kapcsolattartó") & ": " & dtFej.Rows(CInt(0))("Kapcsolattartó neve") & vbCrLf
+            If pt.Strim(dtFej.Rows(0)("Kapcsolattartó neve"), "", False) <> "" Then _
+                cMit &= pt.t2("Kapcsolattartó") & ": " & dtFej.Rows(0)("Kapcsolattartó neve") & vbCrLf
 
-            If pt.Strim(dtFej.Rows(CInt(0))("Ügyfél email"), "", False) <> "" Then _
-                cMit &= pt.t2("Email") & ": " & dtFej.Rows(CInt(0))("Ügyfél email") & vbCrLf
+            If pt.Strim(dtFej.Rows(0)("Ügyfél email"), "", False) <> "" Then _
+                cMit &= pt.t2("Email") & ": " & dtFej.Rows(0)("Ügyfél email") & vbCrLf
 
-            If pt.Strim(dtFej.Rows(CInt(0))("Ügyfél telefon"), "", False) <> "" Then _
-                cMit &= pt.t2("Telefon") & ": " & dtFej.Rows(CInt(0))("Ügyfél telefon") & vbCrLf
+            If pt.Strim(dtFej.Rows(0)("Ügyfél telefon"), "", False) <> "" Then _
+                cMit &= pt.t2("Telefon") & ": " & dtFej.Rows(0)("Ügyfél telefon") & vbCrLf
 
         Else
             'Ha van kapcsolattartó
 
             Dim dtPt_t_ugyfel_kap As DataTable
-            dtPt_t_ugyfel_kap = pt.SQL.Sql2DataTable("SELECT * FROM pt_t_ugyfel_kapcsolattarto WHERE [id]=" & dtFej.Rows(CInt(0))("pt_t_ugyfel_kapcsolattarto_id"), False, Nothing)
+            dtPt_t_ugyfel_kap = pt.SQL.Sql2DataTable("SELECT * FROM pt_t_ugyfel_kapcsolattarto WHERE [id]=" & dtFej.Rows(0)("pt_t_ugyfel_kapcsolattarto_id"), False, Nothing)
             If dtPt_t_ugyfel_kap.Rows.Count > 0 Then
-                If pt.Strim(dtPt_t_ugyfel_kap.Rows(CInt(0))("Kapcsolattartó neve"), "", False) <> "" Then _
-                        cMit &= pt.t2("Kapcsolattartó") & ": " & dtPt_t_ugyfel_kap.Rows(CInt(0))("Kapcsolattartó neve") & vbCrLf
+                If pt.Strim(dtPt_t_ugyfel_kap.Rows(0)("Kapcsolattartó neve"), "", False) <> "" Then _
+                        cMit &= pt.t2("Kapcsolattartó") & ": " & dtPt_t_ugyfel_kap.Rows(0)("Kapcsolattartó neve") & vbCrLf
 
-                If pt.Strim(dtPt_t_ugyfel_kap.Rows(CInt(0))("Kapcsolattartó email(ek)"), "", False) <> "" Then _
-                        cMit &= pt.t2("Email") & ": " & pt.Strim(dtPt_t_ugyfel_kap.Rows(CInt(0))("Kapcsolattartó email(ek)"), "", False) & vbCrLf
+                If pt.Strim(dtPt_t_ugyfel_kap.Rows(0)("Kapcsolattartó email(ek)"), "", False) <> "" Then _
+                        cMit &= pt.t2("Email") & ": " & pt.Strim(dtPt_t_ugyfel_kap.Rows(0)("Kapcsolattartó email(ek)"), "", False) & vbCrLf
 
-                If pt.Strim(dtPt_t_ugyfel_kap.Rows(CInt(0))("Kapcsolattartó telefon"), "", False) <> "" Then _
-                    cMit &= pt.t2("Telefon") & ": " & dtPt_t_ugyfel_kap.Rows(CInt(0))("Kapcsolattartó telefon") & vbCrLf
+                If pt.Strim(dtPt_t_ugyfel_kap.Rows(0)("Kapcsolattartó telefon"), "", False) <> "" Then _
+                    cMit &= pt.t2("Telefon") & ": " & dtPt_t_ugyfel_kap.Rows(0)("Kapcsolattartó telefon") & vbCrLf
 
             End If
 
