@@ -1,3 +1,0 @@
-Partial Public Class cls_NAV_2018_onlineszamla
-
-End Class

@@ -1,4 +1,0 @@
-Partial Public Class frm_t_Ugyfel_Adatlap
-    Inherits System.Windows.Forms.Form
-
-End Class
