@@ -30,7 +30,7 @@ Partial Module pt
     Public Kulcs As str_Kulcs
 
     ''' <summary>
-    ''' Minden dokumentumsablonban használható mezők (kitöltésük: pt.17.vb).
+    ''' Minden dokumentumsablonban használható mezők (kitöltésük: pt.DokukitoltoMezok_feltoltese).
     ''' </summary>
     Public ReadOnly aDokukitoltoMezok_altalanos() As String = {"Dokumentum nyomtatásának dátuma és időpontja", "Dokumentum nyomtatásának dátuma", "Dokumentumot nyomtató felhasználó neve"}
 

@@ -2,7 +2,7 @@ Module vb_t_telepules_feltoltese
 
     ''' <summary>
     ''' Az új adatbázis pt_t_telepules táblájának alaplistája: Budapest kerületei és a nagyobb magyar
-    ''' települések fő irányítószámukkal. A többi település az ügyfelek címeiből kerül be (pt.14.vb).
+    ''' települések fő irányítószámukkal. A többi település az ügyfelek címeiből kerül be (pt.TelepulesTorzsAktualizalUgyfelAlapjan).
     ''' </summary>
     Public Sub Feltoltes()
         Dim aTelepulesek() As String = Split(
