@@ -324,7 +324,7 @@ Public Class webTests
     Private Function Grafikon(cMenu As String, Optional nOszlop As Integer = 1) As List(Of String)
         Dim f = p.GrafikonAblak(cMenu, dTol, dIg)
         Dim a = p.GrafikonSorok(f, nOszlop)
-        Dim ch As Object = CObj(f.Usr_GrafikonMegjelenito1).GetType().GetProperty("Chart1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(f.Usr_GrafikonMegjelenito1)
+        Dim ch As Object = f.Usr_GrafikonMegjelenito1.GetType().GetProperty("Chart1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(f.Usr_GrafikonMegjelenito1)
         Assert.Equal(a.Count, p.UI(Function() CInt(ch.Series(0).Points.Count)))
         p.UI(Sub() f.Close())
         Return a
