@@ -52,7 +52,7 @@ Namespace RichTextBoxPrintCtrl
                 aSzin(i) = Me.SelectionColor
                 Dim ch As Char = cSzoveg(charFrom + i)
                 If ch = vbLf OrElse ch = vbCr Then Continue For
-                Dim cKulcs As String = aFont(i).ToString() & ChrW(0) & ch
+                Dim cKulcs As String = aFont(i).ToString() & ControlChars.NullChar & ch
                 If Not oMeretek.TryGetValue(cKulcs, aSzelesseg(i)) Then
                     aSzelesseg(i) = g.MeasureString(ch, aFont(i), 10000, sf).Width
                     oMeretek.Add(cKulcs, aSzelesseg(i))

@@ -122,7 +122,7 @@ Partial Public Class frm_B_BejoSzamlaRogzitese
     ''' </summary>
     Private Sub Usrcmb_Ugyfel_SelectedValueChanged(sender As Object, e As EventArgs) Handles Usrcmb_Ugyfel.SelectedValueChanged
         If Usrcmb_Ugyfel.SelectedValue <= 0 Then Exit Sub
-        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT [Alapértelmezett fizetési mód id] FROM pt_t_ugyfel WHERE [id]=? LIMIT 1", {CInt(Usrcmb_Ugyfel.SelectedValue)})
+        Dim dt As DataTable = pt.SQL.Sql2DataTableP("SELECT [Alapértelmezett fizetési mód id] FROM pt_t_ugyfel WHERE [id]=? LIMIT 1", {Usrcmb_Ugyfel.SelectedValue})
         If dt.Rows.Count = 1 AndAlso pt.Sval(dt.Rows(0)(0)) > 0 AndAlso cmb_FizetesiMod.Items.Count > 0 Then
             cmb_FizetesiMod.SelectedValue = CInt(dt.Rows(0)(0))
             FizetesiModBeallitasai()

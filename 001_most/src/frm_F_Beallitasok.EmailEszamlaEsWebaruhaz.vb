@@ -8,7 +8,7 @@ Partial Public Class frm_F_Beallitasok
     ''' </summary>
     Private Sub JelszoMutatVagyElrejt(txt As TextBox)
         If txt.PasswordChar = "*"c Then
-            txt.PasswordChar = ChrW(0)
+            txt.PasswordChar = ControlChars.NullChar
         Else
             txt.PasswordChar = "*"c
         End If

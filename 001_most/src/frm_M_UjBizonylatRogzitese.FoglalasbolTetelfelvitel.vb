@@ -10,7 +10,7 @@ Partial Public Class frm_M_UjBizonylatRogzitese
     ''' Számított (díj) tételsorok Sorrendje: mindig a bizonylat végén, nem átadandó tétel.
     ''' </summary>
     Private Enum TetelSor As Integer
-        SorrendUtolsoNapokTetele = 99999
+        SorrendUtolsoNapokTetele = nSorrendUtolsoLegyen
     End Enum
 
     Private Sub FillUgyfelCmb(cWhere As String)

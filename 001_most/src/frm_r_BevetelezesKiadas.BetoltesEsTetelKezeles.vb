@@ -207,7 +207,7 @@ Partial Public Class frm_r_BevetelezesKiadas
             frm.nEbbenRaktarbanLetezniekellGyariszamnak_pt_t_raktarak_id = pt.Sval(cmb_CelRaktar.SelectedValue)
         End If
         If pt.Sval(dt.Rows(0)("Mennyiség")) < 0 Then frm.nIrany = -frm.nIrany
-        Dim dt1 As DataTable = pt.SQL.Sql2DataTableP("SELECT [Gyári szám] FROM pt_raktar_mozgas_tetel_gyariszam WHERE [pt_raktar_mozgas_tetel_id]=? ORDER BY [id] LIMIT ?", {nId, CInt(frm.nMennyiseg)})
+        Dim dt1 As DataTable = pt.SQL.Sql2DataTableP("SELECT [Gyári szám] FROM pt_raktar_mozgas_tetel_gyariszam WHERE [pt_raktar_mozgas_tetel_id]=? ORDER BY [id] LIMIT ?", {nId, frm.nMennyiseg})
         ReDim frm.aGyariszamok(frm.nMennyiseg - 1)
         For n As Integer = 0 To dt1.Rows.Count - 1
             frm.aGyariszamok(n) = pt.Strim(dt1.Rows(n)("Gyári szám"))
