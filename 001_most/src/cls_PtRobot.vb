@@ -184,7 +184,7 @@ Public Class cls_PtRobot
                                 Dim cViesHibauzenet As String = ""
                                 Dim cViesNev As String = ""
                                 Dim cViesCim As String = ""
-                                Dim nViesNaploId As Integer = pt_vies.EuAdoszaobvoZozese(cKozossegiAdoszam, lErvenyes, cViesHibauzenet, cViesNev, Date.MinValue, True, True, cViesCim)
+                                Dim nViesNaploId As Integer = pt_vies.EuAdoszamEllenorzese(cKozossegiAdoszam, lErvenyes, cViesHibauzenet, cViesNev, Date.MinValue, True, True, cViesCim)
                                 If Not (nViesNaploId > 0) Then
                                     lSzamlazhato = False
                                     HibaEmail("Banki befizetés SMS feldolgozása sikertelen! (VIES lekérési hiba)",

@@ -342,7 +342,7 @@ hiba:
                     ' This local hides the class field cUzenet, so the tax-number message cannot
                     ' make the final check fail.
                     Dim cUzenet As String = ""
-                    If Not pt.AdoszaobvoZozese(Bizonylat.Vevo.EgyebVevoAdatok.cAdoszam, cUzenet, True) Then
+                    If Not pt.AdoszamEllenorzese(Bizonylat.Vevo.EgyebVevoAdatok.cAdoszam, cUzenet, True) Then
                         pt_MsgBox.MsgBox(pt_dic.x("Az ügyfél adószáma vélhetően hibás:") & " " & cUzenet, MsgBoxStyle.Exclamation, Nothing)
                     End If
                 End If

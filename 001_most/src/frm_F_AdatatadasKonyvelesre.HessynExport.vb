@@ -78,7 +78,7 @@ Partial Public Class frm_F_AdatatadasKonyvelesre
         Dim Where As String
         ' Both files are already created here, so on an invalid company tax number they are left
         ' on disk holding only the header.
-        If pt.AdoszaobvoZozese(Adoszam, Rendben, True) Then
+        If pt.AdoszamEllenorzese(Adoszam, Rendben, True) Then
             HessynXmlFilenev_sw.WriteLine("<Adoszam>" & pt.XmlStr(pt.drPt_t_cegadatok("Adószám"), False) & "</Adoszam>")
             HessynXmlFilenev_Proforma_sw.WriteLine("<Adoszam>" & pt.XmlStr(pt.drPt_t_cegadatok("Adószám"), False) & "</Adoszam>")
         Else
@@ -138,7 +138,7 @@ Partial Public Class frm_F_AdatatadasKonyvelesre
             Rendben = ""
             ' An empty or invalid domestic tax number leaves out the Adoszam attribute, and
             ' nothing is reported.
-            If pt.Strim(rDT_Ugyfelek.Rows(i)("Ügyfél adószám"), "", False) <> "" And pt.AdoszaobvoZozese(pt.Strim(rDT_Ugyfelek.Rows(i)("Ügyfél adószám"), "", False), Rendben, True) Then
+            If pt.Strim(rDT_Ugyfelek.Rows(i)("Ügyfél adószám"), "", False) <> "" And pt.AdoszamEllenorzese(pt.Strim(rDT_Ugyfelek.Rows(i)("Ügyfél adószám"), "", False), Rendben, True) Then
                 lSor &= "Adoszam='" & pt.XmlStr(rDT_Ugyfelek.Rows(i)("Ügyfél adószám"), False) & "'" & vbCrLf
             End If
 

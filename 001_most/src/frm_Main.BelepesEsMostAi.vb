@@ -251,7 +251,7 @@ hiba:
     Private Sub ÚjVIESellenőrzésToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ÚjVIESellenőrzésToolStripMenuItem.Click
         Dim c As String = InputBox("Gépelje be az ellenőrizni szükséges adószámot. Például: HU12345678.", cmd_EUAdószámEllenőrzése.ToolTipText, "")
         If c = "" Then Exit Sub
-        pt_vies.EuAdoszaobvoZozeseNyomtatassal(c)
+        pt_vies.EuAdoszamEllenorzeseNyomtatassal(c)
     End Sub
 
     Private Sub VIESellenőrzésiNaplóToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VIESellenőrzésiNaplóToolStripMenuItem.Click

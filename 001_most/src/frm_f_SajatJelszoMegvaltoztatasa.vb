@@ -44,7 +44,7 @@ Public Class frm_f_SajatJelszoMegvaltoztatasa
         ' Only exactly one updated row counts as success; any other count leaves the dialog open
         ' with no message.
         If ret = 1 Then
-            Jelvaszak2Md5()
+            Jelszavak2Md5()
             MsgBox(x("A jelszó megváltozott."), MsgBoxStyle.Information, Me.Text)
             Me.DialogResult = Windows.Forms.DialogResult.OK
             Me.Close()

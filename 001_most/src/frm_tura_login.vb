@@ -10,7 +10,7 @@ Public Class frm_tura_login
         ErrorProvider1.Clear()
         If pt.TextBoxUres(txt_Nev, ErrorProvider1, Nothing) Then Exit Sub
         If pt.TextBoxUres(txt_Jelszo, ErrorProvider1, Nothing) Then Exit Sub
-        frm_f_SajatJelszoMegvaltoztatasa.Jelvaszak2Md5()
+        frm_f_SajatJelszoMegvaltoztatasa.Jelszavak2Md5()
         pt.dtPt_v_t_felhasznalo = pt.SQL.Sql2DataTable("SELECT * FROM pt_v_t_felhasznalo WHERE [Bejelentkező név]='" & pt.SqlT(txt_Nev.Text, -1, -1) & "' AND [Jelszó MD5]='" & pt.Str2MD5(txt_Jelszo.Text) & "' " & _
                                                        "LIMIT 1", False, Nothing)
         If pt.dtPt_v_t_felhasznalo.Rows.Count = 1 Then

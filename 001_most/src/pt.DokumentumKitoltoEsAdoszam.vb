@@ -356,7 +356,7 @@ Hiba:
         Return Replace(cMit, "'", Chr(34))
     End Function
 
-    Public Function AdoszaobvoZozeseNavOsz(cAdoszam As String, ByRef cHibaOka As String, Optional ByRef lSikeresNavOszKommunikacio As Boolean = False) As Boolean
+    Public Function AdoszamEllenorzeseNavOsz(cAdoszam As String, ByRef cHibaOka As String, Optional ByRef lSikeresNavOszKommunikacio As Boolean = False) As Boolean
         'Adóazon adatok lekérdezése a NAV-tól
 
         Dim Info As New cls_NAV_2018_onlineszamla("", "", "", "", False, "Nincs", "", "", "", False, "")
@@ -368,7 +368,7 @@ Hiba:
 
     End Function
 
-    Public Function AdoszaobvoZozese(cAdoszam As String, Optional ByRef cHiba As String = "", Optional lEllenorzoKoddalIs As Boolean = True) As Boolean
+    Public Function AdoszamEllenorzese(cAdoszam As String, Optional ByRef cHiba As String = "", Optional lEllenorzoKoddalIs As Boolean = True) As Boolean
 
         Dim lAdoszam18 As Boolean = False
         Dim i As Integer

@@ -57,7 +57,7 @@ Partial Module pt
         '-----------------------------------
         If lOnlineNavotNeEllenorizze = False Then
             ' The online check fills cHibaOka and the communication flag through ByRef.
-            If Trim(cAdoszam) <> "" AndAlso Not AdoszaobvoZozeseNavOsz(cAdoszam, cHibaOka, lSikeresNavOszKommunikacio) Then
+            If Trim(cAdoszam) <> "" AndAlso Not AdoszamEllenorzeseNavOsz(cAdoszam, cHibaOka, lSikeresNavOszKommunikacio) Then
                 Return False
             End If
         End If

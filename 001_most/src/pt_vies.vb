@@ -11,10 +11,10 @@ Module pt_vies
     Private Const VIES_VEGPONT As String = "https://ec.europa.eu/taxation_customs/vies/services/checkVatService"
     Private Const VIES_MUVELET As String = "checkVatApprox"
     '******************************************************************************************************************************
-    Public Sub EuAdoszaobvoZozeseNyomtatassal(cEuAdoszam As String)
+    Public Sub EuAdoszamEllenorzeseNyomtatassal(cEuAdoszam As String)
         ' The result is a log id above zero only when the call succeeded and a row was written. It
         ' is -1 on any failure and 0 when no row was written.
-        Dim nNaploId As Integer = EuAdoszaobvoZozese(cEuAdoszam, False)
+        Dim nNaploId As Integer = EuAdoszamEllenorzese(cEuAdoszam, False)
         Dim rNaplosor As DataRow
 
         ' Only a positive id points to a log row that can be printed.
@@ -32,7 +32,7 @@ Module pt_vies
 
     End Sub
     '******************************************************************************************************************************
-    Function EuAdoszaobvoZozese(cEuAdoszam As String, ByRef lErvenyes As Boolean, Optional ByRef cMegnevezes As String = "", Optional ByRef cCim As String = "", Optional ByRef dLekeresDatuma As Date = Nothing, Optional lSilent As Boolean = False, Optional lNaplozzukIs As Boolean = True, Optional ByRef cEllenorzesiHiba As String = "") As Integer
+    Function EuAdoszamEllenorzese(cEuAdoszam As String, ByRef lErvenyes As Boolean, Optional ByRef cMegnevezes As String = "", Optional ByRef cCim As String = "", Optional ByRef dLekeresDatuma As Date = Nothing, Optional lSilent As Boolean = False, Optional lNaplozzukIs As Boolean = True, Optional ByRef cEllenorzesiHiba As String = "") As Integer
 
         ' This is cleared first so that callers never see error text left over from an earlier
         ' call.
@@ -396,7 +396,7 @@ Module pt_vies
 
             ' The check runs silently, so only the message below can appear. The result is taken
             ' from lErvenyes, not from the returned id.
-            Call EuAdoszaobvoZozese(cUgyfelKozossegiAdoszam, lErvenyes, , , , True, lNaplozzukIs, cEllenorzesiHiba)
+            Call EuAdoszamEllenorzese(cUgyfelKozossegiAdoszam, lErvenyes, , , , True, lNaplozzukIs, cEllenorzesiHiba)
 
             ' The error text is set only when the call itself failed. A plain "invalid" answer
             ' returns False with no message here.
