@@ -352,10 +352,10 @@ Public Class cls_EDI
             ' addresses, and that address is copied into the order below.
             cVevoiSzallitasiHely = Strim(xXmlForras("megrendeles")("fejlec")("vevo")("szallitasicim")("szalledikod").InnerText, "", False)
             If cVevoiSzallitasiHely <> "" Then
-                Dim dt_Szallivc As DataTable = SQL.Sql2DataTable("SELECT * FROM pt_t_ugyfel_szallitasicim WHERE [pt_t_ugyfel_id]=" & dt.Rows(0)("id") & " " &
+                Dim dt_UgyfelSzallitasiCim As DataTable = SQL.Sql2DataTable("SELECT * FROM pt_t_ugyfel_szallitasicim WHERE [pt_t_ugyfel_id]=" & dt.Rows(0)("id") & " " &
                                                                  "AND [EDI kód]='" & SqlT(cVevoiSzallitasiHely, -1, -1) & "' " &
                                                                  "LIMIT 1", False, Nothing)
-                If dt_Szallivc.Rows.Count = 0 Then
+                If dt_UgyfelSzallitasiCim.Rows.Count = 0 Then
                     Err.Raise(1, Nothing, "Az ügyfél nem rendelkezik a rendelés XML-ben kapott szállítási EDI kóddal: " & cVevoiSzallitasiHely & ". A szállítási címek a Törzsadatok / Ügyfelek / Módosítás / Szállítási címek adatlapon állíthatóak be.")
                 End If
             End If
@@ -577,7 +577,7 @@ hiba:
         Dim dt_Vevo As DataTable = Nothing
         Dim dt_Buyer As DataTable = Nothing
         Dim dt_Vevo2 As DataTable = Nothing
-        Dim dt_Szallivc As DataTable = Nothing
+        Dim dt_UgyfelSzallitasiCim As DataTable = Nothing
         Dim dt_Penznem As DataTable = Nothing
         Dim dt_t_Tetel As DataTable = Nothing
 
@@ -632,8 +632,8 @@ hiba:
         ' The delivery address is looked up by its EDI code alone, across all customers. The
         ' EdiTel path instead restricts it to the order's customer.
         If Strim(cDeliveryParty_GLN, "", False) <> "" Then
-            dt_Szallivc = SQL.Sql2DataTable("SELECT * FROM pt_t_ugyfel_szallitasicim WHERE [EDI kód]='" & SqlT(cDeliveryParty_GLN, -1, -1) & "' LIMIT 1", False, Nothing)
-            If dt_Szallivc.Rows.Count = 0 Then
+            dt_UgyfelSzallitasiCim = SQL.Sql2DataTable("SELECT * FROM pt_t_ugyfel_szallitasicim WHERE [EDI kód]='" & SqlT(cDeliveryParty_GLN, -1, -1) & "' LIMIT 1", False, Nothing)
+            If dt_UgyfelSzallitasiCim.Rows.Count = 0 Then
                 Err.Raise(1, Nothing, "A beérkező rendelést szállítási cím DeliveryParty_GLN nem szerepel az ügyfél szállítási címek törzsben ezzel az EDI kóddal: " & cDeliveryParty_GLN)
             End If
         End If
@@ -806,12 +806,12 @@ hiba:
 
         If Strim(cDeliveryParty_GLN, "", False) <> "" Then
             SQL.Add2Transaction("INSERT INTO pt_m_bizonylat_fej_szallitasicim SET [pt_m_bizonylat_fej_id]=" & nPt_m_bizonylat_fej_id & "," &
-                                "[Ország]='" & SqlT(dt_Szallivc.Rows(0)("Ország"), -1, -1) & "'," &
-                                "[Név]='" & SqlT(dt_Szallivc.Rows(0)("Név"), -1, -1) & "'," &
-                                "[Helység]='" & SqlT(dt_Szallivc.Rows(0)("Helység"), -1, -1) & "'," &
-                                "[Irányítószám]='" & SqlT(dt_Szallivc.Rows(0)("Irányítószám"), -1, -1) & "'," &
-                                "[Cím]='" & SqlT(dt_Szallivc.Rows(0)("Cím"), -1, -1) & "'," &
-                                "[EDI kód]='" & SqlT(dt_Szallivc.Rows(0)("EDI kód"), -1, -1) & "'", -1, -1, False, "id")
+                                "[Ország]='" & SqlT(dt_UgyfelSzallitasiCim.Rows(0)("Ország"), -1, -1) & "'," &
+                                "[Név]='" & SqlT(dt_UgyfelSzallitasiCim.Rows(0)("Név"), -1, -1) & "'," &
+                                "[Helység]='" & SqlT(dt_UgyfelSzallitasiCim.Rows(0)("Helység"), -1, -1) & "'," &
+                                "[Irányítószám]='" & SqlT(dt_UgyfelSzallitasiCim.Rows(0)("Irányítószám"), -1, -1) & "'," &
+                                "[Cím]='" & SqlT(dt_UgyfelSzallitasiCim.Rows(0)("Cím"), -1, -1) & "'," &
+                                "[EDI kód]='" & SqlT(dt_UgyfelSzallitasiCim.Rows(0)("EDI kód"), -1, -1) & "'", -1, -1, False, "id")
         End If
 
         For nItemSorszam As Integer = 0 To Vevo.Tetelek.Count - 1
@@ -1069,7 +1069,7 @@ hiba:
 
         Dim dt_Fej = SQL.Sql2DataTable("SELECT [Bizonylat sorszám],[Kelt],[Teljesítés dátuma],[Fizetési határidő],[Fizetési mód],[Pénznem],[Bizonylat nettó érték],[Bizonylat ÁFA érték],[Bizonylat bruttó érték],[Bizonylat nettó érték KV],[Bizonylat bruttó érték KV],[IBAN],[SWIFT],[Bankszámlaszám] AS [Eladó bankszámlaszám],[Bank neve, címe] AS [Eladó bank neve, címe],[Árfolyam],[Bizonylattípus megnevezése], [Bizonylat tárgya szöveg],[Érvénytelenített számla pt_m_bizonylat_fej_id],[Helyesbített számla sorszáma],[Vevői rendelés sorszáma],[Vevői rendelés dátuma],[Érvénytelenített bizonylat sorszám],[pt_t_ugyfel_id], [Szerződés száma],[Megrendelő pt_t_ugyfel_id],pt_v_t_ugyfel.[EDI teszt üzemmód],pt_v_t_ugyfel.[Ügyfélkód] AS [Vevő ügyfélkód],pt_v_t_ugyfel.[Számlázási név] AS [Vevő számlázási név],pt_v_t_ugyfel.[Adószám] AS [Vevő adószám],pt_v_t_ugyfel.[Adószám közösségi] AS [Vevő adószám közösségi],pt_v_t_ugyfel.[Számlázási település] AS [Vevő számlázási település],pt_v_t_ugyfel.[Számlázási irányítószám] AS [Vevő számlázási irányítószám],pt_v_t_ugyfel.[Számlázási cím] AS [Vevő számlázási cím],pt_v_t_ugyfel.[Számlázási ország] AS [Vevő számlázási ország],pt_v_t_ugyfel.[EDI kód],pt_v_t_ugyfel.[Számlabefogadó GLN],pt_v_t_ugyfel.[Szállító kód a partner rendszerében],pt_t_cegadatok.[Név] AS [Eladó név], pt_t_cegadatok.[Adószám] AS [Eladó adószám], pt_t_cegadatok.[Adószám közösségi] AS [Eladó adószám közösségi], pt_t_cegadatok.[Székhely helység] AS [Eladó település], pt_t_cegadatok.[Székhely irányítószám] AS [Eladó irányítószám],pt_t_cegadatok.[Székhely cím] AS [Eladó cím], pt_t_cegadatok.[Székhely ország] AS [Eladó ország], pt_t_cegadatok.[EV nyilvántartási szám] AS [Eladó EV nyilvántartási szám],pt_t_cegadatok.[Cégjegyzék szám] AS [Eladó cégjegyzék szám],pt_t_cegadatok.[Email] AS [Eladó email],pt_v_t_ugyfel.[Cégjegyzék száma] AS [Vevő cégjegyzék száma],pt_v_t_ugyfel.[Árkategória],pt_v_t_ugyfel.[Email] AS [Vevő email],pt_v_t_ugyfel.[Telefon] AS [Vevő telefon],pt_v_t_ugyfel.[Kapcsolattartó neve] AS [Vevő kapcsolattartó neve] FROM pt_v_m_bizonylat_fej LEFT JOIN pt_v_t_ugyfel ON pt_v_t_ugyfel.id=pt_v_m_bizonylat_fej.pt_t_ugyfel_id LEFT JOIN pt_t_cegadatok ON pt_t_cegadatok.id=pt_v_m_bizonylat_fej.pt_t_cegadatok_id WHERE pt_v_m_bizonylat_fej.[id]=" & nPt_m_bizonylat_fej_id & " LIMIT 1", False, Nothing)
         ' Only the first delivery-address row of the document is used.
-        Dim dt_SziVc As DataTable = SQL.Sql2DataTable("SELECT * FROM pt_m_bizonylat_fej_szallitasicim WHERE [pt_m_bizonylat_fej_id]=" & nPt_m_bizonylat_fej_id & " LIMIT 1", False, Nothing)
+        Dim dt_BizonylatSzallitasiCim As DataTable = SQL.Sql2DataTable("SELECT * FROM pt_m_bizonylat_fej_szallitasicim WHERE [pt_m_bizonylat_fej_id]=" & nPt_m_bizonylat_fej_id & " LIMIT 1", False, Nothing)
         Dim dt_tetelek As DataTable = SQL.Sql2DataTable("SELECT pt_m_bizonylat_tetel.[Tétel megnevezés],pt_m_bizonylat_tetel.[Mértékegység],pt_m_bizonylat_tetel.[Mennyiség],pt_m_bizonylat_tetel.[Tétel nettó egységár],pt_m_bizonylat_tetel.[Tétel bruttó egységár],pt_m_bizonylat_tetel.[Tétel nettó érték],pt_m_bizonylat_tetel.[Tétel ÁFA érték],pt_m_bizonylat_tetel.[Tétel bruttó érték],pt_m_bizonylat_tetel.[Megjegyzés],pt_m_bizonylat_tetel.[ÁFA kulcs],pt_m_bizonylat_tetel.[ÁFA neve],pt_m_bizonylat_tetel.[Besorolási szám],pt_m_bizonylat_tetel.[Cikkszám],pt_m_bizonylat_tetel.[Vonalkód],pt_m_bizonylat_tetel.[EDI kód],pt_m_bizonylat_tetel.[pt_t_tetel_id],pt_t_tetel.[Szolgáltatás] FROM pt_m_bizonylat_tetel LEFT JOIN pt_t_tetel ON pt_t_tetel.[id]=pt_m_bizonylat_tetel.[pt_t_tetel_id] WHERE [pt_m_bizonylat_fej_id]=" & nPt_m_bizonylat_fej_id & " ORDER BY [Sorrend]", False, Nothing)
         ' Produces one row per distinct pair of VAT rate and VAT name, each written as a Tax block
         ' in the Trailer. Example: lines of 100 net and 200 net at 27 with the same name give one
@@ -1220,7 +1220,7 @@ hiba:
         '----------------------
 
         Dim lVanMarEAdoszam As Boolean = False
-        Dim dtVevoParnet As DataTable = SQL.Sql2DataTable("SELECT * FROM pt_v_m_bizonylat_fej_szamlafizeto WHERE [pt_m_bizonylat_fej_id]=" & nPt_m_bizonylat_fej_id & " LIMIT 1", False, Nothing)
+        Dim dtBizonylatSzamlafizeto As DataTable = SQL.Sql2DataTable("SELECT * FROM pt_v_m_bizonylat_fej_szamlafizeto WHERE [pt_m_bizonylat_fej_id]=" & nPt_m_bizonylat_fej_id & " LIMIT 1", False, Nothing)
 
         ' When the customer's EDI code passes GlnKodAlza, the customer's Számlabefogadó GLN is
         ' looked up in pt_t_ugyfel, case-insensitively. No match writes no block and raises
@@ -1249,26 +1249,26 @@ hiba:
             End If
         End If
 
-        If dtVevoParnet.Rows.Count = 1 Then
+        If dtBizonylatSzamlafizeto.Rows.Count = 1 Then
             cXmlStr &= "<Invoicee>" & vbCrLf
-            cXmlStr &= xt("Invoicee_GLN", dtVevoParnet.Rows(0)("Számlafizető EDI kód"), False, "") & vbCrLf
-            cXmlStr &= xt("InvoiceeName", dtVevoParnet.Rows(0)("Számlafizető számlázási név"), False, "") & vbCrLf
-            cXmlStr &= xt("AddressLine", dtVevoParnet.Rows(0)("Számlafizető számlázási cím"), False, "") & vbCrLf
-            cXmlStr &= xt("City", dtVevoParnet.Rows(0)("Számlafizető számlázási település"), False, "") & vbCrLf
-            cXmlStr &= xt("PostalCode", dtVevoParnet.Rows(0)("Számlafizető számlázási irányítószám"), False, "") & vbCrLf
-            cXmlStr &= xt("Country", Orszag2Orszagkod(dtVevoParnet.Rows(0)("Számlafizető számlázási ország"), False, False), False, "") & vbCrLf
-            If Not GlnKodAlza(Strim(dtVevoParnet.Rows(0)("Számlafizető EDI kód"), "", False)) Then
-                If Strim(dtVevoParnet.Rows(0)("Számlafizető adószám"), "", False) <> "" Then
-                    cXmlStr &= xt("InvoiceeVATNumber", Strim(dtVevoParnet.Rows(0)("Számlafizető adószám"), "", False), True, "") & vbCrLf
+            cXmlStr &= xt("Invoicee_GLN", dtBizonylatSzamlafizeto.Rows(0)("Számlafizető EDI kód"), False, "") & vbCrLf
+            cXmlStr &= xt("InvoiceeName", dtBizonylatSzamlafizeto.Rows(0)("Számlafizető számlázási név"), False, "") & vbCrLf
+            cXmlStr &= xt("AddressLine", dtBizonylatSzamlafizeto.Rows(0)("Számlafizető számlázási cím"), False, "") & vbCrLf
+            cXmlStr &= xt("City", dtBizonylatSzamlafizeto.Rows(0)("Számlafizető számlázási település"), False, "") & vbCrLf
+            cXmlStr &= xt("PostalCode", dtBizonylatSzamlafizeto.Rows(0)("Számlafizető számlázási irányítószám"), False, "") & vbCrLf
+            cXmlStr &= xt("Country", Orszag2Orszagkod(dtBizonylatSzamlafizeto.Rows(0)("Számlafizető számlázási ország"), False, False), False, "") & vbCrLf
+            If Not GlnKodAlza(Strim(dtBizonylatSzamlafizeto.Rows(0)("Számlafizető EDI kód"), "", False)) Then
+                If Strim(dtBizonylatSzamlafizeto.Rows(0)("Számlafizető adószám"), "", False) <> "" Then
+                    cXmlStr &= xt("InvoiceeVATNumber", Strim(dtBizonylatSzamlafizeto.Rows(0)("Számlafizető adószám"), "", False), True, "") & vbCrLf
                 Else
-                    cXmlStr &= xt("InvoiceeVATNumber", Strim(dtVevoParnet.Rows(0)("Számlafizető közösségi adószám"), "", False), True, "") & vbCrLf
+                    cXmlStr &= xt("InvoiceeVATNumber", Strim(dtBizonylatSzamlafizeto.Rows(0)("Számlafizető közösségi adószám"), "", False), True, "") & vbCrLf
                 End If
                 lVanMarEAdoszam = True
             End If
             cXmlStr &= "</Invoicee>" & vbCrLf
         End If
 
-        Dim dt_MegrendeloKoltsegvno As DataTable
+        Dim dt_MegrendeloUgyfel As DataTable
         ' A Megrendelő pt_t_ugyfel_id of 0 means the customer itself is the Buyer. Otherwise the
         ' customer is written as Invoicee and the Megrendelő customer as Buyer. This matches how
         ' XmlFile2Rendeles stores an invoicee and a buyer.
@@ -1320,43 +1320,43 @@ hiba:
 
             cXmlStr &= "<Buyer>" & vbCrLf
             ' An id with no customer row makes Rows(0) throw, and the whole XML comes back empty.
-            dt_MegrendeloKoltsegvno = SQL.Sql2DataTable("SELECT * FROM pt_v_t_ugyfel WHERE [id]=" & dt_Fej.Rows(0)("Megrendelő pt_t_ugyfel_id") & " LIMIT 1", False, Nothing)
-            cXmlStr &= xt("Buyer_GLN", dt_MegrendeloKoltsegvno.Rows(0)("EDI kód"), False, "") & vbCrLf
-            cXmlStr &= xt("BuyerName", dt_MegrendeloKoltsegvno.Rows(0)("Számlázási név"), False, "") & vbCrLf
-            cXmlStr &= xt("AddressLine", dt_MegrendeloKoltsegvno.Rows(0)("Számlázási cím"), False, "") & vbCrLf
-            cXmlStr &= xt("City", dt_MegrendeloKoltsegvno.Rows(0)("Számlázási település"), False, "") & vbCrLf
-            cXmlStr &= xt("PostalCode", dt_MegrendeloKoltsegvno.Rows(0)("Számlázási irányítószám"), False, "") & vbCrLf
-            cXmlStr &= xt("Country", Orszag2Orszagkod(dt_MegrendeloKoltsegvno.Rows(0)("Számlázási ország"), False, False), False, "") & vbCrLf
+            dt_MegrendeloUgyfel = SQL.Sql2DataTable("SELECT * FROM pt_v_t_ugyfel WHERE [id]=" & dt_Fej.Rows(0)("Megrendelő pt_t_ugyfel_id") & " LIMIT 1", False, Nothing)
+            cXmlStr &= xt("Buyer_GLN", dt_MegrendeloUgyfel.Rows(0)("EDI kód"), False, "") & vbCrLf
+            cXmlStr &= xt("BuyerName", dt_MegrendeloUgyfel.Rows(0)("Számlázási név"), False, "") & vbCrLf
+            cXmlStr &= xt("AddressLine", dt_MegrendeloUgyfel.Rows(0)("Számlázási cím"), False, "") & vbCrLf
+            cXmlStr &= xt("City", dt_MegrendeloUgyfel.Rows(0)("Számlázási település"), False, "") & vbCrLf
+            cXmlStr &= xt("PostalCode", dt_MegrendeloUgyfel.Rows(0)("Számlázási irányítószám"), False, "") & vbCrLf
+            cXmlStr &= xt("Country", Orszag2Orszagkod(dt_MegrendeloUgyfel.Rows(0)("Számlázási ország"), False, False), False, "") & vbCrLf
             cXmlStr &= "<!-- 2023.03.27:a következő mező az Ediport kérésére ha nincs belföldi adószám, akkor a közösségi adószám kerül ide. -->" & vbCrLf
             If Not lVanMarEAdoszam Then
-                If Strim(dt_MegrendeloKoltsegvno.Rows(0)("Adószám"), "", False) <> "" Then
-                    cXmlStr &= xt("BuyerVATNumber", Strim(dt_MegrendeloKoltsegvno.Rows(0)("Adószám"), "", False), True, "") & vbCrLf
+                If Strim(dt_MegrendeloUgyfel.Rows(0)("Adószám"), "", False) <> "" Then
+                    cXmlStr &= xt("BuyerVATNumber", Strim(dt_MegrendeloUgyfel.Rows(0)("Adószám"), "", False), True, "") & vbCrLf
                 Else
-                    cXmlStr &= xt("BuyerVATNumber", Strim(dt_MegrendeloKoltsegvno.Rows(0)("Adószám közösségi"), "", False), True, "") & vbCrLf
+                    cXmlStr &= xt("BuyerVATNumber", Strim(dt_MegrendeloUgyfel.Rows(0)("Adószám közösségi"), "", False), True, "") & vbCrLf
                 End If
-                cXmlStr &= xt("BuyerExciseNumber", Strim(dt_MegrendeloKoltsegvno.Rows(0)("Adószám közösségi"), "", False), True, "") & vbCrLf
-                cXmlStr &= xt("BuyerLicenseNumber", Strim(dt_MegrendeloKoltsegvno.Rows(0)("Cégjegyzék száma"), "", False), True, "") & vbCrLf
+                cXmlStr &= xt("BuyerExciseNumber", Strim(dt_MegrendeloUgyfel.Rows(0)("Adószám közösségi"), "", False), True, "") & vbCrLf
+                cXmlStr &= xt("BuyerLicenseNumber", Strim(dt_MegrendeloUgyfel.Rows(0)("Cégjegyzék száma"), "", False), True, "") & vbCrLf
             End If
-            If Strim(dt_MegrendeloKoltsegvno.Rows(0)("Email"), "", False) <> "" Then
+            If Strim(dt_MegrendeloUgyfel.Rows(0)("Email"), "", False) <> "" Then
                 cXmlStr &= "<!-- 2023.03.27 a következő mező az Ediport kérésére nem a FAX számot, hanem az email címet tartalmazza. -->" & vbCrLf
-                cXmlStr &= xt("ContactFax", dt_MegrendeloKoltsegvno.Rows(0)("Email"), False, "") & vbCrLf
+                cXmlStr &= xt("ContactFax", dt_MegrendeloUgyfel.Rows(0)("Email"), False, "") & vbCrLf
             End If
-            cXmlStr &= xt("ContactPhone", Strim(dt_MegrendeloKoltsegvno.Rows(0)("Telefon"), "", False), True, "") & vbCrLf
-            cXmlStr &= xt("ContactName", Strim(dt_MegrendeloKoltsegvno.Rows(0)("Kapcsolattartó neve"), "", False), True, "") & vbCrLf
+            cXmlStr &= xt("ContactPhone", Strim(dt_MegrendeloUgyfel.Rows(0)("Telefon"), "", False), True, "") & vbCrLf
+            cXmlStr &= xt("ContactName", Strim(dt_MegrendeloUgyfel.Rows(0)("Kapcsolattartó neve"), "", False), True, "") & vbCrLf
             cXmlStr &= "</Buyer>" & vbCrLf
         End If
 
-        If dt_SziVc.Rows.Count = 1 Then
+        If dt_BizonylatSzallitasiCim.Rows.Count = 1 Then
             cXmlStr &= "<DeliveryParty>" & vbCrLf
-            cXmlStr &= xt("DeliveryParty_GLN", dt_SziVc.Rows(0)("EDI kód"), False, "") & vbCrLf
-            cXmlStr &= xt("DeliveryPartyName", dt_SziVc.Rows(0)("Név"), True, "") & vbCrLf
-            cXmlStr &= xt("AddressLine", dt_SziVc.Rows(0)("Cím"), True, "") & vbCrLf
-            cXmlStr &= xt("City", dt_SziVc.Rows(0)("Helység"), False, "") & vbCrLf
-            cXmlStr &= xt("PostalCode", dt_SziVc.Rows(0)("Irányítószám"), False, "") & vbCrLf
-            cXmlStr &= xt("Country", Orszag2Orszagkod(dt_SziVc.Rows(0)("Ország"), False, False), False, "") & vbCrLf
-            cXmlStr &= xt("ContactPhone", dt_SziVc.Rows(0)("Telefon"), True, "") & vbCrLf
-            cXmlStr &= xt("ContactFax", dt_SziVc.Rows(0)("Email(ek)"), True, "") & vbCrLf
-            cXmlStr &= xt("ContactName", dt_SziVc.Rows(0)("Kapcsolattartó neve"), True, "") & vbCrLf
+            cXmlStr &= xt("DeliveryParty_GLN", dt_BizonylatSzallitasiCim.Rows(0)("EDI kód"), False, "") & vbCrLf
+            cXmlStr &= xt("DeliveryPartyName", dt_BizonylatSzallitasiCim.Rows(0)("Név"), True, "") & vbCrLf
+            cXmlStr &= xt("AddressLine", dt_BizonylatSzallitasiCim.Rows(0)("Cím"), True, "") & vbCrLf
+            cXmlStr &= xt("City", dt_BizonylatSzallitasiCim.Rows(0)("Helység"), False, "") & vbCrLf
+            cXmlStr &= xt("PostalCode", dt_BizonylatSzallitasiCim.Rows(0)("Irányítószám"), False, "") & vbCrLf
+            cXmlStr &= xt("Country", Orszag2Orszagkod(dt_BizonylatSzallitasiCim.Rows(0)("Ország"), False, False), False, "") & vbCrLf
+            cXmlStr &= xt("ContactPhone", dt_BizonylatSzallitasiCim.Rows(0)("Telefon"), True, "") & vbCrLf
+            cXmlStr &= xt("ContactFax", dt_BizonylatSzallitasiCim.Rows(0)("Email(ek)"), True, "") & vbCrLf
+            cXmlStr &= xt("ContactName", dt_BizonylatSzallitasiCim.Rows(0)("Kapcsolattartó neve"), True, "") & vbCrLf
             cXmlStr &= "</DeliveryParty>" & vbCrLf
         End If
 

@@ -121,9 +121,9 @@ Partial Public Class cls_NAV_2018_onlineszamla
 
                 If o.DigestResult IsNot Nothing Then
                     ' Overwrites the same temp file on every page that has a digest result.
-                    Dim pencro As IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(My.Computer.FileSystem.SpecialDirectories.Temp & "\szamla.xml", False)
-                    pencro.WriteLine(o.invoiceXML)
-                    pencro.Close()
+                    Dim swSzamlaXml As IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(My.Computer.FileSystem.SpecialDirectories.Temp & "\szamla.xml", False)
+                    swSzamlaXml.WriteLine(o.invoiceXML)
+                    swSzamlaXml.Close()
                 End If
 
                 Dim aDigest() As OnlineSzamla.InvoiceDigestType = o.getDigestListArray()

@@ -187,7 +187,7 @@ Public Class cls_VonalkodCimkeNyomtato
 
 
 		Dim nY As Single = 0
-		Dim nAlaskezdo As Single
+		Dim nSzovegTeteje As Single
 		Dim nSzovegAlja As Single
 		Dim nMarase As Single
 		Dim ctargy(0) As String
@@ -208,19 +208,19 @@ Public Class cls_VonalkodCimkeNyomtato
 		End If
 
 		If IsNagyCimke() Then
-			nAlaskezdo = 0
+			nSzovegTeteje = 0
 		Else
-			nAlaskezdo = 0
+			nSzovegTeteje = 0
 		End If
 
 		If IsNagyCimke() And cFejlecSzovege <> "" Then
-			' The header is printed only on large labels. nAlaskezdo records where the text
+			' The header is printed only on large labels. nSzovegTeteje records where the text
 			' rectangle starts below it.
 			Using fntFejlec As New Font(fntCimkehez.Name, fntCimkehez.Size, FontStyle.Bold)
 				nY = nY + cls_P.SzovegNyomtatXY(cFejlecSzovege, fntFejlec, Brushes.Black, 0, nY, g, HorizontalAlignment.Center, False, cls_P.nNyomtatasSzelesseg, False, False).Height
 			End Using
 
-			nAlaskezdo = nY
+			nSzovegTeteje = nY
 
 			nY += cls_P.VonalatHuz(nY, g, Pens.Black)
 		End If
@@ -375,9 +375,9 @@ Public Class cls_VonalkodCimkeNyomtato
 			' On large labels the text is centred between the header and the price block. On small
 			' labels the barcode Y is used as the rectangle height.
 			If IsNagyCimke() Then
-				rfejlec = New Rectangle(0 + cls_P.nLmargo, nAlaskezdo + cls_P.nTmargo, cls_P.nNyomtatasSzelesseg, nSzovegAlja - nAlaskezdo)
+				rfejlec = New Rectangle(0 + cls_P.nLmargo, nSzovegTeteje + cls_P.nTmargo, cls_P.nNyomtatasSzelesseg, nSzovegAlja - nSzovegTeteje)
 			Else
-				rfejlec = New Rectangle(0 + cls_P.nLmargo, nAlaskezdo + cls_P.nTmargo, cls_P.nNyomtatasSzelesseg, nBarcode128Ypx)
+				rfejlec = New Rectangle(0 + cls_P.nLmargo, nSzovegTeteje + cls_P.nTmargo, cls_P.nNyomtatasSzelesseg, nBarcode128Ypx)
 			End If
 
 			Dim drawFormat As New StringFormat()

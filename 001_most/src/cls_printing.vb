@@ -853,7 +853,7 @@ L0:
         If UA(cAdat, -1) = UA(cAdatMasodlagosNyelven, -1) Then cAdatMasodlagosNyelven = ""
 
         Dim x As SizeF
-        Dim nY_Korszou As Integer
+        Dim nYAktualis As Integer
 
         If nX = -1 Then
             Dim nSzelessegKintiHatter As Integer = g.MeasureString(cCimke, fntCimkeAdattal_Cimke).Width
@@ -861,18 +861,18 @@ L0:
             nX = nOldalSzelesseg - (nSzelessegKintiHatter + nRmargo)
         End If
 
-        nY_Korszou = nY
+        nYAktualis = nY
 
         ' Cimke kiírása
         If Right(cCimke, 1) <> ":" Then cCimke = cCimke & ":"
 
-        x = SzovegNyomtatXY(cCimke, fntCimkeAdattal_Cimke, ecset, nX - nLmargo, nY_Korszou, g, HorizontalAlignment.Left, True)
+        x = SzovegNyomtatXY(cCimke, fntCimkeAdattal_Cimke, ecset, nX - nLmargo, nYAktualis, g, HorizontalAlignment.Left, True)
 
-        nY_Korszou = nY_Korszou + x.Height
+        nYAktualis = nYAktualis + x.Height
 
         ' Adat kiírása
 
-        nY_Korszou = nY_Korszou + SzovegNyomtatXY(cAdat, IIf(lKiemelt, fntAlapertelmezettKover, fntAlapertelmezettNormal), ecset, nX - nLmargo, nY_Korszou, g, HorizontalAlignment.Left, nSzelesseg:=nSzelesseg).Height
+        nYAktualis = nYAktualis + SzovegNyomtatXY(cAdat, IIf(lKiemelt, fntAlapertelmezettKover, fntAlapertelmezettNormal), ecset, nX - nLmargo, nYAktualis, g, HorizontalAlignment.Left, nSzelesseg:=nSzelesseg).Height
 
 
         ' Ha volt másodlagos nyelv, akkor azt szintén kinyomtatjuk
@@ -881,7 +881,7 @@ L0:
             x.Height = x.Height + g.MeasureString(cAdatMasodlagosNyelven, fntAlapertelmezettKicsiDolt).Height
             x.Width = Math.Max(x.Width, g.MeasureString(cAdatMasodlagosNyelven, fntAlapertelmezettKicsiDolt).Width)
 
-            SzovegNyomtatXY(cAdatMasodlagosNyelven, fntAlapertelmezettKicsiDolt, brushCimkekEsAdatok, nX - nLmargo, nY_Korszou, g, HorizontalAlignment.Left, nSzelesseg:=nSzelesseg)
+            SzovegNyomtatXY(cAdatMasodlagosNyelven, fntAlapertelmezettKicsiDolt, brushCimkekEsAdatok, nX - nLmargo, nYAktualis, g, HorizontalAlignment.Left, nSzelesseg:=nSzelesseg)
 
         End If
 

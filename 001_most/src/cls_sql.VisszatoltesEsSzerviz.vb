@@ -545,13 +545,13 @@ v:
         ref_frm_X_Dolgozom.lbl_EgyebInfo.Text = "Sorok számolása..."
         ref_frm_X_Dolgozom.lbl_EgyebInfo.Refresh()
         Application.DoEvents()
-        Dim EvensSorokSzama As Integer = SorokSzamaTextfileban(cFileName)
+        Dim nVisszatoltendoSorokSzama As Integer = SorokSzamaTextfileban(cFileName)
 
         ref_frm_X_Dolgozom.lbl_EgyebInfo.Text = ""
         ref_frm_X_Dolgozom.lbl_EgyebInfo.Refresh()
         Application.DoEvents()
 
-        ref_frm_X_Dolgozom.Usr_ProgressBar1.Start(EvensSorokSzama, 1)
+        ref_frm_X_Dolgozom.Usr_ProgressBar1.Start(nVisszatoltendoSorokSzama, 1)
 
         Dim counter As Integer = 0
         While Not sr.EndOfStream

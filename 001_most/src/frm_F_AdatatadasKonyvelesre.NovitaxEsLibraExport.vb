@@ -306,7 +306,7 @@ Partial Public Class frm_F_AdatatadasKonyvelesre
         Dim Sdt As DataTable = Get_SzamlaFejlecek()
         Dim Adt As DataTable
         Dim fajl As Date = Now
-        Dim Kteg As DataTable
+        Dim dtUgyfelkod As DataTable
         ' The file name is fixed, and append is False, so every run overwrites the previous
         ' export.
         Dim file = txt_Dir.Text & "\mienk.txt"
@@ -325,7 +325,7 @@ Partial Public Class frm_F_AdatatadasKonyvelesre
 
                 ' If the customer has no row, the code stays empty and is padded to "000000"
                 ' below.
-                Kteg = SQL.Sql2DataTable("SELECT [Ügyfélkód] FROM pt_t_ugyfel WHERE [id]=" & Sdt.Rows(i).Item("pt_t_ugyfel_id") & " LIMIT 1", False, Nothing) : If Kteg.Rows.Count = 1 Then Ugyfelkod = Strim(Kteg.Rows(0).Item("Ügyfélkód"), "", False)
+                dtUgyfelkod = SQL.Sql2DataTable("SELECT [Ügyfélkód] FROM pt_t_ugyfel WHERE [id]=" & Sdt.Rows(i).Item("pt_t_ugyfel_id") & " LIMIT 1", False, Nothing) : If dtUgyfelkod.Rows.Count = 1 Then Ugyfelkod = Strim(dtUgyfelkod.Rows(0).Item("Ügyfélkód"), "", False)
                 ' The code is left-padded to six digits, so "42" becomes "000042". A code longer
                 ' than six characters keeps only its last six.
                 Ugyfelkod = SRight("000000" & Ugyfelkod, 6)   'Legyen elöl nulla

@@ -749,15 +749,15 @@ Hiba:
     ''' Returns the id of the first row whose name column matches exactly, or 0 when there is none.
     ''' </summary>
     Public Function Megnevezes2Id(cMegnevezes As String, cTablaNeve As String, cMegnevezesMezoNeve As String, Optional cIdMezoNeve As String = "id") As Int32
-        Dim nLatstszam As Int32 = 0
+        Dim nMegnevezesId As Int32 = 0
         Dim dt As DataTable = pt.SQL.Sql2DataTable("SELECT [" & cIdMezoNeve & "] FROM " & cTablaNeve & " WHERE [" & cMegnevezesMezoNeve & "]='" & pt.SqlT(cMegnevezes) & "'")
         If dt.Rows.Count = 0 Then
-            nLatstszam = 0
+            nMegnevezesId = 0
         Else
-            nLatstszam = dt.Rows(0).Item(cIdMezoNeve)
+            nMegnevezesId = dt.Rows(0).Item(cIdMezoNeve)
         End If
         dt.Dispose()
-        Return nLatstszam
+        Return nMegnevezesId
 
     End Function
     ''' <summary>

@@ -168,11 +168,11 @@ Partial Public Class frm_M_BizonylatMuveletek
 
                 Case Else
 
-                    Dim EzzelKorrectezikaKeszletValtozas As String = ""
+                    Dim cKeszletNemValtozikFigyelmeztetes As String = ""
                     ' The stock warning is appended only when pt.VanIlyenModul(40) is true.
-                    If pt.VanIlyenModul(40) Then EzzelKorrectezikaKeszletValtozas = vbCrLf & vbCrLf & pt_dic.x("Fontos: A készlet ezzel a művelettel nem változik, ez utóbbi változtatásához használja a Másolás funkciót. Folytatás készlet korrekció nélkül?")
+                    If pt.VanIlyenModul(40) Then cKeszletNemValtozikFigyelmeztetes = vbCrLf & vbCrLf & pt_dic.x("Fontos: A készlet ezzel a művelettel nem változik, ez utóbbi változtatásához használja a Másolás funkciót. Folytatás készlet korrekció nélkül?")
 
-                    If pt_MsgBox.MsgBox(pt.K(ToolTip1.GetToolTip(cmd_Ervenytelenit)) & EzzelKorrectezikaKeszletValtozas, MsgBoxStyle.YesNo Or MsgBoxStyle.Question, cmd_Ervenytelenit.Text) = MsgBoxResult.Yes Then
+                    If pt_MsgBox.MsgBox(pt.K(ToolTip1.GetToolTip(cmd_Ervenytelenit)) & cKeszletNemValtozikFigyelmeztetes, MsgBoxStyle.YesNo Or MsgBoxStyle.Question, cmd_Ervenytelenit.Text) = MsgBoxResult.Yes Then
                         Dim er As Integer = 0
                         ' The AND [Érvénytelen]=FALSE condition makes this update its own
                         ' double-void guard. An affected row count of exactly 1 means this call

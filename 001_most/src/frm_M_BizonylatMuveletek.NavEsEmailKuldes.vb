@@ -26,10 +26,10 @@ Partial Public Class frm_M_BizonylatMuveletek
         ' Technical invalidation is offered only to users with modify rights.
         frmNav_OnlineSzamlaStatuszAttekinto.lnk_TechnikaiErvenytelenites.Enabled = lVanJogaModositas
 
-        Dim mtgvs As DialogResult = pt.ShowForm(frmNav_OnlineSzamlaStatuszAttekinto, ToolTip1, Me, sender, True, True)
+        Dim eValasz As DialogResult = pt.ShowForm(frmNav_OnlineSzamlaStatuszAttekinto, ToolTip1, Me, sender, True, True)
 
         ' The grid is reloaded only when the status window closes with OK.
-        If mtgvs = vbOK Then
+        If eValasz = vbOK Then
             UsrGrd_Bizonylatok.AdatFrissites(False)
         End If
     End Sub

@@ -33,11 +33,11 @@ Partial Public Class frm_M_UjBizonylatRogzitese
         If cmb_Ugyfel.NincsKivalasztva Then GoTo hiba
         If Not pt.MagyarOrszag(dtPt_t_ugyfel.Rows(0)("Számlázási ország")) Then
             'EU-s vagy külföldi partnerre készül a bizonylat, ellenőrizni kell hogy nem szerepel-e rajta ugyanakkor FAD áfa kód, amelyet csak belföldi parner részére lehet használni.
-            Dim dtm_AdoszamNelkuliEmirAdataldanozes As DataTable = pt.SQL.Sql2DataTable("SELECT COUNT(*) FROM pt_v_m_bizonylat_tetel WHERE pt_v_m_bizonylat_tetel.[pt_m_bizonylat_fej_id]=" & nPt_m_bizonylat_fej_id & " AND [NAV OSZ30 ÁFA mentesség oka érték]='FAD' ")
+            Dim dtm_FadAfakodEllenorzes As DataTable = pt.SQL.Sql2DataTable("SELECT COUNT(*) FROM pt_v_m_bizonylat_tetel WHERE pt_v_m_bizonylat_tetel.[pt_m_bizonylat_fej_id]=" & nPt_m_bizonylat_fej_id & " AND [NAV OSZ30 ÁFA mentesség oka érték]='FAD' ")
             ' The check counts items whose NAV exemption reason is FAD; any count above zero stops
             ' recording for a non-domestic customer.
-            If pt.Sval(dtm_AdoszamNelkuliEmirAdataldanozes.Rows(0)(0)) > 0 Then
-                pt_MsgBox.MsgBox("A bizonylaton szerepel " & dtm_AdoszamNelkuliEmirAdataldanozes.Rows(0)(0) & " tétel amelynek NAV áfa kódja FAD. Ezzel az ÁFA kóddal viszont csak belföldi parner részére készülhet bizonylat.", MsgBoxStyle.Exclamation, Me.Text)
+            If pt.Sval(dtm_FadAfakodEllenorzes.Rows(0)(0)) > 0 Then
+                pt_MsgBox.MsgBox("A bizonylaton szerepel " & dtm_FadAfakodEllenorzes.Rows(0)(0) & " tétel amelynek NAV áfa kódja FAD. Ezzel az ÁFA kóddal viszont csak belföldi parner részére készülhet bizonylat.", MsgBoxStyle.Exclamation, Me.Text)
                 GoTo hiba
             End If
         End If
@@ -206,10 +206,10 @@ Partial Public Class frm_M_UjBizonylatRogzitese
         ' the warning.
         If chk_Raklapos.CheckState = CheckState.Checked Or nud_CsomagokSzama.Value > 0 Then
             'Amennyiben a bizonylat raklapos vagy a csomagok száma nagyobb mint nulla, és NINCS EGYETLEN tétele sem amely nem tartalmazza a közvetített szolgáltatást, akkor figyelmeztetni kell, és a felhasználó döntésétől függően lehet folytatni a rögzítést.
-            Dim dtMprovi As DataTable
+            Dim dtKozvetitettSzolgaltatasDb As DataTable
             ' The count comes from the base item table, not the view used by the other checks.
-            dtMprovi = pt.SQL.Sql2DataTable("SELECT COUNT(*) FROM pt_m_bizonylat_tetel WHERE [pt_m_bizonylat_fej_id]=" & pt.Sval(nPt_m_bizonylat_fej_id) & " AND [Közvetített szolgáltatás]=TRUE")
-            If pt.Sval(dtMprovi.Rows(0)(0)) = 0 Then
+            dtKozvetitettSzolgaltatasDb = pt.SQL.Sql2DataTable("SELECT COUNT(*) FROM pt_m_bizonylat_tetel WHERE [pt_m_bizonylat_fej_id]=" & pt.Sval(nPt_m_bizonylat_fej_id) & " AND [Közvetített szolgáltatás]=TRUE")
+            If pt.Sval(dtKozvetitettSzolgaltatasDb.Rows(0)(0)) = 0 Then
                 If pt_MsgBox.MsgBox(pt_dic.x("A bizonylat raklapos és/vagy a csomagok száma nagyobb mint nulla, viszont nem tartalmaz közvetített szolgáltatást!") & vbNewLine & pt_dic.x("Biztosan folytatja?"), MsgBoxStyle.Question + MsgBoxStyle.YesNo, Me.Text) = MsgBoxResult.No Then GoTo hiba
             End If
         End If
@@ -258,26 +258,26 @@ Partial Public Class frm_M_UjBizonylatRogzitese
             ' Lines are grouped per item and source warehouse, so several lines of one item are
             ' checked together. Lines of 3 and 4 from the same warehouse are compared as 7 against
             ' stock. Services and lines with no source warehouse are left out.
-            Dim dtm_KeszletaldaNozes As DataTable = pt.SQL.Sql2DataTable("SELECT SUM([Mennyiség]) AS [Mennyiség],[Tétel megnevezés],[Mértékegység],[pt_t_tetel_id],[Forrás pt_t_raktarak_id] FROM pt_m_bizonylat_tetel LEFT JOIN pt_t_tetel ON pt_t_tetel.[id]=pt_m_bizonylat_tetel.[pt_t_tetel_id] WHERE [pt_m_bizonylat_fej_id]=" & nPt_m_bizonylat_fej_id & " AND [Forrás pt_t_raktarak_id]>0 AND pt_t_tetel.[Szolgáltatás]=FALSE GROUP BY [Tétel megnevezés],[Mértékegység],[pt_t_tetel_id],[Forrás pt_t_raktarak_id]")
-            For i As Integer = 0 To dtm_KeszletaldaNozes.Rows.Count - 1
+            Dim dtm_KeszletEllenorzes As DataTable = pt.SQL.Sql2DataTable("SELECT SUM([Mennyiség]) AS [Mennyiség],[Tétel megnevezés],[Mértékegység],[pt_t_tetel_id],[Forrás pt_t_raktarak_id] FROM pt_m_bizonylat_tetel LEFT JOIN pt_t_tetel ON pt_t_tetel.[id]=pt_m_bizonylat_tetel.[pt_t_tetel_id] WHERE [pt_m_bizonylat_fej_id]=" & nPt_m_bizonylat_fej_id & " AND [Forrás pt_t_raktarak_id]>0 AND pt_t_tetel.[Szolgáltatás]=FALSE GROUP BY [Tétel megnevezés],[Mértékegység],[pt_t_tetel_id],[Forrás pt_t_raktarak_id]")
+            For i As Integer = 0 To dtm_KeszletEllenorzes.Rows.Count - 1
                 lKellkeszletetModositani = True
                 'készletenben marad-e számla kiadása után 
-                If Not pt.KeszletNegativMegengedett(dtm_KeszletaldaNozes.Rows(i)("Forrás pt_t_raktarak_id")) Then
-                    Dim dtm As DataTable = pt.SQL.Sql2DataTable("SELECT * FROM pt_v_t_tetel_darabjegyzek WHERE [Szülő pt_t_tetel_id]=" & dtm_KeszletaldaNozes.Rows(i)("pt_t_tetel_id"))
+                If Not pt.KeszletNegativMegengedett(dtm_KeszletEllenorzes.Rows(i)("Forrás pt_t_raktarak_id")) Then
+                    Dim dtm As DataTable = pt.SQL.Sql2DataTable("SELECT * FROM pt_v_t_tetel_darabjegyzek WHERE [Szülő pt_t_tetel_id]=" & dtm_KeszletEllenorzes.Rows(i)("pt_t_tetel_id"))
                     If dtm.Rows.Count = 0 Then
                         'Nem összetett tételről van szó
-                        nMennyibolNincsKeszlet = pt.KeszletenMennyiVanBelole(dtm_KeszletaldaNozes.Rows(i)("Forrás pt_t_raktarak_id"), dtm_KeszletaldaNozes.Rows(i)("pt_t_tetel_id"))
-                        If dtm_KeszletaldaNozes.Rows(i)("Mennyiség") > nMennyibolNincsKeszlet Then
-                            pt_MsgBox.MsgBox(pt_dic.x("A bizonylat nem rögzíthető mert nem áll rendelkezésre a szükséges készlet:") & " " & dtm_KeszletaldaNozes.Rows(i)("Tétel megnevezés") & ". " & pt_dic.x("A kiválasztott raktárban összesen") & " " & nMennyibolNincsKeszlet & " " & pt.Strim(dtm_KeszletaldaNozes.Rows(i)("Mértékegység")) & "." & vbNewLine & vbNewLine & pt_dic.x("Ellenőrizze a mennyiségeket illetve a raktár készlet adatokat."), MsgBoxStyle.Exclamation, Me.Text & " - " & pt.R(cmd_BizonylatNyomtatása.Text))
+                        nMennyibolNincsKeszlet = pt.KeszletenMennyiVanBelole(dtm_KeszletEllenorzes.Rows(i)("Forrás pt_t_raktarak_id"), dtm_KeszletEllenorzes.Rows(i)("pt_t_tetel_id"))
+                        If dtm_KeszletEllenorzes.Rows(i)("Mennyiség") > nMennyibolNincsKeszlet Then
+                            pt_MsgBox.MsgBox(pt_dic.x("A bizonylat nem rögzíthető mert nem áll rendelkezésre a szükséges készlet:") & " " & dtm_KeszletEllenorzes.Rows(i)("Tétel megnevezés") & ". " & pt_dic.x("A kiválasztott raktárban összesen") & " " & nMennyibolNincsKeszlet & " " & pt.Strim(dtm_KeszletEllenorzes.Rows(i)("Mértékegység")) & "." & vbNewLine & vbNewLine & pt_dic.x("Ellenőrizze a mennyiségeket illetve a raktár készlet adatokat."), MsgBoxStyle.Exclamation, Me.Text & " - " & pt.R(cmd_BizonylatNyomtatása.Text))
                             GoTo hiba
                         End If
                     Else
                         'Összetett tétel ellenőrzése.
-                        nMennyibolNincsKeszlet = pt.KeszletenMennyiVanBelole(dtm_KeszletaldaNozes.Rows(i)("Forrás pt_t_raktarak_id"), dtm.Rows(0)("Gyermek pt_t_tetel_id"))
+                        nMennyibolNincsKeszlet = pt.KeszletenMennyiVanBelole(dtm_KeszletEllenorzes.Rows(i)("Forrás pt_t_raktarak_id"), dtm.Rows(0)("Gyermek pt_t_tetel_id"))
                         ' Needed stock is the line quantity times the built-in quantity of the
                         ' first component row. For example, 5 sets × 2 needs 10 of the component
                         ' in the source warehouse.
-                        If dtm_KeszletaldaNozes.Rows(i)("Mennyiség") * dtm.Rows(0)("Beépülő mennyiség") > nMennyibolNincsKeszlet Then
+                        If dtm_KeszletEllenorzes.Rows(i)("Mennyiség") * dtm.Rows(0)("Beépülő mennyiség") > nMennyibolNincsKeszlet Then
                             pt_MsgBox.MsgBox(pt_dic.x("A bizonylat nem rögzíthető mert nem áll rendelkezésre a beépülő tételből szükséges készlet:") & " " & dtm.Rows(0)("Gyermek megnevezés") & ". " & pt_dic.x("A kiválasztott raktárban összesen alapanyag") & " " & nMennyibolNincsKeszlet & vbNewLine & vbNewLine & pt_dic.x("Ellenőrizze a mennyiségeket illetve a raktár készlet adatokat."), MsgBoxStyle.Exclamation, Me.Text & " - " & pt.R(cmd_BizonylatNyomtatása.Text))
                             GoTo hiba
                         End If
@@ -286,20 +286,20 @@ Partial Public Class frm_M_UjBizonylatRogzitese
             Next
             'LOT adatokból való kiadás elleörzése. Itt azt ellenőrizzük, hogy a lekérdezett lejárati napra van-e elég készlet
             If pt.BVal(pt.EgyBeallitasVisszaolvasasaVezerloNeveAlapjan("set_sql_chk_lejaratiDatumKezelese")) Or pt.BVal(pt.EgyBeallitasVisszaolvasasaVezerloNeveAlapjan("set_sql_chk_LOTkezelese")) Then
-                dtm_KeszletaldaNozes = pt.SQL.Sql2DataTable("SELECT SUM([Mennyiség]) AS [Mennyiség],[Tétel megnevezés],[Mértékegység],[pt_t_tetel_id],[Forrás pt_t_raktarak_id],[LOT szám],[Lejárati dátum] FROM pt_m_bizonylat_tetel LEFT JOIN pt_t_tetel ON pt_t_tetel.[id]=pt_m_bizonylat_tetel.[pt_t_tetel_id] WHERE [pt_m_bizonylat_fej_id]=" & nPt_m_bizonylat_fej_id & " AND [Forrás pt_t_raktarak_id]>0 AND pt_t_tetel.[Szolgáltatás]=FALSE AND ([LOT szám]<>'' OR [Lejárati dátum] IS NOT NULL) GROUP BY [Tétel megnevezés],[Mértékegység],[pt_t_tetel_id],[Forrás pt_t_raktarak_id],[LOT szám],[Lejárati dátum]")
-                For i As Integer = 0 To dtm_KeszletaldaNozes.Rows.Count - 1
+                dtm_KeszletEllenorzes = pt.SQL.Sql2DataTable("SELECT SUM([Mennyiség]) AS [Mennyiség],[Tétel megnevezés],[Mértékegység],[pt_t_tetel_id],[Forrás pt_t_raktarak_id],[LOT szám],[Lejárati dátum] FROM pt_m_bizonylat_tetel LEFT JOIN pt_t_tetel ON pt_t_tetel.[id]=pt_m_bizonylat_tetel.[pt_t_tetel_id] WHERE [pt_m_bizonylat_fej_id]=" & nPt_m_bizonylat_fej_id & " AND [Forrás pt_t_raktarak_id]>0 AND pt_t_tetel.[Szolgáltatás]=FALSE AND ([LOT szám]<>'' OR [Lejárati dátum] IS NOT NULL) GROUP BY [Tétel megnevezés],[Mértékegység],[pt_t_tetel_id],[Forrás pt_t_raktarak_id],[LOT szám],[Lejárati dátum]")
+                For i As Integer = 0 To dtm_KeszletEllenorzes.Rows.Count - 1
                     ' LOT and expiry filters are added only when the line has those values, so a
                     ' line with just a LOT is checked against all expiry dates of that LOT.
-                    Dim dtm_slave As DataTable = pt.SQL.Sql2DataTable("SELECT SUM([Mennyiség]) AS [Mennyiség] FROM pt_v_raktar_keszlet_lejaratidatum WHERE [pt_t_raktarak_id]=" & dtm_KeszletaldaNozes.Rows(i)("Forrás pt_t_raktarak_id") & " " &
-                                                                      "AND [pt_t_tetel_id]=" & dtm_KeszletaldaNozes.Rows(i)("pt_t_tetel_id") & " " &
-                                                                      IIf(pt.Strim(dtm_KeszletaldaNozes.Rows(i)("LOT szám")) <> "", "AND [LOT szám]='" & pt.SqlT(dtm_KeszletaldaNozes.Rows(i)("LOT szám")) & "' ", "") &
-                                                                      IIf(pt.Strim(dtm_KeszletaldaNozes.Rows(i)("Lejárati dátum")) <> "", "AND [Lejárati dátum]='" & pt.SQL.SqlDatum(dtm_KeszletaldaNozes.Rows(i)("Lejárati dátum"), False, True) & "' ", ""))
+                    Dim dtm_LotKeszlet As DataTable = pt.SQL.Sql2DataTable("SELECT SUM([Mennyiség]) AS [Mennyiség] FROM pt_v_raktar_keszlet_lejaratidatum WHERE [pt_t_raktarak_id]=" & dtm_KeszletEllenorzes.Rows(i)("Forrás pt_t_raktarak_id") & " " &
+                                                                      "AND [pt_t_tetel_id]=" & dtm_KeszletEllenorzes.Rows(i)("pt_t_tetel_id") & " " &
+                                                                      IIf(pt.Strim(dtm_KeszletEllenorzes.Rows(i)("LOT szám")) <> "", "AND [LOT szám]='" & pt.SqlT(dtm_KeszletEllenorzes.Rows(i)("LOT szám")) & "' ", "") &
+                                                                      IIf(pt.Strim(dtm_KeszletEllenorzes.Rows(i)("Lejárati dátum")) <> "", "AND [Lejárati dátum]='" & pt.SQL.SqlDatum(dtm_KeszletEllenorzes.Rows(i)("Lejárati dátum"), False, True) & "' ", ""))
                     ' AndAlso binds tighter than OrElse, so this reads as (a row came back and its
                     ' summed stock is below the quantity needed) or no row came back at all.
                     ' Either case blocks recording.
-                    If pt.Sval(dtm_slave.Rows.Count) <> 0 AndAlso pt.Sval(dtm_slave.Rows(0)("Mennyiség")) < pt.Sval(dtm_KeszletaldaNozes.Rows(i)("Mennyiség")) OrElse dtm_slave.Rows.Count = 0 Then
+                    If pt.Sval(dtm_LotKeszlet.Rows.Count) <> 0 AndAlso pt.Sval(dtm_LotKeszlet.Rows(0)("Mennyiség")) < pt.Sval(dtm_KeszletEllenorzes.Rows(i)("Mennyiség")) OrElse dtm_LotKeszlet.Rows.Count = 0 Then
                         'Nincs elég készlet. Hibaüzenet, rögzítés nélküli kilépés
-                        pt_MsgBox.MsgBox(pt_dic.x("A bizonylat nem rögzíthető mert nem áll rendelkezésre a szükséges LOT/lejárati dátumból a készlet:") & " " & dtm_KeszletaldaNozes.Rows(i)("Tétel megnevezés") & ". " & pt_dic.x("Ellenőrizze a mennyiségeket illetve a raktár készlet adatokat."), MsgBoxStyle.Exclamation, Me.Text & " - " & pt.R(cmd_BizonylatNyomtatása.Text))
+                        pt_MsgBox.MsgBox(pt_dic.x("A bizonylat nem rögzíthető mert nem áll rendelkezésre a szükséges LOT/lejárati dátumból a készlet:") & " " & dtm_KeszletEllenorzes.Rows(i)("Tétel megnevezés") & ". " & pt_dic.x("Ellenőrizze a mennyiségeket illetve a raktár készlet adatokat."), MsgBoxStyle.Exclamation, Me.Text & " - " & pt.R(cmd_BizonylatNyomtatása.Text))
                         GoTo hiba
                     End If
                 Next

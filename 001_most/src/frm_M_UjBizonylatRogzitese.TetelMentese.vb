@@ -73,12 +73,12 @@ Partial Public Class frm_M_UjBizonylatRogzitese
             f.nud_EarNetto.Value = pt.AratszamolArfolyamon(f.nud_EladasiArNettoTorzsben.Value, f.txt_PenznemtetelTorzsben.Text, f.txt_Penznem.Text, dtp_TeljesitesDatuma.Value)
         End If
         Dim dNetaFt_NettoErtek = pt.AratszamolArfolyamon(f.nud_OsszNettoErtek.Value, f.txt_Penznem.Text, pt.drPt_t_cegadatok("Könyvvezetés pénznem"), dtp_TeljesitesDatuma.Value)
-        Dim dNETAszamitasmalteregysegmennyisege = 0.0
+        Dim dNETAszamitashozTermekegysegMennyisege = 0.0
         Dim dNETAMerteke = 0.0
         ' NETA data is copied only when the billing country contains "MAGYAR" (case-insensitive).
         ' Otherwise both NETA fields are saved as zero.
         If InStr(UCase(dtPt_t_ugyfel.Rows(0)("Számlázási ország")), "MAGYAR") > 0 Then
-            dNETAszamitasmalteregysegmennyisege = dtTetel.Rows(0)("NETA számításhoz termékegység mennyisége")
+            dNETAszamitashozTermekegysegMennyisege = dtTetel.Rows(0)("NETA számításhoz termékegység mennyisége")
             dNETAMerteke = dtTetel.Rows(0)("NETA mértéke")
         End If
 
@@ -121,7 +121,7 @@ Partial Public Class frm_M_UjBizonylatRogzitese
                            "[pt_t_afakulcs_id]=" & f.cmb_AFA.SelectedValue & "," &
                            "[ÁFA kulcs]=" & pt.SqlSzam(f.nAfaKulcs) & "," &
                            "[ÁFA neve]='" & pt.SqlT(f.cmb_AFA.Text) & "'," &
-                           "[NETA számításhoz termékegység mennyisége]=" & pt.SqlSzam(dNETAszamitasmalteregysegmennyisege) & "," &
+                           "[NETA számításhoz termékegység mennyisége]=" & pt.SqlSzam(dNETAszamitashozTermekegysegMennyisege) & "," &
                            "[NETA mértéke]=" & pt.SqlSzam(dNETAMerteke) & " " &
                            WHERE_Resz, False, nIDENTITY, True, 60, -1, "", "id")
 

@@ -213,15 +213,15 @@ Partial Public Class frm_R_Keszlet
             Exit Sub
         End If
 
-        Dim cMite As String = ""
+        Dim cKerdesSzoveg As String = ""
         Dim nDarab As Integer = 0
 
-        cMite &= x("Kijelölt tételek száma") & ": " & Usr_datagridview1.DataGridView1.SelectedRows.Count & vbCrLf
-        cMite &= vbCrLf
-        cMite &= pt.K(ÁrcímkeNyomtatásaToolStripMenuItem.Text) & vbCrLf
-        cMite &= vbCrLf
-        cMite &= "Darab:"
-        nDarab = Sval(InputBox(cMite, pt.R(ÁrcímkeNyomtatásaToolStripMenuItem.Text), "1"))
+        cKerdesSzoveg &= x("Kijelölt tételek száma") & ": " & Usr_datagridview1.DataGridView1.SelectedRows.Count & vbCrLf
+        cKerdesSzoveg &= vbCrLf
+        cKerdesSzoveg &= pt.K(ÁrcímkeNyomtatásaToolStripMenuItem.Text) & vbCrLf
+        cKerdesSzoveg &= vbCrLf
+        cKerdesSzoveg &= "Darab:"
+        nDarab = Sval(InputBox(cKerdesSzoveg, pt.R(ÁrcímkeNyomtatásaToolStripMenuItem.Text), "1"))
 
         ' Only a positive count goes on to printing.
         If nDarab > 0 Then

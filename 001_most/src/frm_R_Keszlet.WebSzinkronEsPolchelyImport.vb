@@ -279,7 +279,7 @@ Partial Public Class frm_R_Keszlet
 
         ' The flag is saved, cleared for the duration of the push and restored afterwards, so the
         ' setting is the same before and after this menu action.
-        Dim lUgatva As Boolean = lWebesMennyisegSzinkronKikapcsolasaMertWebrolToltjukLeKeszletetVan
+        Dim lMentettSzinkronKikapcsolas As Boolean = lWebesMennyisegSzinkronKikapcsolasaMertWebrolToltjukLeKeszletetVan
         lWebesMennyisegSzinkronKikapcsolasaMertWebrolToltjukLeKeszletetVan = False
 
 
@@ -296,7 +296,7 @@ Partial Public Class frm_R_Keszlet
         ' All selected item ids go to the web in a single call. Prices, below, are sent one item
         ' per call.
         If TetelMennyisegBeallitasWeben(TetelIdk.ToArray, True) Then MsgBox("Kész: " & MennyiségekBeállításaWebenToolStripMenuItem.Text, vbInformation, cmd_WebSzinkron.Text)
-        lWebesMennyisegSzinkronKikapcsolasaMertWebrolToltjukLeKeszletetVan = lUgatva
+        lWebesMennyisegSzinkronKikapcsolasaMertWebrolToltjukLeKeszletetVan = lMentettSzinkronKikapcsolas
         frm_Main_ref.ProgressBarStop()
     End Sub
 

@@ -289,15 +289,15 @@ L0:
 
             End If
 
-            Dim nElatafileEleje = mtext.LastIndexOf("[FILE_ELEJE]")
-            Dim nElatafileVege = mtext.LastIndexOf("[FILE_VEGE]")
+            Dim nFileElejePozicio = mtext.LastIndexOf("[FILE_ELEJE]")
+            Dim nFileVegePozicio = mtext.LastIndexOf("[FILE_VEGE]")
 
 
-            If nElatafileEleje <> -1 AndAlso nElatafileVege <> -1 AndAlso nElatafileVege > nElatafileEleje Then
+            If nFileElejePozicio <> -1 AndAlso nFileVegePozicio <> -1 AndAlso nFileVegePozicio > nFileElejePozicio Then
 
-                Dim ff = nElatafileVege + "[FILE_VEGE]".Length - nElatafileEleje
+                Dim ff = nFileVegePozicio + "[FILE_VEGE]".Length - nFileElejePozicio
 
-                Dim file_s_tartalma = mtext.Substring(nElatafileEleje, ff)
+                Dim file_s_tartalma = mtext.Substring(nFileElejePozicio, ff)
                 file_s_tartalma = Replace(file_s_tartalma, "<br/>", vbCrLf)
                 file_s_tartalma = Replace(file_s_tartalma, "<br />", vbCrLf)
                 file_s_tartalma = Replace(file_s_tartalma, "<br>", vbCrLf)

@@ -248,7 +248,7 @@ Public Class frm_Telefon
             End If
         End If
 
-        Dim cKapcsoltHivozsel As String = ""        'Ha egy hívásra kapcsolnak egy dolgozót, akkor a kapcsolt hívás jelzője kerül bele
+        Dim cKapcsoltHivasJelzo As String = ""        'Ha egy hívásra kapcsolnak egy dolgozót, akkor a kapcsolt hívás jelzője kerül bele
 
         If Not IsNothing(fTelefon_HivasAdatlap) Then
             If fTelefon_HivasAdatlap.Visible Then
@@ -276,7 +276,7 @@ Public Class frm_Telefon
                 ' party. A matching marker must contain at least one ';', otherwise x(1) is out of
                 ' range.
                 Dim x As String() = Split(Strim(dtKapcsolt.Rows(0)("Kapcsolt hívás jelző")), ";")
-                cKapcsoltHivozsel = x(1)
+                cKapcsoltHivasJelzo = x(1)
             End If
 
             ' The marker is cleared after every incoming call whether it matched or not, so one
@@ -297,8 +297,8 @@ Public Class frm_Telefon
 
         f_Telefon_BejovoHivasFogadasa.txt_Hivotelefonszama.Text = fRef_frm_Telefon.SipAdres2Telefonszam(adress)
 
-        If cKapcsoltHivozsel <> "" Then
-            f_Telefon_BejovoHivasFogadasa.txt_Kapocsolta.Text = cKapcsoltHivozsel
+        If cKapcsoltHivasJelzo <> "" Then
+            f_Telefon_BejovoHivasFogadasa.txt_Kapocsolta.Text = cKapcsoltHivasJelzo
         End If
         RegWrite_AB("kapcsoltmellek_" & Strim(fRef_frm_Telefon.dtPt_telefon_voip_kapcsolat.Rows(0)("Felhasználó")), "", True)
 

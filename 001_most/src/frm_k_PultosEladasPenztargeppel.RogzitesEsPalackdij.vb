@@ -19,7 +19,7 @@ Partial Public Class frm_k_PultosEladasPenztargeppel
 
         ' Only positive quantities are summed. Example: lines of 6 and 4 bottles of the same type
         ' at a net fee of 50 give one group with quantity 10 and a net value of 500.
-        Dim dtPalack_utoBuflete As DataTable = SQL.Sql2DataTable("SELECT SUM([DRS italcsomagolás visszaváltási nettó díj érték])" _
+        Dim dtPalackdijCsoportok As DataTable = SQL.Sql2DataTable("SELECT SUM([DRS italcsomagolás visszaváltási nettó díj érték])" _
             & " AS [SUM:DRS italcsomagolás visszaváltási nettó díj érték],SUM([Mennyiség]) AS [SUM:Mennyiség],[DRS díjtétel megnevezése]" _
             & ",[DRS italcsomagolás visszaváltási nettó díj],[Mértékegység],[DRS NAV ÁFA kód],[ÁFA kulcs],[pt_t_afakulcs_id],[pt_x_drs_palacktipus_id]" _
             & " FROM pt_v_pzt_nyugta WHERE [Nyugta sorszám]='' AND [pt_t_felhasznalo_id]=" & dtPt_v_t_felhasznalo.Rows(0)("id") & " " _
@@ -31,10 +31,10 @@ Partial Public Class frm_k_PultosEladasPenztargeppel
             & ",[pt_x_drs_palacktipus_id] " _
             )
 
-        For I = 0 To dtPalack_utoBuflete.Rows.Count - 1
-            Dim dtTetel As DataTable = DrsPalacktipus2DtPt_t_tetel(dtPalack_utoBuflete.Rows(I)("pt_x_drs_palacktipus_id"))
+        For I = 0 To dtPalackdijCsoportok.Rows.Count - 1
+            Dim dtTetel As DataTable = DrsPalacktipus2DtPt_t_tetel(dtPalackdijCsoportok.Rows(I)("pt_x_drs_palacktipus_id"))
 
-            Dim dtAfa As DataTable = PalackAfakulcsaDt(dtPalack_utoBuflete.Rows(I)("DRS NAV ÁFA kód"), dtPalack_utoBuflete.Rows(I)("pt_t_afakulcs_id"))
+            Dim dtAfa As DataTable = PalackAfakulcsaDt(dtPalackdijCsoportok.Rows(I)("DRS NAV ÁFA kód"), dtPalackdijCsoportok.Rows(I)("pt_t_afakulcs_id"))
 
             Dim dtTetel_pt_pzt_nyugta_tabla As DataTable = SQL.Sql2DataTable("SELECT [id] FROM pt_pzt_nyugta" _
                     & " WHERE [Nyugta sorszám]='' " _
@@ -61,13 +61,13 @@ Partial Public Class frm_k_PultosEladasPenztargeppel
                 & "[pt_t_raktarak_id]=" & 0 & "," _
                 & "[pt_t_felhasznalo_id]=" & dtPt_v_t_felhasznalo.Rows(0)("id") & "," _
                 & "[pt_t_tetel_id]=" & dtTetel.Rows(0)("id") & "," _
-                & "[Mennyiség]=" & SqlSzam(dtPalack_utoBuflete.Rows(I)("SUM:Mennyiség")) & "," _
-                & "[Tétel megnevezés]='" & SqlT(dtPalack_utoBuflete.Rows(I)("DRS díjtétel megnevezése")) & "'," _
-                & "[Nettó egységár]=" & SqlSzam(dtPalack_utoBuflete.Rows(I)("DRS italcsomagolás visszaváltási nettó díj")) & "," _
-                & "[Nettó érték]=" & SqlSzam(dtPalack_utoBuflete.Rows(I)("DRS italcsomagolás visszaváltási nettó díj") * dtPalack_utoBuflete.Rows(I)("SUM:Mennyiség")) & "," _
-                & "[Bruttó egységár]=" & SqlSzam(Brutto(dtPalack_utoBuflete.Rows(I)("DRS italcsomagolás visszaváltási nettó díj"), dtAfa.Rows(0)("ÁFA kulcs"))) & "," _
-                & "[Bruttó érték]=" & SqlSzam(Brutto(dtPalack_utoBuflete.Rows(I)("DRS italcsomagolás visszaváltási nettó díj") * dtPalack_utoBuflete.Rows(I)("SUM:Mennyiség"), dtAfa.Rows(0)("ÁFA kulcs"))) & "," _
-                & "[Mértékegység]='" & SqlT(dtPalack_utoBuflete.Rows(I)("Mértékegység")) & "'," _
+                & "[Mennyiség]=" & SqlSzam(dtPalackdijCsoportok.Rows(I)("SUM:Mennyiség")) & "," _
+                & "[Tétel megnevezés]='" & SqlT(dtPalackdijCsoportok.Rows(I)("DRS díjtétel megnevezése")) & "'," _
+                & "[Nettó egységár]=" & SqlSzam(dtPalackdijCsoportok.Rows(I)("DRS italcsomagolás visszaváltási nettó díj")) & "," _
+                & "[Nettó érték]=" & SqlSzam(dtPalackdijCsoportok.Rows(I)("DRS italcsomagolás visszaváltási nettó díj") * dtPalackdijCsoportok.Rows(I)("SUM:Mennyiség")) & "," _
+                & "[Bruttó egységár]=" & SqlSzam(Brutto(dtPalackdijCsoportok.Rows(I)("DRS italcsomagolás visszaváltási nettó díj"), dtAfa.Rows(0)("ÁFA kulcs"))) & "," _
+                & "[Bruttó érték]=" & SqlSzam(Brutto(dtPalackdijCsoportok.Rows(I)("DRS italcsomagolás visszaváltási nettó díj") * dtPalackdijCsoportok.Rows(I)("SUM:Mennyiség"), dtAfa.Rows(0)("ÁFA kulcs"))) & "," _
+                & "[Mértékegység]='" & SqlT(dtPalackdijCsoportok.Rows(I)("Mértékegység")) & "'," _
                 & "[ÁFA kulcs]=" & SqlSzam(dtAfa.Rows(0)("ÁFA kulcs")) & "," _
                 & "[ÁFA neve]='" & SqlT(dtAfa.Rows(0)("ÁFA neve")) & "'," _
                 & "[pt_t_afakulcs_id]=" & dtAfa.Rows(0)("id") & " " _
@@ -78,7 +78,7 @@ Partial Public Class frm_k_PultosEladasPenztargeppel
             End If
             SQL.Sql2Execute(cSql)
             For Each row As DataRow In dtDRS.Rows
-                If row("DRS díjtétel megnevezése").ToString() = dtPalack_utoBuflete.Rows(I)("DRS díjtétel megnevezése") Then
+                If row("DRS díjtétel megnevezése").ToString() = dtPalackdijCsoportok.Rows(I)("DRS díjtétel megnevezése") Then
                     row.Delete()
                     ' AcceptChanges removes the deleted row from Rows, so the index loop below
                     ' sees only fee names that were not refreshed. Exit For stops the enumeration

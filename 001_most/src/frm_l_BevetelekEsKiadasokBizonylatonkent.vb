@@ -132,15 +132,15 @@ Public Class frm_l_BevetelekEsKiadasokBizonylatonkent
         ' The period sum uses the last refresh's filters, not this method's own conditions.
         Dim dtzar_eg As DataTable = SQL.Sql2DataTable("SELECT SUM([Egyenleg]) AS [Egyenleg] FROM pt_v_bevetel_es_kiadas_tartozik_kovetel " & cW, False, Nothing)
         ' The upper bound is 3, so this holds four header lines.
-        Dim nagyozo(3) As cls_printing.str_CimkeAdattal
-        nagyozo(0).cCimke = R(UsrCmb_Ugyfel.lbl_Kivalaszt.Text)
-        nagyozo(0).cErtek = UsrCmb_Ugyfel.cmb_Kivalaszt.Text
-        nagyozo(1).cCimke = x("Időszak") & ":"
-        nagyozo(1).cErtek = Format(Usr_DatumTolIg1.dtp_UsrTol.Value, "yyyy.MM.dd") & "-" & Format(Usr_DatumTolIg1.dtp_UsrIg.Value, "yyyy.MM.dd")
-        nagyozo(2).cCimke = x("Pénznem") & ":"
-        nagyozo(2).cErtek = cmb_Penznem.Text
-        nagyozo(3).cCimke = x("Nyitó egyenleg") & ":"
-        nagyozo(3).cErtek = PenzKiir(CDbl(Sval(dtnyit_eg.Rows(0)(0))), True)
+        Dim aFejlecAdatok(3) As cls_printing.str_CimkeAdattal
+        aFejlecAdatok(0).cCimke = R(UsrCmb_Ugyfel.lbl_Kivalaszt.Text)
+        aFejlecAdatok(0).cErtek = UsrCmb_Ugyfel.cmb_Kivalaszt.Text
+        aFejlecAdatok(1).cCimke = x("Időszak") & ":"
+        aFejlecAdatok(1).cErtek = Format(Usr_DatumTolIg1.dtp_UsrTol.Value, "yyyy.MM.dd") & "-" & Format(Usr_DatumTolIg1.dtp_UsrIg.Value, "yyyy.MM.dd")
+        aFejlecAdatok(2).cCimke = x("Pénznem") & ":"
+        aFejlecAdatok(2).cErtek = cmb_Penznem.Text
+        aFejlecAdatok(3).cCimke = x("Nyitó egyenleg") & ":"
+        aFejlecAdatok(3).cErtek = PenzKiir(CDbl(Sval(dtnyit_eg.Rows(0)(0))), True)
 
         Dim sqlb As String = ""
         sqlb &= "SELECT [Kelt],[Bizonylat sorszám],[Követel bruttó érték],[Tartozik bruttó érték],[Kifizetett összeg],[Egyenleg] "
@@ -152,7 +152,7 @@ Public Class frm_l_BevetelekEsKiadasokBizonylatonkent
 
         ' The closing balance is the opening balance plus the period sum. For example, an opening
         ' of 1000 and a period sum of -250 gives 750.
-        Sql2Print(sqlb, EgyenlegközlőEgyÜgfyélreToolStripMenuItem.Text, nagyozo, "Záró egyenleg: " & PenzKiir(CDbl(Sval(dtnyit_eg.Rows(0)(0)) + Sval(dtzar_eg.Rows(0)(0))), True) & " " & cmb_Penznem.Text, {"Követel bruttó érték", "Tartozik bruttó érték", "Kifizetett összeg", "Egyenleg"}, False, Nothing, Nothing, False, Nothing, 0, False, Nothing, "", Nothing, False, "")
+        Sql2Print(sqlb, EgyenlegközlőEgyÜgfyélreToolStripMenuItem.Text, aFejlecAdatok, "Záró egyenleg: " & PenzKiir(CDbl(Sval(dtnyit_eg.Rows(0)(0)) + Sval(dtzar_eg.Rows(0)(0))), True) & " " & cmb_Penznem.Text, {"Követel bruttó érték", "Tartozik bruttó érték", "Kifizetett összeg", "Egyenleg"}, False, Nothing, Nothing, False, Nothing, 0, False, Nothing, "", Nothing, False, "")
         Dolgozom(Me, False)
     End Sub
 
@@ -176,13 +176,13 @@ Public Class frm_l_BevetelekEsKiadasokBizonylatonkent
         Dim dtnyit_eg As DataTable = SQL.Sql2DataTable("SELECT SUM([Egyenleg]) AS [Egyenleg] FROM pt_v_bevetel_es_kiadas_tartozik_kovetel WHERE [Kelt]<'" & SQL.SqlDatum(Usr_DatumTolIg1.dtp_UsrTol.Value, False, True) & "' AND [Pénznem]='" & SqlT(cmb_Penznem.Text, -1, -1) & "' ", False, Nothing)
         ' Filters by the date range and currency only, like the other queries here.
         Dim dtzar_eg As DataTable = SQL.Sql2DataTable("SELECT SUM([Egyenleg]) AS [Egyenleg] FROM pt_v_bevetel_es_kiadas_tartozik_kovetel WHERE " & Usr_DatumTolIg1.SqlBetween("Kelt", "") & " AND [Pénznem]='" & SqlT(cmb_Penznem.Text, -1, -1) & "' ", False, Nothing)
-        Dim nagyozo(2) As cls_printing.str_CimkeAdattal
-        nagyozo(0).cCimke = x("Időszak") & ":"
-        nagyozo(0).cErtek = Format(Usr_DatumTolIg1.dtp_UsrTol.Value, "yyyy.MM.dd") & "-" & Format(Usr_DatumTolIg1.dtp_UsrIg.Value, "yyyy.MM.dd")
-        nagyozo(1).cCimke = x("Pénznem") & ":"
-        nagyozo(1).cErtek = cmb_Penznem.Text
-        nagyozo(2).cCimke = x("Nyitó egyenleg") & ":"
-        nagyozo(2).cErtek = PenzKiir(CDbl(Sval(dtnyit_eg.Rows(0)(0))), True)
+        Dim aFejlecAdatok(2) As cls_printing.str_CimkeAdattal
+        aFejlecAdatok(0).cCimke = x("Időszak") & ":"
+        aFejlecAdatok(0).cErtek = Format(Usr_DatumTolIg1.dtp_UsrTol.Value, "yyyy.MM.dd") & "-" & Format(Usr_DatumTolIg1.dtp_UsrIg.Value, "yyyy.MM.dd")
+        aFejlecAdatok(1).cCimke = x("Pénznem") & ":"
+        aFejlecAdatok(1).cErtek = cmb_Penznem.Text
+        aFejlecAdatok(2).cCimke = x("Nyitó egyenleg") & ":"
+        aFejlecAdatok(2).cErtek = PenzKiir(CDbl(Sval(dtnyit_eg.Rows(0)(0))), True)
 
         Dim sqlb As String = ""
         sqlb &= "SELECT [Ügyfél neve],SUM([Egyenleg]) AS [Egyenleg] "
@@ -193,7 +193,7 @@ Public Class frm_l_BevetelekEsKiadasokBizonylatonkent
         sqlb &= "GROUP BY [Ügyfél ID],[Ügyfél neve] "
         sqlb &= "ORDER BY [Ügyfél neve] "
 
-        Sql2Print(sqlb, ÖsszesitettEgyenlegToolStripMenuItem.Text, nagyozo, "Záró egyenleg: " & PenzKiir(CDbl(Sval(dtnyit_eg.Rows(0)(0)) + Sval(dtzar_eg.Rows(0)(0))), True) & " " & cmb_Penznem.Text, {"Követel bruttó érték", "Tartozik bruttó érték", "Egyenleg"}, False, Nothing, Nothing, False, Nothing, 0, False, Nothing, "", Nothing, False, "")
+        Sql2Print(sqlb, ÖsszesitettEgyenlegToolStripMenuItem.Text, aFejlecAdatok, "Záró egyenleg: " & PenzKiir(CDbl(Sval(dtnyit_eg.Rows(0)(0)) + Sval(dtzar_eg.Rows(0)(0))), True) & " " & cmb_Penznem.Text, {"Követel bruttó érték", "Tartozik bruttó érték", "Egyenleg"}, False, Nothing, Nothing, False, Nothing, 0, False, Nothing, "", Nothing, False, "")
 
         Dolgozom(Me, False)
     End Sub

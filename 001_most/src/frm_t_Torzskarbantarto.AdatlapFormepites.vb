@@ -446,17 +446,17 @@ Partial Public Class frm_t_Torzskarbantarto
                             ' just to its right. TabStop is off so tabbing skips it. Tag holds the
                             ' field index for the click handler.
                             If k_mind(i).lJelszoMegtekinthetoAdatlapon Then
-                                Dim jegomb As New Button
-                                jegomb.Top = x.Top
-                                jegomb.Tag = i
-                                jegomb.Left = x.Left + x.Width + 2
-                                jegomb.Width = x.Height : jegomb.Height = x.Height
-                                jegomb.TabStop = False
+                                Dim oJelszoMutatoGomb As New Button
+                                oJelszoMutatoGomb.Top = x.Top
+                                oJelszoMutatoGomb.Tag = i
+                                oJelszoMutatoGomb.Left = x.Left + x.Width + 2
+                                oJelszoMutatoGomb.Width = x.Height : oJelszoMutatoGomb.Height = x.Height
+                                oJelszoMutatoGomb.TabStop = False
 
-                                jegomb.Image = ImageList16x16.Images("Show_16.png")
-                                f.TabControl1.TabPages(nTabIndex).Controls.Add(jegomb)
-                                AddHandler jegomb.Click, AddressOf JelszoMegtekinthetoAdatlapon_klikk
-                                f.ToolTip1.SetToolTip(jegomb, "Jelszót mutat vagy elrejt.")
+                                oJelszoMutatoGomb.Image = ImageList16x16.Images("Show_16.png")
+                                f.TabControl1.TabPages(nTabIndex).Controls.Add(oJelszoMutatoGomb)
+                                AddHandler oJelszoMutatoGomb.Click, AddressOf JelszoMegtekinthetoAdatlapon_klikk
+                                f.ToolTip1.SetToolTip(oJelszoMutatoGomb, "Jelszót mutat vagy elrejt.")
                             End If
                         End If
 

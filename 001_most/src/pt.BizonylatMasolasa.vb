@@ -178,17 +178,17 @@ Partial Module pt
             Dim lOszip As Boolean = False
 
             'Az árfolyamot meg kell fordítani
-            Dim potaprfolyam As Double = 1 / nArfolyam
+            Dim nForditottArfolyam As Double = 1 / nArfolyam
 
             ' Header totals are scaled on the already-inserted row, while item lines are still
             ' scaled in tmp_tetel before they are inserted. Dividing by nArfolyam is safe only
             ' because of the check at the top: 40000 at a rate of 400 becomes 100.
-            SQL.Add2Transaction("UPDATE pt_m_bizonylat_fej SET [Bizonylat nettó érték]=[Bizonylat nettó érték]*" & SqlSzam(potaprfolyam) & ",[Bizonylat ÁFA érték]=[Bizonylat ÁFA érték]*" & SqlSzam(potaprfolyam) & ",[Bizonylat bruttó érték]=[Bizonylat bruttó érték]*" & SqlSzam(potaprfolyam) & " WHERE [id]=" & nId & " LIMIT 1")
+            SQL.Add2Transaction("UPDATE pt_m_bizonylat_fej SET [Bizonylat nettó érték]=[Bizonylat nettó érték]*" & SqlSzam(nForditottArfolyam) & ",[Bizonylat ÁFA érték]=[Bizonylat ÁFA érték]*" & SqlSzam(nForditottArfolyam) & ",[Bizonylat bruttó érték]=[Bizonylat bruttó érték]*" & SqlSzam(nForditottArfolyam) & " WHERE [id]=" & nId & " LIMIT 1")
             ' All right-hand sides of one UPDATE read the row's old values, so the totals multiply
             ' the unconverted unit price by the rate exactly once. Splitting this into separate
             ' statements would convert the totals twice. For example, unit net 4000 × quantity 3 ×
             ' rate 1/400 gives unit 10 and net total 30.
-            SQL.Add2Transaction("UPDATE tmp_tetel SET [Tétel nettó egységár]=[Tétel nettó egységár]*" & SqlSzam(potaprfolyam) & ",[Tétel bruttó egységár]=[Tétel bruttó egységár]*" & SqlSzam(potaprfolyam) & ",[Tétel nettó érték]=[Tétel nettó egységár]*[Mennyiség]*" & SqlSzam(potaprfolyam) & ",[Tétel ÁFA érték]=([Tétel bruttó egységár]-[Tétel nettó egységár])*[Mennyiség]*" & SqlSzam(potaprfolyam) & ",[Tétel bruttó érték]=[Tétel bruttó egységár]*[Mennyiség]*" & SqlSzam(potaprfolyam) & " WHERE 1=1")
+            SQL.Add2Transaction("UPDATE tmp_tetel SET [Tétel nettó egységár]=[Tétel nettó egységár]*" & SqlSzam(nForditottArfolyam) & ",[Tétel bruttó egységár]=[Tétel bruttó egységár]*" & SqlSzam(nForditottArfolyam) & ",[Tétel nettó érték]=[Tétel nettó egységár]*[Mennyiség]*" & SqlSzam(nForditottArfolyam) & ",[Tétel ÁFA érték]=([Tétel bruttó egységár]-[Tétel nettó egységár])*[Mennyiség]*" & SqlSzam(nForditottArfolyam) & ",[Tétel bruttó érték]=[Tétel bruttó egységár]*[Mennyiség]*" & SqlSzam(nForditottArfolyam) & " WHERE 1=1")
         End If
 
         'Start: Ha idegen valutával számlázik az ügyfél akkor kellen az árfolyam és máris kalkulálja az HUF árfolyamot
@@ -262,18 +262,18 @@ Partial Module pt
             For n As Integer = 0 To dtTetellista.Rows.Count - 1
                 ' Stock is ordered by expiry date and then lot number, so the lot that expires
                 ' first is offered.
-                Dim dtVCTXNLotSzamKeszlet As DataTable = SQL.Sql2DataTable("SELECT * FROM pt_v_raktar_keszlet_lejaratidatum " & _
+                Dim dtLotSzamKeszlet As DataTable = SQL.Sql2DataTable("SELECT * FROM pt_v_raktar_keszlet_lejaratidatum " & _
                                                                            "WHERE [pt_t_raktarak_id]=" & nPt_t_raktarak_id_levonashoz & " AND " & _
                                                                            "[pt_t_tetel_id]=" & dtTetellista.Rows(n)("pt_t_tetel_id") & " " & _
                                                                            "ORDER BY [Lejárati dátum],[LOT szám] " & _
                                                                            "LIMIT 1")
-                If dtVCTXNLotSzamKeszlet.Rows.Count = 1 Then
+                If dtLotSzamKeszlet.Rows.Count = 1 Then
                     ' A lot is assigned only if the single earliest-expiring lot covers the whole
                     ' line quantity. Otherwise the line is left without lot and expiry, and it is
                     ' never split across lots.
-                    If dtVCTXNLotSzamKeszlet.Rows(0)("Mennyiség") >= dtTetellista.Rows(n)("Mennyiség") Then
-                        SQL.Sql2Execute("UPDATE pt_m_bizonylat_tetel SET [Lejárati dátum]='" & SQL.SqlDatum(dtVCTXNLotSzamKeszlet.Rows(0)("Lejárati dátum"), True) & "'," & _
-                                                                         "[LOT szám]='" & SqlT(dtVCTXNLotSzamKeszlet.Rows(0)("LOT szám")) & "' WHERE [id]=" & dtTetellista.Rows(n)("id"))
+                    If dtLotSzamKeszlet.Rows(0)("Mennyiség") >= dtTetellista.Rows(n)("Mennyiség") Then
+                        SQL.Sql2Execute("UPDATE pt_m_bizonylat_tetel SET [Lejárati dátum]='" & SQL.SqlDatum(dtLotSzamKeszlet.Rows(0)("Lejárati dátum"), True) & "'," & _
+                                                                         "[LOT szám]='" & SqlT(dtLotSzamKeszlet.Rows(0)("LOT szám")) & "' WHERE [id]=" & dtTetellista.Rows(n)("id"))
                     End If
                 End If
             Next

@@ -524,7 +524,7 @@ KovElem:
         ' Rounds to the nearest 5 by the last digit: 1-2 go down to 0, 3-4 up to 5, 6-7 down to 5,
         ' 8-9 up to 10. For example 1237 gives 1235, 1238 gives 1240, and -1238 gives -1240,
         ' because the sign is taken off first and put back at the end.
-        Dim ntartek As Integer
+        Dim nKerekitesiKulonbseg As Integer
         Dim forras_irany As Integer = IIf(nOsszeg < 0, -1, 1)
         ' Math.Abs throws OverflowException for Integer.MinValue, so nOsszeg must be above it. The
         ' Single result holds whole numbers exactly only up to 16,777,216.
@@ -533,19 +533,19 @@ KovElem:
         ' Str puts a leading space before positive numbers, but the last character is always the
         ' ones digit.
         Select Case SRight(Str(nOsszeg), 1)
-            Case "1" : ntartek = -1
-            Case "2" : ntartek = -2
-            Case "3" : ntartek = 2
-            Case "4" : ntartek = 1
-            Case "5" : ntartek = 0
-            Case "6" : ntartek = -1
-            Case "7" : ntartek = -2
-            Case "8" : ntartek = 2
-            Case "9" : ntartek = 1
-            Case "0" : ntartek = 0
+            Case "1" : nKerekitesiKulonbseg = -1
+            Case "2" : nKerekitesiKulonbseg = -2
+            Case "3" : nKerekitesiKulonbseg = 2
+            Case "4" : nKerekitesiKulonbseg = 1
+            Case "5" : nKerekitesiKulonbseg = 0
+            Case "6" : nKerekitesiKulonbseg = -1
+            Case "7" : nKerekitesiKulonbseg = -2
+            Case "8" : nKerekitesiKulonbseg = 2
+            Case "9" : nKerekitesiKulonbseg = 1
+            Case "0" : nKerekitesiKulonbseg = 0
         End Select
 
-        OtForintosKerekites = nOsszeg + ntartek
+        OtForintosKerekites = nOsszeg + nKerekitesiKulonbseg
         OtForintosKerekites = OtForintosKerekites * forras_irany
     End Function
 

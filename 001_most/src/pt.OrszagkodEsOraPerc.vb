@@ -63,12 +63,12 @@ Partial Module pt
             [cStr] = dt_t_tetel_katagoria.Rows(i)("Termékkategória megnevezése")
             Dim lVanSzulo As Boolean = True
             ' Counts parent lookups so that a cycle in the parent links cannot loop forever.
-            Dim nVegtelencsokinurokosodesellen As Int32 = 0
+            Dim nVegtelenCiklusElleniSzamlalo As Int32 = 0
             Dim oSzuloId As Object = dt_t_tetel_katagoria.Rows(i)("Szülő pt_t_tetel_katagoria_id")
 
             Do While lVanSzulo
 
-                nVegtelencsokinurokosodesellen += 1
+                nVegtelenCiklusElleniSzamlalo += 1
 
                 Dim dt_t_szulo_tetel_katagoria As DataTable = SQL.Sql2DataTable("SELECT * FROM pt_t_tetel_katagoria WHERE [id]=" & oSzuloId & " " & "LIMIT 1", False, Nothing)
 
@@ -85,7 +85,7 @@ Partial Module pt
 
                 ' Past 30 levels the function returns at once, so this category and any later ones
                 ' are not written back.
-                If nVegtelencsokinurokosodesellen > 30 Then
+                If nVegtelenCiklusElleniSzamlalo > 30 Then
                     Return [cStr]
                 End If
 

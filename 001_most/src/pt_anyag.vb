@@ -383,11 +383,11 @@ HIBA:
             con.Open()
         End If
 
-        Dim ozyradapter As OleDb.OleDbDataAdapter
+        Dim oOleDbAdapter As OleDb.OleDbDataAdapter
         Dim cmd As New OleDb.OleDbCommand("SELECT * FROM " & cFileNeveKiterjesztesNelkul, con)
-        ozyradapter = New OleDb.OleDbDataAdapter
-        ozyradapter.SelectCommand = cmd
-        ozyradapter.Fill(dt)
+        oOleDbAdapter = New OleDb.OleDbDataAdapter
+        oOleDbAdapter.SelectCommand = cmd
+        oOleDbAdapter.Fill(dt)
 
         con.Dispose()
 

@@ -1075,7 +1075,7 @@ Module pt_nav
 
         Dim nDb As Integer = 0
 
-        Dim cUjBPzamla As String = ""
+        Dim cUjBejovoSzamlakKeltei As String = ""
         Dim aUjBP_number As String() = Nothing
 
         For sor = 0 To UBound(aSzamlaSorszamok)
@@ -1107,8 +1107,8 @@ Module pt_nav
                 ' The message lists issue dates, not invoice numbers, and each date appears only
                 ' once. The trailing ", " of the last entry is cut off before the message is
                 ' shown.
-                If InStr(cUjBPzamla, aDatumok(sor) & ", ") = 0 Then
-                    cUjBPzamla &= aDatumok(sor) & ", "
+                If InStr(cUjBejovoSzamlakKeltei, aDatumok(sor) & ", ") = 0 Then
+                    cUjBejovoSzamlakKeltei &= aDatumok(sor) & ", "
                 End If
             End If
 
@@ -1117,15 +1117,15 @@ Module pt_nav
         If Not lSilent AndAlso nDb > 0 Then
             Dim cUzenet As String = ""
 
-            cUjBPzamla = SLeft(cUjBPzamla, cUjBPzamla.Length - 2)
+            cUjBejovoSzamlakKeltei = SLeft(cUjBejovoSzamlakKeltei, cUjBejovoSzamlakKeltei.Length - 2)
             cUzenet &= "A NAV Online Számla rendszerében, időszak utóbbi egy hónap: " & Format(Snow(False).AddMonths(-1), "yyyy.MM.dd") & "-" & Format(Snow(False), "yyyy.MM.dd") & ", szerepel " & nDb & " olyan számla" &
                                         " ami még nincs onnét letöltve ide a MOST-ba: "
             ' Lists of 150 characters or more are cut to their first 100 characters and marked as
             ' truncated.
-            If cUjBPzamla.Length < 150 Then
-                cUzenet &= cUjBPzamla & "." & vbCrLf
+            If cUjBejovoSzamlakKeltei.Length < 150 Then
+                cUzenet &= cUjBejovoSzamlakKeltei & "." & vbCrLf
             Else
-                cUzenet &= Trim(SLeft(cUjBPzamla, 100)) & "... (stb)." & vbCrLf
+                cUzenet &= Trim(SLeft(cUjBejovoSzamlakKeltei, 100)) & "... (stb)." & vbCrLf
             End If
             MsgBox(cUzenet,
                    MsgBoxStyle.Information,

@@ -31,12 +31,12 @@ Module pt_pos_nyomtat
 
         cP.oPrinter.CurrentY += cP.WriteLine(pt.CegAlapAdatok.cNev, False).Height
         cP.Bold = False
-        Dim lelembe As String = pt.Strim(pt.CegAlapAdatok.cSzekhelyIranyitoszam, "", False) & " " & pt.Strim(pt.CegAlapAdatok.cSzekhelyHelyseg, "", False) & ", " & pt.Strim(pt.CegAlapAdatok.cSzekhelyCim, "", False)
+        Dim cSzekhelyCimSora As String = pt.Strim(pt.CegAlapAdatok.cSzekhelyIranyitoszam, "", False) & " " & pt.Strim(pt.CegAlapAdatok.cSzekhelyHelyseg, "", False) & ", " & pt.Strim(pt.CegAlapAdatok.cSzekhelyCim, "", False)
 
-        If lelembe <> "" Then
+        If cSzekhelyCimSora <> "" Then
             cP.NormalFont()
             cP.AlignCenter()
-            cP.WriteText(lelembe, True, -1)
+            cP.WriteText(cSzekhelyCimSora, True, -1)
         End If
 
         If lAdoszamNyomtatas Then

@@ -248,7 +248,7 @@ Partial Module pt_raktar
 
                 ' Document unit price converted to the bookkeeping currency. For example, 10 at an
                 ' exchange rate of 400 gives 4000. A missing rate counts as 1.
-                Dim nHaszosBizonylatTetelVevenyEgysegar As Decimal = CDec(_drHistMozgas("Tétel nettó egységár")) * CDec(_drHistMozgas("Árfolyam"))
+                Dim nBizonylatTetelEgysegarKonyvelesiPenznemben As Decimal = CDec(_drHistMozgas("Tétel nettó egységár")) * CDec(_drHistMozgas("Árfolyam"))
                 ' The stock change is quantity times direction. A negative quantity on an issue
                 ' header therefore gives a positive change, and this is treated as a reversal.
                 Dim nKeszletForgalom As Decimal = nMennyiseg * nIrany
@@ -367,7 +367,7 @@ Partial Module pt_raktar
                         If nErvenytelenitettMozgasfejId > 0 Then
                             nUjraSzamitottTetelNettoBeszerzesiEgysegar = fnMozgasfejAtlagar(nErvenytelenitettMozgasfejId, nHistTetelId)
                         ElseIf nIrany = 1 Then
-                            nUjraSzamitottTetelNettoBeszerzesiEgysegar = nHaszosBizonylatTetelVevenyEgysegar
+                            nUjraSzamitottTetelNettoBeszerzesiEgysegar = nBizonylatTetelEgysegarKonyvelesiPenznemben
                         Else
                             nUjraSzamitottTetelNettoBeszerzesiEgysegar = fnAtlagar(nAlapRaktarId, nHistTetelId)
                         End If

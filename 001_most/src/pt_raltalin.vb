@@ -76,12 +76,12 @@ Module pt_raltalin
                     sw.WriteLine("[VEVOORSZAG]" & dtCAP.Rows(nSor)(M(dtCAP, "FCCPAISF")))
 
                     ' An empty postcode is written as "-".
-                    Dim cIksz As String = "-"
+                    Dim cVevoIrszam As String = "-"
                     If dtCAP.Rows(nSor)(M(dtCAP, "FCCPOSF")) <> "" Then
-                        cIksz = pt.Strim(dtCAP.Rows(nSor)(M(dtCAP, "FCCPOSF")), "")
+                        cVevoIrszam = pt.Strim(dtCAP.Rows(nSor)(M(dtCAP, "FCCPOSF")), "")
                     End If
 
-                    sw.WriteLine("[_VEVOIRSZAM]" & cIksz)
+                    sw.WriteLine("[_VEVOIRSZAM]" & cVevoIrszam)
                     sw.WriteLine("[_VEVOTELEPULES]" & dtCAP.Rows(nSor)(M(dtCAP, "FCCPOBF")))
                     sw.WriteLine("[_VEVOCIM]" & dtCAP.Rows(nSor)(M(dtCAP, "FCCADEF")))
                     sw.WriteLine("[VEVOADOSZAM]" & dtCAP.Rows(nSor)(M(dtCAP, "FCCNIF")))

@@ -811,11 +811,11 @@ Lablec:
                     ' this query. The new issue time is the schedule's start time, recorded by
                     ' user id 1.
                     If dt.Rows.Count = 1 Then
-                        Dim cImhaKiadva As String = Format(pt.Snow, "yyyy.MM.dd") & " " & dt.Rows(0)("Kezdés időpont") & ":00"
+                        Dim cUjKiadasIdopontja As String = Format(pt.Snow, "yyyy.MM.dd") & " " & dt.Rows(0)("Kezdés időpont") & ":00"
                         ' The id variable passed here is the one that the helper inserts below
                         ' link to.
                         pt.SQL.Add2Transaction("INSERT INTO pt_sz_munkalap_tortenet SET [pt_sz_bejelentetthiba_id]=" & dtPt_sz_munkalap_tortenet.Rows(n)("pt_sz_bejelentetthiba_id") & "," &
-                                                                                       "[Kiadás időpontja]='" & cImhaKiadva & "'," &
+                                                                                       "[Kiadás időpontja]='" & cUjKiadasIdopontja & "'," &
                                                                                        "[Kiadást rögzítette pt_t_felhasznalo_id]=1," &
                                                                                        "[Átvevő pt_t_felhasznalo_id]=" & dtPt_sz_munkalap_tortenet.Rows(n)("Átvevő pt_t_felhasznalo_id"), nPt_sz_munkalap_tortenet_id)
 
@@ -824,7 +824,7 @@ Lablec:
                         For m As Integer = 0 To dtPt_sz_munkalap_tortenet_segitok_.Rows.Count - 1
                             pt.SQL.Add2Transaction("INSERT INTO pt_sz_munkalap_tortenet_segitok SET [pt_sz_munkalap_tortenet_id]=" & nPt_sz_munkalap_tortenet_id & "," &
                                                                                        "[pt_t_felhasznalo_id]=" & dtPt_sz_munkalap_tortenet_segitok_.Rows(m)("pt_t_felhasznalo_id") & "," &
-                                                                                       "[Kezdés időpontja]='" & cImhaKiadva & "'")
+                                                                                       "[Kezdés időpontja]='" & cUjKiadasIdopontja & "'")
                         Next
                     End If
                 Next
