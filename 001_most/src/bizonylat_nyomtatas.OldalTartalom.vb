@@ -738,8 +738,8 @@ Partial Module bizonylat_nyomtatas
             p.VonalatHuz(r.Top - p.nTmargo, g)
             Dim nTetelMagassaga As Integer = Y + nY
             sz = p.SzovegNyomtatY("A termék vagy szolgáltatás", fntTetelcim, brushCimkekEsAdatok, , g, HorizontalAlignment.Center, 1, 1, True)
-            Dim nSzoveammagassaga As Single = sz.Height
-            Dim r2 As New System.Drawing.RectangleF(p.nLmargo, (Y + p.nTmargo), p.nNyomtatasSzelesseg, nSzoveammagassaga + 2)
+            Dim nSzovegMagassaga As Single = sz.Height
+            Dim r2 As New System.Drawing.RectangleF(p.nLmargo, (Y + p.nTmargo), p.nNyomtatasSzelesseg, nSzovegMagassaga + 2)
             Dim nMar As Single = r2.Height
             sz = p.SzovegNyomtatY("A termék vagy szolgáltatás", fntTetelcim, brushCimkekEsAdatok, , g, HorizontalAlignment.Center, 1, 1, True)
             ' Centres the title in a band 2 units taller than the text. Example: text 20 gives

@@ -21,7 +21,7 @@ Public Class frm_D_Kereses_CsatoltFileok
             Next
         End If
     End Sub
-    Private Sub FillTreeWiev()
+    Private Sub FillTreeView()
         Dim Sql As String = "SELECT [Fájl neve],[Fájl mérete (bájt)] / 1024 AS [KB],[Megnevezés],[id] FROM pt_fajltarolo WHERE "
         Dim dt As DataTable
         ' The caller must fill aPt_doku_iktatas_id with at least one id before the form is shown,
@@ -233,7 +233,7 @@ hiba:
             pt.SQL.Add2Transaction("DELETE FROM pt_fajltarolo WHERE [id]=" + leiro.nPt_fajltarolo_id.ToString)
         Next
         pt.SQL.EndTransaction()
-        FillTreeWiev()
+        FillTreeView()
         pt.Dolgozom(Me, False)
         Return
 hiba:
@@ -268,10 +268,10 @@ hiba:
         For j As Integer = 0 To frm.Usr_FileSzkennelVagyCsatol1.lst_Fileok.Items.Count - 1
             ' The stored name is "D_", the document id padded to 8 digits, "_", and a 3-digit
             ' sequence. For example, id 42 with i = 5 and j = 1 gives D_00000042_006. The LIKE
-            ' filter in FillTreeWiev depends on this format, so the two must change together.
+            ' filter in FillTreeView depends on this format, so the two must change together.
             pt.SaveFile2Database(frm.Usr_FileSzkennelVagyCsatol1.lst_Fileok.Items(j), -1, "D_" + Format(nPt_doku_iktatas_id, "00000000") + "_" + Format((i + j), "000"))
         Next
-        FillTreeWiev()
+        FillTreeView()
         pt.Dolgozom(Me, False)
     End Sub
 
@@ -280,6 +280,6 @@ hiba:
         ' only once the form is shown.
         cmd_Felvitel.Enabled = lFelvitelMegengedett
         cmd_Torles.Enabled = lTorlesMegengedett
-        FillTreeWiev()
+        FillTreeView()
     End Sub
 End Class

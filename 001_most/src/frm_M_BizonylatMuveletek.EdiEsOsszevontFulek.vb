@@ -267,21 +267,21 @@ Partial Public Class frm_M_BizonylatMuveletek
 
         ' The array starts with one element so the item-view tab can fill index 0 directly. The
         ' tab check above allows only these two tabs.
-        Dim nOsszesKijeolltBizonylatId(0) As Integer
+        Dim nOsszesKijeloltBizonylatId(0) As Integer
         Select Case TabControl1.SelectedTab.Name
             Case tp_Bizonylatok.Name
 
                 ' With no row selected the ReDim below gives an empty array. This call selects the
                 ' current row when the grid has exactly one row.
                 Call UsrGrd_Bizonylatok.HaNincsKijelolveSorDeVanEgySoraAkkorJeloljeKiAzAktualist()
-                ReDim nOsszesKijeolltBizonylatId(UsrGrd_Bizonylatok.DataGridView1.SelectedRows.Count - 1)
+                ReDim nOsszesKijeloltBizonylatId(UsrGrd_Bizonylatok.DataGridView1.SelectedRows.Count - 1)
                 For r As Integer = 0 To UsrGrd_Bizonylatok.DataGridView1.SelectedRows.Count - 1
-                    nOsszesKijeolltBizonylatId(r) = UsrGrd_Bizonylatok.GetIDFromSelectedRows(r, "Bizonylat ID")
+                    nOsszesKijeloltBizonylatId(r) = UsrGrd_Bizonylatok.GetIDFromSelectedRows(r, "Bizonylat ID")
                 Next
             Case tp_TetelesMegjelenites.Name
-                nOsszesKijeolltBizonylatId(0) = UsrGrd_TetelesMegjelenites.GetID("Bizonylat ID")
+                nOsszesKijeloltBizonylatId(0) = UsrGrd_TetelesMegjelenites.GetID("Bizonylat ID")
         End Select
-        bizonylat_nyomtatas_pos_esc_202407.SablonValasztasEsKeskenyBizonylatSablonNyomtatasa(nOsszesKijeolltBizonylatId)
+        bizonylat_nyomtatas_pos_esc_202407.SablonValasztasEsKeskenyBizonylatSablonNyomtatasa(nOsszesKijeloltBizonylatId)
     End Sub
 
 

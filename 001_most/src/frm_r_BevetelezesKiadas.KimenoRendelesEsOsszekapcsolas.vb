@@ -93,7 +93,7 @@ Partial Public Class frm_r_BevetelezesKiadas
         fileDialogTet.Title = HusqvarnaSzámlaCsvBetöltéseToolStripMenuItem.Text
 
         If fileDialogTet.ShowDialog() = DialogResult.OK Then
-            BeolbasasTxtbol_Do(fileDialogTet.FileName)
+            BeolvasasTxtbol_Do(fileDialogTet.FileName)
         End If
 
 
@@ -109,7 +109,7 @@ Partial Public Class frm_r_BevetelezesKiadas
         ' Loading happens only if the returned path exists, so a cancelled or empty choice does
         ' nothing.
         If System.IO.File.Exists(filePath) Then
-            BeolbasasTxtbol_Do(filePath)
+            BeolvasasTxtbol_Do(filePath)
             FillGrid()
         End If
     End Sub

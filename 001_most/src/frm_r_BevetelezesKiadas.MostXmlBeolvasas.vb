@@ -3,7 +3,7 @@ Partial Class frm_r_BevetelezesKiadas
 
     Friend WithEvents ZaldaVikMOSTDokumentumXMLFájlToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 
-    Private Sub BeolbasasMostXmlbol()
+    Private Sub BeolvasasMostXmlbol()
         Dim cTetel_a, cTetel_t, cTetel_mennyisegiegyseg, cAFA_t, cTetelcsoport_t As DataTable
         Dim cFajlsor, cPenznem, cTetelmegnevezes, cBesorszam, cTetelAFANeve, cTetelcsoportNev, cTetelMennyiegyseg, cCikkszam, cVonalkod, cKeresztreferenciaCikkszamok As String
         Dim nTetelnettoegysegar, nTetelmennyiseg, nBruttoEgysegar As Double
@@ -285,7 +285,7 @@ hiba:
 
         ' The user confirms before choosing the file. The message shows the menu item's tooltip.
         If pt_MsgBox.MsgBox(cUzenet, vbYesNo Or vbQuestion, ZaldaVikMOSTDokumentumXMLFájlToolStripMenuItem.Text) = vbYes Then
-            BeolbasasMostXmlbol()
+            BeolvasasMostXmlbol()
         End If
     End Sub
 

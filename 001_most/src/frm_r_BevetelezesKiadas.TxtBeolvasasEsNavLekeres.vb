@@ -6,7 +6,7 @@ Imports System.IO
 Partial Public Class frm_r_BevetelezesKiadas
     Inherits System.Windows.Forms.Form
 
-    Private Sub BeolbasasTxtbol_Do(cFileName As String)
+    Private Sub BeolvasasTxtbol_Do(cFileName As String)
         On Error GoTo hiba
 
         Dim nSor As Integer = 1
@@ -130,7 +130,7 @@ hiba:
 
     '#################################################
 
-    Private Sub BeolbasasTxtbol()
+    Private Sub BeolvasasTxtbol()
         On Error GoTo hiba
         If Not FejlecOk(False) Then Exit Sub
         ' Item rows are inserted with nPt_raktar_mozgas_fej_id, so the header step runs before any
@@ -153,7 +153,7 @@ hiba:
         If MsgBox(hasznaltMezok, vbQuestion + vbYesNo, Me.TabulátoralTagoltSzövegesFájlToolStripMenuItem.Text) = vbYes Then
             Dim FileDialog As New OpenFileDialog()
             If FileDialog.ShowDialog = System.Windows.Forms.DialogResult.OK Then
-                BeolbasasTxtbol_Do(FileDialog.FileName)
+                BeolvasasTxtbol_Do(FileDialog.FileName)
                 FillGrid()
             End If
         End If
@@ -163,7 +163,7 @@ hiba:
         Dolgozom(Me, False)
     End Sub
     Private Sub TabulátoralTagoltSzövegesFájlToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TabulátoralTagoltSzövegesFájlToolStripMenuItem.Click
-        BeolbasasTxtbol()
+        BeolvasasTxtbol()
     End Sub
 
     '#################################################

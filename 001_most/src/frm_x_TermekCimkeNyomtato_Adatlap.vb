@@ -477,10 +477,10 @@ Public Class frm_x_TermekCimkeNyomtato_Adatlap
         ' The dialog starts from the header text's font.
         dlgFont.Font = cP.XmlStringToFont(txt_FejlecSzoveg.Tag)
         If dlgFont.ShowDialog = Windows.Forms.DialogResult.OK Then
-            For Each conChlid As Control In pnl_CimkeTartalma.Controls
+            For Each conChild As Control In pnl_CimkeTartalma.Controls
                 ' chk_VonalkodNyomtatas.Tag holds the barcode height, not a font, so it is
                 ' skipped. Every other child of the panel gets the same font string in its Tag.
-                If conChlid.Name <> chk_VonalkodNyomtatas.Name Then conChlid.Tag = cP.FontToXmlString(dlgFont.Font)
+                If conChild.Name <> chk_VonalkodNyomtatas.Name Then conChild.Tag = cP.FontToXmlString(dlgFont.Font)
             Next
             cmd_Mentes.Enabled = True
         End If

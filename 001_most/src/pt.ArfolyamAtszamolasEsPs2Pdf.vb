@@ -369,7 +369,7 @@ hiba:
         End If
 
         Dim nForrasEladasiArfolyam As Double
-        Dim nCelVetelAfrolyam As Double
+        Dim nCelVetelArfolyam As Double
         ' With fixed rates the source uses its selling rate and the target its buying rate. HUF
         ' always counts as 1.
         If lRogzitettArfolyam Then
@@ -386,14 +386,14 @@ hiba:
                 End If
             End If
             If cCelPenznem = "HUF" Then
-                nCelVetelAfrolyam = 1
+                nCelVetelArfolyam = 1
             Else
                 Dim ds = SQL.Sql2DataTable("SELECT [Rögzített vételi árfolyam] FROM pt_t_rogzitett_arfolyam WHERE [Pénznem] ILIKE '" & SqlT(cCelPenznem) & "' LIMIT 1")
                 If ds.Rows.Count = 0 OrElse IsDBNull(ds.Rows(0)("Rögzített vételi árfolyam")) Then
                     HibaUz("Nincs beállítva rögzített vételi árfolyam. Pénznem=" & cCelPenznem)
                     Return 0
                 Else
-                    nCelVetelAfrolyam = ds.Rows(0)("Rögzített vételi árfolyam")
+                    nCelVetelArfolyam = ds.Rows(0)("Rögzített vételi árfolyam")
                 End If
             End If
         Else
@@ -405,9 +405,9 @@ hiba:
                 nForrasEladasiArfolyam = ArfolyamAdatbazisbol(cForrasPenznem, dArfolyamDatuma, "HUF")
             End If
             If cCelPenznem = "HUF" Then
-                nCelVetelAfrolyam = 1
+                nCelVetelArfolyam = 1
             Else
-                nCelVetelAfrolyam = ArfolyamAdatbazisbol(cCelPenznem, dArfolyamDatuma, "HUF")
+                nCelVetelArfolyam = ArfolyamAdatbazisbol(cCelPenznem, dArfolyamDatuma, "HUF")
             End If
         End If
         ' A missing or zero rate also returns 0, so callers cannot tell this apart from a zero
@@ -416,14 +416,14 @@ hiba:
             HibaUz("Nem áll rendelkezésre árfolyam. Pénznem=" & cForrasPenznem)
             Return 0
         End If
-        If nCelVetelAfrolyam <= 0 Then
+        If nCelVetelArfolyam <= 0 Then
             HibaUz("Nem áll rendelkezésre árfolyam. Pénznem=" & cCelPenznem)
             Return 0
         End If
 
         ' E.g. 10 EUR to USD with EUR = 400 and USD = 360 HUF gives 10 * 400 / 360 = 11.11 when
         ' rounded to two decimals. The result is rounded to nEgységárTizedesekSzáma decimals.
-        Dim nEredmeny As Double = nAr * nForrasEladasiArfolyam / nCelVetelAfrolyam
+        Dim nEredmeny As Double = nAr * nForrasEladasiArfolyam / nCelVetelArfolyam
 
         Return SRound(nEredmeny, nEgységárTizedesekSzáma)
     End Function

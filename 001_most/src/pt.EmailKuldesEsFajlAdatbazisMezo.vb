@@ -394,10 +394,10 @@ err:
     End Function
 
     Public Function DataGridExport(ByVal grd As DataGridView, ByVal cFilename As String) As Boolean
-        Dim fAdatExprot As New frm_X_AdatExport
-        fAdatExprot.cFileName = cFilename
-        fAdatExprot.grd = grd
-        Return fAdatExprot.ShowDialog() = Windows.Forms.DialogResult.OK
+        Dim fAdatExport As New frm_X_AdatExport
+        fAdatExport.cFileName = cFilename
+        fAdatExport.grd = grd
+        Return fAdatExport.ShowDialog() = Windows.Forms.DialogResult.OK
     End Function
 
     Public Function AlapertelmezettPenznem(Optional lUjraLekerdez As Boolean = False) As String

@@ -294,26 +294,26 @@ Partial Module pt
 
         'Az utolsó számlán lévő adat. Lehet kedvezményes is. Elektronikusra
         If BVal(EgyBeallitasVisszaolvasasaVezerloNeveAlapjan("set_sql_rdo_UtolsoAr_UtolsoEladasiArralDolgozzon", "")) Then
-            Dim mTetelElektroniklusBizonylaton As DataTable = SQL.Sql2DataTable("SELECT [Tétel nettó egységár],[Pénznem] FROM pt_v_m_bizonylat_tetel WHERE [pt_t_tetel_id]=" & nPt_t_tetel_id & " ORDER BY [Kelt] DESC LIMIT 1", False, Nothing)
-            If mTetelElektroniklusBizonylaton.Rows.Count = 0 Then
+            Dim mTetelElektronikusBizonylaton As DataTable = SQL.Sql2DataTable("SELECT [Tétel nettó egységár],[Pénznem] FROM pt_v_m_bizonylat_tetel WHERE [pt_t_tetel_id]=" & nPt_t_tetel_id & " ORDER BY [Kelt] DESC LIMIT 1", False, Nothing)
+            If mTetelElektronikusBizonylaton.Rows.Count = 0 Then
                 nTetelNettoAr = 0
             Else
-                If Strim(mTetelElektroniklusBizonylaton.Rows(0)("Pénznem"), "", False) <> "" Then
-                    nTetelNettoAr = AratszamolArfolyamon(CDbl(mTetelElektroniklusBizonylaton.Rows(0)("Tétel nettó egységár")), CStr(mTetelElektroniklusBizonylaton.Rows(0)("Pénznem")), cPenznem, Now, False, -1)
+                If Strim(mTetelElektronikusBizonylaton.Rows(0)("Pénznem"), "", False) <> "" Then
+                    nTetelNettoAr = AratszamolArfolyamon(CDbl(mTetelElektronikusBizonylaton.Rows(0)("Tétel nettó egységár")), CStr(mTetelElektronikusBizonylaton.Rows(0)("Pénznem")), cPenznem, Now, False, -1)
                 End If
             End If
         End If
 
         'Van e elektronikus módon eladott áru az ügyfélnek? Ha van akkor utolsó olyan árat szerezzük meg!
         If BVal(EgyBeallitasVisszaolvasasaVezerloNeveAlapjan("set_sql_rdo_UtolsoAr_UtolsoEladasiArralDolgozzonDeVevonBelul", "")) Then
-            Dim mTetelElektroniklusBizonylatonVevoBelul As DataTable = SQL.Sql2DataTable("SELECT [Tétel nettó egységár],[Pénznem] FROM pt_v_m_bizonylat_tetel WHERE [pt_t_tetel_id]=" & nPt_t_tetel_id & " AND [pt_t_ugyfel_id]=" & nPt_t_ugyfel_id & " ORDER BY [Kelt] DESC LIMIT 1", False, Nothing)
-            If mTetelElektroniklusBizonylatonVevoBelul.Rows.Count = 0 Then
+            Dim mTetelElektronikusBizonylatonVevoBelul As DataTable = SQL.Sql2DataTable("SELECT [Tétel nettó egységár],[Pénznem] FROM pt_v_m_bizonylat_tetel WHERE [pt_t_tetel_id]=" & nPt_t_tetel_id & " AND [pt_t_ugyfel_id]=" & nPt_t_ugyfel_id & " ORDER BY [Kelt] DESC LIMIT 1", False, Nothing)
+            If mTetelElektronikusBizonylatonVevoBelul.Rows.Count = 0 Then
                 ' Setting 0 here does not give a zero price, because any result of 0 or less falls
                 ' back to the list price below.
                 nTetelNettoAr = 0
             Else
                 cArMeghatarozasModja = pt_dic.x("Vevőre alkalmazott utolsó eladási ár.")
-                nTetelNettoAr = AratszamolArfolyamon(CDbl(mTetelElektroniklusBizonylatonVevoBelul.Rows(0)("Tétel nettó egységár")), CStr(mTetelElektroniklusBizonylatonVevoBelul.Rows(0)("Pénznem")), cPenznem, Now, False, -1)
+                nTetelNettoAr = AratszamolArfolyamon(CDbl(mTetelElektronikusBizonylatonVevoBelul.Rows(0)("Tétel nettó egységár")), CStr(mTetelElektronikusBizonylatonVevoBelul.Rows(0)("Pénznem")), cPenznem, Now, False, -1)
             End If
         End If
 
