@@ -459,7 +459,7 @@ L0:
             ' A blank-line separator goes in only when a note already exists. Each entry starts
             ' with the time and the user's name, and it is appended on the server with || rather
             ' than replacing the text.
-            Dim cUj As String = SqlT(If(Strim(frm.txt_Eddigifeljegyzes.Text) <> "", vbCrLf & vbCrLf, "") & Snow() & ", " & Strim(dtPt_v_t_felhasznalo.Rows(0)!Név) & ":  " & vbCrLf & frm.txt_Ujfeljegyzes.Text)
+            Dim cUj As String = If(Strim(frm.txt_Eddigifeljegyzes.Text) <> "", vbCrLf & vbCrLf, "") & Snow() & ", " & Strim(dtPt_v_t_felhasznalo.Rows(0)!Név) & ":  " & vbCrLf & frm.txt_Ujfeljegyzes.Text
             SQL.Sql2Execute("UPDATE pt_doku_iktatas SET [Szöveges feljegyzés]=[Szöveges feljegyzés] || '" & SqlT(cUj) & "' WHERE [id]=" & nPt_doku_iktatas_id & " LIMIT 1", False, -1, True, 60, -1, "", "id")
 
             ' Frissítjük a gridet ha kell:

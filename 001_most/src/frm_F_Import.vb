@@ -722,8 +722,8 @@ Kihagyja_ezt:
             cmd.CommandText = "SELECT * FROM SzamlazaroSzoveg"
             rsSzamlazaroSzoveg = cmd.Execute
             Do While rsSzamlazaroSzoveg.EOF = False
-                Call pt.SQL.Sql2Execute("DELETE FROM pt_t_bizonylatkiseroszovegek WHERE [Bizonylatkísérő szöveg megnevezése]='" & pt.SqlT(rsSzamlazaroSzoveg.Fields("Név")) & "' AND [pt_x_bizonylattipus_id]=" & 3)
-                Call pt.SQL.Sql2Execute("INSERT INTO pt_t_bizonylatkiseroszovegek SET [Bizonylatkísérő szöveg megnevezése]='" & pt.SqlT(rsSzamlazaroSzoveg.Fields("Név")) & "',[pt_x_bizonylattipus_id]=" & 3 & ",[Szöveg]='" & pt.SqlT(rsSzamlazaroSzoveg.Fields("Szöveg")) & "',[Alapértelmezett]=" & IIf(pt.Sval(rsSzamlazaroSzoveg.Fields("Default").Value) = 1, "TRUE", "FALSE"))
+                Call pt.SQL.Sql2Execute("DELETE FROM pt_t_bizonylatkiseroszovegek WHERE [Bizonylatkísérő szöveg megnevezése]='" & pt.SqlT(rsSzamlazaroSzoveg.Fields("Név").Value) & "' AND [pt_x_bizonylattipus_id]=" & 3)
+                Call pt.SQL.Sql2Execute("INSERT INTO pt_t_bizonylatkiseroszovegek SET [Bizonylatkísérő szöveg megnevezése]='" & pt.SqlT(rsSzamlazaroSzoveg.Fields("Név").Value) & "',[pt_x_bizonylattipus_id]=" & 3 & ",[Szöveg]='" & pt.SqlT(rsSzamlazaroSzoveg.Fields("Szöveg").Value) & "',[Alapértelmezett]=" & IIf(pt.Sval(rsSzamlazaroSzoveg.Fields("Default").Value) = 1, "TRUE", "FALSE"))
                 rsSzamlazaroSzoveg.MoveNext()
             Loop
             rsSzamlazaroSzoveg.Close()

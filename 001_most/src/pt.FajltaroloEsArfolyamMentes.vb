@@ -42,7 +42,7 @@ Partial Module pt
             cSQL =
                 "INSERT INTO " & cTableName & " SET " &
                 "[" & cFileTartalmaMezoNeve & "]=?," &
-                "" & IIf(cFileNeveMezoNeve <> "", "[Fájl neve]='" & SqlT(IO.Path.GetFileName(cFileName)) & "',", "") &
+                "" & IIf(cFileNeveMezoNeve <> "", "[" & cFileNeveMezoNeve & "]='" & SqlT(IO.Path.GetFileName(cFileName)) & "',", "") &
                 "" & IIf(cTableName = "pt_fajltarolo", "[Fájlhoz tartozó szöveg]='" & SqlT(cFajlhozTartozoSzoveg) & "',", "") &
                 "" & IIf(cTableName = "pt_t_tetel_katagoria", "[Kategória kép formátuma]='" & Mid(IO.Path.GetExtension(cFileName), 2) & "',", "") &
                 "[pt_t_ugyfel_id]=" & nPt_t_ugyfel_id & "," &
@@ -60,7 +60,7 @@ Partial Module pt
             cSQL =
                 "UPDATE " & cTableName & " SET " &
                 "[" & cFileTartalmaMezoNeve & "]=?," &
-                "" & IIf(cFileNeveMezoNeve <> "", "[Fájl neve]='" & SqlT(IO.Path.GetFileName(cFileName)) & "',", "") &
+                "" & IIf(cFileNeveMezoNeve <> "", "[" & cFileNeveMezoNeve & "]='" & SqlT(IO.Path.GetFileName(cFileName)) & "',", "") &
                 "" & IIf(cTableName = "pt_fajltarolo", "[Fájlhoz tartozó szöveg]='" & SqlT(cFajlhozTartozoSzoveg) & "',", "") &
                 "" & IIf(cTableName = "pt_fajltarolo", "[Webes fájlrendszerbe kimásolva]=FALSE,", "") &
                 "" & IIf(cTableName = "pt_t_tetel_katagoria", "[Kategória kép formátuma]='" & Mid(IO.Path.GetExtension(cFileName), 2) & "',", "") &

@@ -447,6 +447,29 @@ Public Class crmTests
         p.NincsHiba()
     End Sub
 
+    ' Aposztrófos új feljegyzés: a szövegbe egyszeres aposztróffal kerül.
+    <Fact>
+    Public Sub J_DMS_02_Kereses_feljegyzes_aposztroffal()
+        Iktatokonyv("Bejövő levelek")
+        Dim nId = CInt(p.SqlErtek("INSERT INTO pt_doku_iktatas ([pt_t_doku_iktatokonyv_id],[Sorszám],[Tárgy],[Kelt],[Érkezés-küldés dátuma],[Iktatás dátuma],[pt_t_felhasznalo_id],[Címzett pt_t_felhasznalo_id]) " &
+                                  "SELECT (SELECT MAX([id]) FROM pt_t_doku_iktatokonyv),1,'Panaszlevél',CURRENT_DATE,CURRENT_DATE,CURRENT_DATE,[id],[id] FROM pt_t_felhasznalo WHERE [Név]='Rendszergazda' RETURNING [id]"))
+        p.Sql("INSERT INTO pt_doku_iktatas_kaptak ([pt_doku_iktatas_id],[pt_t_felhasznalo_id],[Címzett]) SELECT @p0,[id],TRUE FROM pt_t_felhasznalo WHERE [Név]='Rendszergazda'", nId)
+        p.Menu("KeresésToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_D_Kereses)()
+        Dim g = f.Usr_datagridview2.DataGridView1
+        p.UI(Sub() f.cmb_Targy.SelectedIndex = f.cmb_Targy.FindStringExact("Panaszlevél"))
+        Kijelol(g, "Tárgy", "Panaszlevél")
+        p.Indit(Sub() f.cmd_Feljegyzes.PerformClick())
+        Dim a = p.Ablak(Of frm_D_FeljegyzesSzerkesztes_Adatlap)()
+        p.UI(Sub() a.txt_Ujfeljegyzes.Text = "Az ügyfél 'sürgős' választ kér.")
+        p.Indit(Sub() a.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() a.IsDisposed OrElse Not a.Visible))
+        p.Varj(Function() CStr(p.SqlErtek("SELECT [Szöveges feljegyzés] FROM pt_doku_iktatas WHERE [id]=@p0", nId)) <> "")
+        Assert.EndsWith("Rendszergazda:  " & vbCrLf & "Az ügyfél 'sürgős' választ kér.", CStr(p.SqlErtek("SELECT [Szöveges feljegyzés] FROM pt_doku_iktatas WHERE [id]=@p0", nId)))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
     <Fact>
     Public Sub J_CRM_06_08_Szallitasi_cim_es_boritek_nyomtatasa()
         Dim l = UjUgyfel("Boríték Bt.")
