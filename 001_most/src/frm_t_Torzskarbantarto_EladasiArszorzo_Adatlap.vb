@@ -20,38 +20,49 @@ Public Class frm_t_Torzskarbantarto_EladasiArszorzo_Adatlap
         GroupBox1.Enabled = False
 
         ' Every price UPDATE in the loop joins this one transaction, ended by EndTransaction after
-        ' the last item.
+        ' the last item, or cancelled when an item fails.
         SQL.BeginTransaction(fOwner.EgységesÁrváltoztatásToolStripMenuItem.Text, IsolationLevel.ReadCommitted, Nothing)
         frm_Main_ref.ProgressBarStart(fOwner.Usr_datagridview1.DataGridView1.SelectedRows.Count, "", False)
 
-        For i As Integer = 0 To fOwner.Usr_datagridview1.DataGridView1.SelectedRows.Count - 1
-            frm_Main_ref.ProgressBarLepj()
+        Try
+            For i As Integer = 0 To fOwner.Usr_datagridview1.DataGridView1.SelectedRows.Count - 1
+                frm_Main_ref.ProgressBarLepj()
 
-            dt_tetelek = SQL.Sql2DataTableTranzakcioban("SELECT [Eladási nettó egységár],[ÁFA kulcs] FROM pt_v_t_tetel WHERE [id]=" & CStr(fOwner.Usr_datagridview1.GetIDFromSelectedRows(i, "id")) & " LIMIT 1")
+                dt_tetelek = SQL.Sql2DataTableTranzakcioban("SELECT [Eladási nettó egységár],[ÁFA kulcs] FROM pt_v_t_tetel WHERE [id]=" & CStr(fOwner.Usr_datagridview1.GetIDFromSelectedRows(i, "id")) & " LIMIT 1")
 
-            'Eladási nettó egységár számítása.
-            EladasiNettoEgysegar = CDbl(dt_tetelek.Rows(0)("Eladási nettó egységár"))
-            ' A change of 20 turns 1000 into 1200, -15 turns it into 850, and 0 leaves only the
-            ' rounding.
-            EladasiNettoEgysegar *= (1 + nud_ArvaltozasSz.Value / 100)
+                'Eladási nettó egységár számítása.
+                EladasiNettoEgysegar = CDbl(dt_tetelek.Rows(0)("Eladási nettó egységár"))
+                ' A change of 20 turns 1000 into 1200, -15 turns it into 850, and 0 leaves only the
+                ' rounding.
+                EladasiNettoEgysegar *= (1 + nud_ArvaltozasSz.Value / 100)
 
-            If rdo_KerekNetto.Checked Then
-                ' Rounds to the nearest multiple of the step, halves away from zero: with step 5,
-                ' 1232.5 becomes 1235.
-                EladasiNettoEgysegar = Math.Round(EladasiNettoEgysegar / kerekites, 0, MidpointRounding.AwayFromZero) * kerekites
-                EladasiBruttoEgysegar = Brutto(EladasiNettoEgysegar, CDbl(dt_tetelek.Rows(0)("ÁFA kulcs")))
-            Else
-                'Eladási bruttó árak számítása.
-                EladasiBruttoEgysegar = Brutto(EladasiNettoEgysegar, CDbl(dt_tetelek.Rows(0)("ÁFA kulcs")))
-                EladasiBruttoEgysegar = Math.Round(EladasiBruttoEgysegar / kerekites, 0, MidpointRounding.AwayFromZero) * kerekites
-                ' Net is derived back from the rounded gross, so it need not be a multiple of the
-                ' step.
-                EladasiNettoEgysegar = Netto(EladasiBruttoEgysegar, CDbl(dt_tetelek.Rows(0)("ÁFA kulcs")))
-            End If
+                If rdo_KerekNetto.Checked Then
+                    ' Rounds to the nearest multiple of the step, halves away from zero: with step 5,
+                    ' 1232.5 becomes 1235.
+                    EladasiNettoEgysegar = Math.Round(EladasiNettoEgysegar / kerekites, 0, MidpointRounding.AwayFromZero) * kerekites
+                    EladasiBruttoEgysegar = Brutto(EladasiNettoEgysegar, CDbl(dt_tetelek.Rows(0)("ÁFA kulcs")))
+                Else
+                    'Eladási bruttó árak számítása.
+                    EladasiBruttoEgysegar = Brutto(EladasiNettoEgysegar, CDbl(dt_tetelek.Rows(0)("ÁFA kulcs")))
+                    EladasiBruttoEgysegar = Math.Round(EladasiBruttoEgysegar / kerekites, 0, MidpointRounding.AwayFromZero) * kerekites
+                    ' Net is derived back from the rounded gross, so it need not be a multiple of the
+                    ' step.
+                    EladasiNettoEgysegar = Netto(EladasiBruttoEgysegar, CDbl(dt_tetelek.Rows(0)("ÁFA kulcs")))
+                End If
 
-            SQL.Add2Transaction("UPDATE pt_t_tetel SET [Eladási nettó egységár]=" & SqlSzam(EladasiNettoEgysegar, False) & ",[Eladási bruttó egységár]=" & SqlSzam(EladasiBruttoEgysegar, False) & " WHERE [id]=" & CStr(fOwner.Usr_datagridview1.GetIDFromSelectedRows(i, "id")), -1, -1, False, "id")
-            ArtortenetRekordokAktualizalasa({fOwner.Usr_datagridview1.GetIDFromSelectedRows(i, "id")})
-        Next
+                SQL.Add2Transaction("UPDATE pt_t_tetel SET [Eladási nettó egységár]=" & SqlSzam(EladasiNettoEgysegar, False) & ",[Eladási bruttó egységár]=" & SqlSzam(EladasiBruttoEgysegar, False) & " WHERE [id]=" & CStr(fOwner.Usr_datagridview1.GetIDFromSelectedRows(i, "id")), -1, -1, False, "id")
+                ArtortenetRekordokAktualizalasa({fOwner.Usr_datagridview1.GetIDFromSelectedRows(i, "id")})
+            Next
+        Catch ex As Exception
+            SQL.CancelTransaction()
+            frm_Main_ref.ProgressBarStop("", False)
+            Dolgozom(Me, False)
+            cmd_Rendben.Enabled = True
+            cmd_Megsem.Enabled = True
+            GroupBox1.Enabled = True
+            HibaUz("Sikertelen: " & fOwner.EgységesÁrváltoztatásToolStripMenuItem.Text, ex, False, True, False, "")
+            Exit Sub
+        End Try
         SQL.EndTransaction()
 
         frm_Main_ref.ProgressBarStop("", False)

@@ -20,7 +20,7 @@ Public Class frm_t_UgyfelEgyediArak
             pt.Dolgozom(Me, True)
             Dim t As String
             pt.SQL.BeginTransaction(ToolTip1.GetToolTip(cmd_Felvitel), IsolationLevel.ReadCommitted, Nothing)
-            pt.SQL.Add2Transaction("UPDATE pt_t_tetel_ugyfel_egyediarak SET [Érvényesség utolsó napja]='" & pt.SQL.SqlDatum(fAdd.dtp_Tol.Value.AddDays(-1), True, False) & "' WHERE [pt_t_tetel_id]=" & fAdd.Usrcmb_Tetel.SelectedValue & " AND [pt_t_ugyfel_id]=" & Usrcmb_Ugyfel.SelectedValue & " AND [Érvényesség utolsó napja]<='" & pt.SQL.SqlDatum(fAdd.dtp_Tol.Value.AddDays(-1), True, False) & "'", -1, -1, False, "id")
+            pt.SQL.Add2Transaction("UPDATE pt_t_tetel_ugyfel_egyediarak SET [Érvényesség utolsó napja]='" & pt.SQL.SqlDatum(fAdd.dtp_Tol.Value.AddDays(-1), True, False) & "' WHERE [pt_t_tetel_id]=" & fAdd.Usrcmb_Tetel.SelectedValue & " AND [pt_t_ugyfel_id]=" & Usrcmb_Ugyfel.SelectedValue & " AND [Érvényesség utolsó napja]>'" & pt.SQL.SqlDatum(fAdd.dtp_Tol.Value.AddDays(-1), True, False) & "'", -1, -1, False, "id")
             t = "INSERT INTO pt_t_tetel_ugyfel_egyediarak SET "
             t &= "[Pénznem]='" & pt.SqlT(fAdd.cmb_Penznem.Text, -1, -1) & "'"
             t &= ",[pt_t_tetel_id]=" & fAdd.Usrcmb_Tetel.SelectedValue
@@ -197,7 +197,7 @@ Public Class frm_t_UgyfelEgyediArak
                 For i = 0 To UBound(cHeader)
                     If pt.UA(cHeader(i), -1) = "ÜGYFÉLKÓD" Then n_UfKodOszlop = i
                     If pt.UA(cHeader(i), -1) = pt.UA(cKeresettElementOsszehasonlitas, -1) Then n_AzonositoOszlop = i
-                    If pt.UA(cHeader(i), -1) = pt.UA("", -1) Then n_AdatOszlop = i
+                    If pt.UA(cHeader(i), -1) = pt.UA("Eladási nettó egységár", -1) Then n_AdatOszlop = i
                 Next
                 If n_UfKodOszlop = -1 Or n_AzonositoOszlop = -1 Or n_AdatOszlop = -1 Then
                     Call pt.HibaUz("Egy vagy több kötelező adat oszlop hiányzik!", Nothing, False, False, False, "")

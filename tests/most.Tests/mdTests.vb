@@ -210,6 +210,24 @@ Public Class mdTests
         p.NincsHiba()
     End Sub
 
+    ' Egységes árváltoztatás ár nélküli tételre: hibát jelez, semmit sem módosít, és az adatlap újra kezelhető.
+    <Fact>
+    Public Sub J_MD_01_Egyseges_arvaltoztatas_ar_nelkuli_tetelre()
+        p.Sql("INSERT INTO pt_t_tetel ([Megnevezés],[Pénznem],[Eladási nettó egységár],[Aktív]) VALUES ('Ár nélküli tétel','HUF',NULL,TRUE)")
+        Dim f = Torzs("TételekÉsSzolgáltatásokToolStripMenuItem")
+        Kijelol(f, "Megnevezés", "Ár nélküli tétel")
+        p.Indit(Sub() f.EgységesÁrváltoztatásToolStripMenuItem.PerformClick())
+        Dim a = p.Ablak(Of frm_t_Torzskarbantarto_EladasiArszorzo_Adatlap)()
+        p.UI(Sub() a.nud_ArvaltozasSz.Value = 10)
+        p.Indit(Sub() a.cmd_Rendben.PerformClick())
+        p.VartHiba("Sikertelen")
+        Assert.False(p.UI(Function() pt.SQL.lTransactionActive))
+        Assert.True(p.UI(Function() a.Visible AndAlso a.cmd_Rendben.Enabled AndAlso a.cmd_Megsem.Enabled AndAlso Not a.UseWaitCursor AndAlso Not p.Foablak.tsp_ProgressBar.Visible))
+        p.UI(Sub() a.cmd_Megsem.PerformClick())
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
     <Fact>
     Public Sub J_MD_03_Gyartmany_felvitele_egyedi_erteket_var()
         Dim f = Torzs("GyártmányToolStripMenuItem")
@@ -802,6 +820,54 @@ Public Class mdTests
         Assert.Equal("18000.0000|22860.0000|HUF", String.Join("|", p.Sql("SELECT [Eladási nettó egységár],[Eladási bruttó egységár],[Pénznem] FROM pt_t_tetel_ugyfel_egyediarak WHERE [pt_t_ugyfel_id]=? AND [pt_t_tetel_id]=?", nUgyfel, nTetel).Rows(0).ItemArray).Replace(",", "."))
         ' Az egyedi ár az ügyfélnek adható ár (a bizonylatok ármezőjének forrása).
         Assert.Equal(18000D, CDec(p.SqlErtek("SELECT ugyfelegyedinettoara(?,?,'HUF')", nUgyfel, nTetel)))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    ' Új egyedi ár felvitele: ugyanannak az ügyfélnek és tételnek a még érvényes ára a kezdőnap előtti
+    ' napon lejár; a már lejárt ár nem változik.
+    <Fact>
+    Public Sub J_MD_23_Uj_egyedi_ar_lezarja_az_ervenyes_arat()
+        p.Sql("INSERT INTO pt_t_ugyfel ([Számlázási név],[Ügyfélkód]) VALUES ('Árváltó Kft.','EA3')")
+        p.Sql("INSERT INTO pt_t_tetel ([Megnevezés],[Pénznem],[Eladási nettó egységár],[Eladási bruttó egységár],[Aktív],[pt_t_afakulcs_id]) SELECT 'Árváltó csiszoló','HUF',10000,12700,TRUE,[id] FROM pt_t_afakulcs WHERE [ÁFA kulcs]=27 LIMIT 1")
+        Dim nUgyfel = CInt(p.SqlErtek("SELECT [id] FROM pt_t_ugyfel WHERE [Ügyfélkód]='EA3'"))
+        Dim nTetel = CInt(p.SqlErtek("SELECT [id] FROM pt_t_tetel WHERE [Megnevezés]='Árváltó csiszoló'"))
+        p.Sql("INSERT INTO pt_t_tetel_ugyfel_egyediarak ([pt_t_ugyfel_id],[pt_t_tetel_id],[Pénznem],[Eladási nettó egységár],[Eladási bruttó egységár],[Érvényesség első napja],[Érvényesség utolsó napja]) " &
+              "VALUES (?,?,'HUF',7000,8890,CURRENT_DATE-60,CURRENT_DATE-31+TIME '23:59:59'),(?,?,'HUF',8000,10160,CURRENT_DATE-30,'9999-12-31 23:59:59') RETURNING [id]", nUgyfel, nTetel, nUgyfel, nTetel)
+        p.Menu("ÜgyfélEgyediÁrakToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_t_UgyfelEgyediArak)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
+        p.UI(Sub() f.Usrcmb_Ugyfel.SelectedValue = nUgyfel)
+        p.Indit(Sub() f.cmd_Felvitel.PerformClick())
+        Dim a = p.Ablak(Of frm_t_UgyfelEgyediArak_Adatlap)()
+        p.Varj(Function() p.UI(Function() Not a.tmr_Load.Enabled))
+        p.UI(Sub()
+                 a.Usrcmb_Tetel.SelectedValue = nTetel
+                 a.nud_NettoEgysegar.Value = 9000
+                 a.cmd_Rendben.PerformClick()
+             End Sub)
+        p.Varj(Function() CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_t_tetel_ugyfel_egyediarak WHERE [pt_t_ugyfel_id]=?", nUgyfel)) = 3)
+        Assert.Equal("7000.0000|" & Today.AddDays(-31).ToString("yyyy-MM-dd") & ";8000.0000|" & Today.AddDays(-1).ToString("yyyy-MM-dd"),
+                     String.Join(";", p.Sql("SELECT [Eladási nettó egységár],to_char([Érvényesség utolsó napja],'YYYY-MM-DD') FROM pt_t_tetel_ugyfel_egyediarak WHERE [pt_t_ugyfel_id]=? AND [Eladási nettó egységár]<9000 ORDER BY 1", nUgyfel).Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray))).Replace(",", "."))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    ' Import tabulátorral tagolt UTF8 fájlból, a kérdésben megnevezett oszlopokkal.
+    <Fact>
+    Public Sub J_MD_23_Ugyfel_egyedi_arak_importja()
+        p.Sql("INSERT INTO pt_t_ugyfel ([Számlázási név],[Ügyfélkód]) VALUES ('Import Ár Kft.','EA2')")
+        p.Sql("INSERT INTO pt_t_tetel ([Megnevezés],[Pénznem],[Eladási nettó egységár],[Eladási bruttó egységár],[Aktív],[pt_t_afakulcs_id]) SELECT 'Importált fúró','HUF',10000,12700,TRUE,[id] FROM pt_t_afakulcs WHERE [ÁFA kulcs]=27 LIMIT 1")
+        Dim cFajl = IO.Path.Combine(IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "most_md_teszt")).FullName, "egyedi_arak.txt")
+        IO.File.WriteAllText(cFajl, "Ügyfélkód" & vbTab & "Megnevezés" & vbTab & "Eladási nettó egységár" & vbLf & "EA2" & vbTab & "Importált fúró" & vbTab & "9000" & vbLf)
+        p.Menu("ÜgyfélEgyediÁrakToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_t_UgyfelEgyediArak)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
+        p.Indit(Sub() f.cmd_Import.PerformClick())
+        Assert.Contains("'Ügyfélkód', 'Megnevezés', 'Eladási nettó egységár'", p.Valasz("A fájl kötelező tartalma", DialogResult.Yes))
+        p.FajlValasztas(cFajl)
+        p.Valasz("Felvitt / módosított sorok száma: 1", DialogResult.OK)
+        Assert.Equal("9000.0000|11430.0000|HUF", String.Join("|", p.Sql("SELECT e.[Eladási nettó egységár],e.[Eladási bruttó egységár],e.[Pénznem] FROM pt_t_tetel_ugyfel_egyediarak e JOIN pt_t_ugyfel u ON u.[id]=e.[pt_t_ugyfel_id] WHERE u.[Ügyfélkód]='EA2'").Rows(0).ItemArray).Replace(",", "."))
         Bezar(f)
         p.NincsHiba()
     End Sub
