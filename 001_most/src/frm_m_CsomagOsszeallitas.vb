@@ -191,7 +191,10 @@ L0:     Err.Clear()
         pt.SQL.BeginTransaction("", IsolationLevel.ReadCommitted, Nothing)
         ' The packing number is allocated on the first logged scan and reused for every later scan
         ' of this form. For example, if the stored maximum is 41, this run gets 42.
+        ' The lock holds other workstations' first scans until this row is committed, so two
+        ' runs cannot read the same maximum.
         If nCsomagolasSorszama = 0 Then
+            pt.SQL.Add2Transaction("LOCK TABLE pt_m_bizonylat_tetel_csomagolas IN SHARE ROW EXCLUSIVE MODE", -1, -1, False, "id")
             nCsomagolasSorszama = KovetkezoCsomagolasSorszama()
         End If
         ' The scanned text is read from the text box here, so callers must not clear it before

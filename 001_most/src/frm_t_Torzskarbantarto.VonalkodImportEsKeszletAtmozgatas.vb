@@ -110,6 +110,7 @@ hiba:
         SQL.CancelTransaction()
         Dolgozom(Me, False)
         HibaUz("A feldolgozása közben hiba történt. Hiba helye sor: " & iJelenlegiSor, Err.GetException())
+        frm_Main_ref.ProgressBarStop()
 
     End Sub
 
@@ -217,6 +218,8 @@ hiba:
         Dim nSorszam As Integer
         Dim id_raktarbakerules_fej As Integer
 
+        On Error GoTo hiba
+
         SQL.BeginTransaction()
         frm_Main_ref.ProgressBarStart(dt_keszlet.Rows.Count, "", False)
 
@@ -225,13 +228,14 @@ hiba:
         RaktarKovetkezoBizonylatSorszama(id, Snow(False, False), nSorszam, cBizonylatSzam)
 
         ' id_raktarbakerules_fej receives the new header id, which every item row references. All
-        ' value fields are zero and the rate is 1, so the document carries quantities only. The
-        ' target is recorded as having already received it.
+        ' value fields are zero and the rate is 1, so the document carries quantities only. It is
+        ' an issue to the target warehouse that the target has not received yet, so the target
+        ' takes it in with a receipt from this document.
         SQL.Add2Transaction("INSERT INTO pt_raktar_mozgas_fej SET [tmp]=FALSE," &
                        "[Kelt]='" & SQL.SqlDatum(Snow(False, False)) & "'," &
                        "[Alap pt_t_raktarak_id]=" & id & "," &
                        "[Alap raktár címe]='" & SqlT(dt_RaktarFortr.Rows(0).Item("Raktár címe")) & "'," &
-                       "[Irány]=1," &
+                       "[Irány]=-1," &
                        "[Partner pt_t_ugyfel_id]=0," &
                        "[Partner ügyfél neve]='',[Partner pt_t_raktarak_id]=" & IdCel & "," &
                        "[Partner raktár címe]='',[Pénznem]='" & SqlT(drPt_t_cegadatok("Könyvvezetés pénznem")) & "',[Pénznem KV]='" & SqlT(drPt_t_cegadatok("Könyvvezetés pénznem")) & "'," &
@@ -244,7 +248,7 @@ hiba:
                        "[Bizonylat bruttó érték]=" & 0 & "," &
                        "[Árfolyam]=1," &
                        "[Bizonylat megjegyzés]='Raktár készlet mennyiségek nullázása.'," &
-                       "[Célraktár bevételezte]=TRUE", id_raktarbakerules_fej)
+                       "[Célraktár bevételezte]=FALSE", id_raktarbakerules_fej)
 
         For I As Integer = 0 To dt_keszlet.Rows.Count - 1
             frm_Main_ref.ProgressBarLepj()
@@ -286,6 +290,13 @@ out:
         MsgBox("Kész: " & RaktárKészleténekÁtmozgatásaMásikRaktárbaToolStripMenuItem.Text,
                MsgBoxStyle.Information, Me.Text)
 
+        Exit Sub
+
+hiba:
+        SQL.CancelTransaction()
+        HibaUz("A feldolgozása közben hiba történt.", Err.GetException())
+        frm_Main_ref.ProgressBarStop()
+        Dolgozom(Me, False)
 
     End Sub
 

@@ -312,6 +312,68 @@ Public Class stockTests
         Assert.Equal(cSzam1, CStr(p.SqlErtek("SELECT g.[Gyári szám] FROM pt_raktar_mozgas_tetel_gyariszam g JOIN pt_raktar_mozgas_tetel t ON t.[id]=g.[pt_raktar_mozgas_tetel_id] WHERE t.[pt_raktar_mozgas_fej_id]=?", nBe)))
     End Sub
 
+    ' Bevételezés beszállítótól a raktárba: {tétel, mennyiség} párok, 100-as áron.
+    Private Sub BevetelezesRaktarba(nRaktar As Integer, ParamArray aTetelek() As Integer)
+        Dim nSzallito = Ugyfel("Beszállító")
+        Dim f = Mozgas()
+        p.UI(Sub()
+                 f.usrcmb_Forras.SelectedValue = nSzallito
+                 f.cmb_CelRaktar.SelectedValue = nRaktar
+             End Sub)
+        For i = 0 To aTetelek.Length - 1 Step 2
+            TetelFelvitel(f, aTetelek(i), aTetelek(i + 1), 100, i \ 2 + 1)
+        Next
+        Rogzites(f)
+    End Sub
+
+    ' Törzsadatok > Raktárak, a forrás raktár sora: Raktár készletének átmozgatása másik raktárba, a
+    ' célraktár kiválasztása. A menüpont a tervezőben tiltott, ezért a teszt engedélyezi.
+    Private Function Atmozgatas(nForras As Integer, cCel As String) As frm_t_Torzskarbantarto
+        p.Menu("RaktárakToolStripMenuItem")
+        Dim t = p.Ablak(Of frm_t_Torzskarbantarto)()
+        p.Varj(Function() p.UI(Function() Not t.tmr_Load.Enabled AndAlso t.cmd_Felvitel.Enabled))
+        Sor(t.Usr_datagridview1, "id", nForras)
+        p.Indit(Sub()
+                    t.RaktárKészleténekÁtmozgatásaMásikRaktárbaToolStripMenuItem.Enabled = True
+                    t.RaktárKészleténekÁtmozgatásaMásikRaktárbaToolStripMenuItem.PerformClick()
+                End Sub)
+        Dim v = p.Ablak(Of frm_x_ComboFormValaszt)()
+        p.UI(Sub() v.ComboBox1.SelectedIndex = v.ComboBox1.FindStringExact(cCel))
+        p.Indit(Sub() v.cmd_Rendben.PerformClick())
+        Return t
+    End Function
+
+    ''' <summary>Raktár készletének átmozgatása másik raktárba: a forrás raktár kiürül, a célraktár a bizonylat alapján veszi át a készletet.</summary>
+    <Fact>
+    Public Sub RaktarKeszletAtmozgatasa_CelraktarAtveszi()
+        Dim nTetel = Tetel("Csavar", 5), nForras = Raktar("Forrás"), nCel = Raktar("Cél")
+        BevetelezesRaktarba(nForras, nTetel, 12)
+        Dim t = Atmozgatas(nForras, "Cél " & cJel)
+        p.Valasz("Kész: ", DialogResult.OK)
+        p.UI(Sub() t.Close())
+        Assert.Equal(0D, Keszlet(nTetel, nForras))
+        Atvetel(CInt(p.SqlErtek("SELECT MAX([id]) FROM pt_raktar_mozgas_fej WHERE [Alap pt_t_raktarak_id]=? AND [Partner pt_t_raktarak_id]=?", nForras, nCel)), nCel)
+        Assert.Equal(12D, Keszlet(nTetel, nCel))
+        p.NincsHiba()
+    End Sub
+
+    ''' <summary>Raktár készletének átmozgatása: hibánál (a tétel közben törlődött a törzsből) semmi sem mozdul, a tranzakció és a folyamatjelző lezárul.</summary>
+    <Fact>
+    Public Sub RaktarKeszletAtmozgatasa_HibanalSemmiNemMozdul()
+        Dim nA = Tetel("Csavar", 5), nB = Tetel("Anya", 3), nForras = Raktar("Forrás"), nCel = Raktar("Cél")
+        BevetelezesRaktarba(nForras, nA, 10, nB, 4)
+        p.Sql("DELETE FROM pt_t_tetel WHERE [id]=?", nB)
+        Dim t = Atmozgatas(nForras, "Cél " & cJel)
+        p.VartHiba("nem található a tételtörzsben")
+        p.Varj(Function() p.UI(Function() Not p.Foablak.tsp_ProgressBar.Visible AndAlso Not pt.SQL.lTransactionActive))
+        p.UI(Sub() t.Close())
+        Assert.Equal(10D, Keszlet(nA, nForras))
+        Assert.Equal(0L, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_raktar_mozgas_fej WHERE [Partner pt_t_raktarak_id]=?", nCel)))
+        ' A törölt tétel készletsora ne maradjon a további teszteknek.
+        p.Sql("DELETE FROM pt_raktar_keszlet WHERE [pt_t_tetel_id]=?", nB)
+        p.NincsHiba()
+    End Sub
+
     ''' <summary>J-REP-07: készletérték korábbi napra: az átadás napján raktáranként a készlet, amely a két raktárbizonylatból (kiadás és átvétel) állt elő.</summary>
     <Fact>
     Public Sub Keszletertek_AtadasNapjanRaktarankent()
