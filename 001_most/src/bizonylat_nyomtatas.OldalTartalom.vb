@@ -1032,7 +1032,7 @@ Partial Module bizonylat_nyomtatas
         End If
 
         '<----- Fizetési mód kiegészítés, ha van ---->
-        If dtPt_t_bizonylat_tombok.Rows(0)("pt_x_bizonylattipus_id") = Biztip.Szamla And (dtFej.Rows(0)("NYELV1") = "HUN" Or dtFej.Rows(0)("NYELV2") = "HUN") Then
+        If Not lBizzaroKinyomtatva And dtPt_t_bizonylat_tombok.Rows(0)("pt_x_bizonylattipus_id") = Biztip.Szamla And (dtFej.Rows(0)("NYELV1") = "HUN" Or dtFej.Rows(0)("NYELV2") = "HUN") Then
             Dim dtFizmod As DataTable = SQL.Sql2DataTable("SELECT * FROM pt_t_fizetesimod WHERE [id]=" & Sval(dtFej.Rows(0)("pt_t_fizetesimod_id")) & " " &
                          "LIMIT 1")
             ' The rounded cash amount is printed only for HUF payment modes paid at the cash desk.
@@ -1047,7 +1047,7 @@ Partial Module bizonylat_nyomtatas
             End If
         End If
 
-        If dtPt_t_bizonylat_tombok.Rows(0)("Tételek összsúlyának nyomtatása") Then
+        If Not lBizzaroKinyomtatva And dtPt_t_bizonylat_tombok.Rows(0)("Tételek összsúlyának nyomtatása") Then
             Dim nSum As Single = 0
             Dim dtSulySum As DataTable = SQL.Sql2DataTable("SELECT SUM([Mennyiség]*[Egységsúly]) FROM pt_m_bizonylat_tetel WHERE [pt_m_bizonylat_fej_id]=" & dtFej.Rows(0)("id"))
             ' SUM returns NULL when the document has no items, which leaves the weight at 0.
@@ -1059,7 +1059,7 @@ Partial Module bizonylat_nyomtatas
             Y = Y + sz.Height
             Y = Y + p.Sorkoz(1, g)
         End If
-        If dtPt_t_bizonylat_tombok.Rows(0)("Forrásbizonylat sorszámának feltüntetése") Then
+        If Not lBizzaroKinyomtatva And dtPt_t_bizonylat_tombok.Rows(0)("Forrásbizonylat sorszámának feltüntetése") Then
             Dim dtBizsz As DataTable = SQL.Sql2DataTable("SELECT [Forrás pt_m_bizonylat_tetel_id] FROM pt_m_bizonylat_tetel WHERE [pt_m_bizonylat_fej_id]=" & dtFej.Rows(0)("id") & " " &
                                                          "AND [Forrás pt_m_bizonylat_tetel_id]>0 " &
                                                          "ORDER BY [Forrás pt_m_bizonylat_tetel_id]")
@@ -1116,14 +1116,14 @@ Partial Module bizonylat_nyomtatas
                 lHelyesbitettErvenytelenitettInfokKinyomtatva = True
             End If
         End If
-        If Not Strim(dtPt_t_bizonylat_tombok.Rows(0)("Állandó bizonylatzáró szöveg")) = "" Then
+        If Not lBizzaroKinyomtatva And Not Strim(dtPt_t_bizonylat_tombok.Rows(0)("Állandó bizonylatzáró szöveg")) = "" Then
             Y = Y + 4
             sz = p.SzovegNyomtatY(Strim(dtPt_t_bizonylat_tombok.Rows(0)("Állandó bizonylatzáró szöveg")), p.fntAlapertelmezettNormal, brushCimkekEsAdatok, Y, g,,, 1, 1)
             Y = Y + sz.Height
             Y = Y + 4
         End If
         '<---- Ha kellett keskeny szalagba tömöríteni
-        If Not cEredetilegKeskenySzamlaVoltSzovege = "" Then
+        If Not lBizzaroKinyomtatva And Not cEredetilegKeskenySzamlaVoltSzovege = "" Then
             Y = Y + 4
             sz = p.SzovegNyomtatY(Strim(cEredetilegKeskenySzamlaVoltSzovege), p.fntAlapertelmezettKover, brushCimkekEsAdatok, Y, g, HorizontalAlignment.Left, 1, 1, False)
             Y = Y + sz.Height
@@ -1132,7 +1132,7 @@ Partial Module bizonylat_nyomtatas
 
 
         '<---- Linkek a webre ---->
-        If BVal(dtPt_t_bizonylat_tombok.Rows(0)("Kattintható link a bizonylat részleteihez")) Then
+        If Not lBizzaroKinyomtatva And BVal(dtPt_t_bizonylat_tombok.Rows(0)("Kattintható link a bizonylat részleteihez")) Then
             Y = Y + 4
             sz = p.SzovegNyomtatY("További információk weben:", p.fntAlapertelmezettNormal, brushCimkekEsAdatok, Y, g, HorizontalAlignment.Left, 1, 1, False)
             Y = Y + sz.Height
@@ -1141,6 +1141,7 @@ Partial Module bizonylat_nyomtatas
             Y = Y + sz.Height
             Y = Y + 4
         End If
+        lBizzaroKinyomtatva = True
 
         ' The closing rich text is reloaded on each call. nRtfKarakterKinyomtatva marks where
         ' printing continues.

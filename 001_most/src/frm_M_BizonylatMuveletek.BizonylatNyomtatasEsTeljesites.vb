@@ -130,6 +130,7 @@ HIBA:
             End If
             pt.Dolgozom(Me, False)
         Else
+            dt = pt.SQL.Sql2DataTableP("SELECT [Ügyfél neve] FROM pt_m_bizonylat_fej WHERE [id]=? LIMIT 1", {Get_pt_m_bizonylat_fej_id()})
             Dim frm As New frm_x_GridbolValaszt_Adatlap
             frm.Usr_Info_label1.Szoveg = "A számlához tartozó ügyfélet törölték a törzsből. " &
                                        "A lenti lista tartalmazza az azonos nevű és adószámú ügyfelek listáját, válassza ki " &

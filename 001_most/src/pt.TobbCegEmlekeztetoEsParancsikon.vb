@@ -350,11 +350,11 @@ Hiba:
     Public Function Most_EmlekeztetoExe() As String
 
         ' The reminder exe is expected beside this one. For example C:\App\MOST.EXE becomes
-        ' C:\App\most_emlekezteto.exe. Replace is case-sensitive, hence the extension is lowered
-        ' first, and any other exe name is returned unchanged.
+        ' C:\App\most_emlekezteto.exe. The name is matched regardless of case, and any other exe
+        ' name is returned unchanged.
         Most_EmlekeztetoExe = Application.ExecutablePath
         Most_EmlekeztetoExe = Replace(Most_EmlekeztetoExe, ".EXE", ".exe")
-        Most_EmlekeztetoExe = Replace(Most_EmlekeztetoExe, "most.exe", "most_emlekezteto.exe")
+        Most_EmlekeztetoExe = Replace(Most_EmlekeztetoExe, "most.exe", "most_emlekezteto.exe", , , CompareMethod.Text)
 
     End Function
 

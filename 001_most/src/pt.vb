@@ -78,7 +78,7 @@ Partial Module pt
                     oFormIcon = Image2Icon(oToolStripButtonMenuItem.Image, 16)
                 Case "LinkLabel"
                     Dim oLinkLabelMenuItem As LinkLabel = oMenuVagyValami
-                    cTooltip = oToolTip.GetToolTip(oMenuVagyValami)
+                    If Not IsNothing(oToolTip) Then cTooltip = oToolTip.GetToolTip(oMenuVagyValami)
                     cFormek_MenuText = oLinkLabelMenuItem.Text
                     cFormek_MenuText = R(cFormek_MenuText)
                 Case "Button"
@@ -93,12 +93,12 @@ Partial Module pt
                     cFormek_MenuText = R(cFormek_MenuText)
                 Case "usr_ComboKeresovel"
                     Dim oComboKeresovelMenuItem As usr_ComboKeresovel = oMenuVagyValami
-                    cTooltip = oToolTip.GetToolTip(oMenuVagyValami)
+                    If Not IsNothing(oToolTip) Then cTooltip = oToolTip.GetToolTip(oMenuVagyValami)
                     cFormek_MenuText = oComboKeresovelMenuItem.lbl_Kivalaszt.Text
                     cFormek_MenuText = R(cFormek_MenuText)
                 Case "PictureBox"
                     Dim oPictureBoxItem As PictureBox = oMenuVagyValami
-                    cTooltip = oToolTip.GetToolTip(oMenuVagyValami)
+                    If Not IsNothing(oToolTip) Then cTooltip = oToolTip.GetToolTip(oMenuVagyValami)
                     cFormek_MenuText = cTooltip
                     oFormIcon = Image2Icon(oPictureBoxItem.Image, 16)
             End Select
@@ -307,7 +307,7 @@ hiba:
                     oFormIcon = Image2Icon(oToolStripButtonMenuItem.Image, 16)
                 Case "LinkLabel"
                     Dim oLinkLabelMenuItem As LinkLabel = oMenuVagyValami
-                    cTooltip = oToolTip.GetToolTip(oMenuVagyValami)
+                    If Not IsNothing(oToolTip) Then cTooltip = oToolTip.GetToolTip(oMenuVagyValami)
                     cFormek_MenuText = oLinkLabelMenuItem.Text
                     cFormek_MenuText = R(cFormek_MenuText)
                 Case "Button"
@@ -322,12 +322,12 @@ hiba:
                     cFormek_MenuText = R(cFormek_MenuText)
                 Case "usr_ComboKeresovel"
                     Dim oComboKeresovelMenuItem As usr_ComboKeresovel = oMenuVagyValami
-                    cTooltip = oToolTip.GetToolTip(oMenuVagyValami)
+                    If Not IsNothing(oToolTip) Then cTooltip = oToolTip.GetToolTip(oMenuVagyValami)
                     cFormek_MenuText = oComboKeresovelMenuItem.lbl_Kivalaszt.Text
                     cFormek_MenuText = R(cFormek_MenuText)
                 Case "PictureBox"
                     Dim oPictureBoxItem As PictureBox = oMenuVagyValami
-                    cTooltip = oToolTip.GetToolTip(oMenuVagyValami)
+                    If Not IsNothing(oToolTip) Then cTooltip = oToolTip.GetToolTip(oMenuVagyValami)
                     cFormek_MenuText = cTooltip
                     oFormIcon = Image2Icon(oPictureBoxItem.Image, 16)
             End Select
