@@ -128,7 +128,7 @@ Partial Public Class cls_NAV_2018_onlineszamla
 
         ' Kuldes_do runs on a pool thread and never checks this token. Cancel only stops a task
         ' that has not started, so after a timeout a running send can still finish and write the
-        ' transaction id to the database.
+        ' transaction id to the database; Kuldes waits for it to end before returning False.
         oTaskToCheckNavStatus = Task(Of QueryTaxPayerResult).Factory.StartNew(
         Function()
             Dim oResult As New QueryTaxPayerResult
@@ -149,6 +149,7 @@ Partial Public Class cls_NAV_2018_onlineszamla
                 cHibauzenet &= cNavKikapcsolasUtmutato
                 pt.HibaUz(cHibauzenet, Err.GetException)
             End If
+            Task.WaitAny(oTaskToCheckNavStatus)
             Return False
         End If
 

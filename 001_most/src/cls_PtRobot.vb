@@ -44,17 +44,20 @@ Public Class cls_PtRobot
         nOptenKuldesPercSzamlalo += 1
         tmr.Enabled = False
         pt.Dolgozom(pt.frm_Main_ref, True)
-        If lBankiBefizetesSmsekFeldolgozasa Then
-            UpSale_bejovo_szamlak_nyilvantartasa_modul() 'piros CTRL-el menőben van + nem lesz probléma hogy WFBS/WRBS
-            SzamlaAdatokKuldeseKonyvelesre(False) 'piros remélem nem okoz problémát ha 1 órán belül többször is lefut (továbbá pont ugyanakkor, amikor esetleg kézileg is lefuthat)
-            BankiBefizetesSmsekFeldolgozasaDo()
-            If nOptenKuldesPercSzamlalo >= nOptenKuldesPercenkent Then
-                nOptenKuldesPercSzamlalo = 0
-                OptenFeldolgozasa()
+        Try
+            If lBankiBefizetesSmsekFeldolgozasa Then
+                UpSale_bejovo_szamlak_nyilvantartasa_modul() 'piros CTRL-el menőben van + nem lesz probléma hogy WFBS/WRBS
+                SzamlaAdatokKuldeseKonyvelesre(False) 'piros remélem nem okoz problémát ha 1 órán belül többször is lefut (továbbá pont ugyanakkor, amikor esetleg kézileg is lefuthat)
+                BankiBefizetesSmsekFeldolgozasaDo()
+                If nOptenKuldesPercSzamlalo >= nOptenKuldesPercenkent Then
+                    nOptenKuldesPercSzamlalo = 0
+                    OptenFeldolgozasa()
+                End If
             End If
-        End If
-        pt.Dolgozom(pt.frm_Main_ref, False)
-        tmr.Enabled = True
+        Finally
+            pt.Dolgozom(pt.frm_Main_ref, False)
+            tmr.Enabled = True
+        End Try
     End Sub
 
     Public Property BankiBefizetesSmsekFeldolgozasa() As Boolean

@@ -132,15 +132,16 @@ L0:
                     cTerites &= "[" & grd.Columns(i).HeaderText & "],"
 
 
-                    ' Decimal, UInt64 and Int32 columns map to FLOAT and String columns map to
-                    ' VARCHAR(255).
+                    ' Number columns map to FLOAT, all others to VARCHAR(255) holding the value as
+                    ' text.
                     Select Case grd.Columns(i).ValueType.Name
-                        Case "Decimal", "UInt64", "Int32"
+                        Case "Decimal", "UInt64", "Int32", "Int64", "Int16", "Double", "Single"
                             oszlopTipus = "FLOAT"
-                        Case "String"
+                        Case "String", "DateTime", "Boolean"
                             oszlopTipus = "VARCHAR(255)"
                         Case Else
                             MsgBox("Ismeretlen ValueType a grid-ben: " & grd.Columns(i).ValueType.Name)
+                            oszlopTipus = "VARCHAR(255)"
                     End Select
 
 
@@ -171,17 +172,17 @@ L0:
                 cOszlopok = ""
                 For k = 0 To grd.Columns.Count - 1
                     If grd.Columns(k).Visible Then
-                        ' DBNull cells become an empty string before they are formatted as a
-                        ' number or quoted as text.
+                        ' DBNull cells become NULL in a number column and an empty string in a
+                        ' text column.
                         If grd.Rows(i).Cells(k).Value Is DBNull.Value Then
                             ertek = ""
                         Else
                             ertek = grd.Rows(i).Cells(k).Value
                         End If
                         Select Case grd.Columns(k).ValueType.Name
-                            Case "Decimal", "UInt64", "Int32"
-                                cOszlopok &= pt.SqlSzam(ertek, False) & ","
-                            Case "String"
+                            Case "Decimal", "UInt64", "Int32", "Int64", "Int16", "Double", "Single"
+                                cOszlopok &= pt.SqlSzam(grd.Rows(i).Cells(k).Value, True) & ","
+                            Case Else
                                 ertek = pt.SqlT(ertek, -1, -1)
                                 cOszlopok &= "'" & ertek & "',"
                         End Select
