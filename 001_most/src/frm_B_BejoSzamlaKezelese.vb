@@ -332,7 +332,7 @@ Public Class frm_B_BejoSzamlaKezelese
         GroupMezo = New String() {"Pénznem"}
         ' DISTINCT collapses the view's item rows to one line per invoice. The list is grouped by
         ' currency with the three amount columns totalled.
-        Sql2Print("Select DISTINCT [" & cmb_DatumMezoAlapjan.Text & "],[Ügyfél neve],[Fizetési mód],[Fizetési határidő],[Bizonylat sorszám] || IIFC([Bizonylat belső sorszám]='','','-' || [Bizonylat belső sorszám]) AS [Biz.sorszámok],[Bizonylat tárgya],[Költséghely],[Bizonylat bruttó érték] AS [Bruttó érték],[Pénznem],[Árfolyam],[Bizonylat levonható ÁFA HUF] AS [Levonható ÁFA HUF],[Kifizetetés dátuma] AS [Kifizetve],[Hátralék] FROM pt_v_bejovoszamla_tetel WHERE 1=1 AND " & cWHERE & "ORDER BY [" & cmb_DatumMezoAlapjan.Text & "]", BejövőSzámlákListájaToolStripMenuItem.Text, FejlecAdatok, "", cOsszeszamoltMezok, True, Nothing, GroupMezo, False, Nothing, 0, False, Nothing, "", Nothing, False, "")
+        Sql2Print("Select DISTINCT [" & cmb_DatumMezoAlapjan.Text & "],[Ügyfél neve],[Fizetési mód],[Fizetési határidő],[Bizonylat sorszám] || IIFC([Bizonylat belső sorszám]='','','-' || [Bizonylat belső sorszám]) AS [Biz.sorszámok],[Bizonylat tárgya],[Költséghely],[Bizonylat bruttó érték] AS [Bruttó érték],[Pénznem],[Árfolyam],[Bizonylat levonható ÁFA KV] AS [Levonható ÁFA HUF],[Kifizetetés dátuma] AS [Kifizetve],[Hátralék] FROM pt_v_bejovoszamla_tetel WHERE 1=1 AND " & cWHERE & "ORDER BY [" & cmb_DatumMezoAlapjan.Text & "]", BejövőSzámlákListájaToolStripMenuItem.Text, FejlecAdatok, "", cOsszeszamoltMezok, True, Nothing, GroupMezo, False, Nothing, 0, False, Nothing, "", Nothing, False, "")
         Dolgozom(Me, False)
     End Sub
 

@@ -91,7 +91,7 @@ Public Class frm_F_NAV_Adatatadas_Szamlak
 
         sw = New System.IO.StreamWriter(cSz1, False, System.Text.Encoding.UTF8)
         sw.WriteLine(X("<?xml version=''1.0'' encoding=''UTF-8'' ?>"))
-        sw.WriteLine(X("<xsl:stylesheet xmlns:xsl=''http://www.w3.org/1999/XSL/Transform'' version=''1.0''></xsl:stylesheet>"))
+        sw.WriteLine(X("<nyomtatvanyok xmlns=''http://www.apeh.hu/abev/nyomtatvanyok/2005/01''>"))
         sw.WriteLine("<nyomtatvany>")
         sw.WriteLine("<nyomtatvanyinformacio>")
         sw.WriteLine("<nyomtatvanyazonosito>PTGSZLAA</nyomtatvanyazonosito>")
@@ -121,7 +121,7 @@ Public Class frm_F_NAV_Adatatadas_Szamlak
         t = pt.SQL.Sql2DataTable("SELECT pt_m_bizonylat_fej.*, pt_t_ugyfel.[Számlázási cím] FROM pt_m_bizonylat_fej " &
             "LEFT JOIN pt_t_ugyfel ON pt_t_ugyfel.id=pt_t_ugyfel_id " &
             "LEFT JOIN pt_t_fizetesimod ON pt_t_fizetesimod_id=pt_t_fizetesimod.id " &
-            "WHERE [Kelt]>='" & pt.SQL.SqlDatum(dtp_Tol.Value, False, False) & "' AND [Kelt]<='" & pt.SQL.SqlDatum(dtp_Ig.Value, True, False) & "' AND [tmp]=FALSE AND pt_t_fizetesimod.[Befizetés pénztárba]=TRUE " &
+            "WHERE [Kelt]>='" & pt.SQL.SqlDatum(dtp_Tol.Value, False, False) & "' AND [Kelt]<='" & pt.SQL.SqlDatum(dtp_Ig.Value, True, False) & "' AND [tmp]=FALSE AND pt_t_fizetesimod.[Befizetés pénztárba]=TRUE AND pt_m_bizonylat_fej.[pt_x_bizonylattipus_id]=3 " & cTmb &
             "ORDER BY [Kelt]", False, Nothing)
 
         cSor = ""
@@ -139,7 +139,7 @@ Public Class frm_F_NAV_Adatatadas_Szamlak
 
                 nSorsz = nSorsz + 1
                 nSzamlaDb = 0
-                cSor2 = "0B000" & nSorsz
+                cSor2 = "0B" & Format(nSorsz, "0000")
 
                 WriteLineMix(X("<mezo eazon=''" & cSor2 & "B002A''>") & cSor & "</mezo>")
                 WriteLineMix(X("<mezo eazon=''" & cSor2 & "B004A''>") & pt.XmlStr(Adoszam(pt.drPt_t_cegadatok("Adószám")), False) & "</mezo>")

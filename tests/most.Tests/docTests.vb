@@ -411,6 +411,18 @@ Public Class docTests
         p.NincsHiba()
     End Sub
 
+    ' Bejövő számlák listája (nyomtatás): a két ÁFA-soros számla egy sor, levonható ÁFA-ja 2 700 + 200.
+    <Fact>
+    Public Sub J_DOC_25_Bejovo_szamlak_listaja_szamlankent_egy_sor()
+        Dim b = KetPenznemuBejovoSzamla("Teszt Listázó Kft.")
+        p.Indit(Sub() b.BejövőSzámlákListájaToolStripMenuItem.PerformClick())
+        Dim aSorok = p.NyomtatasPdfbe("ALFA-2026/1").Split(CChar(vbLf)).Where(Function(s) s.Contains("ALFA-2026/1")).ToArray()
+        Assert.Single(aSorok)
+        Assert.Matches("16 900[.,]00HUF.*\s2 900[.,]00\s+16 900[.,]00", aSorok(0))
+        p.UI(Sub() b.Close())
+        p.NincsHiba()
+    End Sub
+
     ' Az Összesen panel a választott pénznemű számlák bruttó értékét adja össze, az "Összes" mindet.
     <Fact>
     Public Sub J_DOC_25_Bejovo_szamlak_osszesen_penznemenkent()
