@@ -708,6 +708,55 @@ Public Class docTests
         p.NincsHiba()
     End Sub
 
+    ' A számla ügyfelét törölték a törzsből: az Ügyfél adatlap gomb az azonos nevű ügyfelek közül
+    ' választatja ki az újat, és a bizonylatot átállítja rá.
+    <Fact>
+    Public Sub J_DOC_12_Torolt_ugyfel_adatlapja_a_szamlarol()
+        Dim nRegi = p.Ugyfel("Teszt Törölt Vevő Kft.")
+        Dim nFej = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", nRegi, p.Tetel("Teszt szolgáltatás", 1000D), 1)
+        Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
+        p.Sql("DELETE FROM pt_t_ugyfel WHERE [id]=? RETURNING [id]", nRegi)
+        Dim nUj = p.Ugyfel("Teszt Törölt Vevő Kft.")
+        p.Menu("SzámlákMegtekintéseToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
+        p.RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszam)
+        p.Indit(Sub() f.cmd_UgyfelAdatlap.PerformClick())
+        Dim v = p.Ablak(Of frm_x_GridbolValaszt_Adatlap)()
+        p.RacsSorValaszt(v.Usr_datagridview1, "Számlázási név", "Teszt Törölt Vevő Kft.")
+        p.Indit(Sub() v.cmd_Rendben.PerformClick())
+        p.Valasz("Kiválasztott ügyfél beállítása a bizonylatokra?", DialogResult.Yes)
+        p.Varj(Function() CInt(p.SqlErtek("SELECT [pt_t_ugyfel_id] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej)) = nUj)
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
+    ' Több oldalas bizonylatzáró szöveg: a tömb állandó zárószövege a számlán egyszer, a zárószöveg
+    ' folytatásának oldalán nem ismétlődik.
+    <Fact>
+    Public Sub J_DOC_12_Allando_zaroszoveg_egyszer_tobb_oldalas_zaroszoveg_mellett()
+        Dim cRegi = CStr(p.SqlErtek("SELECT [Állandó bizonylatzáró szöveg] FROM pt_t_bizonylat_tombok WHERE [Tömb elnevezése]='HUF számlák'"))
+        p.Sql("UPDATE pt_t_bizonylat_tombok SET [Állandó bizonylatzáró szöveg]='ALLANDO ZAROSZOVEG' WHERE [Tömb elnevezése]='HUF számlák' RETURNING [id]")
+        Try
+            Dim nUgyfel = p.Ugyfel("Teszt Zárószöveges Kft."), nTetel = p.Tetel("Teszt szolgáltatás", 1000D)
+            Dim e = p.Szerkeszto("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák")
+            p.ElsoTetelsor(e, nUgyfel, nTetel, 1)
+            p.UI(Sub() e.usr_RichTextBox1.RichTextBox1.Text = String.Join(vbLf, Enumerable.Range(1, 200).Select(Function(i) "Zárószöveg sor " & i)))
+            Dim nFej As Integer = p.UI(Function() e.nPt_m_bizonylat_fej_id)
+            p.Rogzites(e)
+            Dim cSorszam = CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", nFej))
+            p.Menu("SzámlákMegtekintéseToolStripMenuItem")
+            Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
+            p.RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszam)
+            p.Indit(Sub() f.AktuálisBizonylatNyomtatásaToolStripMenuItem.PerformClick())
+            Dim c = p.NyomtatasPdfbe("Zárószöveg sor 200")
+            Assert.Single(Text.RegularExpressions.Regex.Matches(c, "ALLANDO ZAROSZOVEG"))
+            p.UI(Sub() f.Close())
+        Finally
+            p.Sql("UPDATE pt_t_bizonylat_tombok SET [Állandó bizonylatzáró szöveg]=? WHERE [Tömb elnevezése]='HUF számlák' RETURNING [id]", If(cRegi, ""))
+        End Try
+        p.NincsHiba()
+    End Sub
+
     ' Rögzítetlen bizonylat bezárása: Mégse → nyitva marad; Nem → megkezdettként megmarad és a
     ' tömbválasztóból folytatható; Igen → eldobja.
     <Fact>

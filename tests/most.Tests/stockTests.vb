@@ -115,8 +115,16 @@ Public Class stockTests
 
     ' Bevételezés beszállítótól a központi raktárba: {tétel, mennyiség, ár} hármasok.
     Private Function Bevetelezes(nSzallito As Integer, ParamArray aTetelek() As Decimal) As Integer
+        Return BevetelezesRaktarba(1, nSzallito, aTetelek)
+    End Function
+
+    ' Bevételezés beszállítótól a megadott raktárba: {tétel, mennyiség, ár} hármasok.
+    Private Function BevetelezesRaktarba(nRaktar As Integer, nSzallito As Integer, ParamArray aTetelek() As Decimal) As Integer
         Dim f = Mozgas()
-        p.UI(Sub() f.usrcmb_Forras.SelectedValue = nSzallito)
+        p.UI(Sub()
+                 f.usrcmb_Forras.SelectedValue = nSzallito
+                 f.cmb_CelRaktar.SelectedValue = nRaktar
+             End Sub)
         For i = 0 To aTetelek.Length - 1 Step 3
             TetelFelvitel(f, CInt(aTetelek(i)), aTetelek(i + 1), aTetelek(i + 2), i \ 3 + 1)
         Next
@@ -312,20 +320,6 @@ Public Class stockTests
         Assert.Equal(cSzam1, CStr(p.SqlErtek("SELECT g.[Gyári szám] FROM pt_raktar_mozgas_tetel_gyariszam g JOIN pt_raktar_mozgas_tetel t ON t.[id]=g.[pt_raktar_mozgas_tetel_id] WHERE t.[pt_raktar_mozgas_fej_id]=?", nBe)))
     End Sub
 
-    ' Bevételezés beszállítótól a raktárba: {tétel, mennyiség} párok, 100-as áron.
-    Private Sub BevetelezesRaktarba(nRaktar As Integer, ParamArray aTetelek() As Integer)
-        Dim nSzallito = Ugyfel("Beszállító")
-        Dim f = Mozgas()
-        p.UI(Sub()
-                 f.usrcmb_Forras.SelectedValue = nSzallito
-                 f.cmb_CelRaktar.SelectedValue = nRaktar
-             End Sub)
-        For i = 0 To aTetelek.Length - 1 Step 2
-            TetelFelvitel(f, aTetelek(i), aTetelek(i + 1), 100, i \ 2 + 1)
-        Next
-        Rogzites(f)
-    End Sub
-
     ' Törzsadatok > Raktárak, a forrás raktár sora: Raktár készletének átmozgatása másik raktárba, a
     ' célraktár kiválasztása. A menüpont a tervezőben tiltott, ezért a teszt engedélyezi.
     Private Function Atmozgatas(nForras As Integer, cCel As String) As frm_t_Torzskarbantarto
@@ -347,7 +341,7 @@ Public Class stockTests
     <Fact>
     Public Sub RaktarKeszletAtmozgatasa_CelraktarAtveszi()
         Dim nTetel = Tetel("Csavar", 5), nForras = Raktar("Forrás"), nCel = Raktar("Cél")
-        BevetelezesRaktarba(nForras, nTetel, 12)
+        BevetelezesRaktarba(nForras, Ugyfel("Beszállító"), nTetel, 12, 100)
         Dim t = Atmozgatas(nForras, "Cél " & cJel)
         p.Valasz("Kész: ", DialogResult.OK)
         p.UI(Sub() t.Close())
@@ -361,7 +355,7 @@ Public Class stockTests
     <Fact>
     Public Sub RaktarKeszletAtmozgatasa_HibanalSemmiNemMozdul()
         Dim nA = Tetel("Csavar", 5), nB = Tetel("Anya", 3), nForras = Raktar("Forrás"), nCel = Raktar("Cél")
-        BevetelezesRaktarba(nForras, nA, 10, nB, 4)
+        BevetelezesRaktarba(nForras, Ugyfel("Beszállító"), nA, 10, 100, nB, 4, 100)
         p.Sql("DELETE FROM pt_t_tetel WHERE [id]=?", nB)
         Dim t = Atmozgatas(nForras, "Cél " & cJel)
         p.VartHiba("nem található a tételtörzsben")
