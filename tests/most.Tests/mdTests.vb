@@ -796,6 +796,10 @@ Public Class mdTests
         p.Sql("INSERT INTO pt_t_tetel ([Megnevezés],[Pénznem],[Eladási nettó egységár],[Eladási bruttó egységár],[Aktív],[pt_t_afakulcs_id]) SELECT 'Sarokcsiszoló','HUF',20000,25400,TRUE,[id] FROM pt_t_afakulcs WHERE [ÁFA kulcs]=27 LIMIT 1")
         Dim nUgyfel = CInt(p.SqlErtek("SELECT [id] FROM pt_t_ugyfel WHERE [Ügyfélkód]='EA1'"))
         Dim nTetel = CInt(p.SqlErtek("SELECT [id] FROM pt_t_tetel WHERE [Megnevezés]='Sarokcsiszoló'"))
+        ' Egy már lejárt és egy még érvényes korábbi ár: az új ár a még érvényeset a kezdőnap előtti
+        ' napon lezárja, a lejártat nem változtatja.
+        p.Sql("INSERT INTO pt_t_tetel_ugyfel_egyediarak ([pt_t_ugyfel_id],[pt_t_tetel_id],[Pénznem],[Eladási nettó egységár],[Eladási bruttó egységár],[Érvényesség első napja],[Érvényesség utolsó napja]) " &
+              "VALUES (?,?,'HUF',7000,8890,CURRENT_DATE-60,CURRENT_DATE-31+TIME '23:59:59'),(?,?,'HUF',8000,10160,CURRENT_DATE-30,'9999-12-31 23:59:59') RETURNING [id]", nUgyfel, nTetel, nUgyfel, nTetel)
         p.Menu("ÜgyfélEgyediÁrakToolStripMenuItem")
         Dim f = p.Ablak(Of frm_t_UgyfelEgyediArak)()
         p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
@@ -816,39 +820,12 @@ Public Class mdTests
                  a.dtp_Ig.Value = a.dtp_Tol.Value.AddYears(1)
                  a.cmd_Rendben.PerformClick()
              End Sub)
-        p.Varj(Function() Oszlop(f.Usr_datagridview1, "Megnevezés").Contains("Sarokcsiszoló"))
-        Assert.Equal("18000.0000|22860.0000|HUF", String.Join("|", p.Sql("SELECT [Eladási nettó egységár],[Eladási bruttó egységár],[Pénznem] FROM pt_t_tetel_ugyfel_egyediarak WHERE [pt_t_ugyfel_id]=? AND [pt_t_tetel_id]=?", nUgyfel, nTetel).Rows(0).ItemArray).Replace(",", "."))
+        p.Varj(Function() Oszlop(f.Usr_datagridview1, "Ügyfél egyedi nettó egységár").Any(Function(c) New String(c.Where(AddressOf Char.IsDigit).ToArray()).StartsWith("18000")))
+        Assert.Equal("18000.0000|22860.0000|HUF", String.Join("|", p.Sql("SELECT [Eladási nettó egységár],[Eladási bruttó egységár],[Pénznem] FROM pt_t_tetel_ugyfel_egyediarak WHERE [pt_t_ugyfel_id]=? AND [pt_t_tetel_id]=? ORDER BY [id] DESC", nUgyfel, nTetel).Rows(0).ItemArray).Replace(",", "."))
+        Assert.Equal("7000.0000|" & Today.AddDays(-31).ToString("yyyy-MM-dd") & ";8000.0000|" & Today.AddDays(-1).ToString("yyyy-MM-dd"),
+                     String.Join(";", p.Sql("SELECT [Eladási nettó egységár],to_char([Érvényesség utolsó napja],'YYYY-MM-DD') FROM pt_t_tetel_ugyfel_egyediarak WHERE [pt_t_ugyfel_id]=? AND [Eladási nettó egységár]<18000 ORDER BY 1", nUgyfel).Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray))).Replace(",", "."))
         ' Az egyedi ár az ügyfélnek adható ár (a bizonylatok ármezőjének forrása).
         Assert.Equal(18000D, CDec(p.SqlErtek("SELECT ugyfelegyedinettoara(?,?,'HUF')", nUgyfel, nTetel)))
-        Bezar(f)
-        p.NincsHiba()
-    End Sub
-
-    ' Új egyedi ár felvitele: ugyanannak az ügyfélnek és tételnek a még érvényes ára a kezdőnap előtti
-    ' napon lejár; a már lejárt ár nem változik.
-    <Fact>
-    Public Sub J_MD_23_Uj_egyedi_ar_lezarja_az_ervenyes_arat()
-        p.Sql("INSERT INTO pt_t_ugyfel ([Számlázási név],[Ügyfélkód]) VALUES ('Árváltó Kft.','EA3')")
-        p.Sql("INSERT INTO pt_t_tetel ([Megnevezés],[Pénznem],[Eladási nettó egységár],[Eladási bruttó egységár],[Aktív],[pt_t_afakulcs_id]) SELECT 'Árváltó csiszoló','HUF',10000,12700,TRUE,[id] FROM pt_t_afakulcs WHERE [ÁFA kulcs]=27 LIMIT 1")
-        Dim nUgyfel = CInt(p.SqlErtek("SELECT [id] FROM pt_t_ugyfel WHERE [Ügyfélkód]='EA3'"))
-        Dim nTetel = CInt(p.SqlErtek("SELECT [id] FROM pt_t_tetel WHERE [Megnevezés]='Árváltó csiszoló'"))
-        p.Sql("INSERT INTO pt_t_tetel_ugyfel_egyediarak ([pt_t_ugyfel_id],[pt_t_tetel_id],[Pénznem],[Eladási nettó egységár],[Eladási bruttó egységár],[Érvényesség első napja],[Érvényesség utolsó napja]) " &
-              "VALUES (?,?,'HUF',7000,8890,CURRENT_DATE-60,CURRENT_DATE-31+TIME '23:59:59'),(?,?,'HUF',8000,10160,CURRENT_DATE-30,'9999-12-31 23:59:59') RETURNING [id]", nUgyfel, nTetel, nUgyfel, nTetel)
-        p.Menu("ÜgyfélEgyediÁrakToolStripMenuItem")
-        Dim f = p.Ablak(Of frm_t_UgyfelEgyediArak)()
-        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
-        p.UI(Sub() f.Usrcmb_Ugyfel.SelectedValue = nUgyfel)
-        p.Indit(Sub() f.cmd_Felvitel.PerformClick())
-        Dim a = p.Ablak(Of frm_t_UgyfelEgyediArak_Adatlap)()
-        p.Varj(Function() p.UI(Function() Not a.tmr_Load.Enabled))
-        p.UI(Sub()
-                 a.Usrcmb_Tetel.SelectedValue = nTetel
-                 a.nud_NettoEgysegar.Value = 9000
-                 a.cmd_Rendben.PerformClick()
-             End Sub)
-        p.Varj(Function() CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_t_tetel_ugyfel_egyediarak WHERE [pt_t_ugyfel_id]=?", nUgyfel)) = 3)
-        Assert.Equal("7000.0000|" & Today.AddDays(-31).ToString("yyyy-MM-dd") & ";8000.0000|" & Today.AddDays(-1).ToString("yyyy-MM-dd"),
-                     String.Join(";", p.Sql("SELECT [Eladási nettó egységár],to_char([Érvényesség utolsó napja],'YYYY-MM-DD') FROM pt_t_tetel_ugyfel_egyediarak WHERE [pt_t_ugyfel_id]=? AND [Eladási nettó egységár]<9000 ORDER BY 1", nUgyfel).Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray))).Replace(",", "."))
         Bezar(f)
         p.NincsHiba()
     End Sub
