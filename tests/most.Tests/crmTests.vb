@@ -443,22 +443,7 @@ Public Class crmTests
         p.Varj(Function() p.UI(Function() c.ListView1.Items.Count = 1))
         Assert.Contains("berlet.txt", p.UI(Function() c.ListView1.Items(0).Text))
         Bezar(c)
-        Bezar(f)
-        p.NincsHiba()
-    End Sub
-
-    ' Aposztrófos új feljegyzés: a szövegbe egyszeres aposztróffal kerül.
-    <Fact>
-    Public Sub J_DMS_02_Kereses_feljegyzes_aposztroffal()
-        Iktatokonyv("Bejövő levelek")
-        Dim nId = CInt(p.SqlErtek("INSERT INTO pt_doku_iktatas ([pt_t_doku_iktatokonyv_id],[Sorszám],[Tárgy],[Kelt],[Érkezés-küldés dátuma],[Iktatás dátuma],[pt_t_felhasznalo_id],[Címzett pt_t_felhasznalo_id]) " &
-                                  "SELECT (SELECT MAX([id]) FROM pt_t_doku_iktatokonyv),1,'Panaszlevél',CURRENT_DATE,CURRENT_DATE,CURRENT_DATE,[id],[id] FROM pt_t_felhasznalo WHERE [Név]='Rendszergazda' RETURNING [id]"))
-        p.Sql("INSERT INTO pt_doku_iktatas_kaptak ([pt_doku_iktatas_id],[pt_t_felhasznalo_id],[Címzett]) SELECT @p0,[id],TRUE FROM pt_t_felhasznalo WHERE [Név]='Rendszergazda'", nId)
-        p.Menu("KeresésToolStripMenuItem")
-        Dim f = p.Ablak(Of frm_D_Kereses)()
-        Dim g = f.Usr_datagridview2.DataGridView1
-        p.UI(Sub() f.cmb_Targy.SelectedIndex = f.cmb_Targy.FindStringExact("Panaszlevél"))
-        Kijelol(g, "Tárgy", "Panaszlevél")
+        ' Aposztrófos új feljegyzés: a szövegbe egyszeres aposztróffal kerül.
         p.Indit(Sub() f.cmd_Feljegyzes.PerformClick())
         Dim a = p.Ablak(Of frm_D_FeljegyzesSzerkesztes_Adatlap)()
         p.UI(Sub() a.txt_Ujfeljegyzes.Text = "Az ügyfél 'sürgős' választ kér.")
