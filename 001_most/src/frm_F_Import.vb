@@ -247,7 +247,7 @@ Public Class frm_F_Import
                                     nOsszesBruttoErtekArfolyammal = 0
                                 End If
                                 '--------- A teljes raktármozgás tétel adatainak feltöltése ----------
-                                Call pt.SQL.Sql2Execute("INSERT INTO pt_raktar_mozgas_tetel SET [pt_raktar_mozgas_fej_id]=" & nRaktarmozgasFejId_akt & "," & "[Tétel megnevezés]='" & pt.SqlT(rs.Fields("Tétel megnevezése").Value) & "'," & "[pt_t_tetel_id]=" & nMegnevezesId_akt & "," & "[Mértékegység]='" & pt.SqlT(cMennyisegiegyseg_akt) & "'," & "[Mennyiség]=" & pt.SqlSzam(rs.Fields("Mennyiség").Value) & "," & "[Új készlet]=" & pt.SqlSzam(rs.Fields("Mennyiség").Value) & "," & "[Cikkszám]='" & pt.SqlT(rs.Fields("Cikkszám").Value) & "'," & "[Tétel nettó egységár]=" & pt.SqlSzam(dEgysegar_akt) & "," & "[Tétel bruttó egységár]=" & pt.SqlSzam(dEgysegarBrutto_akt) & "," & "[Tétel nettó érték]=" & pt.SqlSzam(dNetto_akt) & "," & "[Tétel ÁFA érték]=" & pt.SqlSzam(dAfaErteke_akt) & "," & "[Tétel bruttó érték]=" & pt.SqlSzam(dBrutto_akt) & "," & "[Tétel megjegyzés]='',[ÁFA kulcs]=" & pt.SqlSzam(rs.Fields("ÁFA kulcs").Value) & ",[ÁFA neve]='" & pt.SqlT(cAfaNeve_akt) & "'", False)
+                                Call pt.SQL.Sql2Execute("INSERT INTO pt_raktar_mozgas_tetel SET [pt_raktar_mozgas_fej_id]=" & nRaktarmozgasFejId_akt & "," & "[Tétel megnevezés]='" & pt.SqlT(rs.Fields("Tétel megnevezése").Value) & "'," & "[pt_t_tetel_id]=" & nMegnevezesId_akt & "," & "[Mértékegység]='" & pt.SqlT(cMennyisegiegyseg_akt) & "'," & "[Mennyiség]=" & pt.SqlSzam(rs.Fields("Mennyiség").Value) & "," & "[Új készlet]=" & pt.SqlSzam(rs.Fields("Mennyiség").Value) & "," & "[Cikkszám]='" & pt.SqlT(CikkszamOlvas(rs)) & "'," & "[Tétel nettó egységár]=" & pt.SqlSzam(dEgysegar_akt) & "," & "[Tétel bruttó egységár]=" & pt.SqlSzam(dEgysegarBrutto_akt) & "," & "[Tétel nettó érték]=" & pt.SqlSzam(dNetto_akt) & "," & "[Tétel ÁFA érték]=" & pt.SqlSzam(dAfaErteke_akt) & "," & "[Tétel bruttó érték]=" & pt.SqlSzam(dBrutto_akt) & "," & "[Tétel megjegyzés]='',[ÁFA kulcs]=" & pt.SqlSzam(rs.Fields("ÁFA kulcs").Value) & ",[ÁFA neve]='" & pt.SqlT(cAfaNeve_akt) & "'", False)
                                 Call pt_raktar.KeszletModosit(cmb_Raktar.SelectedValue, nMegnevezesId_akt, pt.Sval(rs.Fields("Mennyiség").Value), {}, Nothing, "")
                             End If
                         End If
@@ -825,6 +825,7 @@ Hiba:
             pt.Dolgozom(Me, False)
             Return pt_MsgBox.MsgBox(cUzenet, nMsgBoxStyle, Me.lnk_Info.Text)
         Catch ex As Exception
+            If cn.State <> 0 Then cn.Close()
             pt.Dolgozom(Me, False)
             Call pt.HibaUz("Adatállomány olvasása nem sikerült.", ex)
             Return DialogResult.None
