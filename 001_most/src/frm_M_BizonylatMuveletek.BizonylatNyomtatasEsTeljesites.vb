@@ -276,7 +276,7 @@ HIBA:
             'Az összes sorban lévő bizonylatot kifizetettre állítjuk.
             pt.SQL.BeginTransaction("Számlák kifizetettre állítása...", IsolationLevel.ReadCommitted, Nothing)
             'kiszámoljuk a hátralékot
-            Dim hatralek As Single = 0
+            Dim hatralek As Decimal = 0
             Dim infoszam As Integer = 0
             Dim masoldat As DataTable
             Dim eredeti As DataTable

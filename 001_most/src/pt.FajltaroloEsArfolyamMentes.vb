@@ -294,9 +294,8 @@ Partial Module pt
         frm_X_ArfolyamLekerdezo.dtp_Datum.Value = dDatum
         frm_X_ArfolyamLekerdezo.cmb_Penznem.Enabled = lValthatPenznemet
         If frm_X_ArfolyamLekerdezo.ShowDialog() = DialogResult.OK Then
-            ' The rate is saved under the date passed in, because dDatum is replaced by the
-            ' dialog's date only after this call.
-            ArfolyamAdatbazisbaIrasa(cPenznem, dDatum, frm_X_ArfolyamLekerdezo.nud_KonyvvezetesiArfolyam.Value, cAlapPenznem)
+            ' The rate is saved under the currency and date chosen in the dialog.
+            ArfolyamAdatbazisbaIrasa(frm_X_ArfolyamLekerdezo.cmb_Penznem.Text, frm_X_ArfolyamLekerdezo.dtp_Datum.Value, frm_X_ArfolyamLekerdezo.nud_KonyvvezetesiArfolyam.Value, cAlapPenznem)
             nKonyvvezetesiArfolyam = frm_X_ArfolyamLekerdezo.nud_KonyvvezetesiArfolyam.Value
             dDatum = frm_X_ArfolyamLekerdezo.dtp_Datum.Value
             Return frm_X_ArfolyamLekerdezo.nud_KonyvvezetesiArfolyam.Value

@@ -201,6 +201,28 @@ Public Class docTests
         p.NincsHiba()
     End Sub
 
+    ' Több kijelölt számla kifizetettre állítása a Teljesítés gombbal: a 17 milliós számla hátraléka
+    ' forintra pontosan kerül a kifizetések közé.
+    <Fact>
+    Public Sub J_DOC_12_Kijelolt_szamlak_kifizetese_egyszerre()
+        Dim nNagy = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", p.Ugyfel("Teszt Milliós Fizető Kft."), p.Tetel("Teszt nagy értékű tétel", 137800.01D), 100)
+        Dim nKicsi = p.UjBizonylat("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák", p.Ugyfel("Teszt Tömeges Fizető Kft."), p.Tetel("Teszt szolgáltatás", 1000D), 1)
+        Dim cSorszamok = {nNagy, nKicsi}.Select(Function(n) CStr(p.SqlErtek("SELECT [Bizonylat sorszám] FROM pt_m_bizonylat_fej WHERE [id]=?", n))).ToArray()
+        p.Menu("SzámlákMegtekintéseToolStripMenuItem")
+        Dim f = p.Ablak(Of frm_M_BizonylatMuveletek)()
+        p.Varj(Function() p.RacsErtekek(f.UsrGrd_Bizonylatok, "Bizonylat sorszám").Contains(cSorszamok(1)))
+        p.RacsSorValaszt(f.UsrGrd_Bizonylatok, "Bizonylat sorszám", cSorszamok(0))
+        p.UI(Sub() f.UsrGrd_Bizonylatok.DataGridView1.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("Bizonylat sorszám").Value) = cSorszamok(1)).Selected = True)
+        p.Indit(Sub() f.cmd_Teljesites.PerformClick())
+        Dim d = p.Ablak(Of frm_x_DatumBekerese)()
+        p.Indit(Sub() d.cmd_Rendben.PerformClick())
+        Dim Kifizetve = Function() p.SqlErtek("SELECT SUM([Kifizetett összeg]) FROM pt_m_bizonylat_kifizetett_osszegek WHERE [pt_m_bizonylat_fej_id]=?", nNagy)
+        p.Varj(Function() Kifizetve() IsNot Nothing)
+        Assert.Equal(CDec(p.SqlErtek("SELECT [Bizonylat bruttó érték] FROM pt_m_bizonylat_fej WHERE [id]=?", nNagy)), CDec(Kifizetve()))
+        p.UI(Sub() f.Close())
+        p.NincsHiba()
+    End Sub
+
     ' Számla érvénytelenítése: megerősítés, érvénytelenítő (ellentétes előjelű) számla a tömbben,
     ' mindkettő kifizetett; másodszor a program elutasítja.
     <Fact>
@@ -923,6 +945,25 @@ Public Class docTests
         p.Indit(Sub() f.cmd_Rendben.PerformClick())
         p.Varj(Function() p.UI(Function() f.IsDisposed OrElse Not f.Visible))
         Assert.Equal(401.5D, CDec(p.SqlErtek("SELECT [Árfolyam] FROM pt_arfolyam WHERE [Pénznem]='EUR' AND [Bázis pénznem]='HUF' AND CAST([Dátum] AS DATE)=CURRENT_DATE")))
+        p.NincsHiba()
+    End Sub
+
+    ' Árfolyam rögzítése az ablakban választott korábbi napra: a mai nap árfolyama a beírt marad.
+    <Fact>
+    Public Sub J_DOC_33_Arfolyam_rogzitese_korabbi_napra()
+        p.Menu("ÁrfolyamLekérdezésToolStripMenuItem")
+        ElvartHiba("Árfolyam lekérdezés nem sikerült")
+        Dim f = p.Ablak(Of frm_X_ArfolyamLekerdezo)()
+        p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled AndAlso Not f.lbl_Dolgozom.Visible))
+        p.UI(Sub()
+                 f.cmb_Penznem.SelectedIndex = f.cmb_Penznem.FindStringExact("EUR")
+                 f.dtp_Datum.Value = New Date(2020, 3, 12)
+                 f.nud_Arfolyam.Value = 400D
+             End Sub)
+        p.Indit(Sub() f.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() f.IsDisposed OrElse Not f.Visible))
+        p.Tetlen()
+        Assert.Equal("400", String.Join("|", p.Sql("SELECT DISTINCT [Árfolyam] FROM pt_arfolyam WHERE [Pénznem]='EUR' AND CAST([Dátum] AS DATE)=CURRENT_DATE").Rows.Cast(Of DataRow)().Select(Function(r) CDec(r(0)).ToString("0.######"))))
         p.NincsHiba()
     End Sub
 
