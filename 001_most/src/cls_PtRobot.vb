@@ -510,7 +510,7 @@ L0:
         Dim l As Boolean = False
 
         Dim cUtso6Karakter As String = pt.SRight(c, 6)
-        If pt.Strim(c, "", False) = "" Then Return False
+        If pt.Strim(c, "", False) = "" OrElse c.Length < 6 Then Return False
 
         For jj As Integer = 1 To 6
             If InStr("0123456789", Mid(cUtso6Karakter, jj, 1)) = 0 Then Return False
@@ -586,8 +586,7 @@ L0:
             cSzoveg = cSzoveg & "*ez egy automata üzenet, de lehet rá válaszolni. Létrehozta a pt_robot." & vbNewLine
 
             Dim lMailer As New cls_Mailer({"konyveles@konyvelo.example"}, "ZaldaVik " & cKiirandoHo & " havi kimenő HUF számlák (automata)", cSzoveg, "", "", "", "", 0, False, {cKiirandoFajl}, {cErtesitendoEmailCim}, "", "", "", 30000, False)
-            lMailer.Kuldes()
-            pt.RegWrite_AB("cUtolsoRiportoltTargyho", cKiirandoHo, True, 0)
+            If lMailer.Kuldes() Then pt.RegWrite_AB("cUtolsoRiportoltTargyho", cKiirandoHo, True, 0)
         End If
 
         Exit Sub

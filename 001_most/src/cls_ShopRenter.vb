@@ -801,6 +801,8 @@ HiErr:
 
     Public Function TetelekLetolteseWewshopbol() As Integer
 
+        On Error GoTo HiErr
+
         Dim cUrl As String = ""
         Dim nTetelSzamlalo As Integer = 0
 
@@ -939,6 +941,14 @@ HiErr:
 
         frm_Main_ref.ProgressBarStop("")
         Return nTetelSzamlalo
+
+HiErr:
+        HibaUz("ShopRenter tételek olvasása közben hiba történt.", Err.GetException, False, True, False, "")
+
+        SQL.CancelTransaction()
+        frm_Main_ref.ProgressBarStop("")
+
+        Return -1
 
     End Function
 

@@ -442,6 +442,8 @@ Hiba:
             End If
 
             If Not lOK Then
+                pt.SQL.CancelTransaction()
+                pt.frm_Main_ref.ProgressBarStop()
                 Err.Raise(1, ,
                         "ÁFA kulcs hiányzik a Törzsadatok / ÁFA kulcsok menüpont alatt. " &
                         IIf(cAfakulcs <> "", "Keresett ÁFA neve: " & cAfakulcs, "A weben nincs megadva a " & cCikkszam & " tétel ÁFA kódja és alapértelmezett ÁFA sincs beállítva a MOST-ban."))

@@ -833,6 +833,34 @@ Public Class webTests
         p.NincsHiba()
     End Sub
 
+    ' ShopRenter tételletöltés (a bolt helyett helyi HTTP szerver): a termék lekérésére nem XML a válasz. A program
+    ' hibát jelez, a letöltés tranzakciója lezárul, a folyamatjelző eltűnik.
+    <Fact>
+    Public Sub J_WEB_03_ShopRenter_tetelek_letoltese_hibas_termekvalasszal()
+        Using web As New HttpValaszolo(Function(k) If(k.Url.AbsolutePath = "/api/products/",
+                                           "<response><pageCount>1</pageCount><items><item><href>" & k.Url.GetLeftPart(UriPartial.Authority) & "/api/products/wt1</href></item></items></response>",
+                                           "nem XML"))
+            p.Indit(Sub() Call New cls_ShopRenter("srfelh", "srjelszo", web.Url & "api").TetelekLetolteseWewshopbol())
+            p.VartHiba("ShopRenter tételek olvasása közben hiba történt.")
+            p.Varj(Function() p.UI(Function() Not p.Foablak.tsp_ProgressBar.Visible AndAlso Not pt.SQL.lTransactionActive))
+        End Using
+        p.NincsHiba()
+    End Sub
+
+    ' UNAS tételletöltés egy oldala: a termék ÁFA-neve nincs az aktív ÁFA kulcsok között. A program hibát jelez, az
+    ' oldal tranzakciója lezárul.
+    <Fact>
+    Public Sub J_WEB_03_Unas_tetelek_letoltese_ismeretlen_AFA_nevvel()
+        Dim nBolt = Beszur("INSERT INTO pt_t_webaruhaz ([Webáruház elnevezése]) VALUES ('WT Unas bolt') RETURNING [id]")
+        Dim cXml = "<Products><Product><State>live</State><Sku>WT-UNAS1</Sku><Name>WT Unas termék</Name><Unit>Darab</Unit><MinimumQty>0</MinimumQty>" &
+                   "<Prices><Vat>WT-ÁFA</Vat><Price><Type>normal</Type><Net>100</Net></Price></Prices></Product></Products>"
+        p.Indit(Sub() Call New cls_Unas(nBolt).UnasTetelTorzsValaszXmlFeldolgozasa(cXml))
+        Assert.Contains("Keresett ÁFA neve: WT-ÁFA", p.VartHiba("ÁFA kulcs hiányzik"))
+        p.Varj(Function() p.UI(Function() Not pt.SQL.lTransactionActive))
+        p.Sql("DELETE FROM pt_t_webaruhaz WHERE [id]=?", nBolt)
+        p.NincsHiba()
+    End Sub
+
     <Fact>
     Public Sub J_WEB_06_Termekkategoriak_fa()
         Dim f = Torzs("TételÉsSzolgáltatásStruktúraToolStripMenuItem")
