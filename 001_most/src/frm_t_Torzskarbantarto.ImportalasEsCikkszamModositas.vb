@@ -104,7 +104,12 @@ Partial Public Class frm_t_Torzskarbantarto
             If (nDb Mod 5) = 0 Then
                 Application.DoEvents()
                 Me.Refresh()
-                If Not frmDolgozom.cmd_Megsem.Enabled Then Exit Sub
+                If Not frmDolgozom.cmd_Megsem.Enabled Then
+                    sr.Close()
+                    pt.SQL.CancelTransaction()
+                    frmDolgozom.Close()
+                    Exit Sub
+                End If
             End If
 
             If nDb > 1 Then
@@ -264,6 +269,7 @@ Partial Public Class frm_t_Torzskarbantarto
                 nModositot += nEredmeny
             End If
             If (nDb Mod 100) = 0 Then Application.DoEvents()
+            If Not frmD.cmd_Megsem.Enabled Then Exit Do
         Loop
 
         frmD.Close()
@@ -376,6 +382,7 @@ hiba:   pt.HibaUz("Fájl beolvasása közben hiba történt. Sor=" & nDb, Err.Ge
         Exit Sub
 hiba:
         If Not IsNothing(reader) Then reader.Close()
+        pt.SQL.CancelTransaction()
         pt.HibaUz("Fájl beolvasása közben hiba történt.", Err.GetException(), False, True, False, "")
     End Sub
 

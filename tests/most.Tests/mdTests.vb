@@ -228,6 +228,42 @@ Public Class mdTests
         p.NincsHiba()
     End Sub
 
+    ' Keresztreferencia cikkszámok importja: a Mégsem a már felvitt sorokat is visszavonja, és a folyamatablak bezárul.
+    <Fact>
+    Public Sub J_MD_01_Keresztreferencia_import_megszakitasa()
+        p.Sql("INSERT INTO pt_t_tetel ([Megnevezés],[Pénznem],[Aktív]) VALUES ('Keresztref tétel','HUF',TRUE)")
+        Dim cFajl = IO.Path.Combine(IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "most_md_teszt")).FullName, "keresztref.txt")
+        IO.File.WriteAllLines(cFajl, {"Megnevezés" & vbTab & "Keresztreferencia"}.Concat(Enumerable.Range(1, 3000).Select(Function(i) "Keresztref tétel" & vbTab & "KR-" & i)))
+        Dim f = Torzs("TételekÉsSzolgáltatásokToolStripMenuItem")
+        p.Indit(Sub() f.KeresztreferenciaCikkszámokImportálásaToolStripMenuItem1.PerformClick())
+        p.Beiras("Megjegyzés a keresztreferencia", "Megszakított import")
+        p.FajlValasztas(cFajl)
+        Dim d = p.Ablak(Of frm_X_Dolgozom)()
+        p.Varj(Function() p.UI(Function() d.Usr_ProgressBar1.ProgressBar1.Value > 0))
+        p.Indit(Sub() d.cmd_Megsem.PerformClick())
+        p.Valasz("Folyamat megszakítása", DialogResult.Yes)
+        p.Varj(Function() p.UI(Function() Not pt.SQL.lTransactionActive AndAlso (d.IsDisposed OrElse Not d.Visible)))
+        Assert.Equal(0L, CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_t_tetel_keresztreferencia_cikkszam WHERE [Keresztreferencia megjegyzés]='Megszakított import'")))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    ' Cikkszámok módosítása túl kevés oszlopú fájlból: hibát jelez, és a megkezdett tranzakció visszavonódik.
+    <Fact>
+    Public Sub J_MD_01_Cikkszamok_modositasa_hibas_fajlbol()
+        Dim cFajl = IO.Path.Combine(IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "most_md_teszt")).FullName, "cikkszamok.txt")
+        IO.File.WriteAllText(cFajl, "Cikkszám" & vbLf & "A-1" & vbLf)
+        Dim f = Torzs("TételekÉsSzolgáltatásokToolStripMenuItem")
+        p.Indit(Sub() f.CikkszámokÉsTételcsoportokMódosításaToolStripMenuItem.PerformClick())
+        p.Valasz("Jelenlegi cikkszám", DialogResult.Yes)
+        p.FajlValasztas(cFajl)
+        p.VartHiba("túl kevés oszlopot")
+        Assert.False(p.UI(Function() pt.SQL.lTransactionActive))
+        Bezar(p.Ablak(Of frm_X_Dolgozom)())
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
     <Fact>
     Public Sub J_MD_03_Gyartmany_felvitele_egyedi_erteket_var()
         Dim f = Torzs("GyártmányToolStripMenuItem")
