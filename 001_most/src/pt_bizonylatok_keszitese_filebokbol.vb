@@ -251,10 +251,9 @@ Module pt_bizonylatok_keszitese_filebokbol
                 ' The first eight characters of the own company's tax number select the date rule.
                 Select Case SLeft(drPt_t_cegadatok("Adószám"), 8) 'Ha saját adatait állítjuk be, akkor itt tesszük be az eltérő esetet:
                     Case "64197759"
-                        ' DateSerial with day 0 gives the last day of the previous month, then one
-                        ' month is added. After a 30-day month this gives the 30th, and after
-                        ' February the 28th or 29th.
-                        dTeljesitesDatuma = DateAdd("m", 1, DateSerial(Year(Today), Month(Today), 0))
+                        ' DateSerial with day 0 of the next month gives the last day of the current
+                        ' month, for example 31 March or 30 April.
+                        dTeljesitesDatuma = DateSerial(Year(Today), Month(Today) + 1, 0)
                         dFizetesiHatarido = dTeljesitesDatuma
                     Case "24325668"
                         dTeljesitesDatuma = Bizonylat.Bizonylat.SzamlaParameterek.dTeljesitesDatuma
@@ -445,8 +444,9 @@ Module pt_bizonylatok_keszitese_filebokbol
                 ' Nothing below runs unless the commit succeeds. On failure the file stays in the
                 ' source folder and is neither counted nor logged.
                 If SQL.EndTransaction Then
-                    ' File.Move throws if SIKERES already holds that name. That reaches HIBA after
-                    ' the document is committed.
+                    ' File.Move fails if the target exists, so a file of the same name from an
+                    ' earlier import is deleted first and thus overwritten.
+                    If System.IO.File.Exists(cSikeresKonyvtarNeve & "\" & IO.Path.GetFileName(aFileNames(nFile))) Then System.IO.File.Delete(cSikeresKonyvtarNeve & "\" & IO.Path.GetFileName(aFileNames(nFile)))
                     System.IO.File.Move(aFileNames(nFile), cSikeresKonyvtarNeve & "\" & IO.Path.GetFileName(aFileNames(nFile)))
                     UjBizonylat2Foglalas(nBizonylatId, True)
                     nKiallitottSzamlakSzama += 1
@@ -522,8 +522,11 @@ HIBA:
         Sw.WriteLine(IO.Path.GetFileName(aFileNames(nFile)) & vbTab & cSzoveg)
         Sw.Close()
         ' A file already moved to SIKERES no longer exists at its old path, so it is not moved
-        ' again.
-        If cFeldolgozasAlattiFileNeve <> "" And System.IO.File.Exists(cFeldolgozasAlattiFileNeve) Then System.IO.File.Move(cFeldolgozasAlattiFileNeve, cHibasKonyvtarNeve & "\" & IO.Path.GetFileName(aFileNames(nFile)))
+        ' again. A file of the same name already in HIBAS is overwritten.
+        If cFeldolgozasAlattiFileNeve <> "" And System.IO.File.Exists(cFeldolgozasAlattiFileNeve) Then
+            If System.IO.File.Exists(cHibasKonyvtarNeve & "\" & IO.Path.GetFileName(aFileNames(nFile))) Then System.IO.File.Delete(cHibasKonyvtarNeve & "\" & IO.Path.GetFileName(aFileNames(nFile)))
+            System.IO.File.Move(cFeldolgozasAlattiFileNeve, cHibasKonyvtarNeve & "\" & IO.Path.GetFileName(aFileNames(nFile)))
+        End If
     End Sub
     ''' <summary>
     ''' Shared by Start and Dolgozz. It is Nothing in a silent run.
