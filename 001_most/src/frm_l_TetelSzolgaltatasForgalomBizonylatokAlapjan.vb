@@ -57,6 +57,10 @@ Public Class frm_l_TetelSzolgaltatasForgalomBizonylatokAlapjan
             cSQL &= "AND [pt_t_ugyfel_id]=" & UsrCmb_ugyfel.SelectedValue & " "
         End If
         cSQL &= "AND [tmp]=FALSE "
+        ' With no group or every group checked, no row is left out on the item group.
+        If Not IsNothing(Usr_CheckedListbox1.aBejeloltSorokId) AndAlso Not Usr_CheckedListbox1.OsszesBejelolve Then
+            cSQL &= "AND [pt_t_tetel_csoport_id] IN (" & String.Join(",", Usr_CheckedListbox1.aBejeloltSorokId) & ") "
+        End If
 
         ' Unit is a grouping key, so one item sold in two units gives two rows.
         cSQL &= "GROUP BY " & cTetelMezok & ",[Mértékegység] "
@@ -141,5 +145,9 @@ Public Class frm_l_TetelSzolgaltatasForgalomBizonylatokAlapjan
 
     Private Sub Usr_CheckedListbox1_Load(sender As System.Object, e As System.EventArgs) Handles Usr_CheckedListbox1.Load
 
+    End Sub
+
+    Private Sub Usr_CheckedListbox1_Valtoztatva() Handles Usr_CheckedListbox1.Valtoztatva
+        Fillgrid()
     End Sub
 End Class

@@ -556,7 +556,7 @@ Module pt_szerviz
                 aSzervizlaphozRaforditasokOszlopainakListajaAKovetkezoNyomtatasKorHozadek_FejlecmezokNevei = {"Nettó érték"}
 
                 If pt.BVal(pt.EgyBeallitasVisszaolvasasaVezerloNeveAlapjan("set_sql_chk_MunkalapokonFizetendoOsszegMegjeleniteseBruttobanIs")) Then
-                    cTetelekApciot = ",SUM([Tétel bruttó egységár]*[Mennyiség]) AS [Bruttó érték] "
+                    cTetelekApciot &= ",SUM([Tétel bruttó egységár]*[Mennyiség]) AS [Bruttó érték] "
                     Array.Resize(aSzervizlaphozRaforditasokOszlopainakListajaAKovetkezoNyomtatasKorHozadek_FejlecmezokNevei, aSzervizlaphozRaforditasokOszlopainakListajaAKovetkezoNyomtatasKorHozadek_FejlecmezokNevei.Length + 1)
                     aSzervizlaphozRaforditasokOszlopainakListajaAKovetkezoNyomtatasKorHozadek_FejlecmezokNevei(aSzervizlaphozRaforditasokOszlopainakListajaAKovetkezoNyomtatasKorHozadek_FejlecmezokNevei.Length - 1) = "Bruttó érték"
                 End If
@@ -802,7 +802,9 @@ Lablec:
             If Not IsNothing(d_First) Then
                 pt.SQL.BeginTransaction("Automatán visszavett munkalapok automata újra kiadása.")
 
-                Dim dtPt_sz_munkalap_tortenet As DataTable = pt.SQL.Sql2DataTable("SELECT * FROM pt_sz_munkalap_tortenet WHERE [Kiadás időpontja]='" & pt.SQL.SqlDatum(d_First) & "' AND [Automatán visszavett]=TRUE ORDER BY [id]")
+                ' Auto-returned orders issued before that day, each only while it is the newest record of its
+                ' work order, so one already issued again is not issued a second time.
+                Dim dtPt_sz_munkalap_tortenet As DataTable = pt.SQL.Sql2DataTable("SELECT * FROM pt_sz_munkalap_tortenet t WHERE [Kiadás időpontja]<'" & pt.SQL.SqlDatum(d_First) & "' AND [Automatán visszavett]=TRUE AND [id]=(SELECT MAX(u.[id]) FROM pt_sz_munkalap_tortenet u WHERE u.[pt_sz_bejelentetthiba_id]=t.[pt_sz_bejelentetthiba_id]) ORDER BY [id]")
                 Dim dt As DataTable
                 For n = 0 To dtPt_sz_munkalap_tortenet.Rows.Count - 1
                     dt = pt.SQL.Sql2DataTableTranzakcioban("SELECT * FROM pt_i_munkabeosztas WHERE [Dátum]=CURRENT_DATE AND [pt_t_felhasznalo_id]=" & dtPt_sz_munkalap_tortenet.Rows(n)("Átvevő pt_t_felhasznalo_id") & " " &

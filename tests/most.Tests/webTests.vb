@@ -202,11 +202,20 @@ Public Class webTests
 
     <Fact>
     Public Sub J_REP_10_Tetel_forgalom_bizonylatok_alapjan()
+        ' Egy második (üres) tételcsoport: egy csoport bejelölése így nem az „összes”.
+        p.Sql("INSERT INTO pt_t_tetel_csoport ([Tétel csoport]) SELECT 'WT üres csoport' WHERE NOT EXISTS (SELECT 1 FROM pt_t_tetel_csoport WHERE [Tétel csoport]='WT üres csoport')")
         Dim f = Lekerdezes(Of frm_l_TetelSzolgaltatasForgalomBizonylatokAlapjan)("TételÉsSzolgáltatásForgalomBizonylatokAlapjánToolStripMenuItem")
         Idoszak(f.Usr_DatumTolIg1)
         ' A tételforgalom az érvénytelenített számla tételeit is számolja (csak a félbehagyottat nem).
         Dim aVart = {"WT csavar|115|10500", "WT munkadíj|3|15000"}
         Assert.Equal(aVart, VarSorok(f.Usrgrd_Tetelre, aVart, "Tétel megnevezés", "Mennyiség", "Nettó érték HUF").OrderBy(Function(x) x))
+        ' Csak a „WT csavarok” tételcsoport bejelölve: a csoport nélküli munkadíj kimarad.
+        p.Indit(Sub() MostProgram.Kattint(f.Usr_CheckedListbox1.lnk_Kivalasztas))
+        Dim c = p.Ablak(Of frm_x_CheckedListbox)()
+        p.Varj(Function() p.UI(Function() c.CheckedListBox1.FindStringExact("WT csavarok") >= 0))
+        p.UI(Sub() c.CheckedListBox1.SetItemChecked(c.CheckedListBox1.FindStringExact("WT csavarok"), True))
+        p.Indit(Sub() c.cmd_Rendben.PerformClick())
+        p.Varj(Function() Sorok(f.Usrgrd_Tetelre, "Tétel megnevezés").Contains("WT csavar") AndAlso Not Sorok(f.Usrgrd_Tetelre, "Tétel megnevezés").Contains("WT munkadíj"), 15)
         p.UI(Sub() f.Close())
         p.NincsHiba()
     End Sub
