@@ -433,9 +433,16 @@ hiba:
                 ujoffset = nPgRestoreOffset
                 fd.Usr_ProgressBar1.Lepj(nPgRestoreOffset - fDolgozo.Usr_ProgressBar1.ProgressBar1.Value)
             End If
-            ' The only cancel signal checked is cmd_Megsem becoming disabled. Leaving here skips
-            ' EndRestore, the temp file deletion and closing the dialog.
+            ' The only cancel signal checked is cmd_Megsem becoming disabled. Closing the connection
+            ' stops the background restore; EndRestore waits for it (its error is ignored), then
+            ' the decrypted file is deleted and the dialog closed before the message.
             If fDolgozo.cmd_Megsem.Enabled = False Then
+                PGcon.Close()
+                On Error Resume Next
+                oPgSqlDump.EndRestore(asyncArs)
+                File.Delete(cTitkositatlan)
+                fDolgozo.DialogResult = DialogResult.Cancel
+                fDolgozo.Close()
                 HibaUz("Az adatbázis visszatöltést a felhasználó megszakította. A program vélhetően nem fog működni ezzel az adatbázissal.", Nothing, True, False, False, "")
                 Exit Sub
             End If

@@ -40,15 +40,18 @@ Partial Module pt
 
     ''' <summary>
     ''' Every stored database password and user name, plus the literal "postgres" in double quotes,
-    ''' is replaced by asterisks. Matching is plain text, so only exact occurrences are hidden.
+    ''' is replaced by asterisks (before the SQL object exists, only the literal). Matching is plain
+    ''' text, so only exact occurrences are hidden.
     ''' </summary>
     Function JelszavakElrejteseSzovegben(ByVal cSzoveg As String) As String
-        cSzoveg = Replace(cSzoveg, SQL.GetPw(SQL.secPgMostUser), "**********")
-        cSzoveg = Replace(cSzoveg, SQL.GetPw(SQL.secPgMostPasswordLocal), "**********")
-        cSzoveg = Replace(cSzoveg, SQL.GetPw(SQL.secPgMostPasswordTm), "**********")
-        cSzoveg = Replace(cSzoveg, SQL.GetPw(SQL.secPgMostUserTm), "**********")
-        cSzoveg = Replace(cSzoveg, SQL.GetPw(SQL.secPgMostPasswordTSZ), "**********")
-        cSzoveg = Replace(cSzoveg, SQL.GetPw(SQL.secPgMostUserTSZ), "**********")
+        If Not IsNothing(SQL) Then
+            cSzoveg = Replace(cSzoveg, SQL.GetPw(SQL.secPgMostUser), "**********")
+            cSzoveg = Replace(cSzoveg, SQL.GetPw(SQL.secPgMostPasswordLocal), "**********")
+            cSzoveg = Replace(cSzoveg, SQL.GetPw(SQL.secPgMostPasswordTm), "**********")
+            cSzoveg = Replace(cSzoveg, SQL.GetPw(SQL.secPgMostUserTm), "**********")
+            cSzoveg = Replace(cSzoveg, SQL.GetPw(SQL.secPgMostPasswordTSZ), "**********")
+            cSzoveg = Replace(cSzoveg, SQL.GetPw(SQL.secPgMostUserTSZ), "**********")
+        End If
         cSzoveg = Replace(cSzoveg, """postgres""", "**********")
         Return cSzoveg
     End Function
@@ -131,7 +134,7 @@ Partial Module pt
         st.AppendText("Számítógép neve: " & Environ("COMPUTERNAME") & vbCrLf)
         st.AppendText("Dátum/idő: " & Now() & vbCrLf)
 
-        If Not IsNothing(SQL.PGcon) And Not IsNothing(drPt_t_cegadatok) Then
+        If Not IsNothing(SQL) AndAlso Not IsNothing(SQL.PGcon) And Not IsNothing(drPt_t_cegadatok) Then
             If SQL.PGcon.State = ConnectionState.Open Then
                 st.AppendText("Adószám: " & drPt_t_cegadatok.Item("Adószám") & vbCrLf)
                 st.AppendText("Vállakozás neve: " & drPt_t_cegadatok.Item("Név") & vbCrLf)
@@ -442,51 +445,58 @@ L0:
         ' lTranzakcioAktiv marks that this call owns it and must end it; a caller's own
         ' transaction stays open.
         If nPt_m_bizonylat_fej_ID <> -1 Then If Not SQL.lTransactionActive Then lTranzakcioAktiv = True : SQL.BeginTransaction("pt.KovetkezoBizonylatSorszamKiirasa", IsolationLevel.ReadCommitted, Nothing)
-        Dim dtt_Bizonylat_tomb1 As DataTable = SQL.Sql2DataTable("SELECT * FROM pt_t_bizonylat_tombok WHERE id=" & nPt_t_bizonylat_tombok_ID & " LIMIT 1", False, Nothing)
+        Try
+            Dim dtt_Bizonylat_tomb1 As DataTable = SQL.Sql2DataTable("SELECT * FROM pt_t_bizonylat_tombok WHERE id=" & nPt_t_bizonylat_tombok_ID & " LIMIT 1", False, Nothing)
 
-        'meg kell keresni az utolsó sorszámot, és utanna kell tenni egyet
-        Dim nUjSorszam As Integer = -1
-        ' The next number is the highest Sorszám of the series plus one. Temporary headers (number
-        ' starting with "tmp" or tmp flag set) are left out, so drafts never use up a number.
-        Dim dt As DataTable = SQL.Sql2DataTable("SELECT MAX([Sorszám]) AS utolso FROM pt_m_bizonylat_fej WHERE " & ID2EID_WhereOr(nPt_t_bizonylat_tombok_ID, "pt_t_bizonylat_tombok", "") & " AND SUBSTR([Bizonylat sorszám],1,3)<>'tmp' AND [tmp]=FALSE", False, Nothing)
+            'meg kell keresni az utolsó sorszámot, és utanna kell tenni egyet
+            Dim nUjSorszam As Integer = -1
+            ' The next number is the highest Sorszám of the series plus one. Temporary headers (number
+            ' starting with "tmp" or tmp flag set) are left out, so drafts never use up a number.
+            Dim dt As DataTable = SQL.Sql2DataTable("SELECT MAX([Sorszám]) AS utolso FROM pt_m_bizonylat_fej WHERE " & ID2EID_WhereOr(nPt_t_bizonylat_tombok_ID, "pt_t_bizonylat_tombok", "") & " AND SUBSTR([Bizonylat sorszám],1,3)<>'tmp' AND [tmp]=FALSE", False, Nothing)
 
-        ' There is no numbered document in the series yet, so it starts from the series'
-        ' configured first number.
-        If IsDBNull(dt.Rows(0).Item(0)) Then
-            'Nincs megelőzo bizonylat, első a sorban, megkapjuk mi legyen
-            nUjSorszam = dtt_Bizonylat_tomb1.Rows(0).Item("Első bizonylat sorszáma")
-            dtt_Bizonylat_tomb1.Dispose()
-        Else
-            'van elöző bizonylat.
-            nUjSorszam = dt.Rows(0).Item(0) + 1
-        End If
+            ' There is no numbered document in the series yet, so it starts from the series'
+            ' configured first number.
+            If IsDBNull(dt.Rows(0).Item(0)) Then
+                'Nincs megelőzo bizonylat, első a sorban, megkapjuk mi legyen
+                nUjSorszam = dtt_Bizonylat_tomb1.Rows(0).Item("Első bizonylat sorszáma")
+                dtt_Bizonylat_tomb1.Dispose()
+            Else
+                'van elöző bizonylat.
+                nUjSorszam = dt.Rows(0).Item(0) + 1
+            End If
 
-        Dim cUJsorszamKiIras As String = ""
+            Dim cUJsorszamKiIras As String = ""
 
-        If dtt_Bizonylat_tomb1.Rows(0).Item("Évszám megjelenítése a bizonylat sorszáma előtt") Then cUJsorszamKiIras = cUJsorszamKiIras & Year(dKelt) & "/"
+            If dtt_Bizonylat_tomb1.Rows(0).Item("Évszám megjelenítése a bizonylat sorszáma előtt") Then cUJsorszamKiIras = cUJsorszamKiIras & Year(dKelt) & "/"
 
-        If Trim(dtt_Bizonylat_tomb1.Rows(0).Item("Sorszám előtti egyéb karakterek")) <> "" Then cUJsorszamKiIras = cUJsorszamKiIras & Strim(dtt_Bizonylat_tomb1.Rows(0).Item("Sorszám előtti egyéb karakterek"), "", False)
-        ' Example: with prefix "A" and previous number 41 the result is "A0000042", preceded by
-        ' the year and "/" when the series shows the year.
-        cUJsorszamKiIras = cUJsorszamKiIras & Right("0000000" & CStr(nUjSorszam), 7)
+            If Trim(dtt_Bizonylat_tomb1.Rows(0).Item("Sorszám előtti egyéb karakterek")) <> "" Then cUJsorszamKiIras = cUJsorszamKiIras & Strim(dtt_Bizonylat_tomb1.Rows(0).Item("Sorszám előtti egyéb karakterek"), "", False)
+            ' Example: with prefix "A" and previous number 41 the result is "A0000042", preceded by
+            ' the year and "/" when the series shows the year.
+            cUJsorszamKiIras = cUJsorszamKiIras & Right("0000000" & CStr(nUjSorszam), 7)
 
-        ' Numbers are padded to 7 digits; values from 9999999 upward are refused.
-        If Sval(Right("0000000" & CStr(nUjSorszam), 7)) >= 9999999 Then Err.Raise(-1, , "A bizonylat sorszáma nem lehet nagyobb vagy egyenlő mint 9999999!")
-        ' A number starting with "tmp" would be filtered out of the MAX query next time and handed
-        ' out again, so it is refused.
-        If SLeft(cUJsorszamKiIras, 3) = "tmp" Then Err.Raise(-1, , "Az új bizonylat sorszámának megállapítása hibát okozott, nem kezdődhet tmp-vel.")
+            ' Numbers are padded to 7 digits; values from 9999999 upward are refused.
+            If Sval(Right("0000000" & CStr(nUjSorszam), 7)) >= 9999999 Then Err.Raise(-1, , "A bizonylat sorszáma nem lehet nagyobb vagy egyenlő mint 9999999!")
+            ' A number starting with "tmp" would be filtered out of the MAX query next time and handed
+            ' out again, so it is refused.
+            If SLeft(cUJsorszamKiIras, 3) = "tmp" Then Err.Raise(-1, , "Az új bizonylat sorszámának megállapítása hibát okozott, nem kezdődhet tmp-vel.")
 
-        'Ha jott nPt_m_bizonylat_fej_ID akkor a végén bele kell tenni a rekordba.
-        If nPt_m_bizonylat_fej_ID <> -1 Then
-            ' Only a header still flagged tmp is updated, so an already numbered document keeps
-            ' its number. The same statement clears the flag, so the row counts in the MAX query
-            ' from then on.
-            SQL.Add2Transaction("UPDATE pt_m_bizonylat_fej SET [tmp]=FALSE,[Sorszám]=" & nUjSorszam & ",[Bizonylat sorszám]='" & Replace(cUJsorszamKiIras, "'", "''") & "' WHERE id=" & nPt_m_bizonylat_fej_ID & " AND [tmp]=TRUE LIMIT 1", -1, -1, False, "id")
-            If lTranzakcioAktiv Then SQL.EndTransaction()
-            Return cUJsorszamKiIras
-        Else
-            Return cUJsorszamKiIras
-        End If
+            'Ha jott nPt_m_bizonylat_fej_ID akkor a végén bele kell tenni a rekordba.
+            If nPt_m_bizonylat_fej_ID <> -1 Then
+                ' Only a header still flagged tmp is updated, so an already numbered document keeps
+                ' its number. The same statement clears the flag, so the row counts in the MAX query
+                ' from then on.
+                SQL.Add2Transaction("UPDATE pt_m_bizonylat_fej SET [tmp]=FALSE,[Sorszám]=" & nUjSorszam & ",[Bizonylat sorszám]='" & Replace(cUJsorszamKiIras, "'", "''") & "' WHERE id=" & nPt_m_bizonylat_fej_ID & " AND [tmp]=TRUE LIMIT 1", -1, -1, False, "id")
+                If lTranzakcioAktiv Then SQL.EndTransaction()
+                Return cUJsorszamKiIras
+            Else
+                Return cUJsorszamKiIras
+            End If
+        Catch ex As Exception When lTranzakcioAktiv
+            ' An error after this call began its own transaction cancels it, so the transaction
+            ' does not stay open on the connection.
+            SQL.CancelTransaction()
+            Throw
+        End Try
 
     End Function
 

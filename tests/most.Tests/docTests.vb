@@ -73,6 +73,31 @@ Public Class docTests
         p.NincsHiba()
     End Sub
 
+    ' Rögzítés, miután egy másik gépen a tömb utolsó sorszáma 9999998 lett: a következő sorszám nem
+    ' adható ki, a program hibát jelez, és a sorszámozás saját tranzakciója nem marad nyitva.
+    <Fact>
+    Public Sub J_DOC_01_Rogzites_a_sorszamhataron_nem_hagy_nyitott_tranzakciot()
+        Dim nUgyfel = p.Ugyfel("Teszt Sorszámhatár Kft."), nTetel = p.Tetel("Teszt szolgáltatás", 1000D)
+        Dim f = p.Szerkeszto("ÚjSzámlaKészítéseToolStripMenuItem", "HUF számlák")
+        p.ElsoTetelsor(f, nUgyfel, nTetel, 1)
+        Dim nMasik = CInt(p.SqlErtek("INSERT INTO pt_m_bizonylat_fej ([pt_x_bizonylattipus_id],[pt_t_bizonylat_tombok_id],[tmp],[Kelt],[Sorszám],[Bizonylat sorszám],[Pénznem]) " &
+                                     "SELECT 3,[id],FALSE,CURRENT_DATE,9999998,'9999998','HUF' FROM pt_t_bizonylat_tombok WHERE [Tömb elnevezése]='HUF számlák' AND NOT [Módosítva] RETURNING [id]"))
+        Try
+            p.Indit(Sub() f.cmd_BizonylatNyomtatása.PerformClick())
+            Dim rn = p.Ablak(Of frm_M_UjBizonylatRogzitese_RogzitEsNyomtat)()
+            p.Indit(Sub() rn.cmd_Rendben.PerformClick())
+            p.VartHiba("nem lehet nagyobb vagy egyenlő mint 9999999")
+            Assert.False(p.UI(Function() pt.SQL.lTransactionActive))
+        Finally
+            p.Sql("DELETE FROM pt_m_bizonylat_fej WHERE [id]=? RETURNING [id]", nMasik)
+        End Try
+        p.UI(Sub() Application.OpenForms.OfType(Of frm_X_Dolgozom)().Where(Function(x) x.Visible).ToList().ForEach(Sub(x) x.Close()))
+        p.Indit(Sub() f.Close())
+        p.Valasz("Eldobja a megkezdett bizonylatot?", DialogResult.Yes)
+        p.Varj(Function() p.UI(Function() f.IsDisposed OrElse Not f.Visible))
+        p.NincsHiba()
+    End Sub
+
     ' Két főkönyvi számú tétel: a tétel adatlap a kettőt külön választásként kínálja, a választott
     ' (9132) a sorba kerül, és a sor módosítása (csak a mennyiség) megtartja.
     <Fact>
