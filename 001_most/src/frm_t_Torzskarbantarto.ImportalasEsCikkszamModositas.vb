@@ -237,13 +237,13 @@ Partial Public Class frm_t_Torzskarbantarto
                     Select Case UA(cKs(nI), -1)
                         Case UA(cTetelKulcsMezoneve, -1)
                             nCikkszamMezoeSorszam = nI
-                        Case UA("", -1)
+                        Case UA("Pénznem", -1)
                             nPenznemMezoSorszam = nI
-                        Case UA("", -1)
+                        Case UA("Beszerzési nettó egységár", -1)
                             nArMezoESorszam = nI
-                        Case UA("", -1)
+                        Case UA("Eladási nettó egységár", -1)
                             nArMezoVSorszam = nI
-                        Case UA("", -1)
+                        Case UA("Eladási nettó egységár weben", -1)
                             nArMezoWebSorszam = nI
                     End Select
                 Next
@@ -350,9 +350,9 @@ hiba:   pt.HibaUz("Fájl beolvasása közben hiba történt. Sor=" & nDb, Err.Ge
                 If UBound(cKs) < 1 Then Err.Raise(1, , pt_dic.x("A fájl túl kevés oszlopot tartalmaz."))
                 For nI = 0 To UBound(cKs)
                     Select Case UA(cKs(nI), -1)
-                        Case UA("", -1)
+                        Case UA("Jelenlegi cikkszám", -1)
                             nCikkszamMezoeSorszam = nI
-                        Case UA("", -1)
+                        Case UA("Új cikkszám", -1)
                             nUjCikkszamMezoSorszam = nI
                     End Select
                 Next

@@ -264,6 +264,43 @@ Public Class mdTests
         p.NincsHiba()
     End Sub
 
+    ' Létező tételek ármezőinek módosítása: a Mégsem megállítja a feldolgozást; a soronként (tranzakció nélkül) már módosított árak megmaradnak.
+    <Fact>
+    Public Sub J_MD_01_Letezo_tetelek_armezoinek_modositasa_megszakitasa()
+        p.Sql("INSERT INTO pt_t_tetel ([Megnevezés],[Pénznem],[Aktív]) SELECT 'Ártétel ' || g,'HUF',TRUE FROM generate_series(1,3000) g")
+        Dim cFajl = IO.Path.Combine(IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "most_md_teszt")).FullName, "armezok.txt")
+        IO.File.WriteAllLines(cFajl, {"Megnevezés" & vbTab & "Pénznem" & vbTab & "Beszerzési nettó egységár" & vbTab & "Eladási nettó egységár" & vbTab & "Eladási nettó egységár weben"}.Concat(Enumerable.Range(1, 3000).Select(Function(i) "Ártétel " & i & vbTab & "HUF" & vbTab & "10" & vbTab & "20" & vbTab & "30")))
+        Dim f = Torzs("TételekÉsSzolgáltatásokToolStripMenuItem")
+        p.Indit(Sub() f.LétezőTételekÁrmezőinekMódosításaToolStripMenuItem.PerformClick())
+        p.Valasz("Legalább egy ár oszlop", DialogResult.Yes)
+        p.FajlValasztas(cFajl)
+        Dim d = p.Ablak(Of frm_X_Dolgozom)()
+        p.Varj(Function() CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_t_tetel WHERE [Beszerzési nettó egységár]=10")) > 0)
+        p.Indit(Sub() d.cmd_Megsem.PerformClick())
+        p.Valasz("Folyamat megszakítása", DialogResult.Yes)
+        p.Valasz("Megszakítva", DialogResult.OK)
+        Assert.InRange(CLng(p.SqlErtek("SELECT COUNT(*) FROM pt_t_tetel WHERE [Megnevezés] LIKE 'Ártétel %' AND [Beszerzési nettó egységár]=10 AND [Eladási nettó egységár]=20 AND [Eladási nettó egységár weben]=30")), 1L, 2999L)
+        Assert.False(p.UI(Function() pt.SQL.lTransactionActive))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
+    ' Cikkszámok módosítása fájlból ('Jelenlegi cikkszám', 'Új cikkszám'): a tétel az új cikkszámot kapja.
+    <Fact>
+    Public Sub J_MD_01_Cikkszamok_modositasa_fajlbol()
+        p.Sql("INSERT INTO pt_t_tetel ([Megnevezés],[Cikkszám],[Pénznem],[Aktív]) VALUES ('Átszámozott tétel','RÉGI-1','HUF',TRUE)")
+        Dim cFajl = IO.Path.Combine(IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "most_md_teszt")).FullName, "cikkszamok_uj.txt")
+        IO.File.WriteAllText(cFajl, "Jelenlegi cikkszám" & vbTab & "Új cikkszám" & vbLf & "RÉGI-1" & vbTab & "ÚJ-1" & vbLf)
+        Dim f = Torzs("TételekÉsSzolgáltatásokToolStripMenuItem")
+        p.Indit(Sub() f.CikkszámokÉsTételcsoportokMódosításaToolStripMenuItem.PerformClick())
+        p.Valasz("Jelenlegi cikkszám", DialogResult.Yes)
+        p.FajlValasztas(cFajl)
+        p.Valasz("Módosított tételek száma: 1", DialogResult.OK)
+        Assert.Equal("ÚJ-1", p.SqlErtek("SELECT [Cikkszám] FROM pt_t_tetel WHERE [Megnevezés]='Átszámozott tétel'"))
+        Bezar(f)
+        p.NincsHiba()
+    End Sub
+
     <Fact>
     Public Sub J_MD_03_Gyartmany_felvitele_egyedi_erteket_var()
         Dim f = Torzs("GyártmányToolStripMenuItem")
