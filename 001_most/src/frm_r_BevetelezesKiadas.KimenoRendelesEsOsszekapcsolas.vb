@@ -40,6 +40,12 @@ Partial Public Class frm_r_BevetelezesKiadas
 
             pt.SQL.BeginTransaction("Adatbázis művelet", IsolationLevel.ReadCommitted, Nothing)
             For i As Integer = 0 To dt_Mozgas.Rows.Count - 1
+                ' Only the part not yet received is copied, and the line values in proportion to
+                ' it. For example, 5 ordered with 3 received gives 2. A line with nothing left is
+                ' skipped.
+                Dim nHatralevo As Decimal = pt.Sval(dt_Mozgas.Rows(i)("Mennyiség")) - Math.Max(0, pt.Sval(dt_Mozgas.Rows(i)("Összes bevételezett mennyiség")))
+                If nHatralevo <= 0 Then Continue For
+                Dim nArany As Decimal = nHatralevo / pt.Sval(dt_Mozgas.Rows(i)("Mennyiség"))
                 ' Lot- or expiry-tracked lines are not copied because they need per-line data the
                 ' order lacks. They are counted so the user can be told to enter them by hand.
                 If pt.BVal(dt_Mozgas.Rows(i)("LOT kezelése")) Or pt.BVal(dt_Mozgas.Rows(i)("Lejárati dátum kezelése")) Then
@@ -55,13 +61,13 @@ Partial Public Class frm_r_BevetelezesKiadas
                    "[Tétel megnevezés]='" & pt.SqlT(dt_Mozgas.Rows(i)("Tétel megnevezés"), -1, -1) & "'," &
                    "[pt_t_tetel_id]=" & dt_Mozgas.Rows(i)("pt_t_tetel_id") & "," &
                    "[Mértékegység]='" & pt.SqlT(dt_Mozgas.Rows(i)("Mértékegység"), -1, -1) & "'," &
-                   "[Mennyiség]=" & pt.SqlSzam(dt_Mozgas.Rows(i)("Mennyiség"), False) & "," &
+                   "[Mennyiség]=" & pt.SqlSzam(nHatralevo, False) & "," &
                    "[Cikkszám]='" & pt.SqlT(dt_Mozgas.Rows(i)("Cikkszám"), -1, -1) & "'," &
                    "[Tétel nettó egységár]=" & pt.SqlSzam(dt_Mozgas.Rows(i)("Tétel nettó egységár"), False) & "," &
                    "[Tétel bruttó egységár]=" & pt.SqlSzam(dt_Mozgas.Rows(i)("Tétel bruttó egységár"), False) & "," &
-                   "[Tétel nettó érték]=" & pt.SqlSzam(dt_Mozgas.Rows(i)("Tétel nettó érték"), False) & "," &
-                   "[Tétel ÁFA érték]=" & pt.SqlSzam(dt_Mozgas.Rows(i)("Tétel ÁFA érték"), False) & "," &
-                   "[Tétel bruttó érték]=" & pt.SqlSzam(dt_Mozgas.Rows(i)("Tétel bruttó érték"), False) & "," &
+                   "[Tétel nettó érték]=" & pt.SqlSzam(pt.Sval(dt_Mozgas.Rows(i)("Tétel nettó érték")) * nArany, False) & "," &
+                   "[Tétel ÁFA érték]=" & pt.SqlSzam(pt.Sval(dt_Mozgas.Rows(i)("Tétel ÁFA érték")) * nArany, False) & "," &
+                   "[Tétel bruttó érték]=" & pt.SqlSzam(pt.Sval(dt_Mozgas.Rows(i)("Tétel bruttó érték")) * nArany, False) & "," &
                    "[Tétel megjegyzés]='" & pt.SqlT(dt_Mozgas.Rows(i)("Megjegyzés"), -1, -1) & "'," &
                    "[ÁFA kulcs]=" & pt.SqlSzam(dt_Mozgas.Rows(i)("ÁFA kulcs"), False) & "," &
                    "[ÁFA neve]='" & pt.SqlT(dt_Mozgas.Rows(i)("ÁFA neve"), -1, -1) & "' "

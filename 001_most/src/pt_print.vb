@@ -306,6 +306,10 @@ Module pt_print
 
         ' BeginPrint sets nEddigNyomtatva to -1, so the first page starts at row 0. Each later
         ' page continues after the last row that fit.
+        Dim nOldalElsoSora As Integer = nEddigNyomtatva + 1
+        ' The body ends at the footer, or with signature labels 80 units above it, where the
+        ' signature block is drawn on every page.
+        Dim nAlja As Integer = p.nAlsolablecFelsoSzele - If(IsNothing(aAlairasraHelyCimkek), 0, 80)
         For n = nEddigNyomtatva + 1 To dtRiport.Rows.Count - 1
 
             i = 0
@@ -331,13 +335,13 @@ Module pt_print
                 i = i * 5
             End If
 
-            ' n = nEddigNyomtatva + 1 means no row has fit yet on this page. If even this row cannot
+            ' n = nOldalElsoSora means no row has fit yet on this page. If even this row cannot
             ' fit under the header, the only way out is to stop. Otherwise pages would be
             ' requested without end.
-            If n = nEddigNyomtatva + 1 Then
+            If n = nOldalElsoSora Then
 
                 '-- Nem fértek ki a margón az első bejegyzések --
-                If nY + i > p.nAlsolablecFelsoSzele Then
+                If nY + i > nAlja Then
 
                     pt_MsgBox.MsgBox("A riport fej- és lábléce együtt túl sok helyet foglal el, a tételsorok nem nyomtathatóak, a nyomtatás nem lehetséges.", MsgBoxStyle.Critical)
 
@@ -347,9 +351,10 @@ Module pt_print
 
             End If
 
-            ' A row is drawn only if it ends above the footer. Otherwise the page ends and the
-            ' same row is tried again on the next page, because nEddigNyomtatva has not moved.
-            If nY + i < p.nAlsolablecFelsoSzele Then
+            ' A row is drawn only if it ends above the footer (or the signature block). Otherwise
+            ' the page ends and the same row is tried again on the next page, because
+            ' nEddigNyomtatva has not moved.
+            If nY + i < nAlja Then
 
                 For m = 0 To UBound(aOszlop)
 
@@ -489,8 +494,8 @@ Module pt_print
         If Not IsNothing(aSumOszlopkNevei) And nEddigNyomtatva + 1 = dtRiport.Rows.Count Then
 
             ' The caption and the totals are printed only if one bold line per group fits above the
-            ' footer.
-            If nY + (p.Sorkoz(1, g, p.fntAlapertelmezettKover) * (nCsoportokSzama)) > p.nAlsolablecFelsoSzele Then
+            ' footer (or the signature block).
+            If nY + (p.Sorkoz(1, g, p.fntAlapertelmezettKover) * (nCsoportokSzama)) > nAlja Then
                 e.HasMorePages = True
             Else
                 p.SzovegNyomtatY("Összesen (" & nEddigNyomtatva + 1 & " sor) :", p.fntAlapertelmezettKover, Brushes.Black, nY, g, HorizontalAlignment.Left, 1, 1)
@@ -531,7 +536,7 @@ Module pt_print
 
             ' The closing text is measured with its leading blank line, the same way it is
             ' printed.
-            If (nY + g.MeasureString("" & vbCrLf & cRiportLablecSzoveg, p.fntRiportZaroSzoveg).Height) > p.nAlsolablecFelsoSzele Then
+            If (nY + g.MeasureString("" & vbCrLf & cRiportLablecSzoveg, p.fntRiportZaroSzoveg).Height) > nAlja Then
                 e.HasMorePages = True
             Else
                 p.SzovegNyomtatY("" & vbCrLf & cRiportLablecSzoveg, p.fntRiportZaroSzoveg, Brushes.Black, nY, g, HorizontalAlignment.Left, 1, 1)

@@ -558,6 +558,14 @@ Public Class docTests
         ' A tömbjére szűrve is látszik.
         p.UI(Sub() b.cmb_VeteliJegyTomb.SelectedIndex = b.cmb_VeteliJegyTomb.FindStringExact("Felvásárlás"))
         Assert.Contains("VJ00000001", p.RacsErtekek(b.UsrGrd_VeteliJegyek, "Bizonylat sorszáma"))
+        ' Több oldalas jegy: az aláírás pontsora ("Eladó", "Vevő") minden oldalon a tételsorok alatt van.
+        p.Sql("INSERT INTO pt_vetelijegy_tetel ([pt_vetelijegy_fej_id],[pt_t_tetel_id],[Mennyiség],[Nettó egységár]) SELECT [id],?,1,60 FROM pt_vetelijegy_fej, generate_series(1,150) WHERE [pt_t_ugyfel_id]=?", nTetel, nElado)
+        p.RacsSorValaszt(b.UsrGrd_VeteliJegyek, "Bizonylat sorszáma", "VJ00000001")
+        p.UI(Sub() b.cmd_BizonylatNyomtatása.PerformClick())
+        p.Indit(Sub() b.ElsőPéldányMegtekintéseToolStripMenuItem.PerformClick())
+        Dim aOldalak = p.NyomtatasPdfbe("Eladó").Split(ChrW(12)).Select(Function(c) c.Split(CChar(vbLf)).ToList()).Where(Function(l) l.Any(Function(s) s.Contains("....."))).ToList()
+        Assert.True(aOldalak.Count > 1)
+        Assert.All(aOldalak, Sub(l) Assert.True(l.FindLastIndex(Function(s) s.Contains("Teszt fémhulladék")) < l.FindIndex(Function(s) s.Contains("....."))))
         p.UI(Sub() b.Close())
         p.NincsHiba()
     End Sub

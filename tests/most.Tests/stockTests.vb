@@ -1294,6 +1294,43 @@ Public Class stockTests
         p.Varj(Function() p.UI(Function() f.IsDisposed))
         p.NincsHiba()
     End Sub
+    ''' <summary>J-STOCK-02 (beszállító): részben bevételezett kimenő rendelésről másodszor csak a még be nem érkezett mennyiség (és arányos értéke) kerül a bevételezésre.</summary>
+    <Fact>
+    Public Sub Bevetelezes_KimenoRendelesMaradeka()
+        Dim nSzallito = Ugyfel("Beszállító"), nA = Tetel("Festék", 100), nB = Tetel("Ecset", 50)
+        Dim nFej = BizonylatFej(6, nSzallito, "KR-" & cJel)
+        p.Sql("UPDATE pt_m_bizonylat_tetel SET [Tétel nettó egységár]=100,[Tétel nettó érték]=500 WHERE [id]=?", BizonylatTetel(nFej, nA, 5))
+        BizonylatTetel(nFej, nB, 2)
+        Dim Betolt = Function(nSorok As Integer) As frm_r_BevetelezesKiadas
+                         Dim m = Mozgas()
+                         p.Indit(Sub() m.usrcmb_Forras.SelectedValue = nSzallito)
+                         p.Valasz("Az ügyfélnek van nem bevételezett kimenő rendelése.", DialogResult.Yes)
+                         Dim v = p.Ablak(Of frm_x_ComboFormValaszt)()
+                         p.UI(Sub() v.ComboBox1.SelectedIndex = v.ComboBox1.FindStringExact("KR-" & cJel))
+                         p.Indit(Sub() v.cmd_Rendben.PerformClick())
+                         p.Varj(Function() p.UI(Function() m.Usr_datagridview1.DataGridView1.Rows.Count = nSorok))
+                         Return m
+                     End Function
+        ' Először a Festékből csak 3 érkezik meg.
+        Dim f = Betolt(2)
+        Sor(f.Usr_datagridview1, "Tétel ID", nA)
+        p.Indit(Sub() f.cmd_Modositas.PerformClick())
+        Dim t = p.Ablak(Of frm_M_UjBizonylatRogzitese_TetelAdatlap)()
+        p.Varj(Function() p.UI(Function() Not t.tmr_Load.Enabled AndAlso t.nud_Mennyiseg.Value = 5))
+        p.UI(Sub() t.nud_Mennyiseg.Value = 3)
+        p.Indit(Sub() t.cmd_Rendben.PerformClick())
+        p.Varj(Function() p.UI(Function() t.IsDisposed OrElse Not t.Visible))
+        Rogzites(f)
+        Assert.Equal(3D, Keszlet(nA))
+        ' Másodszor csak a hiányzó 2 db Festék jön át, az Ecset már megérkezett.
+        f = Betolt(1)
+        Assert.Equal(2D, CDec(Racs(f.Usr_datagridview1).Rows(0)("Mennyiség")))
+        Dim nFej2 = Rogzites(f)
+        Assert.Equal(5D, Keszlet(nA))
+        Assert.Equal(2D, Keszlet(nB))
+        Assert.Equal(200D, CDec(p.SqlErtek("SELECT [Tétel nettó érték] FROM pt_raktar_mozgas_tetel WHERE [pt_raktar_mozgas_fej_id]=? AND [pt_t_tetel_id]=?", nFej2, nA)))
+        p.NincsHiba()
+    End Sub
     ''' <summary>J-PROD-02 (foglalás): a gyártáshoz szükséges alapanyag lefoglalása a vevői rendelés sorára a szabad készletből (nulla mennyiségre hiba).</summary>
     <Fact>
     Public Sub Gyartas_AlapanyagFoglalasba()
