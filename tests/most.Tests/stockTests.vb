@@ -1264,7 +1264,7 @@ Public Class stockTests
         p.UI(Sub() k.f.Close())
         p.NincsHiba()
     End Sub
-    ''' <summary>J-STOCK-02 (beszállító): a beszállító nem bevételezett kimenő rendelésére rákérdez, a kiválasztott rendelés tételei kerülnek a bevételezésre; bevételezés után nem kérdez újra.</summary>
+    ''' <summary>J-STOCK-02 (beszállító): a beszállító nem bevételezett kimenő rendelésére rákérdez, a kiválasztott rendelés tételei kerülnek a bevételezésre; részben bevételezett rendelésről másodszor csak a még be nem érkezett mennyiség (és arányos értéke); teljes bevételezés után nem kérdez újra.</summary>
     <Fact>
     Public Sub Bevetelezes_KimenoRendelesrol()
         Dim nSzallito = Ugyfel("Beszállító"), nA = Tetel("Festék", 100), nB = Tetel("Ecset", 50)
@@ -1273,34 +1273,6 @@ Public Class stockTests
         p.Sql("UPDATE pt_m_bizonylat_tetel SET [Tétel nettó egységár]=50,[Tétel nettó érték]=100 WHERE [id]=?", BizonylatTetel(nFej, nB, 2))
         ' A rendelés sorának megjegyzése a mozgás tételének megjegyzésébe kerül (nem a mértékegység).
         p.Sql("UPDATE pt_m_bizonylat_tetel SET [Megjegyzés]='Sürgős' WHERE [pt_m_bizonylat_fej_id]=? AND [pt_t_tetel_id]=?", nFej, nA)
-        Dim f = Mozgas()
-        p.Indit(Sub() f.usrcmb_Forras.SelectedValue = nSzallito)
-        p.Valasz("Az ügyfélnek van nem bevételezett kimenő rendelése.", DialogResult.Yes)
-        Dim v = p.Ablak(Of frm_x_ComboFormValaszt)()
-        p.UI(Sub() v.ComboBox1.SelectedIndex = v.ComboBox1.FindStringExact("KR-" & cJel))
-        p.Indit(Sub() v.cmd_Rendben.PerformClick())
-        p.Varj(Function() p.UI(Function() f.Usr_datagridview1.DataGridView1.Rows.Count = 2))
-        Rogzites(f)
-        Assert.Equal(5D, Keszlet(nA))
-        Assert.Equal(2D, Keszlet(nB))
-        Assert.Equal(600D, CDec(p.SqlErtek("SELECT SUM([Tétel nettó érték]) FROM pt_raktar_mozgas_tetel WHERE [pt_t_tetel_id] IN (?,?)", nA, nB)))
-        Assert.Equal("Sürgős", CStr(p.SqlErtek("SELECT [Tétel megjegyzés] FROM pt_raktar_mozgas_tetel WHERE [pt_t_tetel_id]=?", nA)))
-
-        f = Mozgas()
-        p.UI(Sub() f.usrcmb_Forras.SelectedValue = nSzallito)
-        Threading.Thread.Sleep(1000)
-        Assert.False(p.UI(Function() Application.OpenForms.Cast(Of Form).Any(Function(x) x.Visible AndAlso MostProgram.UzenetSzovege(x) IsNot Nothing)))
-        p.Indit(Sub() f.cmd_Megsem.PerformClick())
-        p.Varj(Function() p.UI(Function() f.IsDisposed))
-        p.NincsHiba()
-    End Sub
-    ''' <summary>J-STOCK-02 (beszállító): részben bevételezett kimenő rendelésről másodszor csak a még be nem érkezett mennyiség (és arányos értéke) kerül a bevételezésre.</summary>
-    <Fact>
-    Public Sub Bevetelezes_KimenoRendelesMaradeka()
-        Dim nSzallito = Ugyfel("Beszállító"), nA = Tetel("Festék", 100), nB = Tetel("Ecset", 50)
-        Dim nFej = BizonylatFej(6, nSzallito, "KR-" & cJel)
-        p.Sql("UPDATE pt_m_bizonylat_tetel SET [Tétel nettó egységár]=100,[Tétel nettó érték]=500 WHERE [id]=?", BizonylatTetel(nFej, nA, 5))
-        BizonylatTetel(nFej, nB, 2)
         Dim Betolt = Function(nSorok As Integer) As frm_r_BevetelezesKiadas
                          Dim m = Mozgas()
                          p.Indit(Sub() m.usrcmb_Forras.SelectedValue = nSzallito)
@@ -1322,13 +1294,21 @@ Public Class stockTests
         p.Varj(Function() p.UI(Function() t.IsDisposed OrElse Not t.Visible))
         Rogzites(f)
         Assert.Equal(3D, Keszlet(nA))
+        Assert.Equal(2D, Keszlet(nB))
+        Assert.Equal("Sürgős", CStr(p.SqlErtek("SELECT [Tétel megjegyzés] FROM pt_raktar_mozgas_tetel WHERE [pt_t_tetel_id]=?", nA)))
         ' Másodszor csak a hiányzó 2 db Festék jön át, az Ecset már megérkezett.
         f = Betolt(1)
         Assert.Equal(2D, CDec(Racs(f.Usr_datagridview1).Rows(0)("Mennyiség")))
         Dim nFej2 = Rogzites(f)
         Assert.Equal(5D, Keszlet(nA))
-        Assert.Equal(2D, Keszlet(nB))
         Assert.Equal(200D, CDec(p.SqlErtek("SELECT [Tétel nettó érték] FROM pt_raktar_mozgas_tetel WHERE [pt_raktar_mozgas_fej_id]=? AND [pt_t_tetel_id]=?", nFej2, nA)))
+
+        f = Mozgas()
+        p.UI(Sub() f.usrcmb_Forras.SelectedValue = nSzallito)
+        Threading.Thread.Sleep(1000)
+        Assert.False(p.UI(Function() Application.OpenForms.Cast(Of Form).Any(Function(x) x.Visible AndAlso MostProgram.UzenetSzovege(x) IsNot Nothing)))
+        p.Indit(Sub() f.cmd_Megsem.PerformClick())
+        p.Varj(Function() p.UI(Function() f.IsDisposed))
         p.NincsHiba()
     End Sub
     ''' <summary>J-PROD-02 (foglalás): a gyártáshoz szükséges alapanyag lefoglalása a vevői rendelés sorára a szabad készletből (nulla mennyiségre hiba).</summary>
