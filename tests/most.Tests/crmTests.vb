@@ -298,6 +298,32 @@ Public Class crmTests
         p.NincsHiba()
     End Sub
 
+    ' A tegnapelőtt kiadott, vissza nem hozott munkalapot a Bejelentett hibák megnyitása automatán visszaveszi,
+    ' és a mai beosztás kezdetével (07:00) újra kiadja az átvevőnek.
+    <Fact>
+    Public Sub J_SRV_03_Automatan_visszavett_munkalap_ujra_kiadasa()
+        Dim nId = Hibajegy("M-AV")
+        Dim nFelh = CInt(p.SqlErtek("SELECT [id] FROM pt_t_felhasznalo WHERE [Név]='Rendszergazda'"))
+        p.Sql("INSERT INTO pt_i_munkabeosztas ([Dátum],[Kezdés időpont],[Befejezés időpont],[pt_t_felhasznalo_id]) VALUES (CURRENT_DATE-2,'08:00','16:00',@p0),(CURRENT_DATE,'07:00','15:00',@p0)", nFelh)
+        p.Sql("INSERT INTO pt_sz_munkalap_tortenet ([pt_sz_bejelentetthiba_id],[Kiadás időpontja],[Kiadást rögzítette pt_t_felhasznalo_id],[Átvevő pt_t_felhasznalo_id]) VALUES (@p0,CURRENT_DATE-2+TIME '08:00',@p1,@p1)", nId, nFelh)
+        p.UI(Sub() pt.RegWrite_AB("SzervizNemVisszaAdottDeVisszavettMunkalapokAutKiadasa_UtolsoFutasNapja", ""))
+        p.Beallitas(Sub(b)
+                        b.set_sql_chk_SzervizNemVisszaAdottMunkalapokVisszavetele.Checked = True
+                        b.set_sql_chk_SzervizNemVisszaAdottDeVisszavettMunkalapokAutKiadasa.Checked = True
+                    End Sub)
+        Try
+            p.Menu("BejelentettHibákToolStripMenuItem")
+            Dim f = p.Ablak(Of frm_sz_AdatokBongeszese)()
+            p.Varj(Function() p.UI(Function() Not f.tmr_Load.Enabled))
+            Assert.Equal("08:00|16:00|True;07:00||False", Sorok("SELECT to_char([Kiadás időpontja],'HH24:MI'),COALESCE(to_char([Visszavét időpontja],'HH24:MI'),''),[Automatán visszavett] FROM pt_sz_munkalap_tortenet WHERE [pt_sz_bejelentetthiba_id]=@p0 ORDER BY [id]", nId))
+            p.Tetlen()
+            Bezar(f)
+        Finally
+            p.Beallitas(Sub(b) b.set_sql_chk_SzervizNemVisszaAdottMunkalapokVisszavetele.Checked = False)
+        End Try
+        p.NincsHiba()
+    End Sub
+
     ' Munkalap nyomtatása, a fizetendő összeg bruttóban is: a ráfordítások táblázatában a nettó érték is ott van.
     <Fact>
     Public Sub J_SRV_02_Munkalap_nyomtatasa_netto_es_brutto_ertekkel()
