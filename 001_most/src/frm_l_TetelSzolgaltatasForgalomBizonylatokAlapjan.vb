@@ -59,7 +59,7 @@ Public Class frm_l_TetelSzolgaltatasForgalomBizonylatokAlapjan
         cSQL &= "AND [tmp]=FALSE "
         ' With no group or every group checked, no row is left out on the item group.
         If Not IsNothing(Usr_CheckedListbox1.aBejeloltSorokId) AndAlso Not Usr_CheckedListbox1.OsszesBejelolve Then
-            cSQL &= "AND [pt_t_tetel_csoport_id] IN (" & String.Join(",", Usr_CheckedListbox1.aBejeloltSorokId) & ") "
+            cSQL &= "AND [pt_t_tetel_csoport_id] IN " & pt.SQL.Array2WhereInhez(Usr_CheckedListbox1.aBejeloltSorokId) & " "
         End If
 
         ' Unit is a grouping key, so one item sold in two units gives two rows.

@@ -1128,6 +1128,8 @@ Public Class docTests
 
     ' Bizonylatok készítése fájlból > Fájl: egy korábbi importból azonos nevű fájl van már a SIKERES
     ' és a HIBAS mappában; a most feldolgozott fájl felülírja (a számla elkészül, a hibás fájl naplózódik).
+    ' A 64197759 adószámú cégnél (az adószám első nyolc jegye dönt; a futás idejére) a számla teljesítése
+    ' és fizetési határideje a folyó hónap utolsó napja.
     <Fact>
     Public Sub J_DOC_20_Bizonylat_fajlbol_korabbi_azonos_nevu_fajlt_felulir()
         Dim cMappa = IO.Path.Combine(IO.Path.GetTempPath(), "dt_fajlbol_" & Now.Ticks), cFajl = IO.Path.Combine(cMappa, "szamla1.txt")
@@ -1136,41 +1138,27 @@ Public Class docTests
             IO.File.WriteAllText(IO.Path.Combine(cMappa, c, "szamla1.txt"), "korábbi")
         Next
         IO.File.WriteAllText(cFajl, MostProgram.BizonylatFajl("DTF-2"))
-        p.Menu("FájlToolStripMenuItem1")
-        p.FajlValasztas(cFajl)
-        p.Valasz("Fájlok száma: 1", DialogResult.Yes)
-        Assert.Contains("Kiállított bizonylatok száma: 1", p.Valasz("Hibák száma: 0", DialogResult.OK))
-        Assert.Contains("[WEBES_AZONOSITO]DTF-2", IO.File.ReadAllText(IO.Path.Combine(cMappa, "SIKERES", "szamla1.txt")))
-        IO.File.WriteAllText(cFajl, MostProgram.BizonylatFajl("DTF-3").Replace("[_VEVOCIM]Fő utca 2.", "[_VEVOCIM]"))
-        p.Menu("FájlToolStripMenuItem1")
-        p.FajlValasztas(cFajl)
-        p.Valasz("Fájlok száma: 1", DialogResult.Yes)
-        p.Valasz("Hibák száma: 1", DialogResult.OK)
-        Assert.Contains("[WEBES_AZONOSITO]DTF-3", IO.File.ReadAllText(IO.Path.Combine(cMappa, "HIBAS", "szamla1.txt")))
-        p.NincsHiba()
-    End Sub
-
-    ' Bizonylatok készítése fájlból > Fájl: a 64197759 adószámú cégnél (az adószám első nyolc jegye
-    ' dönt; a futás idejére) a számla teljesítése és fizetési határideje a folyó hónap utolsó napja.
-    <Fact>
-    Public Sub J_DOC_20_Bizonylat_fajlbol_teljesites_a_honap_utolso_napja()
-        Dim cMappa = IO.Path.Combine(IO.Path.GetTempPath(), "dt_fajlbol_" & Now.Ticks), cFajl = IO.Path.Combine(cMappa, "szamla1.txt")
-        IO.Directory.CreateDirectory(cMappa)
-        IO.File.WriteAllText(cFajl, MostProgram.BizonylatFajl("DTF-4"))
         Dim cAdoszam As String = p.UI(Function() CStr(pt.drPt_t_cegadatok("Adószám")))
         p.UI(Sub() pt.drPt_t_cegadatok("Adószám") = "64197759")
         Try
             p.Menu("FájlToolStripMenuItem1")
             p.FajlValasztas(cFajl)
             p.Valasz("Fájlok száma: 1", DialogResult.Yes)
-            p.Valasz("Hibák száma: 0", DialogResult.OK)
+            Assert.Contains("Kiállított bizonylatok száma: 1", p.Valasz("Hibák száma: 0", DialogResult.OK))
         Finally
             p.UI(Sub() pt.drPt_t_cegadatok("Adószám") = cAdoszam)
         End Try
+        Assert.Contains("[WEBES_AZONOSITO]DTF-2", IO.File.ReadAllText(IO.Path.Combine(cMappa, "SIKERES", "szamla1.txt")))
         Dim dHonapVege As New Date(Today.Year, Today.Month, Date.DaysInMonth(Today.Year, Today.Month))
-        Dim r = p.Sql("SELECT [Teljesítés dátuma],[Fizetési határidő] FROM pt_m_bizonylat_fej WHERE [Webes azonosító]=?", "DTF-4").Rows(0)
+        Dim r = p.Sql("SELECT [Teljesítés dátuma],[Fizetési határidő] FROM pt_m_bizonylat_fej WHERE [Webes azonosító]=?", "DTF-2").Rows(0)
         Assert.Equal(dHonapVege, CDate(r(0)).Date)
         Assert.Equal(dHonapVege, CDate(r(1)).Date)
+        IO.File.WriteAllText(cFajl, MostProgram.BizonylatFajl("DTF-3").Replace("[_VEVOCIM]Fő utca 2.", "[_VEVOCIM]"))
+        p.Menu("FájlToolStripMenuItem1")
+        p.FajlValasztas(cFajl)
+        p.Valasz("Fájlok száma: 1", DialogResult.Yes)
+        p.Valasz("Hibák száma: 1", DialogResult.OK)
+        Assert.Contains("[WEBES_AZONOSITO]DTF-3", IO.File.ReadAllText(IO.Path.Combine(cMappa, "HIBAS", "szamla1.txt")))
         p.NincsHiba()
     End Sub
 

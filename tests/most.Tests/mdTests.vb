@@ -248,22 +248,6 @@ Public Class mdTests
         p.NincsHiba()
     End Sub
 
-    ' Cikkszámok módosítása túl kevés oszlopú fájlból: hibát jelez, és a megkezdett tranzakció visszavonódik.
-    <Fact>
-    Public Sub J_MD_01_Cikkszamok_modositasa_hibas_fajlbol()
-        Dim cFajl = IO.Path.Combine(IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "most_md_teszt")).FullName, "cikkszamok.txt")
-        IO.File.WriteAllText(cFajl, "Cikkszám" & vbLf & "A-1" & vbLf)
-        Dim f = Torzs("TételekÉsSzolgáltatásokToolStripMenuItem")
-        p.Indit(Sub() f.CikkszámokÉsTételcsoportokMódosításaToolStripMenuItem.PerformClick())
-        p.Valasz("Jelenlegi cikkszám", DialogResult.Yes)
-        p.FajlValasztas(cFajl)
-        p.VartHiba("túl kevés oszlopot")
-        Assert.False(p.UI(Function() pt.SQL.lTransactionActive))
-        Bezar(p.Ablak(Of frm_X_Dolgozom)())
-        Bezar(f)
-        p.NincsHiba()
-    End Sub
-
     ' Létező tételek ármezőinek módosítása: a Mégsem megállítja a feldolgozást; a soronként (tranzakció nélkül) már módosított árak megmaradnak.
     <Fact>
     Public Sub J_MD_01_Letezo_tetelek_armezoinek_modositasa_megszakitasa()
@@ -285,13 +269,21 @@ Public Class mdTests
         p.NincsHiba()
     End Sub
 
-    ' Cikkszámok módosítása fájlból ('Jelenlegi cikkszám', 'Új cikkszám'): a tétel az új cikkszámot kapja.
+    ' Cikkszámok módosítása fájlból ('Jelenlegi cikkszám', 'Új cikkszám'): a túl kevés oszlopú fájlra hibát jelez, és a
+    ' megkezdett tranzakció visszavonódik; a helyes fájlból a tétel az új cikkszámot kapja.
     <Fact>
     Public Sub J_MD_01_Cikkszamok_modositasa_fajlbol()
         p.Sql("INSERT INTO pt_t_tetel ([Megnevezés],[Cikkszám],[Pénznem],[Aktív]) VALUES ('Átszámozott tétel','RÉGI-1','HUF',TRUE)")
-        Dim cFajl = IO.Path.Combine(IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "most_md_teszt")).FullName, "cikkszamok_uj.txt")
-        IO.File.WriteAllText(cFajl, "Jelenlegi cikkszám" & vbTab & "Új cikkszám" & vbLf & "RÉGI-1" & vbTab & "ÚJ-1" & vbLf)
+        Dim cFajl = IO.Path.Combine(IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "most_md_teszt")).FullName, "cikkszamok.txt")
         Dim f = Torzs("TételekÉsSzolgáltatásokToolStripMenuItem")
+        IO.File.WriteAllText(cFajl, "Cikkszám" & vbLf & "A-1" & vbLf)
+        p.Indit(Sub() f.CikkszámokÉsTételcsoportokMódosításaToolStripMenuItem.PerformClick())
+        p.Valasz("Jelenlegi cikkszám", DialogResult.Yes)
+        p.FajlValasztas(cFajl)
+        p.VartHiba("túl kevés oszlopot")
+        Assert.False(p.UI(Function() pt.SQL.lTransactionActive))
+        Bezar(p.Ablak(Of frm_X_Dolgozom)())
+        IO.File.WriteAllText(cFajl, "Jelenlegi cikkszám" & vbTab & "Új cikkszám" & vbLf & "RÉGI-1" & vbTab & "ÚJ-1" & vbLf)
         p.Indit(Sub() f.CikkszámokÉsTételcsoportokMódosításaToolStripMenuItem.PerformClick())
         p.Valasz("Jelenlegi cikkszám", DialogResult.Yes)
         p.FajlValasztas(cFajl)
